@@ -1,0 +1,49 @@
+Partial Class DM650HM
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ComboBoxMsgB6 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgA6 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgB5 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgA5 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgB4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgA4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgB3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgA3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgB2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgA2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgA1 As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxAlert7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAlert6 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAlert5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAlert4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAlert3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAlert2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAlert0 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAlert1 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblRange6 As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxMsgB1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMsgB0 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelCopyRange6 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxmessage1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMsgDisplay As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxTimeDateNow As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxmessage0 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxSensorError As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxmessage2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxmessage3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxmessage4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxmessage5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxmessage6 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelMsgBHeader As System.Windows.Forms.Label
+    Friend WithEvents LabelMsgAHeader As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxrelaymessage_off_A As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxrelaymessage_on_A As System.Windows.Forms.ComboBox
+    Friend WithEvents labelMessage10Off As System.Windows.Forms.Label
+    Friend WithEvents labelMessage10On As System.Windows.Forms.Label
+    Friend WithEvents lblRelayMessage As System.Windows.Forms.Label
+    Friend WithEvents LabelNumberHeader As System.Windows.Forms.Label
+    Friend WithEvents LabelNumber2 As System.Windows.Forms.Label
+    Friend WithEvents LabelNumber1 As System.Windows.Forms.Label
+    Friend WithEvents LabelNumber0 As System.Windows.Forms.Label
+    Friend WithEvents LabelNumber3 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,55 @@
+Partial Class DM650VI
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataSet1 As System.Data.DataSet
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents RawSignal As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mA_In As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripWarning As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Help As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PanelCal As System.Windows.Forms.Panel
+    Friend WithEvents Calibration As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExitCal As System.Windows.Forms.Button
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents txtCal50mA As System.Windows.Forms.TextBox
+    Public WithEvents txtCal20mA As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonCal50mA As System.Windows.Forms.Button
+    Friend WithEvents ButtonCal20mA As System.Windows.Forms.Button
+    Friend WithEvents ButtonFactoryReset As System.Windows.Forms.Button
+    Friend WithEvents cmdReadCal As System.Windows.Forms.Button
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripButtonFileSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonFileLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents Sensor As System.Windows.Forms.TabPage
+    Friend WithEvents Display_PV As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents SyncClock As System.Windows.Forms.Button
+    Friend WithEvents RelaySelect As System.Windows.Forms.TabPage
+    Friend WithEvents LowBand As System.Windows.Forms.NumericUpDown
+    Friend WithEvents DeadBand As System.Windows.Forms.NumericUpDown
+    Friend WithEvents HighBand As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetPoint As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboRelay_Action As System.Windows.Forms.ComboBox
+    Friend WithEvents Relay_title As System.Windows.Forms.TextBox
+    Friend WithEvents Relay As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+End Class

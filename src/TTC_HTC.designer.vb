@@ -1,0 +1,1246 @@
+Partial Class TTC_HTC
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(TTC_HTC))
+        Me.DataSet1 = New System.Data.DataSet()
+        Me.txtTagNumber1 = New System.Windows.Forms.TextBox()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.panelPrinterList = New System.Windows.Forms.Panel()
+        Me.SetdefaultPrinter = New System.Windows.Forms.Button()
+        Me.ListBox1 = New System.Windows.Forms.ListBox()
+        Me.ChangeSensor = New System.Windows.Forms.Button()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.SensorOffset_degF = New System.Windows.Forms.NumericUpDown()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.filter = New System.Windows.Forms.NumericUpDown()
+        Me.cboTC = New System.Windows.Forms.ComboBox()
+        Me.LabelOffset = New System.Windows.Forms.Label()
+        Me.SensorOffset = New System.Windows.Forms.NumericUpDown()
+        Me.LBLtITLE = New System.Windows.Forms.Label()
+        Me.txtSignalRangeHigh = New System.Windows.Forms.TextBox()
+        Me.txtSignalRangeLow = New System.Windows.Forms.TextBox()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.lblCh1Process_degF = New System.Windows.Forms.Label()
+        Me.PanelMonitor = New System.Windows.Forms.Panel()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.ScanRate = New System.Windows.Forms.NumericUpDown()
+        Me.ButtonScreen = New System.Windows.Forms.Button()
+        Me.ButtonHalt = New System.Windows.Forms.Button()
+        Me.lblMonitor = New System.Windows.Forms.Label()
+        Me.lblcj = New System.Windows.Forms.Label()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.lblCh1PerOut = New System.Windows.Forms.Label()
+        Me.lblCh1Proces = New System.Windows.Forms.Label()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.lblOut1Signal = New System.Windows.Forms.Label()
+        Me.lblIn1Signal = New System.Windows.Forms.Label()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButtonWrite = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButtonRead = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButtonFileSave = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButtonFileLoad = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.READPROCESS = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButton1WorkingSave = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButton1WorkingLoad = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
+        Me.Print_doc = New System.Windows.Forms.ToolStripDropDownButton()
+        Me.SendToPrinter = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SetPrinter = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripButtonScan = New System.Windows.Forms.ToolStripButton()
+        Me.Warning = New System.Windows.Forms.ToolStripLabel()
+        Me.Help = New System.Windows.Forms.ToolStripDropDownButton()
+        Me.UserGuideToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Calibration = New System.Windows.Forms.ToolStripButton()
+        Me.Timerscan = New System.Windows.Forms.Timer(Me.components)
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.updownhigh_degF = New System.Windows.Forms.NumericUpDown()
+        Me.updownlow_degF = New System.Windows.Forms.NumericUpDown()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.labelLiveCal = New System.Windows.Forms.Label()
+        Me.cmdCal20mA = New System.Windows.Forms.Button()
+        Me.cmdCal4mA = New System.Windows.Forms.Button()
+        Me.Labelerrorout = New System.Windows.Forms.Label()
+        Me.ErrorOutSignal = New System.Windows.Forms.NumericUpDown()
+        Me.UpDownOutHigh = New System.Windows.Forms.NumericUpDown()
+        Me.UpDownOutLow = New System.Windows.Forms.NumericUpDown()
+        Me.Label41 = New System.Windows.Forms.Label()
+        Me.Label38 = New System.Windows.Forms.Label()
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
+        Me.PanelCal = New System.Windows.Forms.Panel()
+        Me.Panel7 = New System.Windows.Forms.Panel()
+        Me.ButtonCal0mV = New System.Windows.Forms.Button()
+        Me.txtCal0mV = New System.Windows.Forms.TextBox()
+        Me.txtCal200mV = New System.Windows.Forms.TextBox()
+        Me.ButtonCal50mV = New System.Windows.Forms.Button()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.ButtonCalmV = New System.Windows.Forms.Button()
+        Me.ButtonFactoryReset = New System.Windows.Forms.Button()
+        Me.Panel9 = New System.Windows.Forms.Panel()
+        Me.Label40 = New System.Windows.Forms.Label()
+        Me.txtCalSample_1 = New System.Windows.Forms.TextBox()
+        Me.ButtonPreset19_5mA_1 = New System.Windows.Forms.Button()
+        Me.ButtonPreset4_5mA_1 = New System.Windows.Forms.Button()
+        Me.TxtCalData_19_5mA_1 = New System.Windows.Forms.TextBox()
+        Me.TxtCalData_0_5mA_1 = New System.Windows.Forms.TextBox()
+        Me.ButtonCal19_5mA_1 = New System.Windows.Forms.Button()
+        Me.ButtonCal4_5mA_1 = New System.Windows.Forms.Button()
+        Me.cmdReadCal = New System.Windows.Forms.Button()
+        Me.ExitCal = New System.Windows.Forms.Button()
+        Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer3 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer4 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer5 = New System.Windows.Forms.Timer(Me.components)
+        CType(Me.DataSet1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel1.SuspendLayout()
+        Me.panelPrinterList.SuspendLayout()
+        CType(Me.SensorOffset_degF, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.filter, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SensorOffset, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel3.SuspendLayout()
+        Me.PanelMonitor.SuspendLayout()
+        CType(Me.ScanRate, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ToolStrip1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        CType(Me.updownhigh_degF, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.updownlow_degF, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ErrorOutSignal, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.UpDownOutHigh, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.UpDownOutLow, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelCal.SuspendLayout()
+        Me.Panel7.SuspendLayout()
+        Me.Panel9.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'DataSet1
+        '
+        Me.DataSet1.DataSetName = "NewDataSet"
+        '
+        'txtTagNumber1
+        '
+        Me.txtTagNumber1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.txtTagNumber1.Location = New System.Drawing.Point(20, 332)
+        Me.txtTagNumber1.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.txtTagNumber1.Name = "txtTagNumber1"
+        Me.txtTagNumber1.Size = New System.Drawing.Size(257, 20)
+        Me.txtTagNumber1.TabIndex = 159
+        Me.txtTagNumber1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel1.Controls.Add(Me.panelPrinterList)
+        Me.Panel1.Controls.Add(Me.ChangeSensor)
+        Me.Panel1.Controls.Add(Me.Label8)
+        Me.Panel1.Controls.Add(Me.Label7)
+        Me.Panel1.Controls.Add(Me.SensorOffset_degF)
+        Me.Panel1.Controls.Add(Me.Label5)
+        Me.Panel1.Controls.Add(Me.filter)
+        Me.Panel1.Controls.Add(Me.cboTC)
+        Me.Panel1.Controls.Add(Me.LabelOffset)
+        Me.Panel1.Controls.Add(Me.SensorOffset)
+        Me.Panel1.Controls.Add(Me.LBLtITLE)
+        Me.Panel1.Controls.Add(Me.txtSignalRangeHigh)
+        Me.Panel1.Controls.Add(Me.txtSignalRangeLow)
+        Me.Panel1.Controls.Add(Me.Label16)
+        Me.Panel1.Controls.Add(Me.Label3)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Panel1.Location = New System.Drawing.Point(10, 29)
+        Me.Panel1.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(419, 472)
+        Me.Panel1.TabIndex = 182
+        '
+        'panelPrinterList
+        '
+        Me.panelPrinterList.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.panelPrinterList.Controls.Add(Me.SetdefaultPrinter)
+        Me.panelPrinterList.Controls.Add(Me.ListBox1)
+        Me.panelPrinterList.Location = New System.Drawing.Point(18, 332)
+        Me.panelPrinterList.Name = "panelPrinterList"
+        Me.panelPrinterList.Size = New System.Drawing.Size(382, 108)
+        Me.panelPrinterList.TabIndex = 263
+        '
+        'SetdefaultPrinter
+        '
+        Me.SetdefaultPrinter.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.SetdefaultPrinter.Location = New System.Drawing.Point(296, 55)
+        Me.SetdefaultPrinter.Name = "SetdefaultPrinter"
+        Me.SetdefaultPrinter.Size = New System.Drawing.Size(78, 41)
+        Me.SetdefaultPrinter.TabIndex = 240
+        Me.SetdefaultPrinter.Text = "Set Printer"
+        Me.SetdefaultPrinter.UseVisualStyleBackColor = False
+        '
+        'ListBox1
+        '
+        Me.ListBox1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ListBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ListBox1.Location = New System.Drawing.Point(6, 5)
+        Me.ListBox1.Name = "ListBox1"
+        Me.ListBox1.Size = New System.Drawing.Size(282, 82)
+        Me.ListBox1.TabIndex = 227
+        '
+        'ChangeSensor
+        '
+        Me.ChangeSensor.BackColor = System.Drawing.Color.Gainsboro
+        Me.ChangeSensor.Location = New System.Drawing.Point(25, 109)
+        Me.ChangeSensor.Name = "ChangeSensor"
+        Me.ChangeSensor.Size = New System.Drawing.Size(132, 26)
+        Me.ChangeSensor.TabIndex = 257
+        Me.ChangeSensor.Text = "Change Sensor"
+        Me.ChangeSensor.UseVisualStyleBackColor = False
+        '
+        'Label8
+        '
+        Me.Label8.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.Location = New System.Drawing.Point(340, 201)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(28, 20)
+        Me.Label8.TabIndex = 256
+        Me.Label8.Text = "°F"
+        '
+        'Label7
+        '
+        Me.Label7.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(340, 170)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(28, 20)
+        Me.Label7.TabIndex = 255
+        Me.Label7.Text = "°C"
+        '
+        'SensorOffset_degF
+        '
+        Me.SensorOffset_degF.BackColor = System.Drawing.Color.Gainsboro
+        Me.SensorOffset_degF.DecimalPlaces = 2
+        Me.SensorOffset_degF.ForeColor = System.Drawing.Color.Black
+        Me.SensorOffset_degF.Location = New System.Drawing.Point(258, 199)
+        Me.SensorOffset_degF.Maximum = New Decimal(New Integer() {18, 0, 0, 0})
+        Me.SensorOffset_degF.Minimum = New Decimal(New Integer() {18, 0, 0, -2147483648})
+        Me.SensorOffset_degF.Name = "SensorOffset_degF"
+        Me.SensorOffset_degF.Size = New System.Drawing.Size(76, 23)
+        Me.SensorOffset_degF.TabIndex = 251
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(15, 38)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(197, 20)
+        Me.Label5.TabIndex = 249
+        Me.Label5.Text = "Full Working Range in °C"
+        '
+        'filter
+        '
+        Me.filter.Location = New System.Drawing.Point(275, 249)
+        Me.filter.Name = "filter"
+        Me.filter.Size = New System.Drawing.Size(59, 23)
+        Me.filter.TabIndex = 234
+        '
+        'cboTC
+        '
+        Me.cboTC.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboTC.FormattingEnabled = True
+        Me.cboTC.Items.AddRange(New Object() {"Type_K", "Type_J", "Type_N", "Type_E", "Type_T", "Type_R", "Type_S", "Type_L", "Type_U", "Type_B", "Type_C", "Type_D", "Type_G", "Library"})
+        Me.cboTC.Location = New System.Drawing.Point(230, 109)
+        Me.cboTC.Name = "cboTC"
+        Me.cboTC.Size = New System.Drawing.Size(148, 24)
+        Me.cboTC.TabIndex = 231
+        '
+        'LabelOffset
+        '
+        Me.LabelOffset.Location = New System.Drawing.Point(22, 171)
+        Me.LabelOffset.Name = "LabelOffset"
+        Me.LabelOffset.Size = New System.Drawing.Size(120, 20)
+        Me.LabelOffset.TabIndex = 229
+        Me.LabelOffset.Text = "Sensor Offset "
+        '
+        'SensorOffset
+        '
+        Me.SensorOffset.DecimalPlaces = 2
+        Me.SensorOffset.Location = New System.Drawing.Point(258, 168)
+        Me.SensorOffset.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.SensorOffset.Minimum = New Decimal(New Integer() {10, 0, 0, -2147483648})
+        Me.SensorOffset.Name = "SensorOffset"
+        Me.SensorOffset.Size = New System.Drawing.Size(76, 23)
+        Me.SensorOffset.TabIndex = 228
+        '
+        'LBLtITLE
+        '
+        Me.LBLtITLE.AutoSize = True
+        Me.LBLtITLE.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LBLtITLE.ForeColor = System.Drawing.Color.Black
+        Me.LBLtITLE.Location = New System.Drawing.Point(90, 12)
+        Me.LBLtITLE.Name = "LBLtITLE"
+        Me.LBLtITLE.Size = New System.Drawing.Size(16, 16)
+        Me.LBLtITLE.TabIndex = 226
+        Me.LBLtITLE.Text = "  "
+        '
+        'txtSignalRangeHigh
+        '
+        Me.txtSignalRangeHigh.BackColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.txtSignalRangeHigh.Location = New System.Drawing.Point(296, 61)
+        Me.txtSignalRangeHigh.Name = "txtSignalRangeHigh"
+        Me.txtSignalRangeHigh.ReadOnly = True
+        Me.txtSignalRangeHigh.Size = New System.Drawing.Size(82, 23)
+        Me.txtSignalRangeHigh.TabIndex = 220
+        Me.txtSignalRangeHigh.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'txtSignalRangeLow
+        '
+        Me.txtSignalRangeLow.BackColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.txtSignalRangeLow.Location = New System.Drawing.Point(143, 61)
+        Me.txtSignalRangeLow.Name = "txtSignalRangeLow"
+        Me.txtSignalRangeLow.ReadOnly = True
+        Me.txtSignalRangeLow.Size = New System.Drawing.Size(85, 23)
+        Me.txtSignalRangeLow.TabIndex = 219
+        Me.txtSignalRangeLow.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label16
+        '
+        Me.Label16.AutoSize = True
+        Me.Label16.Location = New System.Drawing.Point(244, 64)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(24, 16)
+        Me.Label16.TabIndex = 197
+        Me.Label16.Text = "to"
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(22, 252)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(135, 20)
+        Me.Label3.TabIndex = 186
+        Me.Label3.Text = "Filter (Seconds)"
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label2.Location = New System.Drawing.Point(15, 12)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(60, 17)
+        Me.Label2.TabIndex = 185
+        Me.Label2.Text = "INPUT"
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label1.Location = New System.Drawing.Point(17, 312)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(234, 16)
+        Me.Label1.TabIndex = 184
+        Me.Label1.Text = "TAG/SERIAL  NUMBER"
+        '
+        'Panel3
+        '
+        Me.Panel3.BackColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel3.Controls.Add(Me.Label12)
+        Me.Panel3.Controls.Add(Me.lblCh1Process_degF)
+        Me.Panel3.Controls.Add(Me.PanelMonitor)
+        Me.Panel3.Controls.Add(Me.lblcj)
+        Me.Panel3.Controls.Add(Me.Label21)
+        Me.Panel3.Controls.Add(Me.lblCh1PerOut)
+        Me.Panel3.Controls.Add(Me.lblCh1Proces)
+        Me.Panel3.Controls.Add(Me.Label13)
+        Me.Panel3.Controls.Add(Me.lblOut1Signal)
+        Me.Panel3.Controls.Add(Me.lblIn1Signal)
+        Me.Panel3.Controls.Add(Me.Label23)
+        Me.Panel3.Controls.Add(Me.Label22)
+        Me.Panel3.Controls.Add(Me.Label20)
+        Me.Panel3.Font = New System.Drawing.Font("MS Reference Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Panel3.Location = New System.Drawing.Point(757, 29)
+        Me.Panel3.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(125, 472)
+        Me.Panel3.TabIndex = 185
+        '
+        'Label12
+        '
+        Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label12.Location = New System.Drawing.Point(7, 75)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(104, 16)
+        Me.Label12.TabIndex = 161
+        Me.Label12.Text = "Cold Junction"
+        '
+        'lblCh1Process_degF
+        '
+        Me.lblCh1Process_degF.BackColor = System.Drawing.Color.Black
+        Me.lblCh1Process_degF.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblCh1Process_degF.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.lblCh1Process_degF.ForeColor = System.Drawing.Color.SpringGreen
+        Me.lblCh1Process_degF.Location = New System.Drawing.Point(6, 175)
+        Me.lblCh1Process_degF.Name = "lblCh1Process_degF"
+        Me.lblCh1Process_degF.Size = New System.Drawing.Size(110, 25)
+        Me.lblCh1Process_degF.TabIndex = 159
+        Me.lblCh1Process_degF.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'PanelMonitor
+        '
+        Me.PanelMonitor.BackColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.PanelMonitor.Controls.Add(Me.Label11)
+        Me.PanelMonitor.Controls.Add(Me.ScanRate)
+        Me.PanelMonitor.Controls.Add(Me.ButtonScreen)
+        Me.PanelMonitor.Controls.Add(Me.ButtonHalt)
+        Me.PanelMonitor.Controls.Add(Me.lblMonitor)
+        Me.PanelMonitor.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PanelMonitor.Location = New System.Drawing.Point(6, 332)
+        Me.PanelMonitor.Name = "PanelMonitor"
+        Me.PanelMonitor.Size = New System.Drawing.Size(105, 120)
+        Me.PanelMonitor.TabIndex = 158
+        '
+        'Label11
+        '
+        Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label11.Location = New System.Drawing.Point(8, 34)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(87, 16)
+        Me.Label11.TabIndex = 156
+        Me.Label11.Text = "Rate (mins)"
+        '
+        'ScanRate
+        '
+        Me.ScanRate.DecimalPlaces = 1
+        Me.ScanRate.Font = New System.Drawing.Font("Trebuchet MS", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.ScanRate.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.ScanRate.Location = New System.Drawing.Point(4, 56)
+        Me.ScanRate.Maximum = New Decimal(New Integer() {30, 0, 0, 0})
+        Me.ScanRate.Minimum = New Decimal(New Integer() {2, 0, 0, 65536})
+        Me.ScanRate.Name = "ScanRate"
+        Me.ScanRate.Size = New System.Drawing.Size(69, 21)
+        Me.ScanRate.TabIndex = 155
+        Me.ScanRate.Value = New Decimal(New Integer() {2, 0, 0, 65536})
+        '
+        'ButtonScreen
+        '
+        Me.ButtonScreen.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.ButtonScreen.Image = My.Resources.Resources.player4
+        Me.ButtonScreen.Location = New System.Drawing.Point(79, 56)
+        Me.ButtonScreen.Name = "ButtonScreen"
+        Me.ButtonScreen.Size = New System.Drawing.Size(23, 23)
+        Me.ButtonScreen.TabIndex = 1
+        Me.ButtonScreen.UseVisualStyleBackColor = False
+        '
+        'ButtonHalt
+        '
+        Me.ButtonHalt.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.ButtonHalt.Image = My.Resources.Resources._stop
+        Me.ButtonHalt.Location = New System.Drawing.Point(79, 56)
+        Me.ButtonHalt.Name = "ButtonHalt"
+        Me.ButtonHalt.Size = New System.Drawing.Size(23, 23)
+        Me.ButtonHalt.TabIndex = 0
+        Me.ButtonHalt.UseVisualStyleBackColor = False
+        '
+        'lblMonitor
+        '
+        Me.lblMonitor.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.lblMonitor.Location = New System.Drawing.Point(3, 0)
+        Me.lblMonitor.Name = "lblMonitor"
+        Me.lblMonitor.Size = New System.Drawing.Size(107, 21)
+        Me.lblMonitor.TabIndex = 152
+        Me.lblMonitor.Text = "Record"
+        Me.lblMonitor.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblcj
+        '
+        Me.lblcj.BackColor = System.Drawing.Color.Black
+        Me.lblcj.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblcj.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.lblcj.ForeColor = System.Drawing.Color.SpringGreen
+        Me.lblcj.Location = New System.Drawing.Point(6, 91)
+        Me.lblcj.Name = "lblcj"
+        Me.lblcj.Size = New System.Drawing.Size(110, 25)
+        Me.lblcj.TabIndex = 160
+        Me.lblcj.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label21
+        '
+        Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label21.Location = New System.Drawing.Point(7, 263)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Size = New System.Drawing.Size(82, 16)
+        Me.Label21.TabIndex = 151
+        Me.Label21.Text = "O/P Signal"
+        '
+        'lblCh1PerOut
+        '
+        Me.lblCh1PerOut.BackColor = System.Drawing.Color.Black
+        Me.lblCh1PerOut.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblCh1PerOut.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.lblCh1PerOut.ForeColor = System.Drawing.Color.SpringGreen
+        Me.lblCh1PerOut.Location = New System.Drawing.Point(6, 225)
+        Me.lblCh1PerOut.Name = "lblCh1PerOut"
+        Me.lblCh1PerOut.Size = New System.Drawing.Size(110, 25)
+        Me.lblCh1PerOut.TabIndex = 150
+        Me.lblCh1PerOut.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblCh1Proces
+        '
+        Me.lblCh1Proces.BackColor = System.Drawing.Color.Black
+        Me.lblCh1Proces.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblCh1Proces.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.lblCh1Proces.ForeColor = System.Drawing.Color.SpringGreen
+        Me.lblCh1Proces.Location = New System.Drawing.Point(6, 146)
+        Me.lblCh1Proces.Name = "lblCh1Proces"
+        Me.lblCh1Proces.Size = New System.Drawing.Size(110, 25)
+        Me.lblCh1Proces.TabIndex = 149
+        Me.lblCh1Proces.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label13
+        '
+        Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label13.Location = New System.Drawing.Point(7, 128)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(104, 16)
+        Me.Label13.TabIndex = 148
+        Me.Label13.Text = "Temperature"
+        '
+        'lblOut1Signal
+        '
+        Me.lblOut1Signal.BackColor = System.Drawing.Color.Black
+        Me.lblOut1Signal.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblOut1Signal.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.lblOut1Signal.ForeColor = System.Drawing.Color.SpringGreen
+        Me.lblOut1Signal.Location = New System.Drawing.Point(6, 282)
+        Me.lblOut1Signal.Name = "lblOut1Signal"
+        Me.lblOut1Signal.Size = New System.Drawing.Size(110, 25)
+        Me.lblOut1Signal.TabIndex = 147
+        Me.lblOut1Signal.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblIn1Signal
+        '
+        Me.lblIn1Signal.BackColor = System.Drawing.Color.Black
+        Me.lblIn1Signal.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblIn1Signal.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.lblIn1Signal.ForeColor = System.Drawing.Color.SpringGreen
+        Me.lblIn1Signal.Location = New System.Drawing.Point(6, 50)
+        Me.lblIn1Signal.Name = "lblIn1Signal"
+        Me.lblIn1Signal.Size = New System.Drawing.Size(110, 25)
+        Me.lblIn1Signal.TabIndex = 146
+        Me.lblIn1Signal.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label23
+        '
+        Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label23.Location = New System.Drawing.Point(7, 209)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(69, 16)
+        Me.Label23.TabIndex = 4
+        Me.Label23.Text = "% Output"
+        '
+        'Label22
+        '
+        Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label22.Location = New System.Drawing.Point(7, 34)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(79, 16)
+        Me.Label22.TabIndex = 3
+        Me.Label22.Text = "I/P  Signal"
+        '
+        'Label20
+        '
+        Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.Label20.Location = New System.Drawing.Point(12, 12)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(41, 15)
+        Me.Label20.TabIndex = 1
+        Me.Label20.Text = "DATA"
+        '
+        'Timer1
+        '
+        Me.Timer1.Interval = 1000
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.BackColor = System.Drawing.Color.White
+        Me.ToolStrip1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripButtonWrite, Me.ToolStripSeparator2, Me.ToolStripButtonRead, Me.ToolStripSeparator4, Me.ToolStripButtonFileSave, Me.ToolStripSeparator3, Me.ToolStripButtonFileLoad, Me.ToolStripSeparator5, Me.READPROCESS, Me.ToolStripSeparator6, Me.ToolStripButton1WorkingSave, Me.ToolStripSeparator7, Me.ToolStripButton1WorkingLoad, Me.ToolStripSeparator8, Me.Print_doc, Me.ToolStripButtonScan, Me.Warning, Me.Help, Me.Calibration})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(891, 25)
+        Me.ToolStrip1.TabIndex = 190
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'ToolStripButton1
+        '
+        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton1.Image = My.Resources.Resources.power26
+        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton1.Text = "ToolStripButton1"
+        Me.ToolStripButton1.ToolTipText = "Home Button" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Return to welcome screen." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.BackColor = System.Drawing.Color.Black
+        Me.ToolStripSeparator1.ForeColor = System.Drawing.Color.Red
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButtonWrite
+        '
+        Me.ToolStripButtonWrite.Enabled = False
+        Me.ToolStripButtonWrite.Image = My.Resources.Resources.download61
+        Me.ToolStripButtonWrite.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButtonWrite.Name = "ToolStripButtonWrite"
+        Me.ToolStripButtonWrite.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButtonWrite.ToolTipText = "Send Configuration" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Send configuration to device." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.BackColor = System.Drawing.Color.Black
+        Me.ToolStripSeparator2.ForeColor = System.Drawing.SystemColors.ActiveCaption
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButtonRead
+        '
+        Me.ToolStripButtonRead.Enabled = False
+        Me.ToolStripButtonRead.Image = My.Resources.Resources.upload36
+        Me.ToolStripButtonRead.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButtonRead.Name = "ToolStripButtonRead"
+        Me.ToolStripButtonRead.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButtonRead.ToolTipText = "Retrieve configuration." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Retrieve configuration from device." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.BackColor = System.Drawing.Color.Black
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButtonFileSave
+        '
+        Me.ToolStripButtonFileSave.Image = My.Resources.Resources.floppy1
+        Me.ToolStripButtonFileSave.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButtonFileSave.Name = "ToolStripButtonFileSave"
+        Me.ToolStripButtonFileSave.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButtonFileSave.ToolTipText = "Save configuration" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Save the current configuration to a file."
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.BackColor = System.Drawing.Color.Black
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButtonFileLoad
+        '
+        Me.ToolStripButtonFileLoad.Image = My.Resources.Resources.load_md
+        Me.ToolStripButtonFileLoad.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButtonFileLoad.Name = "ToolStripButtonFileLoad"
+        Me.ToolStripButtonFileLoad.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButtonFileLoad.ToolTipText = "Load Configuration" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Load a configuration file into the editor."
+        '
+        'ToolStripSeparator5
+        '
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripSeparator5.Size = New System.Drawing.Size(6, 25)
+        '
+        'READPROCESS
+        '
+        Me.READPROCESS.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.READPROCESS.Enabled = False
+        Me.READPROCESS.Image = My.Resources.Resources.teacherreading
+        Me.READPROCESS.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.READPROCESS.Name = "READPROCESS"
+        Me.READPROCESS.Size = New System.Drawing.Size(23, 22)
+        Me.READPROCESS.ToolTipText = "Read data" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Read process data from device."
+        '
+        'ToolStripSeparator6
+        '
+        Me.ToolStripSeparator6.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripSeparator6.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButton1WorkingSave
+        '
+        Me.ToolStripButton1WorkingSave.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton1WorkingSave.Name = "ToolStripButton1WorkingSave"
+        Me.ToolStripButton1WorkingSave.Size = New System.Drawing.Size(30, 22)
+        Me.ToolStripButton1WorkingSave.Text = "M+"
+        Me.ToolStripButton1WorkingSave.ToolTipText = "Save Configuration" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Temporarily save the configuration."
+        '
+        'ToolStripSeparator7
+        '
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripSeparator7.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButton1WorkingLoad
+        '
+        Me.ToolStripButton1WorkingLoad.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton1WorkingLoad.Name = "ToolStripButton1WorkingLoad"
+        Me.ToolStripButton1WorkingLoad.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton1WorkingLoad.Text = "M"
+        Me.ToolStripButton1WorkingLoad.ToolTipText = "Load Configuration " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Load temporarily saved configuration."
+        '
+        'ToolStripSeparator8
+        '
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripSeparator8.Size = New System.Drawing.Size(6, 25)
+        '
+        'Print_doc
+        '
+        Me.Print_doc.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SendToPrinter, Me.SetPrinter})
+        Me.Print_doc.Image = My.Resources.Resources.printer11
+        Me.Print_doc.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Print_doc.Name = "Print_doc"
+        Me.Print_doc.Size = New System.Drawing.Size(29, 22)
+        Me.Print_doc.ToolTipText = "Print" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Print and set printer."
+        '
+        'SendToPrinter
+        '
+        Me.SendToPrinter.Name = "SendToPrinter"
+        Me.SendToPrinter.Size = New System.Drawing.Size(147, 22)
+        Me.SendToPrinter.Text = "Send to Print"
+        '
+        'SetPrinter
+        '
+        Me.SetPrinter.Name = "SetPrinter"
+        Me.SetPrinter.Size = New System.Drawing.Size(147, 22)
+        Me.SetPrinter.Text = "Set Printer"
+        '
+        'ToolStripButtonScan
+        '
+        Me.ToolStripButtonScan.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.ToolStripButtonScan.Enabled = False
+        Me.ToolStripButtonScan.Image = My.Resources.Resources.record8
+        Me.ToolStripButtonScan.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButtonScan.Name = "ToolStripButtonScan"
+        Me.ToolStripButtonScan.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.ToolStripButtonScan.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButtonScan.TextImageRelation = System.Windows.Forms.TextImageRelation.TextBeforeImage
+        Me.ToolStripButtonScan.ToolTipText = "Record" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Records process data at an adjustable rate."
+        '
+        'Warning
+        '
+        Me.Warning.ActiveLinkColor = System.Drawing.SystemColors.ActiveBorder
+        Me.Warning.BackColor = System.Drawing.Color.Red
+        Me.Warning.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.Warning.Font = New System.Drawing.Font("Arial Narrow", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.Warning.ForeColor = System.Drawing.Color.Red
+        Me.Warning.ImageTransparentColor = System.Drawing.Color.Red
+        Me.Warning.Name = "Warning"
+        Me.Warning.Size = New System.Drawing.Size(0, 22)
+        Me.Warning.ToolTipText = "Sync device" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "The device is out of sync."
+        Me.Warning.Visible = False
+        '
+        'Help
+        '
+        Me.Help.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.Help.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.Help.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UserGuideToolStripMenuItem})
+        Me.Help.Image = My.Resources.Resources.question3
+        Me.Help.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Help.Name = "Help"
+        Me.Help.Size = New System.Drawing.Size(29, 22)
+        Me.Help.Text = "ToolStripDropDownButton1"
+        Me.Help.ToolTipText = "Help" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Opens a PDF document which contains the instructions."
+        '
+        'UserGuideToolStripMenuItem
+        '
+        Me.UserGuideToolStripMenuItem.Name = "UserGuideToolStripMenuItem"
+        Me.UserGuideToolStripMenuItem.Size = New System.Drawing.Size(185, 22)
+        Me.UserGuideToolStripMenuItem.Text = "Using This Software"
+        '
+        'Calibration
+        '
+        Me.Calibration.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.Calibration.Image = CType(resources.GetObject("Calibration.Image"), System.Drawing.Image)
+        Me.Calibration.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.Calibration.Name = "Calibration"
+        Me.Calibration.Size = New System.Drawing.Size(48, 22)
+        Me.Calibration.Text = "CAL"
+        '
+        'Timerscan
+        '
+        Me.Timerscan.Interval = 5000
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel2.Controls.Add(Me.Label10)
+        Me.Panel2.Controls.Add(Me.Label9)
+        Me.Panel2.Controls.Add(Me.updownhigh_degF)
+        Me.Panel2.Controls.Add(Me.updownlow_degF)
+        Me.Panel2.Controls.Add(Me.Label4)
+        Me.Panel2.Controls.Add(Me.labelLiveCal)
+        Me.Panel2.Controls.Add(Me.cmdCal20mA)
+        Me.Panel2.Controls.Add(Me.cmdCal4mA)
+        Me.Panel2.Controls.Add(Me.Labelerrorout)
+        Me.Panel2.Controls.Add(Me.ErrorOutSignal)
+        Me.Panel2.Controls.Add(Me.UpDownOutHigh)
+        Me.Panel2.Controls.Add(Me.UpDownOutLow)
+        Me.Panel2.Controls.Add(Me.Label41)
+        Me.Panel2.Controls.Add(Me.txtTagNumber1)
+        Me.Panel2.Controls.Add(Me.Label38)
+        Me.Panel2.Controls.Add(Me.Label37)
+        Me.Panel2.Controls.Add(Me.Label1)
+        Me.Panel2.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Panel2.Location = New System.Drawing.Point(435, 29)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(316, 472)
+        Me.Panel2.TabIndex = 192
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(271, 115)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(28, 20)
+        Me.Label10.TabIndex = 255
+        Me.Label10.Text = "°F"
+        '
+        'Label9
+        '
+        Me.Label9.Font = New System.Drawing.Font("MS Reference Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.Location = New System.Drawing.Point(271, 85)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(28, 20)
+        Me.Label9.TabIndex = 254
+        Me.Label9.Text = "°C"
+        '
+        'updownhigh_degF
+        '
+        Me.updownhigh_degF.BackColor = System.Drawing.Color.Gainsboro
+        Me.updownhigh_degF.DecimalPlaces = 1
+        Me.updownhigh_degF.ForeColor = System.Drawing.Color.Black
+        Me.updownhigh_degF.Location = New System.Drawing.Point(165, 113)
+        Me.updownhigh_degF.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.updownhigh_degF.Minimum = New Decimal(New Integer() {10000000, 0, 0, -2147483648})
+        Me.updownhigh_degF.Name = "updownhigh_degF"
+        Me.updownhigh_degF.Size = New System.Drawing.Size(100, 23)
+        Me.updownhigh_degF.TabIndex = 246
+        '
+        'updownlow_degF
+        '
+        Me.updownlow_degF.BackColor = System.Drawing.Color.Gainsboro
+        Me.updownlow_degF.DecimalPlaces = 1
+        Me.updownlow_degF.ForeColor = System.Drawing.Color.Black
+        Me.updownlow_degF.Location = New System.Drawing.Point(26, 113)
+        Me.updownlow_degF.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.updownlow_degF.Minimum = New Decimal(New Integer() {10000000, 0, 0, -2147483648})
+        Me.updownlow_degF.Name = "updownlow_degF"
+        Me.updownlow_degF.Size = New System.Drawing.Size(100, 23)
+        Me.updownlow_degF.TabIndex = 245
+        '
+        'Label4
+        '
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label4.Location = New System.Drawing.Point(19, 12)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(246, 20)
+        Me.Label4.TabIndex = 244
+        Me.Label4.Text = "OUTPUT (TWO WIRE (4 to 20) mA"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'labelLiveCal
+        '
+        Me.labelLiveCal.Location = New System.Drawing.Point(23, 160)
+        Me.labelLiveCal.Name = "labelLiveCal"
+        Me.labelLiveCal.Size = New System.Drawing.Size(131, 20)
+        Me.labelLiveCal.TabIndex = 243
+        Me.labelLiveCal.Text = "Active Range"
+        '
+        'cmdCal20mA
+        '
+        Me.cmdCal20mA.BackColor = System.Drawing.Color.Gainsboro
+        Me.cmdCal20mA.Location = New System.Drawing.Point(165, 183)
+        Me.cmdCal20mA.Name = "cmdCal20mA"
+        Me.cmdCal20mA.Size = New System.Drawing.Size(73, 24)
+        Me.cmdCal20mA.TabIndex = 242
+        Me.cmdCal20mA.Text = "High"
+        Me.cmdCal20mA.UseVisualStyleBackColor = False
+        '
+        'cmdCal4mA
+        '
+        Me.cmdCal4mA.BackColor = System.Drawing.Color.Gainsboro
+        Me.cmdCal4mA.Location = New System.Drawing.Point(26, 183)
+        Me.cmdCal4mA.Name = "cmdCal4mA"
+        Me.cmdCal4mA.Size = New System.Drawing.Size(73, 24)
+        Me.cmdCal4mA.TabIndex = 241
+        Me.cmdCal4mA.Text = "Low"
+        Me.cmdCal4mA.UseVisualStyleBackColor = False
+        '
+        'Labelerrorout
+        '
+        Me.Labelerrorout.Location = New System.Drawing.Point(24, 271)
+        Me.Labelerrorout.Name = "Labelerrorout"
+        Me.Labelerrorout.Size = New System.Drawing.Size(102, 20)
+        Me.Labelerrorout.TabIndex = 240
+        Me.Labelerrorout.Text = "Error Signal"
+        '
+        'ErrorOutSignal
+        '
+        Me.ErrorOutSignal.BackColor = System.Drawing.Color.White
+        Me.ErrorOutSignal.DecimalPlaces = 3
+        Me.ErrorOutSignal.Location = New System.Drawing.Point(166, 269)
+        Me.ErrorOutSignal.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.ErrorOutSignal.Maximum = New Decimal(New Integer() {205, 0, 0, 65536})
+        Me.ErrorOutSignal.Minimum = New Decimal(New Integer() {38, 0, 0, 65536})
+        Me.ErrorOutSignal.Name = "ErrorOutSignal"
+        Me.ErrorOutSignal.Size = New System.Drawing.Size(85, 23)
+        Me.ErrorOutSignal.TabIndex = 239
+        Me.ErrorOutSignal.Value = New Decimal(New Integer() {205, 0, 0, 65536})
+        '
+        'UpDownOutHigh
+        '
+        Me.UpDownOutHigh.DecimalPlaces = 1
+        Me.UpDownOutHigh.Location = New System.Drawing.Point(165, 84)
+        Me.UpDownOutHigh.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.UpDownOutHigh.Minimum = New Decimal(New Integer() {10000000, 0, 0, -2147483648})
+        Me.UpDownOutHigh.Name = "UpDownOutHigh"
+        Me.UpDownOutHigh.Size = New System.Drawing.Size(100, 23)
+        Me.UpDownOutHigh.TabIndex = 238
+        '
+        'UpDownOutLow
+        '
+        Me.UpDownOutLow.DecimalPlaces = 1
+        Me.UpDownOutLow.Location = New System.Drawing.Point(26, 84)
+        Me.UpDownOutLow.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.UpDownOutLow.Minimum = New Decimal(New Integer() {10000000, 0, 0, -2147483648})
+        Me.UpDownOutLow.Name = "UpDownOutLow"
+        Me.UpDownOutLow.Size = New System.Drawing.Size(100, 23)
+        Me.UpDownOutLow.TabIndex = 237
+        '
+        'Label41
+        '
+        Me.Label41.AutoSize = True
+        Me.Label41.Location = New System.Drawing.Point(132, 89)
+        Me.Label41.Name = "Label41"
+        Me.Label41.Size = New System.Drawing.Size(27, 16)
+        Me.Label41.TabIndex = 234
+        Me.Label41.Text = "To"
+        '
+        'Label38
+        '
+        Me.Label38.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label38.Location = New System.Drawing.Point(16, 228)
+        Me.Label38.Name = "Label38"
+        Me.Label38.Size = New System.Drawing.Size(222, 20)
+        Me.Label38.TabIndex = 231
+        Me.Label38.Text = "OUTPUT SIGNAL (4 to 20)mA"
+        '
+        'Label37
+        '
+        Me.Label37.Location = New System.Drawing.Point(23, 50)
+        Me.Label37.Name = "Label37"
+        Me.Label37.Size = New System.Drawing.Size(96, 20)
+        Me.Label37.TabIndex = 230
+        Me.Label37.Text = "Range "
+        '
+        'PrintDocument1
+        '
+        '
+        'PanelCal
+        '
+        Me.PanelCal.Controls.Add(Me.Panel7)
+        Me.PanelCal.Controls.Add(Me.ButtonFactoryReset)
+        Me.PanelCal.Controls.Add(Me.Panel9)
+        Me.PanelCal.Controls.Add(Me.cmdReadCal)
+        Me.PanelCal.Controls.Add(Me.ExitCal)
+        Me.PanelCal.Location = New System.Drawing.Point(0, 508)
+        Me.PanelCal.Name = "PanelCal"
+        Me.PanelCal.Size = New System.Drawing.Size(891, 149)
+        Me.PanelCal.TabIndex = 193
+        '
+        'Panel7
+        '
+        Me.Panel7.BackColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel7.Controls.Add(Me.ButtonCal0mV)
+        Me.Panel7.Controls.Add(Me.txtCal0mV)
+        Me.Panel7.Controls.Add(Me.txtCal200mV)
+        Me.Panel7.Controls.Add(Me.ButtonCal50mV)
+        Me.Panel7.Controls.Add(Me.Label32)
+        Me.Panel7.Controls.Add(Me.ButtonCalmV)
+        Me.Panel7.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Panel7.Location = New System.Drawing.Point(10, 3)
+        Me.Panel7.Name = "Panel7"
+        Me.Panel7.Size = New System.Drawing.Size(305, 122)
+        Me.Panel7.TabIndex = 241
+        '
+        'ButtonCal0mV
+        '
+        Me.ButtonCal0mV.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.ButtonCal0mV.Location = New System.Drawing.Point(129, 31)
+        Me.ButtonCal0mV.Name = "ButtonCal0mV"
+        Me.ButtonCal0mV.Size = New System.Drawing.Size(64, 24)
+        Me.ButtonCal0mV.TabIndex = 124
+        Me.ButtonCal0mV.Text = "0mV"
+        Me.ButtonCal0mV.UseVisualStyleBackColor = False
+        '
+        'txtCal0mV
+        '
+        Me.txtCal0mV.BackColor = System.Drawing.Color.White
+        Me.txtCal0mV.Location = New System.Drawing.Point(208, 33)
+        Me.txtCal0mV.Name = "txtCal0mV"
+        Me.txtCal0mV.Size = New System.Drawing.Size(71, 20)
+        Me.txtCal0mV.TabIndex = 123
+        '
+        'txtCal200mV
+        '
+        Me.txtCal200mV.BackColor = System.Drawing.Color.White
+        Me.txtCal200mV.Location = New System.Drawing.Point(208, 59)
+        Me.txtCal200mV.Name = "txtCal200mV"
+        Me.txtCal200mV.Size = New System.Drawing.Size(71, 20)
+        Me.txtCal200mV.TabIndex = 122
+        '
+        'ButtonCal50mV
+        '
+        Me.ButtonCal50mV.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.ButtonCal50mV.Location = New System.Drawing.Point(129, 58)
+        Me.ButtonCal50mV.Name = "ButtonCal50mV"
+        Me.ButtonCal50mV.Size = New System.Drawing.Size(64, 24)
+        Me.ButtonCal50mV.TabIndex = 121
+        Me.ButtonCal50mV.Text = "50mV"
+        Me.ButtonCal50mV.UseVisualStyleBackColor = False
+        '
+        'Label32
+        '
+        Me.Label32.AutoSize = True
+        Me.Label32.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label32.Location = New System.Drawing.Point(133, 91)
+        Me.Label32.Name = "Label32"
+        Me.Label32.Size = New System.Drawing.Size(161, 16)
+        Me.Label32.TabIndex = 120
+        Me.Label32.Text = " INPUT CALIBRATION"
+        '
+        'ButtonCalmV
+        '
+        Me.ButtonCalmV.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.ButtonCalmV.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonCalmV.Location = New System.Drawing.Point(15, 13)
+        Me.ButtonCalmV.Name = "ButtonCalmV"
+        Me.ButtonCalmV.Size = New System.Drawing.Size(88, 69)
+        Me.ButtonCalmV.TabIndex = 111
+        Me.ButtonCalmV.Text = "SET mV CAL MODE"
+        Me.ButtonCalmV.UseVisualStyleBackColor = False
+        '
+        'ButtonFactoryReset
+        '
+        Me.ButtonFactoryReset.BackColor = System.Drawing.Color.Cyan
+        Me.ButtonFactoryReset.Font = New System.Drawing.Font("MS Reference Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonFactoryReset.Location = New System.Drawing.Point(766, 53)
+        Me.ButtonFactoryReset.Name = "ButtonFactoryReset"
+        Me.ButtonFactoryReset.Size = New System.Drawing.Size(108, 41)
+        Me.ButtonFactoryReset.TabIndex = 240
+        Me.ButtonFactoryReset.Text = "FACTORY RESET"
+        Me.ButtonFactoryReset.UseVisualStyleBackColor = False
+        '
+        'Panel9
+        '
+        Me.Panel9.BackColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel9.Controls.Add(Me.Label40)
+        Me.Panel9.Controls.Add(Me.txtCalSample_1)
+        Me.Panel9.Controls.Add(Me.ButtonPreset19_5mA_1)
+        Me.Panel9.Controls.Add(Me.ButtonPreset4_5mA_1)
+        Me.Panel9.Controls.Add(Me.TxtCalData_19_5mA_1)
+        Me.Panel9.Controls.Add(Me.TxtCalData_0_5mA_1)
+        Me.Panel9.Controls.Add(Me.ButtonCal19_5mA_1)
+        Me.Panel9.Controls.Add(Me.ButtonCal4_5mA_1)
+        Me.Panel9.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Panel9.Location = New System.Drawing.Point(321, 3)
+        Me.Panel9.Name = "Panel9"
+        Me.Panel9.Size = New System.Drawing.Size(430, 122)
+        Me.Panel9.TabIndex = 239
+        '
+        'Label40
+        '
+        Me.Label40.AutoSize = True
+        Me.Label40.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label40.Location = New System.Drawing.Point(251, 91)
+        Me.Label40.Name = "Label40"
+        Me.Label40.Size = New System.Drawing.Size(178, 16)
+        Me.Label40.TabIndex = 152
+        Me.Label40.Text = " OUTPUT CALIBRATION"
+        '
+        'txtCalSample_1
+        '
+        Me.txtCalSample_1.Font = New System.Drawing.Font("Trebuchet MS", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCalSample_1.ForeColor = System.Drawing.Color.Blue
+        Me.txtCalSample_1.Location = New System.Drawing.Point(118, 44)
+        Me.txtCalSample_1.Name = "txtCalSample_1"
+        Me.txtCalSample_1.Size = New System.Drawing.Size(124, 32)
+        Me.txtCalSample_1.TabIndex = 151
+        Me.txtCalSample_1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'ButtonPreset19_5mA_1
+        '
+        Me.ButtonPreset19_5mA_1.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.ButtonPreset19_5mA_1.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonPreset19_5mA_1.Location = New System.Drawing.Point(29, 53)
+        Me.ButtonPreset19_5mA_1.Name = "ButtonPreset19_5mA_1"
+        Me.ButtonPreset19_5mA_1.Size = New System.Drawing.Size(83, 23)
+        Me.ButtonPreset19_5mA_1.TabIndex = 221
+        Me.ButtonPreset19_5mA_1.Text = "SET 19.5 mA"
+        Me.ButtonPreset19_5mA_1.UseVisualStyleBackColor = False
+        '
+        'ButtonPreset4_5mA_1
+        '
+        Me.ButtonPreset4_5mA_1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.ButtonPreset4_5mA_1.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonPreset4_5mA_1.Location = New System.Drawing.Point(29, 32)
+        Me.ButtonPreset4_5mA_1.Name = "ButtonPreset4_5mA_1"
+        Me.ButtonPreset4_5mA_1.Size = New System.Drawing.Size(83, 20)
+        Me.ButtonPreset4_5mA_1.TabIndex = 220
+        Me.ButtonPreset4_5mA_1.Text = "SET 4_5mA"
+        Me.ButtonPreset4_5mA_1.UseVisualStyleBackColor = False
+        '
+        'TxtCalData_19_5mA_1
+        '
+        Me.TxtCalData_19_5mA_1.BackColor = System.Drawing.Color.White
+        Me.TxtCalData_19_5mA_1.Location = New System.Drawing.Point(351, 52)
+        Me.TxtCalData_19_5mA_1.Name = "TxtCalData_19_5mA_1"
+        Me.TxtCalData_19_5mA_1.ReadOnly = True
+        Me.TxtCalData_19_5mA_1.Size = New System.Drawing.Size(71, 20)
+        Me.TxtCalData_19_5mA_1.TabIndex = 148
+        '
+        'TxtCalData_0_5mA_1
+        '
+        Me.TxtCalData_0_5mA_1.BackColor = System.Drawing.Color.White
+        Me.TxtCalData_0_5mA_1.Location = New System.Drawing.Point(351, 31)
+        Me.TxtCalData_0_5mA_1.Name = "TxtCalData_0_5mA_1"
+        Me.TxtCalData_0_5mA_1.ReadOnly = True
+        Me.TxtCalData_0_5mA_1.Size = New System.Drawing.Size(71, 20)
+        Me.TxtCalData_0_5mA_1.TabIndex = 147
+        '
+        'ButtonCal19_5mA_1
+        '
+        Me.ButtonCal19_5mA_1.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.ButtonCal19_5mA_1.Location = New System.Drawing.Point(254, 53)
+        Me.ButtonCal19_5mA_1.Name = "ButtonCal19_5mA_1"
+        Me.ButtonCal19_5mA_1.Size = New System.Drawing.Size(91, 20)
+        Me.ButtonCal19_5mA_1.TabIndex = 144
+        Me.ButtonCal19_5mA_1.Text = "19_5mA CAL"
+        Me.ButtonCal19_5mA_1.UseVisualStyleBackColor = False
+        '
+        'ButtonCal4_5mA_1
+        '
+        Me.ButtonCal4_5mA_1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.ButtonCal4_5mA_1.Location = New System.Drawing.Point(254, 32)
+        Me.ButtonCal4_5mA_1.Name = "ButtonCal4_5mA_1"
+        Me.ButtonCal4_5mA_1.Size = New System.Drawing.Size(91, 20)
+        Me.ButtonCal4_5mA_1.TabIndex = 143
+        Me.ButtonCal4_5mA_1.Text = "4_5mA CAL"
+        Me.ButtonCal4_5mA_1.UseVisualStyleBackColor = False
+        '
+        'cmdReadCal
+        '
+        Me.cmdReadCal.BackColor = System.Drawing.SystemColors.InactiveBorder
+        Me.cmdReadCal.Font = New System.Drawing.Font("MS Reference Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdReadCal.Location = New System.Drawing.Point(767, 3)
+        Me.cmdReadCal.Name = "cmdReadCal"
+        Me.cmdReadCal.Size = New System.Drawing.Size(108, 41)
+        Me.cmdReadCal.TabIndex = 238
+        Me.cmdReadCal.Text = "READ CALIBRATION"
+        Me.cmdReadCal.UseVisualStyleBackColor = False
+        '
+        'ExitCal
+        '
+        Me.ExitCal.BackColor = System.Drawing.SystemColors.InactiveBorder
+        Me.ExitCal.Font = New System.Drawing.Font("MS Reference Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ExitCal.Location = New System.Drawing.Point(767, 100)
+        Me.ExitCal.Name = "ExitCal"
+        Me.ExitCal.Size = New System.Drawing.Size(107, 41)
+        Me.ExitCal.TabIndex = 237
+        Me.ExitCal.Text = "EXIT CALIBRATION"
+        Me.ExitCal.UseVisualStyleBackColor = False
+        '
+        'Timer2
+        '
+        Me.Timer2.Interval = 300
+        '
+        'Timer3
+        '
+        Me.Timer3.Interval = 300
+        '
+        'Timer4
+        '
+        Me.Timer4.Interval = 300
+        '
+        'Timer5
+        '
+        Me.Timer5.Interval = 300
+        '
+        'TTC_HTC
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.AutoScroll = True
+        Me.AutoSize = True
+        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.BackColor = System.Drawing.SystemColors.Window
+        Me.ClientSize = New System.Drawing.Size(891, 669)
+        Me.Controls.Add(Me.PanelCal)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.Panel3)
+        Me.Font = New System.Drawing.Font("Trebuchet MS", 8.25!)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.Name = "TTC_HTC"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "DIN HEAD TRANSMITTER"
+        CType(Me.DataSet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.panelPrinterList.ResumeLayout(False)
+        CType(Me.SensorOffset_degF, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.filter, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SensorOffset, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel3.ResumeLayout(False)
+        Me.PanelMonitor.ResumeLayout(False)
+        CType(Me.ScanRate, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        CType(Me.updownhigh_degF, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.updownlow_degF, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ErrorOutSignal, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.UpDownOutHigh, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.UpDownOutLow, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelCal.ResumeLayout(False)
+        Me.Panel7.ResumeLayout(False)
+        Me.Panel7.PerformLayout()
+        Me.Panel9.ResumeLayout(False)
+        Me.Panel9.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class VALNOTRA160
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataSet1 As System.Data.DataSet
+    Friend WithEvents txtTagNumber1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents CH1_Panel As System.Windows.Forms.Panel
+    Friend WithEvents CH1_Out_Panel As System.Windows.Forms.Panel
+    Friend WithEvents data_ch1_mA As System.Windows.Forms.Label
+    Friend WithEvents data_ch2_mA As System.Windows.Forms.Label
+    Friend WithEvents Ch2_out_panel As System.Windows.Forms.Panel
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PanelTag As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Timerscan As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonHelp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripWarning As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents PanelMonitor As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ScanRate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblMonitor As System.Windows.Forms.Label
+    Friend WithEvents ButtonScreen As System.Windows.Forms.Button
+    Friend WithEvents ButtonHalt As System.Windows.Forms.Button
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Panel_sensor_data As System.Windows.Forms.Panel
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents data_deltaT As System.Windows.Forms.Label
+    Friend WithEvents data_dew_point As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents data_Tamb As System.Windows.Forms.Label
+    Friend WithEvents data_RH As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents CH1OutputSelect As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,64 @@
+Partial Class VALNOTRA1600F
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BipolarVoltsOut As System.Windows.Forms.RadioButton
+    Friend WithEvents SignalOutHigh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents VoltsOut As System.Windows.Forms.RadioButton
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents mAOut As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents OutputSource As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents ProcessOutLow As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents TagNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblProcessOutUnits As System.Windows.Forms.Label
+    Friend WithEvents ProcessOutHigh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PanelChBSensor As System.Windows.Forms.Panel
+    Friend WithEvents SignalType_B As System.Windows.Forms.ComboBox
+    Friend WithEvents lblsensorbtype As System.Windows.Forms.Label
+    Friend WithEvents PanelRateA As System.Windows.Forms.Panel
+    Friend WithEvents ProcessHigh_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ProcessLow_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_A_2 As System.Windows.Forms.Label
+    Friend WithEvents Label_A_1 As System.Windows.Forms.Label
+    Friend WithEvents SignalInHigh_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LabelHigh_A As System.Windows.Forms.Label
+    Friend WithEvents SignalInLow_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_lowA As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents PanelTotalA As System.Windows.Forms.Panel
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents TotalReset_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents totalUnits As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents totalstart_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CountDown_A As System.Windows.Forms.RadioButton
+    Friend WithEvents CountUp_A As System.Windows.Forms.RadioButton
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents TimeBase_A As System.Windows.Forms.ComboBox
+    Friend WithEvents Divisor_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Factor_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents PanelTotalB As System.Windows.Forms.Panel
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents totalreset_B As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TotalStart_B As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CountDown_B As System.Windows.Forms.RadioButton
+    Friend WithEvents CountUp_B As System.Windows.Forms.RadioButton
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents TimeBase_B As System.Windows.Forms.ComboBox
+    Friend WithEvents Divisor_B As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Factor_B As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents CutHigh_A As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CutLow_A As System.Windows.Forms.NumericUpDown
+
+End Class

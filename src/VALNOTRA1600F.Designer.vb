@@ -1,0 +1,56 @@
+Partial Class VALNOTRA1600F
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataSet1 As Data.DataSet
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timerscan As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripWarning As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Help As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents EditorGuideToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PanelChASensor As System.Windows.Forms.Panel
+    Friend WithEvents SignalType_A As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Excitation_A As System.Windows.Forms.ComboBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents Sensors As System.Windows.Forms.TabPage
+    Friend WithEvents Rate As System.Windows.Forms.TabPage
+    Friend WithEvents PanelRateB As System.Windows.Forms.Panel
+    Friend WithEvents ProcessHigh_B As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ProcessLow_B As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_b_2 As System.Windows.Forms.Label
+    Friend WithEvents Label_b_1 As System.Windows.Forms.Label
+    Friend WithEvents SignalInHigh_B As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LabelHigh_B As System.Windows.Forms.Label
+    Friend WithEvents SignalInLow_B As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_LowB As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Totals As System.Windows.Forms.TabPage
+    Friend WithEvents Maths As System.Windows.Forms.TabPage
+    Friend WithEvents Relay As System.Windows.Forms.TabPage
+    Friend WithEvents AnaOut As System.Windows.Forms.TabPage
+    Friend WithEvents PanelPulse As System.Windows.Forms.Panel
+    Friend WithEvents RelaySetpoint As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents SignalOutLow As System.Windows.Forms.NumericUpDown
+End Class

@@ -1,0 +1,57 @@
+Partial Class VALNOTRA1600T
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataSet1 As System.Data.DataSet
+    Friend WithEvents txtTagNumber1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblOut1Signal As System.Windows.Forms.Label
+    Friend WithEvents lblIn1Signal As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblCh1PerOut As System.Windows.Forms.Label
+    Friend WithEvents lblCh1Proces As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timerscan As System.Windows.Forms.Timer
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents UpDownOut1High As System.Windows.Forms.NumericUpDown
+    Friend WithEvents upDownOut1Low As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents RadButtOut1BipolarVolts As System.Windows.Forms.RadioButton
+    Friend WithEvents RadButtOut1Volts As System.Windows.Forms.RadioButton
+    Friend WithEvents RadButtOut1mA As System.Windows.Forms.RadioButton
+    Friend WithEvents cboTC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRTD As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSignalRangeHigh As System.Windows.Forms.TextBox
+    Friend WithEvents txtSignalRangeLow As System.Windows.Forms.TextBox
+    Friend WithEvents cmdTC As System.Windows.Forms.Button
+    Friend WithEvents cmdRTD As System.Windows.Forms.Button
+End Class

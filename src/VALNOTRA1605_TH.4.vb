@@ -1,0 +1,553 @@
+Partial Public Class VALNOTRA1605_TH
+    Inherits System.Windows.Forms.Form
+
+
+    ''' <summary>
+    ''' Alternates the scan button image on each tick to make it blink.
+    ''' </summary>
+    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If recordicon = True Then ToolStripButtonScan.Image = My.Resources.record8red
+        If recordicon = False Then ToolStripButtonScan.Image = My.Resources.record8withoutcircle
+        recordicon = Not recordicon
+    End Sub
+
+    Private Sub ToolStripButtonScan_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        ToolStripButtonScan.Image = My.Resources.record8red
+    End Sub
+    Private Sub ToolStripButtonScan_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        ToolStripButtonScan.Image = My.Resources.record8
+    End Sub
+
+    Private Sub ButtonScreen_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        ButtonScreen.Image = My.Resources.player4_green
+    End Sub
+    Private Sub ButtonScreen_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        ButtonScreen.Image = My.Resources.player4
+    End Sub
+    Private Sub ToolStripDropDownButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        ToolStripDropDownButton1.Image = My.Resources.floppy1_blue
+    End Sub
+    Private Sub ToolStripDropDownButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        ToolStripDropDownButton1.Image = My.Resources.floppy1
+
+    End Sub
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        ToolStripButton1WorkingSave.ForeColor = Color.Blue
+    End Sub
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        ToolStripButton1WorkingSave.ForeColor = Color.Black
+    End Sub
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The colour changes only from black, so any other colour set elsewhere is left alone on
+        ' hover.
+        If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
+            ToolStripButton1WorkingLoad.ForeColor = Color.Blue
+        Else
+
+        End If
+    End Sub
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
+            ToolStripButton1WorkingLoad.ForeColor = Color.Black
+        Else
+
+        End If
+    End Sub
+
+    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        Help.Image = My.Resources.question3blue
+    End Sub
+    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        Help.Image = My.Resources.question3
+    End Sub
+    Private Sub READPROCESS_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        ReadLiveData.Image = My.Resources.teacherreading_red
+    End Sub
+    Private Sub READPROCESS_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        ReadLiveData.Image = My.Resources.teacherreading
+    End Sub
+    Private Sub Print_doc_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        Print_doc.Image = My.Resources.printer11_blue
+    End Sub
+    Private Sub Print_doc_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        Print_doc.Image = My.Resources.printer11
+    End Sub
+    ''' <summary>
+    ''' Swaps between two icons on each tick, so at 200 ms the warning changes five times a second.
+    ''' </summary>
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If sync = True Then Warning.Image = My.Resources.synchronization5_red
+        If sync = False Then Warning.Image = My.Resources.synchronization5_red_90
+        sync = Not sync
+
+    End Sub
+    Private Sub Warning_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Runs on hide as well as show. The blink timer is started at 200 ms and never stopped
+        ' here.
+        Timer5.Interval = 200
+        Timer5.Enabled = True
+    End Sub
+
+    Private Sub ToolStripButtonFileSave_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        ' Moving focus off the current control makes a NumericUpDown commit typed text to its
+        ' Value before editorToconfig reads the editor.
+        Me.cboSensorType.Focus()
+        editorToconfig()
+
+        Save_VALNOTRA1605P_Xml(False, Customise.VALNOTRA1605P_MODEL)
+        Me.Cursor = Cursors.Default
+    End Sub
+    Private Sub ToolStripButtonFileLoad_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+
+        ' Timer1 is stopped while the file is read and the editor refilled, and restarted
+        ' afterwards.
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+
+        get_VALNOTRA1605P_xml(False, Customise.VALNOTRA1605P_MODEL)
+
+
+        config_to_editor()
+
+        Me.Cursor = Cursors.Default
+
+        ' After a load the editor may differ from the device, so the unsent-changes warning is
+        ' shown.
+        Warning.Visible = True
+
+        Timer1.Enabled = True
+
+    End Sub
+
+    Private Sub SensorOffset_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+
+        If loading = False Then
+
+            ' The loading flag stops the °C and °F controls from re-triggering each other: setting
+            ' one Value raises the other's ValueChanged, which returns at once while loading is
+            ' True. 0.55555 stands in for 5/9, so 212 °F gives (212 - 32) * 0.55555 = 99.999 °C.
+            loading = True
+            SensorOffset.Value = SensorOffset_degF.Value * 0.55555
+            loading = False
+            Warning.Visible = True
+        End If
+    End Sub
+
+    Private Sub SensorOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If loading = False Then
+
+            loading = True
+
+
+            ' An offset is a temperature difference, so no 32 is added: a 1 °C offset is 1.8 °F.
+            SensorOffset_degF.Value = SensorOffset.Value * 1.8
+
+            loading = False
+        End If
+    End Sub
+
+    Private Sub LowRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If loading = False Then
+
+            loading = True
+            LowRange.Value = (LowRange_degF.Value - 32) * 0.55555
+            loading = False
+
+            Warning.Visible = True
+        End If
+    End Sub
+
+    Private Sub HighRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If loading = False Then
+
+            loading = True
+            HighRange.Value = (HighRange_degF.Value - 32) * 0.55555
+            loading = False
+            Warning.Visible = True
+        End If
+    End Sub
+
+    Private Sub PresetOutputcheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim myResult As DialogResult
+        If PresetOutputcheckBox.Checked = True Then
+
+            myResult = MessageBox.Show("Using the preset loop current function will mean that any manual trim adjustments will be lost. Would you like to continue?", "Continue?", MessageBoxButtons.YesNo)
+            If myResult = DialogResult.Yes Then
+                Panel_Loop_Preset.Visible = True
+                PanelOutputRange.Visible = False
+                ' Setting Checked to its current value raises no event. Setting it False on No
+                ' re-enters this handler through the Else branch, which restores the panels.
+                PresetOutputcheckBox.Checked = True
+
+            ElseIf myResult = DialogResult.No Then
+                PresetOutputcheckBox.Checked = False
+            End If
+        Else
+            Panel_Loop_Preset.Visible = False
+            PanelOutputRange.Visible = True
+
+
+        End If
+    End Sub
+    Private Sub PresetSensor_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        ' The warning is set before the guard, so programmatic changes from the °F side flag it
+        ' too.
+        Warning.Visible = True
+        If loading = False Then
+
+            loading = True
+            Presetsensor_F.Value = (PresetSensor.Value * 1.8) + 32
+            loading = False
+        End If
+    End Sub
+    Private Sub Presetsensor_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If loading = False Then
+
+            loading = True
+
+            PresetSensor.Value = (Presetsensor_F.Value - 32) * 0.55555
+            loading = False
+            Warning.Visible = True
+        End If
+    End Sub
+    Private Sub PresetTemperature_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If PresetTemperature.Checked = True Then
+            PanelPresetSensor.Visible = True
+            PanelSensor.Visible = False
+
+        Else
+            PanelPresetSensor.Visible = False
+            PanelSensor.Visible = True
+
+
+        End If
+    End Sub
+    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        ' Any error jumps to label 10, which restarts Timer1 and restores the cursor, as the
+        ' normal exit does.
+        On Error GoTo 10
+        Me.Cursor = Cursors.WaitCursor
+
+
+        Dim status As FT_ERRORS
+        status = Command_READ_ECODIN_PROCESS(dserial, MY_ECODIN_PROCESS_DATA, 1)
+        If status = FT_ERRORS.FT_OK Then
+
+            ' PROCESS_DATA layout used here: 0 ADC counts, 1 ohms, 2 °C, 3 percent, 4 mA, 6
+            ' trimmed mA. Index 5 is not shown.
+            ADC_COUNTS.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(0), "######0")
+            ElectricalSiganl.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(1), "###0.00") & " Ohms"
+            ' Data_1 to Data_4 hold the same readings as text, the ohms and mA with three
+            ' decimals. Data_5 to Data_8 are cleared on each read.
+            Data_1 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(1), "###0.000")
+            ' The °F figure is derived from the °C reading, e.g. 25.0 °C shows as 77.0 °F.
+            ProcessData.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2), "###0.0") & " °C" & " (" & Format((CDbl(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)) * 1.8) + 32, "###0.0") & " °F" & ")"
+            Data_2 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2), "###0.0")
+            percent_out.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(3), "###0.00") & " %"
+            Data_3 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(3), "###0.00")
+            mAOUT.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(4), "###0.000") & " mA"
+
+            Data_4 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(4), "###0.000")
+            TrimmedmA.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(6), "###0.000") & " mA"
+
+
+            Data_5 = ""
+            Data_6 = ""
+            Data_7 = ""
+            Data_8 = ""
+
+        End If
+
+        Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+        Exit Sub
+10:     Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub tag_label_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Warning.Visible = True
+    End Sub
+
+    Private Sub CboButtons_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Warning.Visible = True
+
+    End Sub
+
+    Private Sub cmdCal4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Takes the live °C reading as the 4 mA point. If the read fails, the previous contents of
+        ' MY_ECODIN_PROCESS_DATA are used. The reading must lie within LowRange's
+        ' Minimum..Maximum.
+        ReadLiveData_Click(1, Nothing)
+        LowRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+
+    End Sub
+
+
+    Private Sub cmdCal20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Same as the 4 mA capture, but the live °C reading becomes the 20 mA point.
+        ReadLiveData_Click(1, Nothing)
+        HighRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+
+    End Sub
+
+    Private Sub ConnectionWizardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        VALNOTRA1605PConnectionWizard.Show()
+    End Sub
+    Private Sub cboSensorType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Warning.Visible = True
+        Dim folderUtility As New specialfolder
+        On Error Resume Next
+        Dim filva As String = Nothing
+
+        ' loading stays True for the whole reload so config_to_editor does not set off the °C/°F
+        ' cross-updates. On Error Resume Next skips failing statements, so the reset to False at
+        ' the end still runs.
+        loading = True
+        ' ecodin_int(1) keeps the combo index as the sensor selection.
+        ecodin_int(1) = cboSensorType.SelectedIndex
+        Me.Cursor = Cursors.WaitCursor
+
+        ' Indexes 0 to 5 each map to one curve file. Any other index, including -1 for no
+        ' selection, falls back to the index 0 file.
+        If cboSensorType.SelectedIndex = 0 Then
+            filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\3KB 44005 44030.xml"
+        Else
+
+            If cboSensorType.SelectedIndex = 1 Then
+                filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\5KB 44007 44034.xml"
+            Else
+                If cboSensorType.SelectedIndex = 2 Then
+                    filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\10KB 44016 44036.xml"
+                Else
+                    If cboSensorType.SelectedIndex = 3 Then
+                        filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\10KH 44006 44031.xml"
+                    Else
+                        If cboSensorType.SelectedIndex = 4 Then
+                            filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\30KH 44008.xml"
+                        Else
+                            If cboSensorType.SelectedIndex = 5 Then
+                                filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\2252KB 44004 44033.xml"
+                            Else
+                                filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\3KB 44005 44030.xml"
+
+                            End If
+
+
+                        End If
+
+                    End If
+                End If
+            End If
+        End If
+
+
+        get_ecodin_profile_xml(filva)
+
+        in_min = (ECODIN_PROFILE_CONFIG.config_input_float(2))
+        in_max = (ECODIN_PROFILE_CONFIG.config_input_float(3))
+
+        Me.Cursor = Cursors.Default
+
+
+        ' min_process and max_process are rounded to one decimal through Format, e.g. 149.96
+        ' becomes 150.0. in_min and in_max keep full precision.
+        min_process = Format(ECODIN_PROFILE_CONFIG.config_input_float(2), "###0.0")
+        max_process = Format(ECODIN_PROFILE_CONFIG.config_input_float(3), "###0.0")
+
+        config_to_editor()
+
+
+        title.Text = ECODIN_PROFILE_CONFIG.title + " Range" & " " & "(" & Format(min_process, "###0.0") + " to " + Format(max_process, "###0.0") + ")"
+
+
+
+
+        loading = False
+        Me.Cursor = Cursors.Default
+
+    End Sub
+
+    ''' <summary>
+    ''' Marks the editor as changed and hides the live 4 mA/20 mA capture controls and their label.
+    ''' </summary>
+    Private Sub Set_Update()
+
+        Warning.Visible = True
+        cmdCal4mA.Enabled = False
+        cmdCal4mA.Visible = False
+        cmdCal20mA.Enabled = False
+        cmdCal20mA.Visible = False
+        labelLiveCal.Visible = False
+
+    End Sub
+
+    Private Sub ChangeSensor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim folderUtility As New specialfolder
+        On Error Resume Next
+        Dim filva As String = Nothing
+
+        loading = True
+        Me.Cursor = Cursors.WaitCursor
+        Welcome.LoadFileDialog.Title = "Open thermistor lin file"
+        Welcome.LoadFileDialog.InitialDirectory = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin"
+        Welcome.LoadFileDialog.Filter = "xml files (*.xml)|*.xml"
+
+
+        If Welcome.LoadFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            filva = Welcome.LoadFileDialog.FileName
+        Else
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
+
+        ' loading must be False before write_TX_config_to_editor, which skips every editor update
+        ' and only closes the port while loading is True.
+        loading = False
+
+        get_input_xml(filva)
+
+        ' A loaded lin file always sets Mode "RTD" and ohms input units, whatever the file holds.
+        Mode = "RTD"
+        input_units = "ohms"
+
+        in_min = TX_CONFIG.config_input_float(0)
+        in_max = TX_CONFIG.config_input_float(1)
+
+        'preset output 
+
+        TX_CONFIG.config_output_floats(0) = 0
+        TX_CONFIG.config_output_floats(1) = 100
+        TX_CONFIG.config_output_floats(2) = 21
+
+        TX_CONFIG.config_output_floats(3) = 0
+
+        TX_CONFIG.config_output_floats(4) = 4
+        TX_CONFIG.config_output_floats(5) = 20
+        TX_CONFIG.config_output_floats(6) = 0
+        TX_CONFIG.config_output_floats(7) = 0
+        TX_CONFIG.config_output_int(0) = 0
+        TX_CONFIG.config_output_int(1) = 190
+        TX_CONFIG.config_output_int(2) = 1
+        TX_CONFIG.config_output_int(3) = 0
+
+        Me.Cursor = Cursors.Default
+
+
+        deg_F = 0
+        min_process = TX_CONFIG.config_input_float(2)
+        max_process = TX_CONFIG.config_input_float(3) ' let engineering ranges cope with any change 
+
+        min_process = TX_CONFIG.config_input_float(2)
+        max_process = TX_CONFIG.config_input_float(3)
+
+        ' Changing Minimum or Maximum can clamp Value and raise ValueChanged. loading is False
+        ' here, so the °F handlers may run and write back to the °C controls.
+        LowRange.Minimum = min_process
+        ' The °F limits come from the °C profile range, e.g. -40 °C gives -40 °F and 150 °C gives
+        ' 302 °F.
+        LowRange_degF.Minimum = (min_process * 1.8) + 32
+
+
+        LowRange.Maximum = max_process
+        LowRange_degF.Maximum = (max_process * 1.8) + 32
+
+
+        HighRange.Minimum = min_process
+        HighRange_degF.Minimum = (min_process * 1.8) + 32
+
+        HighRange.Maximum = max_process
+        HighRange_degF.Maximum = (max_process * 1.8) + 32
+
+
+        write_TX_config_to_editor()
+        Set_Update()
+
+
+        Me.Cursor = Cursors.Default
+
+
+        Labelerrorout.Visible = True
+        ErrorOutSignal.Visible = True
+        Warning.Visible = True
+    End Sub
+
+    Private Function write_TX_config_to_editor() As Boolean
+
+        On Error GoTo 10
+
+        ' The live calibration buttons are hidden whether or not the editor is refilled.
+        Set_Update()
+        If loading = False Then
+            Set_Update()
+
+            Mode = "RTD"
+            ' An input byte 3 of zero means ohms. Any other value means percent.
+            If TX_CONFIG.config_input_byte(3) = 0 Then input_units = "ohms"
+            If TX_CONFIG.config_input_byte(3) <> 0 Then input_units = "%"
+            min_process = TX_CONFIG.config_input_float(2)
+            max_process = TX_CONFIG.config_input_float(3) ' let engineering ranges cope with any change 
+
+            LowRange.Minimum = min_process
+            LowRange.Maximum = max_process
+
+
+            HighRange.Minimum = min_process
+            HighRange.Maximum = max_process
+
+            in_min = TX_CONFIG.config_input_float(0)
+            in_max = TX_CONFIG.config_input_float(1)
+            title.Text = TX_CONFIG.title + "(" + Format(min_process, "###0.0") + " to " + Format(max_process, "###0.0") + ") "
+            Labelerrorout.Visible = True
+            ErrorOutSignal.Visible = True
+            tag_label.Text = TX_CONFIG.tag_number
+            ' A NumericUpDown throws if Value is set outside Minimum..Maximum, so the stored error
+            ' output is clamped to the control's limits first.
+            If TX_CONFIG.config_output_floats(2) > ErrorOutSignal.Maximum Then
+                ErrorOutSignal.Value = ErrorOutSignal.Maximum
+
+            Else
+                If TX_CONFIG.config_output_floats(2) < ErrorOutSignal.Minimum Then
+                    ErrorOutSignal.Value = ErrorOutSignal.Minimum
+                Else
+
+                    ErrorOutSignal.Value = Format(TX_CONFIG.config_output_floats(2), "#0.0")
+                End If
+            End If
+
+            ' These assignments come after the new Minimum and Maximum are set, so the stored
+            ' range must lie inside the profile's process range.
+            LowRange.Value = TX_CONFIG.config_output_floats(0)
+
+            HighRange.Value = TX_CONFIG.config_output_floats(1)
+
+            SensorOffset.Value = TX_CONFIG.config_output_floats(7)
+
+
+            Close_Port()
+
+        Else
+            Close_Port()
+            Return True
+        End If
+        ' Returns False on success and True when skipped or failed. This Return keeps the success
+        ' path from falling into the error label.
+        Return False
+
+10:     MessageBox.Show("Error  reading config")
+        Close_Port()
+        Return True
+
+    End Function
+
+End Class

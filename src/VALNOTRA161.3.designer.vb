@@ -1,0 +1,52 @@
+Partial Class VALNOTRA161
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TempHighpoint As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TempLowPoint As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TEMPAlignmentselect As System.Windows.Forms.ComboBox
+    Friend WithEvents RHAlignmentSelect As System.Windows.Forms.ComboBox
+    Friend WithEvents PanelMonitor As System.Windows.Forms.Panel
+    Friend WithEvents lblMonitor As System.Windows.Forms.Label
+    Friend WithEvents ButtonScreen As System.Windows.Forms.Button
+    Friend WithEvents ButtonHalt As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ScanRate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ToolStripButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Warning As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Help As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents Calibration As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PanelCal As System.Windows.Forms.Panel
+    Friend WithEvents ExitCal As System.Windows.Forms.Button
+    Friend WithEvents ButtonFactoryReset As System.Windows.Forms.Button
+    Friend WithEvents cmdReadCal As System.Windows.Forms.Button
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Cal150R As System.Windows.Forms.Button
+    Friend WithEvents txtCal150R As System.Windows.Forms.TextBox
+    Public WithEvents txtCal100R As System.Windows.Forms.TextBox
+    Friend WithEvents Cal100R As System.Windows.Forms.Button
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents txtCalSampleCH1 As System.Windows.Forms.TextBox
+    Friend WithEvents PresetCH1_20mA As System.Windows.Forms.Button
+    Friend WithEvents PresetCH1_4mA As System.Windows.Forms.Button
+    Friend WithEvents TxtCalData_20mA_CH1 As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCalData_4mA_CH1 As System.Windows.Forms.TextBox
+    Friend WithEvents CalCH1_20mA As System.Windows.Forms.Button
+End Class

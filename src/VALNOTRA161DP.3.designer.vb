@@ -1,0 +1,4 @@
+Partial Class VALNOTRA161DP
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,62 @@
+Partial Class VALNOTRA1620
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataSet1 As System.Data.DataSet
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents ElectricalSiganl As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ProcessData As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timerscan As System.Windows.Forms.Timer
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblSetpointA As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtSignalRangeHigh As System.Windows.Forms.TextBox
+    Friend WithEvents txtSignalRangeLow As System.Windows.Forms.TextBox
+    Friend WithEvents lblerrorsignal As System.Windows.Forms.Label
+    Friend WithEvents cboUserTrim As System.Windows.Forms.ComboBox
+    Friend WithEvents lblHighBandA As System.Windows.Forms.Label
+    Friend WithEvents LowRange As System.Windows.Forms.NumericUpDown
+    Friend WithEvents HighRange As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ToolStripWarning As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Help As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cboUnitsEdit As System.Windows.Forms.ComboBox
+    Friend WithEvents lblselectedunits As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cboTypeEdit As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblUnits1 As System.Windows.Forms.Label
+    Friend WithEvents lblUnits2 As System.Windows.Forms.Label
+    Friend WithEvents ErrorSignal As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents mAOUT As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents OutputRange As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents PanelMonitor As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+
+End Class

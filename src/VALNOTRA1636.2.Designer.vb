@@ -1,0 +1,57 @@
+Partial Class VALNOTRA1636
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataSet1 As System.Data.DataSet
+    Friend WithEvents txtTagNumber1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblInSignal As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonFileLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DataGridChannel1 As System.Windows.Forms.DataGridView
+    Friend WithEvents lblsegments1 As System.Windows.Forms.Label
+    Friend WithEvents lblProcess As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timerscan As System.Windows.Forms.Timer
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents lblSetpointA As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtIn1ProcessUnits As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtSignalRangeHigh As System.Windows.Forms.TextBox
+    Friend WithEvents txtSignalRangeLow As System.Windows.Forms.TextBox
+    Friend WithEvents lblInputUnits As System.Windows.Forms.Label
+    Friend WithEvents LBLtITLE As System.Windows.Forms.Label
+    Friend WithEvents lblOut1ProcessUnits As System.Windows.Forms.Label
+    Friend WithEvents lblOut1ProcessUnits_2 As System.Windows.Forms.Label
+    Friend WithEvents lblSetpointB As System.Windows.Forms.Label
+    Friend WithEvents cboTripActionB As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTripActionA As System.Windows.Forms.ComboBox
+    Friend WithEvents lblHighBandA As System.Windows.Forms.Label
+    Friend WithEvents SetPointB As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetPointA As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblDeadBandB As System.Windows.Forms.Label
+End Class

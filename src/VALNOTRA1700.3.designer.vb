@@ -1,0 +1,4 @@
+Partial Class VALNOTRA1700
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class VALNOTRA1720T
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CboRtdSelect_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTCSelect_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRtdSelect_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents offsetC_1 As System.Windows.Forms.Label
+    Friend WithEvents offsetf_1 As System.Windows.Forms.Label
+    Friend WithEvents SensorOffsetCH1degF As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LabelOffset_1 As System.Windows.Forms.Label
+    Friend WithEvents SensorOffsetCH1degC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents offsetC_2 As System.Windows.Forms.Label
+    Friend WithEvents offsetF_2 As System.Windows.Forms.Label
+    Friend WithEvents SensorOffsetCH2degF As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LabelOffset_2 As System.Windows.Forms.Label
+    Friend WithEvents SensorOffsetCH2degC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PresetCH1Input As System.Windows.Forms.CheckBox
+    Friend WithEvents PresetCH1InputF As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PresetCH1InputC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PresetCH2InputF As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PresetCH2InputC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PresetCH2Input As System.Windows.Forms.CheckBox
+    Friend WithEvents panelCH1Output As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents TempOut_1 As System.Windows.Forms.Label
+    Friend WithEvents Perout_1 As System.Windows.Forms.Label
+    Friend WithEvents SignalOut_1 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents FixedOutputSignal_1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PresetFixedOut_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents FixedOutputSignal_2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PresetFixedOut_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Panelch1Source As System.Windows.Forms.Panel
+    Friend WithEvents cboOut1Source As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCH1SensorRange As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Panelch2Source As System.Windows.Forms.Panel
+    Friend WithEvents lblCH2SensorRange As System.Windows.Forms.Label
+    Friend WithEvents cboOut2Source As System.Windows.Forms.ComboBox
+    Friend WithEvents PanelCH1OutputRange As System.Windows.Forms.Panel
+    Friend WithEvents PanelCH2OutputRange As System.Windows.Forms.Panel
+    Friend WithEvents ProcessOut1degChigh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblCOut_1 As System.Windows.Forms.Label
+    Friend WithEvents ProcessOut1degClow As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblto_1 As System.Windows.Forms.Label
+    Friend WithEvents ProcessOut1degFlow As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ProcessOut1degFhigh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblFOut_1 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+End Class

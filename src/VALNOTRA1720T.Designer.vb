@@ -1,0 +1,50 @@
+Partial Class VALNOTRA1720T
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataSet1 As System.Data.DataSet
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents UpDownOut2Low As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblToSigOut_2 As System.Windows.Forms.Label
+    Friend WithEvents UpDownOut2High As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblToSigOut_1 As System.Windows.Forms.Label
+    Friend WithEvents UpDownOut1High As System.Windows.Forms.NumericUpDown
+    Friend WithEvents RadButtIn1TC As System.Windows.Forms.RadioButton
+    Friend WithEvents RadButtIn1RTD As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents panelmA1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents RadButtOut2Volts As System.Windows.Forms.RadioButton
+    Friend WithEvents RadButtOut2mA As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents RadButtOut1Volts As System.Windows.Forms.RadioButton
+    Friend WithEvents RadButtOut1mA As System.Windows.Forms.RadioButton
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CJ_1 As System.Windows.Forms.Label
+    Friend WithEvents lblProcessID1 As System.Windows.Forms.Label
+    Friend WithEvents SaveMem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents RecallMem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timerscan As System.Windows.Forms.Timer
+    Friend WithEvents upDownOut1Low As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ToolStripButtonHelp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripWarning As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents TempIn_1 As System.Windows.Forms.Label
+    Friend WithEvents PanelMonitor As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ScanRate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ButtonScreen As System.Windows.Forms.Button
+    Friend WithEvents ButtonHalt As System.Windows.Forms.Button
+    Friend WithEvents ExitForm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ValueLoadComCH1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ValueLoadComCH2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLoadCompCH1 As System.Windows.Forms.Label
+    Friend WithEvents lblLoadCompCH2 As System.Windows.Forms.Label
+    Friend WithEvents cboTcSelect_1 As System.Windows.Forms.ComboBox
+End Class

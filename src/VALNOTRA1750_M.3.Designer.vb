@@ -1,0 +1,52 @@
+Partial Class VALNOTRA1750_M
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridChannel1 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridChannel2 As System.Windows.Forms.DataGridView
+    Friend WithEvents lblsegments1 As System.Windows.Forms.Label
+    Friend WithEvents lblsegments2 As System.Windows.Forms.Label
+    Friend WithEvents txtIn1ProcessUnits As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtIn2Processunits As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents lblprocessoutToCh1 As System.Windows.Forms.Label
+    Friend WithEvents lblprocessoutToCh2 As System.Windows.Forms.Label
+    Friend WithEvents lblOut1ProcessUnits As System.Windows.Forms.Label
+    Friend WithEvents lblOut2ProcessUnits As System.Windows.Forms.Label
+    Friend WithEvents lblCh1PerOut As System.Windows.Forms.Label
+    Friend WithEvents lblCh1Proces As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents lblCh2PerOut As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents lblCh2Process As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timerscan As System.Windows.Forms.Timer
+    Friend WithEvents upDownOut1Low As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ProcessOut1low As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ProcessOut1high As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ProcessOut2High As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ProcessOut2Low As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Segments1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents segments2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonHelp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DampingRise1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents DampingRise2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents DampingFall1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents DampingFall2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ToolStripWarning As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lblconditionedInSignal1 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents lblconditionedInSignal2 As System.Windows.Forms.Label
+    Friend WithEvents lblprocessoutUnitsCH1 As System.Windows.Forms.Label
+    Friend WithEvents lblprocessoutUnitsCH2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class VALNOTRA206TH
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataSet1 As System.Data.DataSet
+    Friend WithEvents txtTagNumber1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblOut1Signal As System.Windows.Forms.Label
+    Friend WithEvents lblIn1Signal As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonWrite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonRead As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents READPROCESS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblCh1PerOut As System.Windows.Forms.Label
+    Friend WithEvents lblCh1Proces As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton1WorkingSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1WorkingLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timerscan As System.Windows.Forms.Timer
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents UpDownOutHigh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpDownOutLow As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Labelerrorout As System.Windows.Forms.Label
+    Friend WithEvents ErrorOutSignal As System.Windows.Forms.NumericUpDown
+    Friend WithEvents labelLiveCal As System.Windows.Forms.Label
+    Friend WithEvents cmdCal20mA As System.Windows.Forms.Button
+    Friend WithEvents cmdCal4mA As System.Windows.Forms.Button
+    Friend WithEvents Warning As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtSignalRangeLow As System.Windows.Forms.TextBox
+    Friend WithEvents txtSignalRangeHigh As System.Windows.Forms.TextBox
+    Friend WithEvents LBLtITLE As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Help As ToolStripDropDownButton
+    Friend WithEvents UserGuideToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PanelMonitor As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ScanRate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblMonitor As System.Windows.Forms.Label
+    Friend WithEvents ButtonScreen As System.Windows.Forms.Button
+    Friend WithEvents ButtonHalt As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,6 @@
+Partial Module XML_file_Handler
+
+    '******************************************************************************************************
+    Public DATA As Data_Structure
+
+End Module
