@@ -16,6 +16,35 @@ Module USB_FTDI
         PRESET = 17
         CAL_OUT = 18 ' you have to turn on the detect auto retransmit in the valnotra1600f
         ' otherwise ignored.
+        SELF_CAL_INPUT = 19 ' 1 byte: the input cal point (Command_SELF_CAL_ADDRESS_INPUT_POINT sends 19)
+        INPUT_CAL = 19
+        WRITE_TIME_DATA = 20 ' date and time strings (Command_SYNC_DM600_RTC sends 20)
+        CLEAR_MAX_MIN = 21
+        CLEAR_LATCHED_RELAYS = 22
+        NEW_LOG = 23
+        SET_SIGNAL = 24
+        SET_RTD = 25
+        SET_TC = 26
+        RESET_BATCH = 27
+        RH_LOW = 28
+        RH_MID = 29
+        WRITE_RATE_DATA = 30 ' 4 bytes: the log rate (Command_DM600_UPDATE_LOG_RATE sends 30)
+        UPDATE_RATE = 30
+        RH_HIGH = 31
+        RH_RESET = 32
+        Reset_values = 33
+        RESET_CAL_DATE = 34
+        WRITE_DEVICE_ID = 35
+        WRITE_DEVICE_SERIAL_NUMBER = 36
+        TRIM_OUTPUT_LOW = 37
+        TRIM_OUTPUT_HIGH = 38
+        WRITE_ASSEMBLY_NUMBER = 39
+        RESET_TOTAL = 240 ' stuff.VALNOTRA_COMMANDS.cRESET_TOTAL; a short reply
+    End Enum
+
+    ''' <summary>Function code of a reply: a completed read echoes READ_DATA.</summary>
+    Public Enum COMMAND_RESPONSE
+        COMMAND_COMPLETE = 4
     End Enum
 
     ''' <summary>
@@ -68,6 +97,8 @@ Module USB_FTDI
         GET_CRC_HIGH = 7
         ENGAGED = 8
         MESSAGE_NOT_VALID = 9
+        GET_BYTECOUNT = 10
+        CRC_ACQUIRED = 11
     End Enum
 
     ''' <summary>
@@ -210,7 +241,7 @@ Module USB_FTDI
         Dim pcBufferDevInfo As String
         Dim pcBufferDevInfo1 As String
 
-        pcBufferDevInfo1 = Chr$(0)
+        pcBufferDevInfo1 = Chr(0)
         ' DeviceIndex receives the count of attached devices, not an index.
         d2xx.FT_Status = d2xx.FT_GetNumberOfDevices(DeviceIndex, pcBufferDevInfo1, &H80000000)
         If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then
@@ -278,7 +309,7 @@ err_sub:
         Dim pcBufferDevInfo As String
         Dim pcBufferDevInfo1 As String
 
-        pcBufferDevInfo1 = Chr$(0)
+        pcBufferDevInfo1 = Chr(0)
         d2xx.FT_Status = d2xx.FT_GetNumberOfDevices(DeviceIndex, pcBufferDevInfo1, &H80000000)
         If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then
             Get_Connected_Device = stuff.FT_ERRORS.FT_INVALID_HANDLE
@@ -337,7 +368,7 @@ lp1:
         Dim pcBufferDevInfo As String
         Dim pcBufferDevInfo1 As String
 
-        pcBufferDevInfo1 = Chr$(0)
+        pcBufferDevInfo1 = Chr(0)
         ' DeviceIndex receives the device count. Unlike IsDeviceConnected, a count of zero or more
         ' than one is not rejected here; the strings are always read for the first device.
         d2xx.FT_Status = d2xx.FT_GetNumberOfDevices(DeviceIndex, pcBufferDevInfo1, &H80000000)
@@ -751,7 +782,7 @@ lp0:
 
         ' Timer counts seconds since midnight. The 2.5 s window starts before the send, so the 200
         ' ms pause after the send comes out of the same window.
-        TimeOutTimer = Timer + 2.5
+        TimeOutTimer = Microsoft.VisualBasic.DateAndTime.Timer + 2.5
 
         message_found = False
 
@@ -770,7 +801,7 @@ lp0:
         d2xx.Sleep(200) ' let the transceiver recover
 
 
-        While Timer < TimeOutTimer And message_found = False
+        While Microsoft.VisualBasic.DateAndTime.Timer < TimeOutTimer And message_found = False
 
             ftStatus = d2xx.FT_GetQueueStatus(d2xx.FT_Handle, nBytesAvailable)
 

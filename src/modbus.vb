@@ -260,9 +260,9 @@ NotValidate:
         local_RxDataCount = 0
         rx_state = COMMS_RX_STATE.WAITING
         ' Timer counts seconds since midnight, so the window ends 2.5 s after the request is sent.
-        t = Timer + ((2.5))
+        t = Microsoft.VisualBasic.DateAndTime.Timer + ((2.5))
         ftStatus = SendOutBytesDirect(data_in)
-        While ((Timer < t) And (CRC_VALIDATE = False))
+        While ((Microsoft.VisualBasic.DateAndTime.Timer < t) And (CRC_VALIDATE = False))
             ftStatus = FT_GetQueueStatus(FT_Handle, n)
             If n Then
                 ftStatus = FT_Read_Bytes(FT_Handle, localBuffer(0), &H106, n)
@@ -356,7 +356,7 @@ CatchOpenError:
         On Error GoTo CRCFault
         Dim CalculatedCRC As Long
         Dim ReceivedCRC As Long
-        CalculatedCRC = add_CRC(RX_Data, RX_Pointer - 2)
+        CalculatedCRC = add_CRC(RX_Data, RX_Pointer - 2, False)
         ' The received CRC is rebuilt as RX_Data(RX_Pointer) × 256 + RX_Data(RX_Pointer - 1). For
         ' example, bytes 0x41 then 0x3A give &H3A41, because Modbus RTU sends the CRC low byte
         ' first.

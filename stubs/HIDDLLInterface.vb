@@ -1,0 +1,151 @@
+' Stand-in for the vendor HID DLL interface (mcHID.dll, a Windows DLL not to be had here): only the
+' members the HID screens call, with one simulated HID device behind them, attached by
+' SYSAREX_DEVICE = "HID:<PID hex>[:<version>]" (VID 2047; PID 088F, 0866 or 08A1; version 256
+' single or 257 dual output). The device answers the 558-byte messages of ReadComms/WriteComms:
+' 104 read (block 0 live process floats, other blocks what 123 wrote there), 123 write block
+' (ack &HFA), other commands ack with code Or &H80; each reply goes to the host form's OnRead,
+' nine 64-byte reports, CRCs as the code computes them.
+Imports System.Runtime.CompilerServices
+
+Public Module HIDDLLInterface
+
+    Private Const VID As Integer = &H2047
+    Private PID As Integer
+    Private Version As Integer = 256
+    Private host As Object
+    Private readNotify As Boolean
+    Private ReadOnly incoming As New List(Of Byte)
+    Private ReadOnly reports As New Queue(Of Byte())
+    Private ReadOnly images As New Dictionary(Of Integer, Byte())
+
+    Sub New()
+        Attach(Environment.GetEnvironmentVariable("SYSAREX_DEVICE"))
+    End Sub
+
+    ''' <summary>Attaches the HID device the setting names ("HID:08A1:257"); any other: none.</summary>
+    Public Sub Attach(ByVal setting As String)
+        Dim parts() As String = If(setting, "").Split(":"c)
+        PID = If(parts(0) = "HID" AndAlso parts.Length > 1, CInt(Val("&H" & parts(1))), 0)
+        Version = If(parts.Length > 2, CInt(Val(parts(2))), 256)
+    End Sub
+
+    ''' <summary>USB device IDs of the attached simulated HID device (empty when none).</summary>
+    Public Function DeviceIDs() As ArrayList
+        Dim list As New ArrayList
+        If PID <> 0 Then list.Add("HID\VID_2047&PID_" & Hex(PID).PadLeft(4, "0"c) & "\SIM0001")
+        Return list
+    End Function
+
+    Private Sub Post(ByVal method As String, ByVal ParamArray args() As Object)
+        Dim h As Object = host
+        If h Is Nothing Then Exit Sub
+        Dim c As Control = TryCast(h, Control)
+        Dim call_it As Action = Sub() CallByName(h, method, CallType.Method, args)
+        If c IsNot Nothing AndAlso c.IsHandleCreated Then
+            c.BeginInvoke(call_it)
+        Else
+            Threading.Tasks.Task.Delay(20).ContinueWith(Sub(t) call_it())
+        End If
+    End Sub
+
+    Public Sub ConnectToHID(ByVal form As Object)
+        host = form
+        If PID = 0 Then Exit Sub
+        Post("OnPlugged", PID)
+        Post("OnChanged")
+    End Sub
+
+    Public Sub DisconnectFromHID()
+        host = Nothing
+        reports.Clear()
+    End Sub
+
+    Public Function hidGetHandle(ByVal vendor As Integer, ByVal product As Integer) As Integer
+        Return If(PID <> 0 AndAlso vendor = VID AndAlso product = PID, PID, 0)
+    End Function
+
+    Public Function hidGetVendorID(ByVal handle As Integer) As Integer
+        Return If(handle <> 0 AndAlso handle = PID, VID, 0)
+    End Function
+
+    Public Function hidGetProductID(ByVal handle As Integer) As Integer
+        Return If(handle <> 0 AndAlso handle = PID, PID, 0)
+    End Function
+
+    Public Function hidGetVersion(ByVal handle As Integer) As Integer
+        Return If(handle <> 0 AndAlso handle = PID, Version, 0)
+    End Function
+
+    Public Sub hidSetReadNotify(ByVal handle As Integer, ByVal notify As Boolean)
+        readNotify = notify AndAlso handle <> 0
+        If readNotify Then
+            For i As Integer = 1 To reports.Count
+                Post("OnRead", PID)
+            Next
+        End If
+    End Sub
+
+    ''' <summary>Copies the next input report into the buffer whose first element is passed.</summary>
+    Public Function hidRead(ByVal handle As Integer, ByRef first As Byte) As Boolean
+        If handle = 0 OrElse reports.Count = 0 Then Return False
+        Dim report() As Byte = reports.Dequeue()
+        For i As Integer = 0 To 63
+            Unsafe.Add(first, i) = report(i)
+        Next
+        Return True
+    End Function
+
+    ''' <summary>Sends one 64-byte output report (62 message bytes from index 2).</summary>
+    Public Function hidWriteEx(ByVal vendor As Integer, ByVal product As Integer, ByRef first As Byte) As Boolean
+        If hidGetHandle(vendor, product) = 0 Then Return False
+        For i As Integer = 2 To 63
+            incoming.Add(Unsafe.Add(first, i))
+        Next
+        If incoming.Count >= 558 Then
+            Dim message() As Byte = incoming.GetRange(0, 558).ToArray()
+            incoming.Clear()
+            Answer(message)
+        End If
+        Return True
+    End Function
+
+    Private Function CrcOk(ByVal m() As Byte, ByVal start As Integer, ByVal last As Integer, ByVal at As Integer) As Boolean
+        Return SimDevice.Crc16(m, start, last - start + 1) = m(at) * 256 + m(at + 1)
+    End Function
+
+    Private Sub Answer(ByVal m() As Byte)
+        If Not (CrcOk(m, 0, 199, 551) AndAlso CrcOk(m, 200, 399, 553) AndAlso CrcOk(m, 400, 549, 555)) Then Exit Sub
+        Dim r(557) As Byte, key As Integer = m(0) * 65536 + m(2) * 256 + m(3)
+        r(0) = m(0)
+        Select Case m(1)
+            Case 104
+                r(1) = &H68
+                Dim count As Integer = Math.Min(m(4) * 256 + m(5), 547)
+                If key Mod 65536 = 0 Then
+                    Dim t As Double = DateTime.Now.TimeOfDay.TotalSeconds
+                    For i As Integer = 0 To count \ 4 - 1
+                        BitConverter.GetBytes(CSng(10 * (i + 1) + Math.Sin(t / 10 + i))).CopyTo(r, 4 + i * 4)
+                    Next
+                ElseIf images.ContainsKey(key) Then
+                    Array.Copy(images(key), 0, r, 4, count)
+                End If
+            Case 123
+                images(key) = m.Skip(7).Take(547).ToArray()
+                r(1) = &HFA : r(2) = 1
+            Case Else
+                r(1) = m(1) Or &H80 : r(2) = 1
+        End Select
+        For Each part In {(0, 199, 551), (200, 399, 553), (400, 549, 555)}
+            Dim c As Integer = SimDevice.Crc16(r, part.Item1, part.Item2 - part.Item1 + 1)
+            r(part.Item3) = CByte(c >> 8) : r(part.Item3 + 1) = CByte(c And &HFF)
+        Next
+        For i As Integer = 0 To 8
+            Dim report(63) As Byte
+            report(1) = 62
+            Array.Copy(r, i * 62, report, 2, 62)
+            reports.Enqueue(report)
+            If readNotify Then Post("OnRead", PID)
+        Next
+    End Sub
+
+End Module
