@@ -97,17 +97,6 @@ Module Module1
 
     End Structure
     Public DeviceData As data_structure
-    ''' <summary>
-    ''' Each part is a single byte, so every field holds only 0 to 255.
-    ''' </summary>
-    Structure SMART_DISPLAY_LOG_TIME_FORMAT
-        Public day As Byte
-        Public month As Byte
-        Public year As Byte
-        Public hours As Byte
-        Public minutes As Byte
-        Public seconds As Byte
-    End Structure
 
     Public ui8RecordLength As Integer = 0
     ''' <summary>

@@ -69,6 +69,11 @@ Module hart_device_block_comms
         ColdStart = 5
         ConfigurationChanged = 6
         DeviceMalfunction = 7
+        ' The status panel of VALNOTRA310ATEX shows these at its bits 3, 4, 5 and 7.
+        FatalSensorFailure = 3
+        HardwareFailure = 4
+        DeviceConfigChanged = 5
+        NonPvOutOfLimits = 7
     End Enum
     Public Enum HPS_CAPTURE_MODE
         HPS_CM_DISABLED = 0
@@ -1157,11 +1162,11 @@ TryAgain:       ' Go for the intial Delay + an extra 500mS
                             RX_Message_Bytes(RX_Message_Bytes_Counter) = RX_Char
                             RX_Message_Bytes_Counter = RX_Message_Bytes_Counter + 1
                             ' A function byte with the top bit set takes the GET_CODE path. Any
-                            ' other value expects one more byte before the CRC.
+                            ' other value is followed by a byte count and that many data bytes.
                             If RX_Char > 127 Then
                                 STATE = COMMS_RX_STATE.GET_CODE
                             Else
-                                STATE = COMMS_RX_STATE.NO_BYTES
+                                STATE = COMMS_RX_STATE.GET_BYTECOUNT
                             End If
 
                         Case COMMS_RX_STATE.GET_CODE
@@ -1186,6 +1191,11 @@ TryAgain:       ' Go for the intial Delay + an extra 500mS
                                 STATE = COMMS_RX_STATE.GET_CRC_HIGH
                             End If
                         Case COMMS_RX_STATE.NO_BYTES
+                            RX_Message_Bytes(RX_Message_Bytes_Counter) = RX_Char
+                            RX_Message_Bytes_Counter = RX_Message_Bytes_Counter + 1
+                            STATE = COMMS_RX_STATE.GET_CRC_HIGH
+
+                        Case COMMS_RX_STATE.GET_CRC_LOW
                             RX_Message_Bytes(RX_Message_Bytes_Counter) = RX_Char
                             RX_Message_Bytes_Counter = RX_Message_Bytes_Counter + 1
                             STATE = COMMS_RX_STATE.GET_CRC_HIGH
