@@ -10,6 +10,37 @@ Partial Public Class Welcome
             f.Close()
         Next
     End Sub
+
+    ''' <summary>
+    ''' Loads SysaRex_settings.xml and shows it: each menu item whose name has a Customise switch
+    ''' NAME_ON shows or hides with it and takes its text from NAME_MODEL.
+    ''' </summary>
+    Private Sub Welcome_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+        XML_file_Handler.get_settings()
+        ApplySettings(MenuStrip1.Items)
+        QuickSelect.Visible = Customise.QUICKCONNECT_ON
+        Tools.Visible = Customise.ToolOptions_ON
+        Me.Text = Customise.Supplier_Title & " " & Customise.Supplier_version
+        CheckIfLogSoftwareOpen()
+        If Customise.UPDATECHECK_ON Then checkforupdate()
+    End Sub
+
+    Private Sub ApplySettings(ByVal items As ToolStripItemCollection)
+        For Each item As ToolStripItem In items
+            Dim switch_on = GetType(Customise).GetField(item.Name & "_ON")
+            If switch_on IsNot Nothing Then item.Visible = CBool(switch_on.GetValue(Nothing))
+            Dim model = GetType(Customise).GetField(item.Name & "_MODEL")
+            If model IsNot Nothing AndAlso model.GetValue(Nothing) IsNot Nothing Then item.Text = model.GetValue(Nothing)
+            If TypeOf item Is ToolStripMenuItem Then ApplySettings(CType(item, ToolStripMenuItem).DropDownItems)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Closing the main window ends the program: the settings (alert flags) are kept.
+    ''' </summary>
+    Private Sub Welcome_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        My.Settings.Save()
+    End Sub
 #End Region
 #Region "Check Connection and Check for available V No"
     Private Sub checkforupdate()

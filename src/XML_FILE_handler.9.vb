@@ -20,8 +20,7 @@ Partial Module XML_file_Handler
         If (quick = True) Then
             ' The quick path is the common application data folder, then fixed subfolders, then
             ' filename_quick plus ".xml". For example, filename_quick "A1" gives
-            ' ...\USB_Link\quick\A1.xml. The writer does not create folders, so a missing folder
-            ' makes the constructor fail and control goes to err.
+            ' ...\USB_Link\quick\A1.xml. A missing folder is created before the writer opens.
             file_name = Special_folders.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
         Else
             ' Customise the dialog box's look and textual elements.
@@ -46,6 +45,7 @@ Partial Module XML_file_Handler
 
         ' Opening the writer on a path creates the file or overwrites it. Encoding.UTF8 also
         ' writes a byte order mark at the start.
+        System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(file_name))
         Dim xml_record = New Xml.XmlTextWriter(file_name, System.Text.Encoding.UTF8)
 
         ' True writes standalone="yes" into the XML declaration.

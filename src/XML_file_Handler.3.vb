@@ -25,8 +25,7 @@ Partial Module XML_file_Handler
 
         If quick Then
 
-            ' Quick saves show no dialog and replace any file with the same name. If this folder
-            ' does not exist, creating the writer fails and the save ends at save_error.
+            ' Quick saves show no dialog and replace any file with the same name.
             filename = Common_app_data.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
         Else
             ' save to any folder of your choice 
@@ -59,6 +58,7 @@ Partial Module XML_file_Handler
 
 
         'Create a new file, overwriting the old if it exists
+        System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(filename))
         Dim writer As New System.Xml.XmlTextWriter(filename, System.Text.Encoding.UTF8)
 
 

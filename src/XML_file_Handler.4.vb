@@ -33,8 +33,7 @@ Partial Module XML_file_Handler
         Dim xmlwriter As XmlTextWriter
         If (quick) Then
             ' Each model has one slot under the common application data folder, and saving again
-            ' overwrites it. The quick folder must already exist, because nothing here creates it
-            ' and this routine catches no errors.
+            ' overwrites it. This routine catches no errors.
             filename = specialfolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) + "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\quick\" + filename_quick + ".xml"
         Else
             Welcome.SaveFileDialog.Title = "Save File"
@@ -52,6 +51,7 @@ Partial Module XML_file_Handler
         End If
 
         ' This creates the file, or overwrites it if it already exists.
+        System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(filename))
         xmlwriter = New XmlTextWriter(filename, System.Text.Encoding.UTF8)
             ' Write the Xml declaration. The XmlTextWriter handles the encoding attribute.
             xmlwriter.WriteStartDocument(True)

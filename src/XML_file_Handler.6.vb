@@ -34,9 +34,8 @@ Partial Module XML_file_Handler
             End If
         End If
         ' The XmlTextWriter constructor creates the file or truncates an existing one, so a quick
-        ' save overwrites that model's slot. The quick folder must already exist. Otherwise the
-        ' constructor throws, and with no error handler in this method the exception reaches the
-        ' caller.
+        ' save overwrites that model's slot.
+        System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(my_config_stream))
         Dim writer As New Xml.XmlTextWriter(my_config_stream, System.Text.Encoding.UTF8)
         writer.WriteStartDocument(True)
         writer.Formatting = Xml.Formatting.Indented
@@ -255,6 +254,7 @@ Partial Module XML_file_Handler
             End If
         End If
 
+        System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(my_config_stream))
         Dim writer As New Xml.XmlTextWriter(my_config_stream, System.Text.Encoding.UTF8)
         writer.WriteStartDocument(True)
         writer.Formatting = Xml.Formatting.Indented
