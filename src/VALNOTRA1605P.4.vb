@@ -373,4 +373,110 @@ read_failed:
     Private Sub ConnectionWizardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionWizardButton.Click
         My.Forms.VALNOTRA1605PConnectionWizard.Show()
     End Sub
+
+    ''' <summary>
+    ''' Factory settings: first sensor of the list, no offset or presets, range 0 to 100 on 4 to 20 mA,
+    ''' error signal 21.5 mA and fixed signal 12 mA. They are pushed into the editor.
+    ''' </summary>
+    Public Sub DefaultToEditor()
+        ecodin_float(0) = 0
+        ecodin_float(1) = 0
+        ecodin_float(5) = 4
+        ecodin_float(6) = 20
+        ecodin_float(7) = 0
+        ecodin_float(8) = 100
+        ecodin_float(9) = 21.5
+        ecodin_float(10) = 12
+        ecodin_int(1) = 0
+        ecodin_int(2) = 0
+        ecodin_int(7) = 0
+        ecodin_int(8) = 0
+        ecodin_tag_number = "************************"
+        config_to_editor()
+    End Sub
+
+    ''' <summary>
+    ''' Shows ecodin_float, ecodin_int and the tag in the editor, in the slots the XML file names: 0 preset
+    ''' sensor, 1 sensor offset, 7/8 low/high range, 9 error signal, 10 fixed signal; ints 1 sensor type,
+    ''' 2 sensor preset, 7 signal preset, 8 button.
+    ''' </summary>
+    Private Sub config_to_editor()
+        On Error GoTo L0
+        cboSensorType.SelectedIndex = ecodin_int(1)
+        PresetTemperature.Checked = (ecodin_int(2) = 1)
+        PresetSensor.Value = ecodin_float(0)
+        SensorOffset.Value = ecodin_float(1)
+        LowRange.Value = ecodin_float(7)
+        HighRange.Value = ecodin_float(8)
+        ErrorOutSignal.Value = ecodin_float(9)
+        PresetOutputValue.Value = ecodin_float(10)
+        PresetOutputcheckBox.Checked = (ecodin_int(7) = 1)
+        CboButtons.SelectedIndex = ecodin_int(8)
+        tag_label.Text = ecodin_tag_number
+        Exit Sub
+L0:
+        MessageBox.Show("Error  reading config")
+    End Sub
+
+    ''' <summary>
+    ''' Copies the editor back into the same slots of ecodin_float, ecodin_int and the tag.
+    ''' </summary>
+    Private Sub editorToconfig()
+        ecodin_float(0) = PresetSensor.Value
+        ecodin_float(1) = SensorOffset.Value
+        ecodin_float(7) = LowRange.Value
+        ecodin_float(8) = HighRange.Value
+        ecodin_float(9) = ErrorOutSignal.Value
+        ecodin_float(10) = PresetOutputValue.Value
+        ecodin_int(1) = cboSensorType.SelectedIndex
+        ecodin_int(2) = If(PresetTemperature.Checked, 1, 0)
+        ecodin_int(7) = If(PresetOutputcheckBox.Checked, 1, 0)
+        ecodin_int(8) = CboButtons.SelectedIndex
+        ecodin_tag_number = tag_label.Text
+    End Sub
+
+    ''' <summary>
+    ''' Reads the sensor profile block at &HE000, then the settings block at &HE240, into the editor.
+    ''' </summary>
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        On Error GoTo L1
+        Call clear_process_data()
+        If (Command_READ_ECODIN_SENSOR_DATA(dserial, ECODIN_PROFILE_CONFIG, 1, &HE000) = FT_ERRORS.FT_OK) AndAlso (Command_READ_ECODIN_DATA(dserial, 1, &HE240) = FT_ERRORS.FT_OK) Then
+            Call config_to_editor()
+            Call ReadLiveData_Click(1, Nothing)
+            Warning.Visible = False
+            Me.Cursor = Cursors.Default
+            Timer1.Enabled = True
+            Exit Sub
+        End If
+L1:
+        MsgBox("error reading data")
+        Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Sends the editor: settings block at &HE240, then the sensor profile block at &HE000.
+    ''' </summary>
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        On Error GoTo L1
+        Call clear_process_data()
+        Call editorToconfig()
+        If (Command_SET_ECODIN_DATA(dserial, 1, &HE240) = FT_ERRORS.FT_OK) AndAlso (Command_WRITE_ECODIN_SENSOR_DATA(dserial, ECODIN_PROFILE_CONFIG, 1, &HE000) = FT_ERRORS.FT_OK) Then
+            Warning.Visible = False
+            Me.Cursor = Cursors.Default
+            Timer1.Enabled = True
+            MessageBox.Show("Configuration Successfully Sent To Device")
+            Exit Sub
+        End If
+L1:
+        MsgBox("error loading data")
+        Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
+        Warning.Visible = True
+    End Sub
 End Class

@@ -223,4 +223,11 @@ Partial Public Class VALNOTRA1633
     Private Sub ToolStripButtonFileSave_MouseLeave(sender As Object, e As System.EventArgs) Handles ToolStripButtonFileSave.MouseLeave
         ToolStripButtonFileSave.Image = My.Resources.floppy1
     End Sub
+
+    Private Sub clear_process_data()
+        lblIn1Signal.Text = ""
+        lblCh1Proces.Text = ""
+        TripAState.Text = ""
+        TripBState.Text = ""
+    End Sub
 End Class

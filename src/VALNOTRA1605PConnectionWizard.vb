@@ -1,0 +1,36 @@
+''' <summary>
+''' Connection diagram window of the VALNOTRA1605P, opened from its editor's connection button.
+''' </summary>
+Public Class VALNOTRA1605PConnectionWizard
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub InitializeComponent()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PictureBox1.Image = My.Resources.Resources.VALNOTRA1605P_Connection_Diagram
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox1.TabStop = False
+        '
+        'VALNOTRA1605PConnectionWizard
+        '
+        Me.ClientSize = New System.Drawing.Size(941, 503)
+        Me.Controls.Add(Me.PictureBox1)
+        Me.Name = "VALNOTRA1605PConnectionWizard"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "VALNOTRA1605P Connection Diagram"
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+    End Sub
+End Class
