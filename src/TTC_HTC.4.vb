@@ -7,13 +7,6 @@ Partial Public Class TTC_HTC
     Inherits System.Windows.Forms.Form
 
 
-    Private Declare Function WriteProfileString _
-               Lib "kernel32" Alias "WriteProfileStringA" (ByVal lpszSection As String, _
-                   ByVal lpszKeyName As String, ByVal lpszString As String) As Long
-    Private Declare Function SendMessage _
-             Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, _
-                 ByVal wMsg As Long, ByVal wParam As Long, _
-                 ByVal lparam As String) As Long
 
     ''' <summary>
     ''' Takes one reading, shows it in °C, °F, mV and mA, and appends a row to the log. Timer1 is
