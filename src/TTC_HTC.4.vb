@@ -7,7 +7,6 @@ Partial Public Class TTC_HTC
     Inherits System.Windows.Forms.Form
 
 
-
     ''' <summary>
     ''' Takes one reading, shows it in °C, °F, mV and mA, and appends a row to the log. Timer1 is
     ''' stopped while the device is read and is restarted on both paths.
