@@ -72,7 +72,7 @@ Partial Public Class VALNOTRA210ATEX
 
         Dim ret As FT_ERRORS
 
-        ret = Command_READ_HART_CAL(dserial, CALIB)
+        ret = Command_READ_HART_CAL(dserial, CALIB, 1)
 
         ' A failed calibration read is treated as a possible disconnect, and
         ' AlertAboutWrongDeviceShown is cleared.

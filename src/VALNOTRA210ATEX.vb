@@ -258,4 +258,12 @@ Partial Public Class VALNOTRA210ATEX
     ''' </summary>
     Dim oForm As VALNOTRA310ConnectionWizard
 
+    'HART_PROFILE_CONFIG.config_input_byte index
+    Private Enum HART_PROFILE
+        E_PROFILE_SEGMENTS = 2
+    End Enum
+    'TX_CONFIG.config_input_byte index
+    Private Enum GLOBAL_CONFIG
+        E_TV_INPUT_TYPE = 3
+    End Enum
 End Class

@@ -495,4 +495,44 @@ Partial Public Class VALNOTRA310ATEX
     Private writeicon As Boolean
     Private readicon As Boolean
     Private sync As Boolean
+    'HART_CAL.out_cal indices (8 output cal terms)
+    Private Enum CAL_AO_Span
+        mA_option = 0
+        mA_measured = 1
+        vA_option = 2
+        vA_measured = 3
+        vB_option = 4
+        vB_measured = 5
+        VC_option = 6
+        VC_measured = 7
+    End Enum
+    'HART_CAL.in_cal indices (16 input cal terms)
+    Private Enum CAL_AI_Span
+        signal0_20 = 0
+        vA_option = 1
+        VA_measured = 2
+        VB_option = 3
+        VB_measured = 4
+        G_option = 5
+        G_measured = 6
+        B_option = 7
+        B_measured = 8
+        VT = 9
+        V_REF = 10
+        VRJ = 11
+        RTD_50ohm_option = 12
+        RTD_200ohm_option = 13
+        RTD_500ohm_option = 14
+        RTD_5000ohm_option = 15
+    End Enum
+    'HART address of the transmitter on the USB lead
+    Private Enum variable_id_msg As Byte
+        DEVICE_ID = 1
+    End Enum
+    'device memory start of each sensor config block
+    Private Enum CAL_CONFIG_MEMORY_WRITE_START_LOCATION
+        HART_RTD_CONFIG = &H5300
+        HART_TC_CONFIG = &H5400
+        HART_PROFILE_CONFIG = &H5500
+    End Enum
 End Class
