@@ -592,4 +592,198 @@ e1:
 
     End Sub
 
+    Private Sub clear_process_data()
+        SensorA.Text = ""
+        SensorB.Text = ""
+        ProfileIn.Text = ""
+        ambient_value.Text = ""
+        PV_value.Text = ""
+        Percent_out_value.Text = ""
+        mA_value.Text = ""
+        lblLoopOff.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Reads the whole setup in a fixed order; the first failing step stops the read.
+    ''' </summary>
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Timer1.Enabled = False
+        TextboxTag.Focus()
+        Me.Refresh()
+        Me.Cursor = Cursors.WaitCursor
+        On Error GoTo READ_ERROR
+        clear_process_data()
+        reset_form()
+        Me.Refresh()
+        Command_READ_HART_DEVICE(dserial, message_data, variable_id_msg.DEVICE_ID)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
+        Command_READ_HART_INFO(dserial, message_data, variable_id_msg.DEVICE_ID)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
+        Command_READ_HART_TIME_DATE(dserial, time_data, variable_id_msg.DEVICE_ID)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
+        Command_HART_SENSOR_DATA(dserial, HART_PROFILE_CONFIG, variable_id_msg.DEVICE_ID, CAL_CONFIG_MEMORY_WRITE_START_LOCATION.HART_PROFILE_CONFIG)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
+        Command_HART_SENSOR_DATA(dserial, HART_TC_CONFIG, variable_id_msg.DEVICE_ID, CAL_CONFIG_MEMORY_WRITE_START_LOCATION.HART_TC_CONFIG)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
+        Command_HART_SENSOR_DATA(dserial, HART_RTD_CONFIG, variable_id_msg.DEVICE_ID, CAL_CONFIG_MEMORY_WRITE_START_LOCATION.HART_RTD_CONFIG)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
+        Command_READ_HART_DATA(dserial, variable_id_msg.DEVICE_ID)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
+        Command_READ_HART_HISTORY(dserial, variable_id_msg.DEVICE_ID)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
+        config_to_editor()
+        ReadLiveData_Click(1, Nothing)
+        ' The NAMUR 43 option is shown only for software revision 3 or later.
+        CheckBoxNamur43.Visible = (hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel >= 3)
+        Warning.Visible = False
+        Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
+        Exit Sub
+READ_ERROR:
+        ReadRefreshTimer.Enabled = False
+        CheckTimerState()
+        MsgBox("error reading data")
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Writes the editor to the device, the same blocks and addresses as the read.
+    ''' </summary>
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Timer1.Enabled = False
+        TextboxTag.Focus()
+        Me.Refresh()
+        Me.Cursor = Cursors.WaitCursor
+        On Error GoTo WRITE_ERROR
+        clear_process_data()
+        ' Commits the cell being edited before editor_to_config copies the grid.
+        DataGridChannel.EndEdit()
+        editor_to_config()
+        If Command_SET_HART_DEVICE(dserial, message_data, variable_id_msg.DEVICE_ID) <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
+        If Command_SET_HART_DATA(dserial, variable_id_msg.DEVICE_ID) <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
+        If Command_WRITE_HART_SENSOR_DATA(dserial, HART_PROFILE_CONFIG, variable_id_msg.DEVICE_ID, CAL_CONFIG_MEMORY_WRITE_START_LOCATION.HART_PROFILE_CONFIG) <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
+        If Command_WRITE_HART_SENSOR_DATA(dserial, HART_TC_CONFIG, variable_id_msg.DEVICE_ID, CAL_CONFIG_MEMORY_WRITE_START_LOCATION.HART_TC_CONFIG) <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
+        If Command_WRITE_HART_SENSOR_DATA(dserial, HART_RTD_CONFIG, variable_id_msg.DEVICE_ID, CAL_CONFIG_MEMORY_WRITE_START_LOCATION.HART_RTD_CONFIG) <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
+        SetSerialNumber_Click(1, Nothing)
+        write_final_assembly_number()
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+        Warning.Visible = False
+        ' Callers that write after a grid load set gridLoad to skip the message.
+        If gridLoad = False Then MessageBox.Show("Configuration Successfully Sent To Device")
+        Exit Sub
+WRITE_ERROR:
+        MsgBox("error loading data")
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+        Warning.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Loads the default configuration into the editor: Type K and PT100 tables, a four-point
+    ''' profile from -210 to 860 Deg C, damping and loop settings.
+    ''' </summary>
+    Sub DefaultToEditor()
+        Dim sf As New specialfolder
+        Dim folderstring As String
+        ' A missing table file skips only the failing statement.
+        On Error Resume Next
+        loopCurrentTrimPoint.lowerActual = 4
+        loopCurrentTrimPoint.lowerTrim = 4
+        loopCurrentTrimPoint.upperActual = 20
+        loopCurrentTrimPoint.upperTrim = 20
+        loopCurrentTrim.m = 1
+        loopCurrentTrim.n = 0
+        input_units(3) = "Deg C"
+        in_min(0) = 0
+        in_min(1) = -0.1
+        in_min(2) = -100
+        in_max(0) = 10500
+        in_max(2) = 100.1
+        min_process(0) = 0
+        min_process(1) = -0.1
+        min_process(2) = -1010
+        max_process(0) = 10500
+        max_process(1) = 100.1
+        max_process(2) = 1010
+        Me.Cursor = Cursors.WaitCursor
+        folderstring = sf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\"
+        get_hart_tc_xml(folderstring & "Type_K_C.xml")
+        HART_TC_CONFIG.units = "Deg C"
+        HART_TC_CONFIG.config_input_byte(0) = 1
+        ' Slots 3 and 4 take their ranges from the tables just loaded.
+        in_min(3) = HART_TC_CONFIG.config_input_float(0)
+        in_max(3) = HART_TC_CONFIG.config_input_float(1)
+        min_process(3) = HART_TC_CONFIG.config_input_float(2)
+        max_process(3) = HART_TC_CONFIG.config_input_float(3)
+        get_hart_rtd_xml(folderstring & "PT100_3851_C.xml")
+        HART_RTD_CONFIG.units = "Deg C"
+        HART_RTD_CONFIG.config_input_byte(0) = 1
+        in_min(4) = HART_RTD_CONFIG.config_input_float(0)
+        in_max(4) = HART_RTD_CONFIG.config_input_float(1)
+        min_process(4) = HART_RTD_CONFIG.config_input_float(2)
+        max_process(4) = HART_RTD_CONFIG.config_input_float(3)
+        With HART_PROFILE_CONFIG
+            .fp(0) = -210
+            .fp(1) = -210
+            .fp(2) = 0
+            .fp(3) = 0
+            .fp(4) = 100
+            .fp(5) = 100
+            .fp(6) = 860
+            .fp(7) = 860
+            For a As Integer = 8 To 43
+                .fp(a) = 0
+            Next
+            .units = "Deg C"
+            .config_input_float(0) = -210
+            .config_input_float(1) = 860
+            .config_input_float(2) = -210
+            .config_input_float(3) = 860
+            .config_input_byte(0) = 1
+            .config_input_byte(1) = 0
+            .config_input_byte(2) = 4
+            .config_input_byte(3) = 0
+        End With
+        Me.Cursor = Cursors.Default
+        hart_float(0) = 0.2
+        hart_float(1) = 0
+        hart_float(2) = 0
+        hart_float(3) = 12000
+        hart_float(4) = 12000
+        hart_float(5) = 20
+        hart_float(6) = 3.5
+        hart_float(7) = 23
+        hart_float(8) = 12
+        hart_float(9) = 23
+        hart_float(10) = 0
+        hart_float(11) = 100
+        hart_float(12) = 0
+        hart_int(0) = 0
+        hart_int(1) = 0
+        hart_int(2) = 0
+        hart_int(4) = 0
+        hart_int(5) = 4
+        hart_int(9) = 1
+        hart_int(10) = 1
+        PanelScaling.Visible = False
+        PanelSegments.Visible = False
+        DataGridChannel.Visible = False
+        loading = True
+        ScaleOff.Checked = True
+        loading = False
+        message_data.tag = Customise.VALNOTRA310X_MODEL
+        message_data.message = ""
+        message_data.long_tag = ""
+        message_data.description = ""
+        update_for_PV_signal_change()
+        calculate_lin_profile()
+        lblPV_Out_Range_Units.Text = "Deg C"
+        Draw_X_Y_Grid_1()
+        If loading = False Then
+            calculate_lin_profile()
+            config_to_editor()
+        End If
+    End Sub
 End Class
