@@ -629,8 +629,10 @@ WRITE_ERROR:
         in_min(0) = 0
         in_min(1) = -0.1
         in_min(2) = -100
+        in_min(3) = -1010
         in_max(0) = 10500
         in_max(2) = 100.1
+        in_max(3) = 1010
         min_process(0) = 0
         min_process(1) = -0.1
         min_process(2) = -1010
