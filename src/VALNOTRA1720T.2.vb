@@ -10,6 +10,61 @@ Partial Public Class VALNOTRA1720T
     Private Limit As Decimal() = New Decimal(3) {}
     Private pb As Image() = New Image(7) {}
 
+    ' Indices into DATA_n.inputLin/inputValue (0 to 7) and DATA_n.inputInt (0 to 3), as mV_CAL_1/2 fill them.
+    Enum InputX
+        InLow = 0
+        InHigh = 1
+        InFctX0 = 2
+        InFctY0 = 3
+        InFctX1 = 4
+        InFctY1 = 5
+        IN2Low = 6
+        IN2High = 7
+        datalinkComStatus = 0
+        input_dal_on_off = 1
+        input1mAdetectionStatus = 2
+        RTDtype = 3
+    End Enum
+    ' Indices into DATA_n.outAnaValue and DATA_n.outAnaInt (0 to 7), as ConfigToEditor and mV_CAL_1/2 use them.
+    Enum OutX
+        RangeMinValue = 0
+        RangeMaxValue = 1
+        TrimScale = 2
+        TrimOffset = 3
+        fixed_value = 3
+        CalMinvalue = 4
+        CalMaxvalue = 5
+        ClipSetPoint = 6
+        ValueLoadComs = 6
+        ErrorValue = 7
+        Units = 0
+        analog_output_source = 1
+        trip_test = 2
+        fixed_output_on_off = 3
+        TX_input1_SpanDynamic = 6
+        Clipping = 6
+        local_failsafe = 7
+        PowerUp = 7
+    End Enum
+    ' Rise and fall damping in DATA_n.outAnaInt.
+    Enum InputDamp
+        rise = 4
+        Fall = 5
+    End Enum
+    Enum OnOff
+        OFF = 0
+        [ON] = 1
+    End Enum
+    ' DATA_n.outAnaInt(OutX.analog_output_source), as cboOut1Source/cboOut2Source list them.
+    Enum OutputSource
+        Input = 0
+        Expansion = 1
+    End Enum
+    ' Byte offsets in a configuration reply: inputInt(0) at 212 is 0 for a basic configuration.
+    Enum subblocks
+        advanced = 212
+    End Enum
+
 #Region " Initialize "
 
     Public Sub New()

@@ -4,12 +4,6 @@ Imports System.ComponentModel
 Partial Public Class VALNOTRA1750_M
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Vendor and product identifiers passed with every read_data call to select the device.
-    ''' </summary>
-    Const VendorID As Long = 8263
-    Const ProductID As Long = 2150
-
 #Region "CH1 "
     Function X_Y_Table1() As DataTable
         Dim i As Byte
