@@ -697,4 +697,48 @@ L0:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Handles one checked reply in dataInBuff: byte 0 is the channel (0 or 1), byte 1 the reply
+    ''' type (&amp;H68 data, &amp;HFA write acknowledge). BLOCK_ADDRESS says what was asked for:
+    ''' 0 process, 1 configuration, 2 calibration, 4 info.
+    ''' </summary>
+    Sub DecodeReply()
+        Dim opcode1 As Byte = dataInBuff(0)
+        Dim databyte As Byte = dataInBuff(1)
+        If opcode1 = 0 Then
+            If databyte = &H68 Then
+                If BLOCK_ADDRESS = 0 Then
+                    DataInBuffer_To_Process_Array(CHANNEL_1)
+                    read_data(CHANNEL_2, 0, 0, 0, 48, VendorID, ProductID)
+                ElseIf BLOCK_ADDRESS = 1 Then
+                    DataInBuffer_To_Data_Array(CHANNEL_1)
+                    read_data(CHANNEL_2, 0, 1, 2, 0, VendorID, ProductID)
+                ElseIf BLOCK_ADDRESS = 4 Then
+                    DataInBuffer_To_info()
+                Else
+                    DataInBuffer_To_Cal_Array(CHANNEL_1)
+                    read_data(CHANNEL_2, 0, BLOCK_ADDRESS, 0, 128, VendorID, ProductID)
+                End If
+            ElseIf databyte = &HFA Then
+                ' Channel 1 written: send channel 2.
+                If BLOCK_ADDRESS = 1 And dataInBuff(2) = 1 Then write_config(CHANNEL_2, VendorID, ProductID)
+            End If
+        ElseIf opcode1 = 1 Then
+            If databyte = &H68 Then
+                If BLOCK_ADDRESS = 0 Then
+                    DataInBuffer_To_Process_Array(CHANNEL_2)
+                    ProcessToEditor()
+                ElseIf BLOCK_ADDRESS = 1 Then
+                    DataInBuffer_To_Data_Array(CHANNEL_2)
+                    ConfigToEditor(1)
+                    ConfigToEditor(2)
+                ElseIf BLOCK_ADDRESS = 2 Then
+                    DataInBuffer_To_Cal_Array(CHANNEL_2)
+                End If
+            End If
+            USB_Busy = False
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
 End Class

@@ -128,6 +128,9 @@ Partial Public Class VALNOTRA1750
     ''' at 0. This matches the Decimal returned by NumericUpDown.Value.
     ''' </summary>
     Private inmin1, inmax1, inmin2, inmax2, outmin1, outmax1, outmin2, outmax2 As Decimal
+    ' Channel numbers passed to read_data, and the input low/high indices in outAnaValue.
+    Private Const CHANNEL_1 As Byte = 1, CHANNEL_2 As Byte = 2
+    Private Const LOW As Integer = 0, HIGH As Integer = 1
     ''' <summary>
     ''' Likewise all ten are String. They hold Nothing, not empty strings, until first assigned.
     ''' </summary>

@@ -596,5 +596,41 @@ err_:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Handles one checked reply in dataInBuff: byte 0 is the channel (0 or 1), byte 1 the reply
+    ''' type (&amp;H68 data, &amp;HFA write acknowledge). BLOCK_ADDRESS 0 is process data, 1 the
+    ''' configuration.
+    ''' </summary>
+    Sub DecodeReply()
+        Dim opcode1 As Byte = stuff.dataInBuff(0)
+        Dim databyte As Byte = stuff.dataInBuff(1)
+        If opcode1 = 0 Then
+            If databyte = &H68 Then
+                If stuff.BLOCK_ADDRESS = 0 Then
+                    ReadComms.DataInBuffer_To_Process_Array(1)
+                    ReadComms.read_data(2, 0, 0, 0, 48, VendorID, ProductID)
+                ElseIf stuff.BLOCK_ADDRESS = 1 Then
+                    ReadComms.DataInBuffer_To_Data_Array(1)
+                    ReadComms.read_data(2, 0, 1, 2, 0, VendorID, ProductID)
+                End If
+            ElseIf databyte = &HFA Then
+                ' Channel 1 written: send channel 2.
+                If stuff.BLOCK_ADDRESS = 1 And stuff.dataInBuff(2) = 1 Then WriteComms.write_config(2, VendorID, ProductID)
+            End If
+        ElseIf opcode1 = 1 Then
+            If databyte = &H68 Then
+                If stuff.BLOCK_ADDRESS = 0 Then
+                    ReadComms.DataInBuffer_To_Process_Array(2)
+                    ProcessToEditor()
+                ElseIf stuff.BLOCK_ADDRESS = 1 Then
+                    ReadComms.DataInBuffer_To_Data_Array(2)
+                    ConfigToEditor(1)
+                    ConfigToEditor(2)
+                End If
+            End If
+            USB_Busy = False
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
 
 End Class
