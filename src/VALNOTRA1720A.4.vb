@@ -910,4 +910,143 @@ err:
         Delay(0.2)
         Me.Cursor = Cursors.Default
     End Sub
+
+    ''' <summary>
+    ''' Stores the sensor chosen for the channel (expantionInt(1) RTD, expantionInt(2) thermocouple)
+    ''' and the units of its reading: °C, mV for the mV thermocouple entry, % for slide wire.
+    ''' </summary>
+    Public Sub configure_for_input_type(ByVal channel As Byte)
+        Dim data As CONFIGURATION = If(channel = 1, DATA_1, DATA_2)
+        Dim tc As Integer = If(channel = 1, cboTcSelect_1, cboTCSelect_2).SelectedIndex
+        data.expantionInt(1) = If(channel = 1, CboRtdSelect_1, cboRtdSelect_2).SelectedIndex
+        data.expantionInt(2) = tc
+        Dim units As String = If(data.expantionInt(0) = 2, "%", If(data.expantionInt(0) = 1 And tc = TcLow.Length - 1, "mV", "°C"))
+        If channel = 1 Then input_units1 = units Else input_units2 = units
+    End Sub
+
+    ''' <summary>
+    ''' Limits the channel's process output scale to the range of its output source: profile A is
+    ''' made from the inputs by cboProfileASource, profile B by cboProfileBSource, each input ranging
+    ''' over its linearisation table.
+    ''' </summary>
+    Public Sub update_output_range(ByVal channel As Byte)
+        Dim low1 As Decimal = VALNOTRA1750_min_process_1(DATA_1.inputInt(2))
+        Dim high1 As Decimal = VALNOTRA1750_max_process_1(DATA_1.inputInt(2))
+        Dim low2 As Decimal = VALNOTRA1750_min_process_2(DATA_2.inputInt(2))
+        Dim high2 As Decimal = VALNOTRA1750_max_process_2(DATA_2.inputInt(2))
+        output_limits(DATA_1.outAnaInt(1), low1, high1, low2, high2)
+        Dim lowA As Decimal = min_maths, highA As Decimal = max_maths
+        output_limits(DATA_2.outAnaInt(1), low1, high1, low2, high2)
+        output_limits(If(channel = 1, DATA_1, DATA_2).outAnaInt(2), lowA, highA, min_maths, max_maths)
+        For Each c As NumericUpDown In If(channel = 1, {ProcessOut1degClow, ProcessOut1degChigh}, {ProcessOut2DegCLow, ProcessOut2degChigh})
+            c.Minimum = min_maths
+            c.Maximum = max_maths
+        Next
+    End Sub
+
+    Sub Draw_X_Y_Grid1()
+        Draw_X_Y_Grid(DataGridChannel1, DATA_1, input_units1)
+    End Sub
+
+    Sub Draw_X_Y_Grid2()
+        Draw_X_Y_Grid(DataGridChannel2, DATA_2, input_units2)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the channel's linearisation table: inputInt(2) rows of (input, process) pairs from inputLin.
+    ''' </summary>
+    Private Sub Draw_X_Y_Grid(ByVal grid As DataGridView, ByVal data As CONFIGURATION, ByVal units As String)
+        If loading Then Exit Sub
+        Dim dt As New DataTable()
+        dt.Columns.Add(units, GetType(Decimal))
+        dt.Columns.Add("(" + data.unitsString + ")", GetType(Decimal))
+        For i As Integer = 0 To data.inputInt(2) - 1
+            dt.Rows.Add(data.inputLin(i * 2), data.inputLin(i * 2 + 1))
+        Next
+        grid.DataSource = dt
+    End Sub
+
+    ' °C range of each entry of the thermocouple list (K T J N E R S L B C D G U, mV last) and RTD list.
+    Private Shared ReadOnly TcLow As Decimal() = {-200, -200, -200, -180, -200, -10, -10, -100, 0, 0, 0, 0, 0, -10000}
+    Private Shared ReadOnly TcHigh As Decimal() = {1370, 400, 1200, 1300, 1000, 1760, 1760, 600, 1600, 2315, 2315, 2315, 600, 10000}
+    Private Shared ReadOnly RtdLow As Decimal() = {-200, -200, -200, -260, -60, -80, -100, -50}
+    Private Shared ReadOnly RtdHigh As Decimal() = {850, 630, 630, 960, 180, 260, 260, 180}
+
+    ''' <summary>
+    ''' Range of a source combining a (low, high) and b (low, high), for the source lists: 0 a, 1 b,
+    ''' 2 a + b, 3 average, 4 a - b, 5 unsigned a - b, others (highest, lowest, fail-over) either.
+    ''' The result is left in min_maths and max_maths.
+    ''' </summary>
+    Private Sub output_limits(ByVal source As Integer, ByVal alow As Decimal, ByVal ahigh As Decimal, ByVal blow As Decimal, ByVal bhigh As Decimal)
+        Select Case source
+            Case 0 : Limit = {alow, ahigh, alow, ahigh}
+            Case 1 : Limit = {blow, bhigh, blow, bhigh}
+            Case 2 : Limit = {alow + blow, ahigh + bhigh, alow + blow, ahigh + bhigh}
+            Case 3 : Limit = {(alow + blow) / 2, (ahigh + bhigh) / 2, (alow + blow) / 2, (ahigh + bhigh) / 2}
+            Case 4 : Limit = {alow - bhigh, ahigh - blow, alow - bhigh, ahigh - blow}
+            Case 5 : Limit = {0, Math.Abs(alow - bhigh), Math.Abs(ahigh - blow), 0}
+            Case Else : Limit = {alow, ahigh, blow, bhigh}
+        End Select
+        sort_limits()
+    End Sub
+
+    ''' <summary>
+    ''' Copies a calibration reply (sixteen input and sixteen output floats from byte 4) into CAL_1 or
+    ''' CAL_2, and its 128 raw bytes into cal_hex_buffer (channel 2 after channel 1).
+    ''' </summary>
+    Public Sub DataInBuffer_To_Cal_Array(ByVal channel As Byte)
+        On Error GoTo err1
+        Dim cal As CALIBRATION = If(channel = 1, CAL_1, CAL_2)
+        For idx As Integer = 0 To 15
+            cal.CalValue(idx) = TransferByteArray2Float((idx * 4) + 4, dataInBuff)
+            cal.expCalvalue(idx) = TransferByteArray2Float((idx * 4) + 68, dataInBuff)
+        Next
+        For idx As Integer = 0 To 127
+            cal_hex_buffer(idx + (channel - 1) * 128) = dataInBuff(idx + 4)
+        Next
+        Exit Sub
+err1:
+        MessageBox.Show("error reading calibration")
+    End Sub
+
+    ''' <summary>
+    ''' Reply to a preset read (BLOCK_ADDRESS 5 upward is the device block read): its 512 bytes go to
+    ''' preset_buffer, channel 1 then channel 2 of each block, and the next read is sent until the
+    ''' buffer is full.
+    ''' </summary>
+    Private Sub read_all_preset_data_to_preset_buffer()
+        Dim start As Integer = ((BLOCK_ADDRESS - 5) * 2 + dataInBuff(0)) * 512
+        If start < 0 Or start + 511 > preset_buffer.GetUpperBound(0) Then Exit Sub
+        Array.Copy(dataInBuff, 4, preset_buffer, start, 512)
+        If dataInBuff(0) = 0 Then
+            read_data(2, 0, CByte(BLOCK_ADDRESS), 2, 0, VendorID, ProductID)
+        ElseIf start + 1023 <= preset_buffer.GetUpperBound(0) Then
+            BLOCK_ADDRESS = BLOCK_ADDRESS + 1
+            read_data(1, 0, CByte(BLOCK_ADDRESS), 2, 0, VendorID, ProductID)
+        Else
+            BLOCK_ADDRESS = 0
+            USB_Busy = False
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Acknowledge of a preset write (BLOCK_ADDRESS 99 upward writes device block BLOCK_ADDRESS - 94,
+    ''' the block read_all_preset_data_to_preset_buffer reads as 5 upward): sends the next 512 bytes of
+    ''' preset_buffer, channel 2 after channel 1, until the buffer is written.
+    ''' </summary>
+    Private Sub next_device_write_block()
+        Dim channel As Byte = CByte(2 - dataInBuff(0))
+        If channel = 1 Then BLOCK_ADDRESS = BLOCK_ADDRESS + 1
+        Dim start As Integer = ((BLOCK_ADDRESS - 99) * 2 + channel - 1) * 512
+        If start + 511 > preset_buffer.GetUpperBound(0) Then
+            BLOCK_ADDRESS = 0
+            USB_Busy = False
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
+        Array.Copy(preset_buffer, start, dataOutBuff, 7, 512)
+        write_device_block(channel, VendorID, ProductID, CByte(BLOCK_ADDRESS - 94))
+    End Sub
+
 End Class

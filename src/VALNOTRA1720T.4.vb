@@ -578,4 +578,126 @@ ErrorExit:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Stores the sensor chosen for the channel (expantionInt(1) RTD, expantionInt(2) thermocouple)
+    ''' and takes its range into ProcessLowRange/ProcessHighRange and the sensor range label.
+    ''' </summary>
+    Public Sub configure_for_input_type(ByVal channel As Byte)
+        Dim data As CONFIGURATION = If(channel = 1, DATA_1, DATA_2)
+        Dim rtd As Integer = Math.Max(0, If(channel = 1, CboRtdSelect_1, cboRtdSelect_2).SelectedIndex)
+        Dim tc As Integer = Math.Max(0, If(channel = 1, cboTcSelect_1, cboTCSelect_2).SelectedIndex)
+        data.expantionInt(1) = rtd
+        data.expantionInt(2) = tc
+        Dim low As Decimal = If(data.expantionInt(0) = 0, RtdLow(rtd), TcLow(tc))
+        Dim high As Decimal = If(data.expantionInt(0) = 0, RtdHigh(rtd), TcHigh(tc))
+        If channel = 1 Then
+            ProcessLowRange1 = low
+            ProcessHighRange1 = high
+            lblCH1SensorRange.Text = "Range " & low & " to " & high & " °C"
+        Else
+            ProcessLowRange2 = low
+            ProcessHighRange2 = high
+            lblCH2SensorRange.Text = "Range " & low & " to " & high & " °C"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Limits the channel's process output scale (°C and °F) to the range of its output source.
+    ''' </summary>
+    Public Sub update_output_range(ByVal channel As Byte)
+        output_limits(If(channel = 1, DATA_1, DATA_2).outAnaInt(OutX.analog_output_source), ProcessLowRange1, ProcessHighRange1, ProcessLowRange2, ProcessHighRange2)
+        For Each c As NumericUpDown In If(channel = 1, {ProcessOut1degClow, ProcessOut1degChigh}, {ProcessOut2DegCLow, ProcessOut2degChigh})
+            c.Minimum = min_maths
+            c.Maximum = max_maths
+        Next
+        For Each c As NumericUpDown In If(channel = 1, {ProcessOut1degFlow, ProcessOut1degFhigh}, {ProcessOut2degFlow, ProcessOut2degFhigh})
+            c.Minimum = min_maths * 1.8D + 32
+            c.Maximum = max_maths * 1.8D + 32
+        Next
+    End Sub
+
+    ' °C range of each entry of the thermocouple list (K T J N E R S L B C D G U, mV last) and RTD list.
+    Private Shared ReadOnly TcLow As Decimal() = {-200, -200, -200, -180, -200, -10, -10, -100, 0, 0, 0, 0, 0, -10000}
+    Private Shared ReadOnly TcHigh As Decimal() = {1370, 400, 1200, 1300, 1000, 1760, 1760, 600, 1600, 2315, 2315, 2315, 600, 10000}
+    Private Shared ReadOnly RtdLow As Decimal() = {-200, -200, -200, -260, -60, -80, -100, -50}
+    Private Shared ReadOnly RtdHigh As Decimal() = {850, 630, 630, 960, 180, 260, 260, 180}
+
+    ''' <summary>
+    ''' Range of a source combining a (low, high) and b (low, high), for the source lists: 0 a, 1 b,
+    ''' 2 a + b, 3 average, 4 a - b, 5 unsigned a - b, others (highest, lowest, fail-over) either.
+    ''' The result is left in min_maths and max_maths.
+    ''' </summary>
+    Private Sub output_limits(ByVal source As Integer, ByVal alow As Decimal, ByVal ahigh As Decimal, ByVal blow As Decimal, ByVal bhigh As Decimal)
+        Select Case source
+            Case 0 : Limit = {alow, ahigh, alow, ahigh}
+            Case 1 : Limit = {blow, bhigh, blow, bhigh}
+            Case 2 : Limit = {alow + blow, ahigh + bhigh, alow + blow, ahigh + bhigh}
+            Case 3 : Limit = {(alow + blow) / 2, (ahigh + bhigh) / 2, (alow + blow) / 2, (ahigh + bhigh) / 2}
+            Case 4 : Limit = {alow - bhigh, ahigh - blow, alow - bhigh, ahigh - blow}
+            Case 5 : Limit = {0, Math.Abs(alow - bhigh), Math.Abs(ahigh - blow), 0}
+            Case Else : Limit = {alow, ahigh, blow, bhigh}
+        End Select
+        sort_limits()
+    End Sub
+
+    ''' <summary>
+    ''' Copies a calibration reply (sixteen input and sixteen output floats from byte 4) into CAL_1 or
+    ''' CAL_2, and its 128 raw bytes into cal_hex_buffer (channel 2 after channel 1).
+    ''' </summary>
+    Public Sub DataInBuffer_To_Cal_Array(ByVal channel As Byte)
+        On Error GoTo err1
+        Dim cal As CALIBRATION = If(channel = 1, CAL_1, CAL_2)
+        For idx As Integer = 0 To 15
+            cal.CalValue(idx) = TransferByteArray2Float((idx * 4) + 4, dataInBuff)
+            cal.expCalvalue(idx) = TransferByteArray2Float((idx * 4) + 68, dataInBuff)
+        Next
+        For idx As Integer = 0 To 127
+            cal_hex_buffer(idx + (channel - 1) * 128) = dataInBuff(idx + 4)
+        Next
+        calToEditor(channel)
+        Exit Sub
+err1:
+        MessageBox.Show("error reading calibration")
+    End Sub
+
+    ''' <summary>
+    ''' Reply to a preset read (BLOCK_ADDRESS 5 upward is the device block read): its 512 bytes go to
+    ''' preset_buffer, channel 1 then channel 2 of each block, and the next read is sent until the
+    ''' buffer is full.
+    ''' </summary>
+    Private Sub read_all_preset_data_to_preset_buffer()
+        Dim start As Integer = ((BLOCK_ADDRESS - 5) * 2 + dataInBuff(0)) * 512
+        If start < 0 Or start + 511 > preset_buffer.GetUpperBound(0) Then Exit Sub
+        Array.Copy(dataInBuff, 4, preset_buffer, start, 512)
+        If dataInBuff(0) = 0 Then
+            read_data(2, 0, CByte(BLOCK_ADDRESS), 2, 0, VendorID, ProductID)
+        ElseIf start + 1023 <= preset_buffer.GetUpperBound(0) Then
+            BLOCK_ADDRESS = BLOCK_ADDRESS + 1
+            read_data(1, 0, CByte(BLOCK_ADDRESS), 2, 0, VendorID, ProductID)
+        Else
+            BLOCK_ADDRESS = 0
+            USB_Busy = False
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Acknowledge of a preset write (BLOCK_ADDRESS 99 upward writes device block BLOCK_ADDRESS - 94,
+    ''' the block read_all_preset_data_to_preset_buffer reads as 5 upward): sends the next 512 bytes of
+    ''' preset_buffer, channel 2 after channel 1, until the buffer is written.
+    ''' </summary>
+    Private Sub next_device_write_block()
+        Dim channel As Byte = CByte(2 - dataInBuff(0))
+        If channel = 1 Then BLOCK_ADDRESS = BLOCK_ADDRESS + 1
+        Dim start As Integer = ((BLOCK_ADDRESS - 99) * 2 + channel - 1) * 512
+        If start + 511 > preset_buffer.GetUpperBound(0) Then
+            BLOCK_ADDRESS = 0
+            USB_Busy = False
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
+        Array.Copy(preset_buffer, start, dataOutBuff, 7, 512)
+        write_device_block(channel, VendorID, ProductID, CByte(BLOCK_ADDRESS - 94))
+    End Sub
+
 End Class
