@@ -55,7 +55,7 @@ Partial Public Class VALNOTRA1720T
         OFF = 0
         [ON] = 1
     End Enum
-    ' DATA_n.outAnaInt(OutX.analog_output_source), as cboOut1Source/cboOut2Source list them.
+    ' DATA_n.outAnaInt(OutX.analog_output_source): first two entries (CH1, CH2) of the cboOut1Source/cboOut2Source list.
     Enum OutputSource
         Input = 0
         Expansion = 1
