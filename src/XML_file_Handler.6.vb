@@ -620,4 +620,104 @@ Partial Module XML_file_Handler
 30:
         MessageBox.Show("Save did not work")
     End Sub
+
+    ''' <summary>
+    ''' Writes every field of VALNOTRA1700_CONFIG to XML, one element per field under CONFIG, to the
+    ''' quick slot for filename_quick or a file the user picks. Cancelling the dialog writes nothing.
+    ''' </summary>
+    Public Sub Save_VALNOTRA1700_Xml(ByVal quick As Boolean, ByVal filename_quick As String)
+        Dim my_special_folder As New specialfolder
+        Dim my_config_stream As String
+        If quick = True Then
+            my_config_stream = my_special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) _
+            & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+        Else
+            Welcome.SaveFileDialog.Title = "Save File"
+            Welcome.SaveFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
+            Welcome.SaveFileDialog.FileName = "my_config.xml"
+            Welcome.SaveFileDialog.FilterIndex = 2
+            Welcome.SaveFileDialog.RestoreDirectory = True
+            If Welcome.SaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                my_config_stream = Welcome.SaveFileDialog.FileName
+                config_apppath = Welcome.SaveFileDialog.FileName
+            Else
+                MessageBox.Show("File save abandoned")
+                Exit Sub
+            End If
+        End If
+        Dim writer As New Xml.XmlTextWriter(my_config_stream, System.Text.Encoding.UTF8)
+        writer.WriteStartDocument(True)
+        writer.Formatting = Xml.Formatting.Indented
+        writer.Indentation = 2
+        ' Top-level order DATE, FILE, MODEL, CONFIG gives the table indexes get_VALNOTRA1700_xml reads.
+        writer.WriteStartElement("DataSet")
+        writer.WriteStartElement("DATE")
+        writer.WriteElementString("FILE_CREATED", Date.Now.ToString())
+        writer.WriteEndElement()
+        writer.WriteStartElement("FILE")
+        writer.WriteElementString("NAME", my_config_stream)
+        writer.WriteEndElement()
+        writer.WriteStartElement("MODEL")
+        writer.WriteElementString("TYPE", filename_quick)
+        writer.WriteEndElement()
+        writer.WriteStartElement("CONFIG")
+        For Each f As Reflection.FieldInfo In GetType(USB_FTDI.VALNOTRA1700_CONFIG_DATA).GetFields()
+            writer.WriteElementString(f.Name, Convert.ToString(f.GetValue(VALNOTRA1700_CONFIG), Globalization.CultureInfo.InvariantCulture))
+        Next
+        writer.WriteEndElement()
+        writer.WriteEndElement()
+        writer.WriteEndDocument()
+        writer.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Reads a file written by Save_VALNOTRA1700_Xml back into VALNOTRA1700_CONFIG, but only when its
+    ''' TYPE equals filename_quick. Cancelling the dialog changes nothing.
+    ''' </summary>
+    Public Sub get_VALNOTRA1700_xml(ByVal quick As Boolean, ByVal filename_quick As String)
+        Dim my_special_folder As New specialfolder
+        Dim ds As New DataSet
+        Dim my_config_stream As String = ""
+        If quick = True Then
+            my_config_stream = my_special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) _
+            & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            If System.IO.File.Exists(my_config_stream) = False Then
+                MessageBox.Show("Memory is empty.")
+                Exit Sub
+            End If
+        Else
+            Welcome.LoadFileDialog.Title = "Open Existing File"
+            Welcome.LoadFileDialog.FileName = "My_config.xml"
+            Welcome.LoadFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
+            Welcome.LoadFileDialog.FilterIndex = 2
+            Welcome.LoadFileDialog.RestoreDirectory = True
+            If Welcome.LoadFileDialog.ShowDialog() = DialogResult.OK Then
+                my_config_stream = Welcome.LoadFileDialog.FileName
+                config_apppath = Welcome.LoadFileDialog.FileName
+            Else
+                Exit Sub
+            End If
+        End If
+        On Error GoTo 30
+        Dim settings As New Xml.XmlReaderSettings
+        settings.DtdProcessing = Xml.DtdProcessing.Prohibit
+        settings.XmlResolver = Nothing
+        Dim reader As Xml.XmlReader = Xml.XmlReader.Create(my_config_stream, settings)
+        ds.ReadXml(reader)
+        reader.Close()
+        ' Tables: 0 DATE, 1 FILE, 2 MODEL, 3 CONFIG.
+        If ds.Tables(2).Rows(0)("TYPE") <> filename_quick Then
+            MessageBox.Show("Incorrect  file for this model")
+            Exit Sub
+        End If
+        Dim config As Object = VALNOTRA1700_CONFIG
+        For Each f As Reflection.FieldInfo In GetType(USB_FTDI.VALNOTRA1700_CONFIG_DATA).GetFields()
+            f.SetValue(config, Convert.ChangeType(ds.Tables(3).Rows(0)(f.Name), f.FieldType, Globalization.CultureInfo.InvariantCulture))
+        Next
+        VALNOTRA1700_CONFIG = CType(config, USB_FTDI.VALNOTRA1700_CONFIG_DATA)
+        Exit Sub
+30:
+        MessageBox.Show("Read failed, memory may be empty")
+    End Sub
+
 End Module
