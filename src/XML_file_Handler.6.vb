@@ -712,7 +712,7 @@ Partial Module XML_file_Handler
         End If
         Dim config As Object = VALNOTRA1700_CONFIG
         For Each f As Reflection.FieldInfo In GetType(USB_FTDI.VALNOTRA1700_CONFIG_DATA).GetFields()
-            f.SetValue(config, Convert.ChangeType(ds.Tables(3).Rows(0)(f.Name), f.FieldType, Globalization.CultureInfo.InvariantCulture))
+            f.SetValue(config, Convert.ChangeType(ds.Tables(3).Rows(0)(f.Name).ToString(), f.FieldType, Globalization.CultureInfo.InvariantCulture))
         Next
         VALNOTRA1700_CONFIG = CType(config, USB_FTDI.VALNOTRA1700_CONFIG_DATA)
         Exit Sub
