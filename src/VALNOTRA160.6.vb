@@ -2,9 +2,6 @@ Imports System.IO.Ports
 Partial Public Class VALNOTRA160
     Inherits System.Windows.Forms.Form
 
-    Private Const VendorID As Long = 8263
-    Private Const ProductID As Long = 2209
-
     ''' <summary>
     ''' Sends the high humidity calibration point as command 13 on channel 1. Low_cal here holds the
     ''' HighRH_sample value.

@@ -16,31 +16,6 @@ Imports System.Runtime.Serialization.Formatters.Binary
 Partial Public Class VALNOTRA162DP
     Inherits System.Windows.Forms.Form
 
-    Dim offset As Boolean
-
-    Friend WithEvents RH_data As System.Windows.Forms.Label
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents Tamb_DataC As System.Windows.Forms.Label
-    Friend WithEvents Timerscan As System.Windows.Forms.Timer
-    Friend WithEvents Warning As System.Windows.Forms.ToolStripLabel
-    Friend WithEvents DewPointC As System.Windows.Forms.Label
-    Friend WithEvents CH2_Data As System.Windows.Forms.Label
-    Friend WithEvents CH1_data As System.Windows.Forms.Label
-    Friend WithEvents Tdiff_data_c As System.Windows.Forms.Label
-    Friend WithEvents lblDate As System.Windows.Forms.Label
-    Friend WithEvents RHalignCalLow As System.Windows.Forms.Label
-    Friend WithEvents RHalignCalhigh As System.Windows.Forms.Label
-    Friend WithEvents TempAlignCalHigh As System.Windows.Forms.Label
-    Friend WithEvents TempAlignCalLow As System.Windows.Forms.Label
-    Friend WithEvents Tdiff_data_F As System.Windows.Forms.Label
-    Friend WithEvents DewPointF As System.Windows.Forms.Label
-    Friend WithEvents Tamb_DataF As System.Windows.Forms.Label
-    Friend WithEvents RHLowPoint As System.Windows.Forms.NumericUpDown
-    Friend WithEvents RHHighPoint As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TempHighpoint As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TempLowPoint As System.Windows.Forms.NumericUpDown
-    Friend WithEvents DisplaySelect As System.Windows.Forms.ComboBox
-
     Public Sub Save_VALNOTRA162DP_Xml(ByVal quick As Boolean, ByVal filename_quick As String)
         Dim m_specialfolder As New specialfolder
         Dim To_Day As Date
