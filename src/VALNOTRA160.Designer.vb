@@ -795,7 +795,7 @@ Partial Class VALNOTRA160
         Me.NumericUpDownPreset_Ta.Location = New System.Drawing.Point(302, 485)
         Me.NumericUpDownPreset_Ta.Size = New System.Drawing.Size(70, 20)
         Me.NumericUpDownPreset_Ta.DecimalPlaces = 1
-        Me.NumericUpDownPreset_Ta.Minimum = New Decimal(-100)
+        Me.NumericUpDownPreset_Ta.Minimum = New Decimal(-30)
         Me.NumericUpDownPreset_RH.Location = New System.Drawing.Point(112, 485)
         Me.NumericUpDownPreset_RH.Size = New System.Drawing.Size(70, 20)
         Me.NumericUpDownPreset_RH.DecimalPlaces = 1
