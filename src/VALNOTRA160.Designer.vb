@@ -510,10 +510,10 @@ Partial Class VALNOTRA160
         Me.Label20.Text = "Signal "
         Me.Label19.Location = New System.Drawing.Point(489, 8)
         Me.Label19.Size = New System.Drawing.Size(18, 16)
-        Me.Label19.Text = "V"
+        Me.Label19.Text = "mA"
         Me.Label18.Location = New System.Drawing.Point(490, 8)
         Me.Label18.Size = New System.Drawing.Size(18, 16)
-        Me.Label18.Text = "V"
+        Me.Label18.Text = "mA"
         Me.TextBox4.Location = New System.Drawing.Point(90, 95)
         Me.TextBox4.Size = New System.Drawing.Size(100, 20)
         Me.TextBox3.Location = New System.Drawing.Point(90, 65)
@@ -577,7 +577,7 @@ Partial Class VALNOTRA160
         Me.LK1LowRange.Size = New System.Drawing.Size(67, 22)
         Me.Label31.Location = New System.Drawing.Point(748, 8)
         Me.Label31.Size = New System.Drawing.Size(18, 16)
-        Me.Label31.Text = "V"
+        Me.Label31.Text = "mA"
         Me.Ch1ErrorSignal.DecimalPlaces = 2
         Me.Ch1ErrorSignal.Location = New System.Drawing.Point(657, 28)
         Me.Ch1ErrorSignal.Maximum = New Decimal(New Integer() {215, 0, 0, 65536})
@@ -589,7 +589,7 @@ Partial Class VALNOTRA160
         Me.Label28.Text = "Error Signal"
         Me.Label32.Location = New System.Drawing.Point(747, 8)
         Me.Label32.Size = New System.Drawing.Size(18, 16)
-        Me.Label32.Text = "V"
+        Me.Label32.Text = "mA"
         Me.LK1ErrorSignal.DecimalPlaces = 2
         Me.LK1ErrorSignal.Location = New System.Drawing.Point(656, 28)
         Me.LK1ErrorSignal.Maximum = New Decimal(New Integer() {215, 0, 0, 65536})
@@ -607,7 +607,7 @@ Partial Class VALNOTRA160
         Me.Label52.Text = "D"
         Me.Label53.Location = New System.Drawing.Point(749, 8)
         Me.Label53.Size = New System.Drawing.Size(18, 16)
-        Me.Label53.Text = "V"
+        Me.Label53.Text = "mA"
         Me.Lk4Source.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Lk4Source.Items.AddRange(New Object() {"RH", "Tamb", "Dew Point", "Delta T"})
         Me.Lk4Source.Location = New System.Drawing.Point(75, 27)
@@ -646,7 +646,7 @@ Partial Class VALNOTRA160
         Me.Label43.Text = "C"
         Me.Label44.Location = New System.Drawing.Point(749, 8)
         Me.Label44.Size = New System.Drawing.Size(18, 16)
-        Me.Label44.Text = "V"
+        Me.Label44.Text = "mA"
         Me.Lk3Source.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Lk3Source.Items.AddRange(New Object() {"RH", "Tamb", "Dew Point", "Delta T"})
         Me.Lk3Source.Location = New System.Drawing.Point(75, 27)
@@ -685,7 +685,7 @@ Partial Class VALNOTRA160
         Me.Label34.Text = "B"
         Me.Label35.Location = New System.Drawing.Point(749, 8)
         Me.Label35.Size = New System.Drawing.Size(18, 16)
-        Me.Label35.Text = "V"
+        Me.Label35.Text = "mA"
         Me.Lk2Source.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Lk2Source.Items.AddRange(New Object() {"RH", "Tamb", "Dew Point", "Delta T"})
         Me.Lk2Source.Location = New System.Drawing.Point(75, 27)
