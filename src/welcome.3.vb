@@ -441,4 +441,124 @@ Partial Public Class Welcome
     Private Sub NFC_Click(sender As Object, e As System.EventArgs) Handles NFC.Click
 
     End Sub
+
+    Public Sub VALNOTRA1600FToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1600F_BASIC
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1600F
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click_1(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1600F_COUNTER
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub TemperatureConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1600T
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub ProcessSignalConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1600T_PRO
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub BasicSetupToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1600VI
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub AdvancedSetupToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1600VI_AVA
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub VALNOTRA1720ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1720T
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub VALNOTRA1720AdvancedToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1720A
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub VALNOTRA1750ToolStripMenuItem_Click_1(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1750
+        welcome.ShowDialog()
+    End Sub
+
+    Public Sub VALNOTRA1750AdvancedToolStripMenuItem_Click_1(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1750_M
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1600B_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1600B
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1610_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1610
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1636_2_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1636
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1633_2_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1633
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1630_2_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1630
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1620_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1620
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1700_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA1700
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA710_1_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA710
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA160_mA_Click(sender As Object, e As EventArgs)
+        loading = True
+        Dim welcome As New VALNOTRA160
+        welcome.ShowDialog()
+    End Sub
 End Class
