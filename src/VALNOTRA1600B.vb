@@ -10,6 +10,7 @@ Partial Public Class VALNOTRA1600B
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
+    Private withBlinkObject As Object
 
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents PanelCalOutput As System.Windows.Forms.Panel

@@ -12,6 +12,7 @@ Partial Public Class VALNOTRA1600F
     ''' it, so a timer added here stops when the form is disposed.
     ''' </summary>
     Private components As System.ComponentModel.IContainer
+    Private dont_do_anything As Boolean
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents SampleTime_A As System.Windows.Forms.ComboBox

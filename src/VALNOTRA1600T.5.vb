@@ -661,4 +661,14 @@ Err_Renamed:
     End Sub
 
 #End Region
+
+    ''' <summary>
+    ''' Input codes of the self-cal setups: config_input_byte(0) 0 is process (not temperature)
+    ''' mode; config_input_byte(3) 0 is the 10 to 10000 ohm range and 3 the 200 mV range.
+    ''' </summary>
+    Private Enum Ranges As Byte
+        RTD_10 = 0
+        RES_10000 = 0
+        MV_200 = 3
+    End Enum
 End Class

@@ -208,6 +208,7 @@ Partial Public Class VALNOTRA1600T_PRO
         Warning.Visible = True
     End Sub
     Private Sub cmdCal20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal20mA.Click
+        Dim iForWorkingTX_Ft_ERROR_HANDLE As FT_ERRORS
         ' Timer1 is held off while the reading is taken; it is turned back on in both the normal
         ' and the abort path.
         Timer1.Enabled = False
@@ -243,6 +244,7 @@ abort:
     ''' Same steps as the 20mA button, but the reading sets the low output end point.
     ''' </summary>
     Private Sub cmdCal4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal4mA.Click
+        Dim iForWorkingTX_Ft_ERROR_HANDLE As FT_ERRORS
         Timer1.Enabled = False
         Warning.Visible = True
         Me.Cursor = Cursors.WaitCursor
