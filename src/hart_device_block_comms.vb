@@ -75,6 +75,22 @@ Module hart_device_block_comms
         DeviceConfigChanged = 5
         NonPvOutOfLimits = 7
     End Enum
+    ''' <summary>Indexes of the &amp;H5600 block's values in hart_float / hart_int (as VALNOTRA1615 reads them).</summary>
+    Public Enum E_SENSOR
+        OFFSET = 2 ' floats
+        A_PRESET_VALUE = 3
+        B_PRESET_VALUE = 4
+        OFFSET_2 = 12
+        WIRE_CONFIG_BYTE = 1 ' integers
+        PRESET_CONFIG = 2
+    End Enum
+    Public Const E_FILTER As Integer = 0, E_SET_POINT As Integer = 1, E_CJ_VALUE As Integer = 5, E_LOOP_MINIMUM_VALUE As Integer = 6,
+        E_LOOP_MAXIMUM_VALUE As Integer = 7, E_LOOP_PRESET_VALUE As Integer = 8, E_PV_LOW_RANGE_VALUE As Integer = 10, E_PV_UPPER_RANGE_VALUE As Integer = 11
+    Public Const E_LOOP_CONFIG As Integer = 0, E_LOOP_PRESET_STATUS_ENABLE As Integer = 0, E_CJ_MODE As Integer = 4, E_SENSOR_TYPE As Integer = 5,
+        E_HART_DEVICE_STATUS As Integer = 7, E_NAMUR_NE43_ENABLE As Integer = 10
+    ''' <summary>Values held at those integer indexes.</summary>
+    Public Const E_SENSOR_CONFIG_4WIRE As Integer = 1, E_SENSOR_CONFIG_2WIRE As Integer = 2, E_RESET_OFF As Integer = 0, E_AUTO_CJC As Integer = 0,
+        E_ENABLE_PRESET_CURRENT As Integer = 1, E_TRUE As Integer = 1
     Public Enum HPS_CAPTURE_MODE
         HPS_CM_DISABLED = 0
         HPS_CM_ADDRESS = 1
