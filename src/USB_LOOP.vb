@@ -141,19 +141,24 @@ err_sub:
     End Function
 
     Public Function Command_SET_TTx200_CONFIG(ByVal dSerial As String, ByVal CAL As CONFIG_BLOCK) As stuff.FT_ERRORS
+        ' Filled in rising order: LoadFloat2ByteArray also clears the 4 bytes after its float.
         Dim b(235) As Byte, o(63) As Byte
         For i As Integer = 0 To 47
             LoadFloat2ByteArray(CAL.fp(i), i * 4, b)
         Next
         For i As Integer = 0 To 3
             LoadFloat2ByteArray(CAL.config_input_float(i), 192 + i * 4, b)
+        Next
+        For i As Integer = 0 To 3
             TransfertwoByteInterger2ByteArray(CAL.config_input_byte(i), 208 + i * 2, b)
-            TransfertwoByteInterger2ByteArray(CAL.config_output_int(i), 32 + i * 2, o)
         Next
         LoadString2ByteArray(CAL.title, 16, 216, b)
         LoadString2ByteArray(CAL.units, 4, 232, b)
         For i As Integer = 0 To 7
             LoadFloat2ByteArray(CAL.config_output_floats(i), i * 4, o)
+        Next
+        For i As Integer = 0 To 3
+            TransfertwoByteInterger2ByteArray(CAL.config_output_int(i), 32 + i * 2, o)
         Next
         LoadString2ByteArray(CAL.tag_number, 20, 40, o)
         Command_SET_TTx200_CONFIG = Loop_Command(dSerial, stuff.VALNOTRA_COMMANDS.cWRITE_block_INPUT_CONFIG, b, 10)
