@@ -161,6 +161,7 @@ Partial Public Class DM650LP
     ''' Asks for confirmation first; a No reply leaves the device untouched.
     ''' </summary>
     Private Sub clrMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim ft_error As FT_ERRORS
         Dim reply As Integer
         reply = MessageBox.Show("Are you sure you wish to clear Max / Min?", "Clear Max / Min", MessageBoxButtons.YesNo)
         If reply = vbNo Then Exit Sub
@@ -189,6 +190,7 @@ Partial Public Class DM650LP
     End Sub
 
     Private Sub SetTagContactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim ft_error As FT_ERRORS
         On Error GoTo skip
 
         Me.Cursor = Cursors.WaitCursor
@@ -217,6 +219,7 @@ skip:
     ''' jumps to fail, which restores Timer1 and the cursor without showing a message.
     ''' </summary>
     Private Sub ReadSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim ft_error As FT_ERRORS
         Dim min_date, min_time, max_date, max_time, min_month, max_month As String
         Dim min_minutes, min_hours, min_seconds As String
         Dim max_minutes, max_hours, max_seconds As String
@@ -317,6 +320,7 @@ fail:
     ''' 4, 2 give "10042", so leading zero digits are not lost.
     ''' </summary>
     Private Sub SetPassKeyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim ft_error As FT_ERRORS
         On Error GoTo skip
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -336,6 +340,7 @@ skip:
     End Sub
 
     Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim ft_error As FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo fail
@@ -374,6 +379,7 @@ fail:
     ''' is not touched here.
     ''' </summary>
     Private Sub ReadTagButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim ft_error As FT_ERRORS
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo fail
         ft_error = Command_READ_DM600_LOG_MANIFEST(dserial, 1)

@@ -644,4 +644,9 @@ Err_Handler:
     End Sub
 
 
+    ''' <summary>Model code kept in smart_display_tag_manifest.model (2 is shown as DM650TM).</summary>
+    Enum enumSmartDisplayModel
+        DM650_TM = 2
+    End Enum
+
 End Class

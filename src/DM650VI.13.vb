@@ -151,4 +151,9 @@ L0:
 
     End Sub
 
+    ''' <summary>Device register addresses written with Command_WRITE_DM6x0PM_FLOAT.</summary>
+    Enum DM600_VAR_OFFSET
+        DEFAULT_BACKROUND_REGESTER = 6588
+    End Enum
+
 End Class

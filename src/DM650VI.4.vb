@@ -692,4 +692,20 @@ ERROR_CATCH:
         ToolStripButtonFileSave.Image = My.Resources.floppy1
     End Sub
 
+    ''' <summary>Index of a setting in DM600_config.int.</summary>
+    Enum DM600_element
+        decimal_point = 14
+    End Enum
+
+    ''' <summary>Index of an input calibration point in DM600_CAL.in_cal, the same number the self-cal
+    ''' buttons send as the cal point.</summary>
+    Enum DM600_cal_element
+        cal_0mA = 0
+        cal_20mA = 1
+        cal_50mA = 2
+        cal_10V = 3
+        cal_50V = 4
+        cal_0V = 5
+    End Enum
+
 End Class

@@ -7,7 +7,7 @@ Partial Public Class DM650VI
     Inherits System.Windows.Forms.Form
 
     Dim input_units$
-    Dim in_min@, in_max@, display_min@, display_max@, signal_min@, signal_max@
+    Dim in_min@
 
     Sub DefaultToEditor()
         'set UP A TYPICAL CONFIGURATION

@@ -45,7 +45,7 @@ Partial Public Class DM670TM
     ''' </summary>
     Public Sub InputRangedValuesFromSensor()
 
-        For int = 1 To 3
+        For int As Integer = 1 To 3
             ' Setting a NumericUpDown Value outside its Minimum or Maximum raises an exception, so
             ' the control limits must cover every value the device can return.
             NumericUpDownRange1.Value = Format(DM600_config.display_message_float(0), "##0.00")

@@ -738,4 +738,7 @@ L0:
     End Function
 
 
+    ''' <summary>Test mode: DM650TM returns from its clock read and sync at once.</summary>
+    Public testing As Boolean
+
 End Module
