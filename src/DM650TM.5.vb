@@ -128,6 +128,29 @@ SYNCCRTC_ERROR:
     End Sub
 
     ''' <summary>
+    ''' Reads the process values into the readout labels (as DM670TM does, without relay B), then
+    ''' the clock. On a failed read the labels keep their previous text.
+    ''' </summary>
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        On Error GoTo errorhandler
+        If Command_READ_SMART_DISPLAY_PROCESS(dserial, 0) = FT_ERRORS.FT_OK Then
+            OhmsSignal.Text = Format(DM600_PROCESS_DATA.DATA(8), "###0.000")
+            mVSignal.Text = Format(DM600_PROCESS_DATA.DATA(9), "###0.000")
+            Temperature.Text = Format(DM600_PROCESS_DATA.DATA(1), "###0.0") + " °C"
+            CJ.Text = Format(DM600_PROCESS_DATA.DATA(2), "###0.0") + " °C"
+            Deg_C.Text = Format(DM600_PROCESS_DATA.DATA(3), "###0.0") + " °C"
+            Deg_F.Text = Format(DM600_PROCESS_DATA.DATA(4), "###0.0") + " °F"
+            RLYA.Text = If(DM600_PROCESS_DATA.DATA(6) = 0, "Off", "On")
+        End If
+        read_clock()
+errorhandler:
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
     ''' This writes the current DM600_config and tag manifest to XML. When quick is True it writes
     ''' to a fixed folder under common application data, named filename_quick plus ".xml". Otherwise
     ''' the user picks the path in a dialog.
