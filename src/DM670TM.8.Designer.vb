@@ -34,6 +34,20 @@ Partial Class DM670TM
         Me.Panel1.Size = New System.Drawing.Size(890, 42)
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         '
+        'RadioButton_degC
+        '
+        Me.RadioButton_degC.Location = New System.Drawing.Point(8, 6)
+        Me.RadioButton_degC.Name = "RadioButton_degC"
+        Me.RadioButton_degC.Size = New System.Drawing.Size(200, 24)
+        Me.RadioButton_degC.Text = "Display °C"
+        '
+        'RadioButton_degF
+        '
+        Me.RadioButton_degF.Location = New System.Drawing.Point(218, 6)
+        Me.RadioButton_degF.Name = "RadioButton_degF"
+        Me.RadioButton_degF.Size = New System.Drawing.Size(200, 24)
+        Me.RadioButton_degF.Text = "Display °F"
+        '
         'Panel9
         '
         Me.Panel9.Controls.Add(Me.lblSetpointDegC)
@@ -45,6 +59,32 @@ Partial Class DM670TM
         Me.Panel9.Size = New System.Drawing.Size(890, 42)
         Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         '
+        'lblSetpointDegC
+        '
+        Me.lblSetpointDegC.Location = New System.Drawing.Point(8, 6)
+        Me.lblSetpointDegC.Name = "lblSetpointDegC"
+        Me.lblSetpointDegC.Size = New System.Drawing.Size(200, 24)
+        Me.lblSetpointDegC.Text = "Display bias °C :"
+        '
+        'display_bias
+        '
+        Me.display_bias.Location = New System.Drawing.Point(218, 6)
+        Me.display_bias.Name = "display_bias"
+        Me.display_bias.Size = New System.Drawing.Size(200, 24)
+        '
+        'lblSetpointDegF
+        '
+        Me.lblSetpointDegF.Location = New System.Drawing.Point(428, 6)
+        Me.lblSetpointDegF.Name = "lblSetpointDegF"
+        Me.lblSetpointDegF.Size = New System.Drawing.Size(200, 24)
+        Me.lblSetpointDegF.Text = "Display bias °F :"
+        '
+        'display_bias_F
+        '
+        Me.display_bias_F.Location = New System.Drawing.Point(638, 6)
+        Me.display_bias_F.Name = "display_bias_F"
+        Me.display_bias_F.Size = New System.Drawing.Size(200, 24)
+        '
         'Panel2
         '
         Me.Panel2.Controls.Add(Me.Label39)
@@ -53,6 +93,20 @@ Partial Class DM670TM
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(890, 42)
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        '
+        'Label39
+        '
+        Me.Label39.Location = New System.Drawing.Point(8, 6)
+        Me.Label39.Name = "Label39"
+        Me.Label39.Size = New System.Drawing.Size(200, 24)
+        Me.Label39.Text = "Alert LED Flash Option"
+        '
+        'TripAlert
+        '
+        Me.TripAlert.Location = New System.Drawing.Point(218, 6)
+        Me.TripAlert.Name = "TripAlert"
+        Me.TripAlert.Size = New System.Drawing.Size(200, 24)
+        Me.TripAlert.Text = "Relay (On)"
         '
         'Panel13
         '
@@ -64,6 +118,27 @@ Partial Class DM670TM
         Me.Panel13.Size = New System.Drawing.Size(890, 42)
         Me.Panel13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         '
+        'Relay_button
+        '
+        Me.Relay_button.Location = New System.Drawing.Point(8, 6)
+        Me.Relay_button.Name = "Relay_button"
+        Me.Relay_button.Size = New System.Drawing.Size(200, 24)
+        Me.Relay_button.Text = "Relay button on"
+        '
+        'Relay_on_timestamp
+        '
+        Me.Relay_on_timestamp.Location = New System.Drawing.Point(218, 6)
+        Me.Relay_on_timestamp.Name = "Relay_on_timestamp"
+        Me.Relay_on_timestamp.Size = New System.Drawing.Size(200, 24)
+        Me.Relay_on_timestamp.Text = "Relay on time stamp"
+        '
+        'Relay_button_off
+        '
+        Me.Relay_button_off.Location = New System.Drawing.Point(428, 6)
+        Me.Relay_button_off.Name = "Relay_button_off"
+        Me.Relay_button_off.Size = New System.Drawing.Size(200, 24)
+        Me.Relay_button_off.Text = "Relay button off"
+        '
         'Panel16
         '
         Me.Panel16.Controls.Add(Me.MaxMin)
@@ -73,6 +148,27 @@ Partial Class DM670TM
         Me.Panel16.Name = "Panel16"
         Me.Panel16.Size = New System.Drawing.Size(890, 42)
         Me.Panel16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        '
+        'MaxMin
+        '
+        Me.MaxMin.Location = New System.Drawing.Point(8, 6)
+        Me.MaxMin.Name = "MaxMin"
+        Me.MaxMin.Size = New System.Drawing.Size(200, 24)
+        Me.MaxMin.Text = "Max / Min"
+        '
+        'MaxMinAvgDate
+        '
+        Me.MaxMinAvgDate.Location = New System.Drawing.Point(218, 6)
+        Me.MaxMinAvgDate.Name = "MaxMinAvgDate"
+        Me.MaxMinAvgDate.Size = New System.Drawing.Size(200, 24)
+        Me.MaxMinAvgDate.Text = "Max / Min / Avg with date"
+        '
+        'max_buttons_off
+        '
+        Me.max_buttons_off.Location = New System.Drawing.Point(428, 6)
+        Me.max_buttons_off.Name = "max_buttons_off"
+        Me.max_buttons_off.Size = New System.Drawing.Size(200, 24)
+        Me.max_buttons_off.Text = "Max / Min buttons off"
         '
         'PanelAvgLog
         '
@@ -84,6 +180,32 @@ Partial Class DM670TM
         Me.PanelAvgLog.Name = "PanelAvgLog"
         Me.PanelAvgLog.Size = New System.Drawing.Size(890, 42)
         Me.PanelAvgLog.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        '
+        'Label87
+        '
+        Me.Label87.Location = New System.Drawing.Point(8, 6)
+        Me.Label87.Name = "Label87"
+        Me.Label87.Size = New System.Drawing.Size(200, 24)
+        Me.Label87.Text = "Readings averaged :"
+        '
+        'NoAvgReadings
+        '
+        Me.NoAvgReadings.Location = New System.Drawing.Point(218, 6)
+        Me.NoAvgReadings.Name = "NoAvgReadings"
+        Me.NoAvgReadings.Size = New System.Drawing.Size(200, 24)
+        '
+        'Label80
+        '
+        Me.Label80.Location = New System.Drawing.Point(428, 6)
+        Me.Label80.Name = "Label80"
+        Me.Label80.Size = New System.Drawing.Size(200, 24)
+        Me.Label80.Text = "Average log update rate :"
+        '
+        'cboAvgLogUpdateRate
+        '
+        Me.cboAvgLogUpdateRate.Location = New System.Drawing.Point(638, 6)
+        Me.cboAvgLogUpdateRate.Name = "cboAvgLogUpdateRate"
+        Me.cboAvgLogUpdateRate.Size = New System.Drawing.Size(200, 24)
         '
         'cboAvgLogUpdateRate
         '
@@ -134,9 +256,6 @@ Partial Class DM670TM
         Me.DeadBand_A.Size = New System.Drawing.Size(106, 22)
         Me.DeadBand_A.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'lblDeadBandA
-        '
-        '
         'SetPoint_A_F
         '
         Me.SetPoint_A_F.DecimalPlaces = 2
@@ -157,6 +276,13 @@ Partial Class DM670TM
         Me.HighBand_A_F.Size = New System.Drawing.Size(106, 22)
         Me.HighBand_A_F.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.HighBand_A_F.Value = New Decimal(New Integer() {32, 0, 0, 0})
+        '
+        'lblDeadBandA
+        '
+        Me.lblDeadBandA.Location = New System.Drawing.Point(3, 122)
+        Me.lblDeadBandA.Name = "lblDeadBandA"
+        Me.lblDeadBandA.Size = New System.Drawing.Size(100, 20)
+        Me.lblDeadBandA.Text = "Dead Band :"
         '
         'PictureBoxRlyKeyDia
         '
@@ -233,6 +359,83 @@ Partial Class DM670TM
         Me.AdvancedMessage.Name = "AdvancedMessage"
         Me.AdvancedMessage.Size = New System.Drawing.Size(942, 455)
         Me.AdvancedMessage.Text = "Advanced Display Options"
+        '
+        'LabelNumber12
+        '
+        Me.LabelNumber12.Location = New System.Drawing.Point(492, 345)
+        Me.LabelNumber12.Name = "LabelNumber12"
+        Me.LabelNumber12.Size = New System.Drawing.Size(30, 51)
+        Me.LabelNumber12.Text = "12"
+        Me.LabelNumber12.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblRelayBMessage
+        '
+        Me.lblRelayBMessage.Location = New System.Drawing.Point(560, 357)
+        Me.lblRelayBMessage.Name = "lblRelayBMessage"
+        Me.lblRelayBMessage.Size = New System.Drawing.Size(369, 47)
+        Me.lblRelayBMessage.Text = "Relay 2 Message"
+        Me.lblRelayBMessage.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'ComboBoxrelaymessage_on_A
+        '
+        Me.ComboBoxrelaymessage_on_A.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxrelaymessage_on_A.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", ""})
+        Me.ComboBoxrelaymessage_on_A.Location = New System.Drawing.Point(708, 327)
+        Me.ComboBoxrelaymessage_on_A.Name = "ComboBoxrelaymessage_on_A"
+        Me.ComboBoxrelaymessage_on_A.Size = New System.Drawing.Size(52, 21)
+        '
+        'ComboBoxrelaymessage_off_A
+        '
+        Me.ComboBoxrelaymessage_off_A.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxrelaymessage_off_A.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11"})
+        Me.ComboBoxrelaymessage_off_A.Location = New System.Drawing.Point(818, 327)
+        Me.ComboBoxrelaymessage_off_A.Name = "ComboBoxrelaymessage_off_A"
+        Me.ComboBoxrelaymessage_off_A.Size = New System.Drawing.Size(52, 21)
+        '
+        'ComboBoxrelaymessage_on_B
+        '
+        Me.ComboBoxrelaymessage_on_B.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxrelaymessage_on_B.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
+        Me.ComboBoxrelaymessage_on_B.Location = New System.Drawing.Point(708, 378)
+        Me.ComboBoxrelaymessage_on_B.Name = "ComboBoxrelaymessage_on_B"
+        Me.ComboBoxrelaymessage_on_B.Size = New System.Drawing.Size(52, 21)
+        '
+        'ComboBoxrelaymessage_off_B
+        '
+        Me.ComboBoxrelaymessage_off_B.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxrelaymessage_off_B.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7"})
+        Me.ComboBoxrelaymessage_off_B.Location = New System.Drawing.Point(818, 378)
+        Me.ComboBoxrelaymessage_off_B.Name = "ComboBoxrelaymessage_off_B"
+        Me.ComboBoxrelaymessage_off_B.Size = New System.Drawing.Size(52, 21)
+        '
+        'labelMessage12On
+        '
+        Me.labelMessage12On.Location = New System.Drawing.Point(705, 361)
+        Me.labelMessage12On.Name = "labelMessage12On"
+        Me.labelMessage12On.Size = New System.Drawing.Size(68, 20)
+        Me.labelMessage12On.Text = "On Msg No:"
+        '
+        'labelMessage12Off
+        '
+        Me.labelMessage12Off.Location = New System.Drawing.Point(813, 361)
+        Me.labelMessage12Off.Name = "labelMessage12Off"
+        Me.labelMessage12Off.Size = New System.Drawing.Size(67, 20)
+        Me.labelMessage12Off.Text = "Off Msg No:"
+        '
+        'AlertMessageCheckBox
+        '
+        Me.AlertMessageCheckBox.AutoSize = True
+        Me.AlertMessageCheckBox.Location = New System.Drawing.Point(522, 402)
+        Me.AlertMessageCheckBox.Name = "AlertMessageCheckBox"
+        Me.AlertMessageCheckBox.Size = New System.Drawing.Size(339, 22)
+        Me.AlertMessageCheckBox.Text = "Msg B displays Alert Status when in Alert Status"
+        '
+        'ResetRangesButton
+        '
+        Me.ResetRangesButton.Location = New System.Drawing.Point(406, 408)
+        Me.ResetRangesButton.Name = "ResetRangesButton"
+        Me.ResetRangesButton.Size = New System.Drawing.Size(62, 23)
+        Me.ResetRangesButton.Text = "Reset"
         '
         'NumericUpDownRange1_F .. NumericUpDownRange7_F
         '
