@@ -1478,22 +1478,4 @@ catch_error:
         RaiseError(Err.Number, Err.Description, "Error writing ID", "")
         Exit Function
     End Function
-    ''' <summary>
-    ''' Indices into hart_float / hart_int of the configuration block, and the values its settings take.
-    ''' </summary>
-    Public Enum E_SENSOR
-        WIRE_CONFIG_BYTE = 1
-        OFFSET = 2
-        PRESET_CONFIG = 2
-        A_PRESET_VALUE = 3
-        B_PRESET_VALUE = 4
-        OFFSET_2 = 12
-    End Enum
-    Public Const E_FILTER As Integer = 0, E_SET_POINT As Integer = 1, E_CJ_VALUE As Integer = 5, E_LOOP_MINIMUM_VALUE As Integer = 6,
-        E_LOOP_MAXIMUM_VALUE As Integer = 7, E_LOOP_PRESET_VALUE As Integer = 8, E_PV_LOW_RANGE_VALUE As Integer = 10, E_PV_UPPER_RANGE_VALUE As Integer = 11
-    Public Const E_LOOP_PRESET_STATUS_ENABLE As Integer = 0, E_LOOP_CONFIG As Integer = 0, E_CJ_MODE As Integer = 4, E_SENSOR_TYPE As Integer = 5,
-        E_HART_DEVICE_STATUS As Integer = 7, E_NAMUR_NE43_ENABLE As Integer = 10
-    Public Const E_RESET_OFF As Integer = 0, E_AUTO_CJC As Integer = 0, E_TRUE As Integer = 1, E_ENABLE_PRESET_CURRENT As Integer = 1,
-        E_SENSOR_CONFIG_4WIRE As Integer = 1, E_SENSOR_CONFIG_2WIRE As Integer = 2
-
 End Module
