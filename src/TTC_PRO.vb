@@ -227,6 +227,7 @@ ERROR_HANDLER:
     ''' Rebinds the grid to one row per segment built from the (signal, process) pairs in fp.
     ''' </summary>
     Private Sub Draw_X_Y_Grid1()
+        If loading Then Exit Sub
         Dim dt As New DataTable()
         dt.Columns.Add("mV", GetType(Decimal))
         dt.Columns.Add("(" & TX_CONFIG.units & ")", GetType(Decimal))

@@ -44,6 +44,7 @@ Partial Class VALNOTRA310
         Me.textCal10000R = New System.Windows.Forms.TextBox()
         Me.textCal2000R = New System.Windows.Forms.TextBox()
         Me.textCal500R = New System.Windows.Forms.TextBox()
+        Me.textCal50R = New System.Windows.Forms.TextBox()
         Me.ButtonCal10000R = New System.Windows.Forms.Button()
         Me.ButtonCal2000R = New System.Windows.Forms.Button()
         Me.ButtonCal500R = New System.Windows.Forms.Button()

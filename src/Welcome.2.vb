@@ -17,6 +17,14 @@ Partial Public Class Welcome
     ''' </summary>
     Private Sub Welcome_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         XML_file_Handler.get_settings()
+        ' The shared transmitter configuration that the screens edit, sized as USB_FTDI.CONFIG_BLOCK asks of its user.
+        ReDim stuff.TX_CONFIG.fp(47), stuff.TX_CONFIG.config_input_float(3), stuff.TX_CONFIG.config_input_byte(3),
+              stuff.TX_CONFIG.config_output_floats(7), stuff.TX_CONFIG.config_output_int(3)
+        ' The two channel configurations of the HID screens, sized as ReadComms fills them.
+        ReDim stuff.DATA_1.inputLin(47), stuff.DATA_1.inputValue(3), stuff.DATA_1.inputInt(3), stuff.DATA_1.outAnaValue(7), stuff.DATA_1.outAnaInt(7),
+              stuff.DATA_1.outTripValue(7), stuff.DATA_1.outTripInt(7), stuff.DATA_1.mathValue(7), stuff.DATA_1.commsInt(7), stuff.DATA_1.expansionValue(7), stuff.DATA_1.expantionInt(7)
+        ReDim stuff.DATA_2.inputLin(47), stuff.DATA_2.inputValue(3), stuff.DATA_2.inputInt(3), stuff.DATA_2.outAnaValue(7), stuff.DATA_2.outAnaInt(7),
+              stuff.DATA_2.outTripValue(7), stuff.DATA_2.outTripInt(7), stuff.DATA_2.mathValue(7), stuff.DATA_2.commsInt(7), stuff.DATA_2.expansionValue(7), stuff.DATA_2.expantionInt(7)
         ApplySettings(MenuStrip1.Items)
         QuickSelect.Visible = Customise.QUICKCONNECT_ON
         Tools.Visible = Customise.ToolOptions_ON

@@ -6,14 +6,30 @@ Public Class ScreenTests
             OrderBy(Function(t) t.Name).Select(Function(t) New Object() {t.Name})
     End Function
 
+    ''' <summary>From the start (Welcome), each screen is opened as the menus open it (loading set) and shown;
+    ''' a prompt or warning it opens as a dialog is answered by closing it.</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
     Public Sub Every_screen_opens_with_its_controls(ByVal name As String)
-        Dim screen As Form = Activator.CreateInstance(GetType(Welcome).Assembly.GetType("SysaRex." & name))
-        screen.Show()
-        Application.DoEvents()
-        Assert.True(screen.Controls.Count > 0)
-        screen.Close()
+        Dim screen As Form = Nothing
+        Dim closer As New Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                        If f.Modal AndAlso f IsNot screen Then f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        If My.Forms.Welcome.Visible = False Then My.Forms.Welcome.Show()
+        stuff.loading = True
+        Try
+            screen = Activator.CreateInstance(GetType(Welcome).Assembly.GetType("SysaRex." & name))
+            screen.Show()
+            Application.DoEvents()
+            Assert.True(screen.Controls.Count > 0)
+        Finally
+            closer.Stop()
+            If screen IsNot Nothing Then screen.Dispose()
+        End Try
     End Sub
 
 End Class
