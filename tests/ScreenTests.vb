@@ -19,7 +19,7 @@ Public Class ScreenTests
                                     Next
                                 End Sub
         closer.Start()
-        If My.Forms.Welcome.Visible = False Then My.Forms.Welcome.Show()
+        If Not SysaRex.My.MyProject.Forms.Welcome.Visible Then SysaRex.My.MyProject.Forms.Welcome.Show()
         stuff.loading = True
         Try
             screen = Activator.CreateInstance(GetType(Welcome).Assembly.GetType("SysaRex." & name))
