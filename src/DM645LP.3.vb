@@ -25,7 +25,7 @@ Partial Public Class DM645LP
 
 #End Region
 
-    Private WithEvents NFC_elapse As System.Windows.Forms.Timer
+    Private WithEvents NFC_elapse As New System.Windows.Forms.Timer
 
     ''' <summary>
     ''' Returns length bytes set to 32, the ASCII space. A length of 0 gives an empty array.

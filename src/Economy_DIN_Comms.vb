@@ -58,8 +58,8 @@ Module Economy_DIN_Comms
     ''' <summary>
     ''' ecodin_float and ecodin_int need at least 16 entries before any data read or write.
     ''' </summary>
-    Public ecodin_float() As Decimal
-    Public ecodin_int() As Integer
+    Public ecodin_float(15) As Decimal
+    Public ecodin_int(15) As Integer
     Public ecodin_tag_number As String
     Public ecodin_time As String
     Public ecodin_date As String

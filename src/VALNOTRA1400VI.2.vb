@@ -137,6 +137,7 @@ Partial Public Class VALNOTRA1400VI
         ECODIN_PROFILE_CONFIG.config_input_float(3) = 105   'max process
         my_process_units = "**********"                    ' not really used any more in economy
         my_profile_units = "**********"
+        ECODIN_PROFILE_CONFIG.units = my_profile_units.TrimEnd
         ' in_min and in_max take the -1 and 21 signal limits set just above.
         in_min = ECODIN_PROFILE_CONFIG.config_input_float(0)
         in_max = ECODIN_PROFILE_CONFIG.config_input_float(1)

@@ -17,6 +17,20 @@ Partial Public Class Welcome
     ''' </summary>
     Private Sub Welcome_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         XML_file_Handler.get_settings()
+        SizeSharedBuffers()
+        ApplySettings(MenuStrip1.Items)
+        QuickSelect.Visible = Customise.QUICKCONNECT_ON
+        Tools.Visible = Customise.ToolOptions_ON
+        Me.Text = Customise.Supplier_Title & " " & Customise.Supplier_version
+        CheckIfLogSoftwareOpen()
+        If Customise.UPDATECHECK_ON Then checkforupdate()
+    End Sub
+
+    ''' <summary>
+    ''' Sizes the configuration images that the screens and the comms commands share, as their
+    ''' structures' notes ask of their user, before any screen opens.
+    ''' </summary>
+    Private Sub SizeSharedBuffers()
         ' The shared transmitter configuration that the screens edit, sized as USB_FTDI.CONFIG_BLOCK asks of its user.
         ReDim stuff.TX_CONFIG.fp(47), stuff.TX_CONFIG.config_input_float(3), stuff.TX_CONFIG.config_input_byte(3),
               stuff.TX_CONFIG.config_output_floats(7), stuff.TX_CONFIG.config_output_int(3)
@@ -25,12 +39,20 @@ Partial Public Class Welcome
               stuff.DATA_1.outTripValue(7), stuff.DATA_1.outTripInt(7), stuff.DATA_1.mathValue(7), stuff.DATA_1.commsInt(7), stuff.DATA_1.expansionValue(7), stuff.DATA_1.expantionInt(7)
         ReDim stuff.DATA_2.inputLin(47), stuff.DATA_2.inputValue(3), stuff.DATA_2.inputInt(3), stuff.DATA_2.outAnaValue(7), stuff.DATA_2.outAnaInt(7),
               stuff.DATA_2.outTripValue(7), stuff.DATA_2.outTripInt(7), stuff.DATA_2.mathValue(7), stuff.DATA_2.commsInt(7), stuff.DATA_2.expansionValue(7), stuff.DATA_2.expantionInt(7)
-        ApplySettings(MenuStrip1.Items)
-        QuickSelect.Visible = Customise.QUICKCONNECT_ON
-        Tools.Visible = Customise.ToolOptions_ON
-        Me.Text = Customise.Supplier_Title & " " & Customise.Supplier_version
-        CheckIfLogSoftwareOpen()
-        If Customise.UPDATECHECK_ON Then checkforupdate()
+        ReDim Smart_Display_comms.DM600_config.fp(47), Smart_Display_comms.DM600_config.config_input_float(3), Smart_Display_comms.DM600_config.config_input_byte(3),
+              Smart_Display_comms.DM600_config.floats(15), Smart_Display_comms.DM600_config.int(15), Smart_Display_comms.DM600_config.display_message_float(6),
+              Smart_Display_comms.DM600_config.display_message(10), Smart_Display_comms.DM600_config.display_alert(7), Smart_Display_comms.DM600_config.display_temperature_on(7),
+              Smart_Display_comms.DM600_config.display_messageA_on(7), Smart_Display_comms.DM600_config.display_messageB_on(7),
+              Smart_Display_comms.DM600_config.relay_message_on_A(1), Smart_Display_comms.DM600_config.relay_message_on_B(1)
+        ReDim Smart_Display_comms.DM600_CAL.in_cal(7), Smart_Display_comms.DM600_CAL.out_cal(7),
+              Smart_Display_comms.DM600_CAL.First_Line_CalBox(23), Smart_Display_comms.DM600_CAL.Final_Line_CalBox(23)
+        ReDim stuff.ECODIN_PROFILE_CONFIG.fp(47), stuff.ECODIN_PROFILE_CONFIG.config_input_float(3), stuff.ECODIN_PROFILE_CONFIG.config_input_byte(3)
+        ReDim stuff.VALNOTRA1600F_DATA.byte_data(39), stuff.VALNOTRA1600F_DATA.float_data(45), stuff.VALNOTRA1600F_DATA.Lin_data(31)
+        With stuff.DATA_VALNOTRA160
+            ReDim .input_config_floats(15), .config_ints(7), .modbus_ints(7), .serial_number(9),
+                  .CH1_low_Range(3), .CH1_High_Range(3), .CH1_low_Signal(3), .CH1_High_Signal(3), .CH1_Error_Signal(3), .CH1_Source(3), .CH1_signal(3),
+                  .CH2_low_Range(3), .CH2_High_Range(3), .CH2_low_Signal(3), .CH2_High_Signal(3), .CH2_Error_Signal(3), .CH2_Source(3), .CH2_signal(3)
+        End With
     End Sub
 
     Private Sub ApplySettings(ByVal items As ToolStripItemCollection)
@@ -47,6 +69,10 @@ Partial Public Class Welcome
     ''' Closing the main window ends the program: the settings (alert flags) are kept.
     ''' </summary>
     Private Sub Welcome_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Each setting is read before the save: Mono writes one that was never read as empty text.
+        For Each setting As System.Configuration.SettingsProperty In My.Settings.Properties
+            My.Settings(setting.Name) = My.Settings(setting.Name)
+        Next
         My.Settings.Save()
     End Sub
 #End Region

@@ -166,10 +166,10 @@ Module hart_device_block_comms
 
     Public HART_CAL As HART_CAL_BLOCK, MY_HART_PROCESS_DATA As HART_PROCESS_BLOCK
     ''' <summary>
-    ''' These arrays are declared without bounds. hart_float and hart_int must hold 16 elements
-    ''' before Command_READ_HART_DATA runs.
+    ''' dvValues is declared without bounds. hart_float and hart_int hold the 16 elements
+    ''' Command_READ_HART_DATA fills.
     ''' </summary>
-    Public dvValues() As Decimal, hart_float() As Decimal, hart_int() As Integer
+    Public dvValues() As Decimal, hart_float(15) As Decimal, hart_int(15) As Integer
     Public loopCurrentTrimPoint As TrimPoints, loopCurrentTrim As TrimCoefficients
     Public poll_address As Integer, deviceMask As Integer, deviceLockState As Byte, loopCurrentFixed As Byte
     Public Function Command_READ_HART_TIME_DATE(ByVal dSerial As String, ByRef DATA As HART_RTC, ByVal device_address As Byte) As FT_ERRORS

@@ -1,3 +1,5 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class ScreenTests
 
     Public Shared Function Screens() As IEnumerable(Of Object())
@@ -6,28 +8,33 @@ Public Class ScreenTests
             OrderBy(Function(t) t.Name).Select(Function(t) New Object() {t.Name})
     End Function
 
-    ''' <summary>From the start (Welcome), each screen is opened as the menus open it (loading set) and shown;
-    ''' a prompt or warning it opens as a dialog is answered by closing it.</summary>
+    ''' <summary>From the start (Welcome), each screen is opened as the menus open it (loading set) and shown
+    ''' with no exception, its Load included; a prompt or warning it opens as a dialog is answered by closing it.</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
-    Public Sub Every_screen_opens_with_its_controls(ByVal name As String)
+    Public Sub Every_screen_opens_without_an_exception(ByVal name As String)
         Dim screen As Form = Nothing
+        Dim failure As Exception = Nothing
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) failure = e.Exception
         Dim closer As New Timer With {.Interval = 300}
         AddHandler closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                         If f.Modal AndAlso f IsNot screen Then f.Close()
                                     Next
                                 End Sub
+        AddHandler Application.ThreadException, onError
         closer.Start()
-        If Not SysaRex.My.MyProject.Forms.Welcome.Visible Then SysaRex.My.MyProject.Forms.Welcome.Show()
+        StartTests.Start()
         stuff.loading = True
         Try
             screen = Activator.CreateInstance(GetType(Welcome).Assembly.GetType("SysaRex." & name))
             screen.Show()
             Application.DoEvents()
-            Assert.True(screen.Controls.Count > 0)
+            Assert.Null(failure)
+            Assert.False(screen.IsDisposed)
         Finally
             closer.Stop()
+            RemoveHandler Application.ThreadException, onError
             If screen IsNot Nothing Then screen.Dispose()
         End Try
     End Sub

@@ -1,16 +1,22 @@
 Public Class StartTests
 
+    ''' <summary>The program's start: its settings file stands beside the exe, and Welcome (the main window) is shown.</summary>
+    Public Shared Sub Start()
+        Dim settings As String = IO.Path.Combine(Application.StartupPath, "SysaRex_settings.xml")
+        If Not IO.File.Exists(settings) Then IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SysaRex_settings.xml"), settings)
+        If Not SysaRex.My.MyProject.Forms.Welcome.Visible Then SysaRex.My.MyProject.Forms.Welcome.Show()
+        Application.DoEvents()
+    End Sub
+
     <Fact>
     Public Sub Welcome_loads_the_settings_and_shows_them()
-        Dim main As New Welcome()
-        main.Show()
-        Application.DoEvents()
+        Start()
+        Dim main As Welcome = SysaRex.My.MyProject.Forms.Welcome
         Assert.Equal("SysaRex 1.0.0.0", main.Text)
         Assert.Equal("SysaRex", Customise.Supplier_Name)
         Assert.True(Customise.TTR200_ON)
         Assert.Equal("VALNOTRA1600T", main.VALNOTRA1600T.Text)
         Assert.True(main.QuickSelect.Visible)
-        main.Close()
     End Sub
 
 End Class
