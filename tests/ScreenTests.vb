@@ -16,14 +16,8 @@ Public Class ScreenTests
         Dim screen As Form = Nothing
         Dim failure As Exception = Nothing
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) failure = e.Exception
-        Dim closer As New Timer With {.Interval = 300}
-        AddHandler closer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                        If f.Modal AndAlso f IsNot screen Then f.Close()
-                                    Next
-                                End Sub
         AddHandler Application.ThreadException, onError
-        closer.Start()
+        Dim closer As Timer = StartTests.DialogCloser()
         StartTests.Start()
         stuff.loading = True
         Try

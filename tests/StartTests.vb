@@ -8,6 +8,19 @@ Public Class StartTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>A running timer that answers each dialog the screens open (a prompt, a warning, a message)
+    ''' by closing it, as a user pressing OK would.</summary>
+    Public Shared Function DialogCloser() As Timer
+        Dim closer As New Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                        If f.Modal Then f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Return closer
+    End Function
+
     <Fact>
     Public Sub Welcome_loads_the_settings_and_shows_them()
         Start()
