@@ -3,7 +3,7 @@ Public Class StartTests
     ''' <summary>The program's start: its settings file stands beside the exe, and Welcome (the main window) is shown.</summary>
     Public Shared Sub Start()
         Dim settings As String = IO.Path.Combine(Application.StartupPath, "SysaRex_settings.xml")
-        If Not IO.File.Exists(settings) Then IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SysaRex_settings.xml"), settings)
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SysaRex_settings.xml"), settings, True)
         If Not SysaRex.My.MyProject.Forms.Welcome.Visible Then SysaRex.My.MyProject.Forms.Welcome.Show()
         Application.DoEvents()
     End Sub
