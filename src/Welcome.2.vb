@@ -32,22 +32,32 @@ Partial Public Class Welcome
     ''' </summary>
     Private Sub SizeSharedBuffers()
         ' The shared transmitter configuration that the screens edit, sized as USB_FTDI.CONFIG_BLOCK asks of its user.
-        ReDim stuff.TX_CONFIG.fp(47), stuff.TX_CONFIG.config_input_float(3), stuff.TX_CONFIG.config_input_byte(3),
-              stuff.TX_CONFIG.config_output_floats(7), stuff.TX_CONFIG.config_output_int(3)
+        With stuff.TX_CONFIG
+            ReDim .fp(47), .config_input_float(3), .config_input_byte(3), .config_output_floats(7), .config_output_int(3)
+        End With
         ' The two channel configurations of the HID screens, sized as ReadComms fills them.
-        ReDim stuff.DATA_1.inputLin(47), stuff.DATA_1.inputValue(3), stuff.DATA_1.inputInt(3), stuff.DATA_1.outAnaValue(7), stuff.DATA_1.outAnaInt(7),
-              stuff.DATA_1.outTripValue(7), stuff.DATA_1.outTripInt(7), stuff.DATA_1.mathValue(7), stuff.DATA_1.commsInt(7), stuff.DATA_1.expansionValue(7), stuff.DATA_1.expantionInt(7)
-        ReDim stuff.DATA_2.inputLin(47), stuff.DATA_2.inputValue(3), stuff.DATA_2.inputInt(3), stuff.DATA_2.outAnaValue(7), stuff.DATA_2.outAnaInt(7),
-              stuff.DATA_2.outTripValue(7), stuff.DATA_2.outTripInt(7), stuff.DATA_2.mathValue(7), stuff.DATA_2.commsInt(7), stuff.DATA_2.expansionValue(7), stuff.DATA_2.expantionInt(7)
-        ReDim Smart_Display_comms.DM600_config.fp(47), Smart_Display_comms.DM600_config.config_input_float(3), Smart_Display_comms.DM600_config.config_input_byte(3),
-              Smart_Display_comms.DM600_config.floats(15), Smart_Display_comms.DM600_config.int(15), Smart_Display_comms.DM600_config.display_message_float(6),
-              Smart_Display_comms.DM600_config.display_message(10), Smart_Display_comms.DM600_config.display_alert(7), Smart_Display_comms.DM600_config.display_temperature_on(7),
-              Smart_Display_comms.DM600_config.display_messageA_on(7), Smart_Display_comms.DM600_config.display_messageB_on(7),
-              Smart_Display_comms.DM600_config.relay_message_on_A(1), Smart_Display_comms.DM600_config.relay_message_on_B(1)
-        ReDim Smart_Display_comms.DM600_CAL.in_cal(7), Smart_Display_comms.DM600_CAL.out_cal(7),
-              Smart_Display_comms.DM600_CAL.First_Line_CalBox(23), Smart_Display_comms.DM600_CAL.Final_Line_CalBox(23)
-        ReDim stuff.ECODIN_PROFILE_CONFIG.fp(47), stuff.ECODIN_PROFILE_CONFIG.config_input_float(3), stuff.ECODIN_PROFILE_CONFIG.config_input_byte(3)
-        ReDim stuff.VALNOTRA1600F_DATA.byte_data(39), stuff.VALNOTRA1600F_DATA.float_data(45), stuff.VALNOTRA1600F_DATA.Lin_data(31)
+        With stuff.DATA_1
+            ReDim .inputLin(47), .inputValue(3), .inputInt(3), .outAnaValue(7), .outAnaInt(7), .outTripValue(7), .outTripInt(7),
+                  .mathValue(7), .commsInt(7), .expansionValue(7), .expantionInt(7)
+        End With
+        With stuff.DATA_2
+            ReDim .inputLin(47), .inputValue(3), .inputInt(3), .outAnaValue(7), .outAnaInt(7), .outTripValue(7), .outTripInt(7),
+                  .mathValue(7), .commsInt(7), .expansionValue(7), .expantionInt(7)
+        End With
+        With Smart_Display_comms.DM600_config
+            ReDim .fp(47), .config_input_float(3), .config_input_byte(3), .floats(15), .int(15), .display_message_float(6),
+                  .display_message(10), .display_alert(7), .display_temperature_on(7), .display_messageA_on(7), .display_messageB_on(7),
+                  .relay_message_on_A(1), .relay_message_on_B(1)
+        End With
+        With Smart_Display_comms.DM600_CAL
+            ReDim .in_cal(7), .out_cal(7), .First_Line_CalBox(23), .Final_Line_CalBox(23)
+        End With
+        With stuff.ECODIN_PROFILE_CONFIG
+            ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
+        End With
+        With stuff.VALNOTRA1600F_DATA
+            ReDim .byte_data(39), .float_data(45), .Lin_data(31)
+        End With
         With stuff.DATA_VALNOTRA160
             ReDim .input_config_floats(15), .config_ints(7), .modbus_ints(7), .serial_number(9),
                   .CH1_low_Range(3), .CH1_High_Range(3), .CH1_low_Signal(3), .CH1_High_Signal(3), .CH1_Error_Signal(3), .CH1_Source(3), .CH1_signal(3),
