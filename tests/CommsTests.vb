@@ -117,28 +117,18 @@ Public Class CommsTests
         Dim closer As Timer = StartTests.DialogCloser()
         Try
             screen.Show()
-            Assert.True(Pump(Function() screen.ToolStripButtonWrite.Enabled))
+            Assert.True(StartTests.Pump(Function() screen.ToolStripButtonWrite.Enabled))
             screen.UpDownOut1High.Value = 18.25D
             screen.ToolStripButtonWrite.PerformClick()
-            Pump(Function() False, 1000)
+            StartTests.Pump(Function() False, 1000)
             screen.UpDownOut1High.Value = 10D
             screen.ToolStripButtonRead.PerformClick()
-            Assert.True(Pump(Function() screen.UpDownOut1High.Value = 18.25D))
+            Assert.True(StartTests.Pump(Function() screen.UpDownOut1High.Value = 18.25D))
         Finally
             closer.Stop()
             screen.Dispose()
             HIDDLLInterface.Attach(Nothing)
         End Try
     End Sub
-
-    ''' <summary>Runs the message loop, through which the screen's replies arrive, until done or the time is up.</summary>
-    Private Shared Function Pump(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 5000) As Boolean
-        Dim limit As Date = Date.Now.AddMilliseconds(ms)
-        Do Until done() OrElse Date.Now > limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Return done()
-    End Function
 
 End Class

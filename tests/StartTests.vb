@@ -1,5 +1,15 @@
 Public Class StartTests
 
+    ''' <summary>Types of form that the dialog closer leaves open (the screens under test, OnScreen).</summary>
+    Private Shared ReadOnly keepTypes As New List(Of Type)
+    ''' <summary>What the dialog closer closed, one line each: "type|caption|message".</summary>
+    Public Shared ReadOnly Closed As New List(Of String)
+    ''' <summary>When set, the next open or save file dialog is given this path and accepted (then it is cleared);
+    ''' when Nothing, a file dialog is cancelled.</summary>
+    Public Shared FileAnswer As String
+    ''' <summary>When set, a message box is answered with the button of this result (Yes, No ...) where it has one.</summary>
+    Public Shared Reply As DialogResult = DialogResult.None
+
     ''' <summary>The program's start: its settings file stands beside the exe, and Welcome (the main window) is shown.</summary>
     Public Shared Sub Start()
         Dim settings As String = IO.Path.Combine(Application.StartupPath, "SysaRex_settings.xml")
@@ -9,17 +19,91 @@ Public Class StartTests
     End Sub
 
     ''' <summary>A running timer that answers each dialog the screens open (a prompt, a warning, a message)
-    ''' by closing it, as a user pressing OK would.</summary>
+    ''' by closing it, as a user pressing OK would, and a file dialog with FileAnswer. The screens under test stay.</summary>
     Public Shared Function DialogCloser() As Timer
         Dim closer As New Timer With {.Interval = 300}
         AddHandler closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                        If f.Modal Then f.Close()
+                                        If f.Modal AndAlso f.Visible AndAlso Not keepTypes.Contains(f.GetType()) Then Answer(f)
                                     Next
                                 End Sub
         closer.Start()
         Return closer
     End Function
+
+    Private Shared Sub Answer(ByVal f As Form)
+        Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Closed.Add(f.GetType().Name & "|" & f.Text & "|" & If(message Is Nothing, "", CStr(message.GetValue(f))))
+        Dim accept As Button = Controls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+        Dim replyButton As Button = Controls(f).OfType(Of Button)().FirstOrDefault(Function(b) Reply <> DialogResult.None AndAlso (b.DialogResult = Reply OrElse b.Text.Replace("&", "") = Reply.ToString()))
+        If replyButton IsNot Nothing Then
+            replyButton.PerformClick()
+        ElseIf accept IsNot Nothing AndAlso FileAnswer IsNot Nothing Then
+            Dim name As ComboBox = Controls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+            name.Text = FileAnswer
+            FileAnswer = Nothing
+            accept.PerformClick()
+        Else
+            f.Close()
+        End If
+    End Sub
+
+    Private Shared Function Controls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
+    End Function
+
+    ''' <summary>Runs the message loop until done or the time is up.</summary>
+    Public Shared Function Pump(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 5000) As Boolean
+        Dim limit As Date = Date.Now.AddMilliseconds(ms)
+        Do Until done() OrElse Date.Now > limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return done()
+    End Function
+
+    ''' <summary>From the start, open runs what opens a screen (a menu item's PerformClick: the screen comes up with
+    ''' ShowDialog); once a T shows, act runs on it inside its modal loop, then the screen is closed. Dialogs the
+    ''' screen opens meanwhile are answered by the dialog closer (see Closed, Reply, FileAnswer; Reply and FileAnswer
+    ''' may be set before the call, for the prompts of the screen's Load, and are cleared after it). An exception of act
+    ''' (or of the screen's handlers, through Application.ThreadException) is thrown here.</summary>
+    Public Shared Sub OnScreen(Of T As Form)(ByVal open As Action, ByVal act As Action(Of T))
+        Start()
+        Closed.Clear()
+        Dim failure As Exception = Nothing, shown As Boolean = False
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) If failure Is Nothing Then failure = e.Exception
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim screen As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   If screen Is Nothing OrElse shown Then Return
+                                   shown = True
+                                   watch.Stop()
+                                   Try
+                                       Application.DoEvents()
+                                       act(screen)
+                                   Catch ex As Exception
+                                       failure = ex
+                                   Finally
+                                       screen.Close()
+                                   End Try
+                               End Sub
+        keepTypes.Add(GetType(T))
+        Dim closer As Timer = DialogCloser()
+        AddHandler Application.ThreadException, onError
+        Try
+            watch.Start()
+            open()
+        Finally
+            watch.Stop()
+            closer.Stop()
+            keepTypes.Remove(GetType(T))
+            RemoveHandler Application.ThreadException, onError
+            Reply = DialogResult.None
+            FileAnswer = Nothing
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("on " & GetType(T).Name & ": " & failure.Message, failure)
+        Assert.True(shown, GetType(T).Name & " was not shown")
+    End Sub
 
     <Fact>
     Public Sub Welcome_loads_the_settings_and_shows_them()
