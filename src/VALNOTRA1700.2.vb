@@ -14,7 +14,7 @@ Partial Public Class VALNOTRA1700
     ''' loading is held True for the whole load so the default selections below do not run change
     ''' handlers as edits.
     ''' </summary>
-    Private Sub VALNOTRA1700_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub VALNOTRA1700_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         'set timer
         Timer5.Interval = 200

@@ -774,11 +774,11 @@ there_is_a_problem:
 		Timer5.Enabled = True
 	End Sub
 
-	Private Sub ToolStripButtonFileSave_MouseEnter(sender As Object, e As EventArgs)
+	Private Sub ToolStripButtonFileSave_MouseEnter(sender As Object, e As EventArgs) Handles ToolStripButtonFileSave.MouseEnter
 		ToolStripButtonFileSave.Image = My.Resources.floppy1_blue
 	End Sub
 
-	Private Sub ToolStripButtonFileSave_MouseLeave(sender As Object, e As EventArgs)
+	Private Sub ToolStripButtonFileSave_MouseLeave(sender As Object, e As EventArgs) Handles ToolStripButtonFileSave.MouseLeave
 		ToolStripButtonFileSave.Image = My.Resources.floppy1
 	End Sub
 

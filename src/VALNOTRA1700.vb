@@ -13,7 +13,7 @@ Partial Class VALNOTRA1700
     ''' <summary>
     ''' Runs only for a close that was not cancelled; it releases the port and stops polling.
     ''' </summary>
-    Private Sub VALNOTRA1700_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub VALNOTRA1700_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         USB_FTDI.Close_Port()
         Timer1.Enabled = False
         Timerscan.Enabled = False
@@ -22,7 +22,7 @@ Partial Class VALNOTRA1700
     ''' Turns a close request into a hide: the form and its controls stay alive so the calling
     ''' window can show it again later.
     ''' </summary>
-    Private Sub VALNOTRA1700_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub VALNOTRA1700_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling here means the form is not disposed, so any state on it survives for the next
         ' time it is shown.
         e.Cancel = True

@@ -74,11 +74,11 @@ Partial Public Class VALNOTRA1720A
         End If
     End Sub
 
-    Private Sub segments1_TabIndexChanged(sender As Object, e As System.EventArgs)
+    Private Sub segments1_TabIndexChanged(sender As Object, e As System.EventArgs) Handles segments1.TabIndexChanged
 
     End Sub
 
-    Private Sub segments1_ValueChanged_1(sender As System.Object, e As System.EventArgs)
+    Private Sub segments1_ValueChanged_1(sender As System.Object, e As System.EventArgs) Handles segments1.ValueChanged
         If Not loading Then
             ' The segment count goes into inputInt(2), and the grid plot is redrawn to match.
             DATA_1.inputInt(2) = Convert.ToInt32(segments1.Value)
@@ -104,26 +104,26 @@ Partial Public Class VALNOTRA1720A
         End If
     End Sub
 
-    Private Sub Damp_rise_2_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub Damp_rise_2_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Damp_rise_2.Validating
         If (Damp_rise_2.Controls.Item(1).Text = "") Then
             Damp_rise_2.Controls.Item(1).Text = Format(Damp_rise_2.Value, "###0")
         End If
     End Sub
 
-    Private Sub Damp_rise_2_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Damp_rise_2_ValueChanged(sender As System.Object, e As System.EventArgs) Handles Damp_rise_2.ValueChanged
         If Not loading Then
             DATA_2.outAnaInt(4) = Convert.ToInt32(Damp_rise_2.Value)
             ToolStripWarning.Visible = True
         End If
     End Sub
 
-    Private Sub Damp_Fall_1_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub Damp_Fall_1_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Damp_Fall_1.Validating
         If (Damp_Fall_1.Controls.Item(1).Text = "") Then
             Damp_Fall_1.Controls.Item(1).Text = Format(Damp_Fall_1.Value, "###0")
         End If
     End Sub
 
-    Private Sub Damp_Fall_1_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Damp_Fall_1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles Damp_Fall_1.ValueChanged
         If Not loading Then
             ' outAnaInt(5) holds the fall damping, with the same rounding as the rise value.
             DATA_1.outAnaInt(5) = Convert.ToInt32(Damp_Fall_1.Value)
@@ -131,13 +131,13 @@ Partial Public Class VALNOTRA1720A
         End If
     End Sub
 
-    Private Sub Damp_Fall_2_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub Damp_Fall_2_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Damp_Fall_2.Validating
         If (Damp_Fall_2.Controls.Item(1).Text = "") Then
             Damp_Fall_2.Controls.Item(1).Text = Format(Damp_Fall_2.Value, "###0")
         End If
     End Sub
 
-    Private Sub Damp_Fall_2_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Damp_Fall_2_ValueChanged(sender As System.Object, e As System.EventArgs) Handles Damp_Fall_2.ValueChanged
         If Not loading Then
 
             DATA_2.outAnaInt(5) = Convert.ToInt32(Damp_Fall_2.Value)
@@ -146,14 +146,14 @@ Partial Public Class VALNOTRA1720A
     End Sub
 
 
-    Private Sub RadioButtonFailHigh_2_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButtonFailHigh_2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButtonFailHigh_2.CheckedChanged
         If Not loading Then
             ToolStripWarning.Visible = True
             ' Fail high is stored as 1 in expantionInt(4), and fail low as 0.
             DATA_2.expantionInt(4) = 1
         End If
     End Sub
-    Private Sub RadioButtonFailLow_1_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButtonFailLow_1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButtonFailLow_1.CheckedChanged
 
         If Not loading Then
             ToolStripWarning.Visible = True
@@ -162,14 +162,14 @@ Partial Public Class VALNOTRA1720A
         End If
     End Sub
 
-    Private Sub RadioButtonFailHigh_1_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButtonFailHigh_1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButtonFailHigh_1.CheckedChanged
         If Not loading Then
             ToolStripWarning.Visible = True
             DATA_1.expantionInt(4) = 1
         End If
     End Sub
 
-    Private Sub RadioButtonFailLow_2_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButtonFailLow_2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButtonFailLow_2.CheckedChanged
         If Not loading Then
             ToolStripWarning.Visible = True
             DATA_2.expantionInt(4) = 0
@@ -177,7 +177,7 @@ Partial Public Class VALNOTRA1720A
     End Sub
 
 
-    Private Sub ButtonScreen_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonScreen_Click_1(sender As System.Object, e As System.EventArgs) Handles ButtonScreen.Click
         ' Timer4 blinks the record icon while scanning. EventCount starts from zero for each scan.
         Timer4.Enabled = True
         EventCount = 0
@@ -196,7 +196,7 @@ Partial Public Class VALNOTRA1720A
 
     End Sub
 
-    Private Sub ButtonHalt_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonHalt_Click_1(sender As System.Object, e As System.EventArgs) Handles ButtonHalt.Click
         ' Stopping Timer4 ends the record icon blink, and the icon is set back to record8.
         Timer4.Enabled = False
         ToolStripButtonScan.Image = My.Resources.record8
@@ -230,7 +230,7 @@ Partial Public Class VALNOTRA1720A
         End If
     End Sub
 
-    Private Sub CboCH1OutputSource_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CboCH1OutputSource_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles CboCH1OutputSource.SelectedIndexChanged
         If Not loading Then
             ' Both channels' output ranges are recomputed after either channel's source changes.
             DATA_1.outAnaInt(2) = CboCH1OutputSource.SelectedIndex
@@ -293,7 +293,7 @@ Partial Public Class VALNOTRA1720A
     End Sub
 
 
-    Private Sub DataGridChannel1_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel1_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel1.CellContentClick
 
         ' Sorts rows by the signal column, smallest first.
         DataGridChannel1.Sort(DataGridChannel1.Columns(0), ListSortDirection.Ascending)
@@ -467,7 +467,7 @@ Partial Public Class VALNOTRA1720A
         End Using
     End Sub
 
-    Private Sub ScanRate_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ScanRate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles ScanRate.ValueChanged
         ' ScanRate is in minutes and Timer.Interval is in milliseconds. For example, 2 gives
         ' 120000 ms. Timer.Interval must be above zero, so 0 throws. The product must also fit an
         ' Int32, which holds up to 35791 minutes.
@@ -551,11 +551,11 @@ Partial Public Class VALNOTRA1720A
         ToolStripButtonScan.Image = My.Resources.record8
     End Sub
 
-    Private Sub ButtonScreen_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub ButtonScreen_MouseEnter(sender As Object, e As System.EventArgs) Handles ButtonScreen.MouseEnter
         ButtonScreen.Image = My.Resources.player4_green
     End Sub
 
-    Private Sub ButtonScreen_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub ButtonScreen_MouseLeave(sender As Object, e As System.EventArgs) Handles ButtonScreen.MouseLeave
         ButtonScreen.Image = My.Resources.player4
     End Sub
 

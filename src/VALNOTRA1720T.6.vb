@@ -360,7 +360,7 @@ Partial Public Class VALNOTRA1720T
         Call ConfigToEditor(2)
         ToolStripWarning.Visible = True
     End Sub
-    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         ' A click while USB_Busy is set is dropped, not queued.
         If Not USB_Busy Then
             USB_Busy = True
@@ -381,7 +381,7 @@ Partial Public Class VALNOTRA1720T
     ''' Every cal button is hidden first, and only the one that matches this preset is shown again.
     ''' A measured sample can then only be stored for the output that was just driven.
     ''' </summary>
-    Private Sub ButtonPreset20mAOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset20mAOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset20mAOut.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -400,7 +400,7 @@ Partial Public Class VALNOTRA1720T
         USB_Busy = False
         ButtonCal20mA_1.Visible = True
     End Sub
-    Private Sub ButtonPreset10_0VOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset10_0VOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset10_0VOut.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -417,7 +417,7 @@ Partial Public Class VALNOTRA1720T
         USB_Busy = False
         ButtonCal10_0V_1.Visible = True
     End Sub
-    Private Sub ButtonPresSet20mAOutCh2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPresSet20mAOutCh2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPresSet20mAOutCh2.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -435,7 +435,7 @@ Partial Public Class VALNOTRA1720T
         ButtonCal20mA_2.Visible = True
     End Sub
 
-    Private Sub ButtonPressSet10VoutCH2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPressSet10VoutCH2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPressSet10VoutCH2.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -452,7 +452,7 @@ Partial Public Class VALNOTRA1720T
         USB_Busy = False
         ButtonCal10_0V_2.Visible = True
     End Sub
-    Private Sub ButtonCal20mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal20mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20mA_1.Click
         Dim inputdata As Single
         ' An empty box gets the nominal 20.000 and a message, then the code carries on, so an
         ' empty box still writes 20.000 to the device.
@@ -481,7 +481,7 @@ Partial Public Class VALNOTRA1720T
         txtCalSample_1.Text = ""
     End Sub
 
-    Private Sub ButtonCal10_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10_0V_1.Click
         Dim inputdata As Single
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "10.000"
@@ -503,7 +503,7 @@ Partial Public Class VALNOTRA1720T
         txtCalSample_1.Text = ""
     End Sub
 
-    Private Sub ButtonCal20mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal20mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20mA_2.Click
         Dim inputdata As Single
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "20.000"
@@ -524,7 +524,7 @@ Partial Public Class VALNOTRA1720T
         ButtonCal20mA_2.Visible = False
         txtCalSample_2.Text = ""
     End Sub
-    Private Sub ButtonCal10_0V_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10_0V_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10_0V_2.Click
         Dim inputdata As Single
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "10.000"

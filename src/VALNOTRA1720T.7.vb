@@ -33,7 +33,7 @@ Partial Public Class VALNOTRA1720T
             ToolStripWarning.Visible = True
         End If
     End Sub
-    Private Sub saveCalToHex_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub saveCalToHex_Click(sender As System.Object, e As System.EventArgs) Handles saveCalToHex.Click
         On Error GoTo exitHere
 
         'load the calibration information from the unit
@@ -67,7 +67,7 @@ exitHere:
         Resume Next
 
     End Sub
-    Private Sub LoadCalFromHex_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub LoadCalFromHex_Click(sender As System.Object, e As System.EventArgs) Handles LoadCalFromHex.Click
         'loads the calibration infor from a hex file and downloads it to the instrument
 
         On Error GoTo exitHere
@@ -120,7 +120,7 @@ exitHere:
         MessageBox.Show("Save did not work")
         Me.Cursor = Cursors.Default
     End Sub
-    Private Sub ReadInfo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ReadInfo_Click(sender As System.Object, e As System.EventArgs) Handles ReadInfo.Click
         ' If the USB link is already busy, the click is ignored without any message.
         If USB_Busy = False Then
             USB_Busy = True
@@ -155,7 +155,7 @@ exitHere:
         lblSoftwareNumber.Text = "Software Number " + software_number
         lblCalDate.Text = "Cal Date " + cal_date
     End Sub
-    Private Sub SetCalDate_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SetCalDate_Click(sender As System.Object, e As System.EventArgs) Handles SetCalDate.Click
         ' The date uses the current culture's short date format. The device field read back is 16
         ' bytes (52..67).
         cal_date = Today.ToShortDateString
@@ -168,7 +168,7 @@ exitHere:
         USB_Busy = False
         Exit Sub
     End Sub
-    Private Sub SetSerialNumber_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SetSerialNumber_Click(sender As System.Object, e As System.EventArgs) Handles SetSerialNumber.Click
         ' Both values are zero-padded: for example, 42 becomes "000042" and variant 3 becomes
         ' "03".
         Serial_Number = Format(SerialNumber.Value, "000000")
@@ -182,12 +182,12 @@ exitHere:
         Exit Sub
     End Sub
 
-    Private Sub Damp_rise_2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Damp_rise_2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Damp_rise_2.Validating
         If Damp_rise_2.Controls(1).Text = "" Then
             Damp_rise_2.Controls(1).Text = Format(Damp_rise_2.Value, "###0")
         End If
     End Sub
-    Private Sub Damp_rise_2_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub Damp_rise_2_ValueChanged(sender As Object, e As System.EventArgs) Handles Damp_rise_2.ValueChanged
         If loading = False Then
             ' outAnaInt(4) holds rise damping and outAnaInt(5) fall damping, in whole units
             ' ("###0").
@@ -196,65 +196,65 @@ exitHere:
         End If
     End Sub
 
-    Private Sub Damp_Rise_1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Damp_Rise_1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Damp_Rise_1.Validating
         If Damp_Rise_1.Controls(1).Text = "" Then
             Damp_Rise_1.Controls(1).Text = Format(Damp_Rise_1.Value, "###0")
         End If
     End Sub
-    Private Sub Damp_Rise_1_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub Damp_Rise_1_ValueChanged(sender As Object, e As System.EventArgs) Handles Damp_Rise_1.ValueChanged
         If loading = False Then
             DATA_1.outAnaInt(4) = Damp_Rise_1.Value
             ToolStripWarning.Visible = True
         End If
     End Sub
-    Private Sub Damp_Fall_1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Damp_Fall_1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Damp_Fall_1.Validating
         If Damp_Fall_1.Controls(1).Text = "" Then
             Damp_Fall_1.Controls(1).Text = Format(Damp_Fall_1.Value, "###0")
         End If
     End Sub
-    Private Sub Damp_Fall_1_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub Damp_Fall_1_ValueChanged(sender As Object, e As System.EventArgs) Handles Damp_Fall_1.ValueChanged
         If loading = False Then
             DATA_1.outAnaInt(5) = Damp_Fall_1.Value
             ToolStripWarning.Visible = True
         End If
     End Sub
-    Private Sub Damp_Fall_2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Damp_Fall_2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Damp_Fall_2.Validating
         If Damp_Fall_2.Controls(1).Text = "" Then
             Damp_Fall_2.Controls(1).Text = Format(Damp_Fall_2.Value, "###0")
         End If
     End Sub
-    Private Sub Damp_Fall_2_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub Damp_Fall_2_ValueChanged(sender As Object, e As System.EventArgs) Handles Damp_Fall_2.ValueChanged
         If loading = False Then
             DATA_2.outAnaInt(5) = Damp_Fall_2.Value
             ToolStripWarning.Visible = True
         End If
     End Sub
-    Private Sub RadioButtonFailHigh_2_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub RadioButtonFailHigh_2_CheckedChanged(sender As Object, e As System.EventArgs) Handles RadioButtonFailHigh_2.CheckedChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             ' expantionInt(4) holds the fail mode: 1 is high and 0 is low.
             DATA_2.expantionInt(4) = 1
         End If
     End Sub
-    Private Sub RadioButtonFailLow_1_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub RadioButtonFailLow_1_CheckedChanged(sender As Object, e As System.EventArgs) Handles RadioButtonFailLow_1.CheckedChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             DATA_1.expantionInt(4) = 0
         End If
     End Sub
-    Private Sub RadioButtonFailHigh_1_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub RadioButtonFailHigh_1_CheckedChanged(sender As Object, e As System.EventArgs) Handles RadioButtonFailHigh_1.CheckedChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             DATA_1.expantionInt(4) = 1
         End If
     End Sub
-    Private Sub RadioButtonFailLow_2_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub RadioButtonFailLow_2_CheckedChanged(sender As Object, e As System.EventArgs) Handles RadioButtonFailLow_2.CheckedChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             DATA_2.expantionInt(4) = 0
         End If
     End Sub
-    Private Sub RadButtIn2TC_CheckedChanged_1(sender As Object, e As System.EventArgs)
+    Private Sub RadButtIn2TC_CheckedChanged_1(sender As Object, e As System.EventArgs) Handles RadButtIn2TC.CheckedChanged
         If loading = False Then
             ' CheckedChanged fires on both the button being cleared and the one being set, so only
             ' the newly checked button acts. Value 1 in expantionInt(0) selects thermocouple and 0
@@ -272,7 +272,7 @@ exitHere:
             End If
         End If
     End Sub
-    Private Sub RadButtIn2RTD_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub RadButtIn2RTD_CheckedChanged(sender As Object, e As System.EventArgs) Handles RadButtIn2RTD.CheckedChanged
         If loading = False Then
             If RadButtIn2RTD.Checked Then
                 cboRtdSelect_2.Visible = True
@@ -292,7 +292,7 @@ exitHere:
     ''' calibration step for that channel and level is offered. Preset 8216 pairs with write_cal
     ''' index 1, and preset 761 with index 0.
     ''' </summary>
-    Private Sub ButtonPreset10mAOut_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonPreset10mAOut_Click(sender As System.Object, e As System.EventArgs) Handles ButtonPreset10mAOut.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -310,7 +310,7 @@ exitHere:
         USB_Busy = False
         ButtonCal10mA_1.Visible = True
     End Sub
-    Private Sub ButtonPreset10mAOut_2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonPreset10mAOut_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonPreset10mAOut_2.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -328,7 +328,7 @@ exitHere:
         USB_Busy = False
         ButtonCal10mA_2.Visible = True
     End Sub
-    Private Sub ButtonPress2mAOutCH2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonPress2mAOutCH2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonPress2mAOutCH2.Click
         ButtonCal0_5mA_1.Visible = False
         Me.ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -346,7 +346,7 @@ exitHere:
         USB_Busy = False
         ButtonCal0_5mA_2.Visible = True
     End Sub
-    Private Sub ButtonPreset0_5mAOut_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonPreset0_5mAOut_Click(sender As System.Object, e As System.EventArgs) Handles ButtonPreset0_5mAOut.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -364,7 +364,7 @@ exitHere:
         USB_Busy = False
         ButtonCal0_5mA_1.Visible = True
     End Sub
-    Private Sub ButtonCal0_5mA_1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal0_5mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal0_5mA_1.Click
         Dim val As Single
         If txtCalSample_1.Text = Nothing Then
             txtCalSample_1.Text = "0.500"
@@ -387,7 +387,7 @@ exitHere:
         ButtonCal0_5mA_1.Visible = False
         txtCalSample_1.Text = ""
     End Sub
-    Private Sub ButtonCal10mA_1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal10mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal10mA_1.Click
         Dim val As Single
         If txtCalSample_1.Text = Nothing Then
             txtCalSample_1.Text = "10.0"
@@ -409,7 +409,7 @@ exitHere:
         txtCalSample_1.Text = ""
     End Sub
 
-    Private Sub ButtonCal0_5mA_2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal0_5mA_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal0_5mA_2.Click
         Dim val As Single
         If txtCalSample_2.Text = Nothing Then
             txtCalSample_2.Text = "0.5"
@@ -431,7 +431,7 @@ exitHere:
         txtCalSample_2.Text = ""
     End Sub
 
-    Private Sub ButtonCal10mA_2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal10mA_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal10mA_2.Click
         Dim val As Single
         If txtCalSample_2.Text = Nothing Then
             txtCalSample_2.Text = "10.0"
@@ -451,7 +451,7 @@ exitHere:
         ButtonCal10mA_2.Visible = False
         txtCalSample_2.Text = ""
     End Sub
-    Private Sub ButtonFactoryReset_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonFactoryReset_Click(sender As System.Object, e As System.EventArgs) Handles ButtonFactoryReset.Click
         Dim response As Object
         response = MsgBox("Reset Device to Factory Default", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Reset")
         ' Any answer other than No goes ahead, and the defaults are then written to the device
@@ -463,7 +463,7 @@ exitHere:
         DefaultToEditor()
         ToolStripButtonWrite_Click(1, Nothing)
     End Sub
-    Private Sub User_default_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub User_default_Click(sender As System.Object, e As System.EventArgs) Handles User_default.Click
         ' Moving focus first lets the control that had focus run its Validating handler before the
         ' defaults are loaded.
         txtTagNumber1.Focus()
@@ -488,7 +488,7 @@ exitHere:
         TempIn_1.Text = " "
         TempIn_2.Text = " "
     End Sub
-    Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
         If writeicon = True Then
             ButtonWrite.Image = My.Resources.download61_blue
         Else
@@ -507,7 +507,7 @@ exitHere:
         Timer2.Enabled = False
         ButtonWrite.Image = My.Resources.download61
     End Sub
-    Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs) Handles Timer3.Tick
         If readicon = True Then
             ButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
@@ -523,7 +523,7 @@ exitHere:
         Timer3.Enabled = False
         ButtonRead.Image = My.Resources.upload36
     End Sub
-    Private Sub Timer4_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer4_Tick(sender As System.Object, e As System.EventArgs) Handles Timer4.Tick
         If recordicon = True Then
             ToolStripButtonScan.Image = My.Resources.record8red
         Else
@@ -576,13 +576,13 @@ exitHere:
     Private Sub READPROCESS_MouseLeave(sender As Object, e As System.EventArgs) Handles READPROCESS.MouseLeave
         READPROCESS.Image = My.Resources.teacherreading
     End Sub
-    Private Sub SaveDeviceToFileToolStripMenuItem_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub SaveDeviceToFileToolStripMenuItem_MouseEnter(sender As Object, e As System.EventArgs) Handles SaveDeviceToFileToolStripMenuItem.MouseEnter
         SaveDeviceToFileToolStripMenuItem.Image = My.Resources.floppy1_blue
     End Sub
-    Private Sub SaveDeviceToFileToolStripMenuItem_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub SaveDeviceToFileToolStripMenuItem_MouseLeave(sender As Object, e As System.EventArgs) Handles SaveDeviceToFileToolStripMenuItem.MouseLeave
         SaveDeviceToFileToolStripMenuItem.Image = My.Resources.floppy1
     End Sub
-    Private Sub Timer6_Tick(sender As Object, e As System.EventArgs)
+    Private Sub Timer6_Tick(sender As Object, e As System.EventArgs) Handles Timer6.Tick
         ' The power icon alternates between red and blank on each tick.
         If nopower = True Then
             lblDevicePowered.Image = My.Resources.power26_red
@@ -591,16 +591,16 @@ exitHere:
         End If
         nopower = Not nopower
     End Sub
-    Private Sub User_default_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub User_default_MouseEnter(sender As Object, e As System.EventArgs) Handles User_default.MouseEnter
         ' At 300 ms per tick the reset icon alternates between its two red images every 300 ms.
         Timer5.Interval = 300
         Timer5.Enabled = True
     End Sub
-    Private Sub User_default_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub User_default_MouseLeave(sender As Object, e As System.EventArgs) Handles User_default.MouseLeave
         Timer5.Enabled = False
         User_default.Image = My.Resources.reset_1
     End Sub
-    Private Sub Timer5_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer5_Tick(sender As System.Object, e As System.EventArgs) Handles Timer5.Tick
         If reseticon = True Then
             User_default.Image = My.Resources.reset_1_red
         Else

@@ -242,7 +242,7 @@ Partial Public Class VALNOTRA1750
 
     End Sub
 
-    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
         PanelCalibration.Visible = False
     End Sub
 
@@ -570,7 +570,7 @@ Partial Public Class VALNOTRA1750
         ButtonCal0VIn_2.Visible = False
     End Sub
 
-    Private Sub ButtonCal10VIn_2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10VIn_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonCal10VIn_2.Click
         USB_Timeout()
         USB_Busy = True
         initiliseUsbTimeout()
@@ -590,7 +590,7 @@ Partial Public Class VALNOTRA1750
         ButtonCal50VIn_2.Visible = False
     End Sub
 
-    Private Sub ButtonCal20mAIn_2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal20mAIn_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonCal20mAIn_2.Click
         USB_Timeout()
         USB_Busy = True
         initiliseUsbTimeout()
@@ -600,7 +600,7 @@ Partial Public Class VALNOTRA1750
         ButtonCal20mAIn_2.Visible = False
     End Sub
 
-    Private Sub ButtonCal50mAIn_2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal50mAIn_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonCal50mAIn_2.Click
         USB_Timeout()
         USB_Busy = True
         initiliseUsbTimeout()
@@ -615,7 +615,7 @@ Partial Public Class VALNOTRA1750
     ''' 0 to 10 V defaults before calibrating. The wait cursor covers the write, which runs on the
     ''' UI thread.
     ''' </summary>
-    Private Sub ButtonCalVoltageIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalVoltageIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalVoltageIn.Click
         Cursor = Cursors.WaitCursor
         ButtonCal20mAIn_1.Visible = False
         ButtonCal50mAIn_1.Visible = False
@@ -651,7 +651,7 @@ Partial Public Class VALNOTRA1750
     ''' Same sequence as ButtonCalCurrent_1_Click: shows the current points, hides the voltage and 0
     ''' V points, and writes 4 to 20 mA defaults to config block 1.
     ''' </summary>
-    Private Sub ButtonCalCurrentIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalCurrentIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalCurrentIn.Click
         ButtonCal20mAIn_1.Visible = True
         ButtonCal50mAIn_1.Visible = True
         ButtonCal10VIn_1.Visible = False
@@ -686,7 +686,7 @@ Partial Public Class VALNOTRA1750
     ''' Replaces the editor with factory defaults and, when no other operation is active, writes
     ''' them to both config blocks 1 and 2.
     ''' </summary>
-    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
         DefaultToEditor()
         Cursor = Cursors.WaitCursor
         ' The editor is refreshed from the defaults before EditorToConfig reads it back, so the

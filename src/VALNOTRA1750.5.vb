@@ -3,7 +3,7 @@ Imports System.Threading
 Partial Public Class VALNOTRA1750
     Inherits Form
 
-    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         ' Skips the read entirely while another USB operation has set USB_Busy; nothing is queued.
         If USB_Busy = False Then
 
@@ -20,7 +20,7 @@ Partial Public Class VALNOTRA1750
     ''' Drives channel 1 to a preset output and shows only the matching calibration button, so a
     ''' measured value can be sent only for the preset just set.
     ''' </summary>
-    Private Sub ButtonPreset2mAOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset2mAOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset0_5mAOut.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -39,7 +39,7 @@ Partial Public Class VALNOTRA1750
     End Sub
 
 
-    Private Sub ButtonPreset20mAOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset20mAOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset20mAOut.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -57,7 +57,7 @@ Partial Public Class VALNOTRA1750
         ButtonCal20mA_1.Visible = True
     End Sub
 
-    Private Sub ButtonPreset10_0VOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset10_0VOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset10_0VOut.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -76,7 +76,7 @@ Partial Public Class VALNOTRA1750
         ButtonCal10_0V_1.Visible = True
     End Sub
 
-    Private Sub ButtonPress2mAOutCH2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPress2mAOutCH2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPress0_5mAOutCH2.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -95,7 +95,7 @@ Partial Public Class VALNOTRA1750
 
     End Sub
 
-    Private Sub ButtonPresSet20mAOutCh2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPresSet20mAOutCh2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPresSet20mAOutCh2.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -114,7 +114,7 @@ Partial Public Class VALNOTRA1750
 
     End Sub
 
-    Private Sub ButtonPressSet10VoutCH2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPressSet10VoutCH2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPressSet10VoutCH2.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -132,7 +132,7 @@ Partial Public Class VALNOTRA1750
         ButtonCal10_0V_2.Visible = True
 
     End Sub
-    Private Sub ButtonCal2mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal2mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal0_5mA_1.Click
         Dim inputcodeavalue As Single
         ' An empty box gets the default, which is then checked and written without asking again.
         If txtCalSample_1.Text = vbNullString Then
@@ -160,7 +160,7 @@ Partial Public Class VALNOTRA1750
         End If
     End Sub
 
-    Private Sub ButtonCal20mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal20mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20mA_1.Click
         Dim inputcodeavalue As Single
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "20.000"
@@ -184,7 +184,7 @@ Partial Public Class VALNOTRA1750
         End If
     End Sub
 
-    Private Sub ButtonCal10_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10_0V_1.Click
         Dim inputcodeavalue As Single
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "10.000"
@@ -206,7 +206,7 @@ Partial Public Class VALNOTRA1750
         End If
     End Sub
 
-    Private Sub ButtonCal2mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal2mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal0_5mA_2.Click
         Dim inputcodeavalue As Single
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "0.5"
@@ -229,7 +229,7 @@ Partial Public Class VALNOTRA1750
         End If
     End Sub
 
-    Private Sub ButtonCal20mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal20mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20mA_2.Click
         Dim inputcodeavalue As Single
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "20.000"
@@ -252,7 +252,7 @@ Partial Public Class VALNOTRA1750
         End If
     End Sub
 
-    Private Sub ButtonCal10_0V_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10_0V_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10_0V_2.Click
         Dim inputcodeavalue As Single
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "10.000"
@@ -370,7 +370,7 @@ err1:
 
     End Sub
 
-    Private Sub ButtonPreset10mAOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset10mAOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset10mAOut.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -390,7 +390,7 @@ err1:
         ButtonCal10mA_1.Visible = True
     End Sub
 
-    Private Sub ButtonPreset10mAOut2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset10mAOut2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset10mAOut2.Click
         ButtonCal0_5mA_1.Visible = False
         ButtonCal0_5mA_2.Visible = False
         ButtonCal10_0V_1.Visible = False
@@ -410,7 +410,7 @@ err1:
     End Sub
 
 
-    Private Sub ButtonCal10mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10mA_1.Click
         Dim inputcodeavalue As Single
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "10.0"
@@ -433,7 +433,7 @@ err1:
     End Sub
 
     '10mA cal
-    Private Sub ButtonCal10mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10mA_2.Click
         Dim inputcodeavalue As Single
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "10.0"
@@ -455,7 +455,7 @@ err1:
         End If
     End Sub
 
-    Private Sub saveCalToHex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub saveCalToHex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveCalToHex.Click
         On Error GoTo error1
         ' cmdReadCal_Click does not use its arguments and reads channel 1 only. While USB_Busy is
         ' set it skips the read, and the file gets whatever cal_hex_buffer already held.
@@ -497,7 +497,7 @@ End Sub
 ''' The file has no 4-byte lead and must match cal_hex_buffer as filled by
 ''' DataInBuffer_To_Cal_Array: channel 1 floats in bytes 0 to 127, channel 2 in bytes 128 to 255.
 ''' </summary>
-Private Sub LoadCalFromHex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+Private Sub LoadCalFromHex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCalFromHex.Click
         On Error GoTo error1
         
         Dim filepathname As String
@@ -572,7 +572,7 @@ error1:
 
 
 
-    Private Sub ReadInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadInfo.Click
         If USB_Busy = False Then
 
             USB_Busy = True
@@ -585,7 +585,7 @@ error1:
 
     End Sub
 
-    Private Sub SetSerialNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetSerialNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetSerialNumber.Click
         ' Zero-padded to six digits, so 42 becomes "000042"; the variant is padded to two, so 7
         ' becomes "07".
         Serial_Number = Format(SerialNumber.Value, "000000")
@@ -601,7 +601,7 @@ error1:
 
     End Sub
 
-    Private Sub SetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetCalDate.Click
         ' ToShortDateString follows the PC's regional settings, so the same day is stored in
         ' different formats on differently configured machines.
         cal_date = Today.ToShortDateString

@@ -449,7 +449,7 @@ err:
         DATA_2.outAnaValue(4) = UpDownOut2Low.Value
         ToolStripWarning.Visible = True
     End Sub
-    Private Sub upDownOut1Low_GotFocus(sender As System.Object, e As System.EventArgs)
+    Private Sub upDownOut1Low_GotFocus(sender As System.Object, e As System.EventArgs) Handles upDownOut1Low.GotFocus
         If loading = True Then Exit Sub
 
     End Sub

@@ -53,7 +53,7 @@ Partial Public Class VALNOTRA2000
     ''' Polls for the adapter. The timer is stopped while the check runs and restarted at the end,
     ''' so the next interval counts from the end of this tick, whichever branch was taken.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Dim detect_present As Byte
 
@@ -107,7 +107,7 @@ Partial Public Class VALNOTRA2000
 
     End Sub
 
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
 
     End Sub
 
