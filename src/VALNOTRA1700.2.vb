@@ -718,4 +718,40 @@ Partial Public Class VALNOTRA1700
     End Sub
 
 
+
+    ''' <summary>
+    ''' Record START and STOP, as on VALNOTRA1610: START numbers the rows from zero and runs start_scan
+    ''' (header row, first reading, Timerscan at the rate chosen in minutes); STOP ends the timed
+    ''' readings.
+    ''' </summary>
+    Private Sub ButtonScreen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonScreen.Click
+        EventCount = 0
+        LabelMonitor.Text = "RECORDING"
+        LabelMonitor.ForeColor = Color.Red
+        Timerscan.Interval = NumUpDownScanRate.Value * 60000
+        start_scan()
+        ToolStripButtonScan.ForeColor = Color.Black
+        PanelMonitor.Visible = True
+        ButtonHalt.Visible = True
+        ButtonScreen.Visible = False
+        ButtonHalt.Focus()
+    End Sub
+
+    Private Sub ButtonHalt_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonHalt.Click
+        PanelMonitor.Visible = False
+        ButtonHalt.Visible = False
+        ButtonScreen.Visible = False
+        Timerscan.Enabled = False
+        LabelMonitor.ForeColor = Color.Black
+    End Sub
+
+    ''' <summary>The factory set into the editor and on to the device, as VALNOTRA160's FACTORY RESET does.</summary>
+    Private Sub ButtonFactoryReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonFactoryReset.Click
+        DefaultToEditor()
+        ToolStripButtonWrite_Click(1, Nothing)
+    End Sub
+
+    Private Sub ToolStripButtonHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonHelp.Click
+        MessageBox.Show("For additional help please refer to suppliers web site for the latest issue data sheet and user manual. Web site address is printed on the product label.")
+    End Sub
 End Class

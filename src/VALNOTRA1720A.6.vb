@@ -655,4 +655,23 @@ Partial Public Class VALNOTRA1720A
         reseticon = Not reseticon
 
     End Sub
+
+    ''' <summary>File menu: both channels' configuration to an XML file and back, as the quick memory does.</summary>
+    Private Sub SaveDeviceToFileToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SaveDeviceToFileToolStripMenuItem.Click
+        Cursor = Cursors.WaitCursor
+        txtTagNumber1.Focus()
+        EditorToConfig(1)
+        EditorToConfig(2)
+        Save_Xml(False, VALNOTRA1720_MODEL)
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub WriteFileToDeviceToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles WriteFileToDeviceToolStripMenuItem.Click
+        Cursor = Cursors.WaitCursor
+        get_xml(False, VALNOTRA1720_MODEL)
+        ConfigToEditor(1)
+        ConfigToEditor(2)
+        Cursor = Cursors.Default
+        ToolStripWarning.Visible = True
+    End Sub
 End Class

@@ -614,4 +614,96 @@ exitHere:
     Private Sub ExitForm_MouseLeave(sender As Object, e As System.EventArgs) Handles ExitForm.MouseLeave
         ExitForm.Image = My.Resources.power26
     End Sub
+    Private Sub Calibration_Click(sender As System.Object, e As System.EventArgs) Handles Calibration.Click
+        PanelCalibration.Visible = True
+    End Sub
+    Private Sub ExitCal_Click(sender As System.Object, e As System.EventArgs) Handles ExitCal.Click
+        PanelCalibration.Visible = False
+    End Sub
+    ''' <summary>
+    ''' Input self-calibration of one point, as on VALNOTRA1750: the device measures the signal applied
+    ''' and keeps it as CalValue(point), which calToEditor shows (0 100R, 1 300R, 2 0 mV, 3 200 mV,
+    ''' 4 SW 0 %, 5 SW 100 %). The button is hidden until a range button shows it again.
+    ''' </summary>
+    Private Sub self_cal_point(ByVal channel As Byte, ByVal point As Byte, ByVal button As Button)
+        USB_Timeout()
+        USB_Busy = True
+        initiliseUsbTimeout()
+        BLOCK_ADDRESS = 0
+        WriteComms.self_cal(channel, point, VendorID, ProductID)
+        USB_Busy = False
+        button.Visible = False
+    End Sub
+    Private Sub ButtonCal_100R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_100R.Click
+        self_cal_point(1, 0, ButtonCal_100R)
+    End Sub
+    Private Sub ButtonCal_300R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_300R.Click
+        self_cal_point(1, 1, ButtonCal_300R)
+    End Sub
+    Private Sub Button_0mV_Click(sender As System.Object, e As System.EventArgs) Handles Button_0mV.Click
+        self_cal_point(1, 2, Button_0mV)
+    End Sub
+    Private Sub ButtonCal_200mV_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_200mV.Click
+        self_cal_point(1, 3, ButtonCal_200mV)
+    End Sub
+    Private Sub Button_SW_0_Click(sender As System.Object, e As System.EventArgs) Handles Button_SW_0.Click
+        self_cal_point(1, 4, Button_SW_0)
+    End Sub
+    Private Sub Button_SW100_Click(sender As System.Object, e As System.EventArgs) Handles Button_SW100.Click
+        self_cal_point(1, 5, Button_SW100)
+    End Sub
+    Private Sub ButtonCal_100R_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_100R_2.Click
+        self_cal_point(2, 0, ButtonCal_100R_2)
+    End Sub
+    Private Sub ButtonCal_300R_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_300R_2.Click
+        self_cal_point(2, 1, ButtonCal_300R_2)
+    End Sub
+    Private Sub ButtonCal_0mV_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_0mV_2.Click
+        self_cal_point(2, 2, ButtonCal_0mV_2)
+    End Sub
+    Private Sub ButtonCal_200mV_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_200mV_2.Click
+        self_cal_point(2, 3, ButtonCal_200mV_2)
+    End Sub
+    Private Sub ButtonSW2_0_Click(sender As System.Object, e As System.EventArgs) Handles ButtonSW2_0.Click
+        self_cal_point(2, 4, ButtonSW2_0)
+    End Sub
+    Private Sub ButtonSW2_100_Click(sender As System.Object, e As System.EventArgs) Handles ButtonSW2_100.Click
+        self_cal_point(2, 5, ButtonSW2_100)
+    End Sub
+    ''' <summary>
+    ''' The input range buttons of the calibration panel (as VALNOTRA1750's SET VOLTAGE / CURRENT I/P):
+    ''' both channels take the defaults of the range, written to the device before its points are
+    ''' calibrated: resistance (RTD, the editor defaults), mV or slide wire.
+    ''' </summary>
+    Private Sub ButtonCalResistanceIn_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCalResistanceIn.Click
+        DefaultToEditor()
+        ToolStripButtonWrite_Click(1, Nothing)
+    End Sub
+    Private Sub ButtonCalmV_In_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCalmV_In.Click
+        mV_CAL_1()
+        mV_CAL_2()
+        ToolStripButtonWrite_Click(1, Nothing)
+    End Sub
+    Private Sub ButtonCalSW_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCalSW.Click
+        SW_CAL_1()
+        SW_CAL_2()
+        ToolStripButtonWrite_Click(1, Nothing)
+    End Sub
+    ''' <summary>File menu: both channels' configuration to an XML file and back, as the quick memory does.</summary>
+    Private Sub SaveDeviceToFileToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SaveDeviceToFileToolStripMenuItem.Click
+        Me.Cursor = Cursors.WaitCursor
+        txtTagNumber1.Focus()
+        EditorToConfig(1)
+        EditorToConfig(2)
+        Save_Xml(False, VALNOTRA1720_MODEL)
+        Me.Cursor = Cursors.Default
+    End Sub
+    Private Sub WriteFileToDeviceToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles WriteFileToDeviceToolStripMenuItem.Click
+        Me.Cursor = Cursors.WaitCursor
+        get_xml(False, VALNOTRA1720_MODEL)
+        ConfigToEditor(1)
+        ConfigToEditor(2)
+        Me.Cursor = Cursors.Default
+        ToolStripWarning.Visible = True
+    End Sub
 End Class

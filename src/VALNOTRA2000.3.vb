@@ -107,8 +107,13 @@ Partial Public Class VALNOTRA2000
 
     End Sub
 
+    ''' <summary>Reads the device's registers and shows its settings (config_to_editor, which nothing called).</summary>
     Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
+        If device_to_my_registers() Then config_to_editor()
+    End Sub
 
+    Private Sub ToolStripButton1_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        Close()
     End Sub
 
     ''' <summary>

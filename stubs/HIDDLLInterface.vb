@@ -2,9 +2,11 @@
 ' members the HID screens call, with one simulated HID device behind them, attached by
 ' SYSAREX_DEVICE = "HID:<PID hex>[:<version>]" (VID 2047; PID 088F, 0866 or 08A1; version 256
 ' single or 257 dual output). The device answers the 558-byte messages of ReadComms/WriteComms:
-' 104 read (block 0 live process floats, other blocks what 123 wrote there), 123 write block
-' (ack &HFA), other commands ack with code Or &H80; each reply goes to the host form's OnRead,
-' nine 64-byte reports, CRCs as the code computes them.
+' 104 read (block 0 live process floats, other blocks what was written there), 123 write block
+' (ack &HFA); 23 output preset, 24 output cal point, 25 input self-cal point (the live input kept
+' in the calibration block 2), 32 cal date and 33 serial number (kept in the information block 4)
+' ack with code Or &H80; each reply goes to the host form's OnRead, nine 64-byte reports, CRCs as
+' the code computes them.
 Imports System.Runtime.CompilerServices
 
 Public Module HIDDLLInterface
@@ -17,6 +19,9 @@ Public Module HIDDLLInterface
     Private ReadOnly incoming As New List(Of Byte)
     Private ReadOnly reports As New Queue(Of Byte())
     Private ReadOnly images As New Dictionary(Of Integer, Byte())
+    Private ReadOnly presets As New Dictionary(Of Integer, Single)
+    ''' <summary>Output calibration point -> entry of the output table (expCalvalue) of a VALNOTRA17x0 channel.</summary>
+    Private ReadOnly outputCalEntry As Integer() = {2, 4, 6, 15}
 
     Sub New()
         Attach(Environment.GetEnvironmentVariable("SYSAREX_DEVICE"))
@@ -27,7 +32,14 @@ Public Module HIDDLLInterface
         Dim parts() As String = If(setting, "").Split(":"c)
         PID = If(parts(0) = "HID" AndAlso parts.Length > 1, CInt(Val("&H" & parts(1))), 0)
         Version = If(parts.Length > 2, CInt(Val(parts(2))), 256)
+        images.Clear()
+        presets.Clear()
     End Sub
+
+    ''' <summary>The output preset the device drives on channel (0 or 1), NaN when none was set.</summary>
+    Public Function Preset(ByVal channel As Integer) As Single
+        Return If(presets.ContainsKey(channel), presets(channel), Single.NaN)
+    End Function
 
     ''' <summary>USB device IDs of the attached simulated HID device (empty when none).</summary>
     Public Function DeviceIDs() As ArrayList
@@ -113,6 +125,17 @@ Public Module HIDDLLInterface
         Return SimDevice.Crc16(m, start, last - start + 1) = m(at) * 256 + m(at + 1)
     End Function
 
+    ''' <summary>The bytes of block of channel as the device holds them (zeros until written).</summary>
+    Private Function Image(ByVal channel As Integer, ByVal block As Integer) As Byte()
+        Dim key As Integer = channel * 65536 + block
+        If Not images.ContainsKey(key) Then images(key) = New Byte(546) {}
+        Return images(key)
+    End Function
+
+    Private Function LiveFloat(ByVal i As Integer) As Single
+        Return CSng(10 * (i + 1) + Math.Sin(DateTime.Now.TimeOfDay.TotalSeconds / 10 + i))
+    End Function
+
     Private Sub Answer(ByVal m() As Byte)
         If Not (CrcOk(m, 0, 199, 551) AndAlso CrcOk(m, 200, 399, 553) AndAlso CrcOk(m, 400, 549, 555)) Then Exit Sub
         Dim r(557) As Byte, key As Integer = m(0) * 65536 + m(2) * 256 + m(3)
@@ -122,9 +145,8 @@ Public Module HIDDLLInterface
                 r(1) = &H68
                 Dim count As Integer = Math.Min(m(4) * 256 + m(5), 547)
                 If key Mod 65536 = 0 Then
-                    Dim t As Double = DateTime.Now.TimeOfDay.TotalSeconds
                     For i As Integer = 0 To count \ 4 - 1
-                        BitConverter.GetBytes(CSng(10 * (i + 1) + Math.Sin(t / 10 + i))).CopyTo(r, 4 + i * 4)
+                        BitConverter.GetBytes(LiveFloat(i)).CopyTo(r, 4 + i * 4)
                     Next
                 ElseIf images.ContainsKey(key) Then
                     Array.Copy(images(key), 0, r, 4, count)
@@ -133,6 +155,25 @@ Public Module HIDDLLInterface
                 images(key) = m.Skip(7).Take(547).ToArray()
                 r(1) = &HFA : r(2) = 1
             Case Else
+                Dim value As Single = BitConverter.ToSingle(m, 7)
+                Select Case m(1)
+                    Case 23
+                        presets(m(0)) = value
+                    Case 24
+                        ' VALNOTRA160: one table of both channels read from channel 1, the point is its
+                        ' entry; VALNOTRA17x0: each channel's own output table.
+                        If PID = &H8A1 AndAlso m(5) < 32 Then
+                            BitConverter.GetBytes(value).CopyTo(Image(0, 2), m(5) * 4)
+                        ElseIf m(5) < outputCalEntry.Length Then
+                            BitConverter.GetBytes(value).CopyTo(Image(m(0), 2), 64 + outputCalEntry(m(5)) * 4)
+                        End If
+                    Case 25
+                        If m(7) < 16 Then BitConverter.GetBytes(LiveFloat(1)).CopyTo(Image(m(0), 2), m(7) * 4)
+                    Case 32
+                        Array.Copy(m, 7, Image(0, 4), 48, 16)
+                    Case 33
+                        Array.Copy(m, 7, Image(0, 4), 0, 6)
+                End Select
                 r(1) = m(1) Or &H80 : r(2) = 1
         End Select
         For Each part In {(0, 199, 551), (200, 399, 553), (400, 549, 555)}
