@@ -10,7 +10,7 @@ Partial Public Class Welcome
     ''' that form's constructor and Load run. ShowDialog is modal, so this handler does not return
     ''' until that screen closes.
     ''' </summary>
-    Private Sub VALNOTRA1603TCToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1603TCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1603TC.Click
         loading = True
         Dim welcome As New VALNOTRA1603TC
         welcome.ShowDialog()
@@ -18,7 +18,7 @@ Partial Public Class Welcome
 
     End Sub
 
-    Public Sub VALNOTRA1605PToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1605PToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1605P.Click
         loading = True
         Dim welcome As New VALNOTRA1605P
         welcome.ShowDialog()
@@ -26,7 +26,7 @@ Partial Public Class Welcome
     End Sub
 
 
-    Public Sub VALNOTRA1605TC_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1605TC_Click(sender As Object, e As EventArgs) Handles VALNOTRA1605TC.Click
         loading = True
         Dim welcome As New VALNOTRA1605TC
         welcome.ShowDialog()
@@ -222,12 +222,12 @@ Partial Public Class Welcome
 
     End Sub
 
-    Private Sub VALNOTRA206CWToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA206CWToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA206CWToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA206CW
         welcome.ShowDialog()
     End Sub
-    Private Sub VALNOTRA1605TH_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1605TH_Click(sender As Object, e As EventArgs) Handles VALNOTRA1605TH.Click
         loading = True
         Dim welcome As New VALNOTRA1605_TH
         welcome.ShowDialog()
@@ -275,21 +275,21 @@ Partial Public Class Welcome
 
     End Sub
 
-    Private Sub VALNOTRA210ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA210ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA210ToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA210
         welcome.ShowDialog()
 
     End Sub
 
-    Public Sub VALNOTRA210XToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA210XToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA210XToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA210ATEX
         welcome.ShowDialog()
 
     End Sub
 
-    Public Sub VALNOTRA310ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA310ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA310ToolStripMenuItem.Click
 
         loading = True
         Dim welcome As New VALNOTRA310
@@ -297,7 +297,7 @@ Partial Public Class Welcome
 
     End Sub
 
-    Public Sub VALNOTRA310XToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA310XToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA310XToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA310ATEX
         welcome.ShowDialog()
@@ -334,61 +334,61 @@ Partial Public Class Welcome
         welcome.ShowDialog()
     End Sub
 
-    Private Sub DM650TM_Click(sender As Object, e As EventArgs)
+    Private Sub DM650TM_Click(sender As Object, e As EventArgs) Handles DM650TM.Click
         loading = True
         Dim welcome As New DM650TM
         welcome.ShowDialog()
     End Sub
 
-    Private Sub DM650HM_Click(sender As Object, e As EventArgs)
+    Private Sub DM650HM_Click(sender As Object, e As EventArgs) Handles DM650HM.Click
         loading = True
         Dim welcome As New DM650HM
         welcome.ShowDialog()
     End Sub
 
-    Private Sub DM650LP_Click(sender As Object, e As EventArgs)
+    Private Sub DM650LP_Click(sender As Object, e As EventArgs) Handles DM650LP.Click
         loading = True
         Dim welcome As New DM650LP
         welcome.ShowDialog()
     End Sub
 
-    Private Sub DM670TM_Click(sender As Object, e As EventArgs)
+    Private Sub DM670TM_Click(sender As Object, e As EventArgs) Handles DM670TM.Click
         loading = True
         Dim welcome As New DM670TM
         welcome.ShowDialog()
     End Sub
 
-    Private Sub DM670PM_Click(sender As Object, e As EventArgs)
+    Private Sub DM670PM_Click(sender As Object, e As EventArgs) Handles DM670PM.Click
         loading = True
         Dim welcome As New DM670PM
         welcome.ShowDialog()
     End Sub
 
-    Private Sub DM650RT_Click(sender As Object, e As EventArgs)
+    Private Sub DM650RT_Click(sender As Object, e As EventArgs) Handles DM650RT.Click
         loading = True
         Dim welcome As New DM650RT
         welcome.ShowDialog()
     End Sub
 
-    Private Sub DM650VI_Click(sender As Object, e As EventArgs)
+    Private Sub DM650VI_Click(sender As Object, e As EventArgs) Handles DM650VI.Click
         loading = True
         Dim welcome As New DM650VI
         welcome.ShowDialog()
     End Sub
 
-    Private Sub DM650PM_Click(sender As Object, e As EventArgs)
+    Private Sub DM650PM_Click(sender As Object, e As EventArgs) Handles DM650PM.Click
         loading = True
         Dim welcome As New DM650PM
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1615ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1615ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1615ToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA1615
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA315ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA315ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA315ToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA315
         welcome.ShowDialog()
@@ -397,7 +397,7 @@ Partial Public Class Welcome
     ''' The model and its description are assigned before VALNOTRA206P is constructed, so they already
     ''' hold the VALNOTRA106P values while that form is created and loaded.
     ''' </summary>
-    Private Sub VALNOTRA106P_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA106P_Click(sender As Object, e As EventArgs) Handles VALNOTRA106P.Click
         SELECTED_MODEL = VALNOTRA106P_MODEL
         SELECTED_MODEL_DESCRIPTION = VALNOTRA106P_TITLE
 
@@ -406,7 +406,7 @@ Partial Public Class Welcome
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1400VI_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1400VI_Click(sender As Object, e As EventArgs) Handles VALNOTRA1400VI.Click
         loading = True
         Dim welcome As New VALNOTRA1400VI
         welcome.ShowDialog()
@@ -419,7 +419,7 @@ Partial Public Class Welcome
     End Sub
 
 
-    Public Sub VALNOTRA320ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA320ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA320ToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA320ATEX
         welcome.ShowDialog()
@@ -442,123 +442,333 @@ Partial Public Class Welcome
 
     End Sub
 
-    Public Sub VALNOTRA1600FToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1600FToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1600F.Click, VALNOTRA1600F_2.Click
         loading = True
         Dim welcome As New VALNOTRA1600F_BASIC
         welcome.ShowDialog()
     End Sub
 
-    Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1600F_Frequency.Click, VALNOTRA1600F_Frequency_2.Click
         loading = True
         Dim welcome As New VALNOTRA1600F
         welcome.ShowDialog()
     End Sub
 
-    Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click_1(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles VALNOTRA1600FCounter.Click, VALNOTRA1600FCounter_2.Click
         loading = True
         Dim welcome As New VALNOTRA1600F_COUNTER
         welcome.ShowDialog()
     End Sub
 
-    Public Sub TemperatureConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub TemperatureConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TemperatureConditionerToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA1600T
         welcome.ShowDialog()
     End Sub
 
-    Public Sub ProcessSignalConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub ProcessSignalConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProcessSignalConditionerToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA1600T_PRO
         welcome.ShowDialog()
     End Sub
 
-    Public Sub BasicSetupToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Public Sub BasicSetupToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles BasicSetupToolStripMenuItem1.Click
         loading = True
         Dim welcome As New VALNOTRA1600VI
         welcome.ShowDialog()
     End Sub
 
-    Public Sub AdvancedSetupToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Public Sub AdvancedSetupToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AdvancedSetupToolStripMenuItem1.Click
         loading = True
         Dim welcome As New VALNOTRA1600VI_AVA
         welcome.ShowDialog()
     End Sub
 
-    Public Sub VALNOTRA1720ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1720ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1720ToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA1720T
         welcome.ShowDialog()
     End Sub
 
-    Public Sub VALNOTRA1720AdvancedToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1720AdvancedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1720AdvancedToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA1720A
         welcome.ShowDialog()
     End Sub
 
-    Public Sub VALNOTRA1750ToolStripMenuItem_Click_1(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1750ToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles VALNOTRA1750ToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA1750
         welcome.ShowDialog()
     End Sub
 
-    Public Sub VALNOTRA1750AdvancedToolStripMenuItem_Click_1(sender As Object, e As EventArgs)
+    Public Sub VALNOTRA1750AdvancedToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles VALNOTRA1750AdvancedToolStripMenuItem.Click
         loading = True
         Dim welcome As New VALNOTRA1750_M
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1600B_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1600B_Click(sender As Object, e As EventArgs) Handles VALNOTRA1600B.Click
         loading = True
         Dim welcome As New VALNOTRA1600B
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1610_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1610_Click(sender As Object, e As EventArgs) Handles VALNOTRA1610.Click
         loading = True
         Dim welcome As New VALNOTRA1610
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1636_2_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1636_2_Click(sender As Object, e As EventArgs) Handles VALNOTRA1636_2.Click, VALNOTRA1636.Click
         loading = True
         Dim welcome As New VALNOTRA1636
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1633_2_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1633_2_Click(sender As Object, e As EventArgs) Handles VALNOTRA1633_2.Click, VALNOTRA1633.Click
         loading = True
         Dim welcome As New VALNOTRA1633
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1630_2_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1630_2_Click(sender As Object, e As EventArgs) Handles VALNOTRA1630_2.Click, VALNOTRA1630.Click
         loading = True
         Dim welcome As New VALNOTRA1630
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1620_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1620_Click(sender As Object, e As EventArgs) Handles VALNOTRA1620.Click
         loading = True
         Dim welcome As New VALNOTRA1620
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA1700_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA1700_Click(sender As Object, e As EventArgs) Handles VALNOTRA1700.Click, VALNOTRA1700_2.Click
         loading = True
         Dim welcome As New VALNOTRA1700
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA710_1_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA710_1_Click(sender As Object, e As EventArgs) Handles VALNOTRA710_1.Click
         loading = True
         Dim welcome As New VALNOTRA710
         welcome.ShowDialog()
     End Sub
 
-    Private Sub VALNOTRA160_mA_Click(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA160_mA_Click(sender As Object, e As EventArgs) Handles VALNOTRA160_mA.Click
         loading = True
         Dim welcome As New VALNOTRA160
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA206P_Click(sender As Object, e As EventArgs) Handles VALNOTRA206P.Click
+        SELECTED_MODEL = Customise.VALNOTRA206P_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA206P_TITLE
+        loading = True
+        Dim welcome As New VALNOTRA206P
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA206TC_Click(sender As Object, e As EventArgs) Handles VALNOTRA206TC.Click
+        loading = True
+        Dim welcome As New VALNOTRA206TC
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA206TH_Click(sender As Object, e As EventArgs) Handles VALNOTRA206TH.Click
+        SELECTED_MODEL = Customise.VALNOTRA206TH_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA206TH_TITLE
+        loading = True
+        Dim welcome As New VALNOTRA206TH
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub TEMPERATUREToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TEMPERATUREToolStripMenuItem1.Click
+        SELECTED_MODEL = Customise.TTR200_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.TTR200
+        loading = True
+        Dim welcome As New TTR_HTR
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub PROCESSToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PROCESSToolStripMenuItem1.Click
+        SELECTED_MODEL = Customise.TTR200_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.TTR200
+        loading = True
+        Dim welcome As New TTR_PRO
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub TEMPERATUREToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TEMPERATUREToolStripMenuItem.Click
+        SELECTED_MODEL = Customise.TTC200_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.TTC200
+        loading = True
+        Dim welcome As New TTC_HTC
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub PROCESSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PROCESSToolStripMenuItem.Click
+        SELECTED_MODEL = Customise.TTC200_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.TTC200
+        loading = True
+        Dim welcome As New TTC_PRO
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub TTR200V_Click(sender As Object, e As EventArgs) Handles TTR200V.Click
+        SELECTED_MODEL = Customise.TTR200V_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.TTR200V
+        loading = True
+        Dim welcome As New TTR_HTR_V
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub TemperatureToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles TemperatureToolStripMenuItem2.Click
+        SELECTED_MODEL = Customise.HTR200_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.HTR200
+        loading = True
+        Dim welcome As New TTR_HTR
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub PROCESSToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles PROCESSToolStripMenuItem2.Click
+        SELECTED_MODEL = Customise.HTR200_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.HTR200
+        loading = True
+        Dim welcome As New TTR_PRO
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub TEMPERTUREToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TEMPERTUREToolStripMenuItem.Click
+        SELECTED_MODEL = Customise.HTR200V_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.HTR200V
+        loading = True
+        Dim welcome As New TTR_HTR_V
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub PROCESSToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles PROCESSToolStripMenuItem3.Click
+        SELECTED_MODEL = Customise.HTR200V_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.HTR200V
+        loading = True
+        Dim welcome As New HTR_PRO_V
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub HTR200TC_Click(sender As Object, e As EventArgs) Handles HTR200TC.Click
+        SELECTED_MODEL = Customise.HTC200_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.HTC200
+        loading = True
+        Dim welcome As New TTC_HTC
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub PT100Probe_Click(sender As Object, e As EventArgs) Handles PT100Probe.Click
+        loading = True
+        Dim welcome As New HTR_PT100_PROBE
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub PT100ProbeVolts_Click(sender As Object, e As EventArgs) Handles PT100ProbeVolts.Click
+        loading = True
+        Dim welcome As New HTR_PT100_PROBE_V
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub STA206P_Click(sender As Object, e As EventArgs) Handles STA206P.Click
+        loading = True
+        Dim welcome As New STA206P
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub ThermocoupleProbe_Click(sender As Object, e As EventArgs) Handles ThermocoupleProbe.Click
+        loading = True
+        Dim welcome As New HTC_PROBE_FRM
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA160_V_Click(sender As Object, e As EventArgs) Handles VALNOTRA160_V.Click
+        loading = True
+        Dim welcome As New VALNOTRA160V
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA160_M_Click(sender As Object, e As EventArgs) Handles VALNOTRA160_M.Click
+        loading = True
+        Dim welcome As New VALNOTRA160M
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA161_Click(sender As Object, e As EventArgs) Handles VALNOTRA161.Click
+        loading = True
+        Dim welcome As New VALNOTRA161
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA161DP_Click(sender As Object, e As EventArgs) Handles VALNOTRA161DP.Click
+        loading = True
+        Dim welcome As New VALNOTRA161DP
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA162_Click(sender As Object, e As EventArgs) Handles VALNOTRA162.Click
+        loading = True
+        Dim welcome As New VALNOTRA162
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA162DP_Click(sender As Object, e As EventArgs) Handles VALNOTRA162DP.Click
+        loading = True
+        Dim welcome As New VALNOTRA162DP
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA203WToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA203WToolStripMenuItem.Click
+        loading = True
+        Dim welcome As New VALNOTRA203W
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1603P_Click(sender As Object, e As EventArgs) Handles VALNOTRA1603P.Click
+        loading = True
+        Dim welcome As New VALNOTRA1603P
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VALNOTRA1603I_Click(sender As Object, e As EventArgs) Handles VALNOTRA1603I.Click
+        loading = True
+        Dim welcome As New VALNOTRA1603I
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub Temperature_VALNOTRA180xR_Click(sender As Object, e As EventArgs) Handles Temperature_VALNOTRA180xR.Click
+        SELECTED_MODEL = Customise.VALNOTRA1800XR_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA1800XR
+        loading = True
+        Dim welcome As New TTR_HTR
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub ProcessVALNOTRA180xR_Click(sender As Object, e As EventArgs) Handles ProcessVALNOTRA180xR.Click
+        SELECTED_MODEL = Customise.VALNOTRA1800XR_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA1800XR
+        loading = True
+        Dim welcome As New TTR_PRO
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub TEMPERATURESEM180xTC_Click(sender As Object, e As EventArgs) Handles TEMPERATURESEM180xTC.Click
+        SELECTED_MODEL = Customise.VALNOTRA1800XTC_MODEL
+        SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA1800XTC
+        loading = True
+        Dim welcome As New TTC_HTC
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub VELNOTRO_Click(sender As Object, e As EventArgs) Handles VELNOTRO.Click
+        loading = True
+        Dim welcome As New VALNOTRA2000
         welcome.ShowDialog()
     End Sub
 End Class
