@@ -1,7 +1,7 @@
 ' Stand-in for the vendor HID DLL interface (mcHID.dll, a Windows DLL not to be had here): only the
 ' members the HID screens call, with one simulated HID device behind them, attached by
 ' SYSAREX_DEVICE = "HID:<PID hex>[:<version>]" (VID 2047; PID 088F, 0866 or 08A1; version 256
-' single or 257 dual output). The device answers the 558-byte messages of ReadComms/WriteComms:
+' single, 257 dual output, 288 the VALNOTRA160M). The device answers the 558-byte messages of ReadComms/WriteComms:
 ' 104 read (block 0 live process floats, other blocks what was written there), 123 write block
 ' (ack &HFA); 23 output preset, 24 output cal point, 25 input self-cal point (the live input kept
 ' in the calibration block 2), 32 cal date and 33 serial number (kept in the information block 4)
@@ -16,6 +16,8 @@ Public Module HIDDLLInterface
     Private Version As Integer = 256
     Private host As Object
     Private readNotify As Boolean
+    ''' <summary>The input report being handed to OnRead.</summary>
+    Private delivering As Byte()
     Private ReadOnly incoming As New List(Of Byte)
     Private ReadOnly reports As New Queue(Of Byte())
     Private ReadOnly images As New Dictionary(Of Integer, Byte())
@@ -34,6 +36,16 @@ Public Module HIDDLLInterface
         Version = If(parts.Length > 2, CInt(Val(parts(2))), 256)
         images.Clear()
         presets.Clear()
+        incoming.Clear()
+        reports.Clear()
+        If PID = &H866 Then
+            ' Its factory configuration, as the program's 4-20 mA defaults write it: each channel's
+            ' three linearisation segments (inputInt(2)) and 1000 ohm load (outAnaValue(6)).
+            For channel As Integer = 0 To 1
+                BitConverter.GetBytes(3S).CopyTo(Image(channel, 1), 212)
+                BitConverter.GetBytes(1000.0F).CopyTo(Image(channel, 1), 264)
+            Next
+        End If
     End Sub
 
     ''' <summary>The output preset the device drives on channel (0 or 1), NaN when none was set.</summary>
@@ -50,14 +62,27 @@ Public Module HIDDLLInterface
 
     Private Sub Post(ByVal method As String, ByVal ParamArray args() As Object)
         Dim h As Object = host
-        If h Is Nothing Then Exit Sub
+        If h IsNot Nothing Then Run(h, Sub() CallByName(h, method, CallType.Method, args))
+    End Sub
+
+    Private Sub Run(ByVal h As Object, ByVal call_it As Action)
         Dim c As Control = TryCast(h, Control)
-        Dim call_it As Action = Sub() CallByName(h, method, CallType.Method, args)
         If c IsNot Nothing AndAlso c.IsHandleCreated Then
             c.BeginInvoke(call_it)
         Else
             Threading.Tasks.Task.Delay(20).ContinueWith(Sub(t) call_it())
         End If
+    End Sub
+
+    ''' <summary>As the DLL does for each input report: calls the host form's OnRead, whose hidRead reads that report.</summary>
+    Private Sub PostRead(ByVal report() As Byte)
+        Dim h As Object = host
+        If h Is Nothing Then Exit Sub
+        Run(h, Sub()
+                   delivering = report
+                   CallByName(h, "OnRead", CallType.Method, PID)
+                   delivering = Nothing
+               End Sub)
     End Sub
 
     Public Sub ConnectToHID(ByVal form As Object)
@@ -90,20 +115,18 @@ Public Module HIDDLLInterface
 
     Public Sub hidSetReadNotify(ByVal handle As Integer, ByVal notify As Boolean)
         readNotify = notify AndAlso handle <> 0
-        If readNotify Then
-            For i As Integer = 1 To reports.Count
-                Post("OnRead", PID)
-            Next
-        End If
+        Do While readNotify AndAlso reports.Count > 0
+            PostRead(reports.Dequeue())
+        Loop
     End Sub
 
-    ''' <summary>Copies the next input report into the buffer whose first element is passed.</summary>
+    ''' <summary>Copies the input report OnRead was called for into the buffer whose first element is passed.</summary>
     Public Function hidRead(ByVal handle As Integer, ByRef first As Byte) As Boolean
-        If handle = 0 OrElse reports.Count = 0 Then Return False
-        Dim report() As Byte = reports.Dequeue()
+        If handle = 0 OrElse delivering Is Nothing Then Return False
         For i As Integer = 0 To 63
-            Unsafe.Add(first, i) = report(i)
+            Unsafe.Add(first, i) = delivering(i)
         Next
+        delivering = Nothing
         Return True
     End Function
 
@@ -184,8 +207,7 @@ Public Module HIDDLLInterface
             Dim report(63) As Byte
             report(1) = 62
             Array.Copy(r, i * 62, report, 2, 62)
-            reports.Enqueue(report)
-            If readNotify Then Post("OnRead", PID)
+            If readNotify Then PostRead(report) Else reports.Enqueue(report)
         Next
     End Sub
 
