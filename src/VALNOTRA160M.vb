@@ -492,7 +492,7 @@ Bye:
     Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
 
         Me.Cursor = Cursors.WaitCursor
-        get_xml(False, VALNOTRA1750_MODEL)
+        get_VALNOTRA160_xml(False, VALNOTRA160_MODEL)
         ConfigToEditor()
         Me.Cursor = Cursors.Default
 
@@ -502,14 +502,14 @@ Bye:
         Me.Cursor = Cursors.WaitCursor
         txtTagNumber1.Focus()
         EditorToConfig()
-        Call Save_Xml(False, VALNOTRA160_MODEL)
+        Call Save_VALNOTRA160_Xml(False, VALNOTRA160_MODEL)
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = True
     End Sub
     Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
 
         Me.Cursor = Cursors.WaitCursor
-        get_xml(True, VALNOTRA160_MODEL)
+        get_VALNOTRA160_xml(True, VALNOTRA160_MODEL)
         ConfigToEditor()
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = True
@@ -523,7 +523,7 @@ Bye:
         Me.Cursor = Cursors.WaitCursor
         txtTagNumber1.Focus()
         EditorToConfig()
-        Call Save_Xml(True, VALNOTRA160_MODEL)
+        Call Save_VALNOTRA160_Xml(True, VALNOTRA160_MODEL)
         Me.Cursor = Cursors.Default
 
     End Sub

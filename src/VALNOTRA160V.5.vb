@@ -83,7 +83,7 @@ Partial Public Class VALNOTRA160V
 
     Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
         Me.Cursor = Cursors.WaitCursor
-        get_xml(False, VALNOTRA1750_MODEL)
+        get_VALNOTRA160_xml(False, VALNOTRA160_MODEL)
         ConfigToEditor()
         Me.Cursor = Cursors.Default
     End Sub
@@ -96,7 +96,7 @@ Partial Public Class VALNOTRA160V
         txtTagNumber1.Focus()
         EditorToConfig()
 
-        Save_Xml(False, VALNOTRA160_MODEL)
+        Save_VALNOTRA160_Xml(False, VALNOTRA160_MODEL)
         Me.Cursor = Cursors.Default
         ' Saving to file does not update the device, so the unsent-changes warning stays shown.
         ToolStripWarning.Visible = True
@@ -106,8 +106,8 @@ Partial Public Class VALNOTRA160V
     Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
         Me.Cursor = Cursors.WaitCursor
 
-        get_xml(True, VALNOTRA160_MODEL)
-        EditorToConfig()
+        get_VALNOTRA160_xml(True, VALNOTRA160_MODEL)
+        ConfigToEditor()
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = True
     End Sub
@@ -117,7 +117,7 @@ Partial Public Class VALNOTRA160V
         Me.Cursor = Cursors.WaitCursor
         Me.txtTagNumber1.Focus()
         EditorToConfig()
-        Save_Xml(True, VALNOTRA160_MODEL)
+        Save_VALNOTRA160_Xml(True, VALNOTRA160_MODEL)
         Me.Cursor = Cursors.Default
 
     End Sub

@@ -652,7 +652,6 @@ Read_Error:
         xmlout.WriteValue(DATA_VALNOTRA160.input_config_floats(7))
         xmlout.WriteEndElement()
 
-        xmlout.WriteEndElement()
         ' The placeholder is stored back into DATA_VALNOTRA160.Tag, so it stays there after the save,
         ' not only in the file.
         If DATA_VALNOTRA160.Tag = Nothing Then
@@ -661,6 +660,7 @@ Read_Error:
 
         xmlout.WriteStartElement("SERIAL_NUMBER")
         xmlout.WriteString(DATA_VALNOTRA160.Tag)
+        xmlout.WriteEndElement()
         xmlout.WriteEndElement()
 
         xmlout.WriteEndElement()

@@ -171,6 +171,8 @@ Public Module HIDDLLInterface
                     For i As Integer = 0 To count \ 4 - 1
                         BitConverter.GetBytes(LiveFloat(i)).CopyTo(r, 4 + i * 4)
                     Next
+                    ' Process value 10 of a VALNOTRA17x0 channel: 1 while a preset fixes its output.
+                    If PID <> &H8A1 AndAlso count >= 44 Then BitConverter.GetBytes(If(presets.ContainsKey(m(0)), 1.0F, 0.0F)).CopyTo(r, 44)
                 ElseIf images.ContainsKey(key) Then
                     Array.Copy(images(key), 0, r, 4, count)
                 End If

@@ -23,10 +23,12 @@ Public Class HidModbusTests
     End Sub
 
     ''' <summary>With the HID device attached, opens the screen and waits until the device has connected
-    ''' (write enabled) and the first read of the configuration is done.</summary>
+    ''' (write enabled) and the first read of the configuration is done (Yes to the screen's questions:
+    ''' read the device, take its switch position, make a basic VALNOTRA1720 configuration advanced).</summary>
     Private Shared Sub OnHidScreen(ByVal screen As String, ByVal act As Action(Of Form))
         Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
         HIDDLLInterface.Attach(s(2))
+        StartTests.Reply = DialogResult.Yes
         Try
             OnScreen(s(0), screen, Sub(form)
                                        Assert.True(StartTests.Pump(Function() Field(Of ToolStripItem)(form, s(3)).Enabled))
@@ -38,24 +40,38 @@ Public Class HidModbusTests
         End Try
     End Sub
 
-    ''' <summary>menu item, screen, HID device, write and read buttons.</summary>
+    ''' <summary>menu item, screen, HID device, write, read, file save, file load, M+, M, a live reading, the log's model name.</summary>
     Public Shared Function HidScreens() As IEnumerable(Of Object())
         Return {
-            New Object() {"VALNOTRA160_mA", "VALNOTRA160", "HID:08A1:257", "ToolStripButtonWrite", "ToolStripButtonRead"},
-            New Object() {"VALNOTRA160_V", "VALNOTRA160V", "HID:08A1:257", "ToolStripButtonWrite", "ToolStripButtonRead"},
-            New Object() {"VALNOTRA160_M", "VALNOTRA160M", "HID:08A1:288", "ToolStripButtonWrite", "ToolStripButtonRead"},
-            New Object() {"VALNOTRA1720ToolStripMenuItem", "VALNOTRA1720T", "HID:088F", "ButtonWrite", "ButtonRead"},
-            New Object() {"VALNOTRA1720AdvancedToolStripMenuItem", "VALNOTRA1720A", "HID:088F", "Write", "Read"},
-            New Object() {"VALNOTRA1750ToolStripMenuItem", "VALNOTRA1750", "HID:0866", "ToolStripButtonWrite", "ToolStripButtonRead"},
-            New Object() {"VALNOTRA1750AdvancedToolStripMenuItem", "VALNOTRA1750_M", "HID:0866", "ToolStripButtonWrite", "ToolStripButtonRead"}}
+            New Object() {"VALNOTRA160_mA", "VALNOTRA160", "HID:08A1:257", "ToolStripButtonWrite", "ToolStripButtonRead", "ToolStripButtonFileSave", "ToolStripButtonFileLoad", "ToolStripButton1WorkingSave", "ToolStripButton1WorkingLoad", "data_Tamb", New Func(Of String)(Function() Customise.VALNOTRA160_MODEL)},
+            New Object() {"VALNOTRA160_V", "VALNOTRA160V", "HID:08A1:257", "ToolStripButtonWrite", "ToolStripButtonRead", "ToolStripButtonFileSave", "ToolStripButtonFileLoad", "ToolStripButton1WorkingSave", "ToolStripButton1WorkingLoad", "data_Tamb", New Func(Of String)(Function() Customise.VALNOTRA160_MODEL)},
+            New Object() {"VALNOTRA160_M", "VALNOTRA160M", "HID:08A1:288", "ToolStripButtonWrite", "ToolStripButtonRead", "ToolStripButtonFileSave", "ToolStripButtonFileLoad", "ToolStripButton1WorkingSave", "ToolStripButton1WorkingLoad", "data_Tamb", New Func(Of String)(Function() Customise.VALNOTRA160_MODEL)},
+            New Object() {"VALNOTRA1720ToolStripMenuItem", "VALNOTRA1720T", "HID:088F", "ButtonWrite", "ButtonRead", "SaveDeviceToFileToolStripMenuItem", "WriteFileToDeviceToolStripMenuItem", "SaveMem", "RecallMem", "TempIn_1", New Func(Of String)(Function() Customise.VALNOTRA1720_MODEL)},
+            New Object() {"VALNOTRA1720AdvancedToolStripMenuItem", "VALNOTRA1720A", "HID:088F", "Write", "Read", "SaveDeviceToFileToolStripMenuItem", "WriteFileToDeviceToolStripMenuItem", "Mem", "RecallMem", "Sensor_1", New Func(Of String)(Function() Customise.VALNOTRA1720_MODEL)},
+            New Object() {"VALNOTRA1750ToolStripMenuItem", "VALNOTRA1750", "HID:0866", "ToolStripButtonWrite", "ToolStripButtonRead", "ToolStripButtonFileSave", "ToolStripButtonFileLoad", "ToolStripButton1WorkingSave", "ToolStripButton1WorkingLoad", "lblIn1Signal", New Func(Of String)(Function() Customise.VALNOTRA1750_MODEL)},
+            New Object() {"VALNOTRA1750AdvancedToolStripMenuItem", "VALNOTRA1750_M", "HID:0866", "ToolStripButtonWrite", "ToolStripButtonRead", "ToolStripButtonFileSave", "ToolStripButtonFileLoad", "ToolStripButton1WorkingSave", "ToolStripButton1WorkingLoad", "lblIn1Signal", New Func(Of String)(Function() Customise.VALNOTRA1750_MODEL & "Adv")}}
     End Function
 
     Public Shared Function HidScreenNames() As IEnumerable(Of Object())
         Return HidScreens().Select(Function(s) New Object() {s(1)})
     End Function
 
+    ''' <summary>The tag box of each channel.</summary>
     Private Shared Function Tags(ByVal form As Form) As Control()
-        Return {"txtTagNumber1", "txtTagNumber2"}.Select(Function(n) form.Controls.Find(n, True).FirstOrDefault()).Where(Function(c) c IsNot Nothing).ToArray()
+        Return {"txtTagNumber1", "txtTagNumber2"}.Where(Function(n) form.GetType().GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) IsNot Nothing).Select(Function(n) Field(Of Control)(form, n)).ToArray()
+    End Function
+
+    ''' <summary>Writes text and the channel number into each tag box ("" clears them).</summary>
+    Private Shared Sub Mark(ByVal form As Form, ByVal text As String)
+        Dim boxes As Control() = Tags(form)
+        For i As Integer = 0 To boxes.Length - 1
+            boxes(i).Text = If(text = "", "", text & (i + 1))
+        Next
+    End Sub
+
+    Private Shared Function Marked(ByVal form As Form, ByVal text As String) As Boolean
+        Dim boxes As Control() = Tags(form)
+        Return boxes.Length > 0 AndAlso Enumerable.Range(0, boxes.Length).All(Function(i) boxes(i).Text.Trim() = text & (i + 1))
     End Function
 
     ''' <summary>Write sends the editor's tag of each channel to the device; Read brings back what the device holds.</summary>
@@ -64,17 +80,80 @@ Public Class HidModbusTests
     Public Sub Hid_screen_writes_its_configuration_and_reads_it_back(ByVal screen As String)
         Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
         OnHidScreen(screen, Sub(form)
-                                For Each tag As Control In Tags(form)
-                                    tag.Text = "TAG " & tag.Name.Last()
-                                Next
+                                Mark(form, "TAG ")
                                 Click(form, s(3))
                                 StartTests.Pump(Function() False, 1000)
-                                For Each tag As Control In Tags(form)
-                                    tag.Text = ""
-                                Next
+                                Mark(form, "")
                                 Click(form, s(4))
-                                Assert.True(StartTests.Pump(Function() Tags(form).All(Function(t) t.Text.Trim() = "TAG " & t.Name.Last())), String.Join(",", Tags(form).Select(Function(t) t.Text)))
+                                Assert.True(StartTests.Pump(Function() Marked(form, "TAG ")), String.Join(",", Tags(form).Select(Function(t) t.Text)))
                             End Sub)
+    End Sub
+
+    ''' <summary>Saves the editor's tags with save (a file through Welcome's dialog, or the quick slot) and
+    ''' brings them back with load after they were cleared and the cleared configuration written.</summary>
+    Private Shared Sub SavesAndLoads(ByVal screen As String, ByVal save As String, ByVal load As String, ByVal file As String)
+        Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
+        OnHidScreen(screen, Sub(form)
+                                Mark(form, "FILE ")
+                                StartTests.FileAnswer = file
+                                Click(form, save)
+                                Mark(form, "")
+                                Click(form, s(3))
+                                StartTests.Pump(Function() False, 1000)
+                                StartTests.FileAnswer = file
+                                Click(form, load)
+                                Assert.True(Marked(form, "FILE "), String.Join(",", Tags(form).Select(Function(t) t.Text)))
+                            End Sub)
+    End Sub
+
+    <Theory>
+    <MemberData(NameOf(HidScreenNames))>
+    Public Sub Hid_screen_saves_its_configuration_to_a_file_and_loads_it(ByVal screen As String)
+        Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
+        Dim file As String = "/tmp/hidmod_" & screen & ".xml"
+        IO.File.Delete(file)
+        SavesAndLoads(screen, s(5), s(6), file)
+        Assert.True(IO.File.Exists(file))
+    End Sub
+
+    <Theory>
+    <MemberData(NameOf(HidScreenNames))>
+    Public Sub Hid_screen_keeps_its_configuration_in_quick_memory(ByVal screen As String)
+        Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
+        SavesAndLoads(screen, s(7), s(8), Nothing)
+    End Sub
+
+    ''' <summary>Once the device holds the editor's configuration, Read Data shows its live input.</summary>
+    <Theory>
+    <MemberData(NameOf(HidScreenNames))>
+    Public Sub Hid_screen_shows_the_live_readings(ByVal screen As String)
+        Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
+        OnHidScreen(screen, Sub(form)
+                                Click(form, s(3))
+                                StartTests.Pump(Function() False, 1000)
+                                Dim reading As Control = Field(Of Control)(form, s(9))
+                                reading.Text = ""
+                                Click(form, "READPROCESS")
+                                Assert.True(StartTests.Pump(Function() Val(reading.Text) >= 19 AndAlso Val(reading.Text) <= 21), reading.Text)
+                            End Sub)
+    End Sub
+
+    ''' <summary>Record opens the monitor panel; START writes the Logger CSV: its header and the readings.</summary>
+    <Theory>
+    <MemberData(NameOf(HidScreenNames))>
+    Public Sub Hid_screen_records_the_readings(ByVal screen As String)
+        Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
+        Dim log As String = Logger.LogFilePath(CType(s(10), Func(Of String))(), Customise.Supplier_Name)
+        IO.File.Delete(log)
+        OnHidScreen(screen, Sub(form)
+                                Click(form, "ToolStripButtonScan")
+                                Click(form, "ButtonScreen")
+                                Assert.True(StartTests.Pump(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Length >= 2))
+                                Click(form, "ButtonHalt")
+                            End Sub)
+        Dim rows As String() = IO.File.ReadAllLines(log)
+        Assert.StartsWith("Date/Time,Event,", rows(0))
+        Assert.Equal("0", rows(1).Split(","c)(1))
     End Sub
 
 End Class
