@@ -42,6 +42,8 @@ Partial Public Class VALNOTRA160V
 
 
     Private Sub VALNOTRA160_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The calibration tables and their raw copy (the 128 bytes of the calibration block), sized as on VALNOTRA1750.
+        ReDim CAL_1.CalValue(15), CAL_2.CalValue(15), cal_hex_buffer(127)
 
         Dim tip As New ToolTip
         Me.Text = VALNOTRA160_MODEL

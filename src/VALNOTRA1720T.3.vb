@@ -9,6 +9,8 @@ Partial Public Class VALNOTRA1720T
     Inherits System.Windows.Forms.Form
 
     Private Sub VALNOTRA1720TLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The calibration tables and their raw copy (both channels' 128 bytes), sized as on VALNOTRA1750.
+        ReDim CAL_1.CalValue(15), CAL_1.expCalvalue(15), CAL_2.CalValue(15), CAL_2.expCalvalue(15), cal_hex_buffer(255)
         Dim Tip As New ToolTip
         Dim Color As Color
         Dim Hlp_Form As Form

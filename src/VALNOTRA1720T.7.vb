@@ -623,52 +623,51 @@ exitHere:
     ''' <summary>
     ''' Input self-calibration of one point, as on VALNOTRA1750: the device measures the signal applied
     ''' and keeps it as CalValue(point), which calToEditor shows (0 100R, 1 300R, 2 0 mV, 3 200 mV,
-    ''' 4 SW 0 %, 5 SW 100 %). The button is hidden until a range button shows it again.
+    ''' 4 SW 0 %, 5 SW 100 %).
     ''' </summary>
-    Private Sub self_cal_point(ByVal channel As Byte, ByVal point As Byte, ByVal button As Button)
+    Private Sub self_cal_point(ByVal channel As Byte, ByVal point As Byte)
         USB_Timeout()
         USB_Busy = True
         initiliseUsbTimeout()
         BLOCK_ADDRESS = 0
         WriteComms.self_cal(channel, point, VendorID, ProductID)
         USB_Busy = False
-        button.Visible = False
     End Sub
     Private Sub ButtonCal_100R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_100R.Click
-        self_cal_point(1, 0, ButtonCal_100R)
+        self_cal_point(1, 0)
     End Sub
     Private Sub ButtonCal_300R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_300R.Click
-        self_cal_point(1, 1, ButtonCal_300R)
+        self_cal_point(1, 1)
     End Sub
     Private Sub Button_0mV_Click(sender As System.Object, e As System.EventArgs) Handles Button_0mV.Click
-        self_cal_point(1, 2, Button_0mV)
+        self_cal_point(1, 2)
     End Sub
     Private Sub ButtonCal_200mV_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_200mV.Click
-        self_cal_point(1, 3, ButtonCal_200mV)
+        self_cal_point(1, 3)
     End Sub
     Private Sub Button_SW_0_Click(sender As System.Object, e As System.EventArgs) Handles Button_SW_0.Click
-        self_cal_point(1, 4, Button_SW_0)
+        self_cal_point(1, 4)
     End Sub
     Private Sub Button_SW100_Click(sender As System.Object, e As System.EventArgs) Handles Button_SW100.Click
-        self_cal_point(1, 5, Button_SW100)
+        self_cal_point(1, 5)
     End Sub
     Private Sub ButtonCal_100R_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_100R_2.Click
-        self_cal_point(2, 0, ButtonCal_100R_2)
+        self_cal_point(2, 0)
     End Sub
     Private Sub ButtonCal_300R_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_300R_2.Click
-        self_cal_point(2, 1, ButtonCal_300R_2)
+        self_cal_point(2, 1)
     End Sub
     Private Sub ButtonCal_0mV_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_0mV_2.Click
-        self_cal_point(2, 2, ButtonCal_0mV_2)
+        self_cal_point(2, 2)
     End Sub
     Private Sub ButtonCal_200mV_2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal_200mV_2.Click
-        self_cal_point(2, 3, ButtonCal_200mV_2)
+        self_cal_point(2, 3)
     End Sub
     Private Sub ButtonSW2_0_Click(sender As System.Object, e As System.EventArgs) Handles ButtonSW2_0.Click
-        self_cal_point(2, 4, ButtonSW2_0)
+        self_cal_point(2, 4)
     End Sub
     Private Sub ButtonSW2_100_Click(sender As System.Object, e As System.EventArgs) Handles ButtonSW2_100.Click
-        self_cal_point(2, 5, ButtonSW2_100)
+        self_cal_point(2, 5)
     End Sub
     ''' <summary>
     ''' The input range buttons of the calibration panel (as VALNOTRA1750's SET VOLTAGE / CURRENT I/P):

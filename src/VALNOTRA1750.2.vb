@@ -53,6 +53,7 @@ Partial Public Class VALNOTRA1750
         ReDim CAL_1.expCalvalue(15)
         ReDim CAL_2.CalValue(15)
         ReDim CAL_2.expCalvalue(15)
+        ReDim cal_hex_buffer(255)
 
         If Not CALIBRATION_ON Then
             Calibration.Visible = False

@@ -12,6 +12,12 @@ Public Class HidModbusTests
         If TypeOf item Is Button Then CType(item, Button).PerformClick() Else CType(item, ToolStripItem).PerformClick()
     End Sub
 
+    ''' <summary>Clicks, then lets the device's reply in, as a user waits before the next click.</summary>
+    Private Shared Sub Answered(ByVal form As Form, ByVal name As String)
+        Click(form, name)
+        StartTests.Pump(Function() False, 500)
+    End Sub
+
     ''' <summary>Opens the screen type named through Welcome's menu item named and acts on it (StartTests.OnScreen).</summary>
     Private Shared Sub OnScreen(ByVal menu As String, ByVal screen As String, ByVal act As Action(Of Form))
         Dim open As Action = Sub() Field(Of ToolStripMenuItem)(SysaRex.My.MyProject.Forms.Welcome, menu).PerformClick()
@@ -154,6 +160,113 @@ Public Class HidModbusTests
         Dim rows As String() = IO.File.ReadAllLines(log)
         Assert.StartsWith("Date/Time,Event,", rows(0))
         Assert.Equal("0", rows(1).Split(","c)(1))
+    End Sub
+
+    ''' <summary>With the calibration flag set (as Settings > Reserved Functions sets it), runs act on the
+    ''' screen's calibration panel, opened by its CAL button.</summary>
+    Private Shared Sub OnCalibration(ByVal screen As String, ByVal act As Action(Of Form))
+        Customise.CALIBRATION_ON = True
+        Try
+            OnHidScreen(screen, Sub(form)
+                                    Answered(form, "Calibration")
+                                    Assert.True(Field(Of Control)(form, "PanelCalibration").Visible)
+                                    act(form)
+                                End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
+    ''' <summary>The CAL button stays hidden without the calibration flag.</summary>
+    <Theory>
+    <InlineData("VALNOTRA160")>
+    <InlineData("VALNOTRA1720T")>
+    <InlineData("VALNOTRA1750")>
+    Public Sub Calibration_is_hidden_without_the_calibration_flag(ByVal screen As String)
+        OnHidScreen(screen, Sub(form) Assert.False(Field(Of ToolStripItem)(form, "Calibration").Visible))
+    End Sub
+
+    ''' <summary>A preset drives the output, the sample measured there is stored as its calibration point,
+    ''' and READ CAL shows it from the device.</summary>
+    <Theory>
+    <InlineData("VALNOTRA160", "PresetCH1_4mA", 11605, "CalCH1_4mA", "txtCalSample", "4.050", "TxtCalData_4mA_CH1")>
+    <InlineData("VALNOTRA160V", "Preset_0V", 11605, "CalCH1_0V", "txtCalSample", "0.050", "TxtCalData_4mA_CH1")>
+    <InlineData("VALNOTRA1720T", "ButtonPreset20mAOut", 16063, "ButtonCal20mA_1", "txtCalSample_1", "20.100", "TxtCalData_19_5mA_1")>
+    <InlineData("VALNOTRA1750", "ButtonPreset20mAOut", 16063, "ButtonCal20mA_1", "txtCalSample_1", "20.100", "TxtCalData_19_5mA_1")>
+    Public Sub Output_calibration_point_is_stored_in_the_device(ByVal screen As String, ByVal preset As String, ByVal count As Single, ByVal cal As String, ByVal sample As String, ByVal value As String, ByVal shown As String)
+        OnCalibration(screen, Sub(form)
+                                  Answered(form, preset)
+                                  Assert.Equal(count, HIDDLLInterface.Preset(0))
+                                  Field(Of Control)(form, sample).Text = value
+                                  Answered(form, cal)
+                                  Field(Of Control)(form, shown).Text = ""
+                                  Answered(form, "cmdReadCal")
+                                  Assert.True(StartTests.Pump(Function() Field(Of Control)(form, shown).Text = value), Field(Of Control)(form, shown).Text)
+                              End Sub)
+    End Sub
+
+    ''' <summary>A range button writes the range's defaults, a point button has the device measure its input
+    ''' there; READ CAL shows the measurement.</summary>
+    <Theory>
+    <InlineData("VALNOTRA1720T", "ButtonCalResistanceIn", "ButtonCal_300R", "txt500RCal_1")>
+    <InlineData("VALNOTRA1750", "ButtonCalCurrentIn", "ButtonCal20mAIn_1", "txt20mACal_1")>
+    Public Sub Input_self_calibration_is_measured_by_the_device(ByVal screen As String, ByVal range As String, ByVal point As String, ByVal shown As String)
+        OnCalibration(screen, Sub(form)
+                                  Answered(form, range)
+                                  StartTests.Pump(Function() False, 1000)
+                                  Answered(form, point)
+                                  Answered(form, "cmdReadCal")
+                                  Dim box As Control = Field(Of Control)(form, shown)
+                                  Assert.True(StartTests.Pump(Function() Val(box.Text) >= 19 AndAlso Val(box.Text) <= 21), box.Text)
+                              End Sub)
+    End Sub
+
+    ''' <summary>The serial number and calibration date set on the panel are read back from the device.</summary>
+    <Theory>
+    <InlineData("VALNOTRA1720T")>
+    <InlineData("VALNOTRA1750")>
+    Public Sub Serial_number_and_cal_date_are_kept_by_the_device(ByVal screen As String)
+        OnCalibration(screen, Sub(form)
+                                  Dim serial As NumericUpDown = Field(Of NumericUpDown)(form, "SerialNumber")
+                                  serial.Value = 123456
+                                  Answered(form, "SetSerialNumber")
+                                  Answered(form, "SetCalDate")
+                                  serial.Value = 100000
+                                  Field(Of Control)(form, "lblCalDate").Text = ""
+                                  Answered(form, "ReadInfo")
+                                  Assert.True(StartTests.Pump(Function() serial.Value = 123456))
+                                  Assert.StartsWith("Cal Date " & Today.ToShortDateString(), Field(Of Control)(form, "lblCalDate").Text)
+                              End Sub)
+    End Sub
+
+    Private Shared Property Shown(ByVal c As Control) As String
+        Get
+            Return If(TypeOf c Is NumericUpDown, CType(c, NumericUpDown).Value.ToString("0.0"), c.Text.Trim())
+        End Get
+        Set(ByVal value As String)
+            If TypeOf c Is NumericUpDown Then CType(c, NumericUpDown).Value = CDec(value) Else c.Text = value
+        End Set
+    End Property
+
+    ''' <summary>FACTORY RESET writes the editor's defaults to the device in place of its configuration.</summary>
+    <Theory>
+    <InlineData("VALNOTRA160", "HumidityOffset", "2.5")>
+    <InlineData("VALNOTRA160V", "HumidityOffset", "2.5")>
+    <InlineData("VALNOTRA1720T", "txtTagNumber1", "OLD")>
+    <InlineData("VALNOTRA1750", "txtTagNumber1", "OLD")>
+    Public Sub Factory_reset_writes_the_defaults(ByVal screen As String, ByVal setting As String, ByVal changed As String)
+        Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
+        OnCalibration(screen, Sub(form)
+                                  Dim c As Control = Field(Of Control)(form, setting)
+                                  Shown(c) = changed
+                                  Answered(form, s(3))
+                                  Answered(form, "ButtonFactoryReset")
+                                  Dim defaults As String = Shown(c)
+                                  Assert.NotEqual(Shown(c), changed)
+                                  Shown(c) = changed
+                                  Answered(form, s(4))
+                                  Assert.True(StartTests.Pump(Function() Shown(c) = defaults), Shown(c))
+                              End Sub)
     End Sub
 
 End Class
