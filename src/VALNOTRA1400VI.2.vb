@@ -8,7 +8,7 @@ Partial Public Class VALNOTRA1400VI
         ' behind the dialog.
         If (My.Settings.VALNOTRA1605TCAlert = False) Then
             Timer1.Enabled = False
-            My.Settings.groundloopwarningproductcode = "VALNOTRA1400VI"
+            My.Settings.groundloopwarningproductcode = "VALNOTRA1605TC"
             loading = True
             Dim groundloop As New VALNOTRA1605GroundLoopWarning()
             Call groundloop.ShowDialog()

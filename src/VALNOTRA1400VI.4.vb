@@ -195,7 +195,7 @@ end_file:
         Close()
     End Sub
 
-    Private Sub Calibration_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Calibration_Click(sender As System.Object, e As System.EventArgs) Handles Calibration.Click
         Panelcal.Visible = True
 
     End Sub

@@ -163,7 +163,7 @@ readexit:
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub tag_label_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tag_label_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tag_label.TextChanged
         Warning.Visible = True
 
     End Sub
@@ -186,6 +186,26 @@ readexit:
         ReadLiveData_Click(1, Nothing)
         ' Stored in ecodin_float(6) through HighRangeOut1_ValueChanged.
         HighRangeOut1.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+    End Sub
+
+    ''' <summary>
+    ''' Output 2 takes the live process reading as its low or high range point, as cmdCal4mA_1 and
+    ''' cmdCal20mA_1 do for output 1.
+    ''' </summary>
+    Private Sub cmdCal4mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal4mA_2.Click
+        ReadLiveData_Click(1, Nothing)
+        LowRangeOut2.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+    End Sub
+
+    Private Sub cmdCal20mA_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal20mA_2.Click
+        ReadLiveData_Click(1, Nothing)
+        HighRangeOut2.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+    End Sub
+
+    Private Sub VALNOTRA1400VI_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Timer1.Enabled = False
+        Timerscan.Enabled = False
+        Close_Port()
     End Sub
 
     Private Sub ConnectionWizardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionWizardButton.Click
@@ -220,7 +240,7 @@ readexit:
         ecodin_float(1) = MinSignal.Value
     End Sub
 
-    Private Sub MaxSignal_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MaxSignal_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaxSignal.ValueChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
 
@@ -251,7 +271,7 @@ readexit:
 
     End Sub
 
-    Private Sub CboOut_1_source_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CboOut_1_source_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboOut_1_source.SelectedIndexChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
 
@@ -259,7 +279,7 @@ readexit:
         scale_ranges()
     End Sub
 
-    Private Sub CboOut_2_source_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CboOut_2_source_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboOut_2_source.SelectedIndexChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
 
@@ -267,14 +287,14 @@ readexit:
         scale_ranges()
     End Sub
 
-    Private Sub LowRangeOut2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LowRangeOut2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LowRangeOut2.ValueChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
 
         ecodin_float(7) = LowRangeOut2.Value
     End Sub
 
-    Private Sub HighRangeOut2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HighRangeOut2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HighRangeOut2.ValueChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
 
@@ -302,7 +322,7 @@ readexit:
         ecodin_float(9) = ErrorOutSignal_1.Value
     End Sub
 
-    Private Sub ErrorOutSignal_2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ErrorOutSignal_2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ErrorOutSignal_2.ValueChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
 
@@ -310,7 +330,7 @@ readexit:
         ecodin_float(11) = ErrorOutSignal_2.Value
     End Sub
 
-    Private Sub CboButtons_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CboButtons_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboButtons.SelectedIndexChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
 
@@ -349,7 +369,7 @@ readexit:
     End Function
 
 
-    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         Warning.Visible = True
         If loading Then Exit Sub 'don't allow cascade.
         ' scale_ranges writes the same value again from segments.Value.
@@ -358,7 +378,7 @@ readexit:
         Draw_X_Y_Grid1()
     End Sub
 
-    Private Sub Cb0SignalSelect_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Cb0SignalSelect_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb0SignalSelect.SelectedIndexChanged
         Warning.Visible = True
 
         If loading Then Exit Sub 'don't allow cascade.
@@ -484,7 +504,7 @@ readexit:
         ECODIN_PROFILE_CONFIG.config_input_byte(3) = 4
     End Sub
 
-    Private Sub ProcessUnits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProcessUnits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProcessUnits.TextChanged
         Warning.Visible = True
         If loading Then Exit Sub 'don't allow cascade.
         my_process_units = ProcessUnits.Text
@@ -492,7 +512,7 @@ readexit:
 
     End Sub
 
-    Private Sub Profile_units_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Profile_units_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Profile_units.TextChanged
         Warning.Visible = True
 
         If loading Then Exit Sub 'don't allow cascade.
@@ -505,7 +525,7 @@ readexit:
 
     End Sub
 
-    Private Sub min_signal_profile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub min_signal_profile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles min_signal_profile.ValueChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
         ecodin_float(11) = min_signal_profile.Value
@@ -515,7 +535,7 @@ readexit:
 
     End Sub
 
-    Private Sub Max_signal_profile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Max_signal_profile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Max_signal_profile.ValueChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
         ecodin_float(12) = Max_signal_profile.Value
@@ -525,7 +545,7 @@ readexit:
 
     End Sub
 
-    Private Sub Min_PV_profile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Min_PV_profile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Min_PV_profile.ValueChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
         ecodin_float(13) = Min_PV_profile.Value
@@ -534,7 +554,7 @@ readexit:
 
     End Sub
 
-    Private Sub Max_PV_profile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Max_PV_profile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Max_PV_profile.ValueChanged
         If loading Then Exit Sub 'don't allow cascade.
         Warning.Visible = True
         ecodin_float(14) = Max_PV_profile.Value
@@ -590,7 +610,7 @@ calerr:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal_0V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal_0V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_0V.Click
         On Error GoTo calerr
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -609,7 +629,7 @@ calerr:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonCal_20V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal_20V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_20V.Click
         On Error GoTo calerr
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -629,7 +649,7 @@ calerr:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal_50V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal_50V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_50V.Click
         On Error GoTo calerr
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor

@@ -350,7 +350,7 @@ read_failed:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub tag_label_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tag_label_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tag_label.TextChanged
         Warning.Visible = True
     End Sub
 
@@ -478,5 +478,121 @@ L1:
         Me.Cursor = Cursors.Default
         Timer1.Enabled = True
         Warning.Visible = True
+    End Sub
+    ''' <summary>
+    ''' Opening, as on the VALNOTRA1400VI: the ground-loop warning unless its "don't show" box was ticked,
+    ''' Help and CAL as the settings allow, the device buttons off until Timer1 finds the unit, and the
+    ''' factory defaults in the editor.
+    ''' </summary>
+    Private Sub VALNOTRA1605P_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If (My.Settings.VALNOTRA1605PAlert = False) Then
+            My.Settings.groundloopwarningproductcode = "VALNOTRA1605P"
+            Dim groundloop As New VALNOTRA1605GroundLoopWarning()
+            Call groundloop.ShowDialog()
+        End If
+        Help.Visible = HELP_ON
+        Calibration.Visible = CALIBRATION_ON
+        Panelcal.Visible = False
+        Me.Text = (VALNOTRA1605P_MODEL & " " & VALNOTRA1605P_TITLE)
+        ToolStripButtonWrite.Enabled = False
+        ToolStripButtonRead.Enabled = False
+        ToolStripSeparator1.Visible = False
+        ToolStripSeparator2.Visible = False
+        ReadLiveData.Enabled = False
+        ReadLiveData.Visible = False
+        ToolStripButtonScan.Visible = False
+        Panel3.Visible = False
+        PanelMonitor.Visible = False
+        ButtonHalt.Visible = False
+        ButtonScreen.Visible = False
+        ScanRate.Value = 1
+        Timerscan.Enabled = False
+        loading = False
+        DefaultToEditor()
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub VALNOTRA1605P_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Timer1.Enabled = False
+        Timerscan.Enabled = False
+        Close_Port()
+    End Sub
+
+    ''' <summary>
+    ''' Looks for the unit once a second: the device buttons follow it, and a newly connected unit is
+    ''' offered for reading once per connection.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        If (USB_FTDI.IsDeviceConnected("VALNOTRA1605P") = FT_ERRORS.FT_OK) Then
+            dserial = "VALNOTRA1605P"
+            ToolStripButtonWrite.Enabled = True
+            ToolStripButtonRead.Enabled = True
+            ReadLiveData.Enabled = True
+            ReadLiveData.Visible = True
+            ToolStripButtonScan.Visible = True
+            ToolStripButtonScan.Enabled = True
+            Panel3.Visible = True
+            ToolStripSeparator1.Visible = True
+            ToolStripSeparator2.Visible = True
+            If (connection = False) Then
+                connection = True
+                If MsgBox("New device connected, read device ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?") = vbNo Then
+                    Warning.Visible = True
+                    Warning.Text = "SYNC DEVICE"
+                Else
+                    Call ToolStripButtonRead_Click(ToolStripButtonRead, EventArgs.Empty)
+                End If
+            End If
+        Else
+            dserial = "NO_DEVICE"
+            ToolStripButtonWrite.Enabled = False
+            ToolStripButtonRead.Enabled = False
+            ReadLiveData.Enabled = False
+            ReadLiveData.Visible = False
+            ToolStripButtonScan.Visible = False
+            ToolStripButtonScan.Enabled = False
+            Panel3.Visible = False
+            connection = False
+            Warning.Visible = True
+            Warning.Text = "NO CONFIGURATOR"
+            ToolStripSeparator1.Visible = False
+            ToolStripSeparator2.Visible = False
+            Close_Port()
+        End If
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        Call get_VALNOTRA1605P_xml(True, VALNOTRA1605P_MODEL)
+        Call config_to_editor()
+        Me.Cursor = Cursors.Default
+        Warning.Visible = True
+        Timer1.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' One record row a tick while recording: the live readings are read and shown, then logged.
+    ''' </summary>
+    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
+        Call ReadLiveData_Click(1, Nothing)
+        Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605P_MODEL, Supplier_Name)
+        EventCount = EventCount + 1
+    End Sub
+
+    ''' <summary>
+    ''' Only reveals the monitor panel and record button; recording starts from ButtonScreen.
+    ''' </summary>
+    Private Sub ToolStripButtonScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonScan.Click
+        PanelMonitor.Visible = True
+        ButtonHalt.Visible = False
+        ButtonScreen.Visible = True
+        ButtonScreen.BackColor = Color.LightGray
+        lblMonitor.Visible = True
+        lblMonitor.Text = "RECORD"
+        lblMonitor.ForeColor = Color.Black
+        ToolStripButtonScan.Image = My.Resources.record8red
     End Sub
 End Class

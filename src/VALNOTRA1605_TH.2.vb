@@ -27,7 +27,7 @@ Partial Public Class VALNOTRA1605_TH
       ToolStripButtonRead_Click(1, Nothing)
 
       ' Any status other than FT_OK skips display and logging and goes to l0.
-      If USB_LOOP.Command_READ_PROCESS(dserial, VALNOTRA1700_PROCESS) <> FT_ERRORS.FT_OK Then
+      If Command_READ_ECODIN_PROCESS(dserial, MY_ECODIN_PROCESS_DATA, 1) <> FT_ERRORS.FT_OK Then
          GoTo l0
       End If
       ' "######0" prints whole counts with no separators and still shows "0" for zero.
@@ -90,7 +90,7 @@ l0:
       e.Handled = TrapKey(Asc(e.KeyChar))
    End Sub
 
-   Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
 
       ToolStripButton1WorkingLoad.ForeColor = Color.Red
       Me.Cursor = Cursors.WaitCursor
@@ -110,7 +110,7 @@ l0:
       ADC_COUNTS.Text = ""
    End Sub
 
-   Private Sub ToolStripButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub ToolStripButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help.Click
       MessageBox.Show("For additional help please refer to suppliers web site for the latest issue data sheet and user manual. Web site address is printed on the product label.")
    End Sub
 

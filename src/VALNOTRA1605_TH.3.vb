@@ -131,7 +131,7 @@ problem:
         MessageBox.Show("Read failed, memory may be empty")
 
     End Sub
-    Private Sub LowRange_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LowRange_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowRange.ValueChanged
         ' Warning is shown before the guard, so values set while loading also raise it.
         Warning.Visible = True
         ' The guard stops the °F control's own change event from converting back and looping. 100
@@ -143,7 +143,7 @@ problem:
 
     End Sub
 
-    Private Sub HighRange_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HighRange_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighRange.ValueChanged
         ' Same guard and conversion as the low range: 0 °C gives 32 °F.
         Warning.Visible = True
         If loading Then Exit Sub
@@ -153,11 +153,11 @@ problem:
 
     End Sub
 
-    Private Sub Panel2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
         Warning.Visible = True
     End Sub
 
-    Private Sub ButtonScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonScreen.Click
         ' Recording starts with the event count at zero and swaps the start button for halt.
         EventCount = 0
         lblMonitor.Text = "RECORDING"
@@ -176,7 +176,7 @@ problem:
         Timer4.Interval = 200
     End Sub
 
-    Private Sub ButtonHalt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonHalt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHalt.Click
         PanelMonitor.Visible = False
         ButtonHalt.Visible = False
         ButtonScreen.Visible = False
@@ -187,28 +187,28 @@ problem:
         Timer4.Enabled = False
         ToolStripButtonScan.Image = My.Resources.record8
     End Sub
-    Private Sub ScanRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScanRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScanRate.ValueChanged
         ' The new rate applies from the next tick, using the same minutes-to-milliseconds scaling
         ' as starting a scan.
         Timerscan.Interval = CInt(ScanRate.Value * 60000)
 
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Close()
     End Sub
 
-    Private Sub Calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calibration.Click
         Panelcal.Visible = True
 
     End Sub
 
-    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
 
         Panelcal.Visible = False
     End Sub
 
-    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         ' Timer1 is paused for the device call and re-enabled on every exit path, including the
         ' error path.
         On Error GoTo problem
@@ -244,7 +244,7 @@ problem:
     End Sub
 
  
-    Private Sub ButtonCal4mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal4mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal4mA_1.Click
         On Error GoTo problem
         Timer1.Enabled = False
         Dim fn_return As UInt32
@@ -277,7 +277,7 @@ problem:
     End Sub
 
 
-    Private Sub ButtonCal19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal19_5mA_1.Click
         On Error GoTo problem
         Timer1.Enabled = False
         Dim fn_return As UInt32
@@ -306,7 +306,7 @@ problem:
         Resume Next
     End Sub
 
-    Private Sub ButtonPreset4_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset4_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset4_5mA_1.Click
         On Error GoTo problem
         ' The sample box is cleared first so a reading typed before the preset cannot be reused
         ' for calibration.
@@ -334,7 +334,7 @@ problem:
         Resume Next
     End Sub
 
-    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click
         On Error GoTo problem
         txtCalSample.Text = ""
         Timer1.Enabled = False
@@ -359,12 +359,12 @@ problem:
         Resume Next
     End Sub
 
-    Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalmV.Click
 
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error GoTo problem
         Timer1.Enabled = False
         Dim fn_return As UInt32
@@ -390,7 +390,7 @@ problem:
         Me.Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         DefaultToEditor()
@@ -420,15 +420,15 @@ problem:
     End Sub
 
 
-    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseEnter
         ToolStripButton1.Image = My.Resources.power26_red
     End Sub
 
-    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseLeave
         ToolStripButton1.Image = My.Resources.power26
     End Sub
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' Alternates two images every 200 ms while the pointer is over Write.
         If writeicon = True Then
             ToolStripButtonWrite.Image = My.Resources.download61_blue
@@ -438,18 +438,18 @@ problem:
         writeicon = Not writeicon
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseEnter
         Timer2.Enabled = True
         Timer2.Interval = 200
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseLeave
         ' Stopping the blink restores the static icon, whatever image the timer last set.
         Timer2.Enabled = False
         ToolStripButtonWrite.Image = My.Resources.download61
     End Sub
 
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         ' Alternates two images every 200 ms while the pointer is over Read.
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
@@ -459,12 +459,12 @@ problem:
         readicon = Not readicon
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseEnter
         Timer3.Enabled = True
         Timer3.Interval = 200
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseLeave
         ' Stopping the blink restores the static upload icon.
         Timer3.Enabled = False
         ToolStripButtonRead.Image = My.Resources.upload36

@@ -5,39 +5,39 @@ Partial Public Class VALNOTRA1605_TH
     ''' <summary>
     ''' Alternates the scan button image on each tick to make it blink.
     ''' </summary>
-    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         If recordicon = True Then ToolStripButtonScan.Image = My.Resources.record8red
         If recordicon = False Then ToolStripButtonScan.Image = My.Resources.record8withoutcircle
         recordicon = Not recordicon
     End Sub
 
-    Private Sub ToolStripButtonScan_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonScan_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonScan.MouseEnter
         ToolStripButtonScan.Image = My.Resources.record8red
     End Sub
-    Private Sub ToolStripButtonScan_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonScan_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonScan.MouseLeave
         ToolStripButtonScan.Image = My.Resources.record8
     End Sub
 
-    Private Sub ButtonScreen_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonScreen_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonScreen.MouseEnter
         ButtonScreen.Image = My.Resources.player4_green
     End Sub
-    Private Sub ButtonScreen_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonScreen_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonScreen.MouseLeave
         ButtonScreen.Image = My.Resources.player4
     End Sub
-    Private Sub ToolStripDropDownButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripDropDownButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripDropDownButton1.MouseEnter
         ToolStripDropDownButton1.Image = My.Resources.floppy1_blue
     End Sub
-    Private Sub ToolStripDropDownButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripDropDownButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripDropDownButton1.MouseLeave
         ToolStripDropDownButton1.Image = My.Resources.floppy1
 
     End Sub
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
     End Sub
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' The colour changes only from black, so any other colour set elsewhere is left alone on
         ' hover.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
@@ -46,7 +46,7 @@ Partial Public Class VALNOTRA1605_TH
 
         End If
     End Sub
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
         Else
@@ -54,10 +54,10 @@ Partial Public Class VALNOTRA1605_TH
         End If
     End Sub
 
-    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseEnter
         Help.Image = My.Resources.question3blue
     End Sub
-    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseLeave
         Help.Image = My.Resources.question3
     End Sub
     Private Sub READPROCESS_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -66,29 +66,29 @@ Partial Public Class VALNOTRA1605_TH
     Private Sub READPROCESS_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
-    Private Sub Print_doc_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Print_doc_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Print_doc.MouseEnter
         Print_doc.Image = My.Resources.printer11_blue
     End Sub
-    Private Sub Print_doc_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Print_doc_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Print_doc.MouseLeave
         Print_doc.Image = My.Resources.printer11
     End Sub
     ''' <summary>
     ''' Swaps between two icons on each tick, so at 200 ms the warning changes five times a second.
     ''' </summary>
-    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         If sync = True Then Warning.Image = My.Resources.synchronization5_red
         If sync = False Then Warning.Image = My.Resources.synchronization5_red_90
         sync = Not sync
 
     End Sub
-    Private Sub Warning_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Warning_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Warning.VisibleChanged
         ' Runs on hide as well as show. The blink timer is started at 200 ms and never stopped
         ' here.
         Timer5.Interval = 200
         Timer5.Enabled = True
     End Sub
 
-    Private Sub ToolStripButtonFileSave_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.Click
         Me.Cursor = Cursors.WaitCursor
         ' Moving focus off the current control makes a NumericUpDown commit typed text to its
         ' Value before editorToconfig reads the editor.
@@ -98,7 +98,7 @@ Partial Public Class VALNOTRA1605_TH
         Save_VALNOTRA1605P_Xml(False, Customise.VALNOTRA1605P_MODEL)
         Me.Cursor = Cursors.Default
     End Sub
-    Private Sub ToolStripButtonFileLoad_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileLoad_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
 
 
         ' Timer1 is stopped while the file is read and the editor refilled, and restarted
@@ -121,7 +121,7 @@ Partial Public Class VALNOTRA1605_TH
 
     End Sub
 
-    Private Sub SensorOffset_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset_degF.ValueChanged
 
 
         If loading = False Then
@@ -136,7 +136,7 @@ Partial Public Class VALNOTRA1605_TH
         End If
     End Sub
 
-    Private Sub SensorOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset.ValueChanged
         If loading = False Then
 
             loading = True
@@ -149,7 +149,7 @@ Partial Public Class VALNOTRA1605_TH
         End If
     End Sub
 
-    Private Sub LowRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LowRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowRange_degF.ValueChanged
 
         If loading = False Then
 
@@ -161,7 +161,7 @@ Partial Public Class VALNOTRA1605_TH
         End If
     End Sub
 
-    Private Sub HighRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HighRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighRange_degF.ValueChanged
         If loading = False Then
 
             loading = True
@@ -171,7 +171,7 @@ Partial Public Class VALNOTRA1605_TH
         End If
     End Sub
 
-    Private Sub PresetOutputcheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputcheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputcheckBox.CheckedChanged
         Dim myResult As DialogResult
         If PresetOutputcheckBox.Checked = True Then
 
@@ -193,7 +193,7 @@ Partial Public Class VALNOTRA1605_TH
 
         End If
     End Sub
-    Private Sub PresetSensor_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetSensor_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetSensor.ValueChanged
 
         ' The warning is set before the guard, so programmatic changes from the °F side flag it
         ' too.
@@ -205,7 +205,7 @@ Partial Public Class VALNOTRA1605_TH
             loading = False
         End If
     End Sub
-    Private Sub Presetsensor_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Presetsensor_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Presetsensor_F.ValueChanged
 
         If loading = False Then
 
@@ -216,7 +216,7 @@ Partial Public Class VALNOTRA1605_TH
             Warning.Visible = True
         End If
     End Sub
-    Private Sub PresetTemperature_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetTemperature_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetTemperature.CheckedChanged
         If PresetTemperature.Checked = True Then
             PanelPresetSensor.Visible = True
             PanelSensor.Visible = False
@@ -228,7 +228,7 @@ Partial Public Class VALNOTRA1605_TH
 
         End If
     End Sub
-    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadLiveData.Click
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         ' Any error jumps to label 10, which restarts Timer1 and restores the cursor, as the
@@ -274,16 +274,16 @@ Partial Public Class VALNOTRA1605_TH
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub tag_label_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tag_label_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tag_label.TextChanged
         Warning.Visible = True
     End Sub
 
-    Private Sub CboButtons_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CboButtons_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboButtons.SelectedIndexChanged
         Warning.Visible = True
 
     End Sub
 
-    Private Sub cmdCal4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCal4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal4mA.Click
         ' Takes the live °C reading as the 4 mA point. If the read fails, the previous contents of
         ' MY_ECODIN_PROCESS_DATA are used. The reading must lie within LowRange's
         ' Minimum..Maximum.
@@ -293,17 +293,17 @@ Partial Public Class VALNOTRA1605_TH
     End Sub
 
 
-    Private Sub cmdCal20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCal20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal20mA.Click
         ' Same as the 4 mA capture, but the live °C reading becomes the 20 mA point.
         ReadLiveData_Click(1, Nothing)
         HighRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
 
     End Sub
 
-    Private Sub ConnectionWizardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConnectionWizardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionWizardButton.Click
         VALNOTRA1605PConnectionWizard.Show()
     End Sub
-    Private Sub cboSensorType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSensorType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSensorType.SelectedIndexChanged
         Warning.Visible = True
         Dim folderUtility As New specialfolder
         On Error Resume Next
@@ -391,7 +391,7 @@ Partial Public Class VALNOTRA1605_TH
 
     End Sub
 
-    Private Sub ChangeSensor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChangeSensor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeSensor.Click
         Dim folderUtility As New specialfolder
         On Error Resume Next
         Dim filva As String = Nothing
@@ -654,5 +654,121 @@ L1:
         Me.Cursor = Cursors.Default
         Timer1.Enabled = True
         Warning.Visible = True
+    End Sub
+    ''' <summary>
+    ''' Opening, as on the VALNOTRA1400VI: the ground-loop warning unless its "don't show" box was ticked,
+    ''' Help and CAL as the settings allow, the device buttons off until Timer1 finds the unit, and the
+    ''' factory defaults in the editor.
+    ''' </summary>
+    Private Sub VALNOTRA1605_TH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If (My.Settings.VALNOTRA1605THAlert = False) Then
+            My.Settings.groundloopwarningproductcode = "VALNOTRA1605TH"
+            Dim groundloop As New VALNOTRA1605GroundLoopWarning()
+            Call groundloop.ShowDialog()
+        End If
+        Help.Visible = HELP_ON
+        Calibration.Visible = CALIBRATION_ON
+        Panelcal.Visible = False
+        Me.Text = (VALNOTRA1605TH_MODEL & " " & VALNOTRA1605TH_TITLE)
+        ToolStripButtonWrite.Enabled = False
+        ToolStripButtonRead.Enabled = False
+        ToolStripSeparator1.Visible = False
+        ToolStripSeparator2.Visible = False
+        ReadLiveData.Enabled = False
+        ReadLiveData.Visible = False
+        ToolStripButtonScan.Visible = False
+        Panel3.Visible = False
+        PanelMonitor.Visible = False
+        ButtonHalt.Visible = False
+        ButtonScreen.Visible = False
+        ScanRate.Value = 1
+        Timerscan.Enabled = False
+        loading = False
+        DefaultToEditor()
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub VALNOTRA1605_TH_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Timer1.Enabled = False
+        Timerscan.Enabled = False
+        Close_Port()
+    End Sub
+
+    ''' <summary>
+    ''' Looks for the unit once a second: the device buttons follow it, and a newly connected unit is
+    ''' offered for reading once per connection.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        If (USB_FTDI.IsDeviceConnected("VALNOTRA1605TH") = FT_ERRORS.FT_OK) Then
+            dserial = "VALNOTRA1605TH"
+            ToolStripButtonWrite.Enabled = True
+            ToolStripButtonRead.Enabled = True
+            ReadLiveData.Enabled = True
+            ReadLiveData.Visible = True
+            ToolStripButtonScan.Visible = True
+            ToolStripButtonScan.Enabled = True
+            Panel3.Visible = True
+            ToolStripSeparator1.Visible = True
+            ToolStripSeparator2.Visible = True
+            If (connection = False) Then
+                connection = True
+                If MsgBox("New device connected, read device ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?") = vbNo Then
+                    Warning.Visible = True
+                    Warning.Text = "SYNC DEVICE"
+                Else
+                    Call ToolStripButtonRead_Click(ToolStripButtonRead, EventArgs.Empty)
+                End If
+            End If
+        Else
+            dserial = "NO_DEVICE"
+            ToolStripButtonWrite.Enabled = False
+            ToolStripButtonRead.Enabled = False
+            ReadLiveData.Enabled = False
+            ReadLiveData.Visible = False
+            ToolStripButtonScan.Visible = False
+            ToolStripButtonScan.Enabled = False
+            Panel3.Visible = False
+            connection = False
+            Warning.Visible = True
+            Warning.Text = "NO CONFIGURATOR"
+            ToolStripSeparator1.Visible = False
+            ToolStripSeparator2.Visible = False
+            Close_Port()
+        End If
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        Call get_VALNOTRA1605P_xml(True, VALNOTRA1605P_MODEL)
+        Call config_to_editor()
+        Me.Cursor = Cursors.Default
+        Warning.Visible = True
+        Timer1.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' One record row a tick while recording: the live readings are read and shown, then logged.
+    ''' </summary>
+    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
+        Call ReadLiveData_Click(1, Nothing)
+        Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605P_MODEL, Supplier_Name)
+        EventCount = EventCount + 1
+    End Sub
+
+    ''' <summary>
+    ''' Only reveals the monitor panel and record button; recording starts from ButtonScreen.
+    ''' </summary>
+    Private Sub ToolStripButtonScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonScan.Click
+        PanelMonitor.Visible = True
+        ButtonHalt.Visible = False
+        ButtonScreen.Visible = True
+        ButtonScreen.BackColor = Color.LightGray
+        lblMonitor.Visible = True
+        lblMonitor.Text = "RECORD"
+        lblMonitor.ForeColor = Color.Black
+        ToolStripButtonScan.Image = My.Resources.record8red
     End Sub
 End Class

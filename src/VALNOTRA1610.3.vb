@@ -106,9 +106,9 @@ Partial Public Class VALNOTRA1610
                 connection = 1
             End If
 
-        ElseIf IsDeviceConnected("WELLETEC_ZTT53") = FT_ERRORS.FT_OK Then
+        ElseIf IsDeviceConnected("ASCON_ZTT53") = FT_ERRORS.FT_OK Then
             '    ' set serial to global var DSERIAL
-            dserial = "WELLETEC_ZTT53"
+            dserial = "ASCON_ZTT53"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
             ToolStripButtonRead.Enabled = True
@@ -130,10 +130,10 @@ Partial Public Class VALNOTRA1610
             End If
 
 
-        ElseIf IsDeviceConnected("DALDADEX1610") = FT_ERRORS.FT_OK Then
+        ElseIf IsDeviceConnected("KOS1610") = FT_ERRORS.FT_OK Then
 
             '    ' set serial to global var DSERIAL
-            dserial = "DALDADEX1610"
+            dserial = "KOS1610"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
             ToolStripButtonRead.Enabled = True

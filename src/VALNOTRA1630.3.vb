@@ -571,7 +571,7 @@ L0:
         editorToconfig()
     End Sub
 
-    Private Sub DeadBandA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeadBandA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeadBandA.GotFocus
         editorToconfig()
     End Sub
 
@@ -579,7 +579,7 @@ L0:
         editorToconfig()
     End Sub
 
-    Private Sub DeadBandB_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeadBandB_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeadBandB.GotFocus
         editorToconfig()
     End Sub
 

@@ -230,4 +230,203 @@ Partial Public Class VALNOTRA1633
         TripAState.Text = ""
         TripBState.Text = ""
     End Sub
+
+    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Calibration_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Calibration.Click
+        PanelCal.Visible = True
+    End Sub
+
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
+        PanelCal.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Shows the resistance self-cal points the unit holds (IN_CAL_DATA 0 to 3: 50R, 500R, 2000R, 10000R).
+    ''' </summary>
+    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        If Command_READ_CHANNEL_CAL(dserial, CALIB, 1) = FT_ERRORS.FT_OK Then
+            textCal50R.Text = Format(CALIB.IN_CAL_DATA(0), "###0.000")
+            textCal500R.Text = Format(CALIB.IN_CAL_DATA(1), "###0.000")
+            textCal2000R.Text = Format(CALIB.IN_CAL_DATA(2), "###0.000")
+            textCal10000R.Text = Format(CALIB.IN_CAL_DATA(3), "###0.000")
+        Else
+            MsgBox("Error reading calibration")
+        End If
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Factory reset: the PT100 defaults go into the editor and from there to the unit.
+    ''' </summary>
+    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        DefaultToEditor()
+        clear_process_data()
+        If write_editor_into_TX_config() OrElse write_TX_config_to_device() Then MsgBox("error loading data")
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Resistance self-cal: the unit is set to the 10 to 10000 ohm process input and the four point
+    ''' buttons are shown.
+    ''' </summary>
+    Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalResistance.Click
+        ButtonCal50R.Visible = True
+        ButtonCal500R.Visible = True
+        ButtonCal2000R.Visible = True
+        ButtonCal10000R.Visible = True
+        cmdProcess_Click(cmdProcess, EventArgs.Empty)
+        ToolStripButtonWrite_Click(1, Nothing)
+    End Sub
+
+    Private Sub ButtonCal50R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal50R.Click
+        self_cal_point(0, ButtonCal50R)
+    End Sub
+
+    Private Sub ButtonCal500R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal500R.Click
+        self_cal_point(1, ButtonCal500R)
+    End Sub
+
+    Private Sub ButtonCal2000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal2000R.Click
+        self_cal_point(2, ButtonCal2000R)
+    End Sub
+
+    Private Sub ButtonCal10000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10000R.Click
+        self_cal_point(3, ButtonCal10000R)
+    End Sub
+
+    ''' <summary>
+    ''' One self-cal point; its button hides once the unit has taken it and stays for a retry otherwise.
+    ''' </summary>
+    Private Sub self_cal_point(ByVal point As Byte, ByVal button As Button)
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        d2xx.Sleep(100)
+        If Command_SELF_CAL_ADDRESS_INPUT_POINT(dserial, point, 1) = FT_ERRORS.FT_OK Then
+            button.Visible = False
+        Else
+            MsgBox(" Cal " & button.Text & " did not work due to communication error")
+        End If
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Process input (ohms or slide wire) in place of an RTD curve: the ohms defaults are taken.
+    ''' </summary>
+    Private Sub cmdProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProcess.Click
+        loading = False
+        TX_CONFIG.config_input_byte(0) = 0
+        TX_CONFIG.config_input_byte(2) = 2
+        cboRTD.Visible = False
+        PanelTempUnits.Visible = False
+        txtIn1ProcessUnits.Visible = True
+        RadButtInKohms.Checked = True
+        RadButtInKohms_Click(RadButtInKohms, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Slide wire input, 0 to 100 % (stored -0.5 to 100.5), as RadButtInKohms does for ohms.
+    ''' </summary>
+    Private Sub RadButtInSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadButtInSlide.Click
+        If RadButtInSlide.Checked AndAlso Not loading Then
+            Mode = "PROCESS"
+            TX_CONFIG.title = "Slide Wire"
+            LBLtITLE.Text = "Slide Wire"
+            TX_CONFIG.config_input_float(0) = -0.5
+            TX_CONFIG.config_input_float(1) = 100.5
+            TX_CONFIG.config_input_byte(3) = 1
+            TX_CONFIG.config_input_byte(2) = 2
+            TX_CONFIG.fp(0) = 0
+            TX_CONFIG.fp(1) = 0
+            TX_CONFIG.fp(2) = 100
+            TX_CONFIG.fp(3) = 100
+            For i As Integer = 4 To 43
+                TX_CONFIG.fp(i) = 0
+            Next
+            write_TX_config_to_editor()
+            Warning.Visible = True
+        End If
+    End Sub
+
+    Private Sub Segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Segments.ValueChanged
+        TX_CONFIG.config_input_byte(2) = Segments.Value
+        Warning.Visible = True
+        Draw_X_Y_Grid1()
+    End Sub
+
+    ''' <summary>
+    ''' °F: the trip points and bands are shown in °F (deadbands scaled only); write_editor_into_TX_config
+    ''' turns them back to °C for the unit.
+    ''' </summary>
+    Private Sub DegF_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegF.CheckedChanged
+        If DegF.Checked AndAlso deg_F = 0 Then
+            For Each box As NumericUpDown In {SetPointA, LowBandA, HighBandA, SetPointB, LowBandB, HighBandB, DeadBandA, DeadBandB}
+                Dim v As Decimal = box.Value
+                box.Maximum = box.Maximum * 1.8 + If(box Is DeadBandA Or box Is DeadBandB, 0, 32)
+                box.Minimum = box.Minimum * 1.8 + If(box Is DeadBandA Or box Is DeadBandB, 0, 32)
+                box.Value = v * 1.8 + If(box Is DeadBandA Or box Is DeadBandB, 0, 32)
+            Next
+            deg_F = 1
+            Warning.Visible = True
+        End If
+    End Sub
+
+    Private Sub DegC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC.CheckedChanged
+        If DegC.Checked AndAlso deg_F <> 0 Then
+            For Each box As NumericUpDown In {SetPointA, LowBandA, HighBandA, SetPointB, LowBandB, HighBandB, DeadBandA, DeadBandB}
+                Dim shift As Decimal = If(box Is DeadBandA Or box Is DeadBandB, 0, 32)
+                Dim v As Decimal = (box.Value - shift) / 1.8D
+                box.Minimum = (box.Minimum - shift) / 1.8D
+                box.Maximum = (box.Maximum - shift) / 1.8D
+                box.Value = Math.Max(box.Minimum, Math.Min(box.Maximum, v))
+            Next
+            deg_F = 0
+            Warning.Visible = True
+        End If
+    End Sub
+
+    Private Sub ButtonScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonScreen.Click
+        Timer4.Enabled = True
+        EventCount = 0
+        lblMonitor.Text = "RECORDING"
+        lblMonitor.ForeColor = Color.Red
+        Timerscan.Interval = ScanRate.Value * 60000
+        start_scan()
+        ToolStripButtonScan.ForeColor = Color.Black
+        Timerscan.Enabled = True
+        PanelMonitor.Visible = True
+        ButtonHalt.Visible = True
+        ButtonScreen.Visible = False
+        ButtonHalt.Focus()
+    End Sub
+
+    Private Sub ButtonHalt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHalt.Click
+        Timer4.Enabled = False
+        ToolStripButtonScan.Image = My.Resources.Resources.record8
+        PanelMonitor.Visible = False
+        ButtonHalt.Visible = False
+        ButtonScreen.Visible = False
+        ButtonScreen.BackColor = Color.LightGray
+        Timerscan.Enabled = False
+        lblMonitor.ForeColor = Color.Black
+        lblMonitor.Visible = False
+    End Sub
+
+    Private Sub ScanRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScanRate.ValueChanged
+        Timerscan.Interval = ScanRate.Value * 60000
+    End Sub
+
+    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditorGuideToolStripMenuItem.Click
+        Dim mySpecial As New specialfolder()
+        System.Diagnostics.Process.Start(mySpecial.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Help\1633_Help.pdf")
+    End Sub
 End Class
