@@ -86,6 +86,7 @@ Public Module SimDevice
             ' Writes (16), memory presets at a block (17) and other data-carrying commands keep
             ' their payload; the output preset and actions at block 0 only need the ack.
             If func = 16 OrElse (func = 17 AndAlso block <> 0) Then Array.Copy(f, 5, Memory, block, count)
+            DinCalibration(func, block, f)
             r.Add(1)
             If func < 128 Then r.Add(1)
         End If
@@ -120,9 +121,10 @@ Public Module SimDevice
             r(1) = 34 : payload = LiveFloats(64)
         ElseIf loopWrites.ContainsValue(cmd) Then
             r(1) = If(cmd = 0 OrElse cmd = &H60 OrElse cmd = &HA8, 32, 33)
-            If Not loopStore.TryGetValue(cmd, payload) Then payload = New Byte(239) {}
+            If Not loopStore.TryGetValue(cmd, payload) Then payload = LoopDefault(cmd)
         Else
             If loopWrites.ContainsKey(cmd) Then loopStore(loopWrites(cmd)) = payload
+            LoopAction(cmd)
             payload = {}
         End If
         r.Add(CByte(payload.Length))
