@@ -70,6 +70,7 @@ Module Economy_DIN_Comms
     ''' at index 3 + 113 - 1 = 115.
     ''' </summary>
     Public Function Command_READ_ECODIN_CAL(ByVal dSerial As String, ByRef CAL As ECODIN_CAL_BLOCK, ByVal device_address As Byte, ByVal memory_address As Integer) As FT_ERRORS
+        If ECODIN_CAL.in_cal Is Nothing Then ReDim ECODIN_CAL.in_cal(7), ECODIN_CAL.out_cal(7), ECODIN_CAL.First_Line_CalBox(23), ECODIN_CAL.Final_Line_CalBox(23)
         On Error GoTo Errorhandler
 
         Dim reply_data(3) As Byte
@@ -174,6 +175,7 @@ Errorhandler:
     ''' returns FT_INVALID_PARAMETER, not FT_IO_ERROR.
     ''' </summary>
     Public Function Command_READ_ECODIN_PROCESS(ByVal dSerial As String, ByRef CAL As ECODIN_PROCESS_BLOCK, ByVal device_address As Byte) As FT_ERRORS
+        If MY_ECODIN_PROCESS_DATA.PROCESS_DATA Is Nothing Then ReDim MY_ECODIN_PROCESS_DATA.PROCESS_DATA(10)
         On Error GoTo Errorhandler
 
         Dim reply_data(3) As Byte

@@ -979,6 +979,7 @@ err_sub:
     ''' FT_IO_ERROR.
     ''' </summary>
     Public Function Command_READ_CHANNEL_PROCESS(ByVal dSerial As String, ByRef CAL As PROCESS_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+        If CAL.PROCESS_DATA Is Nothing Then ReDim CAL.PROCESS_DATA(9)
 
         On Error GoTo err_sub
 
@@ -1449,6 +1450,7 @@ err_sub:
     ''' need 8 entries.
     ''' </summary>
     Public Function Command_READ_CHANNEL_CAL(ByVal dSerial As String, ByRef CAL As CAL_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+        If CAL.IN_CAL_DATA Is Nothing Then ReDim CAL.IN_CAL_DATA(7), CAL.OUT_CAL_DATA(7)
 
         On Error GoTo err_sub
 

@@ -473,7 +473,7 @@ L0:
         Me.Cursor = Cursors.WaitCursor
         ' The loaded settings are not sent to the device; Warning stays up until a read or write
         ' succeeds.
-        Call get_VALNOTRA1605tc_xml(True, VALNOTRA1605TC_MODEL)
+        Call get_VALNOTRA1605tc_xml(True, VALNOTRA1400VI_MODEL)
         Call config_to_editor()
         Me.Cursor = Cursors.Default
         Me.Warning.Visible = True
@@ -521,7 +521,7 @@ L0:
             _20V_Signal.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(9), "###0.000") & " " & "V"
             _50V_signal.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(10), "###0.000") & " " & "V"
 
-            Call Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605TC_MODEL, Supplier_Name)
+            Call Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1400VI_MODEL, Supplier_Name)
             ' EventCount only advances on a successful read, so failed scans leave no gap in the
             ' record numbers.
             EventCount = EventCount + 1

@@ -24,7 +24,7 @@ Partial Public Class VALNOTRA1400VI
         End If
 
         'Log header
-        Logger.log("Event", "Signal" + ANALOG_UNITS, "Process", "Profile", "% Output_1", "% Output_2", "Signal Output_1", "Signal Output_2", "", "", "", True, Customise.VALNOTRA1605TC_MODEL, Customise.Supplier_Name)
+        Logger.log("Event", "Signal" + ANALOG_UNITS, "Process", "Profile", "% Output_1", "% Output_2", "Signal Output_1", "Signal Output_2", "", "", "", True, Customise.VALNOTRA1400VI_MODEL, Customise.Supplier_Name)
 
         ToolStripButtonScan.ForeColor = Drawing.Color.Green
 
@@ -77,7 +77,7 @@ Partial Public Class VALNOTRA1400VI
         End If
 
         'log the data
-        Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, Customise.VALNOTRA1605TC_MODEL, Customise.Supplier_Name)
+        Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, Customise.VALNOTRA1400VI_MODEL, Customise.Supplier_Name)
         ' Each log row carries the count before this increment.
         EventCount += 1
         Timer1.Enabled = True
@@ -118,7 +118,7 @@ Scan_Error:
         ' ECODIN_PROFILE_CONFIG as they stand afterwards.
         editorToconfig()
         ' A quick save uses a fixed path named after the model, with no dialog.
-        Save_VALNOTRA1605tc_Xml(True, Customise.VALNOTRA1605TC_MODEL)
+        Save_VALNOTRA1605tc_Xml(True, Customise.VALNOTRA1400VI_MODEL)
         Me.Cursor = Cursors.Default
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
     End Sub

@@ -78,7 +78,7 @@ Partial Public Class VALNOTRA1400VI
         ' Copies the editor controls into the configuration first, so the file matches what is on
         ' screen.
         editorToconfig()
-        Save_VALNOTRA1605tc_Xml(False, VALNOTRA1605TC_MODEL)
+        Save_VALNOTRA1605tc_Xml(False, VALNOTRA1400VI_MODEL)
 
         Cursor = Cursors.Default
 
@@ -88,7 +88,7 @@ Partial Public Class VALNOTRA1400VI
         ' Timer1 stays off while the file is read and copied into the controls.
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
-        get_VALNOTRA1605tc_xml(False, VALNOTRA1605TC_MODEL)
+        get_VALNOTRA1605tc_xml(False, VALNOTRA1400VI_MODEL)
         config_to_editor()
 
         Cursor = Cursors.Default

@@ -21,7 +21,7 @@ Partial Public Class VALNOTRA1605_TH
 
       ' This call passes the column titles, with True in the flag position. The data call below
       ' passes False there, and its Data_1 to Data_4 follow the same order as these titles.
-      Logger.log("Event", "Signal", "Temperature", "% Output", "Signal Output", "", "", "", "", "", "", True, Customise.VALNOTRA1605P_MODEL, Customise.Supplier_Name)
+      Logger.log("Event", "Signal", "Temperature", "% Output", "Signal Output", "", "", "", "", "", "", True, Customise.VALNOTRA1605TH_MODEL, Customise.Supplier_Name)
       ToolStripButtonScan.ForeColor = Color.Green
 
       ToolStripButtonRead_Click(1, Nothing)
@@ -53,7 +53,7 @@ Partial Public Class VALNOTRA1605_TH
       Data_6 = ""
       Data_7 = ""
       Data_8 = ""
-      Logger.log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, Customise.VALNOTRA1605P_MODEL, Customise.Supplier_Name)
+      Logger.log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, Customise.VALNOTRA1605TH_MODEL, Customise.Supplier_Name)
       ' EventCount only advances after a successful read and log, so it counts completed reads.
       EventCount = EventCount + 1 'increment the event counter
       Timer1.Enabled = True
@@ -95,7 +95,7 @@ l0:
       ToolStripButton1WorkingLoad.ForeColor = Color.Red
       Me.Cursor = Cursors.WaitCursor
       editorToconfig()
-      Save_VALNOTRA1605P_Xml(True, Customise.VALNOTRA1605P_MODEL)
+      Save_VALNOTRA1605P_Xml(True, Customise.VALNOTRA1605TH_MODEL)
       Me.Cursor = Cursors.Default
       ToolStripButton1WorkingLoad.ForeColor = Color.Red
    End Sub

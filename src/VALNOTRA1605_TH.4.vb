@@ -95,7 +95,7 @@ Partial Public Class VALNOTRA1605_TH
         Me.cboSensorType.Focus()
         editorToconfig()
 
-        Save_VALNOTRA1605P_Xml(False, Customise.VALNOTRA1605P_MODEL)
+        Save_VALNOTRA1605P_Xml(False, Customise.VALNOTRA1605TH_MODEL)
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub ToolStripButtonFileLoad_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
@@ -106,7 +106,7 @@ Partial Public Class VALNOTRA1605_TH
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        get_VALNOTRA1605P_xml(False, Customise.VALNOTRA1605P_MODEL)
+        get_VALNOTRA1605P_xml(False, Customise.VALNOTRA1605TH_MODEL)
 
 
         config_to_editor()
@@ -742,7 +742,7 @@ L1:
     Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        Call get_VALNOTRA1605P_xml(True, VALNOTRA1605P_MODEL)
+        Call get_VALNOTRA1605P_xml(True, VALNOTRA1605TH_MODEL)
         Call config_to_editor()
         Me.Cursor = Cursors.Default
         Warning.Visible = True
@@ -754,7 +754,7 @@ L1:
     ''' </summary>
     Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
         Call ReadLiveData_Click(1, Nothing)
-        Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605P_MODEL, Supplier_Name)
+        Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605TH_MODEL, Supplier_Name)
         EventCount = EventCount + 1
     End Sub
 

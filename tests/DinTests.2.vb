@@ -76,4 +76,102 @@ Partial Public Class DinTests
               End Sub)
     End Sub
 
+    ''' <summary>M+ keeps the editor in the model's quick slot and M brings it back.</summary>
+    <Theory>
+    <MemberData(NameOf(ConfigScreens))>
+    Public Sub Quick_memory_keeps_and_recalls_the_editor(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal control As String, ByVal where As String)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  Dim box = Member(Of NumericUpDown)(f, control)
+                  Dim wanted As Decimal = Math.Round((box.Minimum + box.Maximum) / 2 + 2)
+                  box.Value = wanted
+                  Member(Of ToolStripButton)(f, "ToolStripButton1WorkingSave").PerformClick()
+                  box.Value = box.Minimum
+                  Member(Of ToolStripButton)(f, "ToolStripButton1WorkingLoad").PerformClick()
+                  Assert.Equal(wanted, box.Value)
+              End Sub)
+    End Sub
+
+    ''' <summary>Save writes the editor to the file chosen in Welcome's dialog; Open loads it back.</summary>
+    <Theory>
+    <MemberData(NameOf(ConfigScreens))>
+    Public Sub Configuration_file_saves_and_loads_back(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal control As String, ByVal where As String)
+        Dim file As String = "/tmp/dinb_" & screen & ".xml"
+        IO.File.Delete(file)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  Dim box = Member(Of NumericUpDown)(f, control)
+                  Dim wanted As Decimal = Math.Round((box.Minimum + box.Maximum) / 2 + 3)
+                  box.Value = wanted
+                  StartTests.FileAnswer = file
+                  Member(Of ToolStripButton)(f, "ToolStripButtonFileSave").PerformClick()
+                  Assert.True(IO.File.Exists(file))
+                  box.Value = box.Minimum
+                  StartTests.FileAnswer = file
+                  Member(Of ToolStripButton)(f, "ToolStripButtonFileLoad").PerformClick()
+                  Assert.Equal(wanted, box.Value)
+              End Sub)
+    End Sub
+
+    Public Shared Function LiveScreens() As IEnumerable(Of Object())
+        Return {New Object() {"VALNOTRA1610", "VALNOTRA1610", "VALNOTRA1610", "READPROCESS", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1620", "VALNOTRA1620", "VALNOTRA1620", "READPROCESS", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1630_2", "VALNOTRA1630", "VALNOTRA1630", "READPROCESS", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1603I", "VALNOTRA1603I", "USBCON:33", "READPROCESS", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1603P", "VALNOTRA1603P", "USBCON:13", "READPROCESS", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1603TC", "VALNOTRA1603TC", "USBCON:23", "READPROCESS", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "ReadLiveData", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC", "ReadLiveData", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH", "ReadLiveData", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1400VI", "ReadLiveData", "ElectricalSignal"},
+                New Object() {"VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2", "READPROCESS", "lblIn1Signal"},
+                New Object() {"VALNOTRA1636_2", "VALNOTRA1636", "LOOPTRIP", "READPROCESS", "lblInSignal"}}
+    End Function
+
+    ''' <summary>The live reading button shows the signal the unit measures (the simulated unit makes values near 10, 20, 30).</summary>
+    <Theory>
+    <MemberData(NameOf(LiveScreens))>
+    Public Sub Live_reading_shows_the_signal_of_the_unit(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal button As String, ByVal label As String)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  Dim shown = Member(Of Label)(f, label)
+                  shown.Text = ""
+                  Member(Of ToolStripButton)(f, button).PerformClick()
+                  Assert.InRange(Val(shown.Text), 8.9, 31.1)
+              End Sub)
+    End Sub
+
+    Public Shared Function RecordScreens() As IEnumerable(Of Object())
+        Return {New Object() {"VALNOTRA1610", "VALNOTRA1610", "VALNOTRA1610", "VALNOTRA1610_MODEL"},
+                New Object() {"VALNOTRA1620", "VALNOTRA1620", "VALNOTRA1620", "VALNOTRA1620_MODEL"},
+                New Object() {"VALNOTRA1630_2", "VALNOTRA1630", "VALNOTRA1630", "VALNOTRA1630_MODEL"},
+                New Object() {"VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P_MODEL"},
+                New Object() {"VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC_MODEL"},
+                New Object() {"VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH", "VALNOTRA1605TH_MODEL"},
+                New Object() {"VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1400VI_MODEL"},
+                New Object() {"VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2", "VALNOTRA1633_MODEL"},
+                New Object() {"VALNOTRA1636_2", "VALNOTRA1636", "LOOPTRIP", "VALNOTRA1636_MODEL"}}
+    End Function
+
+    ''' <summary>Scan opens the monitor, its record button starts the Logger CSV of the model (titles, then
+    ''' a row of readings) and halt stops it.</summary>
+    <Theory>
+    <MemberData(NameOf(RecordScreens))>
+    Public Sub Record_writes_the_readings_to_the_model_log(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal model As String)
+        Dim file As String = Nothing
+        OnDin(menu, screen, device,
+              Sub(f)
+                  file = Logger.LogFilePath(CStr(GetType(Customise).GetField(model).GetValue(Nothing)), Customise.Supplier_Name)
+                  IO.File.Delete(file)
+                  Member(Of ToolStripButton)(f, "ToolStripButtonScan").PerformClick()
+                  Member(Of Button)(f, "ButtonScreen").PerformClick()
+                  Assert.True(Member(Of Timer)(f, "Timerscan").Enabled)
+                  Member(Of Button)(f, "ButtonHalt").PerformClick()
+                  Assert.False(Member(Of Timer)(f, "Timerscan").Enabled)
+              End Sub)
+        Dim rows() As String = IO.File.ReadAllLines(file)
+        Assert.StartsWith("Date/Time,Event,Signal", rows(0))
+        Assert.InRange(Val(rows(1).Split(","c)(2)), 8.9, 31.1)
+    End Sub
+
 End Class
