@@ -174,4 +174,74 @@ Partial Public Class DinTests
         Assert.InRange(Val(rows(1).Split(","c)(2)), 8.9, 31.1)
     End Sub
 
+    ''' <summary>Runs act on the screen opened behind the calibration gate (CAL shown and its panel opened).</summary>
+    Private Shared Sub OnCalibration(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal act As Action(Of Form))
+        Customise.CALIBRATION_ON = True
+        Try
+            OnDin(menu, screen, device,
+                  Sub(f)
+                      Member(Of ToolStripButton)(f, "Calibration").PerformClick()
+                      act(f)
+                  End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
+    Public Shared Function OutputCalScreens() As IEnumerable(Of Object())
+        Dim loopCal = {"ButtonPreset_4mA", "ButtonCal_4mA", "TxtCalOut4mA"}, econoCal = {"ButtonPreset4_5mA_1", "ButtonCal4mA_1", "TxtCalData_4_0mA_1"}
+        Return {New Object() {"VALNOTRA1610", "VALNOTRA1610", "VALNOTRA1610", loopCal},
+                New Object() {"VALNOTRA1620", "VALNOTRA1620", "VALNOTRA1620", loopCal},
+                New Object() {"VALNOTRA1630_2", "VALNOTRA1630", "VALNOTRA1630", loopCal},
+                New Object() {"VALNOTRA1603I", "VALNOTRA1603I", "USBCON:33", loopCal},
+                New Object() {"VALNOTRA1603P", "VALNOTRA1603P", "USBCON:13", loopCal},
+                New Object() {"VALNOTRA1603TC", "VALNOTRA1603TC", "USBCON:23", loopCal},
+                New Object() {"VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", econoCal},
+                New Object() {"VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC", econoCal},
+                New Object() {"VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH", econoCal},
+                New Object() {"VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1400VI", econoCal}}
+    End Function
+
+    ''' <summary>Output calibration: the output is preset to 4 mA, the reading typed in is sent as the 4 mA point,
+    ''' and Read Cal shows the point the unit now holds.</summary>
+    <Theory>
+    <MemberData(NameOf(OutputCalScreens))>
+    Public Sub Output_calibration_point_is_kept_by_the_unit(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal buttons() As String)
+        Dim measured As String = Format(3.9 + Rnd() / 5, "0.000")
+        OnCalibration(menu, screen, device,
+                      Sub(f)
+                          Member(Of Button)(f, buttons(0)).PerformClick()
+                          Member(Of TextBox)(f, "txtCalSample").Text = measured
+                          Member(Of Button)(f, buttons(1)).PerformClick()
+                          Member(Of Button)(f, "cmdReadCal").PerformClick()
+                          Assert.Equal(measured, Member(Of TextBox)(f, buttons(2)).Text)
+                      End Sub)
+    End Sub
+
+    Public Shared Function SelfCalScreens() As IEnumerable(Of Object())
+        Return {New Object() {"VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "", "ButtonCalmV", "txtCal100R"},
+                New Object() {"VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC", "", "ButtonCalmV", "txtCal100R"},
+                New Object() {"VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH", "", "Button1", "txtCal300R"},
+                New Object() {"VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1400VI", "", "ButtonCal_0V", "txtCal0V"},
+                New Object() {"VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2", "ButtonCalResistance", "ButtonCal50R", "textCal50R"},
+                New Object() {"VALNOTRA1636_2", "VALNOTRA1636", "LOOPTRIP", "ButtonCal", "ButtonCal4mA", "textCal4mA"},
+                New Object() {"VALNOTRA1610", "VALNOTRA1610", "VALNOTRA1610", "", "ButtonCal0mV", "txtCal0mV"}}
+    End Function
+
+    ''' <summary>Input self-calibration: the unit takes the input it measures (the simulated signal near 20) as
+    ''' the point, and Read Cal shows it.</summary>
+    <Theory>
+    <MemberData(NameOf(SelfCalScreens))>
+    Public Sub Self_calibration_point_is_taken_by_the_unit(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal prepare As String, ByVal button As String, ByVal shown As String)
+        Array.Clear(SimDevice.Memory, &H1040, 64)
+        Array.Clear(SimDevice.Memory, &HE400, 64)
+        OnCalibration(menu, screen, device,
+                      Sub(f)
+                          If prepare <> "" Then Member(Of Button)(f, prepare).PerformClick()
+                          Member(Of Button)(f, button).PerformClick()
+                          Member(Of Button)(f, "cmdReadCal").PerformClick()
+                          Assert.InRange(Val(Member(Of TextBox)(f, shown).Text), 18.9, 21.1)
+                      End Sub)
+    End Sub
+
 End Class
