@@ -4,11 +4,13 @@ Partial Public Class DinTests
 
     ''' <summary>Opens screen (a class name) through Welcome's menu item with device attached and runs act on it
     ''' once the screen has found the device (its Write button enabled). The ground-loop warning of the
-    ''' VALNOTRA1605 screens is left off unless warn (OnScreen would act while it is open in Load).</summary>
-    Private Shared Sub OnDin(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal act As Action(Of Form), Optional ByVal warn As Boolean = False)
-        With SysaRex.My.MySettings.Default
-            .VALNOTRA1605PAlert = Not warn : .VALNOTRA1605TCAlert = Not warn : .VALNOTRA1605THAlert = Not warn
-        End With
+    ''' VALNOTRA1605 screens is left off unless warn (OnScreen would act while it is open in Load); Nothing leaves it as it is.</summary>
+    Private Shared Sub OnDin(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal act As Action(Of Form), Optional ByVal warn As Boolean? = False)
+        If warn.HasValue Then
+            With SysaRex.My.MySettings.Default
+                .VALNOTRA1605PAlert = Not warn : .VALNOTRA1605TCAlert = Not warn : .VALNOTRA1605THAlert = Not warn
+            End With
+        End If
         SimDevice.Attach(device)
         Try
             Dim t As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen)
@@ -242,6 +244,116 @@ Partial Public Class DinTests
                           Member(Of Button)(f, "cmdReadCal").PerformClick()
                           Assert.InRange(Val(Member(Of TextBox)(f, shown).Text), 18.9, 21.1)
                       End Sub)
+    End Sub
+
+    ''' <summary>Factory reset puts the defaults in the editor and sends them: the unit holds what the editor
+    ''' shows, no longer the value written before.</summary>
+    <Theory>
+    <MemberData(NameOf(ConfigScreens))>
+    Public Sub Factory_reset_sends_the_defaults_to_the_unit(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal control As String, ByVal where As String)
+        OnCalibration(menu, screen, device,
+                      Sub(f)
+                          Dim box = Member(Of NumericUpDown)(f, control)
+                          Dim written As Decimal = Math.Round((box.Minimum + box.Maximum) / 2 + 4)
+                          box.Value = written
+                          Member(Of ToolStripButton)(f, "ToolStripButtonWrite").PerformClick()
+                          Member(Of Button)(f, "ButtonFactoryReset").PerformClick()
+                          Assert.NotEqual(written, box.Value)
+                          Assert.Equal(CDbl(box.Value), Held(device, where), 2)
+                      End Sub)
+    End Sub
+
+    Public Shared Function EconoScreens() As IEnumerable(Of Object())
+        Return {New Object() {"VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605PAlert", "VALNOTRA1605PConnectionWizard"},
+                New Object() {"VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TCAlert", "VALNOTRA1605TCConnectionWizard"},
+                New Object() {"VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH", "VALNOTRA1605THAlert", "VALNOTRA1605PConnectionWizard"},
+                New Object() {"VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1605TCAlert", "VALNOTRA1605TCConnectionWizard"}}
+    End Function
+
+    ''' <summary>The ground-loop warning shows as the screen opens; once its "don't show" box is ticked it is
+    ''' not shown again.</summary>
+    <Theory>
+    <MemberData(NameOf(EconoScreens))>
+    Public Sub Ground_loop_warning_stops_once_dont_show_is_ticked(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String, ByVal wizard As String)
+        Dim shown As Integer = 0
+        Dim ticker As New Timer With {.Interval = 50}
+        AddHandler ticker.Tick, Sub()
+                                    For Each w In Application.OpenForms.OfType(Of VALNOTRA1605GroundLoopWarning)().Where(Function(x) x.Visible).ToArray()
+                                        shown += 1
+                                        w.chkDontShowAgain.Checked = True
+                                        w.ButOk.PerformClick()
+                                    Next
+                                End Sub
+        ticker.Start()
+        Try
+            OnDin(menu, screen, Nothing, Sub(f) Return, warn:=True)
+            Assert.Equal(1, shown)
+            Assert.True(CBool(SysaRex.My.MySettings.Default(alert)))
+            OnDin(menu, screen, Nothing, Sub(f) Return, warn:=Nothing)
+            Assert.Equal(1, shown)
+        Finally
+            ticker.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>The connection diagram button opens the connection diagram window.</summary>
+    <Theory>
+    <MemberData(NameOf(EconoScreens))>
+    Public Sub Connection_diagram_opens(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String, ByVal wizard As String)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  Member(Of Button)(f, "ConnectionWizardButton").PerformClick()
+                  Dim window As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w.GetType().Name = wizard AndAlso w.Visible)
+                  Assert.NotNull(window)
+                  window.Close()
+              End Sub)
+    End Sub
+
+    Public Shared Function TagScreens() As IEnumerable(Of Object())
+        Return {New Object() {"VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "tag_label", &HE2A0},
+                New Object() {"VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC", "tag_label", &HE2A0},
+                New Object() {"VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH", "tag_label", &HE2A0},
+                New Object() {"VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1400VI", "tag_label", &HE2A0},
+                New Object() {"VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2", "txtTagNumber1", &H1028},
+                New Object() {"VALNOTRA1636_2", "VALNOTRA1636", "LOOPTRIP", "txtTagNumber1", &H1028}}
+    End Function
+
+    ''' <summary>The tag typed in the editor is written to the unit and read back from it.</summary>
+    <Theory>
+    <MemberData(NameOf(TagScreens))>
+    Public Sub Tag_is_written_to_the_unit_and_read_back(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal control As String, ByVal address As Integer)
+        Dim tag As String = "T" & CInt(Rnd() * 9999)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  Dim box = Member(Of TextBox)(f, control)
+                  box.Text = tag
+                  Member(Of ToolStripButton)(f, "ToolStripButtonWrite").PerformClick()
+                  Assert.Equal(tag, Text.Encoding.ASCII.GetString(SimDevice.Memory, address, tag.Length))
+                  box.Text = ""
+                  Member(Of ToolStripButton)(f, "ToolStripButtonRead").PerformClick()
+                  Assert.Equal(tag, box.Text.Trim())
+              End Sub)
+    End Sub
+
+    ''' <summary>DINTRIP2: in °F the editor shows the trip point converted, and the unit is still sent °C; a
+    ''' slide-wire process input is sent as input type 1.</summary>
+    <Fact>
+    Public Sub Trip_units_and_input_type_reach_the_unit()
+        OnDin("VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2",
+              Sub(f)
+                  Dim trip As VALNOTRA1633 = CType(f, VALNOTRA1633)
+                  trip.SetPointA.Value = 100
+                  trip.DegF.Checked = True
+                  Assert.Equal(212D, trip.SetPointA.Value)
+                  trip.ToolStripButtonWrite.PerformClick()
+                  Assert.Equal(100.0, BitConverter.ToSingle(SimDevice.Memory, &H1000), 2)
+                  trip.cmdProcess.PerformClick()
+                  trip.RadButtInSlide.Checked = True
+                  trip.RadButtInSlide.PerformClick()
+                  trip.ToolStripButtonWrite.PerformClick()
+                  Assert.Equal(1, BitConverter.ToInt16(SimDevice.Memory, &HE000 + 214))
+                  Assert.Equal(0, BitConverter.ToInt16(SimDevice.Memory, &HE000 + 208))
+              End Sub)
     End Sub
 
 End Class
