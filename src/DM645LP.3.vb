@@ -248,7 +248,7 @@ Partial Public Class DM645LP
     ''' Resets reassembly state so the next payload starts a new tag record. The timer stops itself
     ''' after one tick.
     ''' </summary>
-    Public Sub NFC_elapse_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub NFC_elapse_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles NFC_elapse.Tick
         Module1.data_block = 1
         Module1.data_offset = 0
         Module1.new_tag = 0

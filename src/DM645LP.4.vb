@@ -21,8 +21,6 @@ Partial Public Class DM645LP
             Calibration.Visible = True
         End If
 
-        Calibration.Visible = True
-
         ' load a new serial port class
         serialPort1 = New System.IO.Ports.SerialPort
 

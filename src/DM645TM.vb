@@ -1623,13 +1623,20 @@ err_handler:
     ''' <summary>
     ''' Resets the reassembly state so the next payload frame is read as the start of a new tag.
     ''' </summary>
-    Public Sub NFC_elapse_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub NFC_elapse_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NFC_elapse.Tick
 
         data_block = 1
         data_offset = 0
         new_tag = 0
         NFC_elapse.Enabled = False
 
+    End Sub
+
+    ''' <summary>
+    ''' Shows the location the tag holds (as read) on a map.
+    ''' </summary>
+    Private Sub butLookUpLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butLookUpLocation.Click
+        Process.Start("https://www.google.com/maps/place/" & lblDeviceLatitude.Text & "," & lblDeviceLongitude.Text)
     End Sub
 #End Region
 
