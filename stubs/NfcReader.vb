@@ -145,6 +145,7 @@ Public Class Dm645Tag
     ''' <summary>DM645TM: min/max tracking is on (MAX).</summary>
     Public MinMaxOn As Boolean
     Private ReadOnly born As Date = Date.Now
+    Private measured As Date
 
     Public Sub New(ByVal model As String)
         Me.Model = model
@@ -193,21 +194,29 @@ Public Class Dm645Tag
 
     ''' <summary>The NDEF message the device keeps on its tag, process values made now.</summary>
     Public Function Message() As Byte()
-        Dim value As Single = Input()
         If Model = "DM645LP" Then
+            Dim value As Single = Input()
             Dim ma As Single = If([Single](176) = [Single](172), value, 4 + 16 * (value - [Single](172)) / ([Single](176) - [Single](172)))
             Put(204, BitConverter.GetBytes(ma))
             Put(208, BitConverter.GetBytes([Single](86) + ([Single](90) - [Single](86)) * (ma - 4) / 16))
             ' short record with an empty ID: header, type length, payload length, ID length, "T", status, "en"
             Return New Byte() {&HD9, 1, CByte(Data.Length + 3), 0, &H54, 2, &H65, &H6E}.Concat(Data).ToArray()
         End If
-        Put(100, BitConverter.GetBytes(value))
-        PutTime(112, Date.Now)
-        If MinMaxOn AndAlso value < [Single](88) Then Put(88, BitConverter.GetBytes(value)) : PutTime(130, Date.Now)
-        If MinMaxOn AndAlso value > [Single](92) Then Put(92, BitConverter.GetBytes(value)) : PutTime(136, Date.Now)
+        If (Date.Now - measured).TotalSeconds >= 1 Then Measure()
         Dim length As Integer = Data.Length + 3
         Return New Byte() {&HC1, 1, 0, 0, CByte(length >> 8), CByte(length And 255), &H54, 2, &H65, &H6E}.Concat(Data).ToArray()
     End Function
+
+    ''' <summary>DM645TM: a reading of the input (one a second at most) with its time, kept as min or max
+    ''' when tracking is on.</summary>
+    Private Sub Measure()
+        Dim value As Single = Input()
+        measured = Date.Now
+        Put(100, BitConverter.GetBytes(value))
+        PutTime(112, measured)
+        If MinMaxOn AndAlso value < [Single](88) Then Put(88, BitConverter.GetBytes(value)) : PutTime(130, measured)
+        If MinMaxOn AndAlso value > [Single](92) Then Put(92, BitConverter.GetBytes(value)) : PutTime(136, measured)
+    End Sub
 
     ''' <summary>What the host wrote: a command and its data.</summary>
     Public Sub Write(ByVal written() As Byte)
@@ -220,9 +229,9 @@ Public Class Dm645Tag
             If command Like "CAL[1-4]" Then Cal(Val(command.Substring(3))) = Input()
             If command = "MAX" Then MinMaxOn = True
             If command = "MAX" OrElse command = "CLR" Then
-                Dim value As Single = Input()
-                Put(88, BitConverter.GetBytes(value)) : PutTime(130, Date.Now)
-                Put(92, BitConverter.GetBytes(value)) : PutTime(136, Date.Now)
+                Measure()
+                Array.Copy(Data, 100, Data, 88, 4) : Array.Copy(Data, 112, Data, 130, 6)
+                Array.Copy(Data, 100, Data, 92, 4) : Array.Copy(Data, 112, Data, 136, 6)
             End If
         End If
     End Sub

@@ -45,4 +45,185 @@ Partial Public Class DisplayTests
         If model = "DM645LP" Then OnNfc(Of DM645LP)(model, check) Else OnNfc(Of DM645TM)(model, check)
     End Sub
 
+    <Fact>
+    Public Sub DM645LP_writes_the_write_panel_to_the_tag()
+        OnNfc(Of DM645LP)("DM645LP",
+            Sub(screen, tag)
+                screen.cboDecimalPlaces.SelectedIndex = 2
+                screen.CBOSelectUnits.SelectedIndex = 2
+                screen.TextBoxCustomUnits.Text = "kPa"
+                screen.ProfileOutHi.Value = 250.5D
+                screen.ButtonwriteData.PerformClick()
+                Assert.True(StartTests.Pump(Function() screen.labelWriteReply.Text = "Tag write complete" AndAlso screen.ReadDP.Text = "0000.00"))
+                Assert.Equal({2, 2}, {tag.Data(57), tag.Data(58)})
+                Assert.Equal(250.5F, tag.Single(90))
+                Assert.Equal("kPa   ", Text.Encoding.ASCII.GetString(tag.Data, 148, 6))
+                Assert.Equal("Custom", screen.ReadUnits.Text)
+                Assert.Equal("250.5", screen.ReadHighRange.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DM645LP_copies_the_tag_read_into_the_write_panel()
+        OnNfc(Of DM645LP)("DM645LP",
+            Sub(screen, tag)
+                screen.ButtonUpdatWritePanel.PerformClick()
+                Assert.Equal(1, screen.cboDecimalPlaces.SelectedIndex)
+                Assert.Equal(17, screen.CBOStringUnits.SelectedIndex)
+                Assert.True(screen.PanelStringUnits.Visible)
+                Assert.Equal(100D, screen.ProfileOutHi.Value)
+            End Sub)
+    End Sub
+
+    ''' <summary>Decimal places reset the range to its default, the units choice shows its panel, custom units
+    ''' are cleaned of what the display cannot show.</summary>
+    <Fact>
+    Public Sub DM645LP_write_panel_rules()
+        OnNfc(Of DM645LP)("DM645LP",
+            Sub(screen, tag)
+                screen.cboDecimalPlaces.SelectedIndex = 4
+                Assert.Equal("Display Full range (-99.9999 to 99.9999)", screen.DisplayRange.Text)
+                Assert.Equal({0D, 10D}, {screen.ProfileOutLo.Value, screen.ProfileOutHi.Value})
+                Assert.Equal(90D, screen.ProfileOutHi.Maximum)
+                screen.CBOSelectUnits.SelectedIndex = 0
+                Assert.True(screen.PanelFixedUnits.Visible)
+                Assert.False(screen.PanelCustomUnits.Visible)
+                screen.CBOSelectUnits.SelectedIndex = 3
+                Assert.False(screen.PanelFixedUnits.Visible Or screen.PanelStringUnits.Visible Or screen.PanelCustomUnits.Visible)
+                screen.TextBoxCustomUnits.Text = "kg/m^3"
+                Assert.Equal("kg m 3", Module1.DeviceData.config_string_2)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DM645LP_calibrates_4_and_20_mA_behind_the_calibration_gate()
+        OnNfc(Of DM645LP)("DM645LP", Sub(screen, tag) Assert.False(screen.Calibration.Visible))
+        Customise.CALIBRATION_ON = True
+        Try
+            OnNfc(Of DM645LP)("DM645LP",
+                Sub(screen, tag)
+                    screen.Calibration.PerformClick()
+                    Assert.True(screen.PanelCal.Visible)
+                    Dim cal0 As Control = screen.Controls.Find("Cal_float_0", True)(0), cal1 As Control = screen.Controls.Find("Cal_float_1", True)(0)
+                    Assert.Equal("004.000", cal0.Text)
+                    screen.ButtonCal4mA.PerformClick()
+                    Assert.True(StartTests.Pump(Function() tag.Single(172) <> 4 AndAlso cal0.Text = Format(CDec(tag.Single(172)), "#000.000")))
+                    screen.ButtonCal20mA.PerformClick()
+                    Assert.True(StartTests.Pump(Function() tag.Single(176) <> 20 AndAlso cal1.Text = Format(CDec(tag.Single(176)), "#000.000")))
+                    screen.ExitCal.PerformClick()
+                    Assert.False(screen.PanelCal.Visible)
+                End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DM645LP_memory_slot_keeps_the_write_panel()
+        OnNfc(Of DM645LP)("DM645LP",
+            Sub(screen, tag)
+                screen.cboDecimalPlaces.SelectedIndex = 2
+                screen.ProfileOutHi.Value = 500D
+                screen.CboFilter.SelectedIndex = 2
+                screen.ToolStripButton1WorkingSave.PerformClick()
+                screen.cboDecimalPlaces.SelectedIndex = 0
+                screen.CboFilter.SelectedIndex = 0
+                screen.ToolStripButton1WorkingLoad.PerformClick()
+                Assert.Equal({2, 2}, {screen.cboDecimalPlaces.SelectedIndex, screen.CboFilter.SelectedIndex})
+                Assert.Equal(500D, screen.ProfileOutHi.Value)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DM645LP_configuration_file_saves_and_loads_back()
+        Dim file As String = "/tmp/dm645lp_test.xml"
+        IO.File.Delete(file)
+        OnNfc(Of DM645LP)("DM645LP",
+            Sub(screen, tag)
+                screen.CBOSelectUnits.SelectedIndex = 0
+                screen.CBOSelectFixedUnits.SelectedIndex = 3
+                screen.ProfileOutLo.Value = -20D
+                StartTests.FileAnswer = file
+                screen.ToolStripButtonFileSave.PerformClick()
+                Assert.True(IO.File.Exists(file))
+                screen.CBOSelectFixedUnits.SelectedIndex = 0
+                screen.ProfileOutLo.Value = 0D
+                StartTests.FileAnswer = file
+                screen.ToolStripButtonFileLoad.PerformClick()
+                Assert.Equal(3, screen.CBOSelectFixedUnits.SelectedIndex)
+                Assert.Equal(-20D, screen.ProfileOutLo.Value)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DM645LP_help_and_home()
+        OnNfc(Of DM645LP)("DM645LP",
+            Sub(screen, tag)
+                screen.Help.PerformClick()
+                Assert.True(StartTests.Pump(Function() StartTests.Closed.Any(Function(c) c.Contains("For additional help"))))
+                screen.ToolStripButton1.PerformClick()
+                Assert.False(screen.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DM645TM_activates_and_clears_max_min()
+        OnNfc(Of DM645TM)("DM645TM",
+            Sub(screen, tag)
+                screen.ButtonMax.PerformClick()
+                Assert.True(StartTests.Pump(Function() tag.MinMaxOn AndAlso screen.lblDeviceMaxReading.Text.StartsWith(FormatNumber(tag.Single(92), 1) & "°C")))
+                StartTests.Pump(Function() False, 3000)
+                NfcReader.Contact(False)
+                NfcReader.Contact(True)
+                Assert.True(StartTests.Pump(Function() tag.Single(88) < tag.Single(92) AndAlso screen.lblDeviceMinReading.Text.StartsWith(FormatNumber(tag.Single(88), 1) & "°C")))
+                screen.ButtonClrMaxMin.PerformClick()
+                Assert.True(StartTests.Pump(Function() tag.Single(88) = tag.Single(92) AndAlso screen.lblDeviceMinReading.Text.StartsWith(FormatNumber(tag.Single(88), 1) & "°C")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DM645TM_takes_the_four_calibration_points()
+        Customise.CALIBRATION_ON = True
+        Try
+            OnNfc(Of DM645TM)("DM645TM",
+                Sub(screen, tag)
+                    Dim buttons() As Button = {screen.Button1Cal249R, screen.ButtonCal100R, screen.ButtonCal0mV, screen.ButtonCal200mV}
+                    For point As Integer = 1 To 4
+                        buttons(point - 1).PerformClick()
+                        Assert.True(StartTests.Pump(Function() tag.Cal(point) <> 0), "CAL" & point)
+                    Next
+                End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
+    ''' <summary>The tag leaving the reader clears the screen; back on the reader it is read again.</summary>
+    <Theory>
+    <InlineData("DM645LP")>
+    <InlineData("DM645TM")>
+    Public Sub DM645_tag_lifted_clears_the_screen(ByVal model As String)
+        Dim check As Action(Of Form, Dm645Tag) =
+            Sub(screen, tag)
+                NfcReader.Contact(False)
+                Assert.True(StartTests.Pump(Function() Status(screen, "ToolStripStatusLinked") = "No Device" AndAlso Shown(screen) = ""))
+                NfcReader.Contact(True)
+                Assert.True(StartTests.Pump(Function() Status(screen, "ToolStripStatusLinked") = "Device detected" AndAlso Shown(screen) <> ""))
+            End Sub
+        If model = "DM645LP" Then OnNfc(Of DM645LP)(model, check) Else OnNfc(Of DM645TM)(model, check)
+    End Sub
+
+    ''' <summary>A tag read left half done (new_tag still 1) is re-armed by NFC_elapse: DM645TM 5 s after its last
+    ''' payload, DM645LP when it opens, so its first read starts afresh.</summary>
+    <Fact>
+    Public Sub DM645_half_done_tag_read_is_rearmed()
+        OnNfc(Of DM645TM)("DM645TM",
+            Sub(screen, tag)
+                Module1.new_tag = 1
+                Assert.True(StartTests.Pump(Function() Module1.new_tag = 0, 7000))
+            End Sub)
+        Module1.new_tag = 1
+        OnNfc(Of DM645LP)("DM645LP", Sub(screen, tag) Assert.Equal(Format(CDec(tag.Single(208)), "#000.000"), screen.Display_PV.Text))
+    End Sub
+
 End Class
