@@ -198,7 +198,8 @@ Public Class Dm645Tag
             Dim value As Single = Input()
             Dim ma As Single = If([Single](176) = [Single](172), value, 4 + 16 * (value - [Single](172)) / ([Single](176) - [Single](172)))
             Put(204, BitConverter.GetBytes(ma))
-            Put(208, BitConverter.GetBytes([Single](86) + ([Single](90) - [Single](86)) * (ma - 4) / 16))
+            Dim share As Double = (ma - 4) / 16, power As Double = {1, 1 / 2, 1 / 3, 3 / 2, 5 / 2, 2, 3}(Math.Min(CInt(Data(62)), 6))
+            Put(208, BitConverter.GetBytes(CSng(4 + 16 * Math.Sign(share) * Math.Abs(share) ^ power))) ' maths corrected mA
             ' short record with an empty ID: header, type length, payload length, ID length, "T", status, "en"
             Return New Byte() {&HD9, 1, CByte(Data.Length + 3), 0, &H54, 2, &H65, &H6E}.Concat(Data).ToArray()
         End If
