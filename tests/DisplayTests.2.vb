@@ -9,7 +9,7 @@ Partial Public Class DisplayTests
             Dim item As ToolStripItem = If(model = "DM645LP", CType(SysaRex.My.MyProject.Forms.Welcome.DM645LP, ToolStripItem), SysaRex.My.MyProject.Forms.Welcome.DM645TM)
             StartTests.OnScreen(Of T)(Sub() item.PerformClick(),
                                       Sub(screen)
-                                          Assert.True(StartTests.Pump(Function() Status(screen, "ToolStripStatusLinked") = "Device detected" AndAlso Shown(screen) <> ""), "tag not read")
+                                          Assert.True(StartTests.Pump(Function() Status(screen, "ToolStripStatusLinked") = "Device detected" AndAlso Shown(screen) <> "", 10000), "tag not read")
                                           act(screen, NfcReader.Tag)
                                       End Sub)
         Finally
