@@ -356,4 +356,31 @@ Partial Public Class DinTests
               End Sub)
     End Sub
 
+    Public Shared Function SensorScreens() As IEnumerable(Of Object())
+        Return {New Object() {"VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "", "cboSensorType", 4, "Master_Lin/NI100_C.xml"},
+                New Object() {"VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC", "", "cboTC", 3, "Master_Lin/Type_E_C.xml"},
+                New Object() {"VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH", "", "cboSensorType", 2, "Extended_Lin/Thermistor_Lin/44000 Series/10KB 44016 44036.xml"},
+                New Object() {"VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2", "cmdRTD", "cboRTD", 3, "Master_Lin/NI100_C.xml"}}
+    End Function
+
+    ''' <summary>Choosing a sensor type loads its lin table, and Write sends the table's process range to the
+    ''' unit's sensor block (&amp;HE000: input floats 2 and 3).</summary>
+    <Theory>
+    <MemberData(NameOf(SensorScreens))>
+    Public Sub Sensor_type_sends_its_lin_table(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal prepare As String, ByVal combo As String, ByVal index As Integer, ByVal table As String)
+        Dim lin = XDocument.Load(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "SysaRex/USB Speed Link Data/USB_Link/Lin", table))
+        Dim process = lin.Descendants("PROCESS").First()
+        Array.Clear(SimDevice.Memory, &HE0C8, 8)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  If prepare <> "" Then Member(Of Button)(f, prepare).PerformClick()
+                  Dim list = Member(Of ComboBox)(f, combo)
+                  list.SelectedIndex = If(index = 0, 1, 0)
+                  list.SelectedIndex = index
+                  Member(Of ToolStripButton)(f, "ToolStripButtonWrite").PerformClick()
+              End Sub)
+        Assert.Equal(Val(process.Element("LOW_LIMIT").Value), BitConverter.ToSingle(SimDevice.Memory, &HE0C8), 2)
+        Assert.Equal(Val(process.Element("HIGH_LIMIT").Value), BitConverter.ToSingle(SimDevice.Memory, &HE0CC), 2)
+    End Sub
+
 End Class
