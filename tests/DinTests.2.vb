@@ -383,4 +383,19 @@ Partial Public Class DinTests
         Assert.Equal(Val(process.Element("HIGH_LIMIT").Value), BitConverter.ToSingle(SimDevice.Memory, &HE0CC), 2)
     End Sub
 
+    ''' <summary>Each name Quick Connect routes to the 1610, 1620 and 1630 screens is found by that screen.</summary>
+    <Theory>
+    <InlineData("VALNOTRA1610", "VALNOTRA1610", "DIN_TX")>
+    <InlineData("VALNOTRA1610", "VALNOTRA1610", "TXDIN1610")>
+    <InlineData("VALNOTRA1610", "VALNOTRA1610", "ASCON_ZTT53")>
+    <InlineData("VALNOTRA1610", "VALNOTRA1610", "KOS1610")>
+    <InlineData("VALNOTRA1620", "VALNOTRA1620", "TXDIN1620")>
+    <InlineData("VALNOTRA1620", "VALNOTRA1620", "KOS1620")>
+    <InlineData("VALNOTRA1630", "VALNOTRA1630", "DIN_TRIP")>
+    <InlineData("VALNOTRA1630", "VALNOTRA1630", "TXDIN1630")>
+    <InlineData("VALNOTRA1630", "VALNOTRA1630", "KOS1630")>
+    Public Sub Screen_finds_each_unit_quick_connect_routes_to_it(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        OnDin(menu, screen, device, Sub(f) Assert.Equal(device, stuff.dserial))
+    End Sub
+
 End Class
