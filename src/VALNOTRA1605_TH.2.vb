@@ -21,13 +21,13 @@ Partial Public Class VALNOTRA1605_TH
 
       ' This call passes the column titles, with True in the flag position. The data call below
       ' passes False there, and its Data_1 to Data_4 follow the same order as these titles.
-      Logger.log("Event", "Signal", "Temperature", "% Output", "Signal Output", "", "", "", "", "", "", True, Customise.VALNOTRA1605P_MODEL, Customise.Supplier_Name)
+      Logger.log("Event", "Signal", "Temperature", "% Output", "Signal Output", "", "", "", "", "", "", True, Customise.VALNOTRA1605TH_MODEL, Customise.Supplier_Name)
       ToolStripButtonScan.ForeColor = Color.Green
 
       ToolStripButtonRead_Click(1, Nothing)
 
       ' Any status other than FT_OK skips display and logging and goes to l0.
-      If USB_LOOP.Command_READ_PROCESS(dserial, VALNOTRA1700_PROCESS) <> FT_ERRORS.FT_OK Then
+      If Command_READ_ECODIN_PROCESS(dserial, MY_ECODIN_PROCESS_DATA, 1) <> FT_ERRORS.FT_OK Then
          GoTo l0
       End If
       ' "######0" prints whole counts with no separators and still shows "0" for zero.
@@ -53,7 +53,7 @@ Partial Public Class VALNOTRA1605_TH
       Data_6 = ""
       Data_7 = ""
       Data_8 = ""
-      Logger.log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, Customise.VALNOTRA1605P_MODEL, Customise.Supplier_Name)
+      Logger.log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, Customise.VALNOTRA1605TH_MODEL, Customise.Supplier_Name)
       ' EventCount only advances after a successful read and log, so it counts completed reads.
       EventCount = EventCount + 1 'increment the event counter
       Timer1.Enabled = True
@@ -90,12 +90,12 @@ l0:
       e.Handled = TrapKey(Asc(e.KeyChar))
    End Sub
 
-   Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
 
       ToolStripButton1WorkingLoad.ForeColor = Color.Red
       Me.Cursor = Cursors.WaitCursor
       editorToconfig()
-      Save_VALNOTRA1605P_Xml(True, Customise.VALNOTRA1605P_MODEL)
+      Save_VALNOTRA1605P_Xml(True, Customise.VALNOTRA1605TH_MODEL)
       Me.Cursor = Cursors.Default
       ToolStripButton1WorkingLoad.ForeColor = Color.Red
    End Sub
@@ -110,7 +110,7 @@ l0:
       ADC_COUNTS.Text = ""
    End Sub
 
-   Private Sub ToolStripButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub ToolStripButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help.Click
       MessageBox.Show("For additional help please refer to suppliers web site for the latest issue data sheet and user manual. Web site address is printed on the product label.")
    End Sub
 
