@@ -8,6 +8,18 @@ Partial Public Class VALNOTRA2000
     ''' </summary>
     Private Sub VALNOTRA2000_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = VELNOTRO_MODEL & " " & VELNOTRO_TITLE
+        ' The two inputs' register images, sized as register_to_config fills them (nothing else sizes them).
+        With VELNOTRO_INPUT_UNI
+            ReDim .InputType(1), .LinIndexRTD(1), .LinIndexTC(1), .LinIndexVI(1), .filterFactor(1), .userOffset(1), .tempUnits(1),
+                  .inputRangeI(1), .inputRangeV(1), .engLow(1), .engHigh(1), .units(1), .tag(1), .inputStatus(1), .burnout(1)
+        End With
+        With VELNOTRO_TRIP
+            ReDim .setpointA(1), .hystA(1), .deviationA(1), .delayA(1), .alarmActionA(1), .alarmconfigA(1),
+                  .setpointB(1), .hystB(1), .deviationB(1), .delayB(1), .alarmActionB(1), .alarmconfigB(1)
+        End With
+        With VELNOTRO_OUT
+            ReDim .RXstatus(1), .rxLow(1), .rxHigh(1), .rxPreset(1), .rxType(1)
+        End With
 
         ' Every read below goes to bus address 1, because nothing in this form changes
         ' my_device_address after load.

@@ -710,7 +710,8 @@ Partial Module XML_file_Handler
             MessageBox.Show("Incorrect  file for this model")
             Exit Sub
         End If
-        Dim config As Object = VALNOTRA1700_CONFIG
+        ' Held As ValueType: VB copies a boxed structure on each use of an Object variable, so SetValue would fill a copy.
+        Dim config As ValueType = VALNOTRA1700_CONFIG
         For Each f As Reflection.FieldInfo In GetType(USB_FTDI.VALNOTRA1700_CONFIG_DATA).GetFields()
             f.SetValue(config, Convert.ChangeType(ds.Tables(3).Rows(0)(f.Name).ToString(), f.FieldType, Globalization.CultureInfo.InvariantCulture))
         Next

@@ -27,6 +27,7 @@ Public Module SimDevice
         Dim parts() As String = If(setting, "").Split(":"c)
         Serial = If(parts(0) = "" Or parts(0) = "HID", Nothing, parts(0))
         Model = If(parts.Length > 1 AndAlso Serial IsNot Nothing, Val(parts(1)), 0)
+        If Serial = "MODCON" Then ModbusFactory()
     End Sub
 
     Public Function Crc16(ByVal b() As Byte, ByVal start As Integer, ByVal count As Integer) As Integer
@@ -124,7 +125,7 @@ Public Module SimDevice
             If Not loopStore.TryGetValue(cmd, payload) Then payload = LoopDefault(cmd)
         Else
             If loopWrites.ContainsKey(cmd) Then loopStore(loopWrites(cmd)) = payload
-            LoopAction(cmd)
+            If Is1700() Then Loop1700Action(cmd) Else LoopAction(cmd)
             payload = {}
         End If
         r.Add(CByte(payload.Length))

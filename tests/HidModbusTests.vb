@@ -269,4 +269,115 @@ Public Class HidModbusTests
                               End Sub)
     End Sub
 
+    ''' <summary>With the simulated VALNOTRA1700 (or another unit name it answers to) attached, opens the
+    ''' screen from its menu item and waits until it has found the device.</summary>
+    Private Shared Sub On1700(ByVal act As Action(Of VALNOTRA1700), Optional ByVal device As String = "VALNOTRA1700")
+        SimDevice.Attach(device)
+        Try
+            StartTests.OnScreen(Of VALNOTRA1700)(Sub() SysaRex.My.MyProject.Forms.Welcome.VALNOTRA1700.PerformClick(),
+                                                 Sub(form)
+                                                     Assert.True(StartTests.Pump(Function() form.ToolStripButtonWrite.Enabled))
+                                                     act(form)
+                                                 End Sub)
+        Finally
+            SimDevice.Attach(Nothing)
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("VALNOTRA1700")>
+    <InlineData("DIN_UNIV")>
+    <InlineData("KOS1700")>
+    Public Sub VALNOTRA1700_writes_its_configuration_and_reads_it_back(ByVal device As String)
+        On1700(Sub(form)
+                   form.ComboBoxInputUnits.SelectedIndex = 1
+                   form.ToolStripButtonWrite.PerformClick()
+                   form.ComboBoxInputUnits.SelectedIndex = 0
+                   form.ToolStripButtonRead.PerformClick()
+                   Assert.Equal(1, form.ComboBoxInputUnits.SelectedIndex)
+                   Assert.Equal(device, stuff.dserial)
+               End Sub, device)
+    End Sub
+
+    ''' <summary>File save and load, then M+ and M: each brings back the units saved after they were changed.</summary>
+    <Fact>
+    Public Sub VALNOTRA1700_saves_to_a_file_and_to_quick_memory()
+        Dim file As String = "/tmp/hidmod_VALNOTRA1700.xml"
+        IO.File.Delete(file)
+        On1700(Sub(form)
+                   For Each pair In {(form.ToolStripButtonFileSave, form.ToolStripButtonFileLoad), (form.ToolStripButtonWorkingSave, form.ToolStripButtonWorkingLoad)}
+                       form.ComboBoxInputUnits.SelectedIndex = 2
+                       StartTests.FileAnswer = file
+                       pair.Item1.PerformClick()
+                       form.ComboBoxInputUnits.SelectedIndex = 0
+                       StartTests.FileAnswer = file
+                       pair.Item2.PerformClick()
+                       Assert.Equal(2, form.ComboBoxInputUnits.SelectedIndex)
+                   Next
+               End Sub)
+        Assert.True(IO.File.Exists(file))
+    End Sub
+
+    <Fact>
+    Public Sub VALNOTRA1700_shows_the_live_reading_and_records_it()
+        Dim log As String = Logger.LogFilePath(Customise.VALNOTRA1700_MODEL, Customise.Supplier_Name)
+        IO.File.Delete(log)
+        On1700(Sub(form)
+                   form.ToolStripButtonReadProcess.PerformClick()
+                   Assert.InRange(Val(form.elec_value.Text), 19, 21)
+                   form.ToolStripButtonScan.PerformClick()
+                   form.ButtonScreen.PerformClick()
+                   Assert.True(form.Timerscan.Enabled)
+                   form.ButtonHalt.PerformClick()
+                   Assert.False(form.Timerscan.Enabled)
+               End Sub)
+        Dim rows As String() = IO.File.ReadAllLines(log)
+        Assert.Equal(2, rows.Length)
+        Assert.StartsWith("Date/Time,Event,Signal", rows(0))
+        Assert.InRange(Val(rows(1).Split(","c)(2)), 19, 21)
+    End Sub
+
+    ''' <summary>Behind the calibration flag: the 200 mV self-calibration sets its range, has the device measure
+    ''' the input, and READ CAL shows the point; FACTORY RESET writes the factory set.</summary>
+    <Fact>
+    Public Sub VALNOTRA1700_self_calibrates_and_resets_to_the_factory_set()
+        Customise.CALIBRATION_ON = True
+        Try
+            On1700(Sub(form)
+                       form.Calibration.PerformClick()
+                       Assert.True(form.PanelCal.Visible)
+                       form.ButtonCAL200mV.PerformClick()
+                       form.cmdReadCal.PerformClick()
+                       Assert.InRange(Val(form.txtCal200mV.Text), 19, 21)
+                       Assert.Equal(2, form.ComboBoxInputType.SelectedIndex)
+                       form.ButtonFactoryReset.PerformClick()
+                       form.ComboBoxInputUnits.SelectedIndex = 2
+                       form.ToolStripButtonRead.PerformClick()
+                       Assert.Equal(1, form.ComboBoxInputType.SelectedIndex)
+                       Assert.Equal(0, form.ComboBoxInputUnits.SelectedIndex)
+                   End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
+    ''' <summary>Read Device reads the VALNOTRA2000's registers through the Modbus cable and shows its settings.</summary>
+    <Fact>
+    Public Sub VALNOTRA2000_reads_its_registers()
+        SimDevice.Attach("MODCON")
+        SimDevice.Memory(2 * 127 + 1) = 1
+        Try
+            StartTests.OnScreen(Of VALNOTRA2000)(Sub() SysaRex.My.MyProject.Forms.Welcome.VELNOTRO.PerformClick(),
+                                                 Sub(form)
+                                                     Assert.True(StartTests.Pump(Function() form.ToolStripButtonRead.Enabled))
+                                                     form.ToolStripButtonRead.PerformClick()
+                                                     Assert.Equal(1D, form.Ud_Device_Number.Value)
+                                                     Assert.Equal(1, form.cbo_No_Wire.SelectedIndex)
+                                                 End Sub)
+        Finally
+            SimDevice.Memory(2 * 127 + 1) = 0
+            SimDevice.Attach(Nothing)
+        End Try
+    End Sub
+
 End Class
