@@ -333,13 +333,13 @@ errhand:
         'CAL_1
         i = 0
         Do While (i <= 15)
-            CAL_1.CalValue(i) = TransferByteArray2Float((i * 4) + 4, dataInBuff)
+            CAL_1.CalValue(i) = TransferByteArray2Float(i * 4, cal_hex_buffer)
             i = i + 1
         Loop
         'CAL_2
         i = 0
         Do While (i <= 15)
-            CAL_2.CalValue(i) = TransferByteArray2Float((16 * 4) + (i * 4) + 4, dataInBuff)
+            CAL_2.CalValue(i) = TransferByteArray2Float((16 * 4) + (i * 4), cal_hex_buffer)
             i = i + 1
         Loop
 

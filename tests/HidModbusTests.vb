@@ -380,4 +380,85 @@ Public Class HidModbusTests
         End Try
     End Sub
 
+    ''' <summary>The calibration read from the device is saved to a file; after the device was calibrated
+    ''' again, loading the file shows the saved calibration.</summary>
+    <Theory>
+    <InlineData("VALNOTRA160", "SaveCal", "LoadCal", "PresetCH1_4mA", "CalCH1_4mA", "txtCalSample", "4.050", "4.100", "TxtCalData_4mA_CH1")>
+    <InlineData("VALNOTRA160V", "SaveCal", "LoadCal", "Preset_0V", "CalCH1_0V", "txtCalSample", "0.050", "0.100", "TxtCalData_4mA_CH1")>
+    <InlineData("VALNOTRA1720T", "saveCalToHex", "LoadCalFromHex", "ButtonPreset20mAOut", "ButtonCal20mA_1", "txtCalSample_1", "20.100", "20.200", "TxtCalData_19_5mA_1")>
+    <InlineData("VALNOTRA1750", "saveCalToHex", "LoadCalFromHex", "ButtonPreset20mAOut", "ButtonCal20mA_1", "txtCalSample_1", "20.100", "20.200", "TxtCalData_19_5mA_1")>
+    Public Sub Calibration_is_saved_to_a_file_and_loaded(ByVal screen As String, ByVal save As String, ByVal load As String, ByVal preset As String, ByVal cal As String, ByVal sample As String, ByVal value As String, ByVal other As String, ByVal shown As String)
+        Dim file As String = "/tmp/hidmod_" & screen & ".hex"
+        IO.File.Delete(file)
+        OnCalibration(screen, Sub(form)
+                                  For Each v As String In {value, other}
+                                      Answered(form, preset)
+                                      Field(Of Control)(form, sample).Text = v
+                                      Answered(form, cal)
+                                      Answered(form, "cmdReadCal")
+                                      Assert.Equal(v, Field(Of Control)(form, shown).Text)
+                                      StartTests.FileAnswer = file
+                                      If v = value Then Answered(form, save)
+                                  Next
+                                  StartTests.FileAnswer = file
+                                  Answered(form, load)
+                                  Assert.Equal(value, Field(Of Control)(form, shown).Text)
+                              End Sub)
+        Assert.True(IO.File.Exists(file))
+    End Sub
+
+    ''' <summary>Input type and mode rules of the VALNOTRA1750 editor: in splitter mode input 1 drives both
+    ''' outputs, so its type relabels both ranges and input 2 is hidden; in dual channel mode input 2 shows and
+    ''' input 1's type relabels only range 1.</summary>
+    <Fact>
+    Public Sub VALNOTRA1750_ranges_follow_the_input_type_and_mode()
+        OnHidScreen("VALNOTRA1750", Sub(f)
+                                        Dim form As VALNOTRA1750 = CType(f, VALNOTRA1750)
+                                        form.RadioButtonSplitter.Checked = True
+                                        form.RadButtIn1mA.Checked = True
+                                        form.RadButtIn1Volts.Checked = True
+                                        Assert.Equal("Range 2 in Volts", form.lblInfo_Output_2_range.Text)
+                                        Assert.False(form.RadButtIn2mA.Visible)
+                                        form.RadioButtonDualChannel.Checked = True
+                                        Dim range2 As String = form.lblInfo_Output_2_range.Text
+                                        form.RadButtIn1mA.Checked = True
+                                        Assert.Equal("Range 1 in mA", form.lblInfo_Output_1_range.Text)
+                                        Assert.Equal(range2, form.lblInfo_Output_2_range.Text)
+                                        Assert.True(form.RadButtIn2mA.Visible)
+                                    End Sub)
+    End Sub
+
+    ''' <summary>VALNOTRA1720 Advanced reads the configuration switch first: when it differs from the position
+    ''' the screen knows, No stops the read (the editor is not filled); Yes reads on.</summary>
+    <Fact>
+    Public Sub VALNOTRA1720A_reads_only_after_the_switch_position_is_confirmed()
+        HIDDLLInterface.Attach("HID:088F")
+        Try
+            StartTests.OnScreen(Of VALNOTRA1720A)(Sub() SysaRex.My.MyProject.Forms.Welcome.VALNOTRA1720AdvancedToolStripMenuItem.PerformClick(),
+                                                  Sub(form)
+                                                      Assert.True(StartTests.Pump(Function() form.Read.Enabled))
+                                                      StartTests.Pump(Function() False, 1000)
+                                                      StartTests.Reply = DialogResult.No
+                                                      form.txtTagNumber1.Text = "KEEP"
+                                                      form.Read.PerformClick()
+                                                      Assert.True(StartTests.Pump(Function() StartTests.Closed.Any(Function(c) c.Contains("Please ensure the Configuration switch"))))
+                                                      StartTests.Pump(Function() False, 500)
+                                                      Assert.Equal("KEEP", form.txtTagNumber1.Text)
+                                                      StartTests.Reply = DialogResult.Yes
+                                                      form.Read.PerformClick()
+                                                      Assert.True(StartTests.Pump(Function() form.txtTagNumber1.Text <> "KEEP"))
+                                                  End Sub)
+        Finally
+            HIDDLLInterface.Attach(Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VALNOTRA1700_help_names_where_the_manual_is()
+        On1700(Sub(form)
+                   form.ToolStripButtonHelp.PerformClick()
+                   Assert.Contains(StartTests.Closed, Function(c) c.Contains("user manual"))
+               End Sub)
+    End Sub
+
 End Class
