@@ -21,10 +21,18 @@ Public Class HidModbusTests
     ''' <summary>Opens the screen type named through Welcome's menu item named and acts on it (StartTests.OnScreen).</summary>
     Private Shared Sub OnScreen(ByVal menu As String, ByVal screen As String, ByVal act As Action(Of Form))
         Dim open As Action = Sub() Field(Of ToolStripMenuItem)(SysaRex.My.MyProject.Forms.Welcome, menu).PerformClick()
+        Dim type As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen)
         Try
-            GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(GetType(Welcome).Assembly.GetType("SysaRex." & screen)).Invoke(Nothing, {open, act})
+            GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(type).Invoke(Nothing, {open, act})
         Catch ex As Reflection.TargetInvocationException
             Throw ex.InnerException
+        Finally
+            ' The screen only hides on close (FormClosing cancels it): once the replies still on their way
+            ' are in, let it go, with its timers.
+            StartTests.Pump(Function() False, 500)
+            For Each hidden As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType() Is type).ToArray()
+                hidden.Dispose()
+            Next
         End Try
     End Sub
 
@@ -274,8 +282,8 @@ Public Class HidModbusTests
     Private Shared Sub On1700(ByVal act As Action(Of VALNOTRA1700), Optional ByVal device As String = "VALNOTRA1700")
         SimDevice.Attach(device)
         Try
-            StartTests.OnScreen(Of VALNOTRA1700)(Sub() SysaRex.My.MyProject.Forms.Welcome.VALNOTRA1700.PerformClick(),
-                                                 Sub(form)
+            OnScreen("VALNOTRA1700", "VALNOTRA1700", Sub(f)
+                                                     Dim form As VALNOTRA1700 = CType(f, VALNOTRA1700)
                                                      Assert.True(StartTests.Pump(Function() form.ToolStripButtonWrite.Enabled))
                                                      act(form)
                                                  End Sub)
@@ -367,8 +375,8 @@ Public Class HidModbusTests
         SimDevice.Attach("MODCON")
         SimDevice.Memory(2 * 127 + 1) = 1
         Try
-            StartTests.OnScreen(Of VALNOTRA2000)(Sub() SysaRex.My.MyProject.Forms.Welcome.VELNOTRO.PerformClick(),
-                                                 Sub(form)
+            OnScreen("VELNOTRO", "VALNOTRA2000", Sub(f)
+                                                     Dim form As VALNOTRA2000 = CType(f, VALNOTRA2000)
                                                      Assert.True(StartTests.Pump(Function() form.ToolStripButtonRead.Enabled))
                                                      form.ToolStripButtonRead.PerformClick()
                                                      Assert.Equal(1D, form.Ud_Device_Number.Value)
@@ -434,8 +442,8 @@ Public Class HidModbusTests
     Public Sub VALNOTRA1720A_reads_only_after_the_switch_position_is_confirmed()
         HIDDLLInterface.Attach("HID:088F")
         Try
-            StartTests.OnScreen(Of VALNOTRA1720A)(Sub() SysaRex.My.MyProject.Forms.Welcome.VALNOTRA1720AdvancedToolStripMenuItem.PerformClick(),
-                                                  Sub(form)
+            OnScreen("VALNOTRA1720AdvancedToolStripMenuItem", "VALNOTRA1720A", Sub(f)
+                                                      Dim form As VALNOTRA1720A = CType(f, VALNOTRA1720A)
                                                       Assert.True(StartTests.Pump(Function() form.Read.Enabled))
                                                       StartTests.Pump(Function() False, 1000)
                                                       StartTests.Reply = DialogResult.No
