@@ -499,11 +499,11 @@ L0:
     ''' <summary>
     ''' Brings VALNOTRA1600F_DATA in line with every control before this field is edited.
     ''' </summary>
-    Private Sub ProcessOutLow_GotFocus(sender As Object, e As EventArgs)
+    Private Sub ProcessOutLow_GotFocus(sender As Object, e As EventArgs) Handles ProcessOutLow.GotFocus
         write_editor_into_VALNOTRA1600F_DATA()
     End Sub
 
-    Private Sub ProcessOutHigh_GotFocus(sender As Object, e As EventArgs)
+    Private Sub ProcessOutHigh_GotFocus(sender As Object, e As EventArgs) Handles ProcessOutHigh.GotFocus
         write_editor_into_VALNOTRA1600F_DATA()
     End Sub
 

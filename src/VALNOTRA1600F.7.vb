@@ -436,7 +436,7 @@ err:
         End If
 
     End Sub
-    Private Sub RateUnits_A_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RateUnits_A_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RateUnits_A.TextChanged
 
         ' These two lines run before the loading check, so rate_units is overwritten and the
         ' editor rewritten even while the form is being filled.
@@ -463,7 +463,7 @@ err:
         End If
     End Sub
 
-    Private Sub ResetTotalA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetTotalA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetTotalA.Click
         On Error GoTo err
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -491,7 +491,7 @@ err:
         Resume Next
     End Sub
 
-    Private Sub ResetTotalB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetTotalB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetTotalB.Click
         On Error GoTo err
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -533,7 +533,7 @@ err:
         Resume Next
     End Sub
 
-    Private Sub ResetAllTotals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetAllTotals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetAllTotals.Click
         On Error GoTo err
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -576,7 +576,7 @@ err:
         Me.Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonScreen_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonScreen_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonScreen.Click
         ' Timer4 runs only while recording; ButtonHalt_Click_1 switches it off again.
         Timer4.Enabled = True
         EventCount = 0
@@ -594,12 +594,12 @@ err:
         ButtonHalt.Focus()
 
     End Sub
-    Private Sub ScanRate_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScanRate_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScanRate.ValueChanged
         ' Minutes to milliseconds, e.g. 2 gives 120000. A ScanRate of 0 yields an interval below
         ' the minimum of 1 that the Timer accepts.
         Timerscan.Interval = (ScanRate.Value * 60000D)
     End Sub
-    Private Sub ButtonHalt_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonHalt_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHalt.Click
         Timer4.Enabled = False
         ' Puts the record image back on the toolbar button once recording stops.
         ToolStripButtonScan.Image = My.Resources.record8
@@ -817,7 +817,7 @@ err:
         End If
 
     End Sub
-    Private Sub SampleTime_A_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SampleTime_A_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SampleTime_A.SelectedIndexChanged
         If loading = False Then
             VALNOTRA1600F_DATA.byte_data(9) = SampleTime_A.SelectedIndex
             ToolStripWarning.Visible = True
@@ -854,7 +854,7 @@ err:
         End If
     End Sub
 
-    Private Sub sampletime_B_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub sampletime_B_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sampletime_B.SelectedIndexChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             VALNOTRA1600F_DATA.byte_data(19) = sampletime_B.SelectedIndex
@@ -863,7 +863,7 @@ err:
         End If
     End Sub
 
-    Private Sub cutlow_B_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cutlow_B_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cutlow_B.ValueChanged
         If loading = False Then
 
             VALNOTRA1600F_DATA.float_data(18) = cutlow_B.Value
@@ -874,7 +874,7 @@ err:
 
     End Sub
 
-    Private Sub CutHigh_B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CutHigh_B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutHigh_B.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             VALNOTRA1600F_DATA.float_data(19) = CutHigh_B.Value
@@ -882,7 +882,7 @@ err:
             ToolStripWarning.Visible = True
         End If
     End Sub
-    Private Sub RateFunction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RateFunction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RateFunction.SelectedIndexChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             VALNOTRA1600F_DATA.byte_data(27) = RateFunction.SelectedIndex
@@ -891,7 +891,7 @@ err:
         End If
     End Sub
 
-    Private Sub TotalFunction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TotalFunction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalFunction.SelectedIndexChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             VALNOTRA1600F_DATA.byte_data(28) = TotalFunction.SelectedIndex
@@ -900,7 +900,7 @@ err:
         End If
     End Sub
 
-    Private Sub RelaySource_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RelaySource_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RelaySource.SelectedIndexChanged
         If loading = False Then
 
             ToolStripWarning.Visible = True

@@ -165,7 +165,7 @@ Partial Public Class VALNOTRA1600F
         End If
     End Sub
 
-    Private Sub RelayHyst_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RelayHyst_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RelayHyst.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
@@ -176,7 +176,7 @@ Partial Public Class VALNOTRA1600F
         End If
     End Sub
 
-    Private Sub PulseDuration_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PulseDuration_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PulseDuration.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
@@ -187,7 +187,7 @@ Partial Public Class VALNOTRA1600F
         End If
     End Sub
 
-    Private Sub BatchReset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BatchReset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchReset.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
@@ -196,7 +196,7 @@ Partial Public Class VALNOTRA1600F
             ToolStripWarning.Visible = True
         End If
     End Sub
-    Private Sub ResetRelay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetRelay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetRelay.Click
         On Error GoTo handle_error
         ' Timer1 is stopped while the command and any MsgBox run. MsgBox pumps messages, so an
         ' enabled Windows Forms timer would still tick underneath it.
@@ -227,7 +227,7 @@ handle_error:
         Resume Next
 
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error GoTo handle_error
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -257,7 +257,7 @@ handle_error:
 
 
     End Sub
-    Private Sub cboSelectInputType_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cboSelectInputType_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboSelectInputType.SelectedIndexChanged
         On Error GoTo handle_error
 
         ' Exits before loading is touched, so loading is left as it was found.
@@ -381,7 +381,7 @@ handle_error:
     End Sub
 
 
-    Private Sub ControlActiveAction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ControlActiveAction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlActiveAction.SelectedIndexChanged
         If loading = False Then
 
             VALNOTRA1600F_DATA.byte_data(2) = ControlActiveAction.SelectedIndex
@@ -392,7 +392,7 @@ handle_error:
         End If
     End Sub
 
-    Private Sub RstTotalA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RstTotalA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RstTotalA.CheckedChanged
         If loading = False Then
 
             If RstTotalA.Checked Then
@@ -405,7 +405,7 @@ handle_error:
         End If
     End Sub
 
-    Private Sub rstBatch_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rstBatch_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rstBatch.CheckedChanged
         If loading = False Then
 
             If rstBatch.Checked Then
@@ -419,7 +419,7 @@ handle_error:
         End If
     End Sub
 
-    Private Sub rstRelay_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rstRelay_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rstRelay.CheckedChanged
         If loading = False Then
 
             If rstRelay.Checked Then
@@ -446,7 +446,7 @@ handle_error:
         End If
 
     End Sub
-    Private Sub RelayActions_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RelayActions_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RelayActions.SelectedIndexChanged
 
         If loading = False Then
             ToolStripWarning.Visible = True
@@ -486,7 +486,7 @@ handle_error:
 
         End If
     End Sub
-    Private Sub TotalReset_A_count_down_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TotalReset_A_count_down_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalReset_A_count_down.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
@@ -496,7 +496,7 @@ handle_error:
         End If
     End Sub
 
-    Private Sub totalreset_B_count_down_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub totalreset_B_count_down_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totalreset_B_count_down.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
@@ -507,7 +507,7 @@ handle_error:
     End Sub
 
 
-    Private Sub CountActions_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CountActions_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountActions.SelectedIndexChanged
         If loading = False Then
 
             VALNOTRA1600F_DATA.byte_data(4) = CountActions.SelectedIndex
@@ -518,7 +518,7 @@ handle_error:
 
         End If
     End Sub
-    Private Sub CountHalted_A_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CountHalted_A_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountHalted_A.CheckedChanged
         If loading = False Then
 
             VALNOTRA1600F_DATA.byte_data(13) = 2
@@ -529,7 +529,7 @@ handle_error:
         End If
     End Sub
 
-    Private Sub CountHalted_B_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CountHalted_B_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountHalted_B.CheckedChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             VALNOTRA1600F_DATA.byte_data(23) = 2
@@ -542,7 +542,7 @@ handle_error:
 
     End Sub
 
-    Private Sub SetPresetA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPresetA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPresetA.CheckedChanged
         If loading = False Then
 
             If SetPresetA.Checked Then
@@ -556,7 +556,7 @@ handle_error:
         End If
 
     End Sub
-    Private Sub SetPresetB_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPresetB_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPresetB.CheckedChanged
         If loading = False Then
 
             If SetPresetB.Checked Then
@@ -572,14 +572,14 @@ handle_error:
 
     End Sub
 
-    Private Sub PresetA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetA.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
         End If
     End Sub
 
-    Private Sub PresetB_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetB_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetB.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
@@ -589,7 +589,7 @@ handle_error:
 #End Region
 
 #Region "calibration"
-    Private Sub Calibration_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calibration_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calibration.Click
         PanelCalibration.Visible = True
     End Sub
 
@@ -688,7 +688,7 @@ handle_error:
     End Sub
 
 
-    Private Sub ButtonPreset0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset0_5mA_1.Click
         On Error GoTo handle_error
         ' Clears any earlier reading so a value taken at another point cannot be written for this
         ' one.
@@ -721,7 +721,7 @@ handle_error:
         Resume Next
     End Sub
 
-    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) '19.5mA
+    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) '19.5mA Handles ButtonPreset19_5mA_1.Click
         On Error GoTo handle_error
         txtCalSample_1.Text = ""
         Timer1.Enabled = False
@@ -749,7 +749,7 @@ handle_error:
         Resume Next
     End Sub
 
-    Private Sub ButtonPreset0_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset0_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset0_0V_1.Click
         On Error GoTo handle_error
         txtCalSample_1.Text = ""
         Timer1.Enabled = False
@@ -778,7 +778,7 @@ handle_error:
         Resume Next
     End Sub
 
-    Private Sub ButtonPreset10_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset10_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset10_0V_1.Click
         On Error GoTo handle_error
         txtCalSample_1.Text = ""
         Timer1.Enabled = False

@@ -44,7 +44,7 @@ e0:     MsgBox("Exit Cal ")
     End Sub
 
 
-    Private Sub KfactorA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KfactorA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KfactorA.ValueChanged
         ' While loading is set, changes made by code are ignored, so filling the form does not
         ' raise the unsaved warning or change the data.
         If loading = True Then Exit Sub
@@ -61,7 +61,7 @@ e0:     MsgBox("Exit Cal ")
     ''' K-factor mode hides the scaling fields and forces them to an identity 0..1 to 0..1 range.
     ''' Frequency mode restores 0..1000 Hz to 0..1000 and resets both K-factors to 1.
     ''' </summary>
-    Private Sub Use_K_factor_A_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Use_K_factor_A_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Use_K_factor_A.CheckedChanged
         If loading = True Then Exit Sub
         If Use_K_factor_A.Checked = True Then
 
@@ -145,7 +145,7 @@ e0:     MsgBox("Exit Cal ")
         End If
     End Sub
 
-    Private Sub KfactorB_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KfactorB_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KfactorB.ValueChanged
         If loading = True Then Exit Sub
         ToolStripWarning.Visible = True
         VALNOTRA1600F_DATA.float_data(30) = KfactorB.Value
@@ -158,7 +158,7 @@ e0:     MsgBox("Exit Cal ")
     ''' byte_data(14) flags user linearisation for channel A. The grid is redrawn so that its
     ''' padding matches the current point count.
     ''' </summary>
-    Private Sub CheckBoxUserLin_A_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxUserLin_A_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxUserLin_A.CheckedChanged
         If loading = True Then Exit Sub
         ToolStripWarning.Visible = True
         If CheckBoxUserLin_A.Checked = True Then
@@ -222,20 +222,20 @@ e0:     MsgBox("Exit Cal ")
     ''' Changing the point count redraws the grid straight away, and the redraw re-pads every unused
     ''' slot from the new count.
     ''' </summary>
-    Private Sub NoCorrectionPoints_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NoCorrectionPoints_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoCorrectionPoints.ValueChanged
         If loading = True Then Exit Sub
         VALNOTRA1600F_DATA.byte_data(15) = NoCorrectionPoints.Value
         Draw_X_Y_Grid1()
         ToolStripWarning.Visible = True
     End Sub
-    Private Sub DataGridChannel1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel1.CellContentClick
         ToolStripWarning.Visible = True
     End Sub
     ''' <summary>
     ''' Column 0 is frequency and column 1 is the M factor. Setting e.Cancel keeps the user in the
     ''' cell until the value is accepted.
     ''' </summary>
-    Private Sub DataGridChannel1_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridChannel1_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel1.CellValidating
 
         If e.ColumnIndex = 0 Then
             Dim pointerX As Integer = DataGridChannel1.CurrentCellAddress.Y
@@ -290,16 +290,16 @@ e0:     MsgBox("Exit Cal ")
     ''' Every accepted edit, and the grid losing focus, copies the grid back into VALNOTRA1600F_DATA, so
     ''' the data always matches what is on screen.
     ''' </summary>
-    Private Sub DataGridChannel1_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel1_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel1.CellValueChanged
         Me.Refresh()
         write_editor_into_VALNOTRA1600F_DATA()
     End Sub
-    Private Sub DataGridChannel1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DataGridChannel1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridChannel1.LostFocus
         Me.Refresh()
         write_editor_into_VALNOTRA1600F_DATA()
     End Sub
 
-    Private Sub DataGridChannel1_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+    Private Sub DataGridChannel1_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridChannel1.RowPostPaint
 
         Using b As SolidBrush = New SolidBrush(DataGridChannel1.RowHeadersDefaultCellStyle.ForeColor)
             ' Draws the 1-based row number in the row header, offset 20 px right and 4 px down
@@ -439,11 +439,11 @@ e0:     Timer1.Enabled = True
     Private Sub ToolStripButtonScan_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonScan.MouseLeave
         ToolStripButtonScan.Image = My.Resources.Resources.record8
     End Sub
-    Private Sub ButtonScreen_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonScreen_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonScreen.MouseEnter
         ButtonScreen.Image = My.Resources.Resources.player4_green
     End Sub
 
-    Private Sub ButtonScreen_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonScreen_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonScreen.MouseLeave
         ButtonScreen.Image = My.Resources.Resources.player4
     End Sub
     Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter

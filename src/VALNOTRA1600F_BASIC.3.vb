@@ -157,7 +157,7 @@ Partial Public Class VALNOTRA1600F_BASIC
     ''' Polls for the device on every tick. The timer is stopped while the check runs and restarted
     ''' on both paths at the end.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Dim device_count As Byte = USB_FTDI.IsDeviceConnected("DIN_FRQ") 'find model serial #
         ' A count of 0 is handled as the device being present and the buttons are enabled. Any
@@ -219,7 +219,7 @@ Partial Public Class VALNOTRA1600F_BASIC
     ''' Reads the config and checks the mode byte. If the device is in another mode and the user
     ''' agrees, defaults are loaded and written, which switches it to basic mode.
     ''' </summary>
-    Private Sub ToolStripButtonRead_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         ReadingConfig = True
         ' Modal message boxes pump messages, so the timer would otherwise tick during them and
         ' could close the port or change dserial in the middle of a read.
@@ -292,7 +292,7 @@ L1:
     ''' Collects the editor values and writes them to the device. A True result from either step
     ''' means failure and jumps to L1.
     ''' </summary>
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         ' Moving focus makes a NumericUpDown that is being typed into commit its text to Value
         ' before the values are collected.
         TagNumber.Focus()
@@ -335,7 +335,7 @@ L1:
     ''' The config is read first so outputUnits matches the device's output type before the output
     ''' value is formatted.
     ''' </summary>
-    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles READPROCESS.Click
         Dim errors As FT_ERRORS
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor

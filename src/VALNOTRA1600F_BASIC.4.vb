@@ -208,7 +208,7 @@ MyError:
     End Function
 
 
-    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
         Dim myCursor As System.Windows.Forms.Cursor
         myCursor = Cursor.Current
         Cursor = Cursors.WaitCursor
@@ -223,7 +223,7 @@ MyError:
         Set_Update()
     End Sub
 
-    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
         Dim myCursor As System.Windows.Forms.Cursor
         ' Timer1 is paused for the device read and re-enabled on every exit path.
         Timer1.Enabled = False
@@ -276,7 +276,7 @@ mytimerError2:
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub ToolStripButtonScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonScan.Click
 
         PanelMonitor.Visible = True
         ButtonHalt.Visible = False
@@ -371,7 +371,7 @@ mytimerError2:
         e.Handled = XML_file_Handler.TrapKey(Asc(e.KeyChar))
     End Sub
 
-    Private Sub ToolStripButtonFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.Click
 
         ' Moving focus off the edited control makes a NumericUpDown commit typed text to its Value
         ' before the form is read.
@@ -389,7 +389,7 @@ mytimerError2:
 
     End Sub
 
-    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
 
         Dim myCursor As System.Windows.Forms.Cursor
         myCursor = Cursor.Current
@@ -402,7 +402,7 @@ mytimerError2:
         Set_Update()
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
 
         ' Marks the working-load button red once a working copy has been saved.
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
@@ -419,12 +419,12 @@ mytimerError2:
 
     End Sub
 
-    Private Sub ProcessOutLow_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProcessOutLow_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProcessOutLow.GotFocus
 
         write_editor_into_VALNOTRA1600F_DATA()
     End Sub
 
-    Private Sub ProcessOutHigh_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProcessOutHigh_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProcessOutHigh.GotFocus
 
         write_editor_into_VALNOTRA1600F_DATA()
     End Sub
@@ -570,12 +570,12 @@ mytimerError:
         Timerscan.Interval = ScanRate.Value * 60000D
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
 
         Me.Close()
     End Sub
 
-    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditorGuideToolStripMenuItem.Click
         Dim MyFile As String
 
         Dim myspecial As New specialfolder
@@ -707,7 +707,7 @@ mytimerError:
         End If
     End Sub
 
-    Private Sub SignalType_B_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SignalType_B_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SignalType_B.SelectedIndexChanged
         If (loading = False) Then
             ToolStripWarning.Visible = True
         End If

@@ -205,7 +205,7 @@ EndError:
     ''' Recording start. The Timer4 blink is enabled first; setting Interval on an enabled timer
     ''' just restarts its count.
     ''' </summary>
-    Private Sub ButtonScreen_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonScreen_Click_1(sender As System.Object, e As System.EventArgs) Handles ButtonScreen.Click
         Timer4.Enabled = True
         Timer4.Interval = 300
         ToolStripButtonScan.Image = My.Resources.record8
@@ -230,14 +230,14 @@ EndError:
     ''' <summary>
     ''' Takes effect at once, even while recording, and restarts the current interval count.
     ''' </summary>
-    Private Sub ScanRate_ValueChanged_1(sender As System.Object, e As System.EventArgs)
+    Private Sub ScanRate_ValueChanged_1(sender As System.Object, e As System.EventArgs) Handles ScanRate.ValueChanged
         Timerscan.Interval = ScanRate.Value * 60000
     End Sub
 
     ''' <summary>
     ''' Stops the icon blink and the scan timer, then puts back the resting scan icon.
     ''' </summary>
-    Private Sub ButtonHalt_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonHalt_Click_1(sender As System.Object, e As System.EventArgs) Handles ButtonHalt.Click
         Timer4.Enabled = False
         ToolStripButtonScan.Image = My.Resources.record8
         PanelMonitor.Visible = False
@@ -302,7 +302,7 @@ EndError:
         End If
     End Sub
 
-    Private Sub SampleTime_A_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub SampleTime_A_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles SampleTime_A.SelectedIndexChanged
         If loading = False Then
             ' The list position is stored as the device code, so the order of SampleTime_A items
             ' must match the device. With no selection SelectedIndex is -1, and CByte(-1) raises
@@ -315,7 +315,7 @@ EndError:
         End If
     End Sub
 
-    Private Sub CutLow_A_ValueChanged_1(sender As System.Object, e As System.EventArgs)
+    Private Sub CutLow_A_ValueChanged_1(sender As System.Object, e As System.EventArgs) Handles CutLow_A.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             ' Low cut-off goes to float_data(2) and high cut-off to float_data(3); the editor view
@@ -327,7 +327,7 @@ EndError:
         End If
     End Sub
 
-    Private Sub CutHigh_A_ValueChanged_1(sender As System.Object, e As System.EventArgs)
+    Private Sub CutHigh_A_ValueChanged_1(sender As System.Object, e As System.EventArgs) Handles CutHigh_A.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             VALNOTRA1600F_DATA.float_data(3) = CutHigh_A.Value
@@ -363,7 +363,7 @@ EndError:
     ''' <summary>
     ''' Text is taken as typed; no length or character limit is applied here.
     ''' </summary>
-    Private Sub TagNumber_TextChanged_1(sender As System.Object, e As System.EventArgs)
+    Private Sub TagNumber_TextChanged_1(sender As System.Object, e As System.EventArgs) Handles TagNumber.TextChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             VALNOTRA1600F_DATA.tag_number = TagNumber.Text
@@ -467,7 +467,7 @@ EndError:
     ''' Preset mode sets byte_data(10) to 1 and hides signal type and sample time. The cut-off
     ''' controls stay visible in both modes.
     ''' </summary>
-    Private Sub SetPresetA_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub SetPresetA_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles SetPresetA.CheckedChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             If SetPresetA.Checked = True Then
@@ -587,12 +587,12 @@ EndError:
 
 
 
-    Private Sub ToolStripButton1_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.MouseEnter
         ToolStripButton1.Image = My.Resources.power26_red
     End Sub
 
 
-    Private Sub ToolStripButton1_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.MouseLeave
         ToolStripButton1.Image = My.Resources.power26
     End Sub
 
@@ -609,7 +609,7 @@ EndError:
         writeicon = Not writeicon
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonWrite.MouseEnter
         Timer2.Enabled = True
         Timer2.Interval = 200
 
@@ -619,7 +619,7 @@ EndError:
     ''' <summary>
     ''' The timer is stopped before the resting image is restored, so no later tick replaces it.
     ''' </summary>
-    Private Sub ToolStripButtonWrite_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonWrite.MouseLeave
         Timer2.Enabled = False
         ToolStripButtonWrite.Image = My.Resources.download61
 
@@ -634,11 +634,11 @@ EndError:
         readicon = Not readicon
     End Sub
 
-    Private Sub ToolStripButtonRead_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub ToolStripButtonRead_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ToolStripButtonRead.DragEnter
 
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonRead.MouseEnter
         Timer3.Enabled = True
         Timer3.Interval = 200
 
@@ -647,7 +647,7 @@ EndError:
     ''' <summary>
     ''' The timer is stopped before the resting image is restored, so no later tick replaces it.
     ''' </summary>
-    Private Sub ToolStripButtonRead_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonRead.MouseLeave
         Timer3.Enabled = False
         ToolStripButtonRead.Image = My.Resources.upload36
 
@@ -667,7 +667,7 @@ EndError:
         recordicon = Not recordicon
     End Sub
 
-    Private Sub ToolStripButtonScan_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonScan_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonScan.MouseEnter
         ToolStripButtonScan.Image = My.Resources.record8red
 
 
@@ -676,32 +676,32 @@ EndError:
     ''' <summary>
     ''' This sets record8 even while recording; the next Timer4 tick brings the blink back.
     ''' </summary>
-    Private Sub ToolStripButtonScan_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonScan_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonScan.MouseLeave
         ToolStripButtonScan.Image = My.Resources.record8
 
     End Sub
 
 
-    Private Sub ButtonScreen_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonScreen_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ButtonScreen.MouseEnter
         ButtonScreen.Image = My.Resources.player4_green
     End Sub
 
-    Private Sub ButtonScreen_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonScreen_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ButtonScreen.MouseLeave
         ButtonScreen.Image = My.Resources.player4
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
 
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         ToolStripButton1WorkingSave.ForeColor = Color.Black
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' The colour is changed only from black, so any other colour given to this button survives
         ' hovering.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
@@ -712,7 +712,7 @@ EndError:
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
         Else
@@ -720,20 +720,20 @@ EndError:
 
     End Sub
 
-    Private Sub Help_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub Help_MouseEnter(sender As System.Object, e As System.EventArgs) Handles Help.MouseEnter
         Help.Image = My.Resources.question3blue
 
     End Sub
 
-    Private Sub Help_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub Help_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Help.MouseLeave
         Help.Image = My.Resources.question3
     End Sub
 
-    Private Sub READPROCESS_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub READPROCESS_MouseEnter(sender As System.Object, e As System.EventArgs) Handles READPROCESS.MouseEnter
         READPROCESS.Image = My.Resources.teacherreading_red
     End Sub
 
-    Private Sub READPROCESS_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub READPROCESS_MouseLeave(sender As System.Object, e As System.EventArgs) Handles READPROCESS.MouseLeave
         READPROCESS.Image = My.Resources.teacherreading
     End Sub
 
@@ -750,16 +750,16 @@ EndError:
     ''' Runs on every real visibility change, hiding included. Setting Visible to True when it is
     ''' already True raises no event, so repeated warnings do not restart Timer5.
     ''' </summary>
-    Private Sub ToolStripWarning_VisibleChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripWarning_VisibleChanged(sender As System.Object, e As System.EventArgs) Handles ToolStripWarning.VisibleChanged
         Timer5.Interval = 200
         Timer5.Enabled = True
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonFileSave.MouseEnter
         ToolStripButtonFileSave.Image = My.Resources.floppy1_blue
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonFileSave.MouseLeave
         ToolStripButtonFileSave.Image = My.Resources.floppy1
     End Sub
 

@@ -202,7 +202,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
             write_VALNOTRA1600F_config_to_editor()
         ' N.B. after this call  editor and data will be aligned
     End Sub
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' The timer stays stopped while this tick runs, including the 200 ms sleep, and both
         ' branches restart it at the end.
         Timer1.Enabled = False
@@ -261,7 +261,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
         Timer1.Enabled = True
     End Sub
 
-    Private Sub ToolStripButtonRead_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         ' Polling stops during the read so the tick handler cannot close the port in the middle of
         ' a transfer.
         Timer1.Enabled = False
@@ -331,7 +331,7 @@ L1:
 
     End Sub
 
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         ' Moving focus here lets an up-down control that is still being edited commit its typed
         ' value before the editor is read.
         TagNumber.Focus()
@@ -367,7 +367,7 @@ L1:
         Set_Update()
         Cursor = Cursors.Default
     End Sub
-    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles READPROCESS.Click
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
         On Error GoTo L0

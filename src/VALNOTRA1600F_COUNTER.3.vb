@@ -510,7 +510,7 @@ write_editor_into_VALNOTRA1600F_DATA:
     End Function
 #End Region
 
-    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
         Me.Cursor = Cursors.WaitCursor
 
         ' The True argument makes the XML config replace the one in memory before the editor is
@@ -524,7 +524,7 @@ write_editor_into_VALNOTRA1600F_DATA:
     ''' Timer1 is off while the device is read. It is turned back on on both the success path and
     ''' the error path.
     ''' </summary>
-    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo ErrorHndler
@@ -600,7 +600,7 @@ ErrorHndler:
     ''' <summary>
     ''' Only shows the monitor panel in its record state; no reading is taken here.
     ''' </summary>
-    Private Sub ToolStripButtonScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonScan.Click
         PanelMonitor.Visible = True
         ButtonHalt.Visible = False
         ButtonScreen.Visible = True

@@ -59,7 +59,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
         e.Handled = TrapKey(Asc(e.KeyChar))
     End Sub
 
-    Private Sub ToolStripButtonFileSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.Click
 
         ' Moving focus away from the field being edited makes that control commit its typed text
         ' before the editor is copied into VALNOTRA1600F_DATA.
@@ -73,7 +73,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
         Me.Cursor = Cursors.WaitCursor
         ' The file is read first and then pushed into the controls. Set_Update then shows the
         ' warning, so a freshly loaded set still shows as pending.
@@ -84,7 +84,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
     End Sub
 
 
-    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
 
 
         ' Marks the working Load button once a working copy has been saved.
@@ -104,13 +104,13 @@ Partial Public Class VALNOTRA1600F_COUNTER
     ''' Entering this field copies the whole editor into VALNOTRA1600F_DATA, so the stored data matches
     ''' the screen before calibration values change.
     ''' </summary>
-    Private Sub ProcessOutLow_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProcessOutLow_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProcessOutLow.GotFocus
 
         write_editor_into_VALNOTRA1600F_DATA()
 
     End Sub
 
-    Private Sub ProcessOutHigh_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProcessOutHigh_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProcessOutHigh.GotFocus
         write_editor_into_VALNOTRA1600F_DATA()
 
     End Sub
@@ -288,10 +288,10 @@ err_out:
         ' Timer.Interval setter throw. A rate above about 35791 minutes overflows Int32 in CInt.
         Timerscan.Interval = CInt(ScanRate.Value * 60000)
     End Sub
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
     End Sub
-    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditorGuideToolStripMenuItem.Click
         Dim PathtoPDF As String
 
         Dim sfolder As New specialfolder
@@ -470,7 +470,7 @@ err_out:
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub CountDown_B_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CountDown_B_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountDown_B.CheckedChanged
         If loading Then Exit Sub
 
         ToolStripWarning.Visible = True
@@ -521,7 +521,7 @@ err_out:
 
     End Sub
 
-    Private Sub ResetTotalA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetTotalA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetTotalA.Click
         ' Any runtime error goes to err_out. After its message, Resume Next continues with the
         ' statement after the one that failed, so execution still runs on to Ext1 and ends with
         ' the timer and cursor restored.
@@ -552,7 +552,7 @@ err_out:
         Resume Next
     End Sub
 
-    Private Sub ResetTotalB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetTotalB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetTotalB.Click
         On Error GoTo err_out
 
         Timer1.Enabled = False
@@ -602,7 +602,7 @@ err_out:
         Resume Next
     End Sub
 
-    Private Sub ResetAllTotals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetAllTotals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetAllTotals.Click
         On Error GoTo err_out
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -650,7 +650,7 @@ err_out:
         Resume Next
     End Sub
 
-    Private Sub ButtonScreen_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonScreen_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonScreen.Click
         ' Timer4 runs only while recording and is stopped in ButtonHalt_Click_1.
         Timer4.Enabled = True
 
@@ -670,11 +670,11 @@ err_out:
         ButtonHalt.Focus()
     End Sub
 
-    Private Sub ScanRate_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScanRate_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScanRate.ValueChanged
         Timerscan.Interval = CInt(ScanRate.Value * 60000)
     End Sub
 
-    Private Sub ButtonHalt_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonHalt_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHalt.Click
         Timer4.Enabled = False
 
         ' Halting puts the record image back on the scan button.
@@ -761,7 +761,7 @@ err_out:
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub TotalStart_B_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TotalStart_B_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalStart_B.ValueChanged
         If loading Then Exit Sub
         ToolStripWarning.Visible = True
         VALNOTRA1600F_DATA.float_data(23) = TotalStart_B.Value
@@ -770,7 +770,7 @@ err_out:
 
     End Sub
 
-    Private Sub totalreset_B_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub totalreset_B_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totalreset_B.ValueChanged
         If loading Then Exit Sub
         ToolStripWarning.Visible = True
         VALNOTRA1600F_DATA.float_data(24) = totalreset_B.Value
@@ -787,7 +787,7 @@ err_out:
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub CountUp_B_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CountUp_B_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountUp_B.CheckedChanged
         If loading Then Exit Sub
         ToolStripWarning.Visible = True
         ' Writes 0 into byte_data(23), the B-channel counterpart of the direction slot used by the
@@ -805,7 +805,7 @@ err_out:
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub SignalType_B_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SignalType_B_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SignalType_B.SelectedIndexChanged
         If loading Then Exit Sub
         ToolStripWarning.Visible = True
         ' Channel B's signal type is kept in byte_data(17), alongside channel A's in byte_data(7).
@@ -913,5 +913,73 @@ err_out:
 
     End Sub
 
+    Private Sub ResetRelay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetRelay.Click
+        On Error GoTo handle_error
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        Dim FTErrors As FT_ERRORS
+        FTErrors = Command_RESET_RELAY_ADDRESS_MODE(dserial, 1)
+        If (FTErrors <> FT_ERRORS.FT_OK) Then MsgBox("Reset  did not work due to communication error")
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+        Exit Sub
+handle_error:
+        MsgBox("Exit Reset ")
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+        Resume Next
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        On Error GoTo handle_error
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        Dim channel As Decimal = 3
+        Dim FTErrors As FT_ERRORS
+        FTErrors = Command_RESET_TOTAL_ADDRESS_MODE(dserial, channel, 1)
+        If (FTErrors <> FT_ERRORS.FT_OK) Then MsgBox("Reset  did not work due to communication error")
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+        Exit Sub
+handle_error:
+        MsgBox("Exit Reset ")
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+        Resume Next
+    End Sub
+
+    Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadHistory.Click
+        Dim ftStatus As FT_ERRORS
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        On Error GoTo e0
+        ftStatus = Command_READ_VALNOTRA1600F_HISTORY(dserial, VALNOTRA1600F_HISTORE_DATA, 1)
+        If ftStatus <> FT_ERRORS.FT_OK Then GoTo e0
+        SoftwareVersion.Text = "Software version " + VALNOTRA1600F_HISTORE_DATA.software_version
+        OperationalTime.Text = Format(VALNOTRA1600F_HISTORE_DATA.days, "########0") + " Days " + Format(VALNOTRA1600F_HISTORE_DATA.hours, "##0") + " Hours " + Format(VALNOTRA1600F_HISTORE_DATA.minutes, "##0") + " mins " + Format(VALNOTRA1600F_HISTORE_DATA.seconds, "##0") + " seconds"
+        powerup.Text = "No Power ups " + Format(VALNOTRA1600F_HISTORE_DATA.power_ups, "#########0")
+        DeviceLabel.Text = VALNOTRA1600F_MODEL + " Data"
+e0:     Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub ButtonresetHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonresetHistory.Click
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        TagNumber.Focus()
+        If InputBox("Please enter your password…", " Enter Password", "") = "Hertz" Then
+            If Command_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 0, 1) <> FT_ERRORS.FT_OK Then MsgBox(" Factory reset did not work due to communication error")
+        Else
+            MsgBox("Wrong password")
+            Set_Update()
+        End If
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
+        ToolStripButtonScan.Image = If(recordicon, My.Resources.Resources.record8red, My.Resources.Resources.record8withoutcircle)
+        recordicon = Not recordicon
+    End Sub
 
 End Class
