@@ -199,4 +199,78 @@ Err_Handler:
         ToolStripButtonFileSave.Image = My.Resources.floppy1
     End Sub
 
+    ''' <summary>
+    ''' Copies the live electrical value (index 1) into SignalInLow, as cmdCal20mA does for the high end.
+    ''' </summary>
+    Private Sub cmdCal4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal4mA.Click
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        On Error GoTo Chk_err
+        If Command_READ_CHANNEL_PROCESS(dserial, MY_PROCESS_DATA, 1) = FT_ERRORS.FT_OK Then
+            If MY_PROCESS_DATA.PROCESS_DATA(1) < SignalInLow.Maximum And MY_PROCESS_DATA.PROCESS_DATA(1) > SignalInLow.Minimum Then
+                SignalInLow.Value = MY_PROCESS_DATA.PROCESS_DATA(1)
+            Else
+                MessageBox.Show("value outside process range!")
+            End If
+        End If
+Chk_err:
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Input calibration mode: sets the input type (voltage or current), sends the configuration to
+    ''' the device and shows that type's two calibration points, as the 1600T resistance/mV modes do.
+    ''' </summary>
+    Private Sub ButtonCalVoltage_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalVoltage_1.Click
+        ButtonCal10VIn_1.Visible = True
+        ButtonCal50VIn_1.Visible = True
+        ButtonCal20mAIn_1.Visible = False
+        ButtonCal50mAIn_1.Visible = False
+        RadButtIn1Volts.Checked = True
+        ToolStripButtonWrite_Click(1, Nothing)
+    End Sub
+
+    Private Sub ButtonCalCurrent_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalCurrent_1.Click
+        ButtonCal10VIn_1.Visible = False
+        ButtonCal50VIn_1.Visible = False
+        ButtonCal20mAIn_1.Visible = True
+        ButtonCal50mAIn_1.Visible = True
+        RadButtIn1mA.Checked = True
+        ToolStripButtonWrite_Click(1, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Self-calibrates one input point; the point numbers are the IN_CAL_DATA indexes cmdReadCal
+    ''' shows (1 = 20 mA, 2 = 50 mA, 3 = 10 V, 4 = 50 V). The button hides on success, so only a
+    ''' failed point is tried again.
+    ''' </summary>
+    Private Sub SelfCalInputPoint(ByVal point As Byte, ByVal button As Button)
+        Timer1.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        If Command_SELF_CAL_ADDRESS_INPUT_POINT(dserial, point, 1) <> FT_ERRORS.FT_OK Then
+            MsgBox(" Cal " & button.Text & " did not work due to communication error")
+        Else
+            button.Visible = False
+        End If
+        Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub ButtonCal20mAIn_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20mAIn_1.Click
+        SelfCalInputPoint(1, ButtonCal20mAIn_1)
+    End Sub
+
+    Private Sub ButtonCal50mAIn_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal50mAIn_1.Click
+        SelfCalInputPoint(2, ButtonCal50mAIn_1)
+    End Sub
+
+    Private Sub ButtonCal10VIn_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10VIn_1.Click
+        SelfCalInputPoint(3, ButtonCal10VIn_1)
+    End Sub
+
+    Private Sub ButtonCal50VIn_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal50VIn_1.Click
+        SelfCalInputPoint(4, ButtonCal50VIn_1)
+    End Sub
+
 End Class
