@@ -3,7 +3,7 @@
 ' MODCON, USBCON:19); unset or "HID:..." means no FTDI device is attached. It answers the block
 ' protocol (read 4, write 16, preset 17, acks), Modbus function 3 and the USB loop frames, keeps
 ' what is written in a 64 KiB memory and makes up process values and the clock live.
-Public Module SimDevice
+Partial Public Module SimDevice
 
     Public Serial As String
     Public Description As String = "SysaRex simulated device"
@@ -70,11 +70,14 @@ Public Module SimDevice
         Dim r As New List(Of Byte) From {f(0), f(1)}
         If func = 4 Then
             r.Add(CByte(count))
+            Dim live As Byte() = DinLive(block, count)
             If block = 1632 Then
                 Dim n As DateTime = DateTime.Now
                 r.AddRange({CByte(n.Second), CByte(n.Minute), CByte(n.Hour), CByte(n.Day), CByte(n.Month), CByte(n.Year Mod 100)})
                 r.AddRange(New Byte(Math.Max(0, count - 6) - 1) {})
                 r.RemoveRange(3 + count, r.Count - 3 - count)
+            ElseIf live IsNot Nothing Then
+                r.AddRange(live)
             ElseIf block <= 1 Then
                 r.AddRange(LiveFloats(count))
             Else
@@ -86,6 +89,7 @@ Public Module SimDevice
             ' Writes (16), memory presets at a block (17) and other data-carrying commands keep
             ' their payload; the output preset and actions at block 0 only need the ack.
             If func = 16 OrElse (func = 17 AndAlso block <> 0) Then Array.Copy(f, 5, Memory, block, count)
+            DinAction(f)
             r.Add(1)
             If func < 128 Then r.Add(1)
         End If
