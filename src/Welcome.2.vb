@@ -55,6 +55,9 @@ Partial Public Class Welcome
         With stuff.ECODIN_PROFILE_CONFIG
             ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
         End With
+        With stuff.CALIB
+            ReDim .IN_CAL_DATA(7), .OUT_CAL_DATA(7)
+        End With
         With stuff.VALNOTRA1600F_DATA
             ReDim .byte_data(39), .float_data(45), .Lin_data(31)
         End With
