@@ -76,6 +76,8 @@ Public Class StartTests
         AddHandler watch.Tick, Sub()
                                    Dim screen As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
                                    If screen Is Nothing OrElse shown Then Return
+                                   ' Mono shows the screen before its Load ends: act waits for the dialogs Load opens to be answered.
+                                   If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso f.Visible AndAlso Not keepTypes.Contains(f.GetType())) Then Return
                                    shown = True
                                    watch.Stop()
                                    Try
