@@ -49,7 +49,7 @@ Partial Public Class Welcome
 
     End Sub
 
-    Private Sub VolumeCalculatorToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VolumeCalculatorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VolumeCalculatorToolStripMenuItem.Click
         loading = True
 
         Dim welcome As New Volume_Calc
@@ -66,7 +66,7 @@ Partial Public Class Welcome
     ''' are checked top to bottom and the first match wins. Several names are aliases that share one
     ''' screen, so a new alias can call an existing handler.
     ''' </summary>
-    Private Sub QuickSelectToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub QuickSelectToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles QuickSelect.Click
         Dim device As String = Get_Connected_Device()
 
         If device = "VALNOTRA1605P" Then
@@ -178,16 +178,13 @@ Partial Public Class Welcome
         ElseIf device = "VALNOTRA1400VI" Then
             VALNOTRA1400VI_Click(sender, New System.EventArgs())
         Else
-            ' An empty name shows the message here and still goes on to the HID scan below, as
-            ' does any name not listed above.
-            If device = "" Then MessageBox.Show("No Device Connected")
-
             ' The HID devices below are found only by this scan of the USB controller list,
-            ' reached when the name matched none of the cases above.
+            ' reached when the name matched none of the cases above (Get_Connected_Device gives
+            ' an error code as text when no FTDI device is attached). With no USB device at all
+            ' the message shows here, once.
             Dim your_ArrayList As New System.Collections.ArrayList()
             your_ArrayList = Win32_UsbControllerDevice.GetList()
-            ' With an empty list, lastitem is -1, the loop body never runs and no message is
-            ' shown.
+            If your_ArrayList.Count = 0 Then MessageBox.Show("No Device Connected")
             Dim lastitem As Integer = 0
             lastitem = your_ArrayList.Count - 1
             For i As Integer = 0 To lastitem
@@ -210,6 +207,7 @@ Partial Public Class Welcome
                 End If
                 If thing.StartsWith("HID\VID_2047&PID_08A1") Then
                     VALNOTRA160_mA_Click(sender, New System.EventArgs())
+                    Return
                 End If
 
                 ' Reached on the last entry only if no earlier entry has returned.
@@ -308,7 +306,7 @@ Partial Public Class Welcome
     ''' Resets the per-device prompt flags. Only the eleven settings listed are cleared, so a new
     ''' device's Alert setting must be added here to be reset too.
     ''' </summary>
-    Private Sub ClearSystemDefaultsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ClearSystemDefaultsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearSystemDefaultsToolStripMenuItem.Click
         Cursor = Cursors.WaitCursor
         My.Settings.VALNOTRA210Alert = False
         My.Settings.VALNOTRA310Alert = False
@@ -323,6 +321,54 @@ Partial Public Class Welcome
         My.Settings.DM650LPAlert = False
 
         Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Settings > Reserved Functions > Turn On: the calibration buttons of the screens show only
+    ''' after the calibration password is given here.
+    ''' </summary>
+    Private Sub TurnOnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TurnOnToolStripMenuItem.Click
+        Dim ans As String
+        ans = InputBox("Please enter your password…", " Enter Password", "")
+        If ans = Customise.calibration_password Then
+            Customise.CALIBRATION_ON = True
+        Else
+            MsgBox("Wrong password")
+        End If
+    End Sub
+
+    Private Sub TurnOffToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TurnOffToolStripMenuItem.Click
+        Customise.CALIBRATION_ON = False
+    End Sub
+
+    Private Sub Recovery_Click(sender As Object, e As EventArgs) Handles Recovery.Click
+        loading = True
+        Dim welcome As New recovery
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub CalculatorPVToSignalSignalToPVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CalculatorPVToSignalSignalToPVToolStripMenuItem.Click
+        loading = True
+        Dim welcome As New Calculators
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub TemperatureConverterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TemperatureConverterToolStripMenuItem.Click
+        loading = True
+        Dim welcome As New Temperature_Converter
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub ThermocoupleCableSearchToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ThermocoupleCableSearchToolStripMenuItem.Click
+        loading = True
+        Dim welcome As New Thermcouple_Cable_Search
+        welcome.ShowDialog()
+    End Sub
+
+    Private Sub RTDCalculatorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RTDCalculatorToolStripMenuItem.Click
+        loading = True
+        Dim welcome As New RTD_Calc
+        welcome.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -412,7 +458,7 @@ Partial Public Class Welcome
         welcome.ShowDialog()
     End Sub
 
-    Private Sub PressureCalculatorToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PressureCalculatorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PressureCalculatorToolStripMenuItem.Click
         loading = True
         Dim welcome As New Pressure_Converter
         welcome.ShowDialog()
