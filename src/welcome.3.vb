@@ -197,17 +197,19 @@ Partial Public Class Welcome
                     welcome.ShowDialog()
                     ' Returning here leaves before the last-item check, so a match on the final
                     ' entry does not also show the message.
+                    Me.Enabled = True
                     Return
                 End If
                 If thing.StartsWith("HID\VID_2047&PID_0866") Then
                     loading = True
                     Dim welcome As New VALNOTRA1750_Selection_Dialog()
                     welcome.ShowDialog()
+                    Me.Enabled = True
                     Return
                 End If
                 If thing.StartsWith("HID\VID_2047&PID_08A1") Then
                     VALNOTRA160_mA_Click(sender, New System.EventArgs())
-                    Return
+                    Exit For
                 End If
 
                 ' Reached on the last entry only if no earlier entry has returned.
@@ -217,7 +219,9 @@ Partial Public Class Welcome
                 End If
             Next i
         End If
-
+        ' A dialog that closes itself and opens the next screen from its button (QuickSelect, the
+        ' selection dialogs) leaves this window disabled under Mono: it is enabled again here.
+        Me.Enabled = True
     End Sub
 
     Private Sub VALNOTRA206CWToolStripMenuItem_Click(sender As Object, e As EventArgs)
@@ -345,6 +349,8 @@ Partial Public Class Welcome
         loading = True
         Dim welcome As New recovery
         welcome.ShowDialog()
+        ' recovery hides itself instead of closing, which under Mono leaves this window disabled.
+        Me.Enabled = True
     End Sub
 
     Private Sub CalculatorPVToSignalSignalToPVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CalculatorPVToSignalSignalToPVToolStripMenuItem.Click
