@@ -11,6 +11,8 @@ Public Class WelcomeTests
     Private Shared Sub QuickConnect(ByVal device As String)
         SimDevice.Attach(device)
         HIDDLLInterface.Attach(device)
+        ' A screen that hid itself instead of closing (an earlier test) leaves Welcome disabled under Mono.
+        Main.Enabled = True
         Main.QuickSelect.PerformClick()
     End Sub
 
@@ -26,6 +28,47 @@ Public Class WelcomeTests
                 q.TreeView1.SelectedNode = q.TreeView1.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text = model)
                 StartTests.OnScreen(Of T)(Sub() q.ButtonOpenForm.PerformClick(), act)
             End Sub)
+    End Sub
+
+    ''' <summary>Opens T through the menu item and checks that it shows.</summary>
+    Public Shared Sub Opens(Of T As Form)(ByVal item As ToolStripItem)
+        StartTests.OnScreen(Of T)(Sub() item.PerformClick(),
+            Sub(s)
+                Assert.True(s.Visible)
+                ' Ends the modal loop also of the screens that hide themselves instead of closing.
+                s.DialogResult = DialogResult.Cancel
+            End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("VALNOTRA1605TC", "VALNOTRA1605TC")>
+    <InlineData("VALNOTRA1605TH", "VALNOTRA1605_TH")>
+    <InlineData("DM650VI", "DM650VI")>
+    <InlineData("DM645LP", "DM645LP")>
+    <InlineData("AdvancedSetupToolStripMenuItem1", "VALNOTRA1600VI_AVA")>
+    <InlineData("VALNOTRA1720ToolStripMenuItem", "VALNOTRA1720T")>
+    <InlineData("VALNOTRA1600B", "VALNOTRA1600B")>
+    <InlineData("VALNOTRA1630_2", "VALNOTRA1630")>
+    <InlineData("VALNOTRA710_1", "VALNOTRA710")>
+    <InlineData("VALNOTRA206TC", "VALNOTRA206TC")>
+    <InlineData("TEMPERATUREToolStripMenuItem1", "TTR_HTR")>
+    <InlineData("TEMPERTUREToolStripMenuItem", "TTR_HTR_V")>
+    <InlineData("HTR200TC", "TTC_HTC")>
+    <InlineData("STA206P", "STA206P")>
+    <InlineData("ThermocoupleProbe", "HTC_PROBE_FRM")>
+    <InlineData("VALNOTRA160_V", "VALNOTRA160V")>
+    <InlineData("VALNOTRA161DP", "VALNOTRA161DP")>
+    <InlineData("VALNOTRA162", "VALNOTRA162")>
+    <InlineData("VALNOTRA1603I", "VALNOTRA1603I")>
+    <InlineData("TEMPERATURESEM180xTC", "TTC_HTC")>
+    Public Sub A_menu_item_opens_its_screen(ByVal item As String, ByVal screen As String)
+        StartTests.Start()
+        Dim menuItem As ToolStripItem = GetType(Welcome).GetProperty(item, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Main)
+        Try
+            GetType(WelcomeTests).GetMethod("Opens").MakeGenericMethod(GetType(Welcome).Assembly.GetType("SysaRex." & screen)).Invoke(Nothing, {menuItem})
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
     End Sub
 
     <Fact>
@@ -51,6 +94,7 @@ Public Class WelcomeTests
     Public Sub Quick_connect_with_no_device_says_so_once()
         StartTests.Start()
         Detach()
+        Main.Enabled = True
         StartTests.Closed.Clear()
         Dim closer As Timer = StartTests.DialogCloser()
         Try
