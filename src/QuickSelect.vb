@@ -301,7 +301,7 @@ Public Class QuickSelect
             SELECTED_MODEL = Customise.TTC200_MODEL
             SELECTED_MODEL_DESCRIPTION = Customise.TTC200
             loading = True
-            Dim form = New TTC_HTC
+            Dim form = New TTC_PRO
             form.ShowDialog()
         End If
 
@@ -310,7 +310,7 @@ Public Class QuickSelect
             SELECTED_MODEL = Customise.TTC200_MODEL
             SELECTED_MODEL_DESCRIPTION = Customise.TTC200
             loading = True
-            Dim form = New TTC_PRO
+            Dim form = New TTC_HTC
             form.ShowDialog()
         End If
 
