@@ -20,7 +20,11 @@ Public Class HidModbusTests
 
     ''' <summary>Opens the screen type named through Welcome's menu item named and acts on it (StartTests.OnScreen).</summary>
     Private Shared Sub OnScreen(ByVal menu As String, ByVal screen As String, ByVal act As Action(Of Form))
-        Dim open As Action = Sub() Field(Of ToolStripMenuItem)(SysaRex.My.MyProject.Forms.Welcome, menu).PerformClick()
+        OnType(screen, Sub() Field(Of ToolStripMenuItem)(SysaRex.My.MyProject.Forms.Welcome, menu).PerformClick(), act)
+    End Sub
+
+    ''' <summary>StartTests.OnScreen for the screen type named, opened by open.</summary>
+    Private Shared Sub OnType(ByVal screen As String, ByVal open As Action, ByVal act As Action(Of Form))
         Dim type As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen)
         Try
             GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(type).Invoke(Nothing, {open, act})
@@ -467,6 +471,39 @@ Public Class HidModbusTests
                    form.ToolStripButtonHelp.PerformClick()
                    Assert.Contains(StartTests.Closed, Function(c) c.Contains("user manual"))
                End Sub)
+    End Sub
+
+    ''' <summary>Quick Connect with a VALNOTRA1720 or 1750 attached offers its basic and advanced screens: each
+    ''' button opens its own.</summary>
+    <Theory>
+    <InlineData("HID:088F", "VALNOTRA1720_Selection_Dialog", "butBasic", "VALNOTRA1720T")>
+    <InlineData("HID:088F", "VALNOTRA1720_Selection_Dialog", "butAdvanced", "VALNOTRA1720A")>
+    <InlineData("HID:0866", "VALNOTRA1750_Selection_Dialog", "butBasic", "VALNOTRA1750")>
+    <InlineData("HID:0866", "VALNOTRA1750_Selection_Dialog", "butAdvanced", "VALNOTRA1750_M")>
+    Public Sub Quick_connect_offers_the_HID_conditioner_screens(ByVal device As String, ByVal dialog As String, ByVal button As String, ByVal screen As String)
+        HIDDLLInterface.Attach(device)
+        SysaRex.My.MyProject.Forms.Welcome.Enabled = True
+        Try
+            OnType(dialog, Sub() SysaRex.My.MyProject.Forms.Welcome.QuickSelect.PerformClick(),
+                   Sub(d) OnType(screen, Sub() Field(Of Button)(d, button).PerformClick(), Sub(s) Assert.True(s.Visible)))
+        Finally
+            HIDDLLInterface.Attach(Nothing)
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("VALNOTRA1700")>
+    <InlineData("DIN_UNIV")>
+    <InlineData("KOS1700")>
+    Public Sub Quick_connect_opens_the_VALNOTRA1700(ByVal device As String)
+        SimDevice.Attach(device)
+        SysaRex.My.MyProject.Forms.Welcome.Enabled = True
+        Try
+            OnType("VALNOTRA1700", Sub() SysaRex.My.MyProject.Forms.Welcome.QuickSelect.PerformClick(),
+                   Sub(s) Assert.True(StartTests.Pump(Function() CType(s, VALNOTRA1700).ToolStripButtonWrite.Enabled)))
+        Finally
+            SimDevice.Attach(Nothing)
+        End Try
     End Sub
 
 End Class
