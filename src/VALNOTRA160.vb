@@ -5,6 +5,18 @@ Partial Public Class VALNOTRA160
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    'Form overrides dispose to clean up the component list: its timers stop with it.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     Friend WithEvents Ch1Lowrange As System.Windows.Forms.NumericUpDown
     Friend WithEvents Lk1Source As System.Windows.Forms.ComboBox
     Friend WithEvents Label13 As System.Windows.Forms.Label

@@ -68,13 +68,19 @@ Public Class StartTests
     ''' may be set before the call, for the prompts of the screen's Load, and are cleared after it). An exception of act
     ''' (or of the screen's handlers, through Application.ThreadException) is thrown here.</summary>
     Public Shared Sub OnScreen(Of T As Form)(ByVal open As Action, ByVal act As Action(Of T))
+        OnForm(GetType(T), open, Sub(f) act(CType(f, T)))
+    End Sub
+
+    ''' <summary>OnScreen for a screen type known at run time. A screen that only hides on close is let go
+    ''' afterwards, with its timers, so that it does not go on talking to the next test's device.</summary>
+    Public Shared Sub OnForm(ByVal screenType As Type, ByVal open As Action, ByVal act As Action(Of Form))
         Start()
         Closed.Clear()
         Dim failure As Exception = Nothing, shown As Boolean = False
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) If failure Is Nothing Then failure = e.Exception
         Dim watch As New Timer With {.Interval = 200}
         AddHandler watch.Tick, Sub()
-                                   Dim screen As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   Dim screen As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType() Is screenType AndAlso f.Visible)
                                    If screen Is Nothing OrElse shown Then Return
                                    ' Mono shows the screen before its Load ends: act waits for the dialogs Load opens to be answered.
                                    If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso f.Visible AndAlso Not keepTypes.Contains(f.GetType())) Then Return
@@ -89,7 +95,7 @@ Public Class StartTests
                                        screen.Close()
                                    End Try
                                End Sub
-        keepTypes.Add(GetType(T))
+        keepTypes.Add(screenType)
         Dim closer As Timer = DialogCloser()
         AddHandler Application.ThreadException, onError
         Try
@@ -98,13 +104,16 @@ Public Class StartTests
         Finally
             watch.Stop()
             closer.Stop()
-            keepTypes.Remove(GetType(T))
+            keepTypes.Remove(screenType)
+            For Each hidden As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType() Is screenType).ToArray()
+                hidden.Dispose()
+            Next
             RemoveHandler Application.ThreadException, onError
             Reply = DialogResult.None
             FileAnswer = Nothing
         End Try
-        If failure IsNot Nothing Then Throw New Exception("on " & GetType(T).Name & ": " & failure.Message, failure)
-        Assert.True(shown, GetType(T).Name & " was not shown")
+        If failure IsNot Nothing Then Throw New Exception("on " & screenType.Name & ": " & failure.Message, failure)
+        Assert.True(shown, screenType.Name & " was not shown")
     End Sub
 
     <Fact>
