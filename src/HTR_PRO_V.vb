@@ -195,6 +195,9 @@ Public Class HTR_PRO_V
 
         TX_CONFIG.config_output_floats(0) = 10
         TX_CONFIG.config_output_floats(1) = 10500
+        TX_CONFIG.config_output_floats(4) = 0
+        TX_CONFIG.config_output_floats(5) = 10
+        TX_CONFIG.config_output_int(0) = 1
 
         'write to editor
 
@@ -248,12 +251,12 @@ Public Class HTR_PRO_V
 
     End Sub
 
-    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles upDownOut1Low.GotFocus
         upDownOut1Low.Maximum = UpDownOut1High.Value - 1
 
     End Sub
 
-    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpDownOut1High.GotFocus
         UpDownOut1High.Minimum = upDownOut1Low.Value + 1
     End Sub
     Private Sub ProcessToEditor()

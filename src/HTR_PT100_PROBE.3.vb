@@ -64,13 +64,13 @@ Partial Public Class HTR_PT100_PROBE
     ''' The low limit is kept at least 1 below the high limit, and the high limit at least 1 above
     ''' the low. Example: with a high of 20, the low maximum is 19.
     ''' </summary>
-    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles upDownOut1Low.GotFocus
 
         upDownOut1Low.Maximum = UpDownOut1High.Value - 1
 
     End Sub
 
-    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpDownOut1High.GotFocus
 
         UpDownOut1High.Minimum = upDownOut1Low.Value + 1
 

@@ -187,10 +187,10 @@ Public Class HTR_PT100_PROBE_V
         write_TX_config_to_editor()
 
     End Sub
-    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles upDownOut1Low.GotFocus
         upDownOut1Low.Maximum = UpDownOut1High.Value - 1
     End Sub
-    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpDownOut1High.GotFocus
         UpDownOut1High.Minimum = upDownOut1Low.Value + 1
     End Sub
     Private Sub ProcessToEditor()

@@ -172,11 +172,11 @@ Public Class HTR_TC_PROBE
     Private Data_9 As String
     Private Data_10 As String
 
-    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles upDownOut1Low.GotFocus
         upDownOut1Low.Maximum = (UpDownOut1High.Value - 1)
     End Sub
 
-    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpDownOut1High.GotFocus
         UpDownOut1High.Minimum = upDownOut1Low.Value + 1
     End Sub
 

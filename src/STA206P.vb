@@ -1001,7 +1001,7 @@ L0:
     End Sub
 
 
-    Private Sub ExitCal_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ExitCal_Click(sender As System.Object, e As System.EventArgs) Handles ExitCal.Click
         Panelcal.Visible = False
     End Sub
 

@@ -569,7 +569,7 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub Print_doc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Print_doc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Print_doc.Click
         txtTagNumber1.Focus()
         Refresh()
     End Sub

@@ -23,6 +23,7 @@ Public Class TTC_PRO
         ToolStripButtonRead.Enabled = False
         READPROCESS.Enabled = False
         Timer1.Enabled = True
+        loading = False
         DefaultToEditor()
     End Sub
 

@@ -144,12 +144,12 @@ Partial Public Class TTR_HTR_V
 
     End Sub
 
-    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub upDownOut1Low_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles upDownOut1Low.GotFocus
         ' This keeps the low output at least 1 below the high output.
         upDownOut1Low.Maximum = UpDownOut1High.Value - 1
     End Sub
 
-    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpDownOut1High_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpDownOut1High.GotFocus
         ' This keeps the high output at least 1 above the low output.
         UpDownOut1High.Minimum = upDownOut1Low.Value + 1
 

@@ -141,7 +141,7 @@ Partial Public Class VALNOTRA206CW
         ' and the control limits above are reset.
         If stuff.loading = False Then
 
-            stuff.TX_CONFIG.config_input_byte(0) = 1
+            stuff.TX_CONFIG.config_input_byte(0) = 0
             stuff.TX_CONFIG.config_input_byte(3) = 1 ' 1 = 0.1 .. 4 = 0.0001 resistance display resolution
             ' The input range runs 0.5 beyond each end of 0..100%, giving -0.5..100.5.
             stuff.TX_CONFIG.config_input_float(0) = -0.5D

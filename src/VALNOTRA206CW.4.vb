@@ -520,6 +520,10 @@ L0:
 
     End Sub
 
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
+        PanelCal.Visible = False
+    End Sub
+
     Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         ' On Error GoTo L0
         Timer1.Enabled = False

@@ -113,6 +113,7 @@ Public Module SimDevice
         If f.Length < 9 + n OrElse Crc16(f, 5, n + 4) <> 0 Then Return Nothing
         Dim payload(n - 1) As Byte
         Array.Copy(f, 7, payload, 0, n)
+        If Serial.StartsWith("USBCON") Then Return Seal(LoopUnitReply(cmd, payload), 1)
         Dim r As New List(Of Byte) From {2, 10}
         If cmd = &H60 AndAlso n = 1 Then
             r(1) = 33 : payload = {CByte(Model)}
