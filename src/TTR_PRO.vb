@@ -178,6 +178,9 @@ Public Class TTR_PRO
 
         TX_CONFIG.config_output_floats(0) = 10
         TX_CONFIG.config_output_floats(1) = 10500
+        TX_CONFIG.config_output_floats(4) = 4
+        TX_CONFIG.config_output_floats(5) = 20
+        TX_CONFIG.config_output_int(0) = 0
 
         If loading = False Then
             TX_CONFIG.config_input_byte(0) = 0

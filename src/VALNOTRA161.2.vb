@@ -447,6 +447,7 @@ L0:
         ' The formatted string is converted back to the control's numeric type. This depends on
         ' implicit conversion and the current culture.
         Ch1Low.Value = Format(VALNOTRA160_CONFIG.low_ch1_range, "0.0")
+        Ch1High.Value = Format(VALNOTRA160_CONFIG.high_ch1_range, "0.0")
 
 
         RHalignCalLow.Text = Format(VALNOTRA160_ALIGNMENT.rh_alignment_1_correction, "0.0")

@@ -297,9 +297,9 @@ Partial Public Class VALNOTRA162DP
 
         ' The order matters: the editor is copied into the config before it is sent, and the
         ' alignment goes last. A failed step skips everything after it.
-        If editorToconfig() <> True Then GoTo err1
-        If config_to_device() <> True Then GoTo err1
-        If alignment_to_device() <> True Then GoTo err1
+        If editorToconfig() = True Then GoTo err1
+        If config_to_device() = True Then GoTo err1
+        If alignment_to_device() = True Then GoTo err1
 
         Timer1.Enabled = True
         Cursor = Cursors.Default

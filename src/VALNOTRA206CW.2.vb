@@ -135,6 +135,7 @@ Partial Public Class VALNOTRA206CW
         ' The output scale is reset to 0..100 every time, whether or not loading is set.
         stuff.TX_CONFIG.config_output_floats(0) = 0
         stuff.TX_CONFIG.config_output_floats(1) = 100
+        stuff.TX_CONFIG.config_output_int(0) = 0
 
 
         ' While loading is True the stored configuration is left untouched; only the output scale
@@ -154,7 +155,7 @@ Partial Public Class VALNOTRA206CW
             in_min = -0.5D
             in_max = 100.5D
 
-            stuff.TX_CONFIG.config_input_byte(2) = 1
+            stuff.TX_CONFIG.config_input_byte(2) = 4
             Segments.Value = 4
             ' The linearisation table holds (signal, process) pairs. The defaults are four points
             ' on a straight line: (-0.5,-0.5), (0,0), (100,100) and (100.5,100.5).

@@ -76,8 +76,7 @@ Partial Public Module SimDevice
     Private Function Measurand(ByVal low As Single, ByVal high As Single) As Single
         Dim wave As Single = CSng(Math.Sin(DateTime.Now.TimeOfDay.TotalSeconds / 10))
         If Not high > low Then Return 20 + wave
-        Dim f As Single = If(low < 20 AndAlso 20 < high, (20 - low) / (high - low), 0.4F)
-        Return low + (f + 0.01F * wave) * (high - low)
+        Return If(low < 20 AndAlso 20 < high, 20, low + 0.4F * (high - low)) + Math.Min(0.5F, 0.01F * (high - low)) * wave
     End Function
 
     ''' <summary>Output for a value across a range, 4 to 20 mA (or the output span given).</summary>
@@ -151,7 +150,11 @@ Partial Public Module SimDevice
             If cmd = &H11 OrElse cmd = &H6B Then payload(3) = CByte(Model)
             u.Blocks(blocks(cmd)(0)) = payload
         ElseIf family = 0 AndAlso cmd = 8 AndAlso payload.Length = 4 Then
-            u.Held(0) = 4.5F + (FloatAt(payload, 0) - 12738) * 15 / (55200 - 12738)
+            ' The DAC count held: 12738 and 55200 (5875 and 29370 on the VALNOTRA206TH) give 4.5 and
+            ' 19.5 mA, or 1.5 and 9.5 V on a voltage output (output type 1).
+            Dim c1 As Single = If(Model = 190, 5875, 12738), c2 As Single = If(Model = 190, 29370, 55200)
+            Dim volts As Boolean = BitConverter.ToInt16(u.Blocks(170), 32) = 1
+            u.Held(0) = If(volts, 1.5F, 4.5F) + (FloatAt(payload, 0) - c1) * If(volts, 8, 15) / (c2 - c1)
         ElseIf family = 0 AndAlso cmd = 48 AndAlso payload.Length = 1 AndAlso payload(0) < 8 Then
             PutFloat(u.Blocks(&HA8), 4 * payload(0), FloatAt(readings, 4))
         ElseIf family = 0 AndAlso cmd >= &HA3 AndAlso cmd <= &HA6 AndAlso payload.Length = 4 Then

@@ -74,7 +74,7 @@ Public Class CommsTests
         Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", r))
         Assert.Equal(100.5, CDbl(r.fp(40)), 5) : Assert.Equal(-2, r.config_input_byte(1)) : Assert.Equal(7, r.config_output_int(0)) : Assert.Equal("DEGC", r.units)
         Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
-        Assert.InRange(p.PROCESS_DATA(0), 9D, 11D)
+        Assert.InRange(p.PROCESS_DATA(2), 19D, 21D)
         SimDevice.CorruptNextReply = True
         Assert.Equal(stuff.FT_ERRORS.FT_RECEIVED_BAD_CRC, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
     End Sub
