@@ -430,4 +430,164 @@ Public Class LoopTests
                End Sub)
     End Sub
 
+    ''' <summary>Quick Connect with the loop cable attached opens QuickSelect, and each model there opens its screen,
+    ''' which finds the cable (TTR200 Temperature Mode is WelcomeTests').</summary>
+    <Theory>
+    <InlineData("TTR200_MODEL", " Process Mode", "TTR_PRO", "USBCON:19")>
+    <InlineData("HTR200_MODEL", " Temperature Mode", "TTR_HTR", "USBCON:19")>
+    <InlineData("HTR200_MODEL", " Process Mode", "TTR_PRO", "USBCON:19")>
+    <InlineData("HTR200V_MODEL", " Temperature Mode", "TTR_HTR_V", "USBCON:19")>
+    <InlineData("HTR200V_MODEL", " Process Mode", "HTR_PRO_V", "USBCON:19")>
+    <InlineData("TTC200_MODEL", " Temperature Mode", "TTC_HTC", "USBCON:24")>
+    <InlineData("TTC200_MODEL", " Process Mode", "TTC_PRO", "USBCON:24")>
+    <InlineData("VALNOTRA106P_MODEL", "", "VALNOTRA206P", "USBCON:16")>
+    <InlineData("VALNOTRA206P_MODEL", "", "VALNOTRA206P", "USBCON:16")>
+    <InlineData("VALNOTRA206TC_MODEL", "", "VALNOTRA206TC", "USBCON:26")>
+    <InlineData("VALNOTRA206TH_MODEL", "", "VALNOTRA206TH", "USBCON:190")>
+    <InlineData("STA206P_MODEL", "", "STA206P", "USBCON:16")>
+    <InlineData("VALNOTRA161_MODEL", "", "VALNOTRA161", "USBCON:161")>
+    <InlineData("VALNOTRA161DP_MODEL", "", "VALNOTRA161DP", "USBCON:163")>
+    <InlineData("VALNOTRA162_MODEL", "", "VALNOTRA162", "USBCON:162")>
+    <InlineData("VALNOTRA162DP_MODEL", "", "VALNOTRA162DP", "USBCON:164")>
+    Public Sub QuickSelect_opens_the_screen_of_the_model_on_the_cable(ByVal model As String, ByVal suffix As String, ByVal screen As String, ByVal device As String)
+        Dim entry As String = CStr(GetType(Customise).GetField(model).GetValue(Nothing)) & suffix
+        Dim onScreen = GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(GetType(Welcome).Assembly.GetType("SysaRex." & screen))
+        Dim found As Action(Of Form) = Sub(f)
+                                           Assert.True(StartTests.Pump(Function() Member(Of ToolStripButton)(f, "ToolStripButtonRead").Enabled), "loop cable not found")
+                                           Assert.Equal("USBCON", stuff.dserial)
+                                       End Sub
+        SimDevice.Attach(device)
+        Try
+            StartTests.Start()
+            SysaRex.My.MyProject.Forms.Welcome.Enabled = True
+            StartTests.OnScreen(Of QuickSelect)(Sub() SysaRex.My.MyProject.Forms.Welcome.QuickSelect.PerformClick(),
+                Sub(q)
+                    q.TreeView1.SelectedNode = q.TreeView1.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text = entry)
+                    Try
+                        onScreen.Invoke(Nothing, {New Action(Sub() q.ButtonOpenForm.PerformClick()), found})
+                    Catch ex As Reflection.TargetInvocationException
+                        Throw ex.InnerException
+                    End Try
+                End Sub)
+        Finally
+            SimDevice.Attach(Nothing)
+        End Try
+    End Sub
+
+    ''' <summary>Editor rules of the temperature head: the damping goes to the device in quarter seconds, and an output
+    ''' range entered in °F goes to it in °C.</summary>
+    <Fact>
+    Public Sub Damping_and_a_Fahrenheit_range_reach_the_device_in_its_units()
+        Dim c As USB_FTDI.CONFIG_BLOCK
+        OnLoop("TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19",
+               Sub(f)
+                   Member(Of NumericUpDown)(f, "filter").Value = 2.5D
+                   Member(Of NumericUpDown)(f, "updownhigh_degF").Value = 212
+                   Click(f, "ToolStripButtonWrite")
+                   Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
+               End Sub)
+        Assert.Equal(10, c.config_output_int(2))
+        Assert.Equal(100, CDbl(c.config_output_floats(1)), 1)
+    End Sub
+
+    ''' <summary>Editor rule of the VALNOTRA2XX heads: choosing °F sets the range limits in °F and sends the units.</summary>
+    <Fact>
+    Public Sub Fahrenheit_units_set_the_range_and_reach_the_device()
+        Dim d As USB_FTDI.CONFIG_DATA
+        OnLoop("VALNOTRA206P", "VALNOTRA206P", "USBCON:16",
+               Sub(f)
+                   Member(Of ComboBox)(f, "cboUnitsEdit").SelectedIndex = 1
+                   Assert.Equal(1562D, Member(Of NumericUpDown)(f, "HighRange").Maximum)
+                   Click(f, "ToolStripButtonWrite")
+                   Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG("USBCON", d))
+               End Sub)
+        Assert.Equal(1, CInt(d.units))
+        Assert.Equal(1562, CDbl(d.high_range), 1)
+    End Sub
+
+    ''' <summary>Help opens the user guide PDF the screen names (none is installed and no viewer is there, so the
+    ''' attempt fails), or shows where the guide is to be found.</summary>
+    <Theory>
+    <InlineData("TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("TTR200V", "TTR_HTR_V", "USBCON:19", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("TEMPERATUREToolStripMenuItem", "TTC_HTC", "USBCON:24", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("PROCESSToolStripMenuItem1", "TTR_PRO", "USBCON:19", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("VALNOTRA206TH", "VALNOTRA206TH", "USBCON:190", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("VALNOTRA206CWToolStripMenuItem", "VALNOTRA206CW", "USBCON:230", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("PT100Probe", "HTR_PT100_PROBE", "USBCON:19", "ToolStripButtonHelp", "For additional help")>
+    <InlineData("PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19", "ToolStripButtonHelp", "For additional help")>
+    <InlineData("ThermocoupleProbe", "HTC_PROBE_FRM", "USBCON:26", "Help", "For additional help")>
+    <InlineData("STA206P", "STA206P", "USBCON:16", "Help", "For additional help")>
+    <InlineData("VALNOTRA206P", "VALNOTRA206P", "USBCON:16", "Help", "For additional help")>
+    <InlineData("VALNOTRA206TC", "VALNOTRA206TC", "USBCON:26", "Help", "For additional help")>
+    <InlineData("VALNOTRA161", "VALNOTRA161", "USBCON:161", "Help", "For additional help")>
+    <InlineData("VALNOTRA161DP", "VALNOTRA161DP", "USBCON:163", "Help", "For additional help")>
+    <InlineData("VALNOTRA162", "VALNOTRA162", "USBCON:162", "Help", "For additional help")>
+    <InlineData("VALNOTRA162DP", "VALNOTRA162DP", "USBCON:164", "Help", "For additional help")>
+    Public Sub Help_opens_the_guide_the_screen_names(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal help As String, ByVal guide As String)
+        OnLoop(menu, screen, device,
+               Sub(f)
+                   Dim failure As Exception = Record.Exception(Sub() Click(f, help))
+                   If guide = "pdf" Then Assert.IsType(Of ComponentModel.Win32Exception)(failure) Else Assert.Contains(StartTests.Closed, Function(c) c.Contains(guide))
+               End Sub)
+    End Sub
+
+    ''' <summary>The screens with a calibration panel, and the panel's name.</summary>
+    Public Shared Function CalibrationScreens() As IEnumerable(Of Object())
+        Return {New Object() {"TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19", "PanelCal"},
+                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19", "PanelCal"},
+                New Object() {"TEMPERATUREToolStripMenuItem", "TTC_HTC", "USBCON:24", "PanelCal"},
+                New Object() {"PT100Probe", "HTR_PT100_PROBE", "USBCON:19", "PanelCal"},
+                New Object() {"VALNOTRA206TH", "VALNOTRA206TH", "USBCON:190", "PanelCal"},
+                New Object() {"VALNOTRA206CWToolStripMenuItem", "VALNOTRA206CW", "USBCON:230", "PanelCal"},
+                New Object() {"STA206P", "STA206P", "USBCON:16", "Panelcal"},
+                New Object() {"VALNOTRA206P", "VALNOTRA206P", "USBCON:16", "Panelcal"},
+                New Object() {"VALNOTRA206TC", "VALNOTRA206TC", "USBCON:26", "PanelCal"},
+                New Object() {"VALNOTRA161", "VALNOTRA161", "USBCON:161", "PanelCal"},
+                New Object() {"VALNOTRA161DP", "VALNOTRA161DP", "USBCON:163", "PanelCal"},
+                New Object() {"VALNOTRA162", "VALNOTRA162", "USBCON:162", "PanelCal"},
+                New Object() {"VALNOTRA162DP", "VALNOTRA162DP", "USBCON:164", "PanelCal"}}
+    End Function
+
+    ''' <summary>Behind the calibration gate the CAL button opens the calibration panel (VALNOTRA206CW shows it
+    ''' ungated) and Exit Calibration closes it.</summary>
+    <Theory>
+    <MemberData(NameOf(CalibrationScreens))>
+    Public Sub Exit_calibration_closes_the_calibration_panel(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal panel As String)
+        OnCalibration(menu, screen, device,
+                      Sub(f)
+                          Assert.True(Member(Of Panel)(f, panel).Visible)
+                          Click(f, "ExitCal")
+                          Assert.False(Member(Of Panel)(f, panel).Visible)
+                      End Sub)
+    End Sub
+
+    ''' <summary>Without the calibration gate the CAL button is hidden.</summary>
+    <Theory>
+    <MemberData(NameOf(CalibrationScreens))>
+    Public Sub Calibration_stays_behind_its_gate(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal panel As String)
+        If screen = "VALNOTRA206CW" Then Return
+        OnLoop(menu, screen, device, Sub(f) Assert.False(Member(Of ToolStripButton)(f, "Calibration").Visible))
+    End Sub
+
+    ''' <summary>The output span boxes keep the low end below the high end: each one, as it takes the focus, is
+    ''' bounded by the other.</summary>
+    <Theory>
+    <InlineData("TTR200V", "TTR_HTR_V", "USBCON:19")>
+    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19")>
+    <InlineData("PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19")>
+    Public Sub Output_span_low_stays_below_high(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        OnLoop(menu, screen, device,
+               Sub(f)
+                   Dim low = Member(Of NumericUpDown)(f, "upDownOut1Low"), high = Member(Of NumericUpDown)(f, "UpDownOut1High")
+                   low.Focus()
+                   Assert.True(StartTests.Pump(Function() low.Focused))
+                   Assert.Equal(high.Value - 1, low.Maximum)
+                   high.Focus()
+                   Assert.True(StartTests.Pump(Function() high.Focused))
+                   Assert.Equal(low.Value + 1, high.Minimum)
+               End Sub)
+    End Sub
+
 End Class
