@@ -122,10 +122,11 @@ Partial Public Module SimDevice
                 Next
                 PutFloats(d, {rh * 100, 100 * (1 + 0.00385F * t), t, t * 1.8F + 32, rh, t + 0.1F, (t + 0.1F) * 1.8F + 32, ch(0), ch(1), dew, dew * 1.8F + 32, t - dew, (t - dew) * 1.8F, 0})
             Case Else
-                ' A resistance (or thermocouple mV for the TC models) for a temperature in the range.
+                ' The input for a process value in the range: thermocouple mV (models 23, 26), loop mA
+                ' across the range (33, current input) or PT100 ohms.
                 Dim c() As Byte = u.Blocks(1)
                 Dim p As Single = Measurand(FloatAt(c, 8), FloatAt(c, 12))
-                Dim elec As Single = If(Model = 26 OrElse Model = 23, 0.041F * p, 100 * (1 + 0.00385F * p))
+                Dim elec As Single = If(Model = 26 OrElse Model = 23, 0.041F * p, If(Model = 33, Output(p, FloatAt(c, 8), FloatAt(c, 12)), 100 * (1 + 0.00385F * p)))
                 Dim out As Single = If(Single.IsNaN(u.Held(0)), Output(p, FloatAt(c, 8), FloatAt(c, 12)), u.Held(0))
                 PutFloats(d, {elec * 1000, elec, p, out, 22.0F})
         End Select
