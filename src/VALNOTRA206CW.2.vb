@@ -135,13 +135,14 @@ Partial Public Class VALNOTRA206CW
         ' The output scale is reset to 0..100 every time, whether or not loading is set.
         stuff.TX_CONFIG.config_output_floats(0) = 0
         stuff.TX_CONFIG.config_output_floats(1) = 100
+        stuff.TX_CONFIG.config_output_int(0) = 0
 
 
         ' While loading is True the stored configuration is left untouched; only the output scale
         ' and the control limits above are reset.
         If stuff.loading = False Then
 
-            stuff.TX_CONFIG.config_input_byte(0) = 1
+            stuff.TX_CONFIG.config_input_byte(0) = 0
             stuff.TX_CONFIG.config_input_byte(3) = 1 ' 1 = 0.1 .. 4 = 0.0001 resistance display resolution
             ' The input range runs 0.5 beyond each end of 0..100%, giving -0.5..100.5.
             stuff.TX_CONFIG.config_input_float(0) = -0.5D
@@ -154,7 +155,7 @@ Partial Public Class VALNOTRA206CW
             in_min = -0.5D
             in_max = 100.5D
 
-            stuff.TX_CONFIG.config_input_byte(2) = 1
+            stuff.TX_CONFIG.config_input_byte(2) = 4
             Segments.Value = 4
             ' The linearisation table holds (signal, process) pairs. The defaults are four points
             ' on a straight line: (-0.5,-0.5), (0,0), (100,100) and (100.5,100.5).
