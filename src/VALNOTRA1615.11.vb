@@ -19,7 +19,7 @@ Partial Public Class VALNOTRA1615
     Private readicon As Boolean
     Private sync As Boolean
 
-    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.Leave
         ' Leaving the field commits it. The profile is recalculated before update_device sends it,
         ' and Warning is hidden after the send.
         If loading = False Then
@@ -29,7 +29,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.ValueChanged
         '' update lin linear values
         If loading = False Then
 
@@ -72,7 +72,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.Leave
         If loading = False Then
             calculate_lin_profile()
             update_device()
@@ -80,7 +80,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.ValueChanged
 
         If loading = False Then
             '' update lin linear values
@@ -119,7 +119,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.Leave
         If loading = False Then
             calculate_lin_profile()
             update_device()
@@ -127,7 +127,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.ValueChanged
 
         If loading = False Then
             '' update lin linear values
@@ -187,7 +187,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.Leave
         If loading = False Then
             calculate_lin_profile()
             update_device()
@@ -195,7 +195,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.ValueChanged
 
         If loading = False Then
             '' update lin linear values
@@ -246,14 +246,14 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridChannel.Leave
         If loading = False Then
             update_device()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellMouseLeave
         ' This repaints the whole grid when the pointer leaves a cell.
         DataGridChannel.Invalidate()
     End Sub
@@ -294,13 +294,13 @@ Partial Public Class VALNOTRA1615
 
     '' image changing from red to black on hover
 
-    Private Sub ToolStripButton1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseEnter
 
         ToolStripButton1.Image = My.Resources.power26_red
 
     End Sub
 
-    Private Sub ToolStripButton1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseLeave
 
         ToolStripButton1.Image = My.Resources.power26
 
@@ -326,7 +326,7 @@ Partial Public Class VALNOTRA1615
         writeicon = Not writeicon
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseEnter
         '' show the mouse over icon via timer 2
 
         Timer2.Enabled = True
@@ -335,7 +335,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseLeave
         '' set main image
 
         Timer2.Enabled = False
@@ -362,7 +362,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseEnter
         '' show the mouse over icon via timer 3
 
         Timer3.Enabled = True
@@ -371,7 +371,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseLeave
         '' set main image
 
         Timer3.Enabled = False
@@ -380,16 +380,16 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
 
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
 
         ' Only a Black label turns Blue, so any other color is kept.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
@@ -400,7 +400,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
         Else
@@ -438,21 +438,21 @@ Partial Public Class VALNOTRA1615
     End Sub
 
 
-    Private Sub ToolStripButtonFileSave_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseEnter(sender As Object, e As System.EventArgs) Handles ToolStripButtonFileSave.MouseEnter
         ToolStripButtonFileSave.Image = My.Resources.floppy1_blue
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseLeave(sender As Object, e As System.EventArgs) Handles ToolStripButtonFileSave.MouseLeave
 
         ToolStripButtonFileSave.Image = My.Resources.floppy1
 
     End Sub
 
-    Private Sub ReadLiveData_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub ReadLiveData_MouseEnter(sender As Object, e As System.EventArgs) Handles ReadLiveData.MouseEnter
         ReadLiveData.Image = My.Resources.teacherreading_red
     End Sub
 
-    Private Sub ReadLiveData_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub ReadLiveData_MouseLeave(sender As Object, e As System.EventArgs) Handles ReadLiveData.MouseLeave
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
@@ -471,7 +471,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub ResetCal_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ResetCal_Click(sender As System.Object, e As System.EventArgs) Handles ResetCal.Click
         ' MsgBox returns a MsgBoxResult, and 7 is No. No leaves the calibration untouched, and any
         ' other answer writes the defaults.
         Dim t As String = MsgBox("All cal data will be lost, Continue ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?")
@@ -521,7 +521,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub ButtonSensorAHigh_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonSensorAHigh_Click(sender As System.Object, e As System.EventArgs) Handles ButtonSensorAHigh.Click
 
         SensorA_Fail.Value = 12000 '2.62   12000
         If loading = False Then
@@ -529,7 +529,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub butSenBBurnLow_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub butSenBBurnLow_Click(sender As System.Object, e As System.EventArgs) Handles butSenBBurnLow.Click
         SensorB_fail.Value = -2000 ''3.6
         If loading = False Then
             Warning.Visible = True
@@ -537,7 +537,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub butSenBBurnHigh_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub butSenBBurnHigh_Click_1(sender As System.Object, e As System.EventArgs) Handles butSenBBurnHigh.Click
         SensorB_fail.Value = 12000 '2.62
 
         If loading = False Then
@@ -547,7 +547,7 @@ Partial Public Class VALNOTRA1615
     End Sub
 
 
-    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
         '' new code 11-07-13  *fix limit check in linear profile form
         '' using LINEAR_PROFILE_IN_MAX AND LINEAR_PROFILE_IN_MIN
 
@@ -653,7 +653,7 @@ Partial Public Class VALNOTRA1615
     ''' autoReadVis tracks whether auto read is on and must stay in step with
     ''' ReadRefreshTimer.Enabled.
     ''' </summary>
-    Private Sub ButtonAutoRead_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonAutoRead_Click(sender As System.Object, e As System.EventArgs) Handles ButtonAutoRead.Click
 
         If autoReadVis = False Then
             ButtonMiniusSeconds.Visible = True
@@ -815,7 +815,7 @@ Partial Public Class VALNOTRA1615
     End Sub
 
 
-    Private Sub ButtonMiniusSeconds_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonMiniusSeconds_Click(sender As System.Object, e As System.EventArgs) Handles ButtonMiniusSeconds.Click
         autoReadSecState -= 1
         Debug.Print(autoReadSecState)
         AutoRead()
@@ -823,7 +823,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub ButtonPlusSeconds_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonPlusSeconds_Click(sender As System.Object, e As System.EventArgs) Handles ButtonPlusSeconds.Click
         autoReadSecState += 1
         AutoRead()
     End Sub

@@ -236,7 +236,7 @@ Partial Public Class VALNOTRA1615
     ''' Reads the whole setup in a fixed order. The first failing step jumps to READ_ERROR, which
     ''' stops the refresh timer and skips config_to_editor.
     ''' </summary>
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         Dim error_return As FT_ERRORS
         Dim end_read As Boolean    'used as a quit message to allow to program to carry on working if there is a programming error
 
@@ -321,7 +321,7 @@ READ_ERROR:
     ''' Writes the editor contents to the device. Blocks are sent in order, and the first failure
     ''' stops the sequence. Blocks already sent before that point stay written.
     ''' </summary>
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
 
         Dim WRITE_STATUS As FT_ERRORS     'check ok to write the device
 
@@ -385,7 +385,7 @@ WRITE_ERROR:
     ''' Ignored while loading is set, so a load can't start in the middle of another update of the
     ''' editor.
     ''' </summary>
-    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
 
         If loading = False Then
 
@@ -607,7 +607,7 @@ reading_error:
 
 
     'Save a file containing HART parameters and data
-    Private Sub ToolStripButtonFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.Click
 
         Me.Cursor = Cursors.WaitCursor
         DataGridChannel.EndEdit() 'important to be before first config_to_editor
@@ -622,7 +622,7 @@ reading_error:
 
 
     'Open a file containing HART parameters and data
-    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
 
         If loading = False Then
 
@@ -637,7 +637,7 @@ reading_error:
     End Sub
 
     'save load file for working protocol
-    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
 
         ' The red text on the open button marks that a working file has been saved.
         ToolStripButton1WorkingLoad.ForeColor = Color.Red 'activates open button

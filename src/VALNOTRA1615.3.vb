@@ -114,7 +114,7 @@ found_error:
         System.Diagnostics.Process.Start(path)
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton1_Click_1(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         Close()
     End Sub
 
@@ -122,7 +122,7 @@ found_error:
     ''' While loading is set, nothing is written, so filling the form from the device does not push
     ''' settings back.
     ''' </summary>
-    Private Sub RadioButton3Wire_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton3Wire_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton3Wire.CheckedChanged
 
         ' All three wiring handlers read the full radio group, so whichever button fires, the same
         ' code is sent for the selection.
@@ -140,7 +140,7 @@ found_error:
 
     End Sub
 
-    Private Sub RadioButton4Wire_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton4Wire_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton4Wire.CheckedChanged
 
         If Not loading Then
             If RadioButton3Wire.Checked Then
@@ -165,7 +165,7 @@ found_error:
 
     End Sub
 
-    Private Sub ButtonPreset0_5mA_1_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonPreset0_5mA_1_Click(sender As Object, e As EventArgs) Handles ButtonPreset0_5mA_1.Click
         Dim ft As FT_ERRORS
         Dim preset As Single
         On Error GoTo found_error
@@ -197,7 +197,7 @@ found_error:
 
     End Sub
 
-    Private Sub ButtonPreset19_5mA_1_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonPreset19_5mA_1_Click(sender As Object, e As EventArgs) Handles ButtonPreset19_5mA_1.Click
         Dim ft As FT_ERRORS
         Dim preset As Single
 
@@ -230,7 +230,7 @@ found_error:
 
     End Sub
 
-    Private Sub cmdReadCal_Click(sender As Object, e As EventArgs)
+    Private Sub cmdReadCal_Click(sender As Object, e As EventArgs) Handles cmdReadCal.Click
         Dim ft As FT_ERRORS
         On Error GoTo found_error
 
@@ -272,7 +272,7 @@ found_error:
         Resume Next
     End Sub
 
-    Private Sub ButtonFactoryReset_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonFactoryReset_Click(sender As Object, e As EventArgs) Handles ButtonFactoryReset.Click
         Dim errorcheck As Boolean
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -310,7 +310,7 @@ found_error1:
 
     End Sub
 
-    Private Sub ButtonCalResistance_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCalResistance_Click(sender As Object, e As EventArgs) Handles ButtonCalResistance.Click
 
         ButtonCal50R.Visible = True
         ButtonCal500R.Visible = True
@@ -333,7 +333,7 @@ found_error1:
         MessageBox.Show("Please ensure " & Customise.VALNOTRA1615_MODEL & " is wired with a 4 wire RTD")
     End Sub
 
-    Private Sub ButtonCalmV_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCalmV_Click(sender As Object, e As EventArgs) Handles ButtonCalmV.Click
         ButtonCal50R.Visible = False
         ButtonCal500R.Visible = False
         ButtonCal2000R.Visible = False
@@ -343,7 +343,7 @@ found_error1:
         ButtonCal1000mV.Visible = True
     End Sub
 
-    Private Sub ButtonCal50R_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCal50R_Click(sender As Object, e As EventArgs) Handles ButtonCal50R.Click
         Dim ft As FT_ERRORS
 
         On Error GoTo found_error
@@ -381,7 +381,7 @@ found_error:
 
     End Sub
 
-    Private Sub ButtonCal500R_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCal500R_Click(sender As Object, e As EventArgs) Handles ButtonCal500R.Click
         Dim ft As FT_ERRORS
 
         On Error GoTo found_error
@@ -416,7 +416,7 @@ found_error:
 
     End Sub
 
-    Private Sub ButtonCal2000R_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCal2000R_Click(sender As Object, e As EventArgs) Handles ButtonCal2000R.Click
         Dim ft As FT_ERRORS
         On Error GoTo found_error
         Timer1.Enabled = False
@@ -450,7 +450,7 @@ found_error:
 
     End Sub
 
-    Private Sub ButtonCal10000R_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCal10000R_Click(sender As Object, e As EventArgs) Handles ButtonCal10000R.Click
 
         Dim ft As FT_ERRORS
 
@@ -483,7 +483,7 @@ found_error:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal0mV_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCal0mV_Click(sender As Object, e As EventArgs) Handles ButtonCal0mV.Click
 
         Dim ft As FT_ERRORS
 
@@ -517,7 +517,7 @@ found_error:
         Resume Next
 
     End Sub
-    Private Sub ButtonCal200mV_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCal200mV_Click(sender As Object, e As EventArgs) Handles ButtonCal200mV.Click
         Dim ft As FT_ERRORS
 
         On Error GoTo found_error
@@ -551,11 +551,11 @@ found_error:
 
     End Sub
 
-    Private Sub ExitCal_Click(sender As Object, e As EventArgs)
+    Private Sub ExitCal_Click(sender As Object, e As EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
 
-    Private Sub ButtonCal4_0mA_1_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCal4_0mA_1_Click(sender As Object, e As EventArgs) Handles ButtonCal4_0mA_1.Click
         Dim ft As FT_ERRORS
 
         On Error GoTo found_error
@@ -595,7 +595,7 @@ found_error:
 
     End Sub
 
-    Private Sub ButtonCal20_0mA_1_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCal20_0mA_1_Click(sender As Object, e As EventArgs) Handles ButtonCal20_0mA_1.Click
 
         Dim ft As FT_ERRORS
         On Error GoTo found_error
@@ -630,7 +630,7 @@ found_error:
         Resume Next
     End Sub
 
-    Private Sub RadioButton2Wire_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton2Wire_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2Wire.CheckedChanged
         If Not loading Then
             If RadioButton3Wire.Checked Then
                 HART_INT(1) = &H0

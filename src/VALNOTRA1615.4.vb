@@ -273,7 +273,7 @@ Partial Public Class VALNOTRA1615
     ''' Any edit made outside a load shows the unsaved-changes warning; the handlers below follow
     ''' the same rule.
     ''' </summary>
-    Private Sub TextboxTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextboxTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxTag.TextChanged
         If loading = False Then
             Warning.Visible = True
 
@@ -468,11 +468,11 @@ Partial Public Class VALNOTRA1615
     ''' <summary>
     ''' Any header click rebuilds the grid, so the table always returns to ascending input order.
     ''' </summary>
-    Private Sub DataGridChannel_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridChannel_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridChannel.ColumnHeaderMouseClick
         Draw_X_Y_Grid_1()
     End Sub
 
-    Private Sub DataGridChannel_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+    Private Sub DataGridChannel_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridChannel.RowPostPaint
 
         Using b As SolidBrush = New SolidBrush(DataGridChannel.RowHeadersDefaultCellStyle.ForeColor)
             ' Draws a 1-based row number in the row header, so row index 0 shows 1. The text is

@@ -126,7 +126,7 @@ Partial Public Class VALNOTRA1615
         PV_units = Convert_to_PV_units(unit)
     End Sub
 
-    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         If stuff.loading = True Then Exit Sub
         ' This handler exits during loading, so only user edits change the stored segment count.
         stuff.HART_PROFILE_CONFIG.config_input_byte(2) = Convert.ToInt32(segments.Value)
@@ -134,7 +134,7 @@ Partial Public Class VALNOTRA1615
         Warning.Visible = True
     End Sub
 
-    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboPVUnits.SelectedIndexChanged
         If stuff.loading = True Then Exit Sub
         stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex   ' set the profile unit
         ' The unit index is stored before the profile is recalculated, so the new chart and the
@@ -144,7 +144,7 @@ Partial Public Class VALNOTRA1615
     End Sub
 
 
-    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim specialfolder As New specialfolder
         Dim filename As String
         ' With On Error Resume Next, any failing statement is skipped and the following steps
@@ -239,7 +239,7 @@ Partial Public Class VALNOTRA1615
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub cboTC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboTC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTC.SelectedIndexChanged
         Dim specialfolder As New specialfolder
         Dim filename As String
         ' With On Error Resume Next, a failing file load does not stop the steps below, including
@@ -331,7 +331,7 @@ Partial Public Class VALNOTRA1615
         stuff.loading = False
     End Sub
 
-    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegC.Click
         If stuff.loading = True Then Exit Sub
         ' The output range copies the input range unchanged, so the scaling is one to one.
         ProfileOutLo.Value = ProfileInLo.Value
@@ -347,7 +347,7 @@ Partial Public Class VALNOTRA1615
         PVHigh_ValueChanged(sender, New System.EventArgs)
     End Sub
 
-    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegF.Click
         If stuff.loading = True Then Exit Sub
         ' For example, 0 °C becomes 32 and 100 °C becomes 212. A result outside the control's
         ' Minimum or Maximum throws ArgumentOutOfRangeException.
@@ -362,7 +362,7 @@ Partial Public Class VALNOTRA1615
         PVHigh_ValueChanged(sender, New System.EventArgs)
     End Sub
 
-    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2K.Click
         If stuff.loading = True Then Exit Sub
         ' For example, 0 °C becomes 273.15 and 100 °C becomes 373.15.
         ProfileOutLo.Value = ProfileInLo.Value + 273.15
@@ -376,7 +376,7 @@ Partial Public Class VALNOTRA1615
         PVHigh_ValueChanged(sender, New System.EventArgs)
     End Sub
 
-    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegR.Click
         If stuff.loading = True Then Exit Sub
         ' For example, 0 °C becomes 491.67 and 100 °C becomes 671.67.
         ProfileOutLo.Value = (ProfileInLo.Value + 273.15) * 9 / 5
@@ -391,7 +391,7 @@ Partial Public Class VALNOTRA1615
     End Sub
 
 
-    Private Sub CboSelectSensor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CboSelectSensor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboSelectSensor.SelectedIndexChanged
         If stuff.loading = True Then Exit Sub
         ' The profile is switched off before the sensor index changes, so the old scaling is not
         ' kept for the new sensor.
@@ -407,7 +407,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_RTD_Type.CheckedChanged
         If stuff.loading = True Then Exit Sub
         If Select_RTD_Type.Checked = True Then
             cboRTD.Visible = True                   ' make the management range coll
@@ -416,7 +416,7 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
 
-    Private Sub Select_TC_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Select_TC_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_TC_Type.CheckedChanged
         If stuff.loading = True Then Exit Sub
         If Select_TC_Type.Checked = True Then
             cboTC.Visible = True                   ' make the management range coll
@@ -447,7 +447,7 @@ Partial Public Class VALNOTRA1615
         Warning.Visible = True
     End Sub
 
-    Private Sub DataGridChannel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellContentClick
         Warning.Visible = True
     End Sub
 

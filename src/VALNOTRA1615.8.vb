@@ -7,7 +7,7 @@ Partial Public Class VALNOTRA1615
 
     Dim my_filename As String
 
-    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadLog.Click
         ' After an error the message is shown and Resume Next carries on at the statement after
         ' the one that failed, so the rest of the routine still runs.
         On Error GoTo message
@@ -64,7 +64,7 @@ message:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearLoggedData.Click
 
         On Error GoTo message
         Timer1.Enabled = False
@@ -126,7 +126,7 @@ message:
 
     End Sub
 
-    Private Sub SensorA_Fail_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorA_Fail_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorA_Fail.Leave
         ' loading is True while the form is filled by code. The guard stops those changes from
         ' writing or showing the unsaved-changes warning. Leaving this control writes the data and
         ' hides the warning.
@@ -134,17 +134,17 @@ message:
         update_hart_data()
         Warning.Visible = False
     End Sub
-    Private Sub SensorA_Fail_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorA_Fail_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorA_Fail.ValueChanged
         ' Shows the warning on a user edit; it stays until the data is written.
         If loading = True Then Exit Sub
         Warning.Visible = True
     End Sub
-    Private Sub SensorB_fail_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorB_fail_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorB_fail.Leave
         If loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
     End Sub
-    Private Sub SensorB_fail_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorB_fail_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorB_fail.ValueChanged
         If loading = True Then Exit Sub
         Warning.Visible = True
     End Sub
@@ -208,7 +208,7 @@ message:
             End If
         End If
     End Sub
-    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetOperationData.Click
 
 
         Timer1.Enabled = False
@@ -233,7 +233,7 @@ message:
 
 
     End Sub
-    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetCalDate.Click
 
         Timer1.Enabled = False
         Me.Refresh()
@@ -427,7 +427,7 @@ TryAgainCal:
 
     End Sub
 
-    Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal1000mV.Click
         On Error GoTo message
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -458,7 +458,7 @@ message:
     End Sub
 
 
-    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegFunits.Click
         If loading = True Then Exit Sub
 
         ' Each scaled value must lie within that control's Minimum..Maximum, because the Value
@@ -479,7 +479,7 @@ message:
     End Sub
 
 
-    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegRunit.Click
         If loading = True Then Exit Sub
 
         ProfileOutLo.Value = ProfileInLo.Value * 1.8

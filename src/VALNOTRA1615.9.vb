@@ -38,7 +38,7 @@ Partial Public Class VALNOTRA1615
     Dim Data_8 As String
 
     '*****************************************************************************
-    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles ReadLiveData.Click
         Me.ActiveControl = Nothing
         ' Timer1 stays off while the device is read, and is switched back on at every exit,
         ' including err_proc.
@@ -174,7 +174,7 @@ err_proc:
     End Sub
 
     '****************************************************
-    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCal.Click
 
 
         Dim specialfolder As New specialfolder
@@ -247,7 +247,7 @@ err_proc:
     End Sub
 
     '******************************************************************
-    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
 
         Dim file_ptr As Integer
         Dim strMsg As String

@@ -138,7 +138,7 @@ Partial Public Class VALNOTRA1615
         X_Y_Table1_log = table
     End Function
 
-    Private Sub PresetInput_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub PresetInput_CheckedChanged(sender As Object, e As EventArgs) Handles PresetInput.CheckedChanged
         ' Handlers return while loading is set, so filling the form from the device sends nothing
         ' back.
         If loading Then Exit Sub
@@ -169,7 +169,7 @@ Partial Public Class VALNOTRA1615
         Call update_device()
     End Sub
 
-    Private Sub RadioButtonCJAuto_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButtonCJAuto_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonCJAuto.CheckedChanged
         If loading Then Exit Sub
         If RadioButtonCJAuto.Checked Then
             FixedCJ_value.Visible = False
@@ -179,7 +179,7 @@ Partial Public Class VALNOTRA1615
         Call update_hart_data()
     End Sub
 
-    Private Sub RadioButtonCJFixed_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButtonCJFixed_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonCJFixed.CheckedChanged
         If loading Then Exit Sub
         If RadioButtonCJFixed.Checked Then
             FixedCJ_value.Visible = True
@@ -189,7 +189,7 @@ Partial Public Class VALNOTRA1615
         Call update_hart_data()
     End Sub
 
-    Private Sub PresetOutputcheckBox_CheckedChanged_1(sender As Object, e As EventArgs)
+    Private Sub PresetOutputcheckBox_CheckedChanged_1(sender As Object, e As EventArgs) Handles PresetOutputcheckBox.CheckedChanged
         If loading Then Exit Sub
         If PresetOutputcheckBox.Checked = True Then
             Panel_Loop_Range.Visible = False
@@ -204,7 +204,7 @@ Partial Public Class VALNOTRA1615
         Call update_hart_data()
     End Sub
 
-    Private Sub PresetOutputValue_Leave(sender As Object, e As EventArgs)
+    Private Sub PresetOutputValue_Leave(sender As Object, e As EventArgs) Handles PresetOutputValue.Leave
         ' Changes are sent only when the editor loses focus. Warning stays visible from the first
         ' ValueChanged until that write.
         If loading Then Exit Sub
@@ -212,7 +212,7 @@ Partial Public Class VALNOTRA1615
         Warning.Visible = False
     End Sub
 
-    Private Sub PresetOutputValue_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub PresetOutputValue_ValueChanged(sender As Object, e As EventArgs) Handles PresetOutputValue.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
@@ -228,35 +228,35 @@ Partial Public Class VALNOTRA1615
         Warning.Visible = True
     End Sub
 
-    Private Sub MinLoopCurrent_Leave(sender As Object, e As EventArgs)
+    Private Sub MinLoopCurrent_Leave(sender As Object, e As EventArgs) Handles MinLoopCurrent.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub MinLoopCurrent_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub MinLoopCurrent_ValueChanged(sender As Object, e As EventArgs) Handles MinLoopCurrent.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub MaxLoopCurrent_Leave(sender As Object, e As EventArgs)
+    Private Sub MaxLoopCurrent_Leave(sender As Object, e As EventArgs) Handles MaxLoopCurrent.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub MaxLoopCurrent_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub MaxLoopCurrent_ValueChanged(sender As Object, e As EventArgs) Handles MaxLoopCurrent.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub PVLow_Leave(sender As Object, e As EventArgs)
+    Private Sub PVLow_Leave(sender As Object, e As EventArgs) Handles PVLow.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub PVLow_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub PVLow_ValueChanged(sender As Object, e As EventArgs) Handles PVLow.ValueChanged
         Dim row As DataGridViewRow
         If loading Then Exit Sub
         If ScaleOff.Checked Then
@@ -313,13 +313,13 @@ Partial Public Class VALNOTRA1615
         Warning.Visible = True
     End Sub
 
-    Private Sub PVHigh_Leave(sender As Object, e As EventArgs)
+    Private Sub PVHigh_Leave(sender As Object, e As EventArgs) Handles PVHigh.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub PVHigh_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub PVHigh_ValueChanged(sender As Object, e As EventArgs) Handles PVHigh.ValueChanged
         Dim row As DataGridViewRow
         If Not loading Then
             If ScaleOff.Checked Then
@@ -369,56 +369,56 @@ Partial Public Class VALNOTRA1615
         Warning.Visible = True
     End Sub
 
-    Private Sub SensorOffset_Leave(sender As Object, e As EventArgs)
+    Private Sub SensorOffset_Leave(sender As Object, e As EventArgs) Handles SensorOffset.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub SensorOffset_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub SensorOffset_ValueChanged(sender As Object, e As EventArgs) Handles SensorOffset.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub SensorOffset_2_Leave(sender As Object, e As EventArgs)
+    Private Sub SensorOffset_2_Leave(sender As Object, e As EventArgs) Handles SensorOffset_2.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub SensorOffset_2_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub SensorOffset_2_ValueChanged(sender As Object, e As EventArgs) Handles SensorOffset_2.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub Setpoint_Leave(sender As Object, e As EventArgs)
+    Private Sub Setpoint_Leave(sender As Object, e As EventArgs) Handles Setpoint.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub Setpoint_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub Setpoint_ValueChanged(sender As Object, e As EventArgs) Handles Setpoint.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub filter_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub filter_ValueChanged(sender As Object, e As EventArgs) Handles filter.ValueChanged
         If loading Then Exit Sub
         Call update_hart_data()
     End Sub
 
-    Private Sub FixedCJ_value_Leave(sender As Object, e As EventArgs)
+    Private Sub FixedCJ_value_Leave(sender As Object, e As EventArgs) Handles FixedCJ_value.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub FixedCJ_value_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub FixedCJ_value_ValueChanged(sender As Object, e As EventArgs) Handles FixedCJ_value.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub DataGridChannel_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridChannel.CellValueChanged
     End Sub
 
     Private Sub update_hart_data()
@@ -472,7 +472,7 @@ Partial Public Class VALNOTRA1615
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
-    Private Sub filter_Leave(sender As Object, e As EventArgs)
+    Private Sub filter_Leave(sender As Object, e As EventArgs) Handles filter.Leave
         If loading Then Exit Sub
         Call update_hart_data()
         Warning.Visible = False
@@ -483,7 +483,7 @@ Partial Public Class VALNOTRA1615
         Warning.Visible = True
     End Sub
 
-    Private Sub ButtonReadHistory_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonReadHistory_Click(sender As Object, e As EventArgs) Handles ButtonReadHistory.Click
         ' Resume Next continues at the statement after the one that failed. The rest of the
         ' handler still runs after the message, including its normal exit path.
         On Error GoTo err

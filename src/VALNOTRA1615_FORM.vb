@@ -10,7 +10,7 @@ Partial Public Class VALNOTRA1615
     ''' sensor, process, output, diagnostic and calibration sections. A refused save or a cancelled
     ''' dialog returns with the cursor reset.
     ''' </summary>
-    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllDataToPC.Click
         Dim CSIDL As New specialfolder
 
         Dim MsgPrint = "Save Transducer Data to file?"
@@ -207,7 +207,7 @@ Partial Public Class VALNOTRA1615
     End Sub
 
     
-    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblCalDate.TextChanged
 
     End Sub
 
@@ -216,27 +216,27 @@ Partial Public Class VALNOTRA1615
     ''' Both LostFocus and TextChanged copy the text into cal_by, so the report always has the
     ''' current entry.
     ''' </summary>
-    Private Sub txtCalBy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCalBy.LostFocus
         cal_by = txtCalBy.Text
     End Sub
 
-    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.TextChanged
         cal_by = txtCalBy.Text
     End Sub
 
     ''' <summary>
     ''' calibration_cert is kept in step with the box in the same way as cal_by.
     ''' </summary>
-    Private Sub txtCalCertNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.LostFocus
         calibration_cert = txtCalCertNumber.Text
     End Sub
 
     
-    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.TextChanged
         calibration_cert = txtCalCertNumber.Text
     End Sub
    
-    Private Sub ScaleOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleOff.CheckedChanged
         Dim yes As String
 
         If loading Then Exit Sub
@@ -284,7 +284,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub ScaleOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleOn.CheckedChanged
         Dim yes As String
         If loading Then Exit Sub
 
@@ -337,7 +337,7 @@ Partial Public Class VALNOTRA1615
     ''' <summary>
     ''' No prompt is needed here because profile setup is the data the other modes would lose.
     ''' </summary>
-    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScalieProfileOn.CheckedChanged
 
         If loading Then Exit Sub
 

@@ -8,7 +8,7 @@ Partial Public Class VALNOTRA210
     Public WithEvents textCal50R As System.Windows.Forms.TextBox
 
     Private Sub ReadLiveData_Click(ByVal sender As Object, _
-                               ByVal e As System.EventArgs)
+                               ByVal e As System.EventArgs) Handles ReadLiveData.Click
 
         Me.ActiveControl = Nothing ' remove focus from button to prevent accidental activation
         ' The timer stays off for the whole read so its tick does not run during it. Both exit
@@ -192,7 +192,7 @@ error123:
         Exit Sub
     End Sub
 
-    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCal.Click
         ' saev the config beffer to disk
         Dim txt As String
         Dim special As New specialfolder
@@ -288,7 +288,7 @@ error1:
 
     End Sub
 
-    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
         ' load a Calibration file from this PC's disk into the Caliibration data 
         ' buffer
         ' Then update the disply

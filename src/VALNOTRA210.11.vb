@@ -7,7 +7,7 @@ Partial Public Class VALNOTRA210
     ''' Asks for confirmation, reads the device, picks a file under the desktop folder and writes a
     ''' semicolon-separated text report of the device settings.
     ''' </summary>
-    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllDataToPC.Click
         Dim X As Integer
         Dim MyChar As String
         Dim SpecialObject As New specialfolder
@@ -177,31 +177,31 @@ Partial Public Class VALNOTRA210
             End If
         End Try
     End Sub
-    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblCalDate.TextChanged
 
     End Sub
 
 
-    Private Sub txtCalBy_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.LostFocus
         ' Both the LostFocus and TextChanged handlers copy the text, so cal_by follows every
         ' keystroke and the report sees the latest entry.
         cal_by = txtCalBy.Text
     End Sub
-    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.TextChanged
         cal_by = txtCalBy.Text
 
     End Sub
-    Private Sub txtCalCertNumber_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.LostFocus
         calibration_cert = txtCalCertNumber.Text
 
     End Sub
-    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.TextChanged
         calibration_cert = txtCalCertNumber.Text
 
     End Sub
 
 
-    Private Sub ScaleOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleOff.CheckedChanged
         ' loading is set while buttons are changed in code, so those changes do not prompt the
         ' user or write to the device.
         If loading = False Then
@@ -246,7 +246,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ScaleOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleOn.CheckedChanged
 
         If loading = False Then
 
@@ -302,7 +302,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScalieProfileOn.CheckedChanged
 
         If Not loading Then
             If Me.ScalieProfileOn.Checked Then

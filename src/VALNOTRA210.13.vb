@@ -1,7 +1,7 @@
 Partial Public Class VALNOTRA210
     Inherits System.Windows.Forms.Form
 
-    Private Sub ProfileInLo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileInLo.Leave
         ' While loading is set, nothing is written. On Leave the profile is recalculated and
         ' written, and then Warning is hidden; ValueChanged shows Warning to flag edits not yet
         ' written.
@@ -12,7 +12,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ProfileInLo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileInLo.ValueChanged
         If Not loading Then
             ' The limits are reapplied on every change. The input controls stay within
             ' profile_in_min..profile_in_max, and the output controls stay within ±1,000,000,000,
@@ -50,7 +50,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ProfileInHi_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileInHi.Leave
         If Not loading Then
             calculate_lin_profile()
             update_device()
@@ -59,7 +59,7 @@ Partial Public Class VALNOTRA210
     End Sub
 
 
-    Private Sub ProfileInHi_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileInHi.ValueChanged
         If Not loading Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -88,7 +88,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ProfileOutLo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileOutLo.Leave
         If Not loading Then
             calculate_lin_profile()
             update_device()
@@ -96,7 +96,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ProfileOutLo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileOutLo.ValueChanged
         If Not loading Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -148,7 +148,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ProfileOutHi_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileOutHi.Leave
         If Not loading Then
             calculate_lin_profile()
             update_device()
@@ -156,7 +156,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ProfileOutHi_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileOutHi.ValueChanged
         If Not loading Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -202,14 +202,14 @@ Partial Public Class VALNOTRA210
     End Sub
 
 
-    Private Sub DataGridChannel_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DataGridChannel_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridChannel.Leave
         If Not loading Then
             update_device()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellMouseLeave
         ' Forces a repaint of the whole grid when the pointer leaves a cell.
         DataGridChannel.Invalidate()
     End Sub
@@ -247,15 +247,15 @@ Partial Public Class VALNOTRA210
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseEnter
         ToolStripButton1.Image = My.Resources.power26_red
     End Sub
 
-    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseLeave
         ToolStripButton1.Image = My.Resources.power26
     End Sub
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' Alternates two images every 200 ms while the pointer is over Write. MouseLeave stops the
         ' timer and restores the plain icon.
         If writeicon Then
@@ -265,17 +265,17 @@ Partial Public Class VALNOTRA210
         End If
         writeicon = Not writeicon
     End Sub
-    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseEnter
         Timer2.Enabled = True
         Timer2.Interval = 200
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseLeave
         Timer2.Enabled = False
         ToolStripButtonWrite.Image = My.Resources.download61
     End Sub
 
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         ' Same blinking pattern for the Read button.
         If readicon Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
@@ -285,25 +285,25 @@ Partial Public Class VALNOTRA210
         readicon = Not readicon
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseEnter
         Timer3.Enabled = True
         Timer3.Interval = 200
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseLeave
         Timer3.Enabled = False
         ToolStripButtonRead.Image = My.Resources.upload36
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' Colours are swapped only between Black and Blue, so any other colour set elsewhere
         ' survives hovering.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
@@ -311,21 +311,21 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
         End If
     End Sub
 
-    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseEnter
         Help.Image = My.Resources.question3blue
     End Sub
 
-    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseLeave
         Help.Image = My.Resources.question3
     End Sub
 
-    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         If sync Then
             Warning.Image = My.Resources.synchronization5_red
         Else
@@ -341,19 +341,19 @@ Partial Public Class VALNOTRA210
         Timer5.Enabled = True
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.MouseEnter
         ToolStripButtonFileSave.Image = My.Resources.floppy1_blue
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.MouseLeave
         ToolStripButtonFileSave.Image = My.Resources.floppy1
     End Sub
 
-    Private Sub ReadLiveData_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadLiveData.MouseEnter
         ReadLiveData.Image = My.Resources.teacherreading_red
     End Sub
 
-    Private Sub ReadLiveData_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadLiveData.MouseLeave
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
@@ -451,7 +451,7 @@ Partial Public Class VALNOTRA210
     End Sub
 
     Private Sub DataGridChannel_Validating(ByVal sender As Object, _
-        ByVal e As DataGridViewCellValidatingEventArgs)
+        ByVal e As DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
         ' Column 0 holds the input signal and column 1 the PV. Each column has its own range rule.
         If e.ColumnIndex = 0 Then
             Dim pt As Point = DataGridChannel.CurrentCellAddress
@@ -646,7 +646,7 @@ Partial Public Class VALNOTRA210
         autoReadSecState = autoReadSecState + 1
         AutoRead()
     End Sub
-    Private Sub PanelTempWizard_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PanelTempWizard_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PanelTempWizard.Paint
 
     End Sub
 

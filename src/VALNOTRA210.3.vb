@@ -139,7 +139,7 @@ Partial Public Class VALNOTRA210
 
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
 
         Dim u As Byte
@@ -220,7 +220,7 @@ Partial Public Class VALNOTRA210
     End Sub
 
 
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
 
         Dim gResult As Boolean
         ' Connection polling is paused for the whole read so the tick does not touch the port at
@@ -311,7 +311,7 @@ L1:
 
     End Sub
 
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
 
         ' Polling is paused during the write for the same reason.
         Timer1.Enabled = False
@@ -379,7 +379,7 @@ L1:
         Warning.Visible = True
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
 
         ' Ignored while the form is filling itself, so a load cannot overwrite the editor
         ' mid-update.
@@ -393,12 +393,12 @@ L1:
 
     End Sub
 
-    Private Sub Timerscan_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timerscan_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Disposed
 
 
     End Sub
 
-    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
 
         Timer1.Enabled = False
 
@@ -563,7 +563,7 @@ L1:
         e.Handled = TrapKey(Asc(e.KeyChar))
     End Sub
 
-    Private Sub ToolStripButtonFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.Click
 
         Me.Cursor = Cursors.WaitCursor
         DataGridChannel.EndEdit()
@@ -577,7 +577,7 @@ L1:
 
     End Sub
 
-    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
 
         If loading = True Then Exit Sub
 
@@ -588,7 +588,7 @@ L1:
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
 
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
         Me.Cursor = Cursors.WaitCursor

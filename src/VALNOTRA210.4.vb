@@ -75,7 +75,7 @@ exit_cal:
         file_path = sf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Help\1600T_Help.pdf"
         System.Diagnostics.Process.Start(file_path)
     End Sub
-    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditorGuideToolStripMenuItem.Click
         Dim file_path As String
         Dim sf As New specialfolder
         file_path = sf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Help\VALNOTRA310MKII_Help.pdf"
@@ -87,7 +87,7 @@ exit_cal:
         file_path = sf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Help\1600T User Guide.pdf"
         System.Diagnostics.Process.Start(file_path)
     End Sub
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
     End Sub
     ''' <summary>
@@ -95,7 +95,7 @@ exit_cal:
     ''' wiring change may call update_hart_data twice. The loading guard stops writes while the form
     ''' fills its controls.
     ''' </summary>
-    Private Sub RadioButton3Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton3Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3Wire.CheckedChanged
         If loading = False Then
             If RadioButton3Wire.Checked = True Then
                 hart_int(1) = 0
@@ -109,7 +109,7 @@ exit_cal:
             update_hart_data()
         End If
     End Sub
-    Private Sub RadioButton4Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton4Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4Wire.CheckedChanged
         If loading = False Then
             If RadioButton3Wire.Checked = True Then
                 hart_int(1) = 0
@@ -126,10 +126,10 @@ exit_cal:
     Private Sub lblSensorLeads_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub Calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calibration.Click
         PanelCal.Visible = True
     End Sub
-    Private Sub ButtonPreset0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset0_5mA_1.Click
         Dim status As FT_ERRORS
         On Error GoTo exit_cal
         txtCalSample_1.Text = ""
@@ -157,7 +157,7 @@ exit_cal:
         ' resets still run.
         Resume Next
     End Sub
-    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click
         Dim status As FT_ERRORS
         On Error GoTo exit_cal
         txtCalSample_1.Text = ""
@@ -179,7 +179,7 @@ exit_cal:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         Dim status As FT_ERRORS
         On Error GoTo exit_cal
         Timer1.Enabled = False
@@ -219,7 +219,7 @@ exit_cal:
     ''' The order matters. Defaults are loaded into the controls, old readouts are cleared, then
     ''' editor_to_config copies the controls into the HART arrays before the write sends them.
     ''' </summary>
-    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
         Dim error_reading As Boolean
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -242,7 +242,7 @@ data_transfer_failure:
         Timer1.Enabled = True
         Cursor = Cursors.Default
     End Sub
-    Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalResistance.Click
         ButtonCal50R.Visible = True
         ButtonCal500R.Visible = True
         ButtonCal2000R.Visible = True
@@ -258,7 +258,7 @@ data_transfer_failure:
         End If
         MessageBox.Show("Please ensure " & Customise.VALNOTRA210_MODEL & " is wired with a 4 wire RTD")
     End Sub
-    Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalmV.Click
         ButtonCal50R.Visible = False
         ButtonCal500R.Visible = False
         ButtonCal2000R.Visible = False
@@ -267,7 +267,7 @@ data_transfer_failure:
         ButtonCal0mV.Visible = True
         ButtonCal1000mV.Visible = True
     End Sub
-    Private Sub ButtonCal50R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal50R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal50R.Click
         Dim status As FT_ERRORS
         On Error GoTo exit_cal
         Timer1.Enabled = False
@@ -293,7 +293,7 @@ exit_cal:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonCal500R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal500R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal500R.Click
         Dim status As FT_ERRORS
         On Error GoTo exit_cal
         Timer1.Enabled = False
@@ -318,7 +318,7 @@ exit_cal:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonCal2000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal2000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal2000R.Click
         Dim status As FT_ERRORS
         On Error GoTo exit_cal
         Timer1.Enabled = False
@@ -342,7 +342,7 @@ exit_cal:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonCal10000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10000R.Click
         Dim status As FT_ERRORS
 
         On Error GoTo exit_cal
@@ -368,7 +368,7 @@ exit_cal:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonCal0mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal0mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal0mV.Click
         Dim status As FT_ERRORS
 
         On Error GoTo exit_cal
@@ -393,7 +393,7 @@ exit_cal:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonCal200mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal200mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal200mV.Click
         Dim status As FT_ERRORS
 
         On Error GoTo exit_cal
@@ -420,10 +420,10 @@ exit_cal:
         Resume Next
 
     End Sub
-    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
-    Private Sub ButtonCal4_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal4_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal4_0mA_1.Click
         Dim status As FT_ERRORS
         On Error GoTo exit_cal
         Timer1.Enabled = False
@@ -457,7 +457,7 @@ exit_cal:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonCal20_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal20_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20_0mA_1.Click
         Dim status As FT_ERRORS
         On Error GoTo exit_cal
         Timer1.Enabled = False
@@ -487,7 +487,7 @@ exit_cal:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub RadioButton2Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2Wire.CheckedChanged
         If loading = False Then
             If RadioButton3Wire.Checked = True Then
                 hart_int(1) = 0

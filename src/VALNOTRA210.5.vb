@@ -251,7 +251,7 @@ Partial Public Class VALNOTRA210
     ''' <summary>
     ''' Every edit handler below follows this pattern: it shows Warning only when not loading.
     ''' </summary>
-    Private Sub TextboxTag_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TextboxTag_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextboxTag.TextChanged
         If loading = False Then
             Warning.Visible = True
 
@@ -449,12 +449,12 @@ Partial Public Class VALNOTRA210
     ''' <summary>
     ''' Rebuilding on a header click restores the ascending input order.
     ''' </summary>
-    Private Sub DataGridChannel_ColumnHeaderMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridChannel_ColumnHeaderMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridChannel.ColumnHeaderMouseClick
         Draw_X_Y_Grid_1()
 
     End Sub
 
-    Private Sub DataGridChannel_RowPostPaint(sender As Object, e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+    Private Sub DataGridChannel_RowPostPaint(sender As Object, e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridChannel.RowPostPaint
 
         Using b As SolidBrush = New SolidBrush(DataGridChannel.RowHeadersDefaultCellStyle.ForeColor)
             ' Draws the 1-based row number in the row header, 20 px right and 4 px down from the

@@ -101,7 +101,7 @@ Partial Public Class VALNOTRA210
 
     End Function
 
-    Private Sub PresetInput_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub PresetInput_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles PresetInput.CheckedChanged
         ' Every handler checks loading, so values filled in by code are not sent to the device.
         If loading = False Then
             If PresetInput.Checked Then
@@ -138,7 +138,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub RadioButtonCJAuto_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButtonCJAuto_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButtonCJAuto.CheckedChanged
         If loading = False Then
             If RadioButtonCJAuto.Checked Then
                 FixedCJ_value.Visible = False
@@ -149,7 +149,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub RadioButtonCJFixed_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButtonCJFixed_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButtonCJFixed.CheckedChanged
         If loading = False Then
             If RadioButtonCJFixed.Checked = True Then
                 FixedCJ_value.Visible = True
@@ -160,7 +160,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub PresetOutputcheckBox_CheckedChanged_1(sender As System.Object, e As System.EventArgs)
+    Private Sub PresetOutputcheckBox_CheckedChanged_1(sender As System.Object, e As System.EventArgs) Handles PresetOutputcheckBox.CheckedChanged
         If loading = False Then
             If PresetOutputcheckBox.Checked = True Then
                 Panel_Loop_Range.Visible = False
@@ -178,7 +178,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub PresetOutputValue_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub PresetOutputValue_Leave(sender As System.Object, e As System.EventArgs) Handles PresetOutputValue.Leave
         If loading = False Then
             Call update_hart_data()
             Warning.Visible = False
@@ -189,7 +189,7 @@ Partial Public Class VALNOTRA210
     ''' Each editor follows the same pattern: ValueChanged only shows Warning to mark an unsent
     ''' change, and Leave sends the change and hides Warning.
     ''' </summary>
-    Private Sub PresetOutputValue_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub PresetOutputValue_ValueChanged(sender As System.Object, e As System.EventArgs) Handles PresetOutputValue.ValueChanged
         If loading = False Then
             Warning.Visible = True
 
@@ -211,7 +211,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub MinLoopCurrent_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub MinLoopCurrent_Leave(sender As System.Object, e As System.EventArgs) Handles MinLoopCurrent.Leave
         If loading = False Then
             Call update_hart_data()
             Warning.Visible = False
@@ -219,14 +219,14 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub MinLoopCurrent_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub MinLoopCurrent_ValueChanged(sender As System.Object, e As System.EventArgs) Handles MinLoopCurrent.ValueChanged
         If loading = False Then
             Warning.Visible = True
 
         End If
     End Sub
 
-    Private Sub MaxLoopCurrent_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub MaxLoopCurrent_Leave(sender As System.Object, e As System.EventArgs) Handles MaxLoopCurrent.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
@@ -234,14 +234,14 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub MaxLoopCurrent_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub MaxLoopCurrent_ValueChanged(sender As System.Object, e As System.EventArgs) Handles MaxLoopCurrent.ValueChanged
         If loading = False Then
             Warning.Visible = True
 
         End If
     End Sub
 
-    Private Sub PVLow_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub PVLow_Leave(sender As System.Object, e As System.EventArgs) Handles PVLow.Leave
         If loading = False Then
             Call update_hart_data()
             Warning.Visible = False
@@ -249,7 +249,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub PVLow_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub PVLow_ValueChanged(sender As System.Object, e As System.EventArgs) Handles PVLow.ValueChanged
         If loading = False Then
             If ScaleOff.Checked = True Then
                 ' Changing Minimum or Maximum on a NumericUpDown clamps its Value into the new
@@ -305,14 +305,14 @@ Partial Public Class VALNOTRA210
 
     End Sub
 
-    Private Sub PVHigh_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub PVHigh_Leave(sender As System.Object, e As System.EventArgs) Handles PVHigh.Leave
         If loading = False Then
             Call update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub PVHigh_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub PVHigh_ValueChanged(sender As System.Object, e As System.EventArgs) Handles PVHigh.ValueChanged
         If loading = False Then
             If ScaleOff.Checked = True Then
                 PVLow.Minimum = profile_in_min
@@ -362,66 +362,66 @@ Partial Public Class VALNOTRA210
 
     End Sub
 
-    Private Sub SensorOffset_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub SensorOffset_Leave(sender As System.Object, e As System.EventArgs) Handles SensorOffset.Leave
         If loading = False Then
             Call update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub SensorOffset_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub SensorOffset_ValueChanged(sender As System.Object, e As System.EventArgs) Handles SensorOffset.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub SensorOffset_2_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub SensorOffset_2_Leave(sender As System.Object, e As System.EventArgs) Handles SensorOffset_2.Leave
         If loading = False Then
             Call update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub SensorOffset_2_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub SensorOffset_2_ValueChanged(sender As System.Object, e As System.EventArgs) Handles SensorOffset_2.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub Setpoint_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub Setpoint_Leave(sender As System.Object, e As System.EventArgs) Handles Setpoint.Leave
         If loading = False Then
             Call update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub Setpoint_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Setpoint_ValueChanged(sender As System.Object, e As System.EventArgs) Handles Setpoint.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub filter_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub filter_ValueChanged(sender As System.Object, e As System.EventArgs) Handles filter.ValueChanged
         If loading = False Then
             update_hart_data()
 
         End If
     End Sub
 
-    Private Sub FixedCJ_value_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub FixedCJ_value_Leave(sender As System.Object, e As System.EventArgs) Handles FixedCJ_value.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub FixedCJ_value_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub FixedCJ_value_ValueChanged(sender As System.Object, e As System.EventArgs) Handles FixedCJ_value.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub DataGridChannel_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellValueChanged
 
     End Sub
 
@@ -493,7 +493,7 @@ Partial Public Class VALNOTRA210
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub filter_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub filter_Leave(sender As System.Object, e As System.EventArgs) Handles filter.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
@@ -507,7 +507,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub ButtonReadHistory_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonReadHistory_Click(sender As System.Object, e As System.EventArgs) Handles ButtonReadHistory.Click
         Dim Return_State As FT_ERRORS
         Dim Total_seconds, secondsToDays, secondstohours, secondstominutes, secondsToYears As Long
         Dim file, loop_adc_error As String

@@ -17,7 +17,7 @@ Partial Public Class VALNOTRA210
 
 #Region "Dashpanel"
 
-  Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadLog.Click
     On Error GoTo Error1
     Timer1.Enabled = False
     Me.Cursor = Cursors.WaitCursor
@@ -63,7 +63,7 @@ Error1:
     ' after the message.
     Resume Next
   End Sub
-  Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearLoggedData.Click
     On Error GoTo Error1
     Timer1.Enabled = False
     DataGrid.Visible = False
@@ -118,25 +118,25 @@ Error1:
     Me.Cursor = Cursors.Default
     Resume Next
   End Sub
-  Private Sub SensorA_Fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub SensorA_Fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorA_Fail.Leave
     ' The loading guard keeps values set while the form is being filled from a failed write or a
     ' false unsaved flag. Leaving the control writes to the device and clears the warning.
     If loading Then Exit Sub
     update_hart_data()
     Warning.Visible = False
   End Sub
-  Private Sub SensorA_Fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub SensorA_Fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorA_Fail.ValueChanged
     ' Only flags an unsaved edit. The write happens when the control is left.
     If loading Then Exit Sub
     Warning.Visible = True
   End Sub
-  Private Sub SensorB_fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub SensorB_fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorB_fail.Leave
     If loading Then Exit Sub
     update_hart_data()
     Warning.Visible = False
   End Sub
 
-  Private Sub SensorB_fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub SensorB_fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorB_fail.ValueChanged
     If loading Then Exit Sub
     Warning.Visible = True
   End Sub
@@ -198,7 +198,7 @@ Error1:
     End If
   End Sub
 
-  Private Sub ButtonResetOperationData_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub ButtonResetOperationData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonResetOperationData.Click
     Timer1.Enabled = False
     Refresh()
 
@@ -224,7 +224,7 @@ Error1:
 
   End Sub
 
-  Private Sub ButtonResetCalDate_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub ButtonResetCalDate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonResetCalDate.Click
     Timer1.Enabled = False
     Refresh()
     Me.Cursor = Cursors.WaitCursor
@@ -404,7 +404,7 @@ move_on:
 
   End Sub
 
-  Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal1000mV.Click
     On Error GoTo Error1
     Timer1.Enabled = False
     Me.Cursor = Cursors.WaitCursor
@@ -429,7 +429,7 @@ Error1:
     Me.Cursor = Cursors.Default
     Resume Next
   End Sub
-  Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegFunits.Click
     If loading Then Exit Sub
     ' Setting NumericUpDown.Value outside its Minimum..Maximum throws. The output controls' limits
     ' must cover the scaled values, or the error ends the handler before the units are changed.
@@ -447,7 +447,7 @@ Error1:
     PVHigh_ValueChanged(sender, New System.EventArgs())
 
   End Sub
-  Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegRunit.Click
     If loading Then Exit Sub
     ProfileOutLo.Value = Convert.ToDouble(ProfileInLo.Value) * 1.8
     ProfileOutHi.Value = Convert.ToDouble(ProfileInHi.Value) * 1.8

@@ -122,7 +122,7 @@ ErrorHandler:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub SaveCal_Click(sender As Object, e As EventArgs)
+    Private Sub SaveCal_Click(sender As Object, e As EventArgs) Handles SaveCal.Click
         Dim res As Integer
         Dim famous_message As String
         Dim Rlocalfile As String
@@ -193,7 +193,7 @@ ErrorHandler:
     End Sub
 
 
-    Private Sub LoadCal_Click(sender As Object, e As EventArgs)
+    Private Sub LoadCal_Click(sender As Object, e As EventArgs) Handles LoadCal.Click
 
         Dim i As Integer
         Dim res As Integer

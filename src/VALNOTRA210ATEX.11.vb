@@ -6,7 +6,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Partial Public Class VALNOTRA210ATEX
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllDataToPC.Click
 
 
         Dim files As specialfolder = New specialfolder
@@ -193,11 +193,11 @@ Partial Public Class VALNOTRA210ATEX
 
     End Sub
 
-    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblCalDate.TextChanged
 
     End Sub
 
-    Private Sub txtCalBy_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.LostFocus
         cal_by = txtCalBy.Text
     End Sub
 
@@ -205,11 +205,11 @@ Partial Public Class VALNOTRA210ATEX
     ''' <summary>
     ''' cal_by follows every keystroke. The LostFocus handler sets the same value again.
     ''' </summary>
-    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.TextChanged
         cal_by = txtCalBy.Text
     End Sub
 
-    Private Sub txtCalCertNumber_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.LostFocus
         calibration_cert = txtCalCertNumber.Text
     End Sub
 
@@ -217,12 +217,12 @@ Partial Public Class VALNOTRA210ATEX
     ''' <summary>
     ''' calibration_cert follows every keystroke, as cal_by does.
     ''' </summary>
-    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.TextChanged
         calibration_cert = txtCalCertNumber.Text
     End Sub
 
 
-    Private Sub ScaleOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleOff.CheckedChanged
         If loading = True Then
             Return
         End If
@@ -274,7 +274,7 @@ Partial Public Class VALNOTRA210ATEX
 
     End Sub
 
-    Private Sub ScaleOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleOn.CheckedChanged
         If loading = True Then
             Return
         End If
@@ -330,7 +330,7 @@ Partial Public Class VALNOTRA210ATEX
     ''' <summary>
     ''' No prompt is shown here, because entering profile mode discards nothing.
     ''' </summary>
-    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScalieProfileOn.CheckedChanged
         If loading = True Then
             Return
         End If

@@ -9,7 +9,7 @@ Partial Public Class VALNOTRA210ATEX
     ''' Editing a field only marks the form as unsent (Warning shown). Leaving the field
     ''' recalculates the linearisation, sends it to the device and clears the warning.
     ''' </summary>
-    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.Leave
         ' The loading flag stops handlers from writing to the device while the form itself fills
         ' the controls.
         If Not loading Then
@@ -21,7 +21,7 @@ Partial Public Class VALNOTRA210ATEX
 
     End Sub
 
-    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.ValueChanged
         If Not loading Then
             ' The limits are re-applied before the span check so that the ±1 nudge below lands
             ' inside the allowed range.
@@ -54,7 +54,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.Leave
         If Not loading Then
             calculate_lin_profile()
             update_device()
@@ -62,7 +62,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.ValueChanged
         If Not loading Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -96,7 +96,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.Leave
         If Not loading Then
             calculate_lin_profile()
             update_device()
@@ -104,7 +104,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.ValueChanged
         If Not loading Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -156,7 +156,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.Leave
         If Not loading Then
             calculate_lin_profile()
             update_device()
@@ -164,7 +164,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.ValueChanged
         If Not loading Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -210,14 +210,14 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridChannel.Leave
         If Not loading Then
             update_device()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellMouseLeave
         DataGridChannel.Invalidate()
     End Sub
 
@@ -399,7 +399,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub ResetCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetCal.Click
         Dim Msg As String
         Msg = MsgBox("All cal data will be lost, Continue ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?")
         If Msg = MsgBoxResult.No Then     ' Evaluate response.
@@ -478,7 +478,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
         If e.ColumnIndex = 0 Then
             Dim i As Integer = DataGridChannel.CurrentCellAddress.Y
 

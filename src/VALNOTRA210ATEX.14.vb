@@ -14,7 +14,7 @@ Partial Public Class VALNOTRA210ATEX
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ClearLoggedData_Click(sender As Object, e As EventArgs)
+    Private Sub ClearLoggedData_Click(sender As Object, e As EventArgs) Handles ClearLoggedData.Click
         On Error GoTo err1
         ' The timer stays off while the dialog and device command run. Every exit path turns it
         ' back on.

@@ -223,7 +223,7 @@ Err_handler:
         PanelCal.Visible = True
     End Sub
 
-    Private Sub ButtonPreset0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset0_5mA_1.Click
 
         Dim RAW_value As Single
         Dim ftstatus As FT_ERRORS
@@ -258,7 +258,7 @@ ErrHandler:
         Resume Next
     End Sub
 
-    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click
 
         Dim RAW_value As Single
         Dim ftstatus As FT_ERRORS
@@ -637,7 +637,7 @@ ErrHandler:
         Resume Next
     End Sub
 
-    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
 
@@ -892,7 +892,7 @@ ErrHandler:
     ''' <summary>
     ''' Reads the whole setup in a fixed order; the first failing step stops the read.
     ''' </summary>
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         Timer1.Enabled = False
         TextboxTag.Focus()
         Me.Refresh()
@@ -936,7 +936,7 @@ READ_ERROR:
     ''' <summary>
     ''' Writes the editor to the device, the same blocks and addresses as the read.
     ''' </summary>
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         Timer1.Enabled = False
         TextboxTag.Focus()
         Me.Refresh()

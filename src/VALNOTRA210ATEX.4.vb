@@ -271,7 +271,7 @@ Partial Public Class VALNOTRA210ATEX
 
     End Sub
 
-    Private Sub TextboxTag_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextboxTag_TextChanged(sender As Object, e As EventArgs) Handles TextboxTag.TextChanged
         If loading = False Then Warning.Visible = True
 
     End Sub
@@ -489,12 +489,12 @@ Partial Public Class VALNOTRA210ATEX
     ''' <summary>
     ''' A header click rebuilds the table, which puts the sort back to ascending input.
     ''' </summary>
-    Private Sub DataGridChannel_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+    Private Sub DataGridChannel_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridChannel.ColumnHeaderMouseClick
 
         Draw_X_Y_Grid_1()
     End Sub
 
-    Private Sub DataGridChannel_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs)
+    Private Sub DataGridChannel_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles DataGridChannel.RowPostPaint
         Using b As SolidBrush = New SolidBrush(DataGridChannel.RowHeadersDefaultCellStyle.ForeColor)
             ' The expression adds numerically, so row index 0 is drawn as "1". Each number is
             ' drawn 20 px in and 4 px down from the row's top-left corner.

@@ -157,7 +157,7 @@ Partial Public Class VALNOTRA210ATEX
         PV_units = Convert_to_PV_units(i)
     End Sub
 
-    Private Sub segments_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub segments_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         If Not loading Then
             HART_PROFILE_CONFIG.config_input_byte(2) = Convert.ToInt32(segments.Value)
             Draw_X_Y_Grid_1()
@@ -165,7 +165,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboPVUnits.SelectedIndexChanged
 
         If Not loading Then
             ' The byte is set before the profile is rebuilt and the device is updated, so both see
@@ -177,7 +177,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim fname As String
         Dim fldr As New specialfolder
 
@@ -395,7 +395,7 @@ Partial Public Class VALNOTRA210ATEX
 
     End Sub
 
-    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegC.Click
 
         If Not loading Then
 
@@ -419,7 +419,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegF.Click
 
         If Not loading Then
 
@@ -440,7 +440,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2K.Click
 
         If Not loading Then
 
@@ -459,7 +459,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegR.Click
 
         If Not loading Then
 
@@ -552,7 +552,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub DataGridChannel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellContentClick
         Warning.Visible = True
     End Sub
 

@@ -147,7 +147,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub PresetOutputcheckBox_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputcheckBox_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputcheckBox.CheckedChanged
         If loading = False Then
             If PresetOutputcheckBox.Checked = True Then
                 Panel_Loop_Range.Visible = False
@@ -167,13 +167,13 @@ Partial Public Class VALNOTRA210ATEX
     ''' ValueChanged handlers only show Warning to mark an edit that has not been sent. The matching
     ''' Leave handler sends the data and hides Warning again.
     ''' </summary>
-    Private Sub PresetOutputValue_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputValue_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputValue.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub PresetOutputValue_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputValue_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputValue.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
@@ -190,31 +190,31 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub MinLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MinLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinLoopCurrent.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub MinLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MinLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinLoopCurrent.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
-    Private Sub MaxLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaxLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxLoopCurrent.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub MaxLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaxLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxLoopCurrent.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub PVLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVLow.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
@@ -224,7 +224,7 @@ Partial Public Class VALNOTRA210ATEX
     ''' Limits depend on the scaling mode: ScaleOff uses the sensor input range, ScaleOn the profile
     ''' output range, and ScalieProfileOn the values in DataGridChannel.
     ''' </summary>
-    Private Sub PVLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVLow.ValueChanged
         If loading = False Then
             If ScaleOff.Checked = True Then
                 PVLow.Minimum = profile_in_min
@@ -291,13 +291,13 @@ Partial Public Class VALNOTRA210ATEX
 
     End Sub
 
-    Private Sub PVHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVHigh.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub PVHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVHigh.ValueChanged
         If loading = False Then
             If ScaleOff.Checked = True Then
                 PVLow.Minimum = profile_in_min
@@ -388,7 +388,7 @@ Partial Public Class VALNOTRA210ATEX
             Warning.Visible = True
         End If
     End Sub
-    Private Sub filter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub filter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filter.ValueChanged
         If loading = False Then
             update_hart_data()
 
@@ -408,7 +408,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub DataGridChannel_CellValueChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellValueChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellValueChanged
 
     End Sub
 
@@ -461,7 +461,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub filter_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub filter_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filter.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
@@ -474,7 +474,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadHistory.Click
 
 
         On Error GoTo Cal_Fault

@@ -7,7 +7,7 @@ Partial Public Class VALNOTRA210ATEX
 
 #Region "Diagnostics"
 
-    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadLog.Click
         On Error GoTo errorhandler
         ' Timer1 is stopped during the exchange and re-enabled on every exit path, including the
         ' error handler.
@@ -179,7 +179,7 @@ errorhandler:
         End If
     End Sub
 
-    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetOperationData.Click
         ' The error handler has no Resume, so any failure ends the Sub after restoring the cursor
         ' and timer.
         Timer1.Enabled = False
@@ -200,7 +200,7 @@ errorhandler:
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetCalDate.Click
         Timer1.Enabled = False
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor
@@ -408,7 +408,7 @@ errorhandler:
     End Sub
 
 
-    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegFunits.Click
         If loading = False Then
             ' Scales the range by 1.8 with no offset, for example 0 to 100 becomes 0 to 180.
             ' NumericUpDown throws if the result is outside its Minimum and Maximum.
@@ -426,7 +426,7 @@ errorhandler:
         End If
     End Sub
 
-    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegRunit.Click
         If loading = False Then
             ' Same 1.8 scaling as the Fahrenheit conversion, with no offset added.
             ProfileOutLo.Value = ProfileInLo.Value * 1.8

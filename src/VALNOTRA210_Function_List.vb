@@ -140,7 +140,7 @@ Partial Public Class VALNOTRA210
     ''' Changing the segment count only redraws the grid and flags unsaved changes. Nothing is sent
     ''' to the device here.
     ''' </summary>
-    Private Sub segments_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub segments_ValueChanged(sender As Object, e As EventArgs) Handles segments.ValueChanged
         If stuff.loading = False Then
             stuff.HART_PROFILE_CONFIG.config_input_byte(2) = segments.Value
             Draw_X_Y_Grid_1()
@@ -152,7 +152,7 @@ Partial Public Class VALNOTRA210
     ''' A unit change rebuilds the table and writes to the device straight away, unlike a segment
     ''' change.
     ''' </summary>
-    Private Sub CboPVUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CboPVUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboPVUnits.SelectedIndexChanged
         If stuff.loading Then Exit Sub
         stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
         calculate_lin_profile()
@@ -163,7 +163,7 @@ Partial Public Class VALNOTRA210
 
 #Region "RTD Config"
 
-    Private Sub cboRTD_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboRTD_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim RTDfilepath As String
         Dim sf As New specialfolder
         ' With On Error Resume Next, any runtime error, such as a missing or unreadable XML file,
@@ -258,7 +258,7 @@ Partial Public Class VALNOTRA210
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub cboTC_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboTC_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTC.SelectedIndexChanged
         Dim TCfilepath As String
         Dim sf As New specialfolder
         On Error Resume Next
@@ -357,7 +357,7 @@ Partial Public Class VALNOTRA210
     ''' This sets the output range equal to the input range, so the transmitter reports values in
     ''' Celsius as measured.
     ''' </summary>
-    Private Sub DegC2DegC_Click(sender As Object, e As EventArgs)
+    Private Sub DegC2DegC_Click(sender As Object, e As EventArgs) Handles DegC2DegC.Click
         If stuff.loading Then Exit Sub
         ProfileOutLo.Value = ProfileInLo.Value
         ProfileOutHi.Value = ProfileInHi.Value
@@ -376,7 +376,7 @@ Partial Public Class VALNOTRA210
     ''' Minimum and Maximum. Each conversion below therefore needs the output controls' range to
     ''' cover the converted input range.
     ''' </summary>
-    Private Sub DegC2DegF_Click(sender As Object, e As EventArgs)
+    Private Sub DegC2DegF_Click(sender As Object, e As EventArgs) Handles DegC2DegF.Click
         If stuff.loading Then Exit Sub
         ' Fahrenheit is C × 9/5 + 32, so 0 to 100 °C becomes 32 to 212.
         ProfileOutLo.Value = ProfileInLo.Value * 9 / 5 + 32
@@ -393,7 +393,7 @@ Partial Public Class VALNOTRA210
         Me.PVHigh_ValueChanged(sender, New EventArgs())
     End Sub
 
-    Private Sub DegC2K_Click(sender As Object, e As EventArgs)
+    Private Sub DegC2K_Click(sender As Object, e As EventArgs) Handles DegC2K.Click
         If stuff.loading Then Exit Sub
         ' Kelvin is C + 273.15, so 0 to 100 °C becomes 273.15 to 373.15.
         ProfileOutLo.Value = ProfileInLo.Value + 273.15
@@ -408,7 +408,7 @@ Partial Public Class VALNOTRA210
         Me.PVHigh_ValueChanged(sender, New EventArgs())
     End Sub
 
-    Private Sub DegC2DegR_Click(sender As Object, e As EventArgs)
+    Private Sub DegC2DegR_Click(sender As Object, e As EventArgs) Handles DegC2DegR.Click
         If stuff.loading Then Exit Sub
         ' Rankine is (C + 273.15) × 9/5, so 0 °C becomes 491.67 and 100 °C becomes 671.67.
         ProfileOutLo.Value = (ProfileInLo.Value + 273.15) * 9 / 5
@@ -430,7 +430,7 @@ Partial Public Class VALNOTRA210
     ''' Choosing a sensor resets scaling to off and stores the new index in hart_int(5). When
     ''' connected, it also writes to the device at once.
     ''' </summary>
-    Private Sub CboSelectSensor_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CboSelectSensor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSelectSensor.SelectedIndexChanged
         If Not stuff.loading Then
             ScaleOff.Checked = True
             hart_device_block_comms.hart_int(5) = CboSelectSensor.SelectedIndex
@@ -446,7 +446,7 @@ Partial Public Class VALNOTRA210
         End If
     End Sub
 
-    Private Sub Select_RTD_Type_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub Select_RTD_Type_CheckedChanged(sender As Object, e As EventArgs) Handles Select_RTD_Type.CheckedChanged
         If stuff.loading Then Exit Sub
         If Select_RTD_Type.Checked Then
             cboRTD.Visible = True
@@ -456,7 +456,7 @@ Partial Public Class VALNOTRA210
 
     End Sub
 
-    Private Sub Select_TC_Type_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub Select_TC_Type_CheckedChanged(sender As Object, e As EventArgs) Handles Select_TC_Type.CheckedChanged
         If stuff.loading Then Exit Sub
         If Select_TC_Type.Checked Then
             cboTC.Visible = True
@@ -501,7 +501,7 @@ Partial Public Class VALNOTRA210
 
 #Region " Grid Code "
 
-    Private Sub DataGridChannel_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridChannel.CellContentClick
         Warning.Visible = True
     End Sub
 

@@ -14,7 +14,7 @@ Imports System.Convert
 Partial Public Class VALNOTRA310
     Inherits System.Windows.Forms.Form
 
-    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.Leave
         ' loading is set while the form is filled in code, so populating controls does not write
         ' to the device.
         If loading = True Then
@@ -28,7 +28,7 @@ Partial Public Class VALNOTRA310
         Warning.Visible = False
     End Sub
 
-    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.ValueChanged
 
         If loading = True Then
             Exit Sub
@@ -65,7 +65,7 @@ Partial Public Class VALNOTRA310
     End Sub
 
 
-    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.Leave
         If loading = True Then
             Exit Sub
         End If
@@ -77,7 +77,7 @@ Partial Public Class VALNOTRA310
 
     End Sub
 
-    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.ValueChanged
         If loading = True Then
             Exit Sub
         End If
@@ -112,7 +112,7 @@ Partial Public Class VALNOTRA310
 
     End Sub
 
-    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.Leave
         If loading = True Then
             Exit Sub
         End If
@@ -122,7 +122,7 @@ Partial Public Class VALNOTRA310
 
     End Sub
 
-    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.ValueChanged
         If loading = True Then
             Exit Sub
         End If
@@ -174,7 +174,7 @@ Partial Public Class VALNOTRA310
 
     End Sub
 
-    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.Leave
         If loading = True Then
             Exit Sub
         End If
@@ -184,7 +184,7 @@ Partial Public Class VALNOTRA310
 
     End Sub
 
-    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.ValueChanged
         If loading = True Then
             Exit Sub
         End If
@@ -229,7 +229,7 @@ Partial Public Class VALNOTRA310
     End Sub
 
 
-    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridChannel.Leave
         If loading = True Then
             Exit Sub
         End If
@@ -237,11 +237,11 @@ Partial Public Class VALNOTRA310
         Warning.Visible = False
     End Sub
 
-    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellMouseLeave
         DataGridChannel.Invalidate()
     End Sub
 
-    Private Sub SetID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetID.Click
 
         Dim myDateTime1 As DateTime
         Dim myDateTime2 As DateTime
@@ -277,7 +277,7 @@ Partial Public Class VALNOTRA310
 
     End Sub
 
-    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
         Dim address_changed As Boolean
         Timer1.Enabled = False
         Me.Refresh()
@@ -406,7 +406,7 @@ start_over:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub SetSerialNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetSerialNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetSerialNumber.Click
         ' Convert.ToInt64 on a Decimal rounds to the nearest integer, with ties going to even.
         Serial_Number = Convert.ToInt64(lblSerialNumber_1.Value)
         write_TX_SerialNumber()
@@ -417,7 +417,7 @@ start_over:
     ''' Restores an identity trim: 4 reads as 4 and 20 as 20, with gain m = 1 and offset n = 0. It
     ''' writes this to the device, then reads back so the form shows what the device holds.
     ''' </summary>
-    Private Sub ResetTrim_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetTrim_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetTrim.Click
 
         loopCurrentTrimPoint.lowerActual = 4
         loopCurrentTrimPoint.lowerTrim = 4
@@ -439,7 +439,7 @@ start_over:
         TrimOutHigh.Visible = False
     End Sub
 
-    Private Sub Trim4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Trim4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trim4mA.Click
         ' The operator's measured value becomes the lower trim point. Live data is read before the
         ' 4 mA trim command is sent.
         loopCurrentTrimPoint.lowerTrim = TrimOutLow.Value
@@ -455,7 +455,7 @@ start_over:
         TrimOutHigh.Visible = False
     End Sub
 
-    Private Sub Trim20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Trim20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trim20mA.Click
 
         ' The operator's measured value becomes the upper trim point. Live data is read before the
         ' 20 mA trim command is sent.
@@ -502,17 +502,17 @@ start_over:
 
 
 
-    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseEnter
         ToolStripButton1.Image = My.Resources.power26_red
 
     End Sub
 
-    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseLeave
         ToolStripButton1.Image = My.Resources.power26
     End Sub
 
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         If writeicon = True Then
             ToolStripButtonWrite.Image = My.Resources.download61_blue
 
@@ -523,7 +523,7 @@ start_over:
     End Sub
 
 
-    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseEnter
         ' Flashes the write icon every 200 ms while hovered. On leave the timer stops and the
         ' plain icon is restored.
         Timer2.Enabled = True
@@ -531,12 +531,12 @@ start_over:
 
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseLeave
         Timer2.Enabled = False
         ToolStripButtonWrite.Image = My.Resources.download61
     End Sub
 
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
@@ -547,7 +547,7 @@ start_over:
 
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseEnter
         ' Flashes the read icon every 200 ms while hovered. On leave the timer stops and the plain
         ' icon is restored.
         Timer3.Enabled = True
@@ -556,21 +556,21 @@ start_over:
 
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseLeave
         Timer3.Enabled = False
         ToolStripButtonRead.Image = My.Resources.upload36
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' Changes only black to blue, so any other colour set elsewhere is kept.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Blue
@@ -579,7 +579,7 @@ start_over:
         End If
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         ' Restores black only from the hover blue, so any other colour set elsewhere is kept.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
@@ -588,15 +588,15 @@ start_over:
         End If
     End Sub
 
-    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseEnter
         Help.Image = My.Resources.question3blue
     End Sub
 
-    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseLeave
         Help.Image = My.Resources.question3
     End Sub
 
-    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         If sync = True Then
             Warning.Image = My.Resources.synchronization5_red
         Else
@@ -618,18 +618,18 @@ start_over:
         End If
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.MouseEnter
         ToolStripButtonFileSave.Image = My.Resources.floppy1_blue
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.MouseLeave
         ToolStripButtonFileSave.Image = My.Resources.floppy1
     End Sub
-    Private Sub ReadLiveData_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadLiveData.MouseEnter
         ReadLiveData.Image = My.Resources.teacherreading_red
     End Sub
 
-    Private Sub ReadLiveData_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadLiveData.MouseLeave
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
@@ -639,7 +639,7 @@ start_over:
         wizard.Show()
     End Sub
 
-    Private Sub Start_4mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Start_4mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Start_4mA_Trim.Click
 
         ' A 4 mA trim can start only if the measured loop current, HART_PROCESS_DATA(4), is above
         ' 3.8 and at most 4.2 mA.
@@ -671,7 +671,7 @@ start_over:
 
     End Sub
 
-    Private Sub Start_20mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Start_20mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Start_20mA_Trim.Click
         ' Same rule for 20 mA: above 19.8 and at most 20.2 mA.
         If ToDouble(MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4)) <= 20.2 AndAlso ToDouble(MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4)) > 19.8 Then
 
@@ -702,7 +702,7 @@ start_over:
 
     End Sub
 
-    Private Sub ResetCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetCal.Click
         Dim result As String
         result = MsgBox("All cal data will be lost, Continue ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?")
 
@@ -743,11 +743,11 @@ start_over:
 
     End Sub
 
-    Private Sub mA_value_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mA_value_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mA_value.TextChanged
 
     End Sub
 
-    Private Sub butSenABurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butSenABurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSenABurnLow.Click
         ' The burnout value is set before the loading check, so the control shows it even while
         ' loading. It is sent to the device only outside loading.
         SensorA_Fail.Value = -2000
@@ -761,7 +761,7 @@ start_over:
 
     End Sub
 
-    Private Sub butSenABurnHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butSenABurnHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSenABurnHigh.Click
         SensorA_Fail.Value = 12000
 
         If loading = True Then
@@ -773,7 +773,7 @@ start_over:
 
     End Sub
 
-    Private Sub butSenBBurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butSenBBurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSenBBurnLow.Click
         SensorB_fail.Value = -2000
 
 
@@ -786,7 +786,7 @@ start_over:
         Warning.Visible = False
     End Sub
 
-    Private Sub butSenBBurnHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butSenBBurnHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSenBBurnHigh.Click
         SensorB_fail.Value = 12000
 
 
@@ -801,7 +801,7 @@ start_over:
 
     End Sub
 
-    Private Sub ReadRefreshTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadRefreshTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadRefreshTimer.Tick
 
 
         ' Live data is read only while polling is enabled.

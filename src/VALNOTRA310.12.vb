@@ -5,7 +5,7 @@ Partial Public Class VALNOTRA310
     ''' Toggles auto reading. autoReadVis records whether the step buttons are shown and the timer
     ''' was started from here.
     ''' </summary>
-    Private Sub ButtonAutoRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonAutoRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAutoRead.Click
         If autoReadVis = False Then
             ButtonMiniusSeconds.Visible = True
             ButtonPlusSeconds.Visible = True
@@ -113,20 +113,20 @@ Partial Public Class VALNOTRA310
         End If
     End Sub
 
-    Private Sub ButtonMiniusSeconds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonMiniusSeconds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMiniusSeconds.Click
         ' There is no bound check here, because AutoRead clamps the state to 1..15.
         autoReadSecState = autoReadSecState - 1
         Call AutoRead()
     End Sub
 
-    Private Sub ButtonPlusSeconds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPlusSeconds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPlusSeconds.Click
         autoReadSecState = autoReadSecState + 1
         Call AutoRead()
 
     End Sub
 
    
-    Private Sub DataGridChannel_Validating(sender As System.Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridChannel_Validating(sender As System.Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
         If e.ColumnIndex = 0 Then
             Dim ptOne As Point = Me.DataGridChannel.CurrentCellAddress
             Dim Row As Integer = ptOne.Y
@@ -194,12 +194,12 @@ Partial Public Class VALNOTRA310
         PVLow.Maximum = MaxValProfile
     End Sub
 
-    Private Sub Panel4_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel4_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles Panel4.Paint
 
     End Sub
 
 
-    Private Sub lblPV_Out_Range_Units_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lblPV_Out_Range_Units_Click(sender As System.Object, e As System.EventArgs) Handles lblPV_Out_Range_Units.Click
 
     End Sub
 End Class

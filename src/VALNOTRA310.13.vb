@@ -15,7 +15,7 @@ Partial Public Class VALNOTRA310
     ''' <summary>
     ''' Reads the whole setup in a fixed order; the first failing step stops the read.
     ''' </summary>
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         Timer1.Enabled = False
         TextboxTag.Focus()
         Me.Refresh()
@@ -59,7 +59,7 @@ READ_ERROR:
     ''' <summary>
     ''' Writes the editor to the device, the same blocks and addresses as the read.
     ''' </summary>
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         Timer1.Enabled = False
         TextboxTag.Focus()
         Me.Refresh()
@@ -658,7 +658,7 @@ WRITE_ERROR:
     End Sub
 
     Private Sub PVLow_ValueChanged(ByVal sender As System.Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles PVLow.ValueChanged
         Dim row As DataGridViewRow
         If loading = False Then
             ' The allowed range for both limits follows the scaling mode. With scaling off it is
@@ -718,7 +718,7 @@ WRITE_ERROR:
     End Sub
 
     Private Sub PVHigh_ValueChanged(ByVal sender As System.Object, _
-       ByVal e As System.EventArgs)
+       ByVal e As System.EventArgs) Handles PVHigh.ValueChanged
         Dim row As DataGridViewRow
         If loading = False Then
             If ScaleOff.Checked = True Then
@@ -770,7 +770,7 @@ WRITE_ERROR:
     End Sub
 
     Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, _
-          ByVal e As System.EventArgs)
+          ByVal e As System.EventArgs) Handles ButtonReadHistory.Click
         ' Any runtime error in this handler shows the calibration message. Resume Next then
         ' carries on with the statement after the one that failed, so the remaining fields are
         ' still filled and the normal exit is still reached.
@@ -935,7 +935,7 @@ err1:
         Next
     End Sub
 
-    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadLiveData.Click
 
         Me.ActiveControl = Nothing
         ' Timer1 stays off while the device is read. It is switched back on at both exits,

@@ -5,7 +5,7 @@ Partial Public Class VALNOTRA310
     ''' Shuts down the same way as the closing path below. A form only raises FormClosed when its
     ''' close is not cancelled, and the closing handler below always cancels.
     ''' </summary>
-    Private Sub VALNOTRA310_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub VALNOTRA310_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Timer1.Enabled = False
         Timerscan.Enabled = False
         USB_FTDI.Close_Port()
@@ -15,7 +15,7 @@ Partial Public Class VALNOTRA310
     ''' Closing never destroys this form. The close is always cancelled, and the form is either kept
     ''' open or hidden, so the same instance can be shown again later.
     ''' </summary>
-    Private Sub VALNOTRA310_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub VALNOTRA310_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim openwizard As Boolean
         ' OfType(Of ...).Any() is false when no form of that type is open, including when
         ' OpenForms is empty.

@@ -5,7 +5,7 @@ Partial Public Class VALNOTRA310
     ''' The form opens with the ground-loop warning on first use, help tips on every control,
     ''' default editor values and all device-dependent panels, buttons and trim controls hidden.
     ''' </summary>
-    Private Sub VALNOTRA310_Load(sender As Object, e As EventArgs)
+    Private Sub VALNOTRA310_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         LoadStrings()
 

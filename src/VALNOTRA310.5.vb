@@ -20,7 +20,7 @@ Partial Public Class VALNOTRA310
     ''' and 10000R points, 4-6 the 0, 200 and 1000 mV points on channel A, 7-9 the same on channel
     ''' B, and out_cal 0-1 the two output points.
     ''' </summary>
-    Private Sub cmdReadCal_Click(sender As Object, e As EventArgs)
+    Private Sub cmdReadCal_Click(sender As Object, e As EventArgs) Handles cmdReadCal.Click
         Dim status As FT_ERRORS
         ' Resume Next in the handler continues at the statement after the one that failed, so the
         ' remaining fields still fill and Timer1 and the cursor are restored on the normal path as
@@ -62,7 +62,7 @@ preisdenten:
     ''' device configuration, and only then is it written. Swapping the steps would write the old
     ''' configuration.
     ''' </summary>
-    Private Sub ButtonFactoryReset_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonFactoryReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonFactoryReset.Click
 
         Dim error_encountered As Boolean
         Timer1.Enabled = False
@@ -107,7 +107,7 @@ preisdenten:
     ''' Shows only the resistance points. Outside of loading it also selects the 3 wire radio
     ''' button, which is hart_int(1) = 0, and pushes the change through update_hart_data.
     ''' </summary>
-    Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalResistance.Click
         ButtonCal50R.Visible = True
         ButtonCal500R.Visible = True
         ButtonCal2000R.Visible = True
@@ -126,7 +126,7 @@ preisdenten:
         MessageBox.Show("Please ensure " + Customise.VALNOTRA310_MODEL + " is wired with a 4 wire RTD")
 
     End Sub
-    Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalmV.Click
         ButtonCal50R.Visible = False
         ButtonCal500R.Visible = False
         ButtonCal2000R.Visible = False
@@ -138,7 +138,7 @@ preisdenten:
 
     End Sub
 
-    Private Sub ButtonCal50R_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonCal50R_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCal50R.Click
         Dim status As FT_ERRORS
         On Error GoTo preisdenten
         Timer1.Enabled = False
@@ -171,7 +171,7 @@ preisdenten:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal500R_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonCal500R_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCal500R.Click
         Dim status As FT_ERRORS
         On Error GoTo preisdenten
         Timer1.Enabled = False
@@ -195,7 +195,7 @@ preisdenten:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal2000R_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonCal2000R_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCal2000R.Click
         Dim status As FT_ERRORS
         On Error GoTo preisdenten
         Timer1.Enabled = False
@@ -220,7 +220,7 @@ preisdenten:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal10000R_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonCal10000R_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCal10000R.Click
         Dim status As FT_ERRORS
         On Error GoTo preisdenten
         Timer1.Enabled = False
@@ -246,7 +246,7 @@ preisdenten:
     End Sub
 
 
-    Private Sub ButtonCal0mV_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonCal0mV_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCal0mV.Click
         Dim status As FT_ERRORS
         On Error GoTo preisdenten
         Timer1.Enabled = False
@@ -270,7 +270,7 @@ preisdenten:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ButtonCal200mV_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonCal200mV_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCal200mV.Click
         Dim status As FT_ERRORS
         On Error GoTo preisdenten
         Timer1.Enabled = False
@@ -294,10 +294,10 @@ preisdenten:
         Resume Next
     End Sub
 
-    Private Sub ExitCal_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
-    Private Sub ButtonCal4_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal4_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal4_0mA_1.Click
         Dim status As FT_ERRORS
         ' CDbl raises an error on empty or non-numeric text, which sends control to the handler
         ' below.
@@ -336,7 +336,7 @@ preisdenten:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal20_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal20_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20_0mA_1.Click
         Dim status As FT_ERRORS
         On Error GoTo preisdenten
         Timer1.Enabled = False
@@ -367,7 +367,7 @@ preisdenten:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub RadioButton2Wire_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RadioButton2Wire_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton2Wire.CheckedChanged
         ' The loading guard keeps programmatic radio changes during form population from reaching
         ' update_hart_data. Encoding of hart_int(1): 0 = 3 wire, 1 = 4 wire, 2 = 2 wire, the same
         ' as in editor_to_config.

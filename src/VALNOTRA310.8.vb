@@ -1,7 +1,7 @@
 Partial Public Class VALNOTRA310
     Inherits System.Windows.Forms.Form
 
-    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadLog.Click
         On Error GoTo bad2
 
         ' Every exit path below, including the error handler, turns Timer1 back on.
@@ -79,7 +79,7 @@ bad2:
     End Sub
 
 
-    Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearLoggedData.Click
 
         On Error GoTo bad2
 
@@ -151,32 +151,32 @@ bad2:
     ''' <summary>
     ''' Leaving the field writes the settings to the device and clears the unsaved-changes warning.
     ''' </summary>
-    Private Sub SensorA_Fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorA_Fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorA_Fail.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub SensorA_Fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorA_Fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorA_Fail.ValueChanged
         ' This marks an unsaved edit. The loading flag keeps the warning hidden while the form is
         ' being filled from the device.
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub SensorB_fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorB_fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorB_fail.Leave
         If loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub SensorB_fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorB_fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorB_fail.ValueChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
     'Polling address
-    Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPollingAddress.ValueChanged
         If loading = False Then
             Warning.Visible = True
             If cboPollingAddress.Value = 0 Then
@@ -198,35 +198,35 @@ bad2:
         End If
     End Sub
 
-    Private Sub TextboxTag_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextboxTag_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxTag.TextChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub TextboxDescription_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextboxDescription_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxDescription.TextChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub TagDateDay_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDateDay_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateDay.ValueChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub TagDatemonth_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDatemonth_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDatemonth.ValueChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub TagDateyear_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDateyear_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateyear.ValueChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub TextBoxMessage_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxMessage_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxMessage.TextChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub FinalAssyNumber_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FinalAssyNumber_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinalAssyNumber.ValueChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub TextBoxLongTag_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxLongTag_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxLongTag.TextChanged
         If loading = False Then Warning.Visible = True
     End Sub
 
@@ -241,7 +241,7 @@ bad2:
         If loading = False Then Warning.Visible = True
     End Sub
 
-    Private Sub WriteProtect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteProtect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteProtect.CheckedChanged
         If loading = False Then
             Warning.Visible = True
             If WriteProtect.Checked = True Then
@@ -261,7 +261,7 @@ bad2:
         End If
     End Sub
 
-    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetOperationData.Click
 
         Timer1.Enabled = False
         Me.Refresh()
@@ -288,7 +288,7 @@ bad2:
     End Sub
 
 
-    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetCalDate.Click
         Timer1.Enabled = False
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor
@@ -496,7 +496,7 @@ bad2:
     End Sub
 
 
-    Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal1000mV.Click
         On Error GoTo bad2
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -528,7 +528,7 @@ bad2:
 
     End Sub
 
-    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegFunits.Click
         If loading = True Then Exit Sub
         ProfileOutLo.Value = ProfileInLo.Value * (9 / 5)
         ProfileOutHi.Value = ProfileInHi.Value * (9 / 5)
@@ -548,7 +548,7 @@ bad2:
     End Sub
 
 
-    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegRunit.Click
         If loading = True Then Exit Sub
 
         ProfileOutLo.Value = ProfileInLo.Value * (9 / 5)

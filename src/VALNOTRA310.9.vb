@@ -6,7 +6,7 @@ Partial Public Class VALNOTRA310
     '*******************************************************
 
 
-    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllDataToPC.Click
 
         Dim sf As New specialfolder
         Dim destination As System.IO.StreamWriter
@@ -206,24 +206,24 @@ Partial Public Class VALNOTRA310
             If Not destination Is Nothing Then destination.Dispose()
         End Try
     End Sub
-    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblCalDate.TextChanged
 
     End Sub
 
-    Private Sub txtCalBy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCalBy.LostFocus
         ' Both LostFocus and TextChanged copy the text into cal_by, which the save writes as
         ' Calibration By.
         cal_by = txtCalBy.Text
     End Sub
-    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.TextChanged
         cal_by = txtCalBy.Text
     End Sub
 
-    Private Sub txtCalCertNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.LostFocus
         ' calibration_cert is kept in step the same way for the Calibration Cert No row.
         calibration_cert = txtCalCertNumber.Text
     End Sub
-    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.TextChanged
         calibration_cert = txtCalCertNumber.Text
     End Sub
 
@@ -232,7 +232,7 @@ Partial Public Class VALNOTRA310
     ''' The loading flag makes the handler ignore radio changes made by code. Leaving profile mode
     ''' (process_mode 2) needs the user to confirm.
     ''' </summary>
-    Private Sub ScaleOff_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOff_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScaleOff.CheckedChanged
 
         Dim answer As String
         Dim response, response2 As Boolean
@@ -285,7 +285,7 @@ Partial Public Class VALNOTRA310
         End If
     End Sub
 
-    Private Sub ScaleOn_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOn_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScaleOn.CheckedChanged
         Dim answer As String
         Dim response, response2 As Boolean
 
@@ -341,7 +341,7 @@ Partial Public Class VALNOTRA310
     ''' <summary>
     ''' There is no confirmation on entering profile mode. The prompt guards only leaving it.
     ''' </summary>
-    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScalieProfileOn.CheckedChanged
         If loading = False Then
             If ScalieProfileOn.Checked Then
                 process_mode = 2

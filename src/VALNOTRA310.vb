@@ -569,15 +569,15 @@ Partial Public Class VALNOTRA310
     ''' Converting a chart_state value outside 0 to 255 back into log_state raises
     ''' OverflowException.
     ''' </summary>
-    Dim log_state() As Byte
-    Dim log_PV() As Decimal
-    Dim log_TV() As Decimal
-    Dim log_mA() As Decimal
+    Dim log_state(150) As Byte
+    Dim log_PV(150) As Decimal
+    Dim log_TV(150) As Decimal
+    Dim log_mA(150) As Decimal
     Dim chart_PV() As Decimal
     Dim chart_TV() As Decimal
     Dim chart_mA() As Decimal
     Dim chart_state() As Decimal
-    Dim log() As Decimal
+    Dim log(150) As Decimal
     ''' <summary>
     ''' Nothing until a Series is created. A Series is drawn only after it is added to a Chart's
     ''' Series collection, and adding two series with the same Name to one chart throws

@@ -1,7 +1,7 @@
 Partial Public Class VALNOTRA310ATEX
     Inherits System.Windows.Forms.Form
 
-    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadLiveData.Click
 
         Me.ActiveControl = Nothing
         ' Timer1 stays off while the device is read. It is switched back on at both exits,
@@ -136,7 +136,7 @@ skip:
     End Sub
 
 
-    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCal.Click
         Dim special_folder As New specialfolder
         Dim file_path As String
         Dim cal_path As String
@@ -200,7 +200,7 @@ skip:
         Resume Next
     End Sub
 
-    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
 
         Dim general_index As Integer
         Dim message As String

@@ -10,7 +10,7 @@ Partial Public Class VALNOTRA310ATEX
     ''' Writes a semicolon-separated text report of the device setup. Each section header is
     ''' followed by an empty ";;" row.
     ''' </summary>
-    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllDataToPC.Click
         Dim s As String = "Save Transducer Data to file?", mydoc As String
         Dim desktop As New specialfolder
 
@@ -181,24 +181,24 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
 
-    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblCalDate.TextChanged
     End Sub
-    Private Sub txtCalBy_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.LostFocus
         ' Both LostFocus and TextChanged store the text, so cal_by matches the box after every
         ' keystroke.
         cal_by = txtCalBy.Text
     End Sub
-    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.TextChanged
         cal_by = txtCalBy.Text
     End Sub
-    Private Sub txtCalCertNumber_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.LostFocus
         ' Kept current on every keystroke, the same way as cal_by.
         calibration_cert = txtCalCertNumber.Text
     End Sub
-    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.TextChanged
         calibration_cert = txtCalCertNumber.Text
     End Sub
-    Private Sub ScaleOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleOff.CheckedChanged
 
         If Not loading Then
             Dim x As String
@@ -243,7 +243,7 @@ Partial Public Class VALNOTRA310ATEX
         End If
 
     End Sub
-    Private Sub ScaleOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScaleOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleOn.CheckedChanged
 
         If Not loading Then
             Dim x As String
@@ -291,7 +291,7 @@ Partial Public Class VALNOTRA310ATEX
         End If
 
     End Sub
-    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScalieProfileOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScalieProfileOn.CheckedChanged
         If Not loading Then
             If ScalieProfileOn.Checked Then
                 process_mode = 2

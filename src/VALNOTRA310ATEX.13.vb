@@ -10,7 +10,7 @@ Imports left_scope
 Partial Public Class VALNOTRA310ATEX
     Inherits System.Windows.Forms.Form
 
-    Private Sub ProfileInLo_Leave(sender As Object, e As System.EventArgs)
+    Private Sub ProfileInLo_Leave(sender As Object, e As System.EventArgs) Handles ProfileInLo.Leave
         ' Changes are committed on leaving the control: the profile is recalculated, written to
         ' the device, and the pending-change warning is cleared.
         If (loading = False) Then
@@ -19,7 +19,7 @@ Partial Public Class VALNOTRA310ATEX
             Warning.Visible = False
         End If
     End Sub
-    Private Sub ProfileInLo_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub ProfileInLo_ValueChanged(sender As Object, e As System.EventArgs) Handles ProfileInLo.ValueChanged
         If (loading = False) Then
 
             ' Ranges are reapplied on every change. Input controls use the profile input limits;
@@ -55,14 +55,14 @@ Partial Public Class VALNOTRA310ATEX
 
     End Sub
 
-    Private Sub ProfileInHi_Leave(sender As Object, e As System.EventArgs)
+    Private Sub ProfileInHi_Leave(sender As Object, e As System.EventArgs) Handles ProfileInHi.Leave
         If (loading = False) Then
             calculate_lin_profile()
             update_device()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub ProfileInHi_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub ProfileInHi_ValueChanged(sender As Object, e As System.EventArgs) Handles ProfileInHi.ValueChanged
         If (loading = False) Then
 
             ProfileInLo.Minimum = profile_in_min
@@ -93,7 +93,7 @@ Partial Public Class VALNOTRA310ATEX
         End If
     End Sub
 
-    Private Sub ProfileOutLo_Leave(sender As Object, e As System.EventArgs)
+    Private Sub ProfileOutLo_Leave(sender As Object, e As System.EventArgs) Handles ProfileOutLo.Leave
         If (loading = False) Then
             calculate_lin_profile()
             update_device()
@@ -104,7 +104,7 @@ Partial Public Class VALNOTRA310ATEX
     ''' Keeps the output profile span non-zero and keeps the PV limits inside the profiled output
     ''' range.
     ''' </summary>
-    Private Sub ProfileOutLo_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(sender As Object, e As System.EventArgs) Handles ProfileOutLo.ValueChanged
         If (loading = False) Then
 
             'update the range of all associated controls
@@ -151,14 +151,14 @@ Partial Public Class VALNOTRA310ATEX
         End If
     End Sub
 
-    Private Sub ProfileOutHi_Leave(sender As Object, e As System.EventArgs)
+    Private Sub ProfileOutHi_Leave(sender As Object, e As System.EventArgs) Handles ProfileOutHi.Leave
         If (loading = False) Then
             calculate_lin_profile()
             update_device()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub ProfileOutHi_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(sender As Object, e As System.EventArgs) Handles ProfileOutHi.ValueChanged
         If (loading = False) Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -198,18 +198,18 @@ Partial Public Class VALNOTRA310ATEX
         End If
     End Sub
 
-    Private Sub DataGridChannel_Leave(sender As Object, e As System.EventArgs)
+    Private Sub DataGridChannel_Leave(sender As Object, e As System.EventArgs) Handles DataGridChannel.Leave
         ' Grid edits are written to the device when focus leaves the grid.
         If (loading = False) Then
             update_device()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub DataGridChannel_CellMouseLeave(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellMouseLeave(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridChannel.CellMouseLeave
         ' Forces the grid to repaint as soon as the mouse leaves a cell.
         DataGridChannel.Invalidate() 'allows paint event to execute quicker
     End Sub
-    Private Sub SetID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetID.Click
         Dim now As DateTime = DateTime.Now
         Dim baseDate As DateTime = New DateTime(2015, 1, 14) 'base date, no device would have been made before this date
 
@@ -257,13 +257,13 @@ Partial Public Class VALNOTRA310ATEX
         Me.Cursor = Cursors.Default 'turn back the cursor
     End Sub
 
-    Private Sub SetSerialNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetSerialNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetSerialNumber.Click
         ' Serial_Number is set before the write is issued.
         Serial_Number = Convert.ToInt64(lblSerialNumber_1.Value)
         write_TX_SerialNumber()
     End Sub
 
-    Private Sub ResetTrim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetTrim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetTrim.Click
         ' Actual and trim points are set equal at 4 and 20 mA, and m and n go back to 1 and 0.
         With loopCurrentTrimPoint
             .lowerActual = 4
@@ -285,7 +285,7 @@ Partial Public Class VALNOTRA310ATEX
         TrimOutLow.Visible = False
         TrimOutHigh.Visible = False
     End Sub
-    Private Sub Trim4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Trim4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trim4mA.Click
         ' The loop current the user measured becomes the lower trim value that set_4mA_Trim sends.
         loopCurrentTrimPoint.lowerTrim = TrimOutLow.Value 'mA of loop is input here by user
         ' Live data is read before the trim command so the displayed values are current.
@@ -299,7 +299,7 @@ Partial Public Class VALNOTRA310ATEX
         TrimOutLow.Visible = False
         TrimOutHigh.Visible = False
     End Sub
-    Private Sub Trim20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Trim20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trim20mA.Click
         ' The loop current the user measured becomes the upper trim value that set_20mA_Trim
         ' sends.
         loopCurrentTrimPoint.upperTrim = TrimOutHigh.Value 'mA of loop is input here by user
@@ -343,17 +343,17 @@ Partial Public Class VALNOTRA310ATEX
         Me.Cursor = Cursors.Default 'turn back the cursor
     End Sub
 
-    Private Sub ToolStripButton1_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(sender As Object, e As System.EventArgs) Handles ToolStripButton1.MouseEnter
         ToolStripButton1.Image = My.Resources.power26_red
     End Sub
 
-    Private Sub ToolStripButton1_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(sender As Object, e As System.EventArgs) Handles ToolStripButton1.MouseLeave
         ToolStripButton1.Image = My.Resources.power26
     End Sub
     ''' <summary>
     ''' Alternates the write icon every 200 ms while the mouse is over the button.
     ''' </summary>
-    Private Sub Timer2_Tick(sender As Object, e As System.EventArgs)
+    Private Sub Timer2_Tick(sender As Object, e As System.EventArgs) Handles Timer2.Tick
         If writeicon = True Then
             ToolStripButtonWrite.Image = My.Resources.download61_blue
         Else
@@ -361,11 +361,11 @@ Partial Public Class VALNOTRA310ATEX
         End If
         writeicon = Not writeicon
     End Sub
-    Private Sub ToolStripButtonWrite_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(sender As Object, e As EventArgs) Handles ToolStripButtonWrite.MouseEnter
         Timer2.Enabled = True
         Timer2.Interval = 200
     End Sub
-    Private Sub ToolStripButtonWrite_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(sender As Object, e As EventArgs) Handles ToolStripButtonWrite.MouseLeave
         ' Stops the blink and restores the plain icon.
         Timer2.Enabled = False
         ToolStripButtonWrite.Image = My.Resources.download61
@@ -373,30 +373,30 @@ Partial Public Class VALNOTRA310ATEX
     ''' <summary>
     ''' Alternates the read icon every 200 ms while the mouse is over the button.
     ''' </summary>
-    Private Sub Timer3_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else : ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
         End If
         readicon = Not readicon
     End Sub
-    Private Sub ToolStripButtonRead_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(sender As Object, e As EventArgs) Handles ToolStripButtonRead.MouseEnter
         Timer3.Enabled = True
         Timer3.Interval = 200
     End Sub
-    Private Sub ToolStripButtonRead_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(sender As Object, e As EventArgs) Handles ToolStripButtonRead.MouseLeave
         ' Stops the blink and restores the plain icon.
         Timer3.Enabled = False
         ToolStripButtonRead.Image = My.Resources.upload36
     End Sub
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(sender As Object, e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(sender As Object, e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         ToolStripButton1WorkingSave.ForeColor = System.Drawing.Color.Black
     End Sub
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(sender As Object, e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' The colour changes only from black to blue, so any other colour set elsewhere is left
         ' alone.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
@@ -405,25 +405,25 @@ Partial Public Class VALNOTRA310ATEX
         End If
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(sender As Object, e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         ' Only a hover blue is turned back to black.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
         Else
         End If
     End Sub
-    Private Sub Help_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub Help_MouseEnter(sender As Object, e As System.EventArgs) Handles Help.MouseEnter
         Help.Image = My.Resources.question3blue
     End Sub
 
-    Private Sub Help_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub Help_MouseLeave(sender As Object, e As System.EventArgs) Handles Help.MouseLeave
         Help.Image = My.Resources.question3
     End Sub
 
     ''' <summary>
     ''' Swaps between two icon frames every tick, 200 ms while the warning is shown.
     ''' </summary>
-    Private Sub Timer5_Tick(sender As Object, e As System.EventArgs)
+    Private Sub Timer5_Tick(sender As Object, e As System.EventArgs) Handles Timer5.Tick
         If sync = True Then
             Warning.Image = My.Resources.synchronization5_red
         Else
@@ -442,16 +442,16 @@ Partial Public Class VALNOTRA310ATEX
             Timer5.Enabled = False
         End If
     End Sub
-    Private Sub ToolStripButtonFileSave_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseEnter(sender As Object, e As EventArgs) Handles ToolStripButtonFileSave.MouseEnter
         ToolStripButtonFileSave.Image = My.Resources.Floppy1_blue
     End Sub
-    Private Sub ToolStripButtonFileSave_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseLeave(sender As Object, e As EventArgs) Handles ToolStripButtonFileSave.MouseLeave
         ToolStripButtonFileSave.Image = My.Resources.Floppy1
     End Sub
-    Private Sub ReadLiveData_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub ReadLiveData_MouseEnter(sender As Object, e As System.EventArgs) Handles ReadLiveData.MouseEnter
         ReadLiveData.Image = My.Resources.teacherreading_red
     End Sub
-    Private Sub ReadLiveData_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub ReadLiveData_MouseLeave(sender As Object, e As System.EventArgs) Handles ReadLiveData.MouseLeave
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
@@ -459,7 +459,7 @@ Partial Public Class VALNOTRA310ATEX
         Dim wizard As New VALNOTRA310ConnectionWizard
         wizard.Show()   'shows connection wizard
     End Sub
-    Private Sub Start_4mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Start_4mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Start_4mA_Trim.Click
         ' Trimming is only offered while the measured loop current HART_PROCESS_DATA(4) is above
         ' 3.8 and at most 4.2 mA.
         If (MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4) <= 4.2 And MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4) > 3.8) = True Then
@@ -487,7 +487,7 @@ Partial Public Class VALNOTRA310ATEX
             MessageBox.Show("Loop outside possible trim range ( > 3.8 mA And < 4.2 mA)")
         End If
     End Sub
-    Private Sub Start_20mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Start_20mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Start_20mA_Trim.Click
         ' Trimming is only offered while the measured loop current is above 19.8 and at most 20.2
         ' mA.
         If (MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4) <= 20.2 And MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4) > 19.8) = True Then
@@ -513,7 +513,7 @@ Partial Public Class VALNOTRA310ATEX
             MessageBox.Show("Loop outside possible trim range ( > 19.8 mA And < 20.2 mA)")
         End If
     End Sub
-    Private Sub ResetCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetCal.Click
 
         ' Nothing is changed unless the user answers Yes.
         Dim resp As String = MsgBox("All cal data will be lost, Continue ?", vbQuestion + vbYesNo, "?")
@@ -550,7 +550,7 @@ Partial Public Class VALNOTRA310ATEX
         cmdReadCal_Click(1, Nothing)    ' now read it to refresh display
         Me.Cursor = Cursors.Default 'turn back the cursor 
     End Sub
-    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
         Timer1.Enabled = False
         Me.Refresh() 'process all events in wait cue
         Me.Cursor = Cursors.WaitCursor 'turn cursor to a wait symbol
@@ -637,7 +637,7 @@ ErrorHandler:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default 'turn back the cursor
     End Sub
-    Private Sub mA_value_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub mA_value_TextChanged(sender As Object, e As System.EventArgs) Handles mA_value.TextChanged
 
     End Sub
 
@@ -676,7 +676,7 @@ ErrorHandler:
     End Sub
 
 
-    Private Sub ReadRefreshTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub ReadRefreshTimer_Tick(sender As Object, e As EventArgs) Handles ReadRefreshTimer.Tick
         ' A tick handled after the timer was switched off does nothing.
         If ReadRefreshTimer.Enabled = True Then
             ReadLiveData_Click(sender, New System.EventArgs)

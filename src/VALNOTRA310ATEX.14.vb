@@ -1,7 +1,7 @@
 Partial Public Class VALNOTRA310ATEX
     Inherits System.Windows.Forms.Form
 
-    Private Sub ButtonAutoRead_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonAutoRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonAutoRead.Click
         ' autoReadVis records whether auto read is on. Each click switches it and shows or hides
         ' the rate controls to match.
         If autoReadVis = False Then
@@ -109,20 +109,20 @@ Partial Public Class VALNOTRA310ATEX
         End If
     End Sub
 
-    Private Sub ButtonMiniusSeconds_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonMiniusSeconds_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMiniusSeconds.Click
         ' This may step below 1, and AutoRead then clamps it back to 1.
         autoReadSecState = autoReadSecState - 1
         Debug.Print(autoReadSecState)
         AutoRead()
     End Sub
 
-    Private Sub ButtonPlusSeconds_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPlusSeconds_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPlusSeconds.Click
         ' This may step above 15, and AutoRead then clamps it back to 15.
         autoReadSecState = autoReadSecState + 1
         AutoRead()
     End Sub
 
-    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
 
 
         If e.ColumnIndex = 0 Then
@@ -189,7 +189,7 @@ Partial Public Class VALNOTRA310ATEX
         PVLow.Maximum = MaxValProfile
     End Sub
 
-    Private Sub RadVALNOTRA210X_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RadVALNOTRA210X_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadVALNOTRA210X.Click
         Dim pass As String
         pass = CStr(MsgBox("Are you sure you wish to set the identity as a VALNOTRA210X ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?"))
         ' 7 is the No result of MsgBox. Any other answer goes on to write the identity.
@@ -203,7 +203,7 @@ Partial Public Class VALNOTRA310ATEX
         hart_device_block_comms.Command_WRITE_HART_CAL_DATA(stuff.dserial, 1, 6272)
         Cursor = Cursors.Default
     End Sub
-    Private Sub RadVALNOTRA310X_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RadVALNOTRA310X_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadVALNOTRA310X.Click
         Dim pass As String
         pass = CStr(MsgBox("Are you sure you wish to set the identity as a VALNOTRA310X ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?"))
         If pass = 7 Then
@@ -216,7 +216,7 @@ Partial Public Class VALNOTRA310ATEX
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub CheckBoxNamur43_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxNamur43_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxNamur43.CheckedChanged
         ' This skips changes that happen while the form is loading, so setting the box during load
         ' does not alter hart_int(10).
         If stuff.loading = True Then

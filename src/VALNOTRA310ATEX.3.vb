@@ -7,7 +7,7 @@ Partial Public Class VALNOTRA310ATEX
 
     Public WithEvents textCal50R As System.Windows.Forms.TextBox
 
-    Private Sub cmdReadCal_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdReadCal_Click(sender As System.Object, e As System.EventArgs) Handles cmdReadCal.Click
         On Error GoTo e1
         ' Timer1 is stopped while the device is being addressed, and every exit path turns it back
         ' on. A new exit must do the same or the timer stays off.
@@ -67,7 +67,7 @@ e1:
 
     End Sub
 
-    Private Sub ButtonFactoryReset_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonFactoryReset_Click(sender As System.Object, e As System.EventArgs) Handles ButtonFactoryReset.Click
 
         Dim ErrorFlag As Boolean
 
@@ -111,7 +111,7 @@ error_handler:
         Exit Sub
 
     End Sub
-    Private Sub ButtonCalResistance_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCalResistance_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCalResistance.Click
         ' These four buttons run input points 0 to 3.
         ButtonCal50R.Visible = True  'rtd 4 wire
         ButtonCal500R.Visible = True
@@ -134,7 +134,7 @@ error_handler:
         MessageBox.Show("Please ensure " & VALNOTRA310X_MODEL & " is wired with a 4 wire RTD")
     End Sub
 
-    Private Sub ButtonCalmV_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCalmV_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCalmV.Click
 
         ButtonCal50R.Visible = False
         ButtonCal500R.Visible = False
@@ -145,7 +145,7 @@ error_handler:
         ButtonCal0mV.Visible = True
         ButtonCal1000mV.Visible = True
     End Sub
-    Private Sub ButtonCal50R_Click(sender As Object, e As System.EventArgs)
+    Private Sub ButtonCal50R_Click(sender As Object, e As System.EventArgs) Handles ButtonCal50R.Click
         'calibrate sensor as configured ! not already done in update_hart_data
         On Error GoTo e1
         Timer1.Enabled = False
@@ -178,7 +178,7 @@ e1:
 
     End Sub
 
-    Private Sub ButtonCal500R_Click(sender As Object, e As System.EventArgs)
+    Private Sub ButtonCal500R_Click(sender As Object, e As System.EventArgs) Handles ButtonCal500R.Click
         'calibrate sensor as configured ! not already done in update_hart_data
         On Error GoTo e1
         Timer1.Enabled = False
@@ -206,7 +206,7 @@ e1:
         Resume Next
 
     End Sub
-    Private Sub ButtonCal2000R_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal2000R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal2000R.Click
         'calibrate sensor as configured ! not already done in update_hart_data
         On Error GoTo e1
         Timer1.Enabled = False
@@ -234,7 +234,7 @@ e1:
         Resume Next
 
     End Sub
-    Private Sub ButtonCal10000R_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal10000R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal10000R.Click
         'calibrate sensor as configured ! not already done in update_hart_data
         On Error GoTo e1
         Timer1.Enabled = False
@@ -261,7 +261,7 @@ e1:
         Resume Next
 
     End Sub
-    Private Sub ButtonCal0mV_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal0mV_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal0mV.Click
         'calibrate sensor as configured ! not already done in update_hart_data
         On Error GoTo e1
         Timer1.Enabled = False
@@ -289,7 +289,7 @@ e1:
 
     End Sub
 
-    Private Sub ButtonCal200mV_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal200mV_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal200mV.Click
         'calibrate sensor as configured ! not already done in update_hart_data
         On Error GoTo e1
         Timer1.Enabled = False
@@ -317,12 +317,12 @@ e1:
 
     End Sub
 
-    Private Sub ExitCal_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ExitCal_Click(sender As System.Object, e As System.EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
 
 
-    Private Sub ButtonCal4_0mA_1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal4_0mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal4_0mA_1.Click
         On Error GoTo e1
         Timer1.Enabled = False
 
@@ -367,7 +367,7 @@ e1:
     End Sub
 
 
-    Private Sub ButtonCal20_0mA_1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal20_0mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal20_0mA_1.Click
         On Error GoTo e1
         Timer1.Enabled = False
 
@@ -606,7 +606,7 @@ e1:
     ''' <summary>
     ''' Reads the whole setup in a fixed order; the first failing step stops the read.
     ''' </summary>
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         Timer1.Enabled = False
         TextboxTag.Focus()
         Me.Refresh()
@@ -650,7 +650,7 @@ READ_ERROR:
     ''' <summary>
     ''' Writes the editor to the device, the same blocks and addresses as the read.
     ''' </summary>
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         Timer1.Enabled = False
         TextboxTag.Focus()
         Me.Refresh()

@@ -442,7 +442,7 @@ Partial Public Class VALNOTRA310ATEX
     ''' Each of these handlers marks an unsaved edit only when loading is False, so values filled in
     ''' by config_to_editor do not count.
     ''' </summary>
-    Private Sub TextboxTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextboxTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxTag.TextChanged
         If loading = False Then
             Warning.Visible = True
         End If
@@ -454,43 +454,43 @@ Partial Public Class VALNOTRA310ATEX
         End If
     End Sub
 
-    Private Sub TextboxDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextboxDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxDescription.TextChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub TagDateDay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDateDay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateDay.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub TagDatemonth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDatemonth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDatemonth.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub TagDateyear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDateyear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateyear.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub TextBoxLongTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxLongTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxLongTag.TextChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub FinalAssyNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FinalAssyNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinalAssyNumber.ValueChanged
         If loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub TextBoxMessage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxMessage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxMessage.TextChanged
         If loading = False Then
             Warning.Visible = True
         End If
@@ -651,11 +651,11 @@ Partial Public Class VALNOTRA310ATEX
     ''' The header click rebuilds the table and sorts it again by input ascending, so no other sort
     ''' order stays in place.
     ''' </summary>
-    Private Sub DataGridChannel_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridChannel_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridChannel.ColumnHeaderMouseClick
         Draw_X_Y_Grid_1()
     End Sub
 
-    Private Sub DataGridChannel_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+    Private Sub DataGridChannel_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridChannel.RowPostPaint
         Using _brush As System.Drawing.SolidBrush = New System.Drawing.SolidBrush(DataGridChannel.RowHeadersDefaultCellStyle.ForeColor)
             ' 1.ToString gives "1", and VB adds it to RowIndex as a number, so row index 0 is
             ' drawn as 1.

@@ -147,7 +147,7 @@ Partial Public Class VALNOTRA310ATEX
 
     End Sub
 
-    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         If loading Then Exit Sub
         ' The segment count goes straight into the configuration. Warning stays shown until a trim
         ' Leave handler applies the data and hides it.
@@ -156,7 +156,7 @@ Partial Public Class VALNOTRA310ATEX
         Warning.Visible = True
     End Sub
 
-    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboPVUnits.SelectedIndexChanged
         If loading Then Exit Sub
         HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
 
@@ -168,7 +168,7 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
 #Region "new sensor selection "
-    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim special As New specialfolder
         ' Any failing statement is skipped and execution continues with the next one, so a failed
         ' XML load still reaches the range copy and the device write below.
@@ -366,7 +366,7 @@ Partial Public Class VALNOTRA310ATEX
 
 #Region "Predefined profiles"
 
-    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegC.Click
         If loading Then Exit Sub
         ' Using the same range in and out gives a one-to-one Celsius profile.
         ProfileOutLo.Value = ProfileInLo.Value
@@ -381,7 +381,7 @@ Partial Public Class VALNOTRA310ATEX
         PVLow_ValueChanged((sender), New System.EventArgs)      'update graphics
         PVHigh_ValueChanged((sender), New System.EventArgs)
     End Sub
-    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegF.Click
 
         If loading Then Exit Sub
 
@@ -401,7 +401,7 @@ Partial Public Class VALNOTRA310ATEX
 
     End Sub
 
-    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2K.Click
 
         If loading Then Exit Sub
 
@@ -416,7 +416,7 @@ Partial Public Class VALNOTRA310ATEX
         PVLow_ValueChanged((sender), New System.EventArgs)      'update graphics
         PVHigh_ValueChanged((sender), New System.EventArgs)
     End Sub
-    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegR.Click
 
         If loading Then Exit Sub
 
@@ -453,7 +453,7 @@ Partial Public Class VALNOTRA310ATEX
         End If
     End Sub
 
-    Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_RTD_Type.CheckedChanged
         If loading Then Exit Sub
         If Select_RTD_Type.Checked = True Then
             cboRTD.Visible = True
@@ -470,30 +470,30 @@ Partial Public Class VALNOTRA310ATEX
 
     End Sub
 
-    Private Sub TrimOutLow_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutLow_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrimOutLow.Leave
         If loading Then Exit Sub
         ' Leaving a trim field applies the change and clears the warning raised by ValueChanged.
         update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub TrimOutLow_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutLow_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrimOutLow.ValueChanged
         If loading = True Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub TrimOutHigh_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutHigh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrimOutHigh.Leave
         If loading Then Exit Sub
 
         update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub TrimOutHigh_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutHigh_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrimOutHigh.ValueChanged
         If loading = True Then Exit Sub
         Warning.Visible = True
     End Sub
-    Private Sub DataGridChannel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellContentClick
         Warning.Visible = True
     End Sub
 

@@ -139,7 +139,7 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub PresetOutputcheckBox_CheckedChanged_1(ByVal sender As System.Object, _
-       ByVal e As System.EventArgs)
+       ByVal e As System.EventArgs) Handles PresetOutputcheckBox.CheckedChanged
         If loading = True Then Exit Sub
         If PresetOutputcheckBox.Checked = True Then
             Panel_Loop_Range.Visible = False
@@ -156,7 +156,7 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub PresetOutputValue_Leave(ByVal sender As System.Object, _
- ByVal e As System.EventArgs)
+ ByVal e As System.EventArgs) Handles PresetOutputValue.Leave
         If loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
@@ -167,7 +167,7 @@ Partial Public Class VALNOTRA310ATEX
     ''' and the warning is then hidden.
     ''' </summary>
     Private Sub PresetOutputValue_ValueChanged(ByVal sender As System.Object, _
-       ByVal e As System.EventArgs)
+       ByVal e As System.EventArgs) Handles PresetOutputValue.ValueChanged
         If loading = True Then Exit Sub
         Warning.Visible = True
     End Sub
@@ -186,40 +186,40 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub MinLoopCurrent_Leave(ByVal sender As System.Object, _
-    ByVal e As System.EventArgs)
+    ByVal e As System.EventArgs) Handles MinLoopCurrent.Leave
         If loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
     End Sub
 
     Private Sub MinLoopCurrent_ValueChanged(ByVal sender As System.Object, _
-       ByVal e As System.EventArgs)
+       ByVal e As System.EventArgs) Handles MinLoopCurrent.ValueChanged
         If loading = True Then Exit Sub
         Warning.Visible = True
     End Sub
 
     Private Sub MaxLoopCurrent_Leave(ByVal sender As System.Object, _
- ByVal e As System.EventArgs)
+ ByVal e As System.EventArgs) Handles MaxLoopCurrent.Leave
         If loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
     End Sub
 
     Private Sub MaxLoopCurrent_ValueChanged(ByVal sender As System.Object, _
-       ByVal e As System.EventArgs)
+       ByVal e As System.EventArgs) Handles MaxLoopCurrent.ValueChanged
         If loading = True Then Exit Sub
         Warning.Visible = True
     End Sub
 
     Private Sub PVLow_Leave(ByVal sender As System.Object, _
-  ByVal e As System.EventArgs)
+  ByVal e As System.EventArgs) Handles PVLow.Leave
         If loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
     End Sub
 
     Private Sub PVLow_ValueChanged(ByVal sender As System.Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles PVLow.ValueChanged
         Dim row As DataGridViewRow
         If loading = False Then
             ' The allowed range for both limits follows the scaling mode. With scaling off it is
@@ -279,14 +279,14 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub PVHigh_Leave(ByVal sender As System.Object, _
-   ByVal e As System.EventArgs)
+   ByVal e As System.EventArgs) Handles PVHigh.Leave
         If loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
     End Sub
 
     Private Sub PVHigh_ValueChanged(ByVal sender As System.Object, _
-       ByVal e As System.EventArgs)
+       ByVal e As System.EventArgs) Handles PVHigh.ValueChanged
         Dim row As DataGridViewRow
         If loading = False Then
             If ScaleOff.Checked = True Then
@@ -377,7 +377,7 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub filter_ValueChanged(ByVal sender As System.Object, _
-   ByVal e As System.EventArgs)
+   ByVal e As System.EventArgs) Handles filter.ValueChanged
         If loading = True Then Exit Sub
         update_hart_data()
     End Sub
@@ -396,7 +396,7 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub DataGridChannel_CellValueChanged(ByVal sender As Object, _
-    ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellValueChanged
 
     End Sub
 
@@ -447,7 +447,7 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub filter_Leave(ByVal sender As System.Object, _
-   ByVal e As System.EventArgs)
+   ByVal e As System.EventArgs) Handles filter.Leave
         If loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
@@ -460,7 +460,7 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, _
-          ByVal e As System.EventArgs)
+          ByVal e As System.EventArgs) Handles ButtonReadHistory.Click
         ' Any runtime error in this handler shows the calibration message. Resume Next then
         ' carries on with the statement after the one that failed, so the remaining fields are
         ' still filled and the normal exit is still reached.

@@ -8,7 +8,7 @@ Partial Public Class VALNOTRA310ATEX
 
     ' Chart data
 
-    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadLog.Click
 
         On Error GoTo handler
 
@@ -81,7 +81,7 @@ handler:
     End Sub
 
 
-    Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearLoggedData.Click
 
         On Error GoTo handler
 
@@ -189,7 +189,7 @@ handler:
     End Sub
 
 
-    Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPollingAddress.ValueChanged
 
         If loading = False Then
 
@@ -323,7 +323,7 @@ handler:
     End Sub
 
 
-    Private Sub WriteProtect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteProtect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteProtect.CheckedChanged
 
         If loading = False Then
 
@@ -361,7 +361,7 @@ handler:
     End Sub
 
 
-    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetOperationData.Click
 
 
         Timer1.Enabled = False
@@ -392,7 +392,7 @@ handler:
 
     End Sub
 
-    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetCalDate.Click
 
         Dim cal_date As String
 
@@ -631,7 +631,7 @@ handler:
 
     End Sub
 
-    Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal1000mV.Click
 
         On Error GoTo handler
 
@@ -674,7 +674,7 @@ handler:
     End Sub
 
 
-    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegFunits.Click
         If loading = False Then
             ' NumericUpDown.Value throws if the scaled value is outside its Minimum or Maximum. An
             ' input of 100 gives 180.
@@ -692,7 +692,7 @@ handler:
         End If
     End Sub
 
-    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegRunit.Click
 
         If loading = False Then
             ProfileOutLo.Value = ProfileInLo.Value * 1.8

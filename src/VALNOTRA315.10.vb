@@ -4,7 +4,7 @@ Option Explicit On
 Partial Public Class VALNOTRA315
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveAllDataToPC_Click(sender As Object, e As System.EventArgs)
+    Private Sub SaveAllDataToPC_Click(sender As Object, e As System.EventArgs) Handles SaveAllDataToPC.Click
 
         Dim folderHelper As New specialfolder
         Dim message As String = "Save Transducer Data to file?"
@@ -196,32 +196,32 @@ Partial Public Class VALNOTRA315
         End Try
     End Sub
 
-    Private Sub LblCalDate_TextChanged(sender As Object, e As EventArgs)
+    Private Sub LblCalDate_TextChanged(sender As Object, e As EventArgs) Handles LblCalDate.TextChanged
 
     End Sub
 
     ''' <summary>
     ''' cal_by is set on both events, so the report always takes the box's latest text.
     ''' </summary>
-    Private Sub txtCalBy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCalBy.LostFocus
         cal_by = txtCalBy.Text
     End Sub
 
-    Private Sub txtCalBy_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCalBy.TextChanged
         cal_by = txtCalBy.Text
     End Sub
-    Private Sub txtCalCertNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.LostFocus
         calibration_cert = txtCalCertNumber.Text
     End Sub
     ''' <summary>
     ''' calibration_cert follows the box on every edit, for the same reason as cal_by.
     ''' </summary>
-    Private Sub txtCalCertNumber_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.TextChanged
         calibration_cert = txtCalCertNumber.Text
     End Sub
 
 
-    Private Sub ScaleOff_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ScaleOff_CheckedChanged(sender As Object, e As EventArgs) Handles ScaleOff.CheckedChanged
         Dim msg As String
         If stuff.loading = False Then
             ' The prompt appears only when leaving profile mode, because only that mode holds
@@ -265,7 +265,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ScaleOn_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ScaleOn_CheckedChanged(sender As Object, e As EventArgs) Handles ScaleOn.CheckedChanged
         Dim msg As String
         If stuff.loading = False Then
             If process_mode = 2 Then
@@ -309,7 +309,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ScalieProfileOn_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ScalieProfileOn_CheckedChanged(sender As Object, e As EventArgs) Handles ScalieProfileOn.CheckedChanged
         If stuff.loading = False Then
             If ScalieProfileOn.Checked = True Then
                 process_mode = 2

@@ -134,7 +134,7 @@ Partial Public Class VALNOTRA315
         AutoRead()
     End Sub
 
-    Private Sub DataGridChannel_Validating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridChannel_Validating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
 
         ' Column 0 holds signal values. They are range-checked against profile_in_min and
         ' profile_in_max only while gridLoad is False, so rows filled programmatically skip that
@@ -201,11 +201,11 @@ Partial Public Class VALNOTRA315
         PVLow.Maximum = MaxValProfile
     End Sub
 
-    Private Sub Panel4_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel4_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles Panel4.Paint
 
     End Sub
 
-    Private Sub CheckBoxNamur43_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBoxNamur43_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBoxNamur43.CheckedChanged
         ' While loading is True, the checkbox change leaves hart_int(10) untouched. Otherwise
         ' index 10 is set to 1 when checked and 0 when unchecked.
         If loading = False Then

@@ -272,7 +272,7 @@ skip2:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
     Private Sub ButtonCal4_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal4_0mA_1.Click
@@ -350,7 +350,7 @@ skip2:
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub RadioButton2Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2Wire.CheckedChanged
         ' During loading the radio buttons change without pushing any data out.
         If loading = False Then
             ' These codes must match the ones set in editor_to_config.
@@ -536,7 +536,7 @@ skip2:
     ''' <summary>
     ''' Reads the whole setup in a fixed order; the first failing step stops the read.
     ''' </summary>
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         Timer1.Enabled = False
         TextboxTag.Focus()
         Me.Refresh()
@@ -580,7 +580,7 @@ READ_ERROR:
     ''' <summary>
     ''' Writes the editor to the device, the same blocks and addresses as the read.
     ''' </summary>
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         Timer1.Enabled = False
         TextboxTag.Focus()
         Me.Refresh()

@@ -481,31 +481,31 @@ Partial Public Class VALNOTRA315
     ''' <summary>
     ''' Field handlers flag an unsaved edit only for user changes, not while the form is loading.
     ''' </summary>
-    Private Sub TextboxTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextboxTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxTag.TextChanged
         If stuff.loading = False Then Warning.Visible = True
     End Sub
     Private Sub cboPollingAddress_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If stuff.loading = False Then Warning.Visible = True
     End Sub
-    Private Sub TextboxDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextboxDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxDescription.TextChanged
         If stuff.loading = False Then Warning.Visible = True
     End Sub
-    Private Sub TagDateDay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDateDay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateDay.ValueChanged
         If stuff.loading = False Then Warning.Visible = True
     End Sub
-    Private Sub TagDatemonth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDatemonth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDatemonth.ValueChanged
         If stuff.loading = False Then Warning.Visible = True
     End Sub
-    Private Sub TagDateyear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TagDateyear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateyear.ValueChanged
         If stuff.loading = False Then Warning.Visible = True
     End Sub
-    Private Sub TextBoxLongTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxLongTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxLongTag.TextChanged
         If stuff.loading = False Then Warning.Visible = True
     End Sub
-    Private Sub FinalAssyNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FinalAssyNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinalAssyNumber.ValueChanged
         If stuff.loading = False Then Warning.Visible = True
     End Sub
-    Private Sub TextBoxMessage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxMessage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxMessage.TextChanged
         If stuff.loading = False Then Warning.Visible = True
     End Sub
     ''' <summary>
@@ -655,10 +655,10 @@ Partial Public Class VALNOTRA315
     ''' <summary>
     ''' Clicking any header rebuilds the table, so the order always goes back to ascending input.
     ''' </summary>
-    Private Sub DataGridChannel_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridChannel_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridChannel.ColumnHeaderMouseClick
         Draw_X_Y_Grid_1()
     End Sub
-    Private Sub DataGridChannel_RowPostPaint(ByVal sender As Object, ByVal e As DataGridViewRowPostPaintEventArgs)
+    Private Sub DataGridChannel_RowPostPaint(ByVal sender As Object, ByVal e As DataGridViewRowPostPaintEventArgs) Handles DataGridChannel.RowPostPaint
 
         Using b As New SolidBrush(DataGridChannel.RowHeadersDefaultCellStyle.ForeColor)
             ' Draws a 1-based row number in the row header, so row index 0 shows 1, offset 20 by 4

@@ -117,7 +117,7 @@ Partial Public Class VALNOTRA315
         PV_units = Convert_to_PV_units(index)
     End Sub
 
-    Private Sub segments_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub segments_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         If loading = True Then Exit Sub
         ' Convert.ToInt32 rounds a Decimal to the nearest integer, with halves going to the even
         ' number.
@@ -127,7 +127,7 @@ Partial Public Class VALNOTRA315
         Warning.Visible = True
     End Sub
 
-    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboPVUnits.SelectedIndexChanged
         If loading Then Exit Sub
         HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
         ' The profile is rebuilt for the new unit and sent to the device before the editor is
@@ -137,7 +137,7 @@ Partial Public Class VALNOTRA315
         config_to_editor()
     End Sub
 
-    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim loadname As String
         Dim Supplier_data_folder As New specialfolder
         ' Any error, including a missing or unreadable curve file, does not stop this handler. The
@@ -252,7 +252,7 @@ Partial Public Class VALNOTRA315
     ''' This works the same way as the RTD handler but for thermocouple curves. Index 13 opens an
     ''' extended curve file, and errors likewise do not stop the handler.
     ''' </summary>
-    Private Sub cboTC_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboTC_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTC.SelectedIndexChanged
         Dim loadname As String
         Dim Supplier_data_folder As New specialfolder
         On Error Resume Next
@@ -361,7 +361,7 @@ Partial Public Class VALNOTRA315
         loading = False
     End Sub
 
-    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegC.Click
         If loading = True Then Exit Sub
         ' The output range equals the input range, so the profile gain is 1.
         ProfileOutLo.Value = ProfileInLo.Value
@@ -379,7 +379,7 @@ Partial Public Class VALNOTRA315
         PVHigh_ValueChanged(sender, New System.EventArgs)
     End Sub
 
-    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegF.Click
         If loading = True Then Exit Sub
         ' For example, -50 °C gives -58 and 100 °C gives 212. A result outside the control's
         ' Minimum or Maximum makes the Value setter throw.
@@ -394,7 +394,7 @@ Partial Public Class VALNOTRA315
         PVHigh_ValueChanged(sender, New System.EventArgs)
     End Sub
 
-    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2K.Click
         If loading = True Then Exit Sub
         ' For example, 0 °C gives 273.15. The Double result is converted back to Decimal when it
         ' is assigned.
@@ -409,7 +409,7 @@ Partial Public Class VALNOTRA315
         PVHigh_ValueChanged(sender, New System.EventArgs)
     End Sub
 
-    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegR.Click
         If loading = True Then Exit Sub
         ' For example, 0 °C gives 491.67 and 100 °C gives 671.67.
         ProfileOutLo.Value = (Convert.ToDouble(ProfileInLo.Value) + 273.15) * 9 / 5
@@ -427,7 +427,7 @@ Partial Public Class VALNOTRA315
     Dim MinValProfile As Double = 0
     Dim MaxValProfile As Double = 100
 
-    Private Sub CboSelectSensor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CboSelectSensor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboSelectSensor.SelectedIndexChanged
         If loading = False Then
             ' A new sensor type turns scaling off, so an old profile is not applied to a different
             ' sensor.
@@ -446,7 +446,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Select_RTD_Type.CheckedChanged
         If loading Then Exit Sub
         If Select_RTD_Type.Checked = True Then
             cboRTD.Visible = True
@@ -455,7 +455,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub Select_TC_Type_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Select_TC_Type_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Select_TC_Type.CheckedChanged
         If loading Then Exit Sub
         If Select_TC_Type.Checked = True Then
             cboTC.Visible = True
@@ -464,7 +464,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub TrimOutLow_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutLow_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrimOutLow.Leave
 
         ' Leaving the field sends the trim to the device and clears the pending change warning
         ' that ValueChanged raised.
@@ -473,23 +473,23 @@ Partial Public Class VALNOTRA315
         Warning.Visible = False
     End Sub
 
-    Private Sub TrimOutLow_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutLow_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrimOutLow.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub TrimOutHigh_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutHigh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrimOutHigh.Leave
         If loading Then Exit Sub
         update_hart_data()
         Warning.Visible = False
     End Sub
 
-    Private Sub TrimOutHigh_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutHigh_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrimOutHigh.ValueChanged
         If loading Then Exit Sub
         Warning.Visible = True
     End Sub
 
-    Private Sub DataGridChannel_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellContentClick
         Warning.Visible = True
     End Sub
 

@@ -93,7 +93,7 @@ Partial Public Class VALNOTRA315
     ''' output-range label is shown only if scaling is off. Both the HART data and the device are
     ''' then updated.
     ''' </summary>
-    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetInput.CheckedChanged
         If Not loading Then
             If PresetInput.Checked Then
                 PanelSensorConfig.Visible = False
@@ -126,7 +126,7 @@ Partial Public Class VALNOTRA315
     ''' Checking one CJ radio button unchecks the other, so both handlers run and each sends the
     ''' configuration.
     ''' </summary>
-    Private Sub RadioButtonCJAuto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonCJAuto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonCJAuto.CheckedChanged
         If Not loading Then
             If RadioButtonCJAuto.Checked Then
                 FixedCJ_value.Visible = False
@@ -137,7 +137,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub RadioButtonCJFixed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonCJFixed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonCJFixed.CheckedChanged
         If Not loading Then
             If RadioButtonCJFixed.Checked Then
                 FixedCJ_value.Visible = True
@@ -151,7 +151,7 @@ Partial Public Class VALNOTRA315
     ''' <summary>
     ''' hart_int(0) is set to 1 or 0 for the preset output before the configuration is sent.
     ''' </summary>
-    Private Sub PresetOutputcheckBox_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputcheckBox_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputcheckBox.CheckedChanged
         If Not loading Then
             If PresetOutputcheckBox.Checked Then
                 Panel_Loop_Range.Visible = False
@@ -171,14 +171,14 @@ Partial Public Class VALNOTRA315
     ''' sends the configuration and hides Warning. The device is written only when focus leaves the
     ''' control.
     ''' </summary>
-    Private Sub PresetOutputValue_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputValue_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PresetOutputValue.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub PresetOutputValue_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputValue_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputValue.ValueChanged
         If Not loading Then
             Warning.Visible = True
         End If
@@ -198,33 +198,33 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub MinLoopCurrent_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MinLoopCurrent_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MinLoopCurrent.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub MinLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MinLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinLoopCurrent.ValueChanged
         If Not loading Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub MaxLoopCurrent_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MaxLoopCurrent_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaxLoopCurrent.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub MaxLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaxLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxLoopCurrent.ValueChanged
         If Not loading Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub PVLow_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PVLow_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PVLow.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
@@ -236,7 +236,7 @@ Partial Public Class VALNOTRA315
     ''' Changing Minimum or Maximum clamps Value and can raise ValueChanged again, re-entering this
     ''' handler.
     ''' </summary>
-    Private Sub PVLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVLow.ValueChanged
         If Not loading Then
             If ScaleOff.Checked Then
                 PVLow.Minimum = profile_in_min
@@ -289,14 +289,14 @@ Partial Public Class VALNOTRA315
 
     End Sub
 
-    Private Sub PVHigh_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PVHigh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PVHigh.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub PVHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVHigh.ValueChanged
         If Not loading Then
             If ScaleOff.Checked Then
                 PVLow.Minimum = profile_in_min
@@ -344,65 +344,65 @@ Partial Public Class VALNOTRA315
         Warning.Visible = True
     End Sub
 
-    Private Sub SensorOffset_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorOffset.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub SensorOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset.ValueChanged
         If Not loading Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub SensorOffset_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorOffset_2.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub SensorOffset_2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset_2.ValueChanged
         If Not loading Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub Setpoint_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Setpoint_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Setpoint.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub Setpoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Setpoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Setpoint.ValueChanged
         If Not loading Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub filter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub filter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filter.ValueChanged
         If Not loading Then
             update_hart_data()
         End If
     End Sub
 
-    Private Sub FixedCJ_value_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FixedCJ_value_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles FixedCJ_value.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub FixedCJ_value_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FixedCJ_value_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FixedCJ_value.ValueChanged
         If Not loading Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub DataGridChannel_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellValueChanged
 
     End Sub
 
@@ -461,7 +461,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub filter_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub filter_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles filter.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
@@ -474,7 +474,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadHistory.Click
 
 
         Dim ft As FT_ERRORS

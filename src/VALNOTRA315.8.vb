@@ -35,7 +35,7 @@ Partial Public Class VALNOTRA315
     ''' Reads the device's 150-entry circular log, unpacks it into the log_* arrays and hands over
     ''' to get_chart for charting and the optional save.
     ''' </summary>
-    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadLog.Click
         ' Resume Next in the handler carries on at the statement after the one that failed, so the
         ' rest of the routine still runs after the message.
         On Error GoTo error_handler
@@ -99,7 +99,7 @@ error_handler:
     ''' Sends the selected log period to the device after a Yes/No confirmation; No leaves the
     ''' device untouched.
     ''' </summary>
-    Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearLoggedData.Click
 
         On Error GoTo error_handler
         Timer1.Enabled = False
@@ -171,20 +171,20 @@ error_handler:
     ''' Leaving the field writes the HART data and clears the unsaved-changes warning. The
     ''' ValueChanged handlers below only raise it. While loading is set, no handler reacts.
     ''' </summary>
-    Private Sub SensorA_Fail_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorA_Fail_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorA_Fail.Leave
         If (loading = False) Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub SensorA_Fail_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorA_Fail_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorA_Fail.ValueChanged
         If (loading = False) Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub SensorB_fail_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorB_fail_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorB_fail.Leave
         If (loading = False) Then
             update_hart_data()
             Warning.Visible = False
@@ -192,13 +192,13 @@ error_handler:
 
     End Sub
 
-    Private Sub SensorB_fail_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorB_fail_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorB_fail.ValueChanged
         If (loading = False) Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPollingAddress.ValueChanged
         'This is just collecting the data
         If (loading = False) Then
             Warning.Visible = True
@@ -322,7 +322,7 @@ error_handler:
 
     End Sub
 
-    Private Sub WriteProtect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteProtect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteProtect.CheckedChanged
 
         If (loading = False) Then
             'Something has changed
@@ -349,7 +349,7 @@ error_handler:
 
     End Sub
 
-    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetOperationData.Click
 
 
         Timer1.Enabled = False
@@ -376,7 +376,7 @@ error_handler:
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetCalDate.Click
 
 
         Timer1.Enabled = False
@@ -626,7 +626,7 @@ error_handler:
 
 
 
-    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegFunits.Click
         If (loading = False) Then
 
             ' Assigning a value outside a NumericUpDown's Minimum..Maximum throws
@@ -645,7 +645,7 @@ error_handler:
         End If
     End Sub
 
-    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegRunit.Click
         If (loading = False) Then
 
             ProfileOutLo.Value = CDbl(ProfileInLo.Value) * 1.8

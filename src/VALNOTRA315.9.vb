@@ -121,7 +121,7 @@ errhand:
     End Sub
 
 
-    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCal.Click
 
         Dim test_string As String
         Dim fso As specialfolder = New specialfolder
@@ -191,7 +191,7 @@ error1:
         Resume Next
     End Sub
 
-    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
 
         Dim test_string As String
         Dim fso As specialfolder = New specialfolder

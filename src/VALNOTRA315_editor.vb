@@ -10,7 +10,7 @@ Partial Public Class VALNOTRA315
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------
     '*******     PROFILE Custon configuration
 
-    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.Leave
         ' Leave commits the edit: the profile is recalculated and sent, then the pending-change
         ' Warning is hidden. The ValueChanged handlers only validate and show Warning.
         If loading = False Then
@@ -20,7 +20,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.ValueChanged
         If loading = False Then
             ' The limits are reapplied on every change: the input is held to
             ' profile_in_min..profile_in_max, and the output may range over ±1,000,000,000.
@@ -52,7 +52,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.Leave
         If loading = False Then
             calculate_lin_profile()
             update_device()
@@ -60,7 +60,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.ValueChanged
         If loading = False Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -87,7 +87,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.Leave
         If loading = False Then
             calculate_lin_profile()
             update_device()
@@ -95,7 +95,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.ValueChanged
         If loading = False Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -136,7 +136,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.Leave
         If loading = False Then
             calculate_lin_profile()
             update_device()
@@ -144,7 +144,7 @@ Partial Public Class VALNOTRA315
         End If
     End Sub
 
-    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.ValueChanged
         If loading = False Then
             ProfileInLo.Minimum = profile_in_min
             ProfileInLo.Maximum = profile_in_max
@@ -184,18 +184,18 @@ Partial Public Class VALNOTRA315
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------
     '*******     Editor calibration
-    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridChannel.Leave
         If loading = False Then
             update_device()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellMouseLeave
         DataGridChannel.Invalidate()
     End Sub
 
-    Private Sub SetID_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetID.Click
         ' The new ID is the count of whole minutes since this fixed start instant, so IDs issued
         ' in different minutes always differ.
         Dim Start_Time As New DateTime(635567904000000000L)
@@ -226,7 +226,7 @@ Partial Public Class VALNOTRA315
 
     End Sub
 
-    Private Sub ReadID_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadID.Click
 
         Timer1.Enabled = False
         Me.Refresh()
@@ -332,14 +332,14 @@ cmdRealCal_error:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub SetSerialNumber_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetSerialNumber_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetSerialNumber.Click
         ' Serial_Number must be set first, because write_TX_SerialNumber sends the global and
         ' takes no argument.
         Serial_Number = Convert.ToInt64(lblSerialNumber_1.Value)
         write_TX_SerialNumber()
     End Sub
 
-    Private Sub ResetTrim_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetTrim_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetTrim.Click
         ' Restores the default points 4/4 and 20/20 with m = 1 and n = 0, writes them, reads them
         ' back, and hides any trim in progress.
         loopCurrentTrimPoint.lowerActual = 4
@@ -358,7 +358,7 @@ cmdRealCal_error:
         TrimOutHigh.Visible = False
     End Sub
 
-    Private Sub Trim4mA_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Trim4mA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Trim4mA.Click
         ' The entered value must be stored before set_4mA_Trim, because the command reads
         ' loopCurrentTrimPoint rather than taking an argument.
         loopCurrentTrimPoint.lowerTrim = TrimOutLow.Value
@@ -373,7 +373,7 @@ cmdRealCal_error:
         TrimOutHigh.Visible = False
     End Sub
 
-    Private Sub Trim20mA_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Trim20mA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Trim20mA.Click
 
         ' Stored before set_20mA_Trim for the same reason as the 4 mA trim.
         loopCurrentTrimPoint.upperTrim = TrimOutHigh.Value
@@ -428,7 +428,7 @@ cmdRealCal_error:
     ''' While the pointer is over the write button, the image alternates every 200 ms. MouseLeave
     ''' stops the timer and restores the static image.
     ''' </summary>
-    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         If writeicon = True Then
             Me.ToolStripButtonWrite.Image = My.Resources.download61_blue
         Else
@@ -449,7 +449,7 @@ cmdRealCal_error:
         Me.ToolStripButtonWrite.Image = My.Resources.download61
     End Sub
 
-    Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         If readicon = True Then
             Me.ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
@@ -476,7 +476,7 @@ cmdRealCal_error:
         Me.ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' The colour is changed only from Black, so a different colour set elsewhere is left as it
         ' is.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
@@ -485,25 +485,25 @@ cmdRealCal_error:
         End If
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             Me.ToolStripButton1WorkingLoad.ForeColor = Color.Black
         Else
         End If
     End Sub
 
-    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseEnter
         Me.Help.Image = My.Resources.question3blue
     End Sub
 
-    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseLeave
         Me.Help.Image = My.Resources.question3
     End Sub
 
     ''' <summary>
     ''' Each 200 ms tick swaps the image, giving a 400 ms blink cycle while Warning is visible.
     ''' </summary>
-    Private Sub Timer5_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         If sync = True Then
             Me.Warning.Image = My.Resources.synchronization5_red
         Else
@@ -547,7 +547,7 @@ cmdRealCal_error:
     End Sub
 
 
-    Private Sub Start_4mA_Trim_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Start_4mA_Trim_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Start_4mA_Trim.Click
         ' HART_PROCESS_DATA(4) is the measured loop current. A trim is started only when it lies
         ' above 3.8 and at or below 4.2.
         If (Convert.ToDouble(MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4)) <= 4.2 AndAlso Convert.ToDouble(MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4)) > 3.8) = True Then
@@ -572,7 +572,7 @@ cmdRealCal_error:
         End If
     End Sub
 
-    Private Sub Start_20mA_Trim_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Start_20mA_Trim_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Start_20mA_Trim.Click
 
         If (Convert.ToDouble(MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4)) <= 20.2 AndAlso Convert.ToDouble(MY_HART_PROCESS_DATA.HART_PROCESS_DATA(4)) > 19.8) = True Then
             If loading = False Then
@@ -596,7 +596,7 @@ cmdRealCal_error:
         End If
     End Sub
 
-    Private Sub ResetCal_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetCal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetCal.Click
         Dim reset_ini_answer As String
         ' 36 is Yes/No buttons plus a question icon. Only No cancels; every other answer
         ' overwrites the calibration.
@@ -637,12 +637,12 @@ cmdRealCal_error:
     End Sub
 
 
-    Private Sub mA_value_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mA_value_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mA_value.TextChanged
 
     End Sub
 
 
-    Private Sub butSenABurnLow_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butSenABurnLow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butSenABurnLow.Click
         ' This is the low sensor-failure preset. It is written to the device at once, so no
         ' pending Warning remains.
         SensorA_Fail.Value = -2000
@@ -652,7 +652,7 @@ cmdRealCal_error:
         End If
     End Sub
 
-    Private Sub butSenABurnHigh_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butSenABurnHigh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butSenABurnHigh.Click
         ' This is the high sensor-failure preset, written at once like the low one.
         SensorA_Fail.Value = 12000
 
@@ -662,7 +662,7 @@ cmdRealCal_error:
         End If
     End Sub
 
-    Private Sub butSenBBurnLow_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butSenBBurnLow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butSenBBurnLow.Click
         SensorB_fail.Value = -2000
 
         If loading = False Then
@@ -671,7 +671,7 @@ cmdRealCal_error:
         End If
     End Sub
 
-    Private Sub butSenBBurnHigh_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butSenBBurnHigh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butSenBBurnHigh.Click
         SensorB_fail.Value = 12000
 
         If loading = False Then
@@ -681,7 +681,7 @@ cmdRealCal_error:
     End Sub
 
 
-    Private Sub ReadRefreshTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadRefreshTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadRefreshTimer.Tick
         ' A tick already queued when the timer is disabled does nothing.
         If ReadRefreshTimer.Enabled = True Then
             ReadLiveData_Click(sender, New System.EventArgs)

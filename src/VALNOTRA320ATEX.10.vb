@@ -5,7 +5,7 @@ Partial Public Class VALNOTRA320ATEX
     ''' Leaving the field pushes the edited values to the device and then hides the unsaved-edit
     ''' warning. While loading is set, the form is being filled in code, so nothing is sent.
     ''' </summary>
-    Private Sub SensorA_Fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorA_Fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorA_Fail.Leave
         If (loading = False) Then
             update_hart_data()
             Warning.Visible = False
@@ -16,20 +16,20 @@ Partial Public Class VALNOTRA320ATEX
     ''' Any change the user makes flags unsaved edits. The flag stays until a Leave handler sends
     ''' the data.
     ''' </summary>
-    Private Sub SensorA_Fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorA_Fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorA_Fail.ValueChanged
         If (loading = False) Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub SensorB_fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorB_fail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorB_fail.Leave
         If (loading = False) Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
 
-    Private Sub SensorB_fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorB_fail_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorB_fail.ValueChanged
         If (loading = False) Then
             Warning.Visible = True
         End If
@@ -40,7 +40,7 @@ Partial Public Class VALNOTRA320ATEX
     ''' itself. Any other address clears that bit and polls at the address plus 256 (address 5 polls
     ''' as 261). Both branches also show the unsaved-edit warning.
     ''' </summary>
-    Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPollingAddress.ValueChanged
         If (Not stuff.loading) Then
             Warning.Visible = True
             If cboPollingAddress.Value = 0 Then
@@ -129,7 +129,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub WriteProtect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteProtect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteProtect.CheckedChanged
         If (loading = False) Then
             Warning.Visible = True
             ' Red text marks write protection as on. The colour is updated only when loading is
@@ -152,7 +152,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetOperationData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetOperationData.Click
         ' The timer is stopped so polling cannot talk to the device during the reset. It is
         ' restarted on both the normal and the error path.
         Timer1.Enabled = False
@@ -174,7 +174,7 @@ myerror:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonResetCalDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResetCalDate.Click
         Timer1.Enabled = False
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor
@@ -207,7 +207,7 @@ myerror:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal1000mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal1000mV.Click
         On Error GoTo myerror
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -239,7 +239,7 @@ myerror:
 
     End Sub
 
-    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegFunits.Click
         If (loading = False) Then
             ' Both range ends are scaled by 9/5. With ProfileInLo at 100, ProfileOutLo and fp(46)
             ' become 180. The scaled value must lie within the control's Minimum and Maximum, or
@@ -264,7 +264,7 @@ myerror:
         End If
     End Sub
 
-    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegRunit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegRunit.Click
         If (loading = False) Then
             ProfileOutLo.Value = (Convert.ToDouble(ProfileInLo.Value) * (9.0 / 5.0))
             HART_PROFILE_CONFIG.fp(46) = Convert.ToDouble(ProfileInLo.Value) * (9.0 / 5.0)
@@ -283,7 +283,7 @@ myerror:
         End If
     End Sub
 
-    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadLiveData.Click
         ' Clearing ActiveControl takes focus off the current control, so its Leave handler runs
         ' before the read.
         Me.ActiveControl = Nothing
@@ -407,7 +407,7 @@ myerror:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCal.Click
         Dim sfloc As New specialfolder
 
         Dim result As String

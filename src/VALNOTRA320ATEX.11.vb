@@ -9,7 +9,7 @@ Partial Public Class VALNOTRA320ATEX
     ' LOAD CALIBRATION FROM FILE
     '-----------------------------------------------------------------------
 
-    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
         Dim fs As New specialfolder
         ' Any runtime error from here on, including reading the file or writing to the device,
         ' jumps to L0, which resets the cursor.
@@ -110,7 +110,7 @@ L0:
     ' SAVE ALL DATA TO PC as txt
     '----------------------------------------------------------------------------
 
-    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllDataToPC.Click
         Dim fs As New specialfolder
 
         Dim txt As String = "Save Transducer Data to file?"
@@ -320,26 +320,26 @@ L0:
 
     End Sub
 
-    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LblCalDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblCalDate.TextChanged
     End Sub
 
-    Private Sub txtCalBy_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.LostFocus
         ' Both LostFocus and TextChanged copy the text, so cal_by follows every keystroke and is
         ' written to the report's Calibration By line.
         cal_by = txtCalBy.Text
     End Sub
 
-    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalBy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalBy.TextChanged
         cal_by = txtCalBy.Text
     End Sub
 
-    Private Sub txtCalCertNumber_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.LostFocus
         ' calibration_cert is kept current in the same way and is written to the Calibration Cert
         ' No line.
         calibration_cert = txtCalCertNumber.Text
     End Sub
 
-    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCalCertNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCalCertNumber.TextChanged
         calibration_cert = txtCalCertNumber.Text
     End Sub
 #End Region

@@ -8,12 +8,12 @@ Imports System.Management
 Partial Public Class VALNOTRA320ATEX
     Inherits System.Windows.Forms.Form
 
-    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.Leave
         If loading = True Then Exit Sub
 
     End Sub
 
-    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInLo.ValueChanged
         If loading = True Then Exit Sub
         ' A zero span is never kept. At profile_min the low end can only move up, at profile_max
         ' only down, and otherwise it moves up by one.
@@ -41,12 +41,12 @@ Partial Public Class VALNOTRA320ATEX
         config_to_editor()
 
     End Sub
-    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.Leave
         If loading = True Then Exit Sub
 
     End Sub
 
-    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileInHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileInHi.ValueChanged
         If loading = True Then Exit Sub
         If ProfileInHi.Value = ProfileInLo.Value And ProfileInLo.Value = profile_min Then
             ProfileInHi.Value += 1
@@ -68,13 +68,13 @@ Partial Public Class VALNOTRA320ATEX
         Draw_X_Y_Grid1()
         config_to_editor()
     End Sub
-    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.Leave
 
     End Sub
-    Private Sub ProfileOutLo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.LostFocus
 
     End Sub
-    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutLo.ValueChanged
 
         If loading = True Then Exit Sub
         If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_min Then
@@ -99,13 +99,13 @@ Partial Public Class VALNOTRA320ATEX
         Draw_X_Y_Grid_1()
         Warning.Visible = True
     End Sub
-    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.Leave
 
     End Sub
-    Private Sub ProfileOutHi_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.LostFocus
 
     End Sub
-    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileOutHi.ValueChanged
 
         If loading = True Then Exit Sub
         If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_min Then
@@ -127,7 +127,7 @@ Partial Public Class VALNOTRA320ATEX
         Draw_X_Y_Grid_1()
     End Sub
 
-    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGridChannel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridChannel.Leave
         If loading = True Then Exit Sub
 
         update_device()
@@ -135,14 +135,14 @@ Partial Public Class VALNOTRA320ATEX
         ' cleared.
         Warning.Visible = False
     End Sub
-    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellMouseLeave
 
         ' The grid is repainted when the pointer leaves a cell.
         DataGridChannel.Invalidate()
 
     End Sub
 
-    Private Sub SetID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetID.Click
 
 
         Dim StartDate1 As New DateTime(2015, 1, 14, 0, 0, 0)
@@ -200,13 +200,13 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
 
-    Private Sub SetSerialNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetSerialNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetSerialNumber.Click
         ' Serial_Number is set before the write starts, because the write takes no serial argument
         ' of its own.
         Serial_Number = lblSerialNumber_1.Value
         write_TX_SerialNumber()
     End Sub
-    Private Sub ResetTrim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetTrim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetTrim.Click
         ' Both loop points go back to 4 and 20, and m and n go back to 1 and 0, before the write
         ' and reread.
         loopCurrentTrimPoint.lowerActual = 4
@@ -226,7 +226,7 @@ Partial Public Class VALNOTRA320ATEX
 
     End Sub
 
-    Private Sub Trim4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Trim4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trim4mA.Click
         ' The entered value is stored before the live read and the trim command. The device is
         ' then read back and the trim controls are hidden.
         loopCurrentTrimPoint.lowerTrim = TrimOutLow.Value
@@ -244,7 +244,7 @@ Partial Public Class VALNOTRA320ATEX
 
     End Sub
 
-    Private Sub Trim20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Trim20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trim20mA.Click
         loopCurrentTrimPoint.upperTrim = TrimOutHigh.Value
         ReadLiveData_Click(1, Nothing)
         set_20mA_Trim()
@@ -287,14 +287,14 @@ Partial Public Class VALNOTRA320ATEX
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseEnter
         ToolStripButton1.Image = My.Resources.power26_red
     End Sub
-    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseLeave
         ToolStripButton1.Image = My.Resources.power26
 
     End Sub
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' The icon toggles every 200 ms while the pointer is over Write, which makes it blink.
         ' MouseLeave stops the timer and restores the plain icon.
         If writeicon = True Then
@@ -304,15 +304,15 @@ Partial Public Class VALNOTRA320ATEX
         writeicon = Not (writeicon)
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseEnter
         Timer2.Enabled = True
         Timer2.Interval = 200
     End Sub
-    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseLeave
         Timer2.Enabled = False
         ToolStripButtonWrite.Image = My.Resources.download61
     End Sub
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         ' The icon toggles every 200 ms while the pointer is over Read. MouseLeave stops the timer
         ' and restores the plain icon.
         If readicon = True Then
@@ -321,22 +321,22 @@ Partial Public Class VALNOTRA320ATEX
         End If
         readicon = Not (readicon)
     End Sub
-    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseEnter
         Timer3.Enabled = True
         Timer3.Interval = 200
     End Sub
-    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseLeave
         Timer3.Enabled = False
         ToolStripButtonRead.Image = My.Resources.upload36
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
     End Sub
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' Only black and blue are swapped, so any other color set on this button is left as it is.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Blue
@@ -344,19 +344,19 @@ Partial Public Class VALNOTRA320ATEX
         End If
 
     End Sub
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
         Else
         End If
     End Sub
-    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseEnter
         Help.Image = My.Resources.question3blue
     End Sub
-    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseLeave
         Help.Image = My.Resources.question3
     End Sub
-    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         If sync = True Then
             Warning.Image = My.Resources.synchronization5_red
         Else
@@ -376,23 +376,23 @@ Partial Public Class VALNOTRA320ATEX
             Timer5.Enabled = False
         End If
     End Sub
-    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.MouseEnter
 
 
         ToolStripButtonFileSave.Image = My.Resources.floppy1_blue
 
 
     End Sub
-    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.MouseLeave
 
         ToolStripButtonFileSave.Image = My.Resources.floppy1
 
     End Sub
-    Private Sub ReadLiveData_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadLiveData.MouseEnter
         ReadLiveData.Image = My.Resources.teacherreading_red
     End Sub
 
-    Private Sub ReadLiveData_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadLiveData_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadLiveData.MouseLeave
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
@@ -402,7 +402,7 @@ Partial Public Class VALNOTRA320ATEX
 
     End Sub
 
-    Private Sub Start_4mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Start_4mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Start_4mA_Trim.Click
         ReadLiveData_Click(1, Nothing)
         ' The reading at index 4 must be above 3.8 and at most 4.2 mA before a 4 mA trim can
         ' start.
@@ -430,7 +430,7 @@ Partial Public Class VALNOTRA320ATEX
 
     End Sub
 
-    Private Sub Start_20mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Start_20mA_Trim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Start_20mA_Trim.Click
         ReadLiveData_Click(1, Nothing)
         ' This is the same check at the 20 mA end: the reading must be above 19.8 and at most
         ' 20.2.
@@ -455,7 +455,7 @@ Partial Public Class VALNOTRA320ATEX
 
 
     End Sub
-    Private Sub ResetCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetCal.Click
 
         ' y holds the answer as its numeric text ("7" for No), which compares equal to vbNo.
         Dim y As String = MsgBox("All cal data will be lost, Continue ?", _
@@ -500,7 +500,7 @@ Partial Public Class VALNOTRA320ATEX
 
     End Sub
 
-    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
 
         Dim errx As Boolean
         Timer1.Enabled = False
@@ -592,7 +592,7 @@ ERRORHAND:
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub mA_value_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mA_value_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mA_value.TextChanged
     End Sub
 
     Private Sub butSenABurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -613,7 +613,7 @@ ERRORHAND:
         Warning.Visible = False
     End Sub
 
-    Private Sub butSenBBurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butSenBBurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSenBBurnLow.Click
         SensorB_fail.Value = -2000
         If loading = True Then Exit Sub
 
@@ -621,14 +621,14 @@ ERRORHAND:
         Warning.Visible = False
     End Sub
 
-    Private Sub butSenBBurnHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butSenBBurnHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSenBBurnHigh.Click
         SensorB_fail.Value = 12000
         If loading = True Then Exit Sub
 
         update_hart_data()
         Warning.Visible = False
     End Sub
-    Private Sub ReadRefreshTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadRefreshTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadRefreshTimer.Tick
         If ReadRefreshTimer.Enabled = True Then
             ReadLiveData_Click(sender, New EventArgs)
         ElseIf ReadRefreshTimer.Enabled = False Then
@@ -639,7 +639,7 @@ ERRORHAND:
     End Sub
 
 
-    Private Sub ButtonAutoRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonAutoRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAutoRead.Click
 
         ' autoReadVis tracks which state the button shows. Stopping disables ReadRefreshTimer
         ' directly.

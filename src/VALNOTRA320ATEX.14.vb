@@ -61,18 +61,18 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub ButtonMiniusSeconds_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonMiniusSeconds_Click(sender As Object, e As EventArgs) Handles ButtonMiniusSeconds.Click
         autoReadSecState -= 1
         Debug.Print(autoReadSecState)
         AutoRead()
     End Sub
 
-    Private Sub ButtonPlusSeconds_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonPlusSeconds_Click(sender As Object, e As EventArgs) Handles ButtonPlusSeconds.Click
         autoReadSecState += 1
         AutoRead()
     End Sub
 
-    Private Sub DataGridChannel_Validating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridChannel_Validating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
 
         If (e.ColumnIndex = 0) Then
             Dim pos As Point = DataGridChannel.CurrentCellAddress
@@ -148,7 +148,7 @@ Partial Public Class VALNOTRA320ATEX
     ''' is used for the two outer bands and 0 for the inner ones, so every combo needs at least
     ''' eight items.
     ''' </summary>
-    Private Sub ResetRangesButton_Click(sender As Object, e As EventArgs)
+    Private Sub ResetRangesButton_Click(sender As Object, e As EventArgs) Handles ResetRangesButton.Click
 
         InputRangedValuesFromSensor()
         Me.ComboBoxMsgA0.SelectedIndex = 7
@@ -256,31 +256,31 @@ Partial Public Class VALNOTRA320ATEX
         TextBoxmessage4.Text = VALNOTRA320_display.display_message(4)
         TextBoxmessage5.Text = VALNOTRA320_display.display_message(5)
     End Sub
-    Private Sub NumericUpDownRange1_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange1_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange1.ValueChanged
         SortRangedValues(1)
     End Sub
 
-    Private Sub NumericUpDownRange2_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange2_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange2.ValueChanged
         SortRangedValues(2)
     End Sub
 
-    Private Sub NumericUpDownRange3_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange3_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange3.ValueChanged
         SortRangedValues(3)
     End Sub
 
-    Private Sub NumericUpDownRange4_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange4_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange4.ValueChanged
         SortRangedValues(4)
     End Sub
 
-    Private Sub NumericUpDownRange6_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange6_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange6.ValueChanged
         SortRangedValues(6)
     End Sub
 
-    Private Sub NumericUpDownRange7_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange7_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange7.ValueChanged
         SortRangedValues(7)
     End Sub
 
-    Private Sub NumericUpDownRange5_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange5_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange5.ValueChanged
         SortRangedValues(5)
     End Sub
 
@@ -351,7 +351,7 @@ Partial Public Class VALNOTRA320ATEX
 
     End Sub
 
-    Private Sub ScaleOff_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ScaleOff_CheckedChanged(sender As Object, e As EventArgs) Handles ScaleOff.CheckedChanged
         If loading Then Exit Sub
         Dim Answer As String
 
@@ -397,7 +397,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub ScaleOn_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ScaleOn_CheckedChanged(sender As Object, e As EventArgs) Handles ScaleOn.CheckedChanged
         If loading Then Exit Sub
         Dim Answer As String
 
@@ -431,7 +431,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub ScalieProfileOn_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ScalieProfileOn_CheckedChanged(sender As Object, e As EventArgs) Handles ScalieProfileOn.CheckedChanged
         If loading Then Exit Sub
 
         If ScalieProfileOn.Checked Then

@@ -542,7 +542,7 @@ Partial Public Class VALNOTRA320ATEX
     ''' probed and the form updated. Both timers are started again at the end, and Timer5 is started
     ''' on every tick whatever the Warning state.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         Timer1.Enabled = False
         ret = IsDeviceConnected("ATEX_CONFIG")

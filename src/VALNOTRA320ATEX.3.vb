@@ -92,7 +92,7 @@ Partial Public Class VALNOTRA320ATEX
        
     End Sub
 
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
 
         Timer1.Enabled = False
         Me.Refresh()
@@ -191,7 +191,7 @@ ReadError:
     End Sub
 
 
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
 
 
         Timer1.Enabled = False
@@ -274,7 +274,7 @@ WriteError:
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
 
         If loading = False Then
 
@@ -287,11 +287,11 @@ WriteError:
         End If
     End Sub
 
-    Private Sub Timerscan_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timerscan_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timerscan.Disposed
 
     End Sub
 
-    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
 
         Timer1.Enabled = False
         Me.Refresh()
@@ -475,7 +475,7 @@ ScanError:
     End Sub
 
 
-    Private Sub ToolStripButtonFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.Click
         Me.Cursor = Cursors.WaitCursor
 
         ' Moving focus and clearing ActiveControl commits pending edits in text boxes and the grid
@@ -495,7 +495,7 @@ ScanError:
     End Sub
 
 
-    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
         ' loading is checked so that a file load cannot start while the form is already being
         ' filled.
         If loading = False Then
@@ -509,7 +509,7 @@ ScanError:
 
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
         ' The working-load button turns red once a working copy has been saved.
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
 
@@ -624,7 +624,7 @@ ProcessError:
 
     End Sub
 
-    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditorGuideToolStripMenuItem.Click
         Dim appFolder As String
 
         Dim appSpecial As New specialfolder
@@ -637,11 +637,11 @@ ProcessError:
 
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
     End Sub
 
-    Private Sub RadioButton3Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton3Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3Wire.CheckedChanged
         ' Skipped while loading so that filling the form does not push changes. The mapping is
         ' 3-wire = 0, 2-wire = 2, any other choice = 1.
         If loading = False Then
@@ -665,7 +665,7 @@ ProcessError:
     ''' Same mapping as the 3-wire handler, so whichever button raises the event gives the same
     ''' hart_int(1).
     ''' </summary>
-    Private Sub RadioButton4Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton4Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4Wire.CheckedChanged
         If loading = False Then
             Select Case RadioButton3Wire.Checked
                 Case True
@@ -686,11 +686,11 @@ ProcessError:
 
     End Sub
 
-    Private Sub Calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calibration.Click
         PanelCal.Visible = True
     End Sub
 
-    Private Sub ButtonPreset0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset0_5mA_1.Click
         On Error GoTo calError
         txtCalSample_1.Text = ""
 
@@ -725,7 +725,7 @@ calError:
 
     End Sub
 
-    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click
 
         On Error GoTo calError
         txtCalSample_1.Text = ""

@@ -2,7 +2,7 @@ Partial Public Class VALNOTRA320ATEX
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         On Error GoTo err_handler
 
         ' Timer1 stays off while the device command runs. It is restarted on every exit path,
@@ -50,7 +50,7 @@ err_handler:
 
     End Sub
 
-    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
         Dim m_hart_stat As Boolean
 
         Timer1.Enabled = False
@@ -102,7 +102,7 @@ err_handler:
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalResistance.Click
 
         ButtonCal50R.Visible = True
         ButtonCal500R.Visible = True
@@ -144,7 +144,7 @@ err_handler:
     ''' <summary>
     ''' Only changes which calibration buttons are shown; nothing is sent to the device.
     ''' </summary>
-    Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalmV.Click
 
         ButtonCal50R.Visible = False
         ButtonCal500R.Visible = False
@@ -156,7 +156,7 @@ err_handler:
 
     End Sub
 
-    Private Sub ButtonCal50R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal50R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal50R.Click
         On Error GoTo err_handler
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -191,7 +191,7 @@ err_handler:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal500R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal500R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal500R.Click
 
         On Error GoTo err_handler
         Timer1.Enabled = False
@@ -223,7 +223,7 @@ err_handler:
 
     End Sub
 
-    Private Sub ButtonCal2000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal2000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal2000R.Click
         On Error GoTo err_handler
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -252,7 +252,7 @@ err_handler:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal10000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal10000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10000R.Click
         On Error GoTo err_handler
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -281,7 +281,7 @@ err_handler:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal0mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal0mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal0mV.Click
         On Error GoTo err_handler
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -310,7 +310,7 @@ err_handler:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal200mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal200mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal200mV.Click
         On Error GoTo err_handler
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -340,11 +340,11 @@ err_handler:
     End Sub
 
 
-    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
 
-    Private Sub ButtonCal4_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal4_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal4_0mA_1.Click
         On Error GoTo err_handler
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -384,7 +384,7 @@ err_handler:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal20_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal20_0mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20_0mA_1.Click
         On Error GoTo err_handler
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -419,7 +419,7 @@ err_handler:
         Resume Next
     End Sub
 
-    Private Sub RadioButton2Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2Wire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2Wire.CheckedChanged
         If loading = False Then
             ' Same wiring code as editor_to_config: 0 = 3-wire, 1 = 4-wire, 2 = 2-wire.
             If RadioButton3Wire.Checked = True Then

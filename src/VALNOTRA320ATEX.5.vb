@@ -532,7 +532,7 @@ Partial Public Class VALNOTRA320ATEX
 	'****************************************************************
 	'DETECT ANY CHANGES IN THE DATA
 	'****************************************************************
-	Private Sub TextboxTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TextboxTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxTag.TextChanged
 		' loading is set during programmatic fills, so only user edits reach this point and show
 		' the unsaved Warning.
 		If stuff.loading = False Then
@@ -545,38 +545,38 @@ Partial Public Class VALNOTRA320ATEX
 			Warning.Visible = True
 		End If
 	End Sub
-	Private Sub TextboxDescription_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TextboxDescription_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxDescription.TextChanged
 		If stuff.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
-	Private Sub TagDateDay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TagDateDay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateDay.ValueChanged
 		If stuff.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
-	Private Sub TagDatemonth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TagDatemonth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDatemonth.ValueChanged
 		If stuff.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
-	Private Sub TagDateyear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TagDateyear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateyear.ValueChanged
 		If stuff.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
-	Private Sub TextBoxLongTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TextBoxLongTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxLongTag.TextChanged
 		If stuff.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 
-	Private Sub FinalAssyNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub FinalAssyNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinalAssyNumber.ValueChanged
 		If stuff.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
-	Private Sub TextBoxMessage_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TextBoxMessage_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxMessage.TextChanged
 		If stuff.loading = False Then
 			Warning.Visible = True
 		End If

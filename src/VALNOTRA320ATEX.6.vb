@@ -30,7 +30,7 @@ Partial Public Class VALNOTRA320ATEX
         Return xyTable
     End Function
 
-    Private Sub DataGridChannel_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+    Private Sub DataGridChannel_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridChannel.ColumnHeaderMouseClick
         ' Rebuilding resets any user sort back to ascending input.
         Draw_X_Y_Grid_1()
     End Sub

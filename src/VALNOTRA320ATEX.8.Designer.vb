@@ -45,7 +45,7 @@ Partial Public Class VALNOTRA320ATEX
         PV_units = Convert_to_PV_units(x_temp)
 
     End Sub
-    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         If stuff.loading = False Then
             stuff.HART_PROFILE_CONFIG.config_input_byte(2) = segments.Value
             Draw_X_Y_Grid_1()
@@ -53,7 +53,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboPVUnits.SelectedIndexChanged
         If stuff.loading = False Then
 
             stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
@@ -61,7 +61,7 @@ Partial Public Class VALNOTRA320ATEX
             config_to_editor()
         End If
     End Sub
-    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim specialfolder As New specialfolder
         Dim hart_Sensor_type As String
         On Error Resume Next
@@ -164,7 +164,7 @@ Partial Public Class VALNOTRA320ATEX
 
         config_to_editor()
     End Sub
-    Private Sub cboTC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboTC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTC.SelectedIndexChanged
         Dim specialfolder As New specialfolder
         Dim hart_Sensor_type As String
         On Error Resume Next
@@ -278,7 +278,7 @@ Partial Public Class VALNOTRA320ATEX
 
     End Sub
 
-    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegC.Click
         If stuff.loading = False Then
 
 
@@ -296,7 +296,7 @@ Partial Public Class VALNOTRA320ATEX
             ButtonReadHistory_Click(sender, New System.EventArgs)          ' refresh Prv value
         End If
     End Sub
-    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegF.Click
 
         If stuff.loading = False Then
 
@@ -318,7 +318,7 @@ Partial Public Class VALNOTRA320ATEX
             ButtonReadHistory_Click(sender, New System.EventArgs)
         End If
     End Sub
-    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2K.Click
         If stuff.loading = False Then
 
             ProfileOutLo.Value = CDbl(ProfileInLo.Value) + 273.15
@@ -336,7 +336,7 @@ Partial Public Class VALNOTRA320ATEX
             ButtonReadHistory_Click(sender, New System.EventArgs)
         End If
     End Sub
-    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegR.Click
         If stuff.loading = False Then
 
             ProfileOutLo.Value = ((CDbl(ProfileInLo.Value) + 273.15) * 9) / 5
@@ -355,7 +355,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub CboSelectSensor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CboSelectSensor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboSelectSensor.SelectedIndexChanged
         If stuff.loading = False Then
             ScaleOff.Checked = True
             hart_device_block_comms.hart_int(5) = CboSelectSensor.SelectedIndex
@@ -369,7 +369,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
 
-    Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_RTD_Type.CheckedChanged
         If stuff.loading = False Then
             If Select_RTD_Type.Checked = True Then
                 cboRTD.Visible = True
@@ -379,7 +379,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub Select_TC_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Select_TC_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_TC_Type.CheckedChanged
         If stuff.loading = False Then
             If Select_TC_Type.Checked = True Then
                 cboTC.Visible = True
@@ -389,21 +389,21 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub TrimOutLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimOutLow.Leave
         If stuff.loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
 
     End Sub
-    Private Sub TrimOutLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimOutLow.ValueChanged
         If stuff.loading = False Then
             Warning.Visible = True
 
         End If
     End Sub
 
-    Private Sub TrimOutHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimOutHigh.Leave
         If stuff.loading = False Then
             update_hart_data()
 
@@ -411,7 +411,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub TrimOutHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrimOutHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimOutHigh.ValueChanged
         If stuff.loading = False Then
 
 
@@ -425,7 +425,7 @@ Partial Public Class VALNOTRA320ATEX
         InitializeComponent()
     End Sub
 
-    Private Sub DataGridChannel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridChannel.CellContentClick
         Warning.Visible = True
     End Sub
     Private Sub DataGridChannel_RowPostPaint1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
@@ -436,7 +436,7 @@ Partial Public Class VALNOTRA320ATEX
         End Using
     End Sub
 
-    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetInput.CheckedChanged
 
         If stuff.loading = False Then
 
@@ -466,7 +466,7 @@ Partial Public Class VALNOTRA320ATEX
 
     End Sub
 
-    Private Sub RadioButtonCJAuto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonCJAuto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonCJAuto.CheckedChanged
         If stuff.loading = False Then
 
             If RadioButtonCJAuto.Checked = True Then
@@ -479,7 +479,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub RadioButtonCJFixed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonCJFixed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonCJFixed.CheckedChanged
         If stuff.loading = False Then
 
             If RadioButtonCJFixed.Checked = True Then
@@ -492,7 +492,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub PresetOutputcheckBox_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputcheckBox_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputcheckBox.CheckedChanged
         If stuff.loading = False Then
 
 
@@ -513,13 +513,13 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub PresetOutputValue_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputValue_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputValue.Leave
         If stuff.loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub PresetOutputValue_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetOutputValue_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputValue.ValueChanged
         If stuff.loading = False Then
             Warning.Visible = True
 
@@ -545,31 +545,31 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub MinLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MinLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinLoopCurrent.Leave
         If stuff.loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub MinLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MinLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinLoopCurrent.ValueChanged
         If stuff.loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub MaxLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaxLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxLoopCurrent.Leave
 
         If stuff.loading = False Then
             Warning.Visible = False
         End If
     End Sub
-    Private Sub MaxLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaxLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxLoopCurrent.ValueChanged
         If stuff.loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
-    Private Sub PVLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVLow.Leave
         If stuff.loading = False Then
             hart_device_block_comms.hart_float(10) = PVLow.Value
             load_display_message_floats()
@@ -577,7 +577,7 @@ Partial Public Class VALNOTRA320ATEX
 
         End If
     End Sub
-    Private Sub PVLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVLow.ValueChanged
         If stuff.loading = False Then
 
             hart_device_block_comms.hart_float(10) = PVLow.Value
@@ -596,7 +596,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
 
-    Private Sub PVHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVHigh.Leave
         If stuff.loading = False Then
             hart_device_block_comms.hart_float(11) = PVHigh.Value
             load_display_message_floats()

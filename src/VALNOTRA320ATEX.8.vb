@@ -12,7 +12,7 @@ Imports System.Xml.Serialization
 Partial Public Class VALNOTRA320ATEX
     Inherits System.Windows.Forms.Form
 
-    Private Sub PVHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PVHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVHigh.ValueChanged
         'PV URV
 
         Dim row As DataGridViewRow
@@ -39,51 +39,51 @@ Partial Public Class VALNOTRA320ATEX
     ''' Each setting follows one pattern: ValueChanged only shows Warning, and Leave writes to the
     ''' device and hides it again.
     ''' </summary>
-    Private Sub SensorOffset_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorOffset.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub SensorOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset.ValueChanged
         If Not loading Then Warning.Visible = True
     End Sub
-    Private Sub SensorOffset_2_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_2_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset_2.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub SensorOffset_2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SensorOffset_2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset_2.ValueChanged
         If Not loading Then Warning.Visible = True
     End Sub
-    Private Sub Setpoint_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Setpoint_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Setpoint.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub Setpoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Setpoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Setpoint.ValueChanged
         If Not loading Then Warning.Visible = True
     End Sub
     ''' <summary>
     ''' This handler writes on every value change rather than waiting for Leave.
     ''' </summary>
-    Private Sub filter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub filter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filter.ValueChanged
         If Not loading Then update_hart_data()
 
     End Sub
-    Private Sub FixedCJ_value_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FixedCJ_value_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FixedCJ_value.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
-    Private Sub FixedCJ_value_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FixedCJ_value_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FixedCJ_value.ValueChanged
         If Not loading Then Warning.Visible = True
     End Sub
 
-    Private Sub DataGridChannel_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridChannel.CellValueChanged
     End Sub
 
 #Region "HART_RELATED"
@@ -127,7 +127,7 @@ Partial Public Class VALNOTRA320ATEX
             Cursor = Cursors.Default
         End If
     End Sub
-    Private Sub filter_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub filter_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filter.Leave
         If Not loading Then
             update_hart_data()
             Warning.Visible = False
@@ -139,7 +139,7 @@ Partial Public Class VALNOTRA320ATEX
 
 #End Region
 
-    Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReadHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadHistory.Click
         ' Any runtime error below jumps to CAL_ERROR, which re-enables Timer1 and restores the
         ' cursor, then resumes at the statement after the one that failed, so the remaining fields
         ' are still filled in.
