@@ -547,7 +547,7 @@ Partial Public Class VALNOTRA1615
     End Sub
 
 
-    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
+    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.CellValidating
         '' new code 11-07-13  *fix limit check in linear profile form
         '' using LINEAR_PROFILE_IN_MAX AND LINEAR_PROFILE_IN_MIN
 

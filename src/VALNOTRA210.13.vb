@@ -451,7 +451,7 @@ Partial Public Class VALNOTRA210
     End Sub
 
     Private Sub DataGridChannel_Validating(ByVal sender As Object, _
-        ByVal e As DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
+        ByVal e As DataGridViewCellValidatingEventArgs) Handles DataGridChannel.CellValidating
         ' Column 0 holds the input signal and column 1 the PV. Each column has its own range rule.
         If e.ColumnIndex = 0 Then
             Dim pt As Point = DataGridChannel.CurrentCellAddress

@@ -478,7 +478,7 @@ Partial Public Class VALNOTRA210ATEX
         End If
     End Sub
 
-    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
+    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.CellValidating
         If e.ColumnIndex = 0 Then
             Dim i As Integer = DataGridChannel.CurrentCellAddress.Y
 

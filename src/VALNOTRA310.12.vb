@@ -126,7 +126,7 @@ Partial Public Class VALNOTRA310
     End Sub
 
    
-    Private Sub DataGridChannel_Validating(sender As System.Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
+    Private Sub DataGridChannel_Validating(sender As System.Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.CellValidating
         If e.ColumnIndex = 0 Then
             Dim ptOne As Point = Me.DataGridChannel.CurrentCellAddress
             Dim Row As Integer = ptOne.Y

@@ -122,7 +122,7 @@ Partial Public Class VALNOTRA310ATEX
         AutoRead()
     End Sub
 
-    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
+    Private Sub DataGridChannel_Validating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.CellValidating
 
 
         If e.ColumnIndex = 0 Then

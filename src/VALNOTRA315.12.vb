@@ -134,7 +134,7 @@ Partial Public Class VALNOTRA315
         AutoRead()
     End Sub
 
-    Private Sub DataGridChannel_Validating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
+    Private Sub DataGridChannel_Validating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.CellValidating
 
         ' Column 0 holds signal values. They are range-checked against profile_in_min and
         ' profile_in_max only while gridLoad is False, so rows filled programmatically skip that

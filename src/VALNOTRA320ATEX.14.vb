@@ -72,7 +72,7 @@ Partial Public Class VALNOTRA320ATEX
         AutoRead()
     End Sub
 
-    Private Sub DataGridChannel_Validating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.Validating
+    Private Sub DataGridChannel_Validating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.CellValidating
 
         If (e.ColumnIndex = 0) Then
             Dim pos As Point = DataGridChannel.CurrentCellAddress

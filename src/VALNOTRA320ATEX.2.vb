@@ -282,9 +282,10 @@ Partial Public Class VALNOTRA320ATEX
         PresetOutputcheckBox.Checked = False
         PresetOutputValue.Visible = False
 
-        ' DefaultToEditor ends with loading False, so the control changes below run with loading
-        ' False until it is cleared again at the end of Load.
+        ' DefaultToEditor ends with loading False; it is set again so the control defaults below do not
+        ' run their change handlers (config_to_editor would show a device not yet read).
         DefaultToEditor()
+        loading = True
         process_mode = 0
         PanelHartInfo.Visible = False
         ' These SelectedIndex defaults depend on the item order of each list. Reordering a list

@@ -58,6 +58,24 @@ Partial Public Class Welcome
         With stuff.VALNOTRA1600F_DATA
             ReDim .byte_data(39), .float_data(45), .Lin_data(31)
         End With
+        ' The HART transmitters' sensor tables, calibration, process block, IDs and VALNOTRA320 display block, as their comms fill them.
+        With stuff.HART_TC_CONFIG
+            ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
+        End With
+        With stuff.HART_RTD_CONFIG
+            ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
+        End With
+        With stuff.HART_PROFILE_CONFIG
+            ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
+        End With
+        With hart_device_block_comms.HART_CAL
+            ReDim .in_cal(15), .out_cal(7)
+        End With
+        With hart_display_comms.VALNOTRA320_display
+            ReDim .display_message_float(7), .display_message(6), .display_messageA_on(7), .display_messageB_on(7)
+        End With
+        ReDim hart_device_block_comms.MY_HART_PROCESS_DATA.HART_PROCESS_DATA(19), stuff.cal_hex_buffer(127)
+        ReDim hart_device_block_comms.currentLongAddress.DeviceId(2), stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(2)
         With stuff.DATA_VALNOTRA160
             ReDim .input_config_floats(15), .config_ints(7), .modbus_ints(7), .serial_number(9),
                   .CH1_low_Range(3), .CH1_High_Range(3), .CH1_low_Signal(3), .CH1_High_Signal(3), .CH1_Error_Signal(3), .CH1_Source(3), .CH1_signal(3),
