@@ -456,7 +456,7 @@ Partial Public Class VALNOTRA1615
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As Object, e As System.EventArgs) Handles ConnectionDiagramButton.Click
 
         Dim VALNOTRA315VALNOTRA1615ConnectionWizard As New VALNOTRA315VALNOTRA1615ConnectionWizard
         VALNOTRA315VALNOTRA1615ConnectionWizard.Show()
@@ -511,7 +511,7 @@ Partial Public Class VALNOTRA1615
 
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles buttonSensorALow.Click
         ' The value must lie within SensorA_Fail's Minimum and Maximum, or the assignment throws.
         ' Setting it marks an unsent change, the same as a typed edit.
         SensorA_Fail.Value = -2000 ''3.6ma  -2000

@@ -357,7 +357,7 @@ Partial Public Class VALNOTRA210
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionDiagramButton.Click
         oForm = New VALNOTRA310ConnectionWizard
         oForm.Show()
         ' Only this field's reference is cleared; a form opened with Show stays open until it is

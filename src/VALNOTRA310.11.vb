@@ -633,7 +633,7 @@ start_over:
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionDiagramButton.Click
         ' Each click opens a new, non-modal wizard instance.
         Dim wizard As New VALNOTRA310ConnectionWizard
         wizard.Show()

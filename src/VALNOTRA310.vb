@@ -520,15 +520,14 @@ Partial Public Class VALNOTRA310
     Dim Operating_time As String
     Dim ConnectedTodevice As Boolean
     ''' <summary>
-    ''' These arrays are Nothing until ReDim or assignment, like every array field in this class
-    ''' declared without bounds. Reading an element or Length before then throws
-    ''' NullReferenceException.
+    ''' Eleven slots, as on VALNOTRA310ATEX; index 3 holds thermocouple limits and index 4 holds
+    ''' resistance-thermometer limits.
     ''' </summary>
-    Dim in_min() As Decimal
-    Dim in_max() As Decimal
-    Dim input_units() As String
-    Dim min_process() As Decimal
-    Dim max_process() As Decimal
+    Dim in_min(10) As Decimal
+    Dim in_max(10) As Decimal
+    Dim input_units(5) As String
+    Dim min_process(10) As Decimal
+    Dim max_process(10) As Decimal
     ''' <summary>
     ''' Data_1 to Data_10 start as Nothing. The &amp; operator treats Nothing as an empty string,
     ''' but calling a method such as Trim on one of them before assignment throws

@@ -541,7 +541,7 @@ cmdRealCal_error:
         Me.ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConnectionDiagramButton.Click
         Dim VALNOTRA315VALNOTRA1615ConnectionWizard As New VALNOTRA315VALNOTRA1615ConnectionWizard
         VALNOTRA315VALNOTRA1615ConnectionWizard.Show()
     End Sub

@@ -221,10 +221,10 @@ Partial Public Class VALNOTRA320ATEX
             possibleDisconnect = True
             trueProduct = False
         Else
-            ' Format rounds the code to three decimals and returns a string, which Select Case
-            ' then compares as a number with each Integer case. A reading of 2.9996 formats as
-            ' "3.000" and matches Case 3, while 2.9994 formats as "2.999" and matches no case.
-            Select Case Format(HART_CAL.out_cal(4), "##0.000")
+            ' Format rounds the code to three decimals; its text is taken back as a number so that
+            ' Select Case compares numbers (a String test would compare "3.000" with "3"). A reading
+            ' of 2.9996 formats as "3.000" and matches Case 3, while 2.9994 matches no case.
+            Select Case CDec(Format(HART_CAL.out_cal(4), "##0.000"))
                 Case 1
                     MessageBox.Show(VALNOTRA210_MODEL & "Connected please close form and open" & VALNOTRA210_MODEL & " form")
                     trueProduct = False

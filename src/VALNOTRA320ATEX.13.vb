@@ -396,7 +396,7 @@ Partial Public Class VALNOTRA320ATEX
         ReadLiveData.Image = My.Resources.teacherreading
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionDiagramButton.Click
         Dim ConnectionWizard As New VALNOTRA320ConnectionWizard
         ConnectionWizard.Show()
 
@@ -595,7 +595,7 @@ ERRORHAND:
     Private Sub mA_value_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mA_value.TextChanged
     End Sub
 
-    Private Sub butSenABurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butSenABurnLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonSensorALow.Click
         ' The value is set even while loading; only the device write is skipped then.
         SensorA_Fail.Value = -2000
         If loading = True Then Exit Sub
@@ -604,7 +604,7 @@ ERRORHAND:
         Warning.Visible = False
     End Sub
 
-    Private Sub butSenABurnHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butSenABurnHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSensorAHigh.Click
         ' The value is set even while loading; only the device write is skipped then.
         SensorA_Fail.Value = 12000
         If loading = True Then Exit Sub

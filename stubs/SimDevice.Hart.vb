@@ -63,12 +63,12 @@ Partial Public Module SimDevice
 
     ''' <summary>The transmitter as it leaves the factory: the defaults its screens reset it to.</summary>
     Private Sub HartFactory()
-        hartSerial = Serial
+        hartSerial = Serial & ":" & Model
         Array.Clear(Memory, H_CAL, &H6900 - H_CAL)
         PutSensor(H_RTD, "PT100 3851", 18.52, 390.48, -200, 850, 0)
         PutSensor(H_TC, "Type K", -6.458, 54.886, -270, 1372, 1)
         PutF(H_PROFILE, -210, -210, 0, 0, 100, 100, 860, 860)
-        PutF(H_PROFILE + 192, -210, 860, -210, 860)
+        PutF(H_PROFILE + 176, 0, 100, 0, 100, -210, 860, -210, 860)
         Memory(H_PROFILE + 208) = 1 : Memory(H_PROFILE + 212) = 4
         PutText(H_PROFILE + 232, "Deg ", 4)
         PutF(H_DATA, 0.2, 0, 0, 12000, 12000, 20, 3.5, 23, 12, 23, 0, 100, 0)
@@ -83,7 +83,9 @@ Partial Public Module SimDevice
         Memory(H_INFO + 2) = 1 : Memory(H_INFO + 10) = 7 : Memory(H_INFO + 11) = 1 : Memory(H_INFO + 12) = 3 : Memory(H_INFO + 13) = 1
         Memory(H_INFO + 16) = 5 : Memory(H_INFO + 26) = 5 : Memory(H_INFO + 19) = &H60 : Memory(H_INFO + 30) = &HE0 : Memory(H_INFO + 31) = &H60
         Memory(H_INFO + 34) = 1 : Memory(H_INFO + 40) = 4 : Memory(H_INFO + 42) = &HE0 : Memory(H_INFO + 43) = &H60 : Memory(H_INFO + 46) = 1
-        PutF(H_CAL, 4, 20)
+        ' out_cal(4) names the model, as the screens' model buttons write it: 1 VALNOTRA210X, 2 VALNOTRA310(X), 3
+        ' VALNOTRA320; the ATEX lead takes it from the model code after the colon (ATEX_CONFIG:2).
+        PutF(H_CAL, 4, 20, 0, 0, If(Serial = "ATEX_CONFIG", Math.Max(1, Model), If(Serial = "HART_HEAD", 2, 0)))
         PutF(H_CAL + 32, 50, 500, 2000, 10000, 0, 200, 1000, 0, 200, 1000)
         PutText(H_HISTORY + 14, "01/01/2020", 10)
         Memory(H_HISTORY + 66) = 1
@@ -155,7 +157,7 @@ Partial Public Module SimDevice
     ''' with the live ones worked out now; writes kept; actions carried out and acknowledged.</summary>
     Private Function HartReply(ByVal f() As Byte, ByVal func As Integer, ByVal block As Integer, ByVal count As Integer) As List(Of Byte)
         If Array.IndexOf(hartSerials, Serial) < 0 Then Return Nothing
-        If hartSerial <> Serial Then HartFactory()
+        If hartSerial <> Serial & ":" & Model Then HartFactory()
         Dim now As DateTime = DateTime.Now, r As New List(Of Byte) From {f(0), f(1)}
         Dim pv As Single() = HartProcess(now)
         maxPV = Math.Max(maxPV, pv(2)) : minPV = Math.Min(minPV, pv(2))
