@@ -1,0 +1,136 @@
+' Jobs of the HART transmitter screens (VALNOTRA210, 210ATEX, 310, 310ATEX, 315, 320ATEX, 1615) from Welcome,
+' against the simulated HART device Quick Connect routes to each screen.
+Public Class HartTests
+
+    ''' <summary>Menu item, screen, simulated device and "don't show" ground-loop setting of each HART screen.</summary>
+    Public Shared Function Screens() As IEnumerable(Of Object())
+        Return {New Object() {"VALNOTRA210ToolStripMenuItem", "VALNOTRA210", "USB_HEAD", "VALNOTRA210Alert"},
+                New Object() {"VALNOTRA210XToolStripMenuItem", "VALNOTRA210ATEX", "ATEX_CONFIG:1", "VALNOTRA210XAlert"},
+                New Object() {"VALNOTRA310ToolStripMenuItem", "VALNOTRA310", "HART_HEAD", "VALNOTRA310Alert"},
+                New Object() {"VALNOTRA310XToolStripMenuItem", "VALNOTRA310ATEX", "ATEX_CONFIG:2", "VALNOTRA310XAlert"},
+                New Object() {"VALNOTRA315ToolStripMenuItem", "VALNOTRA315", "HART_DIN", "VALNOTRA315Alert"},
+                New Object() {"VALNOTRA320ToolStripMenuItem", "VALNOTRA320ATEX", "ATEX_CONFIG:3", "VALNOTRA320Alert"},
+                New Object() {"VALNOTRA1615ToolStripMenuItem", "VALNOTRA1615", "USB_DIN_TX", "VALNOTRA1615Alert"}}
+    End Function
+
+    ''' <summary>A control, tool strip item or other member of a form, by name.</summary>
+    Friend Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p = owner.GetType().GetProperty(name, flags)
+        Return If(p IsNot Nothing, p.GetValue(owner), owner.GetType().GetField(name, flags).GetValue(owner))
+    End Function
+
+    Private Shared Sub Click(ByVal owner As Object, ByVal name As String)
+        Member(owner, name).PerformClick()
+    End Sub
+
+    ''' <summary>What the simulated device holds: a float or an int16 at a block address.</summary>
+    Private Shared Function Held(ByVal address As Integer) As Single
+        Return BitConverter.ToSingle(SimDevice.Memory, address)
+    End Function
+
+    Private Shared Function HeldInt(ByVal address As Integer) As Integer
+        Return BitConverter.ToInt16(SimDevice.Memory, address)
+    End Function
+
+    ''' <summary>The device's tag (packed ASCII at &amp;H5738).</summary>
+    Private Shared Function HeldTag() As String
+        Return stuff.Packed_To_UnPackedAscii(BitConverter.ToString(SimDevice.Memory, &H5738, 6).Replace("-", "")).Trim()
+    End Function
+
+    ''' <summary>Opens screen through its Welcome menu item with device attached and runs act once the screen has
+    ''' found the device and read it (its "read device?" prompt answered Yes). The ground-loop warning is ticked off
+    ''' unless warn (OnScreen would act while it is open in Load); Nothing leaves the setting as it is.</summary>
+    Friend Shared Sub OnHart(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String, ByVal act As Action(Of Form), Optional ByVal warn As Boolean? = False)
+        If warn.HasValue Then SysaRex.My.MySettings.Default(alert) = If(alert = "VALNOTRA320Alert", CObj((Not warn.Value).ToString()), CObj(Not warn.Value))
+        SimDevice.Attach(device)
+        Try
+            Dim t As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen)
+            Dim item As ToolStripMenuItem = Member(SysaRex.My.MyProject.Forms.Welcome, menu)
+            StartTests.Reply = DialogResult.Yes
+            Dim ready As Action(Of Form) = Sub(f)
+                                               If device IsNot Nothing Then Assert.True(StartTests.Pump(Function() Member(f, "ToolStripButtonWrite").Enabled AndAlso StartTests.Closed.Any(Function(c) c.Contains("read device")), 10000), "device not found")
+                                               StartTests.Pump(Function() False, 300)
+                                               StartTests.Reply = DialogResult.Yes
+                                               act(f)
+                                           End Sub
+            Try
+                GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(t).Invoke(Nothing, {New Action(Sub() item.PerformClick()), ready})
+            Catch ex As Reflection.TargetInvocationException
+                Throw ex.InnerException
+            End Try
+        Finally
+            SimDevice.Attach(Nothing)
+        End Try
+    End Sub
+
+    ''' <summary>On connecting, the screen reads the device (the editor shows the tag it holds); Write sends the
+    ''' editor's tag and PV range to the device and Read brings them back into the editor.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Reads_the_device_and_writes_the_editor_to_it(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Assert.Equal(HeldTag(), Member(s, "TextboxTag").Text.Trim())
+                   Member(s, "TextboxTag").Text = "TAG42"
+                   Member(s, "PVHigh").Value = 250D
+                   Click(s, "ToolStripButtonWrite")
+                   Assert.Equal("TAG42", HeldTag())
+                   Assert.Equal(250.0F, Held(&H5600 + 44))
+                   Member(s, "TextboxTag").Text = "OTHER"
+                   Member(s, "PVHigh").Value = 120D
+                   Click(s, "ToolStripButtonRead")
+                   Assert.Equal("TAG42", Member(s, "TextboxTag").Text.Trim())
+                   Assert.Equal(250.0, CDbl(Member(s, "PVHigh").Value))
+               End Sub)
+    End Sub
+
+    ''' <summary>Read Live Data shows the process values the device works out: with its input preset to the set
+    ''' point, the PV is the set point.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Live_data_shows_the_device_process_values(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Array.Copy(BitConverter.GetBytes(42.5F), 0, SimDevice.Memory, &H5600 + 4, 4)
+                   SimDevice.Memory(&H5600 + 68) = 1
+                   Click(s, "ReadLiveData")
+                   Assert.StartsWith("42.5", CStr(Member(s, "PV_value").Text))
+                   SimDevice.Memory(&H5600 + 68) = 0
+               End Sub)
+    End Sub
+
+
+    ''' <summary>File Save writes the editor to the XML file chosen in the save dialog; File Load brings it back.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Saves_and_loads_a_configuration_file(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        Dim file As String = "/tmp/hart_" & screen & ".xml"
+        IO.File.Delete(file)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Member(s, "PVHigh").Value = 350D
+                   StartTests.FileAnswer = file
+                   Click(s, "ToolStripButtonFileSave")
+                   Assert.True(IO.File.Exists(file))
+                   Member(s, "PVHigh").Value = 100D
+                   StartTests.FileAnswer = file
+                   Click(s, "ToolStripButtonFileLoad")
+                   Assert.Equal(350.0, CDbl(Member(s, "PVHigh").Value))
+               End Sub)
+    End Sub
+
+    ''' <summary>M+ keeps the editor in the model's quick-memory slot; M recalls it.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Quick_memory_keeps_and_recalls_the_configuration(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Member(s, "PVHigh").Value = 450D
+                   Click(s, "ToolStripButton1WorkingSave")
+                   Member(s, "PVHigh").Value = 100D
+                   Click(s, "ToolStripButton1WorkingLoad")
+                   Assert.Equal(450.0, CDbl(Member(s, "PVHigh").Value))
+               End Sub)
+    End Sub
+End Class
