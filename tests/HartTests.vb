@@ -133,4 +133,62 @@ Public Class HartTests
                    Assert.Equal(450.0, CDbl(Member(s, "PVHigh").Value))
                End Sub)
     End Sub
+
+    ''' <summary>The ground-loop warning and connection-diagram window of each screen.</summary>
+    Private Shared ReadOnly Warning As New Dictionary(Of String, String) From {
+        {"VALNOTRA210", "VALNOTRA310GroundLoopWarning"}, {"VALNOTRA210ATEX", "VALNOTRA310GroundLoopWarning"},
+        {"VALNOTRA310", "VALNOTRA310GroundLoopWarning"}, {"VALNOTRA310ATEX", "VALNOTRA310GroundLoopWarning"},
+        {"VALNOTRA315", "VALNOTRA1605GroundLoopWarning"}, {"VALNOTRA320ATEX", "VALNOTRA320GroundWarning"},
+        {"VALNOTRA1615", "VALNOTRA1605GroundLoopWarning"}}
+    Private Shared ReadOnly Diagram As New Dictionary(Of String, String) From {
+        {"VALNOTRA210", "VALNOTRA310ConnectionWizard"}, {"VALNOTRA210ATEX", "VALNOTRA310ConnectionWizard"},
+        {"VALNOTRA310", "VALNOTRA310ConnectionWizard"}, {"VALNOTRA310ATEX", "VALNOTRA310ConnectionWizard"},
+        {"VALNOTRA315", "VALNOTRA315VALNOTRA1615ConnectionWizard"}, {"VALNOTRA320ATEX", "VALNOTRA320ConnectionWizard"},
+        {"VALNOTRA1615", "VALNOTRA315VALNOTRA1615ConnectionWizard"}}
+
+    ''' <summary>The ground-loop warning shows as the screen opens from its menu item; once its "don't show" box is
+    ''' ticked it is not shown again. (Each screen is closed once its Load is through, Timer1 running again.)</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Ground_loop_warning_stops_once_dont_show_is_ticked(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        StartTests.Start()
+        SysaRex.My.MySettings.Default(alert) = If(alert = "VALNOTRA320Alert", CObj("False"), CObj(False))
+        Dim shown As Integer = 0
+        Dim ticker As New Timer With {.Interval = 50}
+        AddHandler ticker.Tick, Sub()
+                                    Dim open As Form() = Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToArray()
+                                    For Each w In open.Where(Function(x) x.GetType().Name = Warning(screen))
+                                        shown += 1
+                                        Member(w, "chkDontShowAgain").Checked = True
+                                        Click(w, "ButOk")
+                                    Next
+                                    For Each f In open.Where(Function(x) x.GetType().Name = screen AndAlso Member(x, "Timer1").Enabled)
+                                        If Not open.Any(Function(x) x.GetType().Name = Warning(screen)) Then f.Close()
+                                    Next
+                                End Sub
+        ticker.Start()
+        Try
+            Dim item As ToolStripMenuItem = Member(SysaRex.My.MyProject.Forms.Welcome, menu)
+            item.PerformClick()
+            Assert.Equal(1, shown)
+            Assert.True(CBool(SysaRex.My.MySettings.Default(alert)))
+            item.PerformClick()
+            Assert.Equal(1, shown)
+        Finally
+            ticker.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>The Connection Diagram button opens the screen's connection-diagram window.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Connection_diagram_opens(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Click(s, "ConnectionDiagramButton")
+                   Dim window As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w.GetType().Name = Diagram(screen) AndAlso w.Visible)
+                   Assert.NotNull(window)
+                   window.Close()
+               End Sub)
+    End Sub
 End Class
