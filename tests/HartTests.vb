@@ -191,4 +191,41 @@ Public Class HartTests
                    window.Close()
                End Sub)
     End Sub
+
+    ''' <summary>Behind Customise.CALIBRATION_ON only: the CAL panel calibrates the input (the 50R point the device
+    ''' measures, shown by Read Cal) and the output (preset to 4 mA, then the mA measured on the loop).</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Calibrates_input_and_output_behind_the_calibration_gate(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        Customise.CALIBRATION_ON = False
+        OnHart(menu, screen, Nothing, alert, Sub(s) Assert.False(Member(s, "Calibration").Visible))
+        Customise.CALIBRATION_ON = True
+        Try
+            OnHart(menu, screen, device, alert,
+                   Sub(s)
+                       Click(s, "Calibration")
+                       Assert.True(Member(s, "PanelCal").Visible)
+                       Click(s, "ButtonCalResistance")
+                       Click(s, "ButtonCal50R")
+                       Assert.Equal(50.011, Held(&H1880 + 32), 3)
+                       Click(s, "cmdReadCal")
+                       Assert.Equal("50.011", Member(s, "textCal50R").Text)
+                       Click(s, "ButtonPreset0_5mA_1")
+                       Assert.Equal(4.0, CDbl(BitConverter.ToSingle(SimDevice.Transact(Framed(4, 100, 0)), 3 + 16)), 3)
+                       Member(s, "txtCalSample_1").Text = "4.012"
+                       Click(s, "ButtonCal4_0mA_1")
+                       Assert.Equal(4.012, Held(&H1880), 3)
+                   End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
+    ''' <summary>A block-protocol request to device address 1 (function, byte count, block address), sealed.</summary>
+    Private Shared Function Framed(ByVal func As Byte, ByVal count As Byte, ByVal block As Integer) As Byte()
+        Dim f As Byte() = {1, func, count, CByte(block >> 8), CByte(block And &HFF), 0, 0}
+        Dim crc As Integer = SimDevice.Crc16(f, 0, 5)
+        f(5) = CByte(crc And &HFF) : f(6) = CByte(crc >> 8)
+        Return f
+    End Function
 End Class
