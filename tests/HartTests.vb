@@ -24,6 +24,14 @@ Public Class HartTests
         Member(owner, name).PerformClick()
     End Sub
 
+    ''' <summary>Brings a control's tab pages to the front, as a user does before using it.</summary>
+    Private Shared Sub Reveal(ByVal c As Control)
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+    End Sub
+
     ''' <summary>What the simulated device holds: a float or an int16 at a block address.</summary>
     Private Shared Function Held(ByVal address As Integer) As Single
         Return BitConverter.ToSingle(SimDevice.Memory, address)
@@ -228,4 +236,43 @@ Public Class HartTests
         f(5) = CByte(crc And &HFF) : f(6) = CByte(crc >> 8)
         Return f
     End Function
+
+    ''' <summary>Loop test: "Fixed loop mA" sends the preset output to the device, whose loop then reads that current.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Fixed_loop_current_drives_the_device_output(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Member(s, "PresetOutputValue").Value = 4D
+                   Member(s, "PresetOutputcheckBox").Checked = True
+                   Assert.Equal(1, HeldInt(&H5600 + 64))
+                   Click(s, "ReadLiveData")
+                   Assert.StartsWith("4.000", CStr(Member(s, "mA_value").Text))
+                   Member(s, "PresetOutputcheckBox").Checked = False
+                   Assert.Equal(0, HeldInt(&H5600 + 64))
+               End Sub)
+    End Sub
+
+    Public Shared Function TrimScreens() As IEnumerable(Of Object())
+        Return Screens().Where(Function(r) {"VALNOTRA310", "VALNOTRA310ATEX", "VALNOTRA315", "VALNOTRA320ATEX"}.Contains(CStr(r(1))))
+    End Function
+
+    ''' <summary>With the loop fixed at 4 mA, Trim 4 mA sends the current read on the loop as the device's 4 mA trim.</summary>
+    <Theory>
+    <MemberData(NameOf(TrimScreens))>
+    Public Sub Trims_the_4mA_output(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Member(s, "PresetOutputValue").Value = 4D
+                   Member(s, "PresetOutputcheckBox").Checked = True
+                   Click(s, "ReadLiveData")
+                   Reveal(Member(s, "Start_4mA_Trim"))
+                   Click(s, "Start_4mA_Trim")
+                   Assert.True(Member(s, "Trim4mA").Visible)
+                   Member(s, "TrimOutLow").Value = 4.05D
+                   Click(s, "Trim4mA")
+                   Assert.Equal(4.05, Held(&H5600 + 100), 3)
+                   Member(s, "PresetOutputcheckBox").Checked = False
+               End Sub)
+    End Sub
 End Class
