@@ -202,8 +202,10 @@ Partial Public Module SimDevice
                 If payload(0) >= nominal.Length Then Return Nothing
                 PutF(H_CAL + 32 + 4 * payload(0), nominal(payload(0)) * 1.0002! + 0.001!)
                 lastCal = now
-            Case 30 ' new log period: the log starts again
-                Array.Clear(Memory, H_LOG, LOG_SLOTS * LOG_RECORD)
+            Case 30 ' new log period: the log starts again, its slots erased (state 255)
+                For i As Integer = 0 To LOG_SLOTS * LOG_RECORD - 1
+                    Memory(H_LOG + i) = &HFF
+                Next
                 PutF(H_LOG + 2050, Math.Max(1, value))
                 Memory(H_LOG + 2048) = LOG_SLOTS - 1 : Memory(H_LOG + 2049) = 0
                 logNext = now

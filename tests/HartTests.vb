@@ -20,8 +20,11 @@ Public Class HartTests
         Return If(p IsNot Nothing, p.GetValue(owner), owner.GetType().GetField(name, flags).GetValue(owner))
     End Function
 
+    ''' <summary>Clicks a button or tool strip item of a form, its tab page brought to the front first.</summary>
     Private Shared Sub Click(ByVal owner As Object, ByVal name As String)
-        Member(owner, name).PerformClick()
+        Dim item As Object = Member(owner, name)
+        If TypeOf item Is Control Then Reveal(item)
+        item.PerformClick()
     End Sub
 
     ''' <summary>Brings a control's tab pages to the front, as a user does before using it.</summary>
@@ -266,13 +269,50 @@ Public Class HartTests
                    Member(s, "PresetOutputValue").Value = 4D
                    Member(s, "PresetOutputcheckBox").Checked = True
                    Click(s, "ReadLiveData")
-                   Reveal(Member(s, "Start_4mA_Trim"))
                    Click(s, "Start_4mA_Trim")
                    Assert.True(Member(s, "Trim4mA").Visible)
                    Member(s, "TrimOutLow").Value = 4.05D
                    Click(s, "Trim4mA")
                    Assert.Equal(4.05, Held(&H5600 + 100), 3)
                    Member(s, "PresetOutputcheckBox").Checked = False
+               End Sub)
+    End Sub
+
+    Public Shared Function LogScreens() As IEnumerable(Of Object())
+        Return Screens().Where(Function(r) CStr(r(1)) <> "VALNOTRA320ATEX")
+    End Function
+
+    ''' <summary>Read Log charts the device's log and exports it to the diagnostics-log file chosen; Start New Log
+    ''' sends the log period chosen, which starts the device's log again.</summary>
+    <Theory>
+    <MemberData(NameOf(LogScreens))>
+    Public Sub Reads_exports_and_restarts_the_device_log(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        Dim file As String = "/tmp/hart_" & screen & "_log.txt"
+        IO.File.Delete(file)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   StartTests.FileAnswer = file
+                   Click(s, "ButtonReadLog")
+                   Assert.Contains(";Log Period (Seconds) ;" & Held(&H6000 + 2050), IO.File.ReadAllText(file))
+                   Assert.True(IO.File.ReadAllLines(file).Length > 150)
+                   Member(s, "CboDataLogRate").SelectedIndex = 0
+                   Click(s, "ClearLoggedData")
+                   Assert.Equal(5.0F, Held(&H6000 + 2050))
+               End Sub)
+    End Sub
+
+    ''' <summary>Save Transducer Data reads the device and writes its report to the file chosen.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Exports_the_transducer_data(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        Dim file As String = "/tmp/hart_" & screen & "_data.txt"
+        IO.File.Delete(file)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   StartTests.FileAnswer = file
+                   Click(s, "SaveAllDataToPC")
+                   Assert.True(IO.File.Exists(file), String.Join(" / ", StartTests.Closed))
+                   Assert.Contains(HeldTag(), IO.File.ReadAllText(file))
                End Sub)
     End Sub
 End Class
