@@ -315,4 +315,48 @@ Public Class HartTests
                    Assert.Contains(HeldTag(), IO.File.ReadAllText(file))
                End Sub)
     End Sub
+
+    ''' <summary>Behind Customise.CALIBRATION_ON: "Reset Config to factory default" writes the default configuration
+    ''' to the device (its PV range back to 0 - 100).</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Factory_reset_writes_the_defaults_to_the_device(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        Customise.CALIBRATION_ON = True
+        Try
+            OnHart(menu, screen, device, alert,
+                   Sub(s)
+                       Member(s, "PVHigh").Value = 333D
+                       Click(s, "ToolStripButtonWrite")
+                       Assert.Equal(333.0F, Held(&H5600 + 44))
+                       Click(s, "Calibration")
+                       Click(s, "ButtonFactoryReset")
+                       Assert.Equal(100.0F, Held(&H5600 + 44))
+                   End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
+    Public Shared Function IdentityScreens() As IEnumerable(Of Object())
+        Return TrimScreens()
+    End Function
+
+    ''' <summary>Set sends the transmitter serial number; Write sends the final assembly number, which Read brings
+    ''' back.</summary>
+    <Theory>
+    <MemberData(NameOf(IdentityScreens))>
+    Public Sub Writes_the_serial_and_final_assembly_numbers(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Member(s, "lblSerialNumber_1").Value = 4321D
+                   Click(s, "SetSerialNumber")
+                   Assert.Equal(4321, SimDevice.Memory(6400 + 66) + 256 * SimDevice.Memory(6400 + 67))
+                   Member(s, "FinalAssyNumber").Value = 123456D
+                   Click(s, "ToolStripButtonWrite")
+                   Assert.Equal(123456, SimDevice.Memory(&H5900) * 65536 + SimDevice.Memory(&H5901) * 256 + SimDevice.Memory(&H5902))
+                   Member(s, "FinalAssyNumber").Value = 1D
+                   Click(s, "ToolStripButtonRead")
+                   Assert.Equal(123456.0, CDbl(Member(s, "FinalAssyNumber").Value))
+               End Sub)
+    End Sub
 End Class
