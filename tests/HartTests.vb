@@ -359,4 +359,42 @@ Public Class HartTests
                    Assert.Equal(123456.0, CDbl(Member(s, "FinalAssyNumber").Value))
                End Sub)
     End Sub
+
+    ''' <summary>The sensor type sets up the editor (a dual thermocouple shows sensor B and the thermocouple list; a
+    ''' single RTD hides sensor B) and Write sends it to the device.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Sensor_type_sets_up_the_editor_and_goes_to_the_device(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Reveal(Member(s, "Panel_sensor_b"))
+                   Member(s, "CboSelectSensor").SelectedIndex = 11
+                   Assert.True(Member(s, "Panel_sensor_b").Visible)
+                   Assert.True(Member(s, "Panel_TC_Select").Visible)
+                   Click(s, "ToolStripButtonWrite")
+                   Assert.Equal(11, HeldInt(&H5600 + 74))
+                   Member(s, "CboSelectSensor").SelectedIndex = 4
+                   Assert.False(Member(s, "Panel_sensor_b").Visible)
+                   Assert.True(Member(s, "Panel_RTD_Ohms_Select").Visible)
+                   Click(s, "ToolStripButtonWrite")
+                   Assert.Equal(4, HeldInt(&H5600 + 74))
+               End Sub)
+    End Sub
+
+    ''' <summary>In scaled mode, °F converts the process range from °C (0 - 100 becomes 32 - 212) and sets the PV units to °F.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Fahrenheit_converts_the_process_range(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Reveal(Member(s, "ScaleOn"))
+                   Member(s, "ScaleOn").Checked = True
+                   Member(s, "ProfileInLo").Value = 0D
+                   Member(s, "ProfileInHi").Value = 100D
+                   Click(s, "DegC2DegF")
+                   Assert.Equal(32.0, CDbl(Member(s, "ProfileOutLo").Value))
+                   Assert.Equal(212.0, CDbl(Member(s, "ProfileOutHi").Value))
+                   Assert.Equal(33, Member(s, "CboPVUnits").SelectedIndex)
+               End Sub)
+    End Sub
 End Class
