@@ -397,4 +397,18 @@ Public Class HartTests
                    Assert.Equal(33, Member(s, "CboPVUnits").SelectedIndex)
                End Sub)
     End Sub
+
+    ''' <summary>Choosing an RTD type loads its table from Lin\Master_Lin and sends it to the device's RTD block.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub RTD_type_sends_its_lin_table_to_the_device(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Member(s, "Select_RTD_Type").Checked = True
+                   Member(s, "cboRTD").SelectedIndex = 1
+                   Assert.StartsWith("PT500", Text.Encoding.ASCII.GetString(SimDevice.Memory, &H5300 + 216, 16))
+                   Member(s, "cboRTD").SelectedIndex = 0
+                   Assert.StartsWith("PT100", Text.Encoding.ASCII.GetString(SimDevice.Memory, &H5300 + 216, 16))
+               End Sub)
+    End Sub
 End Class
