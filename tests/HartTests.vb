@@ -411,4 +411,21 @@ Public Class HartTests
                    Assert.StartsWith("PT100", Text.Encoding.ASCII.GetString(SimDevice.Memory, &H5300 + 216, 16))
                End Sub)
     End Sub
+
+    ''' <summary>VALNOTRA310 takes its captions from EN_VALNOTRA310: every string resolves to its text at run time and
+    ''' the screen shows it.</summary>
+    <Fact>
+    Public Sub VALNOTRA310_shows_its_EN_VALNOTRA310_strings()
+        OnHart("VALNOTRA310ToolStripMenuItem", "VALNOTRA310", Nothing, "VALNOTRA310Alert",
+               Sub(s)
+                   Dim flags = Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+                   Dim strings = GetType(SysaRex.My.Resources.EN_VALNOTRA310).GetProperties(flags).Where(Function(p) p.PropertyType Is GetType(String)).ToArray()
+                   Assert.True(strings.Length > 100)
+                   For Each p In strings
+                       Assert.False(String.IsNullOrEmpty(CStr(p.GetValue(Nothing))), p.Name)
+                   Next
+                   Assert.Equal(SysaRex.My.Resources.EN_VALNOTRA310.livedata_sensor_a, Member(s, "lblSensorA").Text)
+                   Assert.Equal(SysaRex.My.Resources.EN_VALNOTRA310.tab1_but_connection_diagram, Member(s, "ConnectionDiagramButton").Text)
+               End Sub)
+    End Sub
 End Class
