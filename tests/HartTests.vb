@@ -51,13 +51,14 @@ Public Class HartTests
 
     ''' <summary>Opens screen through its Welcome menu item with device attached and runs act once the screen has
     ''' found the device and read it (its "read device?" prompt answered Yes). The ground-loop warning is ticked off
-    ''' unless warn (OnScreen would act while it is open in Load); Nothing leaves the setting as it is.</summary>
-    Friend Shared Sub OnHart(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String, ByVal act As Action(Of Form), Optional ByVal warn As Boolean? = False)
+    ''' unless warn (OnScreen would act while it is open in Load); Nothing leaves the setting as it is. open, when given,
+    ''' opens the screen instead of the menu item.</summary>
+    Friend Shared Sub OnHart(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String, ByVal act As Action(Of Form), Optional ByVal warn As Boolean? = False, Optional ByVal open As Action = Nothing)
         If warn.HasValue Then SysaRex.My.MySettings.Default(alert) = If(alert = "VALNOTRA320Alert", CObj((Not warn.Value).ToString()), CObj(Not warn.Value))
         SimDevice.Attach(device)
         Try
             Dim t As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen)
-            Dim item As ToolStripMenuItem = Member(SysaRex.My.MyProject.Forms.Welcome, menu)
+            Dim item As ToolStripMenuItem = If(menu Is Nothing, Nothing, Member(SysaRex.My.MyProject.Forms.Welcome, menu))
             StartTests.Reply = DialogResult.Yes
             Dim ready As Action(Of Form) = Sub(f)
                                                If device IsNot Nothing Then Assert.True(StartTests.Pump(Function() Member(f, "ToolStripButtonWrite").Enabled AndAlso StartTests.Closed.Any(Function(c) c.Contains("read device")), 10000), "device not found")
@@ -66,7 +67,7 @@ Public Class HartTests
                                                act(f)
                                            End Sub
             Try
-                GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(t).Invoke(Nothing, {New Action(Sub() item.PerformClick()), ready})
+                GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(t).Invoke(Nothing, {If(open, New Action(Sub() item.PerformClick())), ready})
             Catch ex As Reflection.TargetInvocationException
                 Throw ex.InnerException
             End Try
@@ -427,5 +428,38 @@ Public Class HartTests
                    Assert.Equal(SysaRex.My.Resources.EN_VALNOTRA310.livedata_sensor_a, Member(s, "lblSensorA").Text)
                    Assert.Equal(SysaRex.My.Resources.EN_VALNOTRA310.tab1_but_connection_diagram, Member(s, "ConnectionDiagramButton").Text)
                End Sub)
+    End Sub
+
+    ''' <summary>Quick Connect name, screen, ground-loop setting and ATEX selection-dialog button of each HART device.</summary>
+    Public Shared Function QuickConnectDevices() As IEnumerable(Of Object())
+        Return {New Object() {"USB_HEAD", "VALNOTRA210", "VALNOTRA210Alert", Nothing},
+                New Object() {"HART_HEAD", "VALNOTRA310", "VALNOTRA310Alert", Nothing},
+                New Object() {"HART_DIN", "VALNOTRA315", "VALNOTRA315Alert", Nothing},
+                New Object() {"USB_DIN_TX", "VALNOTRA1615", "VALNOTRA1615Alert", Nothing},
+                New Object() {"ATEX_CONFIG:1", "VALNOTRA210ATEX", "VALNOTRA210XAlert", "valnotra210xButton"},
+                New Object() {"ATEX_CONFIG:2", "VALNOTRA310ATEX", "VALNOTRA310XAlert", "valnotra310xButton"},
+                New Object() {"ATEX_CONFIG:3", "VALNOTRA320ATEX", "VALNOTRA320Alert", "VALNOTRA320xButton"}}
+    End Function
+
+    ''' <summary>Quick Connect opens the screen of the HART device attached (an ATEX lead through the ATEX selection
+    ''' dialog), which finds and reads the device.</summary>
+    <Theory>
+    <MemberData(NameOf(QuickConnectDevices))>
+    Public Sub Quick_connect_opens_the_screen_of_the_device(ByVal device As String, ByVal screen As String, ByVal alert As String, ByVal button As String)
+        Dim ticker As New Timer With {.Interval = 50}
+        AddHandler ticker.Tick, Sub()
+                                    For Each d In Application.OpenForms.OfType(Of ATEX_Config_Selection_Dialog)().Where(Function(x) x.Visible).ToArray()
+                                        ticker.Stop()
+                                        Click(d, button)
+                                    Next
+                                End Sub
+        ticker.Start()
+        Try
+            Dim welcome As Welcome = SysaRex.My.MyProject.Forms.Welcome
+            OnHart(Nothing, screen, device, alert, Sub(s) Assert.Equal(HeldTag(), Member(s, "TextboxTag").Text.Trim()),
+                   open:=Sub() GetType(Welcome).GetMethod("QuickSelectToolStripMenuItem_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(welcome, {welcome.QuickSelect, EventArgs.Empty}))
+        Finally
+            ticker.Stop()
+        End Try
     End Sub
 End Class
