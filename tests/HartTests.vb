@@ -462,4 +462,30 @@ Public Class HartTests
             ticker.Stop()
         End Try
     End Sub
+
+    ''' <summary>VALNOTRA320(X): Write also sends the display's messages to its display block, and Read brings them back.</summary>
+    <Fact>
+    Public Sub VALNOTRA320_writes_and_reads_its_display_messages()
+        OnHart("VALNOTRA320ToolStripMenuItem", "VALNOTRA320ATEX", "ATEX_CONFIG:3", "VALNOTRA320Alert",
+               Sub(s)
+                   Member(s, "TextBoxmessage0").Text = "HELLO 320"
+                   Click(s, "ToolStripButtonWrite")
+                   Assert.StartsWith("HELLO 320", Text.Encoding.ASCII.GetString(SimDevice.Memory, &H6000 + 44, 32))
+                   Member(s, "TextBoxmessage0").Text = "OTHER"
+                   Click(s, "ToolStripButtonRead")
+                   Assert.Equal("HELLO 320", Member(s, "TextBoxmessage0").Text.Trim())
+               End Sub)
+    End Sub
+
+    ''' <summary>An ATEX lead whose device is another model (its calibration block names the VALNOTRA320) is refused by
+    ''' the VALNOTRA210X screen: the user is told which screen to open, and Read and Write stay disabled.</summary>
+    <Fact>
+    Public Sub VALNOTRA210X_refuses_another_ATEX_model()
+        OnHart("VALNOTRA210XToolStripMenuItem", "VALNOTRA210ATEX", Nothing, "VALNOTRA210XAlert",
+               Sub(s)
+                   SimDevice.Attach("ATEX_CONFIG:3")
+                   Assert.True(StartTests.Pump(Function() StartTests.Closed.Any(Function(c) c.Contains("Connected please close form"))))
+                   Assert.False(Member(s, "ToolStripButtonRead").Enabled)
+               End Sub)
+    End Sub
 End Class
