@@ -4,6 +4,14 @@ Partial Public Class VALNOTRA1615
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
+    ''' <summary>Disposing the form disposes its components, so its timers stop with it.</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' A WithEvents field moves every Handles-clause handler to whatever control is assigned to it,

@@ -11,6 +11,14 @@ Partial Public Class VALNOTRA210ATEX
     Inherits System.Windows.Forms.Form
 
     Private components As System.ComponentModel.IContainer
+    ''' <summary>Disposing the form disposes its components, so its timers stop with it.</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
 
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents cboRTD As System.Windows.Forms.ComboBox

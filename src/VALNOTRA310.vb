@@ -18,6 +18,14 @@ Partial Public Class VALNOTRA310
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
+    ''' <summary>Disposing the form disposes its components, so its timers stop with it.</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' WithEvents lets Handles clauses anywhere in the partial class bind to these fields.

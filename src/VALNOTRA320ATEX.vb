@@ -17,6 +17,14 @@ Partial Public Class VALNOTRA320ATEX
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
+    ''' <summary>Disposing the form disposes its components, so its timers stop with it.</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' WithEvents ties every Handles clause to whatever object the field holds, so assigning a new

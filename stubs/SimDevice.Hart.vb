@@ -80,6 +80,8 @@ Partial Public Module SimDevice
         PutPacked(H_DEVICE + 62, "TEMPERATURE", 16)
         Memory(H_DEVICE + 74) = 1 : Memory(H_DEVICE + 75) = 1 : Memory(H_DEVICE + 76) = 120
         Memory(H_DEVICE + 80) = 4
+        ' Info: assembly 1, HART 7 revisions (software 3: NAMUR 43 offered), 5 preambles, manufacturer / device type
+        ' &HE060, device ID 00-00-01, 4 device variables.
         Memory(H_INFO + 2) = 1 : Memory(H_INFO + 10) = 7 : Memory(H_INFO + 11) = 1 : Memory(H_INFO + 12) = 3 : Memory(H_INFO + 13) = 1
         Memory(H_INFO + 16) = 5 : Memory(H_INFO + 26) = 5 : Memory(H_INFO + 19) = &H60 : Memory(H_INFO + 30) = &HE0 : Memory(H_INFO + 31) = &H60
         Memory(H_INFO + 34) = 1 : Memory(H_INFO + 40) = 4 : Memory(H_INFO + 42) = &HE0 : Memory(H_INFO + 43) = &H60 : Memory(H_INFO + 46) = 1
