@@ -3,7 +3,7 @@
 Partial Public Class VALNOTRA310
 
     ''' <summary>
-    ''' Looks for the HART head transmitter each second, as VALNOTRA210 looks for its own: Read and Write follow the
+    ''' Looks for the HART head transmitter each second, as VALNOTRA210 looks for its own (the HART info panel as on VALNOTRA320): Read and Write follow the
     ''' device and, on the first tick with it, the user is asked whether to read the device.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -17,6 +17,7 @@ Partial Public Class VALNOTRA310
             ToolStripSeparator1.Visible = True
             ToolStripSeparator2.Visible = True
             Panel_USB_Connected_Data.Visible = True
+            PanelHartInfo.Visible = True
             ' While the calibration panel is shown, only 3-wire can be selected.
             RadioButton2Wire.Enabled = Not PanelCal.Visible
             RadioButton4Wire.Enabled = Not PanelCal.Visible
@@ -41,6 +42,7 @@ Partial Public Class VALNOTRA310
             connection = False
             Warning.Text = "No Device Connected"
             Panel_USB_Connected_Data.Visible = False
+            PanelHartInfo.Visible = False
             USB_FTDI.Close_Port()
         End If
         Timer1.Enabled = True

@@ -74,7 +74,7 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     ''' <summary>
-    ''' Looks for the ATEX configuration lead each second, as VALNOTRA210 looks for its own: Read and Write follow the
+    ''' Looks for the ATEX configuration lead each second, as VALNOTRA210 looks for its own (the HART info panel as on VALNOTRA320): Read and Write follow the
     ''' lead and, on the first tick with it, the user is asked whether to read the device.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -88,6 +88,7 @@ Partial Public Class VALNOTRA310ATEX
             ToolStripSeparator1.Visible = True
             ToolStripSeparator2.Visible = True
             Panel_USB_Connected_Data.Visible = True
+            PanelHartInfo.Visible = True
             ' While the calibration panel is shown, only 3-wire can be selected.
             RadioButton2Wire.Enabled = Not PanelCal.Visible
             RadioButton4Wire.Enabled = Not PanelCal.Visible
@@ -112,6 +113,7 @@ Partial Public Class VALNOTRA310ATEX
             connection = False
             Warning.Text = "No Device Connected"
             Panel_USB_Connected_Data.Visible = False
+            PanelHartInfo.Visible = False
             USB_FTDI.Close_Port()
         End If
         Timer1.Enabled = True
