@@ -8,6 +8,18 @@ Partial Public Class VALNOTRA2000
     ''' </summary>
     Private Sub VALNOTRA2000_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = VELNOTRO_MODEL & " " & VELNOTRO_TITLE
+        ' The two inputs' register images, sized as register_to_config fills them (nothing else sizes them).
+        With VELNOTRO_INPUT_UNI
+            ReDim .InputType(1), .LinIndexRTD(1), .LinIndexTC(1), .LinIndexVI(1), .filterFactor(1), .userOffset(1), .tempUnits(1),
+                  .inputRangeI(1), .inputRangeV(1), .engLow(1), .engHigh(1), .units(1), .tag(1), .inputStatus(1), .burnout(1)
+        End With
+        With VELNOTRO_TRIP
+            ReDim .setpointA(1), .hystA(1), .deviationA(1), .delayA(1), .alarmActionA(1), .alarmconfigA(1),
+                  .setpointB(1), .hystB(1), .deviationB(1), .delayB(1), .alarmActionB(1), .alarmconfigB(1)
+        End With
+        With VELNOTRO_OUT
+            ReDim .RXstatus(1), .rxLow(1), .rxHigh(1), .rxPreset(1), .rxType(1)
+        End With
 
         ' Every read below goes to bus address 1, because nothing in this form changes
         ' my_device_address after load.
@@ -53,7 +65,7 @@ Partial Public Class VALNOTRA2000
     ''' Polls for the adapter. The timer is stopped while the check runs and restarted at the end,
     ''' so the next interval counts from the end of this tick, whichever branch was taken.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Dim detect_present As Byte
 
@@ -107,8 +119,13 @@ Partial Public Class VALNOTRA2000
 
     End Sub
 
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>Reads the device's registers and shows its settings (config_to_editor, which nothing called).</summary>
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
+        If device_to_my_registers() Then config_to_editor()
+    End Sub
 
+    Private Sub ToolStripButton1_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        Close()
     End Sub
 
     ''' <summary>
