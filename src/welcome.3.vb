@@ -307,7 +307,7 @@ Partial Public Class Welcome
     End Sub
 
     ''' <summary>
-    ''' Resets the per-device prompt flags. Only the eleven settings listed are cleared, so a new
+    ''' Resets the per-device prompt flags. Only the twelve settings listed are cleared, so a new
     ''' device's Alert setting must be added here to be reset too.
     ''' </summary>
     Private Sub ClearSystemDefaultsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearSystemDefaultsToolStripMenuItem.Click
@@ -321,6 +321,7 @@ Partial Public Class Welcome
         My.Settings.VALNOTRA1605THAlert = False
         My.Settings.VALNOTRA1615Alert = False
         My.Settings.VALNOTRA315Alert = False
+        My.Settings.VALNOTRA320Alert = False.ToString()
         My.Settings.DM670TMAlert = False
         My.Settings.DM650LPAlert = False
 

@@ -159,7 +159,8 @@ Public Class HartTests
         {"VALNOTRA1615", "VALNOTRA315VALNOTRA1615ConnectionWizard"}}
 
     ''' <summary>The ground-loop warning shows as the screen opens from its menu item; once its "don't show" box is
-    ''' ticked it is not shown again. (Each screen is closed once its Load is through, Timer1 running again.)</summary>
+    ''' ticked it is not shown again, until Clear System Defaults. (Each screen is closed once its Load is through,
+    ''' Timer1 running again.)</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
     Public Sub Ground_loop_warning_stops_once_dont_show_is_ticked(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
@@ -186,6 +187,9 @@ Public Class HartTests
             Assert.True(CBool(SysaRex.My.MySettings.Default(alert)))
             item.PerformClick()
             Assert.Equal(1, shown)
+            CType(Member(SysaRex.My.MyProject.Forms.Welcome, "ClearSystemDefaultsToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+            item.PerformClick()
+            Assert.Equal(2, shown)
         Finally
             ticker.Stop()
         End Try
@@ -457,7 +461,7 @@ Public Class HartTests
         Try
             Dim welcome As Welcome = SysaRex.My.MyProject.Forms.Welcome
             OnHart(Nothing, screen, device, alert, Sub(s) Assert.Equal(HeldTag(), Member(s, "TextboxTag").Text.Trim()),
-                   open:=Sub() GetType(Welcome).GetMethod("QuickSelectToolStripMenuItem_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(welcome, {welcome.QuickSelect, EventArgs.Empty}))
+                   open:=Sub() welcome.QuickSelect.PerformClick())
         Finally
             ticker.Stop()
         End Try
