@@ -66,6 +66,8 @@ Public Class HartTests
                                                StartTests.Reply = DialogResult.Yes
                                                act(f)
                                            End Sub
+            ' A screen that hid itself instead of closing (an earlier test) leaves Welcome disabled under Mono.
+            SysaRex.My.MyProject.Forms.Welcome.Enabled = True
             Try
                 GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(t).Invoke(Nothing, {If(open, New Action(Sub() item.PerformClick())), ready})
             Catch ex As Reflection.TargetInvocationException
@@ -165,6 +167,7 @@ Public Class HartTests
     <MemberData(NameOf(Screens))>
     Public Sub Ground_loop_warning_stops_once_dont_show_is_ticked(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
         StartTests.Start()
+        SysaRex.My.MyProject.Forms.Welcome.Enabled = True
         SysaRex.My.MySettings.Default(alert) = If(alert = "VALNOTRA320Alert", CObj("False"), CObj(False))
         Dim shown As Integer = 0
         Dim ticker As New Timer With {.Interval = 50}
