@@ -18,6 +18,14 @@ Partial Public Class VALNOTRA310
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
+    ''' <summary>Disposing the form disposes its components, so its timers stop with it.</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
 
     'Form overrides dispose to clean up the component list: its timers stop with it.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -532,15 +540,14 @@ Partial Public Class VALNOTRA310
     Dim Operating_time As String
     Dim ConnectedTodevice As Boolean
     ''' <summary>
-    ''' These arrays are Nothing until ReDim or assignment, like every array field in this class
-    ''' declared without bounds. Reading an element or Length before then throws
-    ''' NullReferenceException.
+    ''' Eleven slots, as on VALNOTRA310ATEX; index 3 holds thermocouple limits and index 4 holds
+    ''' resistance-thermometer limits.
     ''' </summary>
-    Dim in_min() As Decimal
-    Dim in_max() As Decimal
-    Dim input_units() As String
-    Dim min_process() As Decimal
-    Dim max_process() As Decimal
+    Dim in_min(10) As Decimal
+    Dim in_max(10) As Decimal
+    Dim input_units(5) As String
+    Dim min_process(10) As Decimal
+    Dim max_process(10) As Decimal
     ''' <summary>
     ''' Data_1 to Data_10 start as Nothing. The &amp; operator treats Nothing as an empty string,
     ''' but calling a method such as Trim on one of them before assignment throws
@@ -581,15 +588,15 @@ Partial Public Class VALNOTRA310
     ''' Converting a chart_state value outside 0 to 255 back into log_state raises
     ''' OverflowException.
     ''' </summary>
-    Dim log_state() As Byte
-    Dim log_PV() As Decimal
-    Dim log_TV() As Decimal
-    Dim log_mA() As Decimal
+    Dim log_state(150) As Byte
+    Dim log_PV(150) As Decimal
+    Dim log_TV(150) As Decimal
+    Dim log_mA(150) As Decimal
     Dim chart_PV() As Decimal
     Dim chart_TV() As Decimal
     Dim chart_mA() As Decimal
     Dim chart_state() As Decimal
-    Dim log() As Decimal
+    Dim log(150) As Decimal
     ''' <summary>
     ''' Nothing until a Series is created. A Series is drawn only after it is added to a Chart's
     ''' Series collection, and adding two series with the same Name to one chart throws

@@ -4,6 +4,14 @@ Partial Public Class VALNOTRA310ATEX
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
+    ''' <summary>Disposing the form disposes its components, so its timers stop with it.</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
 
     'Form overrides dispose to clean up the component list: its timers stop with it.
     <System.Diagnostics.DebuggerNonUserCode()> _
