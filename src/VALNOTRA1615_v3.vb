@@ -13,18 +13,6 @@ Partial Public Class VALNOTRA1615
         End Try
     End Sub
 
-    'Form overrides dispose to clean up the component list: its timers stop with it.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
     ''' <summary>
     ''' A WithEvents field moves every Handles-clause handler to whatever control is assigned to it,
     ''' so setting a field to Nothing or to a new instance detaches the handlers from the old

@@ -13,18 +13,6 @@ Partial Class VALNOTRA210
         End Try
     End Sub
 
-    'Form overrides dispose to clean up the component list: its timers stop with it.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
     ''' <summary>
     ''' Each WithEvents field keeps its Handles-clause handlers attached to whatever object it
     ''' currently holds. Assigning a new control to the field moves those handlers to it and

@@ -20,18 +20,6 @@ Partial Public Class VALNOTRA210ATEX
         End Try
     End Sub
 
-    'Form overrides dispose to clean up the component list: its timers stop with it.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents cboRTD As System.Windows.Forms.ComboBox
     Friend WithEvents Label20 As System.Windows.Forms.Label

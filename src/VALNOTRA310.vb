@@ -27,18 +27,6 @@ Partial Public Class VALNOTRA310
         End Try
     End Sub
 
-    'Form overrides dispose to clean up the component list: its timers stop with it.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
     ''' <summary>
     ''' WithEvents lets Handles clauses anywhere in the partial class bind to these fields.
     ''' Assigning a new object to such a field moves the bound handlers to that object. The Windows

@@ -13,18 +13,6 @@ Partial Public Class VALNOTRA310ATEX
         End Try
     End Sub
 
-    'Form overrides dispose to clean up the component list: its timers stop with it.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
     Friend WithEvents Panel_RTD_Ohms_Select As System.Windows.Forms.Panel
     Friend WithEvents Select_RTD_Type As System.Windows.Forms.CheckBox
     Friend WithEvents lblResistanceOptions As System.Windows.Forms.Label

@@ -13,18 +13,6 @@ Partial Public Class VALNOTRA315
         End Try
     End Sub
 
-    'Form overrides dispose to clean up the component list: its timers stop with it.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
     ''' <summary>
     ''' WithEvents lets handlers attach through Handles clauses on this field. Assigning a different
     ''' control to the field moves those handlers to the new control and detaches them from the old

@@ -26,18 +26,6 @@ Partial Public Class VALNOTRA320ATEX
         End Try
     End Sub
 
-    'Form overrides dispose to clean up the component list: its timers stop with it.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
     ''' <summary>
     ''' WithEvents ties every Handles clause to whatever object the field holds, so assigning a new
     ''' control to one of these fields moves its handlers to the new control and detaches them from
