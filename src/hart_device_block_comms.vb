@@ -57,23 +57,18 @@ Module hart_device_block_comms
         Dim n As Decimal
     End Structure
     ''' <summary>
-    ''' Values run 0 to 7, but FieldDeviceStatus is assigned the whole status byte, so it can hold a
-    ''' value none of these names match.
+    ''' Masks of the field device status byte (FieldDeviceStatus holds the whole byte), at the bits
+    ''' the status panels of VALNOTRA310, 310ATEX and 320ATEX show them.
     ''' </summary>
     Public Enum FIELD_DEVICE_STATUS As Byte
-        PVOutOfLimit = 0
         NonPVOutOfLimit = 1
         LoopCurrentSaturated = 2
-        LoopCurrentFixed = 3
         MoreStatusAvailable = 4
-        ColdStart = 5
-        ConfigurationChanged = 6
-        DeviceMalfunction = 7
-        ' The status panel of VALNOTRA310ATEX shows these at its bits 3, 4, 5 and 7.
-        FatalSensorFailure = 3
-        HardwareFailure = 4
-        DeviceConfigChanged = 5
-        NonPvOutOfLimits = 7
+        FatalSensorFailure = 8
+        HardwareFailure = 16
+        DeviceConfigChanged = 32
+        ColdStart = 64
+        NonPvOutOfLimits = 128
     End Enum
     ''' <summary>Indexes of the &amp;H5600 block's values in hart_float / hart_int (as VALNOTRA1615 reads them).</summary>
     Public Enum E_SENSOR

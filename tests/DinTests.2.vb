@@ -120,8 +120,8 @@ Partial Public Class DinTests
                 New Object() {"VALNOTRA1620", "VALNOTRA1620", "VALNOTRA1620", "READPROCESS", "ElectricalSiganl"},
                 New Object() {"VALNOTRA1630_2", "VALNOTRA1630", "VALNOTRA1630", "READPROCESS", "ElectricalSiganl"},
                 New Object() {"VALNOTRA1603I", "VALNOTRA1603I", "USBCON:33", "READPROCESS", "ElectricalSiganl"},
-                New Object() {"VALNOTRA1603P", "VALNOTRA1603P", "USBCON:13", "READPROCESS", "ElectricalSiganl"},
-                New Object() {"VALNOTRA1603TC", "VALNOTRA1603TC", "USBCON:23", "READPROCESS", "ElectricalSiganl"},
+                New Object() {"VALNOTRA1603P", "VALNOTRA1603P", "USBCON:13", "READPROCESS", "ElectricalSiganl", 103.4, 112.0},
+                New Object() {"VALNOTRA1603TC", "VALNOTRA1603TC", "USBCON:23", "READPROCESS", "ElectricalSiganl", 0.36, 1.28},
                 New Object() {"VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "ReadLiveData", "ElectricalSiganl"},
                 New Object() {"VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC", "ReadLiveData", "ElectricalSiganl"},
                 New Object() {"VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH", "ReadLiveData", "ElectricalSiganl"},
@@ -130,16 +130,17 @@ Partial Public Class DinTests
                 New Object() {"VALNOTRA1636_2", "VALNOTRA1636", "LOOPTRIP", "READPROCESS", "lblInSignal"}}
     End Function
 
-    ''' <summary>The live reading button shows the signal the unit measures (the simulated unit makes values near 10, 20, 30).</summary>
+    ''' <summary>The live reading button shows the signal the unit measures (the simulated unit makes values near 10, 20, 30;
+    ''' the 1603 units show their input: PT100 ohms or thermocouple mV of such a value).</summary>
     <Theory>
     <MemberData(NameOf(LiveScreens))>
-    Public Sub Live_reading_shows_the_signal_of_the_unit(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal button As String, ByVal label As String)
+    Public Sub Live_reading_shows_the_signal_of_the_unit(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal button As String, ByVal label As String, Optional ByVal low As Double = 8.9, Optional ByVal high As Double = 31.1)
         OnDin(menu, screen, device,
               Sub(f)
                   Dim shown = Member(Of Label)(f, label)
                   shown.Text = ""
                   Member(Of ToolStripButton)(f, button).PerformClick()
-                  Assert.InRange(Val(shown.Text), 8.9, 31.1)
+                  Assert.InRange(Val(shown.Text), low, high)
               End Sub)
     End Sub
 
