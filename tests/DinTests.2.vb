@@ -4,7 +4,9 @@ Partial Public Class DinTests
 
     ''' <summary>Opens screen (a class name) through Welcome's menu item with device attached and runs act on it
     ''' once the screen has found the device (its Write button enabled). The ground-loop warning of the
-    ''' VALNOTRA1605 screens is left off unless warn (OnScreen would act while it is open in Load); Nothing leaves it as it is.</summary>
+    ''' VALNOTRA1605 screens is left off unless warn (OnScreen would act while it is open in Load); Nothing leaves it as it is.
+    ''' "New device connected, read device ?" is answered No: act starts from the screen's own editor, not from what
+    ''' earlier tests left in the unit. The screen is disposed after, so none of its timers outlives the test.</summary>
     Private Shared Sub OnDin(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal act As Action(Of Form), Optional ByVal warn As Boolean? = False)
         If warn.HasValue Then
             With SysaRex.My.MySettings.Default
@@ -12,20 +14,25 @@ Partial Public Class DinTests
             End With
         End If
         SimDevice.Attach(device)
+        Dim shown As Form = Nothing
         Try
             Dim t As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen)
             Dim item As ToolStripMenuItem = Member(Of ToolStripMenuItem)(SysaRex.My.MyProject.Forms.Welcome, menu)
             Dim onScreen = GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(t)
             Dim ready As Action(Of Form) = Sub(f)
+                                               shown = f
                                                If device IsNot Nothing Then Assert.True(StartTests.Pump(Function() Member(Of ToolStripButton)(f, "ToolStripButtonWrite").Enabled), "device not found")
+                                               StartTests.Reply = DialogResult.None
                                                act(f)
                                            End Sub
+            StartTests.Reply = DialogResult.No
             Try
                 onScreen.Invoke(Nothing, {New Action(Sub() item.PerformClick()), ready})
             Catch ex As Reflection.TargetInvocationException
                 Throw ex.InnerException
             End Try
         Finally
+            If shown IsNot Nothing Then shown.Dispose()
             SimDevice.Attach(Nothing)
         End Try
     End Sub
@@ -271,12 +278,13 @@ Partial Public Class DinTests
     End Function
 
     ''' <summary>The ground-loop warning shows as the screen opens; once its "don't show" box is ticked it is
-    ''' not shown again.</summary>
+    ''' not shown again. The ticker ticks at every pass of the message loop, so it meets the warning before the
+    ''' dialog closer (started after it) would close it unticked.</summary>
     <Theory>
     <MemberData(NameOf(EconoScreens))>
     Public Sub Ground_loop_warning_stops_once_dont_show_is_ticked(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String, ByVal wizard As String)
         Dim shown As Integer = 0
-        Dim ticker As New Timer With {.Interval = 50}
+        Dim ticker As New Timer With {.Interval = 1}
         AddHandler ticker.Tick, Sub()
                                     For Each w In Application.OpenForms.OfType(Of VALNOTRA1605GroundLoopWarning)().Where(Function(x) x.Visible).ToArray()
                                         shown += 1

@@ -27,6 +27,9 @@ Public Class ScreenTests
             Assert.Null(failure)
             Assert.False(screen.IsDisposed)
         Finally
+            ' Closed as a user closes it, so its closing handlers stop its timers (Dispose alone leaves them polling
+            ' where the form keeps its components); a second Welcome is not: closing it closes every open form.
+            If screen IsNot Nothing AndAlso Not TypeOf screen Is Welcome Then screen.Close()
             closer.Stop()
             RemoveHandler Application.ThreadException, onError
             If screen IsNot Nothing Then screen.Dispose()
