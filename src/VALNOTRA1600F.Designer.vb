@@ -382,6 +382,7 @@ Partial Class VALNOTRA1600F
         Me.PanelChASensor.Size = New System.Drawing.Size(352, 191)
         Me.SignalType_A.Location = New System.Drawing.Point(6, 6)
         Me.SignalType_A.Name = "SignalType_A"
+        Me.SignalType_A.Items.AddRange(New Object() {"Standard signal"})
         Me.SignalType_A.Size = New System.Drawing.Size(150, 21)
         Me.SignalType_A.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label13.Location = New System.Drawing.Point(176, 6)
@@ -390,6 +391,7 @@ Partial Class VALNOTRA1600F
         Me.Label13.AutoSize = True
         Me.Excitation_A.Location = New System.Drawing.Point(6, 35)
         Me.Excitation_A.Name = "Excitation_A"
+        Me.Excitation_A.Items.AddRange(New Object() {"Standard excitation"})
         Me.Excitation_A.Size = New System.Drawing.Size(150, 21)
         Me.Excitation_A.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.TabControl1.Controls.Add(Me.Sensors)
@@ -578,6 +580,7 @@ Partial Class VALNOTRA1600F
         Me.Panel6.Size = New System.Drawing.Size(352, 153)
         Me.OutputSource.Location = New System.Drawing.Point(6, 6)
         Me.OutputSource.Name = "OutputSource"
+        Me.OutputSource.Items.AddRange(New Object() {"Rate(A)", "Total(A)", "Rate(B)", "Total(B)", "Rate Function", "Total function"})
         Me.OutputSource.Size = New System.Drawing.Size(150, 21)
         Me.OutputSource.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label15.Location = New System.Drawing.Point(176, 6)
@@ -632,6 +635,7 @@ Partial Class VALNOTRA1600F
         Me.PanelChBSensor.Size = New System.Drawing.Size(352, 182)
         Me.SignalType_B.Location = New System.Drawing.Point(6, 6)
         Me.SignalType_B.Name = "SignalType_B"
+        Me.SignalType_B.Items.AddRange(New Object() {"Standard signal"})
         Me.SignalType_B.Size = New System.Drawing.Size(150, 21)
         Me.SignalType_B.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.lblsensorbtype.Location = New System.Drawing.Point(176, 6)
@@ -967,6 +971,7 @@ Partial Class VALNOTRA1600F
         Me.Label58.AutoSize = True
         Me.RateFunction.Location = New System.Drawing.Point(176, 6)
         Me.RateFunction.Name = "RateFunction"
+        Me.RateFunction.Items.AddRange(New Object() {"Rate A + Rate B", "Rate A - Rate B"})
         Me.RateFunction.Size = New System.Drawing.Size(150, 21)
         Me.RateFunction.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label66.Location = New System.Drawing.Point(6, 35)
@@ -983,6 +988,7 @@ Partial Class VALNOTRA1600F
         Me.Label43.AutoSize = True
         Me.RelayActions.Location = New System.Drawing.Point(6, 34)
         Me.RelayActions.Name = "RelayActions"
+        Me.RelayActions.Items.AddRange(New Object() {"High Level Relay", "High Level Latched Relay", "Low Level Relay", "Low Level Latched Relay", "Pulse (Total A signal)", "Pulse (Total B signal)"})
         Me.RelayActions.Size = New System.Drawing.Size(150, 21)
         Me.RelayActions.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label75.Location = New System.Drawing.Point(176, 34)
@@ -1001,6 +1007,7 @@ Partial Class VALNOTRA1600F
         Me.LabelRelaySource.AutoSize = True
         Me.RelaySource.Location = New System.Drawing.Point(6, 91)
         Me.RelaySource.Name = "RelaySource"
+        Me.RelaySource.Items.AddRange(New Object() {"Rate(A)", "Total(A)", "Rate(B)", "Total(B)", "Rate Function", "Total function"})
         Me.RelaySource.Size = New System.Drawing.Size(150, 21)
         Me.RelaySource.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.PanelData.Controls.Add(Me.ranelReset)
@@ -1181,6 +1188,7 @@ Partial Class VALNOTRA1600F
         Me.Label69.AutoSize = True
         Me.TotalFunction.Location = New System.Drawing.Point(6, 91)
         Me.TotalFunction.Name = "TotalFunction"
+        Me.TotalFunction.Items.AddRange(New Object() {"Total A + Total B"})
         Me.TotalFunction.Size = New System.Drawing.Size(150, 21)
         Me.TotalFunction.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label68.Location = New System.Drawing.Point(176, 91)
@@ -1332,6 +1340,7 @@ Partial Class VALNOTRA1600F
         Me.Label7.AutoSize = True
         Me.ControlActiveAction.Location = New System.Drawing.Point(176, 70)
         Me.ControlActiveAction.Name = "ControlActiveAction"
+        Me.ControlActiveAction.Items.AddRange(New Object() {"No action"})
         Me.ControlActiveAction.Size = New System.Drawing.Size(150, 21)
         Me.ControlActiveAction.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label30.Location = New System.Drawing.Point(176, 207)
@@ -1360,6 +1369,7 @@ Partial Class VALNOTRA1600F
         Me.Label50.AutoSize = True
         Me.CountActions.Location = New System.Drawing.Point(176, 99)
         Me.CountActions.Name = "CountActions"
+        Me.CountActions.Items.AddRange(New Object() {"No count action"})
         Me.CountActions.Size = New System.Drawing.Size(150, 21)
         Me.CountActions.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CountHalted_A.Location = New System.Drawing.Point(176, 235)

@@ -219,6 +219,7 @@ Partial Class VALNOTRA1600F_BASIC
         Me.Panel17.Size = New System.Drawing.Size(352, 41)
         Me.Excitation_A.Location = New System.Drawing.Point(6, 6)
         Me.Excitation_A.Name = "Excitation_A"
+        Me.Excitation_A.Items.AddRange(New Object() {"Standard excitation"})
         Me.Excitation_A.Size = New System.Drawing.Size(150, 21)
         Me.Excitation_A.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label13.Location = New System.Drawing.Point(176, 6)
@@ -282,6 +283,7 @@ Partial Class VALNOTRA1600F_BASIC
         Me.LabelSensorASample.AutoSize = True
         Me.SignalType_A.Location = New System.Drawing.Point(6, 123)
         Me.SignalType_A.Name = "SignalType_A"
+        Me.SignalType_A.Items.AddRange(New Object() {"Standard signal"})
         Me.SignalType_A.Size = New System.Drawing.Size(150, 21)
         Me.SignalType_A.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.LabelSensorASignal.Location = New System.Drawing.Point(176, 123)
@@ -409,6 +411,7 @@ Partial Class VALNOTRA1600F_BASIC
         Me.LabelSetpoint.AutoSize = True
         Me.RelayActions.Location = New System.Drawing.Point(6, 65)
         Me.RelayActions.Name = "RelayActions"
+        Me.RelayActions.Items.AddRange(New Object() {"High Level Relay", "High Level Latched Relay", "Low Level Relay", "Low Level Latched Relay"})
         Me.RelayActions.Size = New System.Drawing.Size(150, 21)
         Me.RelayActions.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.LabelHyst.Location = New System.Drawing.Point(176, 65)
@@ -467,10 +470,12 @@ Partial Class VALNOTRA1600F_BASIC
         Me.Label8.AutoSize = True
         Me.ControlActiveAction.Location = New System.Drawing.Point(176, 6)
         Me.ControlActiveAction.Name = "ControlActiveAction"
+        Me.ControlActiveAction.Items.AddRange(New Object() {"No action"})
         Me.ControlActiveAction.Size = New System.Drawing.Size(150, 21)
         Me.ControlActiveAction.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.SignalType_B.Location = New System.Drawing.Point(6, 6)
         Me.SignalType_B.Name = "SignalType_B"
+        Me.SignalType_B.Items.AddRange(New Object() {"Standard signal"})
         Me.SignalType_B.Size = New System.Drawing.Size(150, 21)
         Me.SignalType_B.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.lblchBsignal.Location = New System.Drawing.Point(176, 6)

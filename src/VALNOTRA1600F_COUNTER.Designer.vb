@@ -495,6 +495,7 @@ Partial Class VALNOTRA1600F_COUNTER
         Me.Panel17.Size = New System.Drawing.Size(352, 41)
         Me.Excitation_A.Location = New System.Drawing.Point(6, 6)
         Me.Excitation_A.Name = "Excitation_A"
+        Me.Excitation_A.Items.AddRange(New Object() {"Standard excitation"})
         Me.Excitation_A.Size = New System.Drawing.Size(150, 21)
         Me.Excitation_A.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label13.Location = New System.Drawing.Point(176, 6)
@@ -541,10 +542,12 @@ Partial Class VALNOTRA1600F_COUNTER
         Me.Label7.AutoSize = True
         Me.ControlActiveAction.Location = New System.Drawing.Point(176, 70)
         Me.ControlActiveAction.Name = "ControlActiveAction"
+        Me.ControlActiveAction.Items.AddRange(New Object() {"No action"})
         Me.ControlActiveAction.Size = New System.Drawing.Size(150, 21)
         Me.ControlActiveAction.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.SignalType_B.Location = New System.Drawing.Point(6, 6)
         Me.SignalType_B.Name = "SignalType_B"
+        Me.SignalType_B.Items.AddRange(New Object() {"Standard signal"})
         Me.SignalType_B.Size = New System.Drawing.Size(150, 21)
         Me.SignalType_B.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.lblchBsignal.Location = New System.Drawing.Point(176, 6)
@@ -563,6 +566,7 @@ Partial Class VALNOTRA1600F_COUNTER
         Me.PanelChASensor.Size = New System.Drawing.Size(352, 97)
         Me.SignalType_A.Location = New System.Drawing.Point(6, 6)
         Me.SignalType_A.Name = "SignalType_A"
+        Me.SignalType_A.Items.AddRange(New Object() {"Standard signal"})
         Me.SignalType_A.Size = New System.Drawing.Size(150, 21)
         Me.SignalType_A.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label2.Location = New System.Drawing.Point(176, 6)
@@ -621,6 +625,7 @@ Partial Class VALNOTRA1600F_COUNTER
         Me.Label18.AutoSize = True
         Me.CountActions.Location = New System.Drawing.Point(6, 127)
         Me.CountActions.Name = "CountActions"
+        Me.CountActions.Items.AddRange(New Object() {"No count action"})
         Me.CountActions.Size = New System.Drawing.Size(150, 21)
         Me.CountActions.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Discrete_state.Location = New System.Drawing.Point(6, 35)
@@ -842,6 +847,7 @@ Partial Class VALNOTRA1600F_COUNTER
         Me.Label43.AutoSize = True
         Me.OutputSource.Location = New System.Drawing.Point(176, 6)
         Me.OutputSource.Name = "OutputSource"
+        Me.OutputSource.Items.AddRange(New Object() {"Total(A)", "Total(B)", "Total function"})
         Me.OutputSource.Size = New System.Drawing.Size(150, 21)
         Me.OutputSource.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label15.Location = New System.Drawing.Point(6, 35)
@@ -959,6 +965,7 @@ Partial Class VALNOTRA1600F_COUNTER
         Me.LabelPulse.AutoSize = True
         Me.RelayActions.Location = New System.Drawing.Point(176, 6)
         Me.RelayActions.Name = "RelayActions"
+        Me.RelayActions.Items.AddRange(New Object() {"High Level Relay", "High Level Latched Relay", "Low Level Relay", "Low Level Latched Relay", "Pulse (Total A signal)", "Pulse (Total B signal)"})
         Me.RelayActions.Size = New System.Drawing.Size(150, 21)
         Me.RelayActions.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.LabelSetpoint.Location = New System.Drawing.Point(6, 35)
@@ -983,6 +990,7 @@ Partial Class VALNOTRA1600F_COUNTER
         Me.LabelRelaySource.AutoSize = True
         Me.RelaySource.Location = New System.Drawing.Point(176, 63)
         Me.RelaySource.Name = "RelaySource"
+        Me.RelaySource.Items.AddRange(New Object() {"Total(A)", "Total(B)", "Total function"})
         Me.RelaySource.Size = New System.Drawing.Size(150, 21)
         Me.RelaySource.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label39.Location = New System.Drawing.Point(6, 90)
@@ -1001,6 +1009,7 @@ Partial Class VALNOTRA1600F_COUNTER
         Me.PanelFunction.Size = New System.Drawing.Size(352, 69)
         Me.TotalFunction.Location = New System.Drawing.Point(6, 6)
         Me.TotalFunction.Name = "TotalFunction"
+        Me.TotalFunction.Items.AddRange(New Object() {"Total A + Total B"})
         Me.TotalFunction.Size = New System.Drawing.Size(150, 21)
         Me.TotalFunction.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Label68.Location = New System.Drawing.Point(176, 6)
