@@ -2463,6 +2463,7 @@ err_sub:
     ''' max_freq needs 2 entries.
     ''' </summary>
     Public Function Command_READ_VALNOTRA1600F_HISTORY(ByVal dSerial As String, ByRef CAL As VALNOTRA1600F_HISTORY, ByVal device_address As Byte) As stuff.FT_ERRORS
+        If CAL.max_freq Is Nothing Then ReDim CAL.max_freq(1)
 
         On Error GoTo err_sub
 

@@ -721,7 +721,7 @@ handle_error:
         Resume Next
     End Sub
 
-    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) '19.5mA Handles ButtonPreset19_5mA_1.Click
+    Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click '19.5mA
         On Error GoTo handle_error
         txtCalSample_1.Text = ""
         Timer1.Enabled = False

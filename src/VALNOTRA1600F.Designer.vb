@@ -490,6 +490,7 @@ Partial Class VALNOTRA1600F
         Me.Relay.Controls.Add(Me.PanelPulseAction)
         Me.Relay.Controls.Add(Me.PanelTripAction)
         Me.Relay.Controls.Add(Me.Panelbatchcounter)
+        Me.Relay.Controls.Add(Me.ResetRelay)
         Me.Relay.Name = "Relay"
         Me.Relay.Size = New System.Drawing.Size(692, 838)
         Me.Relay.Text = "Relay"
@@ -1280,12 +1281,11 @@ Partial Class VALNOTRA1600F
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(160, 20)
         Me.Label1.AutoSize = True
-        Me.Panelbatchcounter.Controls.Add(Me.ResetRelay)
         Me.Panelbatchcounter.Controls.Add(Me.Button1)
         Me.Panelbatchcounter.Location = New System.Drawing.Point(6, 296)
         Me.Panelbatchcounter.Name = "Panelbatchcounter"
         Me.Panelbatchcounter.Size = New System.Drawing.Size(352, 43)
-        Me.ResetRelay.Location = New System.Drawing.Point(6, 6)
+        Me.ResetRelay.Location = New System.Drawing.Point(6, 345)
         Me.ResetRelay.Name = "ResetRelay"
         Me.ResetRelay.Size = New System.Drawing.Size(150, 23)
         Me.ResetRelay.Text = "Reset Relay"

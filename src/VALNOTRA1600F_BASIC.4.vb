@@ -596,7 +596,7 @@ mytimerError:
         End If
     End Sub
 
-    Private Sub SignalIn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SignalIn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SignalType_A.SelectedIndexChanged
         If (loading = False) Then
             ' The new input type is stored before the editor is refilled from the config, so the
             ' refill uses it.
@@ -609,7 +609,7 @@ mytimerError:
         End If
     End Sub
 
-    Private Sub Excitation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Excitation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Excitation_A.SelectedIndexChanged
         If (loading = False) Then
             ' The new excitation is stored before the editor is refilled from the config.
             VALNOTRA1600F_DATA.byte_data(8) = Excitation_A.SelectedIndex

@@ -312,7 +312,7 @@ err_out:
         Set_Update()
         lblProcessOutUnits.Text = VALNOTRA1600F_DATA.rate_units
     End Sub
-    Private Sub SignalIn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SignalIn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SignalType_A.SelectedIndexChanged
         If loading Then Exit Sub
         ' The selection index is stored as the code for this setting. The editor is then redrawn
         ' so controls that depend on it update.
@@ -321,7 +321,7 @@ err_out:
         write_VALNOTRA1600F_config_to_editor()
         ToolStripWarning.Visible = True
     End Sub
-    Private Sub Excitation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Excitation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Excitation_A.SelectedIndexChanged
         If loading Then Exit Sub
         VALNOTRA1600F_DATA.byte_data(8) = Excitation_A.SelectedIndex
         ToolStripWarning.Visible = True

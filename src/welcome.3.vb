@@ -498,18 +498,24 @@ Partial Public Class Welcome
         loading = True
         Dim welcome As New VALNOTRA1600F_BASIC
         welcome.ShowDialog()
+        ' The screen hides itself instead of closing, which under Mono leaves this window disabled.
+        Me.Enabled = True
     End Sub
 
     Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1600F_Frequency.Click, VALNOTRA1600F_Frequency_2.Click
         loading = True
         Dim welcome As New VALNOTRA1600F
         welcome.ShowDialog()
+        ' The screen hides itself instead of closing, which under Mono leaves this window disabled.
+        Me.Enabled = True
     End Sub
 
     Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles VALNOTRA1600FCounter.Click, VALNOTRA1600FCounter_2.Click
         loading = True
         Dim welcome As New VALNOTRA1600F_COUNTER
         welcome.ShowDialog()
+        ' The screen hides itself instead of closing, which under Mono leaves this window disabled.
+        Me.Enabled = True
     End Sub
 
     Public Sub TemperatureConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TemperatureConditionerToolStripMenuItem.Click
