@@ -115,8 +115,9 @@ Partial Public Class DinTests
         Return frqMode.Keys.Select(Function(k) New Object() {k})
     End Function
 
-    ''' <summary>OnDin with the DIN_FRQ unit set to the screen's mode and measuring its inputs (no preset).</summary>
+    ''' <summary>OnDin with the DIN_FRQ unit set to the screen's mode, with two inputs measuring (no preset).</summary>
     Private Shared Sub OnFrq(ByVal name As String, ByVal act As Action(Of Form))
+        SimDevice.Memory(&HE000) = 0
         SimDevice.Memory(&HE000 + 1) = frqMode(name)
         SimDevice.Memory(&HE000 + 10) = 0
         SimDevice.Memory(&HE000 + 20) = 0
@@ -329,6 +330,44 @@ Partial Public Class DinTests
                                    End Sub)
         Finally
             Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
+    ''' <summary>A single input (sensor A and a control input) narrows the relay and output choices to input A
+    ''' and is sent to the unit (configuration byte 0); Read shows it again.</summary>
+    <Fact>
+    Public Sub Single_input_type_narrows_the_choices_and_reaches_the_unit()
+        OnFrq("VALNOTRA1600F", Sub(s)
+                                   Dim inputType As ComboBox = CType(Ctl(s, "cboSelectInputType"), ComboBox)
+                                   inputType.SelectedIndex = 1
+                                   Assert.Equal(5, CType(Ctl(s, "RelayActions"), ComboBox).Items.Count)
+                                   Assert.Equal(2, CType(Ctl(s, "OutputSource"), ComboBox).Items.Count)
+                                   Click(s, "ToolStripButtonWrite")
+                                   Assert.Equal(1, SimDevice.Memory(&HE000))
+                                   inputType.SelectedIndex = 0
+                                   Click(s, "ToolStripButtonRead")
+                                   Assert.Equal(1, inputType.SelectedIndex)
+                               End Sub)
+    End Sub
+
+    ''' <summary>Quick Connect with the DIN_FRQ unit opens the selection dialog; its Basic and Advanced buttons open
+    ''' those screens (Counter: WelcomeTests).</summary>
+    <Theory>
+    <InlineData("butBasic", "VALNOTRA1600F_BASIC")>
+    <InlineData("butAdvanced", "VALNOTRA1600F")>
+    Public Sub Quick_connect_opens_the_frequency_screen_chosen(ByVal button As String, ByVal screen As String)
+        Dim onScreen = GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(GetType(Welcome).Assembly.GetType("SysaRex." & screen))
+        SimDevice.Attach("DIN_FRQ")
+        Try
+            StartTests.OnScreen(Of VALNOTRA1600F_Selection_Dialog)(
+                Sub()
+                    SysaRex.My.MyProject.Forms.Welcome.Enabled = True
+                    SysaRex.My.MyProject.Forms.Welcome.QuickSelect.PerformClick()
+                End Sub,
+                Sub(d) onScreen.Invoke(Nothing, {New Action(Sub() CType(Ctl(d, button), Button).PerformClick()),
+                                                 New Action(Of Form)(Sub(s) Assert.Equal(Customise.VALNOTRA1600F_MODEL, s.Text.Split(" "c)(0)))}))
+        Finally
+            SimDevice.Attach(Nothing)
         End Try
     End Sub
 
