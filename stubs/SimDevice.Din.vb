@@ -58,7 +58,7 @@ Partial Public Module SimDevice
             For Each k As Integer In {0, 1, 2}
                 BitConverter.GetBytes(CSng(dinTotals(k))).CopyTo(data, {2, 5, 7}(k) * 4)
             Next
-            If FrqFloat(32) > 0 Then BitConverter.GetBytes(CSng(Math.Floor(dinBatch / FrqFloat(32)))).CopyTo(data, 32)
+            BitConverter.GetBytes(CSng(If(FrqFloat(32) > 0, Math.Floor(dinBatch / FrqFloat(32)), 0))).CopyTo(data, 32)
             ' Relay (bytes 29, 30, float 32): actions 0-3 high, high latched, low, low latched on the
             ' source (the rates and totals, or the counter's three totals).
             Dim action As Integer = Memory(frqConfig + 30)
