@@ -535,7 +535,7 @@ Cal_high_RHError:
     End Sub
 
 
-    Private Sub cboMasterVariable_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboMasterVariable_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMasterVariable.SelectedIndexChanged
         If loading = True Then
             Exit Sub
         End If

@@ -13,7 +13,7 @@ Partial Public Class DM650HM
     '#
     '############################################################
 #Region "Sub Programs and functions"
-    Private Sub SetTagContactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetTagContactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetTagContactButton.Click
         Dim EI As FT_ERRORS
         On Error GoTo ErrHandler
         Cursor = Cursors.WaitCursor
@@ -39,7 +39,7 @@ ErrHandler:
         Resume Next
     End Sub
 
-    Private Sub ReadTagButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadTagButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadTagButton.Click
         Dim EI As FT_ERRORS
 
         Cursor = Cursors.WaitCursor
@@ -59,7 +59,7 @@ ErrHandler:
 ErrHandler:
         Cursor = Cursors.Default
     End Sub
-    Private Sub SetPassKeyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPassKeyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPassKeyButton.Click
         Dim EI As FT_ERRORS
         On Error GoTo ErrHandler
         ' Timer1 is stopped for the whole USB exchange and turned back on in both the normal path
@@ -83,7 +83,7 @@ ErrHandler:
         Cursor = Cursors.Default
         Resume Next
     End Sub
-    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
         Dim EI As FT_ERRORS
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -121,7 +121,7 @@ ErrHandler:
     ''' Reads the log manifest and shows the logged minimum and maximum readings, each with its time
     ''' and date. Timer1 is stopped during the exchange and re-enabled on every exit.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim EI As FT_ERRORS
         Dim I_o, I_m, I_s, o_day, o_month, i_time, i_date As String
 
@@ -208,7 +208,7 @@ ErrHandler:
         Timer1.Enabled = True
         Cursor = Cursors.Default
     End Sub
-    Private Sub clrMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub clrMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clrMaxMin.Click
         Dim EI As FT_ERRORS
 
         ' Only Yes goes on to clear the readings. No leaves the unit untouched.
@@ -241,7 +241,7 @@ ErrHandler:
     ''' message columns are reset to index 8 on the first and last rows and to index 0 on the rows
     ''' between.
     ''' </summary>
-    Private Sub ResetRangesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetRangesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetRangesButton.Click
         InputRangedValuesFromSensor()
 
         CheckBoxAlert0.Checked = False
@@ -361,7 +361,7 @@ ErrHandler:
 
         End If
     End Sub
-    Private Sub NumericUpDownRange1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange1_C.ValueChanged
         ' loading suppresses sorting while the form fills the boxes itself, so only user edits
         ' reorder the thresholds.
         If loading Then
@@ -370,49 +370,49 @@ ErrHandler:
             SortRangedValues(1)
         End If
     End Sub
-    Private Sub NumericUpDownRange2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange2_C.ValueChanged
         If loading Then
             'do nothing
         Else
             SortRangedValues(2)
         End If
     End Sub
-    Private Sub NumericUpDownRange3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange3_C.ValueChanged
         If loading Then
             'do nothing
         Else
             SortRangedValues(3)
         End If
     End Sub
-    Private Sub NumericUpDownRange4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange4_C.ValueChanged
         If loading Then
             'do nothing
         Else
             SortRangedValues(4)
         End If
     End Sub
-    Private Sub NumericUpDownRange5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange5_C.ValueChanged
         If loading Then
             'do nothing
         Else
             SortRangedValues(5)
         End If
     End Sub
-    Private Sub NumericUpDownRange6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange6_C.ValueChanged
         If loading Then
             'do nothing
         Else
             SortRangedValues(6)
         End If
     End Sub
-    Private Sub NumericUpDownRange7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange7_C.ValueChanged
         If loading Then
             'do nothing
         Else
             SortRangedValues(7)
         End If
     End Sub
-    Private Sub AdvancedModeCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AdvancedModeCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedModeCheckBox.CheckedChanged
 
         If loading Then
             'do nothing
@@ -598,7 +598,7 @@ ErrHandler:
         Dim DM650ConWizFrm As New DM650ConnectionWizard
         DM650ConWizFrm.Show()
     End Sub
-    Private Sub ComboBoxMsgA0_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgA0_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgA0.SelectedIndexChanged
         If loading Then
             'do nothing
         Else
@@ -649,7 +649,7 @@ ErrHandler:
             DM600_config.display_messageA_on(6) = ComboBoxMsgA6.SelectedIndex
         End If
     End Sub
-    Private Sub ComboBoxMsgA7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgA7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgA7.SelectedIndexChanged
         If loading Then
             'do nothing
         Else

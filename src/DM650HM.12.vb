@@ -55,7 +55,7 @@ Partial Public Class DM650HM
             DM600_config.display_messageB_on(6) = ComboBoxMsgB6.SelectedIndex
         End If
     End Sub
-    Private Sub ComboBoxMsgB7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgB7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB7.SelectedIndexChanged
         If stuff.loading = False Then
             DM600_config.display_messageB_on(7) = ComboBoxMsgB7.SelectedIndex
         End If

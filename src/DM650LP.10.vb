@@ -160,7 +160,7 @@ Partial Public Class DM650LP
     ''' <summary>
     ''' Asks for confirmation first; a No reply leaves the device untouched.
     ''' </summary>
-    Private Sub clrMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub clrMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clrMaxMin.Click
         Dim ft_error As FT_ERRORS
         Dim reply As Integer
         reply = MessageBox.Show("Are you sure you wish to clear Max / Min?", "Clear Max / Min", MessageBoxButtons.YesNo)
@@ -189,7 +189,7 @@ Partial Public Class DM650LP
         End If
     End Sub
 
-    Private Sub SetTagContactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetTagContactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetTagContactButton.Click
         Dim ft_error As FT_ERRORS
         On Error GoTo skip
 
@@ -218,7 +218,7 @@ skip:
     ''' Reads the logged minimum and maximum, with their timestamps, into the two labels. Any error
     ''' jumps to fail, which restores Timer1 and the cursor without showing a message.
     ''' </summary>
-    Private Sub ReadSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadSetup.Click
         Dim ft_error As FT_ERRORS
         Dim min_date, min_time, max_date, max_time, min_month, max_month As String
         Dim min_minutes, min_hours, min_seconds As String
@@ -319,7 +319,7 @@ fail:
     ''' Sends the four passkey digits as a five-digit ID with a leading 1. For example, digits 0, 0,
     ''' 4, 2 give "10042", so leading zero digits are not lost.
     ''' </summary>
-    Private Sub SetPassKeyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPassKeyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPassKeyButton.Click
         Dim ft_error As FT_ERRORS
         On Error GoTo skip
         Timer1.Enabled = False
@@ -339,7 +339,7 @@ skip:
         Resume Next
     End Sub
 
-    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
         Dim ft_error As FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -378,7 +378,7 @@ fail:
     ''' Fills the tag and contact boxes from the device. Errors only restore the cursor, and Timer1
     ''' is not touched here.
     ''' </summary>
-    Private Sub ReadTagButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadTagButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadTagButton.Click
         Dim ft_error As FT_ERRORS
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo fail
@@ -401,7 +401,7 @@ fail:
     ''' Ignored while loading, so setting the check box from stored config does not rewrite int(4).
     ''' A checked box maps to 1 and an unchecked box to 0.
     ''' </summary>
-    Private Sub AdvancedModeCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AdvancedModeCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdvancedModeCheckBox.CheckedChanged
         If loading = False Then
             If AdvancedModeCheckBox.Checked Then
                 DM600_config.int(4) = 1

@@ -114,35 +114,35 @@ Partial Public Class DM650LP
     ''' These handlers skip sorting while loading is True, so bulk loads are not re-sorted one
     ''' control at a time.
     ''' </summary>
-    Private Sub NumericUpDownRange1_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange1_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange1.ValueChanged
         If loading = False Then SortRangedValues(1)
     End Sub
 
-    Private Sub NumericUpDownRange2_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange2_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange2.ValueChanged
         If loading = False Then SortRangedValues(2)
     End Sub
 
-    Private Sub NumericUpDownRange3_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange3_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange3.ValueChanged
         If loading = False Then SortRangedValues(3)
     End Sub
 
-    Private Sub NumericUpDownRange4_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange4_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange4.ValueChanged
         If loading = False Then SortRangedValues(4)
     End Sub
 
-    Private Sub NumericUpDownRange5_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange5_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange5.ValueChanged
         If loading = False Then SortRangedValues(5)
     End Sub
 
-    Private Sub NumericUpDownRange6_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange6_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange6.ValueChanged
         If loading = False Then SortRangedValues(6)
     End Sub
 
-    Private Sub NumericUpDownRange7_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownRange7_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownRange7.ValueChanged
         If loading = False Then SortRangedValues(7)
     End Sub
 
-    Private Sub ResetRangesButton_Click(sender As Object, e As EventArgs)
+    Private Sub ResetRangesButton_Click(sender As Object, e As EventArgs) Handles ResetRangesButton.Click
         InputRangedValuesFromSensor()
         CheckBoxAlert0.Checked = False
         CheckBoxAlert1.Checked = False
@@ -222,137 +222,137 @@ Partial Public Class DM650LP
         End If
     End Sub
 
-    Private Sub ButtonConDiagram_Click(sender As Object, e As EventArgs)  'Select connection diagrams
+    Private Sub ButtonConDiagram_Click(sender As Object, e As EventArgs) Handles ButtonConDiagram.Click  'Select connection diagrams
         My.Settings.DM650LPConnectionDiagramSelection = True
         ' Show is modeless, so this handler returns at once and each click opens another wizard.
         Dim dm650LPWiz As New DM650ConnectionWizard 'Open Diagram
         dm650LPWiz.Show()
     End Sub
 
-    Private Sub ComboBoxMsgA0_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgA0_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA0.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageA_on(0) = ComboBoxMsgA0.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgA1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgA1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA1.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageA_on(1) = ComboBoxMsgA1.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgA2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgA2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA2.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageA_on(2) = ComboBoxMsgA2.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgA3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgA3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA3.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageA_on(3) = ComboBoxMsgA3.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgA4_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgA4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA4.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageA_on(4) = ComboBoxMsgA4.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgA5_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgA5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA5.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageA_on(5) = ComboBoxMsgA5.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgA6_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgA6_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA6.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageA_on(6) = ComboBoxMsgA6.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgA7_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgA7_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA7.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageA_on(7) = ComboBoxMsgA7.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB0_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB0_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB0.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageb_on(0) = ComboBoxMsgB0.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB1.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageb_on(1) = ComboBoxMsgB1.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB2.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageb_on(2) = ComboBoxMsgB2.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB3.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageb_on(3) = ComboBoxMsgB3.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB4_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB4.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageb_on(4) = ComboBoxMsgB4.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB5_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB5.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageb_on(5) = ComboBoxMsgB5.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB6_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB6_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB6.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageb_on(6) = ComboBoxMsgB6.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB7_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB7_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB7.SelectedIndexChanged
         If loading = False Then DM600_config.display_messageb_on(7) = ComboBoxMsgB7.SelectedIndex
     End Sub
 
-    Private Sub CheckBoxAlert0_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAlert0_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAlert0.CheckedChanged
         ' CheckState is stored as its number: 0 unchecked, 1 checked, 2 indeterminate.
         If loading = False Then DM600_config.display_alert(0) = CheckBoxAlert0.CheckState
     End Sub
 
-    Private Sub CheckBoxAlert1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAlert1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAlert1.CheckedChanged
         If loading = False Then DM600_config.display_alert(1) = CheckBoxAlert1.CheckState
     End Sub
 
-    Private Sub CheckBoxAlert2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAlert2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAlert2.CheckedChanged
         If loading = False Then DM600_config.display_alert(2) = CheckBoxAlert2.CheckState
     End Sub
 
-    Private Sub CheckBoxAlert3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAlert3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAlert3.CheckedChanged
         If loading = False Then DM600_config.display_alert(3) = CheckBoxAlert3.CheckState
     End Sub
 
-    Private Sub CheckBoxAlert4_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAlert4_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAlert4.CheckedChanged
         If loading = False Then DM600_config.display_alert(4) = CheckBoxAlert4.CheckState
     End Sub
 
-    Private Sub CheckBoxAlert5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAlert5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAlert5.CheckedChanged
         If loading = False Then DM600_config.display_alert(5) = CheckBoxAlert5.CheckState
     End Sub
 
-    Private Sub CheckBoxAlert6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAlert6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAlert6.CheckedChanged
         If loading = False Then DM600_config.display_alert(6) = CheckBoxAlert6.CheckState
     End Sub
 
-    Private Sub CheckBoxAlert7_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAlert7_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAlert7.CheckedChanged
         If loading = False Then DM600_config.display_alert(7) = CheckBoxAlert7.CheckState
     End Sub
 
-    Private Sub TextBoxmessage0_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage0_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage0.TextChanged
         ' PadRight only lengthens the text to 33 characters and never shortens it. For example,
         ' "PUMP" is stored with 29 trailing spaces, and longer text is stored whole.
         If loading = False Then DM600_config.display_message(0) = TextBoxmessage0.Text.PadRight(33, " "c)
     End Sub
 
-    Private Sub TextBoxmessage1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage1_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage1.TextChanged
         If loading = False Then DM600_config.display_message(1) = TextBoxmessage1.Text.PadRight(33, " "c)
     End Sub
 
-    Private Sub TextBoxmessage2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage2_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage2.TextChanged
         If loading = False Then DM600_config.display_message(2) = TextBoxmessage2.Text.PadRight(33, " "c)
     End Sub
 
-    Private Sub TextBoxmessage3_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage3_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage3.TextChanged
         If loading = False Then DM600_config.display_message(3) = TextBoxmessage3.Text.PadRight(33, " "c)
     End Sub
 
-    Private Sub TextBoxmessage4_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage4_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage4.TextChanged
         If loading = False Then DM600_config.display_message(4) = TextBoxmessage4.Text.PadRight(33, " "c)
     End Sub
 
-    Private Sub TextBoxmessage5_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage5_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage5.TextChanged
         If loading = False Then DM600_config.display_message(5) = TextBoxmessage5.Text.PadRight(33, " "c)
     End Sub
 
-    Private Sub TextBoxmessage6_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage6_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage6.TextChanged
         If loading = False Then DM600_config.display_message(6) = TextBoxmessage6.Text.PadRight(33, " "c)
     End Sub
 
@@ -360,13 +360,13 @@ Partial Public Class DM650LP
 
 #Region "DM Relay on and off message"
 
-    Private Sub ComboBoxrelaymessage_on_A_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxrelaymessage_on_A_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxrelaymessage_on_A.SelectedIndexChanged
         ' The on list writes slot 0 and the off list writes slot 1 of the same relay_message_on_A
         ' array.
         If loading = False Then DM600_config.relay_message_on_A(0) = ComboBoxrelaymessage_on_A.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxrelaymessage_off_A_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxrelaymessage_off_A_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxrelaymessage_off_A.SelectedIndexChanged
         If loading = False Then DM600_config.relay_message_on_A(1) = ComboBoxrelaymessage_off_A.SelectedIndex
     End Sub
 
@@ -377,7 +377,7 @@ Partial Public Class DM650LP
         End If
     End Sub
 
-    Private Sub Relay_title_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Relay_title_TextChanged(sender As Object, e As EventArgs) Handles Relay_title.TextChanged
         If loading = False Then DM600_config.relay_A_title = Relay_title.Text
     End Sub
 
@@ -486,7 +486,7 @@ closeport:
     End Sub
 
 
-    Private Sub SetX_Y_Click(sender As Object, e As EventArgs)
+    Private Sub SetX_Y_Click(sender As Object, e As EventArgs) Handles SetX_Y.Click
 
     End Sub
 
@@ -549,7 +549,7 @@ closeport:
         loading = False
     End Sub
 
-    Private Sub cboMaths1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboMaths1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMaths1.SelectedIndexChanged
         If loading = False Then
             If cboMaths1.SelectedIndex >= 1 Then
                 ' This note appears for any selection from index 1 up, and never while loading.
@@ -558,7 +558,7 @@ closeport:
         End If
     End Sub
 
-    Private Sub MessageLoopLoss_SelectedIndexChanged_1(sender As Object, e As EventArgs)
+    Private Sub MessageLoopLoss_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles MessageLoopLoss.SelectedIndexChanged
         If loading = False Then
             ' The raw list index is stored, so the order of the list items decides the stored
             ' code.

@@ -169,7 +169,7 @@ Partial Public Class DM650LP
     ''' Polling stops while the tick runs, so the sleep, the prompt and a full read cannot be
     ''' re-entered by the next tick. Polling starts again on the last line.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
 
         If USB_FTDI.IsDeviceConnected("mA_IND1") = FT_ERRORS.FT_OK Then
@@ -233,7 +233,7 @@ Partial Public Class DM650LP
         Timer1.Enabled = True
     End Sub
 
-    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         Dim retcode As FT_ERRORS
         Me.Cursor = Cursors.WaitCursor
         TabControl1.Focus()
@@ -261,7 +261,7 @@ Partial Public Class DM650LP
     ''' Each step returns True on failure. Both failures, and any runtime error, go to the same
     ''' handler, which leaves the "changed" warning showing.
     ''' </summary>
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         Dim error_pos As Boolean
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -301,7 +301,7 @@ program_error:
     ''' DATA holds the electrical signal at 0, input mA at 1, corrected mA at 2, the process value
     ''' at 3 and the relay state at 7. A relay value of 0 means off, and any other value means on.
     ''' </summary>
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles READPROCESS.Click
         Dim retcode As FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -442,7 +442,7 @@ program_error:
     ''' fields that the editor fill does not cover. The warning is shown because the editor no
     ''' longer matches the device.
     ''' </summary>
-    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Call get_DM650LP_xml(True, DM650LP_MODEL)
@@ -469,7 +469,7 @@ program_error:
     ''' The editor is copied into the configuration before saving, so the file holds what is on
     ''' screen rather than the last read.
     ''' </summary>
-    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
         ToolStripButton1WorkingLoad.ForeColor = System.Drawing.Color.Red
         Me.Cursor = Cursors.WaitCursor
         Call write_editor_into_DM650LP_config()
@@ -559,15 +559,15 @@ program_error:
         Process.Start(Locationpath)
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
     End Sub
 
-    Private Sub Calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calibration.Click
         PanelCal.Visible = True
     End Sub
 
-    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
 

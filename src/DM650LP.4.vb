@@ -19,7 +19,7 @@ Partial Public Class DM650LP
     ''' Reads the device calibration and shows in_cal(6) and in_cal(7) as text. Timer1 stays stopped
     ''' until every exit path restarts it.
     ''' </summary>
-    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         On Error GoTo err
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -51,7 +51,7 @@ err:
     ''' and then writes it to the device. Each step runs only if the one before did not report
     ''' failure.
     ''' </summary>
-    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         ' This runs before On Error is set, so an error raised here is not handled by this
@@ -343,21 +343,21 @@ err:
 
 #End Region   '
 
-    Private Sub Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help.Click
         MessageBox.Show("For additional help please refer to suppliers web site for the latest issue data sheet and user manual. Web site address is printed on the product label.")
     End Sub
 
 #Region "Mouse Over Buttons"
 
     '----
-    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseEnter
         ToolStripButton1.Image = My.Resources.power26_red
     End Sub
-    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.MouseLeave
         ToolStripButton1.Image = My.Resources.power26
     End Sub
     '----
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' Each 200 ms tick swaps the image and flips writeicon, so the arrow blinks while the
         ' pointer is over the button.
         If writeicon = True Then
@@ -368,16 +368,16 @@ err:
         writeicon = Not writeicon
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseEnter
         Timer2.Enabled = True
         Timer2.Interval = 200
     End Sub
-    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.MouseLeave
         ' The timer is stopped before the static image goes back, so no later tick replaces it.
         Timer2.Enabled = False
         ToolStripButtonWrite.Image = My.Resources.download61
     End Sub
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         ' readicon flips on every tick in the same way as writeicon.
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
@@ -386,25 +386,25 @@ err:
         End If
         readicon = Not readicon
     End Sub
-    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseEnter
         Timer3.Enabled = True
         Timer3.Interval = 200
     End Sub
-    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.MouseLeave
         Timer3.Enabled = False
         ToolStripButtonRead.Image = My.Resources.upload36
     End Sub
 
     '----
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
 
     End Sub
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
     '----
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' Only a fore colour equal to Color.Black is swapped. Any other colour is left as it is on
         ' hover.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
@@ -412,28 +412,28 @@ err:
         Else
         End If
     End Sub
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
         Else
         End If
     End Sub
     '----
-    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseEnter
         Help.Image = My.Resources.question3blue
     End Sub
-    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Help.MouseLeave
         Help.Image = My.Resources.question3
     End Sub
     '----
-    Private Sub READPROCESS_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub READPROCESS_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles READPROCESS.MouseEnter
         READPROCESS.Image = My.Resources.teacherreading_red
     End Sub
-    Private Sub READPROCESS_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub READPROCESS_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles READPROCESS.MouseLeave
         READPROCESS.Image = My.Resources.teacherreading
     End Sub
     '----
-    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         ' sync flips each tick, so the warning icon alternates between its two images.
         If sync = True Then
             ToolStripWarning.Image = My.Resources.synchronization5_red
@@ -445,7 +445,7 @@ err:
     ''' <summary>
     ''' VisibleChanged fires on hiding as well as showing, so either change starts the flashing.
     ''' </summary>
-    Private Sub ToolStripWarning_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripWarning_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripWarning.VisibleChanged
         Timer5.Interval = 200
         Timer5.Enabled = True
     End Sub
@@ -458,7 +458,7 @@ err:
     ''' Loads the saved config into the editor and then copies the tag manifest fields into their
     ''' controls.
     ''' </summary>
-    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         ' The return value of write_DM650LP_config_to_editor is not checked. The tag fields below
@@ -490,7 +490,7 @@ err:
     ''' The editor values and tag fields must be copied into the config and the manifest before
     ''' Save_DM650LP_Xml writes them.
     ''' </summary>
-    Private Sub ToolStripButtonFileSave_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.Click
         Me.Cursor = Cursors.WaitCursor
         write_editor_into_DM650LP_config()
         smart_display_tag_manifest.Tag_No = Tag_No.Text
@@ -510,10 +510,10 @@ err:
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = True
     End Sub
-    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.MouseEnter
         ToolStripButtonFileSave.Image = My.Resources.floppy1_blue
     End Sub
-    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileSave.MouseLeave
         ToolStripButtonFileSave.Image = My.Resources.floppy1
     End Sub
 #End Region

@@ -530,7 +530,7 @@ Partial Public Class DM650LP
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub SyncClock_Click(sender As Object, e As EventArgs)
+    Private Sub SyncClock_Click(sender As Object, e As EventArgs) Handles SyncClock.Click
         ' Timer1 is stopped for the whole sync and re-enabled on both exit paths.
         Timer1.Enabled = 0
         Cursor = Cursors.WaitCursor

@@ -34,7 +34,7 @@ Partial Public Class DM650LP
             DM600_config.int(4) = 1
         End If
     End Sub
-    Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = 8 Then '8 is the ascii code for a backspace 
             
@@ -55,7 +55,7 @@ Partial Public Class DM650LP
        
     End Sub
 
-    Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = 8 Then '8 is the ascii code for a backspace
            
@@ -76,7 +76,7 @@ Partial Public Class DM650LP
         
     End Sub
 
-    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxmessage2.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = 8 Then '8 is the ascii code for a backspace
             
@@ -97,7 +97,7 @@ Partial Public Class DM650LP
         
     End Sub
 
-    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxmessage3.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = 8 Then '8 is the ascii code for a backspace
            
@@ -118,7 +118,7 @@ Partial Public Class DM650LP
         
     End Sub
 
-    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxmessage4.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = 8 Then '8 is the ascii code for a backspace
            
@@ -139,7 +139,7 @@ Partial Public Class DM650LP
        
     End Sub
 
-    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxmessage5.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = 8 Then '8 is the ascii code for a backspace
            
@@ -161,7 +161,7 @@ Partial Public Class DM650LP
     End Sub
 
 
-    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxmessage6.KeyPress
 
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = 8 Then '8 is the ascii code for a backspace
@@ -218,7 +218,7 @@ Partial Public Class DM650LP
     End Sub
 
 
-    Private Sub cboTripAction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboTripAction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRelay_Action.SelectedIndexChanged
         ' Index 0 hides the relay panel and skips the range layout. The diagrams are still
         ' refreshed for every index.
         If cboRelay_Action.SelectedIndex = 0 Then
@@ -275,7 +275,7 @@ Partial Public Class DM650LP
     End Sub
 
 
-    Private Sub HighBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HighBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighBand.ValueChanged
         If loading = False Then
             SortBands_A(1)  ' sort the bands to put them in ascending order
             
@@ -290,7 +290,7 @@ Partial Public Class DM650LP
         End If
     End Sub
 
-    Private Sub SetPoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPoint.ValueChanged
         If loading = False Then
             ' floats(4) holds the set point, and floats(5) below holds the dead band.
             DM600_config.floats(4) = SetPoint.Value
@@ -300,7 +300,7 @@ Partial Public Class DM650LP
 
     End Sub
 
-    Private Sub LowBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LowBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowBand.ValueChanged
         If loading = False Then
             SortBands_A(2)  ' sort the bands to put them in ascending order
             
@@ -338,7 +338,7 @@ Partial Public Class DM650LP
         loading = True
     End Sub
 
-    Private Sub DeadBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeadBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeadBand.ValueChanged
         If loading = False Then
             DM600_config.floats(5) = DeadBand.Value
 
@@ -531,7 +531,7 @@ Partial Public Class DM650LP
         End If
     End Sub
 
-    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         If loading = False Then
             ' The segment count is stored before the grid is rebuilt, because X_Y_Table_Profile
             ' builds one row per config_input_byte(2).
@@ -545,18 +545,18 @@ Partial Public Class DM650LP
 
     End Sub
    
-    Private Sub PV_Units_ContextMenuStripChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PV_Units_ContextMenuStripChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PV_Units.ContextMenuStripChanged
 
     End Sub
 
-    Private Sub PV_Units_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PV_Units_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PV_Units.GotFocus
         If loading = False Then
             ' Leading and trailing spaces are dropped when the box gets focus, except while the
             ' form is loading.
             PV_Units.Text = PV_Units.Text.Trim
         End If
     End Sub
-    Private Sub PV_Units_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PV_Units_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles PV_Units.Leave
 
 
 
@@ -579,7 +579,7 @@ Partial Public Class DM650LP
     ''' This does the same as PV_Units_Leave, so the stored units follow every keystroke and not
     ''' just leaving the box.
     ''' </summary>
-    Private Sub PV_Units_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PV_Units_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PV_Units.TextChanged
         If loading = False Then
             DM600_config.relay_b_title = Clean_string(PV_Units.Text)
             smart_display_tag_manifest.log_unit_string = Clean_string(PV_Units.Text)
@@ -620,7 +620,7 @@ Partial Public Class DM650LP
 
     End Function
 
-    Private Sub ProfileOutLo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileOutLo.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             ' The new low is stored in floats(2) before the scaling is recalculated and both grids
@@ -635,7 +635,7 @@ Partial Public Class DM650LP
         End If
     End Sub
 
-    Private Sub ProfileOutHi_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileOutHi.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             ' The new high is stored in floats(3) before the scaling is recalculated and both
@@ -656,12 +656,12 @@ Partial Public Class DM650LP
 
    
    
-    Private Sub DataGridChannel_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridChannel_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridProfile.CellContentClick
         ' Any click on cell content shows the warning, even when no value changes.
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub DataGridChannel_RowPostPaint1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+    Private Sub DataGridChannel_RowPostPaint1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridProfile.RowPostPaint
         'number the rows
         Using b As SolidBrush = New SolidBrush(DataGridProfile.RowHeadersDefaultCellStyle.ForeColor)
             e.Graphics.DrawString((e.RowIndex + 1.ToString((CultureInfo.CurrentUICulture))), DataGridProfile.DefaultCellStyle.Font, b, e.RowBounds.Location.X + 20, e.RowBounds.Location.Y + 4)

@@ -3,7 +3,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Partial Public Class DM650LP
     Inherits System.Windows.Forms.Form
 
-    Private Sub DataGridChannel_CellValidating1(sender As System.Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridChannel_CellValidating1(sender As System.Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridProfile.CellValidating
         Dim row As Integer
         Dim target As Point
 
@@ -72,7 +72,7 @@ Partial Public Class DM650LP
         End If
     End Sub
 
-    Private Sub ButtonCal20mA_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal20mA_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal20mA.Click
         Dim FTstatus As FT_ERRORS
 
         On Error GoTo cal_20ma_error
@@ -101,7 +101,7 @@ cal_20ma_error:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal4mA_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal4mA_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal4mA.Click
         Dim FTstatus As FT_ERRORS
 
         On Error GoTo cal_4ma_error
@@ -126,7 +126,7 @@ cal_4ma_error:
         Resume Next
     End Sub
 
-    Private Sub cboDecimalPlaces_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cboDecimalPlaces_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboDecimalPlaces.SelectedIndexChanged
         If loading = False Then
             ' int(14) must be stored before set_display_range runs, because that method reads it.
             ' Passing 1 resets the profile, setpoint and bands to the new defaults.
@@ -339,7 +339,7 @@ cal_4ma_error:
         Call Draw_X_Y_Grid_Sections()
     End Sub
 
-    Private Sub SetX_Y_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub SetX_Y_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles SetX_Y.CheckedChanged
         Dim a As String
         If loading = False Then
             ToolStripWarning.Visible = True
@@ -445,7 +445,7 @@ cal_4ma_error:
         Call SortRangedValues(1)
     End Sub
 
-    Private Sub BarGraph_mA_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BarGraph_mA_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarGraph_mA.CheckedChanged
         If loading = False Then
             ' Both radio buttons raise a change event. Each handler sets int(15) from its own
             ' state, so the stored mode matches the selection whichever event arrives last.
@@ -458,7 +458,7 @@ cal_4ma_error:
         End If
     End Sub
 
-    Private Sub BarGraph_Log_Vol_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BarGraph_Log_Vol_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarGraph_Log_Vol.CheckedChanged
         If loading = False Then
             If (BarGraph_Log_Vol.Checked) Then
                 DM600_config.int(15) = 1
@@ -483,7 +483,7 @@ cal_4ma_error:
         End If
     End Sub
 
-    Private Sub AlertMessageCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AlertMessageCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlertMessageCheckBox.CheckedChanged
         If loading = False Then
             If AlertMessageCheckBox.Checked = True Then
                 DM600_config.int(9) = 1 'DM600PM.SHOWN;
@@ -494,7 +494,7 @@ cal_4ma_error:
         End If
     End Sub
 
-    Private Sub TemperatureIcon_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TemperatureIcon_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemperatureIcon.SelectedIndexChanged
         If loading = False Then
             ' Index order 0..3 must match the unit names chosen in set_display_range.
             DM600_config.int(5) = TemperatureIcon.SelectedIndex
@@ -509,7 +509,7 @@ cal_4ma_error:
         End If
     End Sub
 
-    Private Sub TripAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TripAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TripAlert.CheckedChanged
         If loading = False Then
             If TripAlert.Checked = True Then
                 DM600_config.int(3) = 1 'DM600PM.TRIPPED
@@ -520,7 +520,7 @@ cal_4ma_error:
         End If
     End Sub
 
-    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetInput.CheckedChanged
         If loading = False Then
             If PresetInput.Checked = True Then
                 DM600_config.int(0) = 1
@@ -536,7 +536,7 @@ cal_4ma_error:
         End If
     End Sub
 
-    Private Sub Preset_mA_value_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Preset_mA_value_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Preset_mA_value.ValueChanged
         If loading = False Then
             loading = True
             loading = False

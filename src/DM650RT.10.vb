@@ -253,7 +253,7 @@ Partial Public Class DM650RT
         Draw_X_Y_Grid_Sections()
 
     End Sub
-    Private Sub BarGraph_Log_Vol_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BarGraph_Log_Vol_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarGraph_Log_Vol.CheckedChanged
         If loading = False Then
             If BarGraph_Log_Vol.Checked Then
                 DM600_config.int(15) = 1
@@ -279,7 +279,7 @@ Partial Public Class DM650RT
         End If
     End Sub
 
-    Private Sub AlertMessageCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AlertMessageCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlertMessageCheckBox.CheckedChanged
         If loading = False Then
             If AlertMessageCheckBox.Checked Then
                 DM600_config.int(9) = 1
@@ -289,7 +289,7 @@ Partial Public Class DM650RT
             ToolStripWarning.Visible = True
         End If
     End Sub
-    Private Sub BatteryAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BatteryAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatteryAlert.CheckedChanged
         If loading = False Then
             If BatteryAlert.Checked Then
                 DM600_config.int(10) = 1
@@ -300,7 +300,7 @@ Partial Public Class DM650RT
         End If
 
     End Sub
-    Private Sub TripAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TripAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TripAlert.CheckedChanged
         If loading = False Then
             If TripAlert.Checked Then
                 DM600_config.int(12) = 1
@@ -442,7 +442,7 @@ Partial Public Class DM650RT
     End Sub
 
 
-    Private Sub clrMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub clrMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clrMaxMin.Click
         Dim ft_error As FT_ERRORS
 
         ' The timer is stopped so it does not use the USB link during the command. Every exit path
@@ -469,7 +469,7 @@ L1:
         On Error Resume Next
     End Sub
 
-    Private Sub SetTagContactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetTagContactButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetTagContactButton.Click
         Dim ft_error As FT_ERRORS
 
         On Error GoTo L1
@@ -495,7 +495,7 @@ L1:
 
     End Sub
 
-    Private Sub ReadSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadSetup.Click
         Dim ft_error As FT_ERRORS
         Dim date_display As String
         Dim time_display As String
@@ -599,7 +599,7 @@ L1:
 
     End Sub
 
-    Private Sub SetPassKeyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPassKeyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPassKeyButton.Click
         Dim ft_error As FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor

@@ -12,7 +12,7 @@ Imports SysaRex.stuff
 Partial Public Class DM650RT
     Inherits System.Windows.Forms.Form
 
-    Private Sub ReadID_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ReadID_Click(sender As System.Object, e As System.EventArgs) Handles ReadID.Click
         ' Timer1 stays off for the whole device exchange. Every exit path, including ER, turns it
         ' back on, and any new exit must do the same.
         Timer1.Enabled = False
@@ -54,7 +54,7 @@ ER:
     ''' <summary>
     ''' Unlike the ID read, this leaves Timer1 running during the device command.
     ''' </summary>
-    Private Sub ReadTagButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ReadTagButton_Click(sender As System.Object, e As System.EventArgs) Handles ReadTagButton.Click
         Dim ft As FT_ERRORS
         Cursor = Cursors.WaitCursor
 
@@ -292,31 +292,31 @@ ER:
             NumericUpDownRange7.Select()
         End If
     End Sub
-    Private Sub NumericUpDownRange1_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange1.ValueChanged
         SortRangedValues(1)
 
     End Sub
 
-    Private Sub NumericUpDownRange2_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange2_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange2.ValueChanged
         SortRangedValues(2)
     End Sub
 
-    Private Sub NumericUpDownRange3_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange3_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange3.ValueChanged
         SortRangedValues(3)
     End Sub
 
-    Private Sub NumericUpDownRange4_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange4_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange4.ValueChanged
         SortRangedValues(4)
     End Sub
 
-    Private Sub NumericUpDownRange5_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange5_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange5.ValueChanged
         SortRangedValues(5)
     End Sub
-    Private Sub NumericUpDownRange6_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange6_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange6.ValueChanged
         SortRangedValues(6)
     End Sub
 
-    Private Sub NumericUpDownRange7_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange7_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange7.ValueChanged
         SortRangedValues(7)
     End Sub
 
@@ -325,7 +325,7 @@ ER:
     ''' rows 0 and 7 go to index 8 and the rest to 0, so each of these combos needs at least nine
     ''' items.
     ''' </summary>
-    Private Sub ResetRangesButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ResetRangesButton_Click(sender As System.Object, e As System.EventArgs) Handles ResetRangesButton.Click
         InputRangedValuesFromSensor()
         CheckBoxAlert0.Checked = False
         CheckBoxAlert1.Checked = False
@@ -494,7 +494,7 @@ ER:
         End If
     End Sub
 
-    Private Sub cboRelay_Action_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cboRelay_Action_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboRelay_Action.SelectedIndexChanged
         If Loading = False Then
 
             DM600_config.int(7) = cboRelay_Action.SelectedIndex
@@ -534,7 +534,7 @@ ER:
 
     End Sub
 
-    Private Sub ClearLogData_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ClearLogData_Click(sender As System.Object, e As System.EventArgs) Handles ClearLogData.Click
         Timer1.Enabled = False
         Dim s As Boolean
         Dim ft As FT_ERRORS
@@ -579,7 +579,7 @@ ER:
         ' and cursor reset still run.
         Resume Next
     End Sub
-    Private Sub Panelrelay_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panelrelay_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles Panelrelay.Paint
 
     End Sub
 
@@ -591,11 +591,11 @@ ER:
 
     End Sub
 
-    Private Sub Label90_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Label90_Click(sender As System.Object, e As System.EventArgs) Handles Label90.Click
 
     End Sub
 
-    Private Sub Relay_title_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Relay_title_TextChanged(sender As System.Object, e As System.EventArgs) Handles Relay_title.TextChanged
 
     End Sub
     Private Sub DisplayVariables_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles DisplayVariables.SelectedIndexChanged
@@ -606,13 +606,13 @@ ER:
         End If
     End Sub
 
-    Private Sub TotalUnits_GotFocus(sender As System.Object, e As System.EventArgs)
+    Private Sub TotalUnits_GotFocus(sender As System.Object, e As System.EventArgs) Handles TotalUnits.GotFocus
         If Not Loading Then
             TotalUnits.Text = TotalUnits.Text.Trim
         End If
     End Sub
 
-    Private Sub TotalUnits_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TotalUnits_TextChanged(sender As System.Object, e As System.EventArgs) Handles TotalUnits.TextChanged
         If Not Loading Then
             ' Padded on the left to at least six characters, e.g. "kg" becomes "    kg". Longer
             ' text is not shortened here.

@@ -43,7 +43,7 @@ Partial Public Class DM650RT
         End If
     End Sub
 
-    Private Sub BarGraph_mA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BarGraph_mA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarGraph_mA.CheckedChanged
         If (Not Loading) Then
             If BarGraph_Log_Vol.Checked Then
                 ' int(15) is 1 when BarGraph_Log_Vol is checked and 0 otherwise.
@@ -281,7 +281,7 @@ band_aid:
         Resume Next
     End Sub
 
-    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         Dim cmd_status As Short
 
         On Error GoTo band_aid

@@ -252,7 +252,7 @@ Partial Public Class DM650RT
 
 #Region "toolstrip section"
 
-    Private Sub ToolStripButtonRead_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         Dim reply As FT_ERRORS
 
         Me.Cursor = Cursors.WaitCursor
@@ -285,7 +285,7 @@ Partial Public Class DM650RT
         ToolStripWarning.Visible = False
     End Sub
 
-    Private Sub ToolStripButtonWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         ' -----------------------------------------------------------------------------------------------------------------------------------
         ' Take all data from the display GUI and places in a data string that is sent to the device
         '------------------------------------------------------------------------------------------------------------------------------------

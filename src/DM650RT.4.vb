@@ -4,7 +4,7 @@ Partial Public Class DM650RT
     Inherits System.Windows.Forms.Form
 
     '*******************************************************************************************
-    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles READPROCESS.Click
         '
         '
         Me.Timer1.Enabled = False
@@ -131,7 +131,7 @@ ErrorHandler:
     End Function
     '*****************************************************************************************************************************************
     '
-    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1WorkingLoad.Click
         '
         Me.Timer1.Enabled = False
         ' This working-copy load passes True with DM650LP_MODEL, while the file load button passes
@@ -147,7 +147,7 @@ ErrorHandler:
         '
     End Sub
 
-    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1WorkingSave.Click
         '
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
         ' The load button stays red after a working save, because its hover handlers only swap
@@ -209,7 +209,7 @@ ErrorHandler:
         System.Diagnostics.Process.Start(Help_File)
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.Click
         '
         Me.Close()
     End Sub
@@ -217,11 +217,11 @@ ErrorHandler:
     '***************************************************************************************************************
     'sub for processing calibration
     '******************************
-    Private Sub Calibration_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Calibration_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Calibration.Click
         PanelCal.Visible = True
     End Sub
 
-    Private Sub ExitCal_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ExitCal_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitCal.Click
         PanelCal.Visible = False
     End Sub
 
@@ -229,7 +229,7 @@ ErrorHandler:
     ''' Loads the defaults into the editor, then writes them to the device. The live readings are
     ''' blanked before the write, so the old values are not left on screen.
     ''' </summary>
-    Private Sub ButtonFactoryReset_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonFactoryReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonFactoryReset.Click
         Me.Timer1.Enabled = False
 
         Me.Cursor = Cursors.WaitCursor
@@ -387,15 +387,15 @@ ErrorHandler2:
         ' failed.
         Resume Next
     End Sub
-    Private Sub Help_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Help_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Help.Click
         MessageBox.Show("For additional help please refer to suppliers web site for the latest issue data sheet and user manual. Web site address is printed on the product label.")
     End Sub
-    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.MouseEnter
         Me.ToolStripButton1.Image = My.Resources.power26_red
 
     End Sub
 
-    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.MouseLeave
         Me.ToolStripButton1.Image = My.Resources.power26
 
     End Sub
@@ -404,7 +404,7 @@ ErrorHandler2:
     ''' so a full blink cycle takes 400 ms. MouseLeave stops the timer and restores the plain
     ''' download61 icon.
     ''' </summary>
-    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer2.Tick
         '
         If writeicon = True Then
             Me.ToolStripButtonWrite.Image = My.Resources.download61_blue
@@ -415,18 +415,18 @@ ErrorHandler2:
         writeicon = writeicon = False
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButtonWrite_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonWrite.MouseEnter
         Timer2.Enabled = True
         Timer2.Interval = 200
     End Sub
 
-    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButtonWrite_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonWrite.MouseLeave
         Timer2.Enabled = False
         '
         Me.ToolStripButtonWrite.Image = My.Resources.download61
     End Sub
     '
-    Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer3.Tick
         '
         If readicon = True Then
             ' This is the same 200 ms two-frame blink as Timer2, driven by readicon. MouseLeave
@@ -439,26 +439,26 @@ ErrorHandler2:
         readicon = readicon = False
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButtonRead_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonRead.MouseEnter
         Timer3.Enabled = True
         Timer3.Interval = 200
     End Sub
 
-    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButtonRead_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonRead.MouseLeave
         Timer3.Enabled = False
         '
         Me.ToolStripButtonRead.Image = My.Resources.upload36
     End Sub
     '
-    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
         Me.ToolStripButton1WorkingSave.ForeColor = Color.Blue
     End Sub
     '
-    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
         Me.ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
         ' Only Black is turned to Blue, so the red set by the working save survives hovering.
         If Me.ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
             Me.ToolStripButton1WorkingLoad.ForeColor = Color.Blue
@@ -469,7 +469,7 @@ ErrorHandler2:
         '
     End Sub
 
-    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
         If Me.ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             Me.ToolStripButton1WorkingLoad.ForeColor = Color.Black
 
@@ -477,27 +477,27 @@ ErrorHandler2:
 
         End If
     End Sub
-    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Help_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles Help.MouseEnter
         Me.Help.Image = My.Resources.question3blue
 
     End Sub
 
-    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Help_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles Help.MouseLeave
 
         Me.Help.Image = My.Resources.question3
     End Sub
-    Private Sub READPROCESS_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub READPROCESS_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles READPROCESS.MouseEnter
         '
         Me.READPROCESS.Image = My.Resources.teacherreading_red
         '
     End Sub
     '
-    Private Sub READPROCESS_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub READPROCESS_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles READPROCESS.MouseLeave
         Me.READPROCESS.Image = My.Resources.teacherreading
     End Sub
     '
     '
-    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         '
         If sync = True Then
             Me.ToolStripWarning.Image = My.Resources.synchronization5_red
@@ -518,7 +518,7 @@ ErrorHandler2:
     ''' is already True does not restart the animation. This handler also runs when the label is
     ''' hidden, and nothing in this class turns Timer5 off.
     ''' </summary>
-    Private Sub ToolStripWarning_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripWarning_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripWarning.VisibleChanged
         '
         Timer5.Interval = 200
         Timer5.Enabled = True
@@ -526,7 +526,7 @@ ErrorHandler2:
     End Sub
     '
     '
-    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButtonFileLoad_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonFileLoad.Click
         '
         Me.Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -540,7 +540,7 @@ ErrorHandler2:
         '
     End Sub
     '
-    Private Sub ToolStripButtonFileSave_Click_1(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButtonFileSave_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonFileSave.Click
         '
         Me.Cursor = Cursors.WaitCursor
         write_editor_into_DM650RT_config()
@@ -552,12 +552,12 @@ ErrorHandler2:
         '
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonFileSave.MouseEnter
 
         Me.ToolStripButtonFileSave.Image = My.Resources.floppy1_blue
     End Sub
 
-    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButtonFileSave_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonFileSave.MouseLeave
 
         Me.ToolStripButtonFileSave.Image = My.Resources.floppy1
     End Sub

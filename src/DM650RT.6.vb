@@ -334,7 +334,7 @@ Partial Public Class DM650RT
     End Sub
 
 
-    Private Sub SyncClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SyncClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SyncClock.Click
         Dim error_status As FT_ERRORS
         ' The timer is held off for the length of the sync command and switched back on in both
         ' outcomes, along with the cursor.

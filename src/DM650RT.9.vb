@@ -20,7 +20,7 @@ Partial Public Class DM650RT
 
     End Sub
 
-    Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         ' Backspace (code 8) skips all the checks so deletion is never blocked.
         If Not Asc(e.KeyChar) = 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
@@ -36,7 +36,7 @@ Partial Public Class DM650RT
             End If
         End If
     End Sub
-    Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -51,7 +51,7 @@ Partial Public Class DM650RT
             End If
         End If
     End Sub
-    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage2.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -66,7 +66,7 @@ Partial Public Class DM650RT
             End If
         End If
     End Sub
-    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage3.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -81,7 +81,7 @@ Partial Public Class DM650RT
             End If
         End If
     End Sub
-    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage4.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -96,7 +96,7 @@ Partial Public Class DM650RT
             End If
         End If
     End Sub
-    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage5.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -111,7 +111,7 @@ Partial Public Class DM650RT
             End If
         End If
     End Sub
-    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage6.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -145,7 +145,7 @@ Partial Public Class DM650RT
             End If
         End If
     End Sub
-    Private Sub HighBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HighBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighBand.ValueChanged
         If loading = False Then
             ' The loading guard keeps values filled in by code from being written back or flagging
             ' unsent changes.
@@ -154,7 +154,7 @@ Partial Public Class DM650RT
         End If
     End Sub
 
-    Private Sub SetPoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPoint.ValueChanged
         If loading = False Then
             ' Config float slots written by this form: 2 PV low, 3 PV high, 4 set point, 5
             ' deadband, 6 low band, 7 high band.
@@ -163,14 +163,14 @@ Partial Public Class DM650RT
         End If
     End Sub
 
-    Private Sub LowBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LowBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowBand.ValueChanged
         If loading = False Then
             DM600_config.floats(6) = LowBand.Value
             ToolStripWarning.Visible = True
         End If
     End Sub
 
-    Private Sub DeadBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeadBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeadBand.ValueChanged
         If loading = False Then
             ' Every edit only updates the local config and shows the warning; nothing reaches the
             ' device from here.

@@ -235,7 +235,7 @@ Partial Public Class DM650VI
 
     End Sub
 
-    Private Sub SetX_Y_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetX_Y_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetX_Y.CheckedChanged
         Dim answer As String
 
         If loading = False Then
@@ -359,7 +359,7 @@ Partial Public Class DM650VI
     ''' Both bar-graph radio handlers fire on a switch, one for the unchecked button and one for the
     ''' checked button. Each writes the same int(15) value, so their order does not matter.
     ''' </summary>
-    Private Sub BarGraph_mA_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BarGraph_mA_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarGraph_mA.CheckedChanged
         If loading = False Then
             If BarGraph_mA.Checked Then
                 DM600_config.int(15) = 0
@@ -370,7 +370,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub BarGraph_Log_Vol_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BarGraph_Log_Vol_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarGraph_Log_Vol.CheckedChanged
         If loading = False Then
             If BarGraph_Log_Vol.Checked Then
                 DM600_config.int(15) = 1
@@ -400,7 +400,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TemperatureIcon_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TemperatureIcon_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemperatureIcon.SelectedIndexChanged
         If loading = False Then
 
             DM600_config.int(5) = TemperatureIcon.SelectedIndex
@@ -410,7 +410,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub BatteryAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BatteryAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatteryAlert.CheckedChanged
         If loading = False Then
             If BatteryAlert.Checked Then
                 DM600_config.int(10) = 1
@@ -421,7 +421,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TripAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TripAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TripAlert.CheckedChanged
         If loading = False Then
             If TripAlert.Checked Then
                 DM600_config.int(3) = 1
@@ -433,7 +433,7 @@ Partial Public Class DM650VI
 
     End Sub
 
-    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetInput.CheckedChanged
         If loading = False Then
             If PresetInput.Checked Then
                 PresetValue.Visible = True
@@ -453,7 +453,7 @@ Partial Public Class DM650VI
     ''' CheckedChanged also fires on the button that was just unchecked. The Checked test makes only
     ''' the newly selected type act.
     ''' </summary>
-    Private Sub RadButtInmA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadButtInmA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadButtInmA.CheckedChanged
         If loading = False Then
             If RadButtInmA.Checked Then
                 If loading = False Then
@@ -466,7 +466,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub RadButtInVolts_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadButtInVolts_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadButtInVolts.CheckedChanged
         If loading = False Then
             If RadButtInVolts.Checked Then
                 If loading = False Then
@@ -479,7 +479,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub MinSignal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MinSignal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinSignal.ValueChanged
         If loading = False Then
 
             ToolStripWarning.Visible = True
@@ -489,7 +489,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub MaxSignal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaxSignal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxSignal.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
             DM600_config.floats(9) = MaxSignal.Value
@@ -502,7 +502,7 @@ Partial Public Class DM650VI
     ''' Unlike the handlers below, this error path has no Resume, so after an error the sub ends
     ''' once the handler has run.
     ''' </summary>
-    Private Sub Set_0_10_mA_cal_Click(sender As Object, e As System.EventArgs)
+    Private Sub Set_0_10_mA_cal_Click(sender As Object, e As System.EventArgs) Handles Set_0_10_mA_cal.Click
         Dim answer As stuff.FT_ERRORS
 
         ' this sub sets the processor output to 0 and 10 mA 
@@ -537,7 +537,7 @@ Err_Handler:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Set_10V_cal_Click(sender As Object, e As System.EventArgs)
+    Private Sub Set_10V_cal_Click(sender As Object, e As System.EventArgs) Handles Set_10V_cal.Click
         Dim answer As stuff.FT_ERRORS
 
         On Error GoTo Err_Handler
@@ -634,7 +634,7 @@ Err_Handler:
 
     End Sub
 
-    Private Sub ButtonCal_50V_Click(sender As Object, e As System.EventArgs)
+    Private Sub ButtonCal_50V_Click(sender As Object, e As System.EventArgs) Handles ButtonCal_50V.Click
         Dim answer As stuff.FT_ERRORS
 
         On Error GoTo Err_Handler
@@ -664,7 +664,7 @@ Err_Handler:
         Resume Next
     End Sub
 
-    Private Sub ButtonCal_0mA_Click(sender As Object, e As System.EventArgs)
+    Private Sub ButtonCal_0mA_Click(sender As Object, e As System.EventArgs) Handles ButtonCal_0mA.Click
         Dim answer As stuff.FT_ERRORS
 
         On Error GoTo Err_Handler
@@ -695,7 +695,7 @@ Err_Handler:
 
     End Sub
 
-    Private Sub ButtonCal_0V_Click(sender As Object, e As System.EventArgs)
+    Private Sub ButtonCal_0V_Click(sender As Object, e As System.EventArgs) Handles ButtonCal_0V.Click
         Dim answer As stuff.FT_ERRORS
 
         On Error GoTo Err_Handler

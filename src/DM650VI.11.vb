@@ -268,7 +268,7 @@ ERROR_HANDLER:
     ''' Builds the passkey from four digit boxes and writes it as the manifest ID, keeping the other
     ''' manifest fields from the read.
     ''' </summary>
-    Private Sub SetPassKeyButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SetPassKeyButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SetPassKeyButton.Click
         On Error GoTo ERROR_HANDLER
         Timer1.Enabled = False
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
@@ -454,7 +454,7 @@ ERROR_HANDLER:
         End If
 
     End Sub
-    Private Sub Panel2_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+    Private Sub Panel2_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Panel2.Paint
 
     End Sub
     ''' <summary>

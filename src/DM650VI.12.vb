@@ -240,7 +240,7 @@ Partial Public Class DM650VI
     ''' Timer1 is stopped and the wait cursor shown for the whole command. Both exit paths restore
     ''' them.
     ''' </summary>
-    Private Sub ButtonCal_20V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonCal_20V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_20V.Click
         On Error GoTo Abort
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -273,7 +273,7 @@ Abort:  MsgBox(" Cal 20V did not work")
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub DataGridProfile_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridProfile_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridProfile.CellContentClick
         ToolStripWarning.Visible = True
     End Sub
 
@@ -282,7 +282,7 @@ Abort:  MsgBox(" Cal 20V did not work")
     ''' to -55 to 55. Column 1 is the process value and is limited to the display range. Setting
     ''' e.Cancel keeps the cell in edit mode until a valid value is entered.
     ''' </summary>
-    Private Sub DataGridProfile_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridProfile_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridProfile.CellValidating
         Dim current_row As Integer
         Dim min_value, max_value As Decimal
         Dim CellLocation As System.Drawing.Point
@@ -606,13 +606,13 @@ Abort:  MsgBox(" Cal 20V did not work")
     ''' <summary>
     ''' Assigning the trimmed text to Text raises this box's TextChanged.
     ''' </summary>
-    Private Sub PV_Units_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PV_Units_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PV_Units.GotFocus
         If loading = False Then
             PV_Units.Text = PV_Units.Text.Trim
         End If
     End Sub
 
-    Private Sub PV_Units_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PV_Units_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PV_Units.TextChanged
         If loading = False Then
             ' Only relay_b_title is passed through Clean_string. The log unit string and both
             ' labels get the raw text.

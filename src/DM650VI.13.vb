@@ -65,7 +65,7 @@ L0:
 
     End Sub
 
-    Private Sub ClearLogData_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ClearLogData_Click(sender As System.Object, e As System.EventArgs) Handles ClearLogData.Click
         Timer1.Enabled = False
         Cursor = Windows.Forms.Cursors.WaitCursor
         Dim ftstat = Smart_Display_comms.Command_CLR_DM600_log(dserial, 0)
@@ -82,7 +82,7 @@ L0:
         Resume Next
     End Sub
 
-    Private Sub SetX_Y_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SetX_Y_Click(sender As System.Object, e As System.EventArgs) Handles SetX_Y.Click
         If SetX_Y.Checked Then
             MessageBox.Show("Maths functions. The signal is converted to ( 0 to 1) scale prior to the maths function being applied.  Once applied the resulting value is then converted back to the original signal scale. Root functions always act on 0 to 1 scale.")
 

@@ -33,7 +33,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         ' Backspace leaves Handled untouched, so it always reaches the text box.
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
@@ -50,7 +50,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -66,7 +66,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage2.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -82,7 +82,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage3.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -98,7 +98,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage4.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -114,7 +114,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage5.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -130,7 +130,7 @@ Partial Public Class DM650VI
         End If
     End Sub
 
-    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage6.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = False
@@ -411,7 +411,7 @@ Partial Public Class DM650VI
 
     End Sub
     'When changing the profile
-    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         If loading = False Then
             ' The segment count set here is the row count that X_Y_Table_Profile reads.
             DM600_config.config_input_byte(2) = Convert.ToInt32(segments.Value)
@@ -438,7 +438,7 @@ Partial Public Class DM650VI
 
     End Function
     'when changing the output low
-    Private Sub ProfileOutLo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutLo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileOutLo.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
@@ -455,7 +455,7 @@ Partial Public Class DM650VI
 
     End Sub
 
-    Private Sub ProfileOutHi_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProfileOutHi_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileOutHi.ValueChanged
         If loading = False Then
             ToolStripWarning.Visible = True
 
@@ -470,7 +470,7 @@ Partial Public Class DM650VI
     End Sub
 
 
-    Private Sub cboDecimalPlaces_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboDecimalPlaces_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDecimalPlaces.SelectedIndexChanged
         If loading = False Then
 
             ' The raw SelectedIndex is stored, so the combo item order must match the

@@ -445,7 +445,7 @@ Partial Public Class DM670PM
     ''' Reset restores the range limits from DM600_config rather than fixed defaults. The first and
     ''' last message entries of each set get list index 8, and the inner ones get 0.
     ''' </summary>
-    Private Sub ResetRangesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetRangesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetRangesButton.Click
 
         InputRangedValuesFromSensor()
 
@@ -571,52 +571,52 @@ Partial Public Class DM670PM
 
     End Sub
 
-    Private Sub NumericUpDownRange1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange1.ValueChanged
 
         SortRangedValues(1)
 
     End Sub
 
-    Private Sub NumericUpDownRange2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange2.ValueChanged
 
         SortRangedValues(2)
 
     End Sub
 
-    Private Sub NumericUpDownRange3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange3.ValueChanged
 
         SortRangedValues(3)
 
     End Sub
 
-    Private Sub NumericUpDownRange4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange4.ValueChanged
 
         SortRangedValues(4)
 
 
     End Sub
 
-    Private Sub NumericUpDownRange5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange5.ValueChanged
 
         SortRangedValues(5)
 
 
     End Sub
 
-    Private Sub NumericUpDownRange6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange6.ValueChanged
 
         SortRangedValues(6)
 
 
     End Sub
-    Private Sub NumericUpDownRange7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownRange7.ValueChanged
 
         SortRangedValues(7)
 
 
     End Sub
 
-    Private Sub AdvancedModeCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AdvancedModeCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedModeCheckBox.CheckedChanged
 
         If loading Then Exit Sub
         If AdvancedModeCheckBox.Checked Then

@@ -591,7 +591,7 @@ error_handler:
     ''' Each message combo stores its SelectedIndex directly, so the item order must stay fixed.
     ''' With nothing selected, SelectedIndex is -1 and -1 is stored.
     ''' </summary>
-    Private Sub ComboBoxMsgA0_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgA0_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgA0.SelectedIndexChanged
         If loading = False Then
             DM600_config.display_messageA_on(0) = ComboBoxMsgA0.SelectedIndex
         End If
@@ -613,22 +613,22 @@ error_handler:
             DM600_config.display_messageA_on(3) = ComboBoxMsgA3.SelectedIndex
         End If
     End Sub
-    Private Sub ComboBoxMsgA4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgA4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgA4.SelectedIndexChanged
         If loading = False Then
             DM600_config.display_messageA_on(4) = ComboBoxMsgA4.SelectedIndex
         End If
     End Sub
-    Private Sub ComboBoxMsgA5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgA5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgA5.SelectedIndexChanged
         If loading = False Then
             DM600_config.display_messageA_on(5) = ComboBoxMsgA5.SelectedIndex
         End If
     End Sub
-    Private Sub ComboBoxMsgA6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgA6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgA6.SelectedIndexChanged
         If loading = False Then
             DM600_config.display_messageA_on(6) = ComboBoxMsgA6.SelectedIndex
         End If
     End Sub
-    Private Sub ComboBoxMsgA7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgA7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgA7.SelectedIndexChanged
         If loading = False Then
             DM600_config.display_messageA_on(7) = ComboBoxMsgA7.SelectedIndex
         End If

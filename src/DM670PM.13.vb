@@ -25,22 +25,22 @@ Partial Public Class DM670PM
         DM600_config.display_messageB_on(3) = ComboBoxMsgB3.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB4_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB4.SelectedIndexChanged
         If loading = True Then Exit Sub
         DM600_config.display_messageB_on(4) = ComboBoxMsgB4.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB5_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB5.SelectedIndexChanged
         If loading = True Then Exit Sub
         DM600_config.display_messageB_on(5) = ComboBoxMsgB5.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB6_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB6_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB6.SelectedIndexChanged
         If loading = True Then Exit Sub
         DM600_config.display_messageB_on(6) = ComboBoxMsgB6.SelectedIndex
     End Sub
 
-    Private Sub ComboBoxMsgB7_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxMsgB7_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgB7.SelectedIndexChanged
         If loading = True Then Exit Sub
         DM600_config.display_messageB_on(7) = ComboBoxMsgB7.SelectedIndex
     End Sub
@@ -86,44 +86,44 @@ Partial Public Class DM670PM
         DM600_config.display_alert(7) = CheckBoxAlert7.CheckState
     End Sub
 
-    Private Sub TextBoxmessage0_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage0_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage0.TextChanged
         If loading = True Then Exit Sub
         ' PadRight pads to at least 33 characters. Longer text is kept whole, not cut.
         DM600_config.display_message(0) = TextBoxmessage0.Text.PadRight(33, " "c)
 
     End Sub
 
-    Private Sub TextBoxmessage1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage1_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage1.TextChanged
         If loading = True Then Exit Sub
         DM600_config.display_message(1) = TextBoxmessage1.Text.PadRight(33, " "c)
 
     End Sub
 
-    Private Sub TextBoxmessage2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage2_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage2.TextChanged
         If loading = True Then Exit Sub
         DM600_config.display_message(2) = TextBoxmessage2.Text.PadRight(33, " "c)
 
     End Sub
 
-    Private Sub TextBoxmessage3_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage3_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage3.TextChanged
         If loading = True Then Exit Sub
         DM600_config.display_message(3) = TextBoxmessage3.Text.PadRight(33, " "c)
 
     End Sub
 
-    Private Sub TextBoxmessage4_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage4_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage4.TextChanged
         If loading = True Then Exit Sub
         DM600_config.display_message(4) = TextBoxmessage4.Text.PadRight(33, " "c)
 
     End Sub
 
-    Private Sub TextBoxmessage5_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage5_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage5.TextChanged
         If loading = True Then Exit Sub
         DM600_config.display_message(5) = TextBoxmessage5.Text.PadRight(33, " "c)
 
     End Sub
 
-    Private Sub TextBoxmessage6_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxmessage6_TextChanged(sender As Object, e As EventArgs) Handles TextBoxmessage6.TextChanged
         If loading = True Then Exit Sub
         DM600_config.display_message(6) = TextBoxmessage6.Text.PadRight(33, " "c)
 

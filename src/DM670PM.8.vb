@@ -23,7 +23,7 @@ Partial Public Class DM670PM
 
 #End Region
 #Region "Check User Boxes for bad characters"
-    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage2.KeyPress
 
         ' Backspace falls through with Handled left False, so the box accepts it.
         If Asc(e.KeyChar) = 8 Then
@@ -43,7 +43,7 @@ Partial Public Class DM670PM
         End If
 
     End Sub
-    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage3.KeyPress
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
@@ -60,7 +60,7 @@ Partial Public Class DM670PM
         End If
 
     End Sub
-    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage4.KeyPress
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
@@ -77,7 +77,7 @@ Partial Public Class DM670PM
         End If
 
     End Sub
-    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage5.KeyPress
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
@@ -94,7 +94,7 @@ Partial Public Class DM670PM
         End If
 
     End Sub
-    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage6.KeyPress
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
@@ -245,7 +245,7 @@ Partial Public Class DM670PM
         End If
 
     End Sub
-    Private Sub RelayB_Title_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub RelayB_Title_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RelayB_title.KeyPress
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace

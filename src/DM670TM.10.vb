@@ -583,7 +583,7 @@ Partial Public Class DM670TM
     ''' Timer1 is stopped while the reset command is sent to dserial. It is restarted, and the
     ''' cursor restored, whether or not the command returns FT_OK.
     ''' </summary>
-    Private Sub ResetLatchedRelays_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetLatchedRelays_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetLatchedRelays.Click
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor

@@ -201,7 +201,7 @@ Partial Public Class DM670TM
         End Try
     End Sub
 
-    Private Sub ClearLogData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearLogData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearLogData.Click
         Dim i As Integer
         Dim ftStatus As FT_ERRORS
         Timer1.Enabled = False
@@ -226,7 +226,7 @@ error_handler:
     End Sub
 
 
-    Private Sub cboAvgLogUpdateRate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboAvgLogUpdateRate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAvgLogUpdateRate.SelectedIndexChanged
 
         ' While the form is being filled from the config, loading is True, so nothing here is
         ' written back and the warning is not shown.
@@ -294,7 +294,7 @@ error_handler:
     End Sub
 
 
-    Private Sub TripAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TripAlert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TripAlert.CheckedChanged
         If loading = False Then
 
             If TripAlert.Checked Then
@@ -513,7 +513,7 @@ error_handler:
         End If
     End Sub
 
-    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetInput.CheckedChanged
         If loading = False Then
             ' Preset input replaces the sensor settings: only one of the two panels is visible at
             ' a time.
@@ -535,7 +535,7 @@ error_handler:
 
         End If
     End Sub
-    Private Sub MaxMin_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaxMin_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxMin.CheckedChanged
         If loading = False Then
             ' int(5) is shared by three handlers: 1 here, 0 for MaxMinAvgDate and 2 for
             ' max_buttons_off.
@@ -544,7 +544,7 @@ error_handler:
         End If
     End Sub
 
-    Private Sub MaxMinAvgDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaxMinAvgDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxMinAvgDate.CheckedChanged
 
         If loading = False Then
             DM600_config.int(5) = 0
@@ -552,7 +552,7 @@ error_handler:
         End If
     End Sub
 
-    Private Sub max_buttons_off_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub max_buttons_off_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles max_buttons_off.CheckedChanged
 
         If loading = False Then
             DM600_config.int(5) = 2
@@ -560,7 +560,7 @@ error_handler:
         End If
     End Sub
 
-    Private Sub Relay_button_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Relay_button_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Relay_button.CheckedChanged
 
         If loading = False Then
             ' int(14) is shared by three handlers: 1 here, 0 for Relay_on_timestamp and 2 for
@@ -570,7 +570,7 @@ error_handler:
         End If
     End Sub
 
-    Private Sub Relay_on_timestamp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Relay_on_timestamp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Relay_on_timestamp.CheckedChanged
 
         If loading = False Then
             DM600_config.int(14) = 0
@@ -578,7 +578,7 @@ error_handler:
         End If
     End Sub
 
-    Private Sub Relay_button_off_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Relay_button_off_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Relay_button_off.CheckedChanged
 
         If loading = False Then
             DM600_config.int(14) = 2
@@ -602,7 +602,7 @@ error_handler:
         MessageBox.Show("Please ensure you have entered a valid value")
     End Sub
 
-    Private Sub Panel6_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel6_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel6.Paint
 
     End Sub
 

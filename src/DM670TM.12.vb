@@ -15,7 +15,7 @@ Partial Public Class DM670TM
     ''' <summary>
     ''' Skipped while loading, so filling the controls does not re-sort the ranges.
     ''' </summary>
-    Private Sub NumericUpDownRange5_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange5_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownRange5.ValueChanged
         If loading Then
             Return
         End If
@@ -23,7 +23,7 @@ Partial Public Class DM670TM
         Call SortRangedValues(5)
     End Sub
 
-    Private Sub NumericUpDownRange6_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange6_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownRange6.ValueChanged
         If loading Then
             Return
         End If
@@ -31,7 +31,7 @@ Partial Public Class DM670TM
         Call SortRangedValues(6)
     End Sub
 
-    Private Sub NumericUpDownRange7_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDownRange7_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownRange7.ValueChanged
         If loading Then
             Return
         End If
@@ -77,7 +77,7 @@ Partial Public Class DM670TM
 #Region " Checkboxes Hide Controls "
 
 
-    Private Sub ResetRangesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetRangesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetRangesButton.Click
 
         ' Ranges are reloaded from the device before the alert and message selections are reset to
         ' their defaults.
@@ -113,7 +113,7 @@ Partial Public Class DM670TM
     End Sub
 
     'check box
-    Private Sub AdvancedModeCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AdvancedModeCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdvancedModeCheckBox.CheckedChanged
 
         ' Skipped during loading, so populating the form does not change the stored flag or show
         ' the warning.
@@ -333,7 +333,7 @@ Partial Public Class DM670TM
 #Region " Menu UDT "
 
 
-    Private Sub clrMaxMin_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub clrMaxMin_Click(ByVal sender As Object, ByVal e As EventArgs) Handles clrMaxMin.Click
 
         ' Only Yes and No are offered, so one of the two branches always runs.
         Dim answer As Integer = MessageBox.Show("Are you sure you wish to clear Max / Min?", "Clear Max / Min", MessageBoxButtons.YesNo)
@@ -376,7 +376,7 @@ Write_er:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub SetTagContactButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SetTagContactButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SetTagContactButton.Click
 
         On Error GoTo write_er
 
@@ -413,7 +413,7 @@ write_er:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ReadTagButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ReadTagButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ReadTagButton.Click
 
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo read_er
@@ -446,7 +446,7 @@ read_er:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub SetPassKeyButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SetPassKeyButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SetPassKeyButton.Click
 
         On Error GoTo write_er
 
@@ -483,7 +483,7 @@ write_er:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
 
         Timer1.Enabled = 0
         Me.Cursor = Cursors.WaitCursor
@@ -535,7 +535,7 @@ read_er:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ReadSetup_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ReadSetup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ReadSetup.Click
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -651,7 +651,7 @@ read_er:
 
 #Region " Calibration - Auto Cal "
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Timer1.Enabled = 0
         Me.Cursor = Cursors.WaitCursor

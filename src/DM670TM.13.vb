@@ -36,7 +36,7 @@ L0:
         Resume Next
     End Sub
 
-    Private Sub ButtonConDiagram_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonConDiagram_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonConDiagram.Click
         My.Settings.DM670TMConnectionDiagramSelection = 1
         Dim DM650DM660MConnectionWizard670 As New DM670ConnectionWizard
 
@@ -192,7 +192,7 @@ L0:
         End If
     End Sub
 
-    Private Sub ComboBoxMsgA0_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgA0_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgA0.SelectedIndexChanged
         If loading = False Then
             ' The combo's number is the array index: A0 writes display_messageA_on(0), and so on
             ' up to A7.
@@ -309,38 +309,38 @@ L0:
         End If
     End Sub
 
-    Private Sub TextBoxmessage0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxmessage0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage0.TextChanged
         If loading = False Then
             DM600_config.display_message(0) = TextBoxmessage0.Text.PadRight(33, " "c)
         End If
     End Sub
 
-    Private Sub TextBoxmessage1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxmessage1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage1.TextChanged
         If loading = False Then
             DM600_config.display_message(1) = TextBoxmessage1.Text.PadRight(33, " "c)
         End If
     End Sub
-    Private Sub TextBoxmessage2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxmessage2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage2.TextChanged
         If loading = False Then
             DM600_config.display_message(2) = TextBoxmessage2.Text.PadRight(33, " "c)
         End If
     End Sub
-    Private Sub TextBoxmessage3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxmessage3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage3.TextChanged
         If loading = False Then
             DM600_config.display_message(3) = TextBoxmessage3.Text.PadRight(33, " "c)
         End If
     End Sub
-    Private Sub TextBoxmessage4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxmessage4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage4.TextChanged
         If loading = False Then
             DM600_config.display_message(4) = TextBoxmessage4.Text.PadRight(33, " "c)
         End If
     End Sub
-    Private Sub TextBoxmessage5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxmessage5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage5.TextChanged
         If loading = False Then
             DM600_config.display_message(5) = TextBoxmessage5.Text.PadRight(33, " "c)
         End If
     End Sub
-    Private Sub TextBoxmessage6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxmessage6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage6.TextChanged
         If loading = False Then
             DM600_config.display_message(6) = TextBoxmessage6.Text.PadRight(33, " "c)
         End If
@@ -361,14 +361,14 @@ L0:
         End If
     End Sub
 
-    Private Sub ComboBoxrelaymessage_on_B_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxrelaymessage_on_B_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxrelaymessage_on_B.SelectedIndexChanged
         If loading = False Then
             DM600_config.relay_message_on_B(0) = ComboBoxrelaymessage_on_B.SelectedIndex
 
         End If
     End Sub
 
-    Private Sub ComboBoxrelaymessage_off_B_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxrelaymessage_off_B_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxrelaymessage_off_B.SelectedIndexChanged
         If loading = False Then
             DM600_config.relay_message_on_B(1) = ComboBoxrelaymessage_off_B.SelectedIndex
         End If

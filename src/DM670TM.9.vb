@@ -366,7 +366,7 @@ exit_sub:
 
     End Sub
 
-    Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         ' Backspace returns with Handled left unset, so the deletion always goes through.
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
@@ -384,7 +384,7 @@ exit_sub:
         End If
     End Sub
 
-    Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
@@ -401,7 +401,7 @@ exit_sub:
         End If
     End Sub
 
-    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage2.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
@@ -418,7 +418,7 @@ exit_sub:
         End If
     End Sub
 
-    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage3.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
@@ -435,7 +435,7 @@ exit_sub:
         End If
     End Sub
 
-    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage4.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
@@ -452,7 +452,7 @@ exit_sub:
         End If
     End Sub
 
-    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage5.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
@@ -470,7 +470,7 @@ exit_sub:
 
     End Sub
 
-    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage6.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
