@@ -5,7 +5,7 @@ Partial Public Class DM650TM
     ''' Loads the default RTD table and, if loading is still False afterwards, writes the RTD
     ''' defaults into DM600_config.
     ''' </summary>
-    Private Sub cmdRTD_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdRTD_Click(sender As System.Object, e As System.EventArgs) Handles butSensorRTD.Click
 
         Dim filename As String
         Dim folder As New specialfolder
@@ -54,7 +54,7 @@ Partial Public Class DM650TM
     ''' Loads the default Type K table and, if loading is still False afterwards, writes the
     ''' thermocouple defaults into DM600_config.
     ''' </summary>
-    Private Sub cmdTC_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdTC_Click(sender As System.Object, e As System.EventArgs) Handles butSensorTC.Click
 
         Dim filename As String
         Dim folder As New specialfolder
@@ -101,7 +101,7 @@ Partial Public Class DM650TM
     ''' Index 0 to 4 picks an RTD table; any other index, including -1 for no selection, falls back
     ''' to the PT100 table. Also resets the display messages and alerts.
     ''' </summary>
-    Private Sub cboRTD_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cboRTD_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboRTDSelection.SelectedIndexChanged
 
         If loading <> True Then
             Dim filename As String
@@ -203,7 +203,7 @@ Partial Public Class DM650TM
     ''' the extended folder. Any other index falls back to Type K. Also resets the display messages
     ''' and alerts.
     ''' </summary>
-    Private Sub cboTC_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cboTC_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboTCSelection.SelectedIndexChanged
 
 
         If loading <> True Then
@@ -341,7 +341,7 @@ Partial Public Class DM650TM
     ''' <summary>
     ''' Mirrors an edit of the °C offset into the °F control and stores it.
     ''' </summary>
-    Private Sub SensorOffset_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub SensorOffset_ValueChanged(sender As System.Object, e As System.EventArgs) Handles updSensorOffset.ValueChanged
 
         If loading <> True Then
             loading = True
@@ -358,7 +358,7 @@ Partial Public Class DM650TM
     ''' <summary>
     ''' Mirrors an edit of the °F offset into the °C control and stores the °C value.
     ''' </summary>
-    Private Sub SensorOffset_degF_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub SensorOffset_degF_ValueChanged(sender As System.Object, e As System.EventArgs) Handles updSensorOffsetDegF.ValueChanged
 
         If loading <> True Then
             loading = True

@@ -439,7 +439,7 @@ Partial Public Class DM650TM
         End If
     End Sub
 
-    Private Sub RadioButton_degC_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton_degC_CheckedChanged(sender As Object, e As EventArgs) Handles rbDisplayUnitC.CheckedChanged
         If loading = False Then
             ' The unit code changes before the redraws so they read the new unit.
             DM600_config.int(2) = 0 'temperature unit
@@ -453,7 +453,7 @@ Partial Public Class DM650TM
 
     End Sub
 
-    Private Sub RadioButton_degF_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton_degF_CheckedChanged(sender As Object, e As EventArgs) Handles rbDisplayUnitF.CheckedChanged
         If loading = False Then
             DM600_config.int(2) = 1  'temperature unit
 
@@ -546,7 +546,7 @@ Partial Public Class DM650TM
         End If
     End Sub
 
-    Private Sub display_bias_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub display_bias_ValueChanged(sender As Object, e As EventArgs) Handles updDisplaySetpointC.ValueChanged
         If Not loading Then
             ' loading is held True while the °F control is written, so handlers that test loading
             ' ignore this programmatic change.

@@ -80,7 +80,7 @@ CLOCK_ERROR:
 
     End Sub
 
-    Private Sub display_bias_F_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub display_bias_F_ValueChanged(sender As System.Object, e As System.EventArgs) Handles updDisplaySetpointF.ValueChanged
         If stuff.loading Then Exit Sub
         ' The flag is raised around the write so that handlers checking stuff.loading ignore the
         ' change this causes. It also makes this handler do nothing while the form is being
@@ -97,7 +97,7 @@ CLOCK_ERROR:
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub butSyncClock_Click(sender As Object, e As EventArgs)
+    Private Sub butSyncClock_Click(sender As Object, e As EventArgs) Handles butSyncClock.Click
         If stuff.testing = True Then Exit Sub
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -131,7 +131,7 @@ SYNCCRTC_ERROR:
     ''' Reads the process values into the readout labels (as DM670TM does, without relay B), then
     ''' the clock. On a failed read the labels keep their previous text.
     ''' </summary>
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles READPROCESS.Click
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo errorhandler

@@ -39,7 +39,7 @@ Partial Public Class DM650TM
 
     End Sub
 
-    Private Sub TextBoxmessage0_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage0_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then 'allow backspace key
             Exit Sub
         End If
@@ -60,7 +60,7 @@ Partial Public Class DM650TM
 
     End Sub
 
-    Private Sub TextBoxmessage1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then 'allow backspace key
             Exit Sub
         End If
@@ -79,7 +79,7 @@ Partial Public Class DM650TM
 
     End Sub
 
-    Private Sub TextBoxmessage2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage2.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then 'allow backspace key
             Exit Sub
         End If
@@ -98,7 +98,7 @@ Partial Public Class DM650TM
 
     End Sub
 
-    Private Sub TextBoxmessage3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage3.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then 'allow backspace key
             Exit Sub
         End If
@@ -117,7 +117,7 @@ Partial Public Class DM650TM
 
     End Sub
 
-    Private Sub TextBoxmessage4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage4.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then 'allow backspace key
             Exit Sub
         End If
@@ -136,7 +136,7 @@ Partial Public Class DM650TM
 
     End Sub
 
-    Private Sub TextBoxmessage5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage5.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then 'allow backspace key
             Exit Sub
         End If
@@ -155,7 +155,7 @@ Partial Public Class DM650TM
 
     End Sub
 
-    Private Sub TextBoxmessage6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBoxmessage6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage6.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then 'allow backspace key
             Exit Sub
         End If
@@ -239,7 +239,7 @@ Partial Public Class DM650TM
     End Sub
 
 
-    Private Sub cboTripAction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboTripAction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRelayFunctionSelection.SelectedIndexChanged
 
         ' Index 0 hides the panel and skips the layout pass; every other index shows the panel
         ' before the layout is set.
@@ -299,7 +299,7 @@ Partial Public Class DM650TM
     End Sub
 
 
-    Private Sub HighBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HighBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighBand_A.ValueChanged
         'Range high band
         If loading = True Then Exit Sub
 
@@ -318,7 +318,7 @@ Partial Public Class DM650TM
     End Sub
 
 
-    Private Sub SetPoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPoint_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPoint_A.ValueChanged
         'Alarm Setpoint
 
         If loading = True Then Exit Sub
@@ -331,7 +331,7 @@ Partial Public Class DM650TM
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub LowBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LowBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowBand_A.ValueChanged
         'low band / range
         If loading = True Then Exit Sub
 
@@ -407,7 +407,7 @@ Partial Public Class DM650TM
         loading = True
     End Sub
 
-    Private Sub DeadBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeadBand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeadBand_A.ValueChanged
         'Alarm Dead Band
         If loading = True Then Exit Sub
         loading = True
@@ -417,7 +417,7 @@ Partial Public Class DM650TM
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub HighBand_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HighBand_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighBand_A_F.ValueChanged
 
         If loading = True Then Exit Sub
         SortBands_A(3)
@@ -429,7 +429,7 @@ Partial Public Class DM650TM
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub SetPoint_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetPoint_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPoint_A_F.ValueChanged
 
         If loading = True Then Exit Sub
         loading = True
@@ -441,7 +441,7 @@ Partial Public Class DM650TM
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub LowBand_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LowBand_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowBand_A_F.ValueChanged
 
         If loading = True Then Exit Sub
         SortBands_A(4)
@@ -452,7 +452,7 @@ Partial Public Class DM650TM
         ToolStripWarning.Visible = True
     End Sub
 
-    Private Sub DeadBand_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeadBand_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeadBand_A_F.ValueChanged
 
         If loading = True Then Exit Sub
         loading = True
@@ -464,7 +464,7 @@ Partial Public Class DM650TM
     End Sub
 
 
-    Private Sub RelayA_title_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub RelayA_title_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRelayTitle.KeyPress
         If Asc(e.KeyChar) = Keys.Back Then 'allow backspace key
             Exit Sub
         End If

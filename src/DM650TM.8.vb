@@ -202,7 +202,7 @@ Partial Public Class DM650TM
     ''' <summary>
     ''' Sends the clear-log command to the device on dserial.
     ''' </summary>
-    Private Sub butClearLogData_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub butClearLogData_Click(sender As System.Object, e As System.EventArgs) Handles butClearLogData.Click
 
         ' Timer1 stays off while the clear command runs and is turned back on whichever way the
         ' sub ends.
@@ -274,7 +274,7 @@ got_error:     'this catches any coms errors
     End Sub
 
 
-    Private Sub BatteryAlert_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub BatteryAlert_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkBatteryAlert.CheckedChanged
 
         ' When loading is True, controls are being set from code, and the handler leaves
         ' DM600_config and the warning untouched.
@@ -294,7 +294,7 @@ got_error:     'this catches any coms errors
 
     End Sub
 
-    Private Sub TripAlert_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TripAlert_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkRelayAlert.CheckedChanged
 
         If loading = True Then
             Exit Sub
@@ -311,7 +311,7 @@ got_error:     'this catches any coms errors
 
     End Sub
 
-    Private Sub PresetInput_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub PresetInput_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkPresetInput.CheckedChanged
         If loading = True Then
             Exit Sub
         End If
@@ -338,7 +338,7 @@ got_error:     'this catches any coms errors
 
     End Sub
 
-    Private Sub presetSensorC_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub presetSensorC_ValueChanged(sender As System.Object, e As System.EventArgs) Handles updPresetSensorC.ValueChanged
 
         If loading = True Then
             Exit Sub
@@ -359,7 +359,7 @@ got_error:     'this catches any coms errors
 
     End Sub
 
-    Private Sub PresetSensorF_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub PresetSensorF_ValueChanged(sender As System.Object, e As System.EventArgs) Handles updPresetSensorF.ValueChanged
         If loading = True Then
             Exit Sub
         End If
@@ -379,7 +379,7 @@ got_error:     'this catches any coms errors
         MessageBox.Show("Please Enter a valid value")
     End Sub
 
-    Private Sub butConnectionDiagram_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butConnectionDiagram_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butConnectionDiagram.Click
 
         My.Settings.DM650TMConnectionDiagramSelection = True
         Dim NewConnectionDiagramForm As New DM650ConnectionWizard()
@@ -584,7 +584,7 @@ got_error:     'this catches any coms errors
     End Sub
 
 
-    Public Sub AdvancedModeCheckBox_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Public Sub AdvancedModeCheckBox_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkAdvancedMode.CheckedChanged
 
         If loading = True Then
             Exit Sub

@@ -178,7 +178,7 @@ Partial Public Class DM650TM
         Next I
     End Sub
 
-    Private Sub ResetRangesButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ResetRangesButton_Click(sender As System.Object, e As System.EventArgs) Handles ResetRangesButton.Click
         ' Range values are reloaded from DM600_config before the alerts and messages are reset.
         InputRangedValuesFromSensor()
 
@@ -216,44 +216,44 @@ Partial Public Class DM650TM
     ''' Re-sorts only when loading is False, so filling the controls from code does not re-sort on
     ''' every intermediate value. The number passed tells SortRangedValues which range changed.
     ''' </summary>
-    Private Sub NumericUpDownRange1_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange1.ValueChanged
         If loading = False Then
             Call SortRangedValues(1)
         End If
     End Sub
 
-    Private Sub NumericUpDownRange2_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange2_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange2.ValueChanged
         If loading = False Then
             Call SortRangedValues(2)
         End If
     End Sub
 
-    Private Sub NumericUpDownRange3_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange3_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange3.ValueChanged
         If loading = False Then
             Call SortRangedValues(3)
         End If
     End Sub
 
 
-    Private Sub NumericUpDownRange4_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange4_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange4.ValueChanged
         If loading = False Then
             Call SortRangedValues(4)
         End If
     End Sub
 
 
-    Private Sub NumericUpDownRange5_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange5_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange5.ValueChanged
         If loading = False Then
             Call SortRangedValues(5)
         End If
     End Sub
-    Private Sub NumericUpDownRange6_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange6_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange6.ValueChanged
         If loading = False Then
             Call SortRangedValues(6)
         End If
     End Sub
 
-    Private Sub NumericUpDownRange7_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumericUpDownRange7_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDownRange7.ValueChanged
         If loading = False Then
             Call SortRangedValues(7)
         End If
@@ -279,7 +279,7 @@ Partial Public Class DM650TM
     End Sub
 
 
-    Private Sub ReadTagButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ReadTagButton_Click(sender As System.Object, e As System.EventArgs) Handles ReadTagButton.Click
         Dim ftstat As FT_ERRORS
         Me.Cursor = Cursors.WaitCursor
 
@@ -299,7 +299,7 @@ Err_Handler:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub SetTagContactButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SetTagContactButton_Click(sender As System.Object, e As System.EventArgs) Handles SetTagContactButton.Click
         Dim ftstat As FT_ERRORS
 
         On Error GoTo Err_Handler
@@ -327,7 +327,7 @@ Err_Handler:
         Resume Next
     End Sub
 
-    Private Sub ReadSetup_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ReadSetup_Click(sender As System.Object, e As System.EventArgs) Handles ReadSetup.Click
         Dim ftstat As FT_ERRORS
         Dim date_s, date_d, time_s, time_m, time_h As String
         Dim time_con, date_con, message As String
@@ -432,7 +432,7 @@ Err_Handler:
     End Sub
 
 
-    Private Sub ReadID_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ReadID_Click(sender As System.Object, e As System.EventArgs) Handles ReadID.Click
         Dim ftstat As FT_ERRORS
 
         Timer1.Enabled = False
@@ -475,7 +475,7 @@ Err_Handler:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub SetPassKeyButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SetPassKeyButton_Click(sender As System.Object, e As System.EventArgs) Handles SetPassKeyButton.Click
         Dim ftstat As FT_ERRORS
 
         On Error GoTo Err_Handler
@@ -502,7 +502,7 @@ Err_Handler:
         Resume Next
     End Sub
 
-    Private Sub clrMaxMin_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub clrMaxMin_Click(sender As System.Object, e As System.EventArgs) Handles clrMaxMin.Click
         Dim A As Integer
         Dim ftstat As FT_ERRORS
 
@@ -543,7 +543,7 @@ Err_Handler:
     End Sub
 
 
-    Private Sub ButtonGetCoordianates_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonGetCoordianates_Click(sender As System.Object, e As System.EventArgs) Handles ButtonGetCoordianates.Click
         Dim ftstat As FT_ERRORS
         Me.Cursor = Cursors.WaitCursor
 
@@ -562,7 +562,7 @@ Err_Handler:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ButtonCal249R_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal249R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal249R.Click
         Dim ftstat As FT_ERRORS
 
         On Error GoTo Err_Handler
@@ -593,7 +593,7 @@ Err_Handler:
         Resume Next
     End Sub
 
-    Private Sub signal_read_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub signal_read_Click(sender As System.Object, e As System.EventArgs) Handles signal_read.Click
         Dim ftstat As FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -615,7 +615,7 @@ Err_Handler:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ButtonCal100R_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonCal100R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal100R.Click
         Dim ftstat As FT_ERRORS
 
         On Error GoTo Err_Handler

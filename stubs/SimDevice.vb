@@ -67,6 +67,8 @@ Public Module SimDevice
         Dim block As Integer = f(3) * 256 + f(4)
         Dim length As Integer = If(func = 4, 7, 7 + count)
         If f.Length < length OrElse Crc16(f, 0, length) <> 0 Then Return Nothing
+        Dim shown As List(Of Byte) = DisplayReply(f, func, block, count)
+        If shown IsNot Nothing Then Return Seal(shown, 0)
         Dim r As New List(Of Byte) From {f(0), f(1)}
         If func = 4 Then
             r.Add(CByte(count))
