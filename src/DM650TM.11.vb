@@ -30,8 +30,7 @@ Partial Public Class DM650TM
         loading = False
 
         DefaultToEditor()
-        Draw_X_Y_Grid1()
-        CheckForAdvanced()
+        write_DM650TM_config_to_editor()
         ToolStripWarning.Visible = False
     End Sub
 

@@ -718,6 +718,9 @@ Partial Class DM650TM
         Me.TabPage1.Controls.Add(Me.labelMessage11On)
         Me.TabPage1.Controls.Add(Me.labelMessage11Off)
         Me.TabPage1.Controls.Add(Me.AlertMessageCheckBox)
+        ' The relay on/off message choices, as on DM670TM.
+        Me.ComboBoxrelaymessage_on_A.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", ""})
+        Me.ComboBoxrelaymessage_off_A.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11"})
         '
         'NumericUpDownRange1_F .. NumericUpDownRange7_F (over the °C boxes of the range table)
         '

@@ -56,7 +56,7 @@ Module Smart_Display_comms
         Dim DATA() As Decimal
     End Structure
 
-    Public DM600_PROCESS_DATA As SMART_PROCESS_BLOCK
+    Public DM600_PROCESS_DATA As New SMART_PROCESS_BLOCK With {.DATA = New Decimal(19) {}}
 
     ''' <summary>
     ''' Each field is one raw byte as sent by the device. Field order on the wire depends on the
@@ -141,7 +141,7 @@ Module Smart_Display_comms
         Dim segments_correction As Byte
 
     End Structure
-    Public DM6x0PM_CORRECTION As SMART_DISPLAY_CORRECTION_BLOCK
+    Public DM6x0PM_CORRECTION As New SMART_DISPLAY_CORRECTION_BLOCK With {.calibration_correction = New Decimal(13) {}}
 
 
 #End Region
