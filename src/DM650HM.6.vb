@@ -357,7 +357,7 @@ Partial Public Class DM650HM
 
         ' Weekday with vbSunday gives 1 for Sunday to 7 for Saturday; subtracting 1 gives 0 to 6,
         ' so a Wednesday gives 3.
-        ecodin_Day = Weekday(CDate(ecodin_date), vbSunday) - 1
+        ecodin_Day = Weekday(Date.Now, vbSunday) - 1
 
         ' Only FT_OK counts as success; any other status goes to the message box.
         ft_status = Command_SYNC_DM600_RTC(dserial, 1)

@@ -573,4 +573,13 @@ closeport:
 
 #End Region
 
+    ''' <summary>The clear-log button of the sibling DM650VI, which this screen had no code for.</summary>
+    Private Sub ClearLogData_Click(sender As System.Object, e As System.EventArgs) Handles ClearLogData.Click
+        Timer1.Enabled = False
+        Cursor = Windows.Forms.Cursors.WaitCursor
+        If Smart_Display_comms.Command_CLR_DM600_log(dserial, 0) <> FT_ERRORS.FT_OK Then MsgBox("Clear log did not work")
+        Timer1.Enabled = True
+        Cursor = Windows.Forms.Cursors.Default
+    End Sub
+
 End Class

@@ -26,7 +26,7 @@ Partial Public Class DM650PM
         ecodin_time = Date.Now.ToString("HH:mm:ss")
         ' Weekday counts Sunday as 1 through Saturday as 7, so subtracting 1 gives Sunday = 0
         ' through Saturday = 6. A Wednesday gives 4 - 1 = 3.
-        ecodin_Day = CByte(Weekday(CDate(ecodin_date)) - 1)
+        ecodin_Day = CByte(Weekday(Date.Now) - 1)
 
         ' The Then branch is empty on purpose. Only a result other than FT_OK takes the error
         ' path.

@@ -345,7 +345,7 @@ Partial Public Class DM650RT
         ecodin_date = DateTime.Now.ToString("dd\/MM\/yy")
         ecodin_time = DateTime.Now.ToString("HH:mm:ss")
         ' Weekday gives 1 for Sunday through 7 for Saturday by default, so ecodin_Day runs 0 to 6.
-        ecodin_Day = Weekday(ecodin_date) - 1
+        ecodin_Day = Weekday(Date.Now) - 1
         ' Only FT_OK counts as success. Any other status shows the failure message.
         error_status = Command_SYNC_DM600_RTC(dserial, 1)
         If (error_status = FT_ERRORS.FT_OK) Then

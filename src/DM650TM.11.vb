@@ -10,6 +10,20 @@ Partial Public Class DM650TM
         Close_Port()
     End Sub
 
+    ''' <summary>As DM670TM: the window is hidden, not closed, and its polling stops (not while a diagram is open).</summary>
+    Private Sub DM650TM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        e.Cancel = True
+        If Application.OpenForms.OfType(Of DM650ConnectionWizard)().Any Then
+            MessageBox.Show("Please close connection diagram before exiting")
+            Exit Sub
+        End If
+        Timer1.Enabled = False
+        Close_Port()
+        Me.Hide()
+        If Not IsNothing(CallingForm) Then CallingForm.Show()
+        CallingForm = Nothing
+    End Sub
+
     Private Sub DM650TM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Help.Visible = HELP_ON
         Calibration.Visible = CALIBRATION_ON

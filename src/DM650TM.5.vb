@@ -106,7 +106,7 @@ CLOCK_ERROR:
         Economy_DIN_Comms.ecodin_time = Date.Now.ToString("HH:mm:ss")
         ' Weekday with Sunday as the first day returns 1 to 7. Subtracting 1 gives 0 for Sunday up
         ' to 6 for Saturday.
-        Economy_DIN_Comms.ecodin_Day = DateAndTime.Weekday(CDate(Economy_DIN_Comms.ecodin_date), FirstDayOfWeek.Sunday) - 1
+        Economy_DIN_Comms.ecodin_Day = DateAndTime.Weekday(Date.Now, FirstDayOfWeek.Sunday) - 1
         'sync clock should be SC<LF>11,22,33,06/11/12,19:53<LF><CR>
         ' The command is SC<lf>33,11,22,06/11/12,19:53<CR> Seconds,Minutes,hours,date,time
         Dim ftStatus As FT_ERRORS

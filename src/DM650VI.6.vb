@@ -301,7 +301,7 @@ Partial Public Class DM650VI
         ecodin_time = Date.Now.ToString("HH:mm:ss")
         ' Weekday counts from 1 for Sunday by default, so after subtracting 1 the result runs from
         ' 0 for Sunday to 6 for Saturday.
-        ecodin_Day = Weekday(ecodin_date) - 1
+        ecodin_Day = Weekday(Date.Now) - 1
 
         Select Case Command_SYNC_DM600_RTC(dserial, 1)
 

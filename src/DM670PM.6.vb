@@ -108,7 +108,7 @@ Partial Public Class DM670PM
         ecodin_time = DateTime.Now.ToString("HH:mm:ss")
         ' Weekday returns 1 for Sunday through 7 for Saturday, so ecodin_Day runs from 0 (Sunday)
         ' to 6.
-        ecodin_Day = Weekday(ecodin_date) - 1
+        ecodin_Day = Weekday(Date.Now) - 1
 
         Dim status As stuff.FT_ERRORS = Command_SYNC_DM600_RTC(dserial, 1)
 

@@ -127,7 +127,7 @@ Partial Public Class DM670TM
         ecodin_time = Date.Now.ToString("HH:mm:ss")
         ' By default Weekday counts Sunday as 1, so subtracting 1 gives 0 for Sunday through 6 for
         ' Saturday.
-        ecodin_Day = CByte(Weekday(CDate(ecodin_date)) - 1)
+        ecodin_Day = CByte(Weekday(Date.Now) - 1)
 
         ' Any result other than FT_OK goes to the same handler as a runtime error.
         If Command_SYNC_DM600_RTC(dserial, 1) = FT_ERRORS.FT_OK Then

@@ -24,8 +24,9 @@ Public Module SimDevice
 
     ''' <summary>Attaches the device that setting names (Nothing: none).</summary>
     Public Sub Attach(ByVal setting As String)
-        Dim parts() As String = If(setting, "").Split(":"c)
+        Dim parts() As String = If(setting, "").Split(":"c), previous As String = Serial
         Serial = If(parts(0) = "" Or parts(0) = "HID", Nothing, parts(0))
+        SwapDisplayMemory(previous)
         Model = If(parts.Length > 1 AndAlso Serial IsNot Nothing, Val(parts(1)), 0)
     End Sub
 

@@ -1,36 +1,66 @@
 ' The field displays' jobs from Welcome, against the simulated smart display of each screen's Quick Connect name.
 Partial Public Class DisplayTests
 
-    ''' <summary>Opens screen (a form type name) from its Welcome menu item with device attached, waits until the
-    ''' screen has found the device, then runs act on it.</summary>
-    Private Shared Sub OnDisplay(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal act As Action(Of Form))
-        Dim t As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen)
-        GetType(DisplayTests).GetMethod(NameOf(Run), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).MakeGenericMethod(t).Invoke(Nothing, {menu, device, act})
+    Private Const MANIFEST As Integer = 50188
+    Private Const SET_POINT_A As Integer = 53484 + 16
+
+    ''' <summary>A screen, its device and the names its controls go by.</summary>
+    Private Class Display
+        Public Device, SetPoint, Reading, Tag, Contact, MinMax, ClearLog, Sync As String
+        ''' <summary>The process value the reading label shows (simulated values wave around 10 (i + 1)).</summary>
+        Public ReadingIndex As Integer
+    End Class
+
+    Private Shared ReadOnly Displays As New Dictionary(Of String, Display) From {
+        {"DM650HM", New Display With {.Device = "RH_TEMP_IND1", .SetPoint = "SetPoint_A", .Reading = "RH_reading", .Tag = "ReadTag", .Contact = "ReadWebAddress", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
+        {"DM650LP", New Display With {.Device = "mA_IND1", .SetPoint = "SetPoint", .Reading = "ElectricalSignal", .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
+        {"DM650PM", New Display With {.Device = "PRESS_IND1", .SetPoint = "SetPoint", .Reading = "PressureCount", .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
+        {"DM650RT", New Display With {.Device = "RT_IND1", .SetPoint = "SetPoint", .Reading = "mA_Signal", .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
+        {"DM650TM", New Display With {.Device = "TEMP_IND2", .SetPoint = "SetPoint_A", .Reading = "Temperature", .ReadingIndex = 1, .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "butClearLogData", .Sync = "butSyncClock"}},
+        {"DM650VI", New Display With {.Device = "VA_IND1", .SetPoint = "SetPoint", .Reading = "RawSignal", .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
+        {"DM670PM", New Display With {.Device = "PRESS_IND2", .SetPoint = "SetPoint_A", .Reading = "PressureCount", .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
+        {"DM670TM", New Display With {.Device = "TEMP_IND1", .SetPoint = "SetPoint_A", .Reading = "Temperature", .ReadingIndex = 1, .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}}}
+
+    Public Shared Function Screens() As IEnumerable(Of Object())
+        Return Displays.Keys.Select(Function(k) New Object() {k})
+    End Function
+
+    ''' <summary>The screens that show the min/max panel (DM650HM's stays hidden).</summary>
+    Public Shared Function MinMaxScreens() As IEnumerable(Of Object())
+        Return Displays.Where(Function(d) d.Value.MinMax IsNot Nothing).Select(Function(d) New Object() {d.Key})
+    End Function
+
+    ''' <summary>From the start, opens screen from its Welcome menu item with its device attached,
+    ''' waits until the screen has found the device, then runs act on it.</summary>
+    Private Shared Sub OnDisplay(ByVal screen As String, ByVal act As Action(Of Form))
+        Dim t As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen), device As String = Displays(screen).Device
+        GetType(DisplayTests).GetMethod(NameOf(Run), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).MakeGenericMethod(t).Invoke(Nothing, {screen, device, act})
     End Sub
 
     Private Shared Sub Run(Of T As Form)(ByVal menu As String, ByVal device As String, ByVal act As Action(Of Form))
         SimDevice.Attach(device)
         ' A pressure display holds the area of its diaphragm (config fp 46, m²); a blank one would not load.
-        If device IsNot Nothing AndAlso device.StartsWith("PRESS") Then SetDeviceFloat(53248 + 4 * 46, 0.01F)
-        ' DM650PM/DM670PM ask to take the connected transducer's range: OK.
-        StartTests.Reply = DialogResult.OK
-        ' The ground-loop warnings of DM650LP and DM670TM are not shown (Ground_loop_warning... tests them).
+        If device.StartsWith("PRESS") Then SetDeviceFloat(53248 + 4 * 46, 0.01F)
+        ' On connecting, DM650PM/DM670PM ask to take the transducer's range (OK); the others ask to read the device (No).
+        StartTests.Reply = If(device.StartsWith("PRESS"), DialogResult.OK, DialogResult.No)
+        ' The ground-loop warnings of DM650LP and DM670TM (Ground_loop_warning tests them) are not shown.
         SysaRex.My.MySettings.Default.DM650LPAlert = True
         SysaRex.My.MySettings.Default.DM670TMAlert = True
+        Dim shown As Form = Nothing
         Try
             StartTests.OnScreen(Of T)(Sub() Item(SysaRex.My.MyProject.Forms.Welcome, menu).PerformClick(),
                                      Sub(s)
-                                         If device IsNot Nothing Then Assert.True(StartTests.Pump(Function() Item(s, "ToolStripButtonWrite").Enabled), "device not found")
+                                         shown = s
+                                         Assert.True(StartTests.Pump(Function() Item(s, "ToolStripButtonWrite").Enabled), "device not found")
                                          act(s)
                                      End Sub)
         Catch ex As Reflection.TargetInvocationException
             Throw ex.InnerException
         Finally
             SimDevice.Attach(Nothing)
-            ' The screens hide themselves on closing: the hidden modal form goes, as a user's next screen is a new one.
-            For Each f As T In Application.OpenForms.OfType(Of T)().ToArray()
-                f.Dispose()
-            Next
+            ' The hidden screen goes with its timers: act may have run inside its own connect prompt, whose
+            ' handler starts polling again after the screen was closed (the next opening makes a new screen).
+            If shown IsNot Nothing Then shown.Dispose()
         End Try
     End Sub
 
@@ -39,8 +69,14 @@ Partial Public Class DisplayTests
         Return owner.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(owner)
     End Function
 
+    ''' <summary>Clicks a button or tool strip item, on its tab as a user would.</summary>
     Private Shared Sub Click(ByVal owner As Object, ByVal name As String)
-        Item(owner, name).PerformClick()
+        Dim target As Object = Item(owner, name), c As Control = TryCast(target, Control)
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+        target.PerformClick()
     End Sub
 
     Private Shared Function DeviceFloat(ByVal address As Integer) As Single
@@ -51,30 +87,147 @@ Partial Public Class DisplayTests
         BitConverter.GetBytes(value).CopyTo(SimDevice.Memory, address)
     End Sub
 
-    Public Shared ReadOnly Screens As New TheoryData(Of String, String, String, String) From {
-        {"DM650HM", "DM650HM", "RH_TEMP_IND1", "SetPoint_A"},
-        {"DM650LP", "DM650LP", "mA_IND1", "SetPoint"},
-        {"DM650PM", "DM650PM", "PRESS_IND1", "SetPoint"},
-        {"DM650RT", "DM650RT", "RT_IND1", "SetPoint"},
-        {"DM650TM", "DM650TM", "TEMP_IND2", "SetPoint_A"},
-        {"DM650VI", "DM650VI", "VA_IND1", "SetPoint"},
-        {"DM670PM", "DM670PM", "PRESS_IND2", "SetPoint_A"},
-        {"DM670TM", "DM670TM", "TEMP_IND1", "SetPoint_A"}}
-
     ''' <summary>Write sends the editor to the display (relay A set point at config float 4); Read brings it back.</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
-    Public Sub Write_and_read_the_configuration(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal setPoint As String)
-        OnDisplay(menu, screen, device,
-                  Sub(s)
-                      SetDeviceFloat(53484 + 16, 0)
-                      Item(s, setPoint).Value = 12.5D
-                      Click(s, "ToolStripButtonWrite")
-                      Assert.Equal(12.5F, DeviceFloat(53484 + 16))
-                      Item(s, setPoint).Value = 3D
-                      Click(s, "ToolStripButtonRead")
-                      Assert.Equal(12.5D, CDec(Item(s, setPoint).Value))
-                  End Sub)
+    Public Sub Write_and_read_the_configuration(ByVal screen As String)
+        Dim setPoint As String = Displays(screen).SetPoint
+        OnDisplay(screen, Sub(s)
+                              SetDeviceFloat(SET_POINT_A, 0)
+                              Item(s, setPoint).Value = 12.5D
+                              Click(s, "ToolStripButtonWrite")
+                              Assert.Equal(12.5F, DeviceFloat(SET_POINT_A))
+                              Item(s, setPoint).Value = 3D
+                              Click(s, "ToolStripButtonRead")
+                              Assert.Equal(12.5D, CDec(Item(s, setPoint).Value))
+                          End Sub)
+    End Sub
+
+    ''' <summary>File save writes the editor through Welcome's save dialog; file load brings it back into the editor.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Save_and_load_a_configuration_file(ByVal screen As String)
+        Dim setPoint As String = Displays(screen).SetPoint, file As String = "/tmp/sysarex_display_" & screen & ".xml"
+        IO.File.Delete(file)
+        OnDisplay(screen, Sub(s)
+                              Item(s, setPoint).Value = 7.5D
+                              StartTests.FileAnswer = file
+                              Click(s, "ToolStripButtonFileSave")
+                              Assert.True(IO.File.Exists(file))
+                              Item(s, setPoint).Value = 2D
+                              StartTests.FileAnswer = file
+                              Click(s, "ToolStripButtonFileLoad")
+                              Assert.Equal(7.5D, CDec(Item(s, setPoint).Value))
+                          End Sub)
+    End Sub
+
+    ''' <summary>M+ keeps the editor in the model's quick slot; M recalls it.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Quick_memory_keeps_and_recalls_the_editor(ByVal screen As String)
+        Dim setPoint As String = Displays(screen).SetPoint
+        OnDisplay(screen, Sub(s)
+                              Item(s, setPoint).Value = 6.5D
+                              Click(s, "ToolStripButton1WorkingSave")
+                              Item(s, setPoint).Value = 1D
+                              Click(s, "ToolStripButton1WorkingLoad")
+                              Assert.Equal(6.5D, CDec(Item(s, setPoint).Value))
+                          End Sub)
+    End Sub
+
+    ''' <summary>Read process shows the display's live values.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Live_readings_show_the_process_values(ByVal screen As String)
+        Dim d As Display = Displays(screen)
+        OnDisplay(screen, Sub(s)
+                              Item(s, d.Reading).Text = ""
+                              Click(s, "READPROCESS")
+                              Assert.InRange(Val(Item(s, d.Reading).Text.Split(" "c)(0)), 10 * (d.ReadingIndex + 1) - 1.5, 10 * (d.ReadingIndex + 1) + 1.5)
+                          End Sub)
+    End Sub
+
+    ''' <summary>Tag and contact, and the four-digit passkey, are written to the display's manifest and read back.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Tag_contact_and_passkey_go_to_the_display(ByVal screen As String)
+        Dim d As Display = Displays(screen)
+        OnDisplay(screen, Sub(s)
+                              Item(s, d.Tag).Text = "TAG-" & screen
+                              Item(s, d.Contact).Text = "site 7"
+                              Click(s, "SetTagContactButton")
+                              Assert.StartsWith("TAG-" & screen, Text.Encoding.ASCII.GetString(SimDevice.Memory, MANIFEST + 2, 24))
+                              Item(s, d.Tag).Text = ""
+                              Click(s, "ReadTagButton")
+                              Assert.Equal("TAG-" & screen, Item(s, d.Tag).Text.Trim())
+                              Assert.Equal("site 7", Item(s, d.Contact).Text.Trim())
+                              For i As Integer = 1 To 4
+                                  Item(s, "NumericUpDownPassword" & i).Value = i + 2
+                              Next
+                              Click(s, "SetPassKeyButton")
+                              Assert.Equal(13456, BitConverter.ToInt16(SimDevice.Memory, MANIFEST))
+                              Item(s, "NumericUpDownPassword1").Value = 0
+                              Click(s, "ReadID")
+                              Assert.Equal(3D, CDec(Item(s, "NumericUpDownPassword1").Value))
+                          End Sub)
+    End Sub
+
+    ''' <summary>Sync sets the display's clock to the PC's; the clock read shows it.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Clock_sync_sets_the_display_clock(ByVal screen As String)
+        Dim d As Display = Displays(screen)
+        OnDisplay(screen, Sub(s)
+                              SimDevice.DisplayClock = New DateTime(2001, 2, 3, 4, 5, 6)
+                              Click(s, d.Sync)
+                              Assert.InRange((SimDevice.DisplayClock - DateTime.Now).TotalSeconds, -3, 3)
+                              Click(s, "READPROCESS")
+                              Assert.Equal(DateTime.Now.ToString("dd/MM/"), Item(s, "ReadDate").Text.Substring(0, 6))
+                          End Sub)
+    End Sub
+
+    ''' <summary>Clear max/min restarts the display's min/max at the present value; the min/max read shows them.</summary>
+    <Theory>
+    <MemberData(NameOf(MinMaxScreens))>
+    Public Sub Max_min_are_cleared_and_read(ByVal screen As String)
+        Dim d As Display = Displays(screen)
+        OnDisplay(screen, Sub(s)
+                              StartTests.Reply = DialogResult.Yes
+                              SimDevice.DisplayClock = DateTime.Now
+                              Item(s, "LabelMinDeviceReading").Text = ""
+                              Click(s, "clrMaxMin")
+                              Click(s, d.MinMax)
+                              Assert.Contains(DateTime.Now.ToString("HH:mm"), Item(s, "LabelMinDeviceReading").Text)
+                              Assert.NotEqual("", Item(s, "LabelMaximumDeviceReading").Text)
+                          End Sub)
+    End Sub
+
+    ''' <summary>Clear log starts a new log on the display: its log count goes back to 0.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Clear_log_starts_a_new_log(ByVal screen As String)
+        Dim d As Display = Displays(screen)
+        OnDisplay(screen, Sub(s)
+                              BitConverter.GetBytes(CShort(1)).CopyTo(SimDevice.Memory, MANIFEST + 52)
+                              StartTests.Pump(Function() False, 1500)
+                              Assert.Equal(FT_ERRORS.FT_OK, Smart_Display_comms.Command_READ_DM600_LOG_MANIFEST(d.Device, 1))
+                              Assert.True(Smart_Display_comms.smart_display_tag_manifest.no_logs > 0)
+                              Click(s, d.ClearLog)
+                              Smart_Display_comms.Command_READ_DM600_LOG_MANIFEST(d.Device, 1)
+                              Assert.Equal(0, Smart_Display_comms.smart_display_tag_manifest.no_logs)
+                          End Sub)
+    End Sub
+
+    ''' <summary>Help answers with the suppliers' message; Home closes the screen.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Help_and_home(ByVal screen As String)
+        OnDisplay(screen, Sub(s)
+                              Click(s, "Help")
+                              Assert.Contains(StartTests.Closed, Function(c) c.Contains("suppliers web site"))
+                              Click(s, "ToolStripButton1")
+                              Assert.False(s.Visible)
+                          End Sub)
     End Sub
 
 End Class
