@@ -3,7 +3,7 @@
 ' MODCON, USBCON:19); unset or "HID:..." means no FTDI device is attached. It answers the block
 ' protocol (read 4, write 16, preset 17, acks), Modbus function 3 and the USB loop frames, keeps
 ' what is written in a 64 KiB memory and makes up process values and the clock live.
-Public Module SimDevice
+Partial Public Module SimDevice
 
     Public Serial As String
     Public Description As String = "SysaRex simulated device"
@@ -28,6 +28,7 @@ Public Module SimDevice
         Serial = If(parts(0) = "" Or parts(0) = "HID", Nothing, parts(0))
         SwapDisplayMemory(previous)
         Model = If(parts.Length > 1 AndAlso Serial IsNot Nothing, Val(parts(1)), 0)
+        If Serial = "MODCON" Then ModbusFactory()
     End Sub
 
     Public Function Crc16(ByVal b() As Byte, ByVal start As Integer, ByVal count As Integer) As Integer
@@ -73,11 +74,14 @@ Public Module SimDevice
         Dim r As New List(Of Byte) From {f(0), f(1)}
         If func = 4 Then
             r.Add(CByte(count))
+            Dim live As Byte() = DinLive(block, count)
             If block = 1632 Then
                 Dim n As DateTime = DateTime.Now
                 r.AddRange({CByte(n.Second), CByte(n.Minute), CByte(n.Hour), CByte(n.Day), CByte(n.Month), CByte(n.Year Mod 100)})
                 r.AddRange(New Byte(Math.Max(0, count - 6) - 1) {})
                 r.RemoveRange(3 + count, r.Count - 3 - count)
+            ElseIf live IsNot Nothing Then
+                r.AddRange(live)
             ElseIf block <= 1 Then
                 r.AddRange(LiveFloats(count))
             Else
@@ -89,6 +93,8 @@ Public Module SimDevice
             ' Writes (16), memory presets at a block (17) and other data-carrying commands keep
             ' their payload; the output preset and actions at block 0 only need the ack.
             If func = 16 OrElse (func = 17 AndAlso block <> 0) Then Array.Copy(f, 5, Memory, block, count)
+            DinAction(f)
+            DinCalibration(func, block, f)
             r.Add(1)
             If func < 128 Then r.Add(1)
         End If
@@ -123,9 +129,10 @@ Public Module SimDevice
             r(1) = 34 : payload = LiveFloats(64)
         ElseIf loopWrites.ContainsValue(cmd) Then
             r(1) = If(cmd = 0 OrElse cmd = &H60 OrElse cmd = &HA8, 32, 33)
-            If Not loopStore.TryGetValue(cmd, payload) Then payload = New Byte(239) {}
+            If Not loopStore.TryGetValue(cmd, payload) Then payload = LoopDefault(cmd)
         Else
             If loopWrites.ContainsKey(cmd) Then loopStore(loopWrites(cmd)) = payload
+            If Is1700() Then Loop1700Action(cmd) Else LoopAction(cmd)
             payload = {}
         End If
         r.Add(CByte(payload.Length))
