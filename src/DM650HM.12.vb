@@ -279,7 +279,8 @@ slend:
         If stuff.loading = True Then
             Exit Sub
         End If
-        ' Writes 1 at &H1980 on the device dserial. The returned status is not checked.
-        Command_WRITE_DM6x0PM_FLOAT(dserial, 0, &H1980, 1)
+        ' Writes 1 at 6588 (the display-test flag, as on the other DM650 screens) on the device dserial;
+        ' the returned status is not checked.
+        Command_WRITE_DM6x0PM_FLOAT(dserial, 0, 6588, 1)
     End Sub
 End Class

@@ -3,6 +3,7 @@ Partial Public Class DisplayTests
 
     Private Const MANIFEST As Integer = 50188
     Private Const SET_POINT_A As Integer = 53484 + 16
+    Private Const CAL_BLOCK As Integer = &H1980
 
     ''' <summary>A screen, its device and the names its controls go by.</summary>
     Private Class Display
@@ -61,6 +62,21 @@ Partial Public Class DisplayTests
             ' The hidden screen goes with its timers: act may have run inside its own connect prompt, whose
             ' handler starts polling again after the screen was closed (the next opening makes a new screen).
             If shown IsNot Nothing Then shown.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>As OnDisplay, behind the calibration gate (the flag Settings > Reserved Functions sets) with the
+    ''' calibration panel open.</summary>
+    Private Shared Sub OnCalibration(ByVal screen As String, ByVal act As Action(Of Form))
+        Customise.CALIBRATION_ON = True
+        Try
+            OnDisplay(screen, Sub(s)
+                                  Click(s, "Calibration")
+                                  Assert.True(Item(s, "PanelCal").Visible)
+                                  act(s)
+                              End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
         End Try
     End Sub
 
@@ -218,16 +234,113 @@ Partial Public Class DisplayTests
                           End Sub)
     End Sub
 
-    ''' <summary>Help answers with the suppliers' message; Home closes the screen.</summary>
+    ''' <summary>Help answers with the suppliers' message; Home closes the screen. (Calibration stays hidden.)</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
     Public Sub Help_and_home(ByVal screen As String)
         OnDisplay(screen, Sub(s)
+                              Assert.False(Item(s, "Calibration").Visible)
                               Click(s, "Help")
                               Assert.Contains(StartTests.Closed, Function(c) c.Contains("suppliers web site"))
                               Click(s, "ToolStripButton1")
                               Assert.False(s.Visible)
                           End Sub)
+    End Sub
+
+    Public Shared ReadOnly CalPoints As New TheoryData(Of String, String, Integer) From {
+        {"DM650LP", "ButtonCal4mA", 6}, {"DM650RT", "ButtonCal_0mA", 0}, {"DM650TM", "ButtonCal249R", 0},
+        {"DM650VI", "ButtonCal_0mA", 0}, {"DM670TM", "ButtonCal0mV", 2}}
+
+    ''' <summary>A self-calibration point: the display keeps its reading at that point in its calibration block.</summary>
+    <Theory>
+    <MemberData(NameOf(CalPoints))>
+    Public Sub Self_calibration_point_is_taken_by_the_display(ByVal screen As String, ByVal button As String, ByVal point As Integer)
+        OnCalibration(screen, Sub(s)
+                                  SetDeviceFloat(CAL_BLOCK + 4 * point, 0)
+                                  Click(s, button)
+                                  Assert.InRange(DeviceFloat(CAL_BLOCK + 4 * point), 8.5F, 11.5F)
+                              End Sub)
+    End Sub
+
+    ''' <summary>Factory reset puts the defaults in the editor and writes them to the display.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Factory_reset_writes_the_defaults(ByVal screen As String)
+        OnCalibration(screen, Sub(s)
+                                  SetDeviceFloat(SET_POINT_A, 99)
+                                  Click(s, "ButtonFactoryReset")
+                                  Assert.Equal(CSng(Item(s, Displays(screen).SetPoint).Value), DeviceFloat(SET_POINT_A))
+                                  Assert.NotEqual(99, DeviceFloat(SET_POINT_A))
+                              End Sub)
+    End Sub
+
+    ''' <summary>Display test sets the display's test flag (memory 6588).</summary>
+    <Theory>
+    <InlineData("DM650HM")> <InlineData("DM650LP")> <InlineData("DM650PM")> <InlineData("DM650RT")> <InlineData("DM650TM")> <InlineData("DM650VI")>
+    Public Sub Display_test_is_sent(ByVal screen As String)
+        OnCalibration(screen, Sub(s)
+                                  SetDeviceFloat(6588, 0)
+                                  Click(s, "ButtonDisplayTest")
+                                  Assert.Equal(1.0F, DeviceFloat(6588))
+                              End Sub)
+    End Sub
+
+    ''' <summary>A relay that tripped stays on (latched) after its set point is raised, until Reset Latched Relays.</summary>
+    <Theory>
+    <InlineData("DM670TM", "RLYA")> <InlineData("DM670PM", "RelayA")>
+    Public Sub Latched_relays_are_reset(ByVal screen As String, ByVal relay As String)
+        OnDisplay(screen, Sub(s)
+                              SetDeviceFloat(SET_POINT_A, -100)
+                              Click(s, "READPROCESS")
+                              SetDeviceFloat(SET_POINT_A, 1000)
+                              Click(s, "READPROCESS")
+                              Assert.Equal("On", Item(s, relay).Text)
+                              Click(s, "ResetLatchedRelays")
+                              Click(s, "READPROCESS")
+                              Assert.Equal("Off", Item(s, relay).Text)
+                          End Sub)
+    End Sub
+
+    ''' <summary>DM650RT: Reset Total and Reset Batch start the display's total and batch count again.</summary>
+    <Fact>
+    Public Sub DM650RT_total_and_batch_are_reset()
+        OnDisplay("DM650RT", Sub(s)
+                                 StartTests.Pump(Function() False, 2000)
+                                 Click(s, "READPROCESS")
+                                 Assert.True(Val(Item(s, "Total_count").Text) > 60 AndAlso Val(Item(s, "BatchCount").Text) >= 1)
+                                 Click(s, "ResetTotal")
+                                 Click(s, "reset_batch")
+                                 Click(s, "READPROCESS")
+                                 Assert.True(Val(Item(s, "Total_count").Text) < 60)
+                                 Assert.Equal(0.0, Val(Item(s, "BatchCount").Text))
+                             End Sub)
+    End Sub
+
+    ''' <summary>DM650HM: a low-point RH correction makes the display read the reference RH; reset takes it off.</summary>
+    <Fact>
+    Public Sub DM650HM_RH_correction_and_reset()
+        OnCalibration("DM650HM", Sub(s)
+                                     Item(s, "LowRH_sample").Value = 25D
+                                     Click(s, "Cal_Low_RH")
+                                     Assert.InRange(Val(Item(s, "RH_reading").Text.Split(" "c)(0)), 24.5, 25.5)
+                                     Click(s, "ButtonresetCorrection")
+                                     Assert.InRange(Val(Item(s, "RH_reading").Text.Split(" "c)(0)), 8.5, 11.5)
+                                 End Sub)
+    End Sub
+
+    ''' <summary>DM650TM/DM670TM: Set RTD and Set mV switch the display's input; Read Signals shows ohms or mV.</summary>
+    <Theory>
+    <InlineData("DM650TM", "signal_read")> <InlineData("DM670TM", "Button1")>
+    Public Sub RTD_and_thermocouple_signals(ByVal screen As String, ByVal readSignals As String)
+        OnCalibration(screen, Sub(s)
+                                  Click(s, "Set_RTD")
+                                  Click(s, readSignals)
+                                  Assert.InRange(Val(Item(s, "OhmsSignal").Text), 106.0, 109.0)
+                                  Click(s, "SetmV")
+                                  Click(s, readSignals)
+                                  Assert.InRange(Val(Item(s, "mVSignal").Text), 0.7, 0.9)
+                                  Assert.Equal(0.0, Val(Item(s, "OhmsSignal").Text))
+                              End Sub)
     End Sub
 
 End Class
