@@ -15,7 +15,7 @@ Partial Public Class DM670TM
     ''' and Load does not run again when it is shown later.
     ''' </summary>
     Private Sub DM670TM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim myOpenForms() As DM650ConnectionWizard = System.Windows.Forms.Application.OpenForms.OfType(Of DM650ConnectionWizard)().ToArray
+        Dim myOpenForms() As DM670ConnectionWizard = System.Windows.Forms.Application.OpenForms.OfType(Of DM670ConnectionWizard)().ToArray
         ' While any connection wizard is open the close is refused and the port stays open.
         If myOpenForms.Any Then
             MessageBox.Show("Please close connection diagram before exiting")

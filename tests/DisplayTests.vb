@@ -7,7 +7,7 @@ Partial Public Class DisplayTests
 
     ''' <summary>A screen, its device and the names its controls go by.</summary>
     Private Class Display
-        Public Device, SetPoint, Reading, Tag, Contact, MinMax, ClearLog, Sync As String
+        Public Device, Menu, SetPoint, Reading, Tag, Contact, MinMax, ClearLog, Sync As String
         ''' <summary>The process value the reading label shows (simulated values wave around 10 (i + 1)).</summary>
         Public ReadingIndex As Integer
     End Class
@@ -20,9 +20,15 @@ Partial Public Class DisplayTests
         {"DM650TM", New Display With {.Device = "TEMP_IND2", .SetPoint = "SetPoint_A", .Reading = "Temperature", .ReadingIndex = 1, .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "butClearLogData", .Sync = "butSyncClock"}},
         {"DM650VI", New Display With {.Device = "VA_IND1", .SetPoint = "SetPoint", .Reading = "RawSignal", .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
         {"DM670PM", New Display With {.Device = "PRESS_IND2", .SetPoint = "SetPoint_A", .Reading = "PressureCount", .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
-        {"DM670TM", New Display With {.Device = "TEMP_IND1", .SetPoint = "SetPoint_A", .Reading = "Temperature", .ReadingIndex = 1, .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}}}
+        {"DM670TM", New Display With {.Device = "TEMP_IND1", .SetPoint = "SetPoint_A", .Reading = "Temperature", .ReadingIndex = 1, .Tag = "Tag_No", .Contact = "Contact", .MinMax = "ReadSetup", .ClearLog = "ClearLogData", .Sync = "SyncClock"}},
+        {"VALNOTRA710", New Display With {.Device = "VALNOTRA710", .Menu = "VALNOTRA710_1", .SetPoint = "HighRange", .Reading = "ProcessData", .ReadingIndex = 2}}}
 
+    ''' <summary>The smart displays (VALNOTRA710, a loop display, shares only the editor's jobs).</summary>
     Public Shared Function Screens() As IEnumerable(Of Object())
+        Return Displays.Where(Function(d) d.Value.Tag IsNot Nothing).Select(Function(d) New Object() {d.Key})
+    End Function
+
+    Public Shared Function Editors() As IEnumerable(Of Object())
         Return Displays.Keys.Select(Function(k) New Object() {k})
     End Function
 
@@ -33,20 +39,20 @@ Partial Public Class DisplayTests
 
     ''' <summary>From the start, opens screen from its Welcome menu item with its device attached,
     ''' waits until the screen has found the device, then runs act on it.</summary>
-    Private Shared Sub OnDisplay(ByVal screen As String, ByVal act As Action(Of Form))
+    Private Shared Sub OnDisplay(ByVal screen As String, ByVal act As Action(Of Form), Optional ByVal alert As Boolean = True)
         Dim t As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen), device As String = Displays(screen).Device
-        GetType(DisplayTests).GetMethod(NameOf(Run), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).MakeGenericMethod(t).Invoke(Nothing, {screen, device, act})
+        GetType(DisplayTests).GetMethod(NameOf(Run), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).MakeGenericMethod(t).Invoke(Nothing, {If(Displays(screen).Menu, screen), device, act, alert})
     End Sub
 
-    Private Shared Sub Run(Of T As Form)(ByVal menu As String, ByVal device As String, ByVal act As Action(Of Form))
+    Private Shared Sub Run(Of T As Form)(ByVal menu As String, ByVal device As String, ByVal act As Action(Of Form), ByVal alert As Boolean)
         SimDevice.Attach(device)
         ' A pressure display holds the area of its diaphragm (config fp 46, m²); a blank one would not load.
         If device.StartsWith("PRESS") Then SetDeviceFloat(53248 + 4 * 46, 0.01F)
         ' On connecting, DM650PM/DM670PM ask to take the transducer's range (OK); the others ask to read the device (No).
         StartTests.Reply = If(device.StartsWith("PRESS"), DialogResult.OK, DialogResult.No)
-        ' The ground-loop warnings of DM650LP and DM670TM (Ground_loop_warning tests them) are not shown.
-        SysaRex.My.MySettings.Default.DM650LPAlert = True
-        SysaRex.My.MySettings.Default.DM670TMAlert = True
+        ' The ground-loop warnings of DM650LP and DM670TM are shown only where a test asks (alert False: not yet dismissed).
+        SysaRex.My.MySettings.Default.DM650LPAlert = alert
+        SysaRex.My.MySettings.Default.DM670TMAlert = alert
         Dim shown As Form = Nothing
         Try
             StartTests.OnScreen(Of T)(Sub() Item(SysaRex.My.MyProject.Forms.Welcome, menu).PerformClick(),
@@ -103,16 +109,17 @@ Partial Public Class DisplayTests
         BitConverter.GetBytes(value).CopyTo(SimDevice.Memory, address)
     End Sub
 
-    ''' <summary>Write sends the editor to the display (relay A set point at config float 4); Read brings it back.</summary>
+    ''' <summary>Write sends the editor to the display (a smart display's relay A set point at config float 4); Read
+    ''' brings it back.</summary>
     <Theory>
-    <MemberData(NameOf(Screens))>
+    <MemberData(NameOf(Editors))>
     Public Sub Write_and_read_the_configuration(ByVal screen As String)
         Dim setPoint As String = Displays(screen).SetPoint
         OnDisplay(screen, Sub(s)
                               SetDeviceFloat(SET_POINT_A, 0)
                               Item(s, setPoint).Value = 12.5D
                               Click(s, "ToolStripButtonWrite")
-                              Assert.Equal(12.5F, DeviceFloat(SET_POINT_A))
+                              If screen <> "VALNOTRA710" Then Assert.Equal(12.5F, DeviceFloat(SET_POINT_A))
                               Item(s, setPoint).Value = 3D
                               Click(s, "ToolStripButtonRead")
                               Assert.Equal(12.5D, CDec(Item(s, setPoint).Value))
@@ -121,7 +128,7 @@ Partial Public Class DisplayTests
 
     ''' <summary>File save writes the editor through Welcome's save dialog; file load brings it back into the editor.</summary>
     <Theory>
-    <MemberData(NameOf(Screens))>
+    <MemberData(NameOf(Editors))>
     Public Sub Save_and_load_a_configuration_file(ByVal screen As String)
         Dim setPoint As String = Displays(screen).SetPoint, file As String = "/tmp/sysarex_display_" & screen & ".xml"
         IO.File.Delete(file)
@@ -139,7 +146,7 @@ Partial Public Class DisplayTests
 
     ''' <summary>M+ keeps the editor in the model's quick slot; M recalls it.</summary>
     <Theory>
-    <MemberData(NameOf(Screens))>
+    <MemberData(NameOf(Editors))>
     Public Sub Quick_memory_keeps_and_recalls_the_editor(ByVal screen As String)
         Dim setPoint As String = Displays(screen).SetPoint
         OnDisplay(screen, Sub(s)
@@ -153,7 +160,7 @@ Partial Public Class DisplayTests
 
     ''' <summary>Read process shows the display's live values.</summary>
     <Theory>
-    <MemberData(NameOf(Screens))>
+    <MemberData(NameOf(Editors))>
     Public Sub Live_readings_show_the_process_values(ByVal screen As String)
         Dim d As Display = Displays(screen)
         OnDisplay(screen, Sub(s)
@@ -236,7 +243,7 @@ Partial Public Class DisplayTests
 
     ''' <summary>Help answers with the suppliers' message; Home closes the screen. (Calibration stays hidden.)</summary>
     <Theory>
-    <MemberData(NameOf(Screens))>
+    <MemberData(NameOf(Editors))>
     Public Sub Help_and_home(ByVal screen As String)
         OnDisplay(screen, Sub(s)
                               Assert.False(Item(s, "Calibration").Visible)
@@ -341,6 +348,74 @@ Partial Public Class DisplayTests
                                   Assert.InRange(Val(Item(s, "mVSignal").Text), 0.7, 0.9)
                                   Assert.Equal(0.0, Val(Item(s, "OhmsSignal").Text))
                               End Sub)
+    End Sub
+
+    ''' <summary>DM650TM/DM670TM: the thermocouple button loads the Type K lin table, the type chosen loads its own;
+    ''' Write sends the sensor's title to the display.</summary>
+    <Theory>
+    <InlineData("DM650TM", "butSensorTC", "cboTCSelection")> <InlineData("DM670TM", "cmdTC", "cboTC")>
+    Public Sub Thermocouple_type_loads_its_lin_table(ByVal screen As String, ByVal tcButton As String, ByVal types As String)
+        OnDisplay(screen, Sub(s)
+                              Click(s, tcButton)
+                              Assert.Equal("Type K", Smart_Display_comms.DM600_config.title.Trim())
+                              Item(s, types).SelectedIndex = 1
+                              Assert.Equal("Type J", Smart_Display_comms.DM600_config.title.Trim())
+                              Click(s, "ToolStripButtonWrite")
+                              Assert.StartsWith("Type J", Text.Encoding.ASCII.GetString(SimDevice.Memory, 53248 + 216, 16))
+                          End Sub)
+    End Sub
+
+    ''' <summary>The connection diagram opens beside the screen, which will not close while it is open.</summary>
+    <Theory>
+    <InlineData("DM650HM", "ButtonConDiagram", "DM650ConnectionWizard")> <InlineData("DM650LP", "ButtonConDiagram", "DM650ConnectionWizard")>
+    <InlineData("DM650PM", "ButtonConDiagram", "DM650ConnectionWizard")> <InlineData("DM650RT", "ButtonConDiagram", "DM650ConnectionWizard")>
+    <InlineData("DM650TM", "butConnectionDiagram", "DM650ConnectionWizard")> <InlineData("DM650VI", "ButtonConDiagram", "DM650ConnectionWizard")>
+    <InlineData("DM670TM", "ButtonConDiagram", "DM670ConnectionWizard")>
+    Public Sub Connection_diagram_opens_and_holds_the_screen(ByVal screen As String, ByVal button As String, ByVal wizard As String)
+        OnDisplay(screen, Sub(s)
+                              Click(s, button)
+                              Dim diagram As Form = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = wizard)
+                              s.Close()
+                              Assert.True(s.Visible)
+                              Assert.Contains(StartTests.Closed, Function(c) c.Contains("Please close connection diagram"))
+                              diagram.Close()
+                          End Sub)
+    End Sub
+
+    ''' <summary>DM650LP/DM670TM open their ground-loop warning until it is told not to show again.</summary>
+    <Theory>
+    <InlineData("DM650LP", "DM650LPGroundLoopWarning")> <InlineData("DM670TM", "DM670TMGroundLoopWarning")>
+    Public Sub Ground_loop_warning_opens_with_the_screen(ByVal screen As String, ByVal warning As String)
+        OnDisplay(screen, Sub(s) Assert.Contains(StartTests.Closed, Function(c) c.StartsWith(warning & "|")), alert:=False)
+    End Sub
+
+    ''' <summary>VALNOTRA710: Record logs the process values to the model's CSV log until Halt.</summary>
+    <Fact>
+    Public Sub VALNOTRA710_records_the_process_values()
+        Dim file As String = Logger.LogFilePath(Customise.VALNOTRA710_MODEL, Customise.Supplier_Name)
+        IO.File.Delete(file)
+        OnDisplay("VALNOTRA710", Sub(s)
+                                     Click(s, "ToolStripButtonScan")
+                                     Click(s, "ButtonScreen")
+                                     Assert.True(CType(Item(s, "Timerscan"), Timer).Enabled)
+                                     Click(s, "ButtonHalt")
+                                     Assert.False(CType(Item(s, "Timerscan"), Timer).Enabled)
+                                 End Sub)
+        Dim rows As String() = IO.File.ReadAllLines(file)
+        Assert.Equal("Date/Time,Event,Signal,Process,mAOutput", rows(0).TrimEnd(","c))
+        Assert.InRange(Val(rows(1).Split(","c)(3)), 29.0, 31.0)
+    End Sub
+
+    ''' <summary>VALNOTRA710, behind the calibration gate: the 4 mA output point goes to the device and reads back.</summary>
+    <Fact>
+    Public Sub VALNOTRA710_output_calibration_point()
+        OnCalibration("VALNOTRA710", Sub(s)
+                                         Item(s, "txtCalSample").Text = "4.012"
+                                         Click(s, "ButtonCal_4mA")
+                                         Item(s, "TxtCalOut4mA").Text = ""
+                                         Click(s, "cmdReadCal")
+                                         Assert.Equal("4.012", Item(s, "TxtCalOut4mA").Text)
+                                     End Sub)
     End Sub
 
 End Class
