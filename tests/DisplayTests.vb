@@ -418,4 +418,43 @@ Partial Public Class DisplayTests
                                      End Sub)
     End Sub
 
+    ''' <summary>DM650TM relay rules: the set point shows in °F as well; a high band set below the low band swaps with it.</summary>
+    <Fact>
+    Public Sub DM650TM_relay_set_point_units_and_band_order()
+        OnDisplay("DM650TM", Sub(s)
+                                 Item(s, "SetPoint_A").Value = 25D
+                                 Assert.Equal(77D, CDec(Item(s, "SetPoint_A_F").Value))
+                                 Item(s, "LowBand_A").Value = 20D
+                                 Item(s, "HighBand_A").Value = 30D
+                                 Item(s, "HighBand_A").Value = 10D
+                                 Assert.Equal(10D, CDec(Item(s, "LowBand_A").Value))
+                                 Assert.Equal(20D, CDec(Item(s, "HighBand_A").Value))
+                                 Assert.Equal(20D, Smart_Display_comms.DM600_config.floats(7))
+                             End Sub)
+    End Sub
+
+    ''' <summary>Read ID takes only a passkey ID ("1" and four digits); a larger ID is reported and the boxes stay.</summary>
+    <Fact>
+    Public Sub Passkey_read_rejects_an_ID_that_is_no_passkey()
+        OnDisplay("DM650LP", Sub(s)
+                                 BitConverter.GetBytes(CShort(25000)).CopyTo(SimDevice.Memory, MANIFEST)
+                                 Item(s, "NumericUpDownPassword1").Value = 7
+                                 Click(s, "ReadID")
+                                 Assert.Contains(StartTests.Closed, Function(c) c.EndsWith("|Error Reading ID"))
+                                 Assert.Equal(7D, CDec(Item(s, "NumericUpDownPassword1").Value))
+                             End Sub)
+    End Sub
+
+    ''' <summary>With the display unplugged after connecting, Read reports it and leaves the editor.</summary>
+    <Fact>
+    Public Sub Read_without_the_display_reports_it()
+        OnDisplay("DM670TM", Sub(s)
+                                 Item(s, "SetPoint_A").Value = 5D
+                                 SimDevice.Attach(Nothing)
+                                 Click(s, "ToolStripButtonRead")
+                                 Assert.Contains(StartTests.Closed, Function(c) c.Contains("UpLoad did not work"))
+                                 Assert.Equal(5D, CDec(Item(s, "SetPoint_A").Value))
+                             End Sub)
+    End Sub
+
 End Class
