@@ -55,7 +55,7 @@ Partial Public Class DM650HM
             DM600_config.display_messageB_on(6) = ComboBoxMsgB6.SelectedIndex
         End If
     End Sub
-    Private Sub ComboBoxMsgB7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxMsgB7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB7.SelectedIndexChanged
         If stuff.loading = False Then
             DM600_config.display_messageB_on(7) = ComboBoxMsgB7.SelectedIndex
         End If
@@ -279,7 +279,8 @@ slend:
         If stuff.loading = True Then
             Exit Sub
         End If
-        ' Writes 1 at &H1980 on the device dserial. The returned status is not checked.
-        Command_WRITE_DM6x0PM_FLOAT(dserial, 0, &H1980, 1)
+        ' Writes 1 at 6588 (the display-test flag, as on the other DM650 screens) on the device dserial;
+        ' the returned status is not checked.
+        Command_WRITE_DM6x0PM_FLOAT(dserial, 0, 6588, 1)
     End Sub
 End Class

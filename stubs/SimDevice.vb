@@ -24,8 +24,9 @@ Partial Public Module SimDevice
 
     ''' <summary>Attaches the device that setting names (Nothing: none).</summary>
     Public Sub Attach(ByVal setting As String)
-        Dim parts() As String = If(setting, "").Split(":"c)
+        Dim parts() As String = If(setting, "").Split(":"c), previous As String = Serial
         Serial = If(parts(0) = "" Or parts(0) = "HID", Nothing, parts(0))
+        SwapDisplayMemory(previous)
         Model = If(parts.Length > 1 AndAlso Serial IsNot Nothing, Val(parts(1)), 0)
         If Serial = "MODCON" Then ModbusFactory()
     End Sub
@@ -70,6 +71,8 @@ Partial Public Module SimDevice
         If f.Length < length OrElse Crc16(f, 0, length) <> 0 Then Return Nothing
         Dim hart As List(Of Byte) = HartReply(f, func, block, count)
         If hart IsNot Nothing Then Return Seal(hart, 0)
+        Dim shown As List(Of Byte) = DisplayReply(f, func, block, count)
+        If shown IsNot Nothing Then Return Seal(shown, 0)
         Dim r As New List(Of Byte) From {f(0), f(1)}
         If func = 4 Then
             r.Add(CByte(count))
