@@ -18,7 +18,7 @@ Partial Public Module SimDevice
     Private hartPowerUp, lastCal, logNext As DateTime
     ''' <summary>The output preset in DAC counts (function 17), or Nothing when the loop follows the PV.</summary>
     Private outputPreset As Single?
-    Private maxPV, minPV As Single
+    Private hartMaxPV, hartMinPV As Single
 
     Private Function HF(ByVal address As Integer) As Single
         Return BitConverter.ToSingle(Memory, address)
@@ -94,7 +94,7 @@ Partial Public Module SimDevice
         hartPowerUp = DateTime.Now : lastCal = hartPowerUp.AddDays(-1)
         outputPreset = Nothing
         Dim p As Single = HartProcess(hartPowerUp)(2)
-        maxPV = p : minPV = p
+        hartMaxPV = p : hartMinPV = p
         PutF(H_LOG + 2050, 60)
         logNext = hartPowerUp.AddSeconds(-LOG_SLOTS * 60)
         Memory(H_LOG + 2048) = LOG_SLOTS - 1
@@ -162,7 +162,7 @@ Partial Public Module SimDevice
         If hartSerial <> Serial & ":" & Model Then HartFactory()
         Dim now As DateTime = DateTime.Now, r As New List(Of Byte) From {f(0), f(1)}
         Dim pv As Single() = HartProcess(now)
-        maxPV = Math.Max(maxPV, pv(2)) : minPV = Math.Min(minPV, pv(2))
+        hartMaxPV = Math.Max(hartMaxPV, pv(2)) : hartMinPV = Math.Min(hartMinPV, pv(2))
         If func = 4 Then
             r.Add(CByte(count))
             If block = 0 Then
@@ -177,7 +177,7 @@ Partial Public Module SimDevice
                 Memory(block + 8) = CByte(now.Day) : Memory(block + 9) = CByte(now.Month) : Memory(block + 10) = CByte(now.Year - 1900)
             End If
             If block = H_HISTORY Then
-                PutF(H_HISTORY, maxPV, minPV)
+                PutF(H_HISTORY, hartMaxPV, hartMinPV)
                 Array.Copy(BitConverter.GetBytes(CUInt((now - lastCal).TotalSeconds)), 0, Memory, H_HISTORY + 8, 4)
                 Array.Copy(BitConverter.GetBytes(CUInt((now - hartPowerUp).TotalSeconds) + 86400UI * 400), 0, Memory, H_HISTORY + 56, 4)
             End If
@@ -212,7 +212,7 @@ Partial Public Module SimDevice
                 Memory(H_LOG + 2048) = LOG_SLOTS - 1 : Memory(H_LOG + 2049) = 0
                 logNext = now
             Case 33 ' reset max / min
-                maxPV = pv(2) : minPV = pv(2)
+                hartMaxPV = pv(2) : hartMinPV = pv(2)
             Case 34 ' calibration date, certificate and by whom
                 Array.Copy(payload, 0, Memory, H_HISTORY + 14, 42)
             Case 35 ' device ID (bytes 1-3)
