@@ -262,7 +262,7 @@ error_handler:
     End Sub
 
     Private Sub NoAvgReadings_ValueChanged( _
-    ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoAvgReadings.ValueChanged
 
         If loading = False Then
             ToolStripWarning.Visible = True
@@ -472,7 +472,7 @@ error_handler:
     End Sub
 
     Private Sub presetSensorC_ValueChanged( _
-       ByVal sender As System.Object, ByVal e As System.EventArgs)
+       ByVal sender As System.Object, ByVal e As System.EventArgs) Handles presetSensorC.ValueChanged
 
         If loading = False Then
             ' Setting loading to True stops PresetSensorF_ValueChanged from running when the
@@ -497,7 +497,7 @@ error_handler:
 
 
     Private Sub PresetSensorF_ValueChanged( _
- ByVal sender As System.Object, ByVal e As System.EventArgs)
+ ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetSensorF.ValueChanged
 
         If loading = False Then
             loading = True

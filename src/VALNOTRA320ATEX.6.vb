@@ -36,7 +36,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
     ' Show row numbers. 
     Private Sub DataGridChannel_RowPostPaint(ByVal sender As Object,
-        ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+        ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridChannel.RowPostPaint
         Using b As New SolidBrush(DataGridChannel.RowHeadersDefaultCellStyle.ForeColor)
             ' Row numbers start at 1 for the first row.
             e.Graphics.DrawString(e.RowIndex + 1.ToString(Globalization.CultureInfo.CurrentUICulture),

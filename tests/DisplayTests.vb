@@ -433,6 +433,17 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
+    ''' <summary>DM670TM preset input: the preset temperature shows in °F as well and goes to the display at once (config float 15).</summary>
+    <Fact>
+    Public Sub DM670TM_preset_temperature_goes_to_the_display()
+        OnDisplay("DM670TM", Sub(s)
+                                 SetDeviceFloat(53484 + 4 * 15, 0)
+                                 Item(s, "presetSensorC").Value = 25D
+                                 Assert.Equal(77D, CDec(Item(s, "PresetSensorF").Value))
+                                 Assert.Equal(25.0F, DeviceFloat(53484 + 4 * 15))
+                             End Sub)
+    End Sub
+
     ''' <summary>Read ID takes only a passkey ID ("1" and four digits); a larger ID is reported and the boxes stay.</summary>
     <Fact>
     Public Sub Passkey_read_rejects_an_ID_that_is_no_passkey()
