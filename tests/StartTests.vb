@@ -97,6 +97,17 @@ Public Class StartTests
                                End Sub
         keepTypes.Add(screenType)
         Dim closer As Timer = DialogCloser()
+        ' A screen still open a minute on is let go, and the test fails with the forms that were open.
+        Dim guard As New Timer With {.Interval = 60000}
+        AddHandler guard.Tick, Sub()
+                                   guard.Stop()
+                                   Dim visible = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToArray()
+                                   failure = New TimeoutException("still open after a minute: " & String.Join(", ", visible.Select(Function(f) f.GetType().Name & If(f.Modal, " (modal)", ""))))
+                                   For Each f As Form In visible.Where(Function(x) x.Modal OrElse x.GetType() Is screenType)
+                                       f.Dispose()
+                                   Next
+                               End Sub
+        guard.Start()
         AddHandler Application.ThreadException, onError
         Try
             watch.Start()
@@ -104,6 +115,7 @@ Public Class StartTests
         Finally
             watch.Stop()
             closer.Stop()
+            guard.Stop()
             keepTypes.Remove(screenType)
             For Each hidden As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType() Is screenType).ToArray()
                 hidden.Dispose()
