@@ -86,9 +86,9 @@ Partial Public Class VALNOTRA310
             destination.WriteLine(";Tag No ;" & message_data.tag)
             destination.WriteLine(";Long Tag No ;" & message_data.long_tag)
             destination.WriteLine(";Message ;" & message_data.message)
-            ' Here + binds tighter than &, so 1990 is added to the stored year before it is joined
+            ' Here + binds tighter than &, so 1900 is added to the stored year before it is joined
             ' to the text.
-            destination.WriteLine(";Tag Date ;" & message_data.tag_date.day & "/" & message_data.tag_date.month & "/" & message_data.tag_date.year + 1990)
+            destination.WriteLine(";Tag Date ;" & message_data.tag_date.day & "/" & message_data.tag_date.month & "/" & message_data.tag_date.year + 1900)
             destination.WriteLine(";Final Assy No ;" & hpsSlaveInfo.AssemblyNumber)
             destination.WriteLine(";Config Changes ;" & configurationChangedCounter)
             destination.WriteLine(";Poll Address ;" & poll_address)

@@ -70,9 +70,9 @@ Partial Public Class VALNOTRA310ATEX
             writer.WriteLine(";Tag No ;" & message_data.tag)
             writer.WriteLine(";Long Tag No ;" & message_data.long_tag)
             writer.WriteLine(";Message ;" & message_data.message)
-            ' + binds tighter than &, so the stored year has 1990 added numerically before it is
+            ' + binds tighter than &, so the stored year has 1900 added numerically before it is
             ' joined to the text.
-            writer.WriteLine(";Tag Date ;" & message_data.tag_date.day & "/" & message_data.tag_date.month & "/" & message_data.tag_date.year + 1990)
+            writer.WriteLine(";Tag Date ;" & message_data.tag_date.day & "/" & message_data.tag_date.month & "/" & message_data.tag_date.year + 1900)
             writer.WriteLine(";Final Assy No ;" & hpsSlaveInfo.AssemblyNumber)
             writer.WriteLine(";Config Changes ;" & configurationChangedCounter)
             writer.WriteLine(";Poll Address ;" & poll_address)

@@ -66,9 +66,9 @@ Partial Public Class VALNOTRA315
             fp.WriteLine(";Tag No ;" & message_data.tag)
             fp.WriteLine(";Long Tag No ;" & message_data.long_tag)
             fp.WriteLine(";Message ;" & message_data.message)
-            ' + binds tighter than &, so 1990 is added to the year number before it is joined. A
-            ' stored year of 34 prints as 2024.
-            fp.WriteLine(";Tag Date ;" & message_data.tag_date.day & "/" & message_data.tag_date.month & "/" & message_data.tag_date.year + 1990)
+            ' + binds tighter than &, so 1900 is added to the year number before it is joined. A
+            ' stored year of 124 prints as 2024.
+            fp.WriteLine(";Tag Date ;" & message_data.tag_date.day & "/" & message_data.tag_date.month & "/" & message_data.tag_date.year + 1900)
             fp.WriteLine(";Final Assy No ;" & hpsSlaveInfo.AssemblyNumber)
             fp.WriteLine(";Config Changes ;" & configurationChangedCounter)
             fp.WriteLine(";Poll Address ;" & poll_address)

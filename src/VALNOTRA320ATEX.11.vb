@@ -188,8 +188,8 @@ L0:
             sw.WriteLine(";Long Tag No ;" & message_data.long_tag)
             sw.WriteLine(";Message ;" & message_data.message)
             ' The + binds tighter than &, so the year is added numerically before joining. A
-            ' stored 30 prints as 2020.
-            sw.WriteLine(";Tag Date ;" & message_data.tag_date.day & "/" & message_data.tag_date.month & "/" & message_data.tag_date.year + 1990)
+            ' stored 120 prints as 2020.
+            sw.WriteLine(";Tag Date ;" & message_data.tag_date.day & "/" & message_data.tag_date.month & "/" & message_data.tag_date.year + 1900)
             sw.WriteLine(";Final Assy No ;" & hpsSlaveInfo.AssemblyNumber)
 
             sw.WriteLine(";Config Changes ;" & configurationChangedCounter)

@@ -69,7 +69,7 @@ Partial Public Module SimDevice
         PutSensor(H_TC, "Type K", -6.458, 54.886, -270, 1372, 1)
         PutF(H_PROFILE, -210, -210, 0, 0, 100, 100, 860, 860)
         PutF(H_PROFILE + 176, 0, 100, 0, 100, -210, 860, -210, 860)
-        Memory(H_PROFILE + 208) = 1 : Memory(H_PROFILE + 212) = 4
+        Memory(H_PROFILE + 208) = 1 : Memory(H_PROFILE + 212) = 4 : Memory(H_PROFILE + 214) = 32
         PutText(H_PROFILE + 232, "Deg ", 4)
         PutF(H_DATA, 0.2, 0, 0, 12000, 12000, 20, 3.5, 23, 12, 23, 0, 100, 0)
         Memory(H_DATA + 64 + 10) = 4 : Memory(H_DATA + 64 + 18) = 1 : Memory(H_DATA + 64 + 20) = 1

@@ -79,7 +79,8 @@ Public Class HartTests
     End Sub
 
     ''' <summary>On connecting, the screen reads the device (the editor shows the tag it holds); Write sends the
-    ''' editor's tag and PV range to the device and Read brings them back into the editor.</summary>
+    ''' editor's tag and PV range to the device and Read brings them back into the editor, with the device's PV
+    ''' units (Deg C, unit code 32).</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
     Public Sub Reads_the_device_and_writes_the_editor_to_it(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
@@ -96,6 +97,7 @@ Public Class HartTests
                    Click(s, "ToolStripButtonRead")
                    Assert.Equal("TAG42", Member(s, "TextboxTag").Text.Trim())
                    Assert.Equal(250.0, CDbl(Member(s, "PVHigh").Value))
+                   Assert.Equal("Deg C", CStr(Member(s, "CboPVUnits").Text).Trim())
                End Sub)
     End Sub
 
@@ -309,7 +311,8 @@ Public Class HartTests
                End Sub)
     End Sub
 
-    ''' <summary>Save Transducer Data reads the device and writes its report to the file chosen.</summary>
+    ''' <summary>Save Transducer Data reads the device and writes its report to the file chosen, the tag date's year
+    ''' as the editor shows it (the device's 1/1/2020).</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
     Public Sub Exports_the_transducer_data(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
@@ -321,6 +324,10 @@ Public Class HartTests
                    Click(s, "SaveAllDataToPC")
                    Assert.True(IO.File.Exists(file), String.Join(" / ", StartTests.Closed))
                    Assert.Contains(HeldTag(), IO.File.ReadAllText(file))
+                   If {"VALNOTRA310", "VALNOTRA310ATEX", "VALNOTRA315", "VALNOTRA320ATEX"}.Contains(screen) Then
+                       Assert.Equal(2020D, Member(s, "TagDateyear").Value)
+                       Assert.Contains(";Tag Date ;1/1/2020", IO.File.ReadAllText(file))
+                   End If
                End Sub)
     End Sub
 
