@@ -26,8 +26,8 @@ Partial Public Module SimDevice
     Public Sub Attach(ByVal setting As String)
         Dim parts() As String = If(setting, "").Split(":"c), previous As String = Serial
         Serial = If(parts(0) = "" Or parts(0) = "HID", Nothing, parts(0))
-        SwapDisplayMemory(previous)
         Model = If(parts.Length > 1 AndAlso Serial IsNot Nothing, Val(parts(1)), 0)
+        SwapDisplayMemory(previous)
         If Serial = "MODCON" Then ModbusFactory()
     End Sub
 

@@ -37,17 +37,19 @@ Partial Public Class DisplayTests
         Return Displays.Where(Function(d) d.Value.MinMax IsNot Nothing).Select(Function(d) New Object() {d.Key})
     End Function
 
-    ''' <summary>From the start, opens screen from its Welcome menu item with its device attached,
-    ''' waits until the screen has found the device, then runs act on it.</summary>
-    Private Shared Sub OnDisplay(ByVal screen As String, ByVal act As Action(Of Form), Optional ByVal alert As Boolean = True)
+    ''' <summary>Units of the displays not attached before (SimDevice keeps each unit's memory).</summary>
+    Private Shared newUnits As Integer
+
+    ''' <summary>From the start, opens screen from its Welcome menu item with its device attached (a unit never
+    ''' attached before where fresh), waits until the screen has found the device, then runs act on it.</summary>
+    Private Shared Sub OnDisplay(ByVal screen As String, ByVal act As Action(Of Form), Optional ByVal alert As Boolean = True, Optional ByVal fresh As Boolean = False)
         Dim t As Type = GetType(Welcome).Assembly.GetType("SysaRex." & screen), device As String = Displays(screen).Device
+        If fresh Then newUnits += 1 : device &= ":" & newUnits
         GetType(DisplayTests).GetMethod(NameOf(Run), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).MakeGenericMethod(t).Invoke(Nothing, {If(Displays(screen).Menu, screen), device, act, alert})
     End Sub
 
     Private Shared Sub Run(Of T As Form)(ByVal menu As String, ByVal device As String, ByVal act As Action(Of Form), ByVal alert As Boolean)
         SimDevice.Attach(device)
-        ' A pressure display holds the area of its diaphragm (config fp 46, m²); a blank one would not load.
-        If device.StartsWith("PRESS") Then SetDeviceFloat(53248 + 4 * 46, 0.01F)
         ' On connecting, DM650PM/DM670PM ask to take the transducer's range (OK); the others ask to read the device (No).
         StartTests.Reply = If(device.StartsWith("PRESS"), DialogResult.OK, DialogResult.No)
         ' The ground-loop warnings of DM650LP and DM670TM are shown only where a test asks (alert False: not yet dismissed).
@@ -73,14 +75,14 @@ Partial Public Class DisplayTests
 
     ''' <summary>As OnDisplay, behind the calibration gate (the flag Settings > Reserved Functions sets) with the
     ''' calibration panel open.</summary>
-    Private Shared Sub OnCalibration(ByVal screen As String, ByVal act As Action(Of Form))
+    Private Shared Sub OnCalibration(ByVal screen As String, ByVal act As Action(Of Form), Optional ByVal fresh As Boolean = False)
         Customise.CALIBRATION_ON = True
         Try
             OnDisplay(screen, Sub(s)
                                   Click(s, "Calibration")
                                   Assert.True(Item(s, "PanelCal").Visible)
                                   act(s)
-                              End Sub)
+                              End Sub, fresh:=fresh)
         Finally
             Customise.CALIBRATION_ON = False
         End Try
@@ -126,7 +128,8 @@ Partial Public Class DisplayTests
                           End Sub)
     End Sub
 
-    ''' <summary>File save writes the editor through Welcome's save dialog; file load brings it back into the editor.</summary>
+    ''' <summary>File save writes the editor through Welcome's save dialog (its text without NULs); file load brings
+    ''' it back into the editor.</summary>
     <Theory>
     <MemberData(NameOf(Editors))>
     Public Sub Save_and_load_a_configuration_file(ByVal screen As String)
@@ -136,12 +139,30 @@ Partial Public Class DisplayTests
                               Item(s, setPoint).Value = 7.5D
                               StartTests.FileAnswer = file
                               Click(s, "ToolStripButtonFileSave")
-                              Assert.True(IO.File.Exists(file))
+                              Assert.DoesNotContain("&#x0;", IO.File.ReadAllText(file))
                               Item(s, setPoint).Value = 2D
                               StartTests.FileAnswer = file
                               Click(s, "ToolStripButtonFileLoad")
                               Assert.Equal(7.5D, CDec(Item(s, setPoint).Value))
                           End Sub)
+    End Sub
+
+    ''' <summary>A new display reads its factory configuration (relay A's set point) without errors; an edit goes to
+    ''' it with Write.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub A_new_display_is_read_and_written(ByVal screen As String)
+        Dim setPoint As String = Displays(screen).SetPoint
+        OnDisplay(screen, Sub(s)
+                              StartTests.Closed.Clear()
+                              Item(s, setPoint).Value = Item(s, setPoint).Minimum
+                              Click(s, "ToolStripButtonRead")
+                              Assert.Equal(DeviceFloat(SET_POINT_A), CSng(Item(s, setPoint).Value))
+                              Item(s, setPoint).Value += 1D
+                              Click(s, "ToolStripButtonWrite")
+                              Assert.Equal(CSng(Item(s, setPoint).Value), DeviceFloat(SET_POINT_A))
+                              Assert.DoesNotContain(StartTests.Closed, Function(c) c.ToLower().Contains("error"))
+                          End Sub, fresh:=True)
     End Sub
 
     ''' <summary>M+ keeps the editor in the model's quick slot; M recalls it.</summary>
@@ -333,6 +354,18 @@ Partial Public Class DisplayTests
                                      Click(s, "ButtonresetCorrection")
                                      Assert.InRange(Val(Item(s, "RH_reading").Text.Split(" "c)(0)), 8.5, 11.5)
                                  End Sub)
+    End Sub
+
+    ''' <summary>DM650HM: Read Cal shows a new unit's RH correction points in the sample boxes.</summary>
+    <Fact>
+    Public Sub DM650HM_reads_the_calibration_of_a_new_unit()
+        OnCalibration("DM650HM", Sub(s)
+                                     Item(s, "LowRH_sample").Value = 20D
+                                     StartTests.Closed.Clear()
+                                     Click(s, "cmdReadCal")
+                                     Assert.DoesNotContain(StartTests.Closed, Function(c) c.Contains("Error reading calibration"))
+                                     Assert.Equal({11D, 50D, 75D}, {CDec(Item(s, "LowRH_sample").Value), CDec(Item(s, "MidRH_sample").Value), CDec(Item(s, "HighRH_sample").Value)})
+                                 End Sub, fresh:=True)
     End Sub
 
     ''' <summary>DM650TM/DM670TM: Set RTD and Set mV switch the display's input; Read Signals shows ohms or mV.</summary>
