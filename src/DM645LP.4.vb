@@ -485,6 +485,7 @@ Partial Public Class DM645LP
             ' This fills the write-side text box. When the text changes,
             ' TextBoxCustomUnits_TextChanged stores the cleaned text back into config_string_2.
             TextBoxCustomUnits.Text = DeviceData.config_string_2
+            ReadCustomUnits.Text = DeviceData.config_string_2
 
             ' A code above 30 leaves temp_string as Nothing, which blanks the label.
             If CType(DeviceData.config_byte_6, Integer) = 0 Then

@@ -59,6 +59,7 @@ Partial Public Class DisplayTests
                 Assert.Equal(250.5F, tag.Single(90))
                 Assert.Equal("kPa   ", Text.Encoding.ASCII.GetString(tag.Data, 148, 6))
                 Assert.Equal("Custom", screen.ReadUnits.Text)
+                Assert.Equal("kPa", screen.ReadCustomUnits.Text.Trim())
                 Assert.Equal("250.5", screen.ReadHighRange.Text)
             End Sub)
     End Sub
