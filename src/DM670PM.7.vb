@@ -244,7 +244,7 @@ peekerror:
     ''' through.
     ''' </summary>
     Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As  _
-        System.Windows.Forms.KeyPressEventArgs)
+        System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         ' Asc value 8 is Backspace; it is never marked handled, so deleting always works.
         If Asc(e.KeyChar) <> 8 Then
             If (Asc(e.KeyChar) < 47) Or (Asc(e.KeyChar) > 57) Then
@@ -272,7 +272,7 @@ peekerror:
     ''' Change both together.
     ''' </summary>
     Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As  _
-        System.Windows.Forms.KeyPressEventArgs)
+        System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If (Asc(e.KeyChar) < 47) Or (Asc(e.KeyChar) > 57) Then
                 e.Handled = False
