@@ -6,7 +6,8 @@
 ' ranges and output it holds, holds an output preset until retransmission is enabled, and stores
 ' what it measures at a self-calibration or alignment point. Its model code answers the identify
 ' request and stands in its configuration's model type, which a configuration write leaves as it
-' is. A command it does not know gets a NAK.
+' is. A command it does not know gets a NAK. Attached, it holds what a new unit of its model leaves
+' the factory with: the configuration the model's screen defaults to, nominal calibration points.
 Partial Public Module SimDevice
 
     Private Class LoopUnit
@@ -17,6 +18,8 @@ Partial Public Module SimDevice
     End Class
 
     Private ReadOnly loopUnits As New Dictionary(Of Integer, LoopUnit)
+    ''' <summary>The voltage output unit of model code 19 (HTR200V): SYSAREX_DEVICE = "USBCON:19:V".</summary>
+    Private voltageUnit As Boolean
     ''' <summary>Humidity probe readings before the user alignment, as last measured.</summary>
     Private rawHumidity, rawTemperature As Single
 
@@ -24,6 +27,28 @@ Partial Public Module SimDevice
     Private ReadOnly ttxBlocks As New Dictionary(Of Integer, Integer()) From {{161, {169, 236}}, {162, {170, 64}}, {&HA0, {&HA8, 64}}}
     Private ReadOnly dinBlocks As New Dictionary(Of Integer, Integer()) From {{&H11, {1, 42}}, {&H10, {0, 36}}}
     Private ReadOnly rhBlocks As New Dictionary(Of Integer, Integer()) From {{&H6A, {&H60, 24}}, {&H6B, {&H61, 50}}, {&H6C, {&H62, 40}}, {&H6D, {&H64, 26}}}
+
+    ''' <summary>TTx200 factory configuration (the screens' DefaultToEditor and what their Write adds): lin table,
+    ''' input range, process range, input type/order/segments/range, title, units; output range, error output,
+    ''' damping, output span. Model 19 and 24 as TTR_PRO and TTC_PRO leave them (process mode), the voltage unit
+    ''' 19V as HTR_PRO_V, 190 as VALNOTRA206TH (YSI 10KB thermistor), 230 as VALNOTRA206CW (slide wire).</summary>
+    Private ReadOnly ttxFactory As New Dictionary(Of String, Object()) From {
+        {"19", {New Single() {5, 5, 10, 10, 1000, 1000, 10502, 10502}, New Single() {10, 10500, 10, 10500}, New Short() {0, 0, 4, 0}, "Resistance", "PV", New Single() {10, 10500, 21, 0, 4, 20}}},
+        {"19V", {New Single() {5, 5, 10, 10, 1000, 1000, 10502, 10502}, New Single() {10, 10500, 10, 10500}, New Short() {0, 0, 4, 0}, "Resistance", "PV", New Single() {10, 10500, 10.1F, 0, 0, 10}}},
+        {"24", {New Single() {-105, -105, 205, 205}, New Single() {-105, 205, -74, 236}, New Short() {0, 0, 2, 3}, "mV", "PV", New Single() {-105, 205, 21, 0, 4, 20}}},
+        {"190", {New Single() {15.8102F, 3, 0.0011292F, 0.00023411F, 0, 0.00000008775F}, New Single() {388.384F, 7350245.314F, -55, 205}, New Short() {1, 3, 1, 0}, "YSI 10KB", "C", New Single() {0, 100, 21, 0, 4, 20}}},
+        {"230", {New Single() {-0.5F, -0.5F, 0, 0, 100, 100, 100.5F, 100.5F}, New Single() {-0.5F, 100.5F, -0.5F, 100.5F}, New Short() {0, 0, 4, 1}, "Slide Wire", "%", New Single() {0, 100, 21, 0, 4, 20}}}}
+    ''' <summary>TTx200 nominal calibration: the input reference points (ohm, or mV on 24) and the output trim points
+    ''' (4.5 and 19.5 mA, 1.5 and 9.5 V; 4.0 and 20.0 mA on the VALNOTRA206TH).</summary>
+    Private ReadOnly ttxCal As New Dictionary(Of Integer, Single()()) From {
+        {19, {New Single() {50, 500, 2000, 10000}, New Single() {4.5F, 19.5F, 1.5F, 9.5F}}}, {24, {New Single() {0, 200}, New Single() {4.5F, 19.5F}}},
+        {190, {New Single() {1270.27F}, New Single() {4, 20}}}, {230, {New Single() {50, 500}, New Single() {4.5F, 19.5F}}}}
+
+    ''' <summary>A loop device attached is a new unit, as it leaves the factory.</summary>
+    Private Sub AttachLoop(ByVal parts() As String)
+        loopUnits.Clear()
+        voltageUnit = parts.Length > 2 AndAlso parts(2) = "V"
+    End Sub
 
     ''' <summary>0: TTx200, 1: VALNOTRA160, 2: VALNOTRA2XX.</summary>
     Private Function LoopFamily() As Integer
@@ -39,10 +64,15 @@ Partial Public Module SimDevice
         BitConverter.GetBytes(v).CopyTo(b, i)
     End Sub
 
-    Private Sub PutFloats(ByVal b() As Byte, ByVal values() As Single)
+    Private Sub PutFloats(ByVal b() As Byte, ByVal values() As Single, Optional ByVal i As Integer = 0)
         For k As Integer = 0 To values.Length - 1
-            PutFloat(b, 4 * k, values(k))
+            PutFloat(b, i + 4 * k, values(k))
         Next
+    End Sub
+
+    ''' <summary>A text field of n characters, padded with spaces as the device pads it.</summary>
+    Private Sub PutText(ByVal b() As Byte, ByVal i As Integer, ByVal n As Integer, ByVal s As String)
+        System.Text.Encoding.ASCII.GetBytes(s.PadRight(n)).CopyTo(b, i)
     End Sub
 
     ''' <summary>The device of the attached model code, with its factory blocks on first use.</summary>
@@ -55,18 +85,38 @@ Partial Public Module SimDevice
         Next
         Select Case LoopFamily()
             Case 0
-                Dim o() As Byte = u.Blocks(170)
-                PutFloat(o, 4, 100) : PutFloat(o, 16, 4) : PutFloat(o, 20, 20)
-                BitConverter.GetBytes(CShort(Model)).CopyTo(o, 34)
+                ' Input block: lin table, ranges from 192, type/order/segments/range from 208, title, units;
+                ' output block: floats, output type (0: mA), model, filter (1: none), units (0: °C), tag.
+                Dim f() As Object = ttxFactory(Model & If(voltageUnit, "V", "")), i() As Byte = u.Blocks(169), o() As Byte = u.Blocks(170)
+                PutFloats(i, f(0)) : PutFloats(i, f(1), 192)
+                For k As Integer = 0 To 3
+                    BitConverter.GetBytes(CType(f(2), Short())(k)).CopyTo(i, 208 + 2 * k)
+                Next
+                PutText(i, 216, 16, f(3)) : PutText(i, 232, 4, f(4))
+                PutFloats(o, f(5))
+                o(32) = If(voltageUnit, 1, 0) : BitConverter.GetBytes(CShort(Model)).CopyTo(o, 34) : o(36) = 1
+                PutText(o, 40, 20, "")
+                PutFloats(u.Blocks(&HA8), ttxCal(Model)(0)) : PutFloats(u.Blocks(&HA8), ttxCal(Model)(1), 32)
             Case 1
+                ' As the screens' DefaultToEditor: channel 1 RH 0 to 100, channel 2 temperature -30 to 70,
+                ' alignment points 10 and 90 %RH, 0 and 50 °C; blank board ID and install date.
                 Dim c() As Byte = u.Blocks(&H61)
                 c(0) = 1 : c(1) = 2 : c(2) = 1 : c(3) = CByte(Model)
+                PutText(c, 8, 16, "0") : PutText(c, 24, 10, "")
                 PutFloat(c, 38, 100) : PutFloat(c, 42, -30) : PutFloat(c, 46, 70)
                 Dim a() As Byte = u.Blocks(&H62)
                 PutFloat(a, 0, 10) : PutFloat(a, 8, 90) : PutFloat(a, 24, 50)
+                PutText(u.Blocks(&H64), 0, 26, "")
+                PutFloats(u.Blocks(&H60), {100, 300, 4, 20, 4, 20})
             Case Else
                 Dim c() As Byte = u.Blocks(1)
                 c(1) = 1 : c(3) = CByte(Model) : PutFloat(c, 12, 100)
+                If {16, 26, 71}.Contains(Model) Then
+                    ' As the screens' DefaultToEditor (VALNOTRA206P, 206TC, 203W): relay actions 1, 0 to 100
+                    ' (1000 on the thermocouple 26); cal: 0/50 mV, 4/20 mA out, 100/300 ohm, 0/20 mA in.
+                    c(5) = 1 : c(6) = 1 : PutFloat(c, 12, If(Model = 26, 1000, 100))
+                    PutFloats(u.Blocks(0), {0, 50, 4, 20, 100, 300, 0, 20}, 2)
+                End If
         End Select
         loopUnits(Model) = u
         Return u
@@ -151,11 +201,13 @@ Partial Public Module SimDevice
             If cmd = &H11 OrElse cmd = &H6B Then payload(3) = CByte(Model)
             u.Blocks(blocks(cmd)(0)) = payload
         ElseIf family = 0 AndAlso cmd = 8 AndAlso payload.Length = 4 Then
-            ' The DAC count held: 12738 and 55200 (5875 and 29370 on the VALNOTRA206TH) give 4.5 and
-            ' 19.5 mA, or 1.5 and 9.5 V on a voltage output (output type 1).
+            ' The DAC count held, on the model's count scale: 12738 and 55200 give 4.5 and 19.5 mA, or
+            ' 1.5 and 9.5 V on a voltage output (output type 1); the VALNOTRA206TH's 5875 and 29370 give
+            ' 4.0 and 20.0 mA.
             Dim c1 As Single = If(Model = 190, 5875, 12738), c2 As Single = If(Model = 190, 29370, 55200)
             Dim volts As Boolean = BitConverter.ToInt16(u.Blocks(170), 32) = 1
-            u.Held(0) = If(volts, 1.5F, 4.5F) + (FloatAt(payload, 0) - c1) * If(volts, 8, 15) / (c2 - c1)
+            Dim o1 As Single = If(volts, 1.5F, If(Model = 190, 4, 4.5F)), o2 As Single = If(volts, 9.5F, If(Model = 190, 20, 19.5F))
+            u.Held(0) = o1 + (FloatAt(payload, 0) - c1) * (o2 - o1) / (c2 - c1)
         ElseIf family = 0 AndAlso cmd = 48 AndAlso payload.Length = 1 AndAlso payload(0) < 8 Then
             PutFloat(u.Blocks(&HA8), 4 * payload(0), FloatAt(readings, 4))
         ElseIf family = 0 AndAlso cmd >= &HA3 AndAlso cmd <= &HA6 AndAlso payload.Length = 4 Then

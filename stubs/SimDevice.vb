@@ -28,6 +28,7 @@ Partial Public Module SimDevice
         Serial = If(parts(0) = "" Or parts(0) = "HID", Nothing, parts(0))
         SwapDisplayMemory(previous)
         Model = If(parts.Length > 1 AndAlso Serial IsNot Nothing, Val(parts(1)), 0)
+        AttachLoop(parts)
         If Serial = "MODCON" Then ModbusFactory()
     End Sub
 

@@ -99,10 +99,10 @@ Public Class LoopTests
     Public Shared Function ConfigScreens() As IEnumerable(Of Object())
         Return {New Object() {"TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19", "txtTagNumber1", True},
                 New Object() {"PROCESSToolStripMenuItem1", "TTR_PRO", "USBCON:19", "txtTagNumber1", True},
-                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19", "txtTagNumber1", True},
-                New Object() {"PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19", "txtTagNumber1", True},
+                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19:V", "txtTagNumber1", True},
+                New Object() {"PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19:V", "txtTagNumber1", True},
                 New Object() {"PT100Probe", "HTR_PT100_PROBE", "USBCON:19", "txtTagNumber1", False},
-                New Object() {"PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19", "txtTagNumber1", False},
+                New Object() {"PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19:V", "txtTagNumber1", False},
                 New Object() {"TEMPERATUREToolStripMenuItem", "TTC_HTC", "USBCON:24", "txtTagNumber1", True},
                 New Object() {"PROCESSToolStripMenuItem", "TTC_PRO", "USBCON:24", "txtTagNumber1", True},
                 New Object() {"VALNOTRA206TH", "VALNOTRA206TH", "USBCON:190", "txtTagNumber1", True},
@@ -131,6 +131,28 @@ Public Class LoopTests
                    Clear(box)
                    Click(f, "ToolStripButtonRead")
                    Assert.Equal(wanted, Shown(box))
+               End Sub)
+    End Sub
+
+    ''' <summary>The first Read of a freshly attached device succeeds and shows what a new unit holds: the title and
+    ''' output range of the model's factory configuration, a blank tag.</summary>
+    <Theory>
+    <InlineData("PROCESSToolStripMenuItem1", "TTR_PRO", "USBCON:19", "Resistance", 10500)>
+    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19:V", "Resistance", 10500)>
+    <InlineData("PROCESSToolStripMenuItem", "TTC_PRO", "USBCON:24", "mV", 205)>
+    <InlineData("VALNOTRA206TH", "VALNOTRA206TH", "USBCON:190", "YSI 10KB", 100)>
+    <InlineData("VALNOTRA206CWToolStripMenuItem", "VALNOTRA206CW", "USBCON:230", "Slide Wire", 100)>
+    Public Sub First_read_of_a_new_device_shows_its_factory_configuration(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal title As String, ByVal high As Double)
+        OnLoop(menu, screen, device,
+               Sub(f)
+                   Member(Of Control)(f, "txtTagNumber1").Text = "EDITED"
+                   Member(Of Control)(f, "LBLtITLE").Text = ""
+                   Click(f, "ToolStripButtonRead")
+                   Assert.Empty(StartTests.Closed)
+                   Assert.Equal(title, Member(Of Control)(f, "LBLtITLE").Text.Trim())
+                   Assert.Equal(high, CDbl(Member(Of NumericUpDown)(f, "UpDownOutHigh").Value))
+                   Assert.Equal("", Shown(Member(Of Control)(f, "txtTagNumber1")))
+                   Assert.Equal(CStr(high), Held(device, "UpDownOutHigh"))
                End Sub)
     End Sub
 
@@ -178,10 +200,10 @@ Public Class LoopTests
     Public Shared Function LiveScreens() As IEnumerable(Of Object())
         Return {New Object() {"TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19", "lblOut1Signal", 4, 20},
                 New Object() {"PROCESSToolStripMenuItem1", "TTR_PRO", "USBCON:19", "lblOut1Signal", 4, 20},
-                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19", "lblOut1Signal", 0, 10},
-                New Object() {"PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19", "lblOut1Signal", 0, 10},
+                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19:V", "lblOut1Signal", 0, 10},
+                New Object() {"PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19:V", "lblOut1Signal", 0, 10},
                 New Object() {"PT100Probe", "HTR_PT100_PROBE", "USBCON:19", "lblOut1Signal", 4, 20},
-                New Object() {"PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19", "lblOut1Signal", 0, 10},
+                New Object() {"PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19:V", "lblOut1Signal", 0, 10},
                 New Object() {"TEMPERATUREToolStripMenuItem", "TTC_HTC", "USBCON:24", "lblOut1Signal", 4, 20},
                 New Object() {"PROCESSToolStripMenuItem", "TTC_PRO", "USBCON:24", "lblOut1Signal", 4, 20},
                 New Object() {"VALNOTRA206TH", "VALNOTRA206TH", "USBCON:190", "lblOut1Signal", 4, 20},
@@ -197,13 +219,13 @@ Public Class LoopTests
                 New Object() {"VALNOTRA162DP", "VALNOTRA162DP", "USBCON:164", "RH_data", 42, 46}}
     End Function
 
-    ''' <summary>With the screen's configuration written, the live reading shows what the device measures.</summary>
+    ''' <summary>With the freshly attached device read, the live reading shows what the device measures.</summary>
     <Theory>
     <MemberData(NameOf(LiveScreens))>
     Public Sub Live_reading_shows_what_the_device_measures(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal label As String, ByVal low As Double, ByVal high As Double)
         OnLoop(menu, screen, device,
                Sub(f)
-                   If screen <> "VALNOTRA203W" Then Click(f, "ToolStripButtonWrite")
+                   If screen <> "VALNOTRA203W" Then Click(f, "ToolStripButtonRead")
                    Dim shown As Label = Member(Of Label)(f, label)
                    shown.Text = ""
                    Click(f, "READPROCESS")
@@ -228,7 +250,6 @@ Public Class LoopTests
         Dim file As String = Nothing
         OnLoop(menu, screen, device,
                Sub(f)
-                   Click(f, "ToolStripButtonWrite")
                    file = Logger.LogFilePath(If(model = "", stuff.SELECTED_MODEL, CStr(GetType(Customise).GetField(model).GetValue(Nothing))), Customise.Supplier_Name)
                    IO.File.Delete(file)
                    Click(f, "ToolStripButtonScan")
@@ -243,26 +264,44 @@ Public Class LoopTests
         Assert.NotEqual("", rows(1).Split(","c)(2))
     End Sub
 
-    ''' <summary>Output trim: the output is preset, the reading typed in is sent as the trim point, and Read Cal
-    ''' shows the point the device now holds. Buttons: preset, sample box, cal, read cal, shown point.</summary>
+    ''' <summary>Output trim: the output is preset, the output the device then gives is typed in as measured and sent
+    ''' as the trim point, and Read Cal shows the point the device now holds. Buttons: preset, sample box, cal, read
+    ''' cal, shown point.</summary>
     Public Shared Function TrimScreens() As IEnumerable(Of Object())
-        Dim ttx = New String() {"ButtonPreset4_5mA_1", "txtCalSample_1", "ButtonCal4_5mA_1", "cmdReadCal", "TxtCalData_0_5mA_1", "4.012"}
-        Dim din = New String() {"ButtonPreset4_5mA_1", "txtCalSample", "ButtonCal4mA_1", "cmdReadCal", "TxtCalData_4_0mA_1", "4.012"}
-        Dim rh = New String() {"PresetCH1_4mA", "txtCalSampleCH1", "CalCH1_4mA", "cmdReadCal", "TxtCalData_4mA_CH1", "4.012"}
+        Dim ttx = New String() {"ButtonPreset4_5mA_1", "txtCalSample_1", "ButtonCal4_5mA_1", "cmdReadCal", "TxtCalData_0_5mA_1"}
+        Dim din = New String() {"ButtonPreset4_5mA_1", "txtCalSample", "ButtonCal4mA_1", "cmdReadCal", "TxtCalData_4_0mA_1"}
+        Dim rh = New String() {"PresetCH1_4mA", "txtCalSampleCH1", "CalCH1_4mA", "cmdReadCal", "TxtCalData_4mA_CH1"}
         Return {New Object() {"TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19", ttx},
-                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19", New String() {"ButtonPreset0_0V_1", "txtCalSample_1", "ButtonCal0_0V_1", "cmdReadCal", "TxtCalData_0_0V_1", "1.512"}},
+                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19:V", New String() {"ButtonPreset0_0V_1", "txtCalSample_1", "ButtonCal0_0V_1", "cmdReadCal", "TxtCalData_0_0V_1"}},
                 New Object() {"PT100Probe", "HTR_PT100_PROBE", "USBCON:19", ttx},
                 New Object() {"TEMPERATUREToolStripMenuItem", "TTC_HTC", "USBCON:24", ttx},
                 New Object() {"VALNOTRA206TH", "VALNOTRA206TH", "USBCON:190", ttx},
                 New Object() {"VALNOTRA206CWToolStripMenuItem", "VALNOTRA206CW", "USBCON:230", ttx},
                 New Object() {"VALNOTRA206P", "VALNOTRA206P", "USBCON:16", din},
                 New Object() {"STA206P", "STA206P", "USBCON:16", din},
-                New Object() {"VALNOTRA206TC", "VALNOTRA206TC", "USBCON:26", New String() {"ButtonPreset4_5mA_1", "txtCalSample_1", "ButtonCal4mA_1", "cmdReadCal", "TxtCalData_4_0mA_1", "4.012"}},
-                New Object() {"VALNOTRA203WToolStripMenuItem", "VALNOTRA203W", "USBCON:71", New String() {"ButtonPreset4_5mA_1", "txtCalSample", "ButtonCal4mA_1", "READ_CAL", "TxtCalData_4_0mA_1", "4.012"}},
+                New Object() {"VALNOTRA206TC", "VALNOTRA206TC", "USBCON:26", New String() {"ButtonPreset4_5mA_1", "txtCalSample_1", "ButtonCal4mA_1", "cmdReadCal", "TxtCalData_4_0mA_1"}},
+                New Object() {"VALNOTRA203WToolStripMenuItem", "VALNOTRA203W", "USBCON:71", New String() {"ButtonPreset4_5mA_1", "txtCalSample", "ButtonCal4mA_1", "READ_CAL", "TxtCalData_4_0mA_1"}},
                 New Object() {"VALNOTRA161", "VALNOTRA161", "USBCON:161", rh},
                 New Object() {"VALNOTRA161DP", "VALNOTRA161DP", "USBCON:163", rh},
                 New Object() {"VALNOTRA162", "VALNOTRA162", "USBCON:162", rh},
                 New Object() {"VALNOTRA162DP", "VALNOTRA162DP", "USBCON:164", rh}}
+    End Function
+
+    ''' <summary>The output the device gives now (channel 1 of a humidity probe), as a meter on it reads.</summary>
+    Private Shared Function Output(ByVal device As String) As Double
+        Dim code As Integer = CInt(device.Split(":"c)(1))
+        If {19, 24, 190, 230}.Contains(code) Then
+            Dim p As USB_FTDI.PROCESS_BLOCK
+            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
+            Return p.PROCESS_DATA(4)
+        ElseIf code >= 161 AndAlso code <= 164 Then
+            Dim h As stuff.READ_VALNOTRA160_PROCESS
+            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_PROCESS("USBCON", h))
+            Return h.ch1_mA_out
+        End If
+        Dim d As USB_FTDI.READ_PROCESS
+        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_PROCESS("USBCON", d))
+        Return d.ma_out
     End Function
 
     <Theory>
@@ -271,10 +310,11 @@ Public Class LoopTests
         OnCalibration(menu, screen, device,
                       Sub(f)
                           Click(f, names(0))
-                          Member(Of TextBox)(f, names(1)).Text = names(5)
+                          Dim measured As String = Format(Output(device), "0.000")
+                          Member(Of TextBox)(f, names(1)).Text = measured
                           Click(f, names(2))
                           Click(f, names(3))
-                          Assert.Equal(CDbl(names(5)), CDbl(Member(Of TextBox)(f, names(4)).Text), 3)
+                          Assert.Equal(CDbl(measured), CDbl(Member(Of TextBox)(f, names(4)).Text), 3)
                       End Sub)
     End Sub
 
@@ -353,7 +393,6 @@ Public Class LoopTests
     Public Sub Preset_holds_the_output_the_live_reading_shows(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal preset As String, ByVal label As String, ByVal output As Double)
         OnCalibration(menu, screen, device,
                       Sub(f)
-                          If screen <> "VALNOTRA203W" Then Click(f, "ToolStripButtonWrite")
                           Click(f, preset)
                           Click(f, "READPROCESS")
                           Assert.Equal(output, Val(Member(Of Label)(f, label).Text), 3)
@@ -436,8 +475,8 @@ Public Class LoopTests
     <InlineData("TTR200_MODEL", " Process Mode", "TTR_PRO", "USBCON:19")>
     <InlineData("HTR200_MODEL", " Temperature Mode", "TTR_HTR", "USBCON:19")>
     <InlineData("HTR200_MODEL", " Process Mode", "TTR_PRO", "USBCON:19")>
-    <InlineData("HTR200V_MODEL", " Temperature Mode", "TTR_HTR_V", "USBCON:19")>
-    <InlineData("HTR200V_MODEL", " Process Mode", "HTR_PRO_V", "USBCON:19")>
+    <InlineData("HTR200V_MODEL", " Temperature Mode", "TTR_HTR_V", "USBCON:19:V")>
+    <InlineData("HTR200V_MODEL", " Process Mode", "HTR_PRO_V", "USBCON:19:V")>
     <InlineData("TTC200_MODEL", " Temperature Mode", "TTC_HTC", "USBCON:24")>
     <InlineData("TTC200_MODEL", " Process Mode", "TTC_PRO", "USBCON:24")>
     <InlineData("VALNOTRA106P_MODEL", "", "VALNOTRA206P", "USBCON:16")>
@@ -509,14 +548,14 @@ Public Class LoopTests
     ''' attempt fails), or shows where the guide is to be found.</summary>
     <Theory>
     <InlineData("TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19", "UserGuideToolStripMenuItem", "pdf")>
-    <InlineData("TTR200V", "TTR_HTR_V", "USBCON:19", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("TTR200V", "TTR_HTR_V", "USBCON:19:V", "UserGuideToolStripMenuItem", "pdf")>
     <InlineData("TEMPERATUREToolStripMenuItem", "TTC_HTC", "USBCON:24", "UserGuideToolStripMenuItem", "pdf")>
     <InlineData("PROCESSToolStripMenuItem1", "TTR_PRO", "USBCON:19", "UserGuideToolStripMenuItem", "pdf")>
-    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19", "UserGuideToolStripMenuItem", "pdf")>
+    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19:V", "UserGuideToolStripMenuItem", "pdf")>
     <InlineData("VALNOTRA206TH", "VALNOTRA206TH", "USBCON:190", "UserGuideToolStripMenuItem", "pdf")>
     <InlineData("VALNOTRA206CWToolStripMenuItem", "VALNOTRA206CW", "USBCON:230", "UserGuideToolStripMenuItem", "pdf")>
     <InlineData("PT100Probe", "HTR_PT100_PROBE", "USBCON:19", "ToolStripButtonHelp", "For additional help")>
-    <InlineData("PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19", "ToolStripButtonHelp", "For additional help")>
+    <InlineData("PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19:V", "ToolStripButtonHelp", "For additional help")>
     <InlineData("ThermocoupleProbe", "HTC_PROBE_FRM", "USBCON:26", "Help", "For additional help")>
     <InlineData("STA206P", "STA206P", "USBCON:16", "Help", "For additional help")>
     <InlineData("VALNOTRA206P", "VALNOTRA206P", "USBCON:16", "Help", "For additional help")>
@@ -536,7 +575,7 @@ Public Class LoopTests
     ''' <summary>The screens with a calibration panel, and the panel's name.</summary>
     Public Shared Function CalibrationScreens() As IEnumerable(Of Object())
         Return {New Object() {"TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19", "PanelCal"},
-                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19", "PanelCal"},
+                New Object() {"TTR200V", "TTR_HTR_V", "USBCON:19:V", "PanelCal"},
                 New Object() {"TEMPERATUREToolStripMenuItem", "TTC_HTC", "USBCON:24", "PanelCal"},
                 New Object() {"PT100Probe", "HTR_PT100_PROBE", "USBCON:19", "PanelCal"},
                 New Object() {"VALNOTRA206TH", "VALNOTRA206TH", "USBCON:190", "PanelCal"},
@@ -574,9 +613,9 @@ Public Class LoopTests
     ''' <summary>The output span boxes keep the low end below the high end: each one, as it takes the focus, is
     ''' bounded by the other.</summary>
     <Theory>
-    <InlineData("TTR200V", "TTR_HTR_V", "USBCON:19")>
-    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19")>
-    <InlineData("PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19")>
+    <InlineData("TTR200V", "TTR_HTR_V", "USBCON:19:V")>
+    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19:V")>
+    <InlineData("PT100ProbeVolts", "HTR_PT100_PROBE_V", "USBCON:19:V")>
     Public Sub Output_span_low_stays_below_high(ByVal menu As String, ByVal screen As String, ByVal device As String)
         OnLoop(menu, screen, device,
                Sub(f)
