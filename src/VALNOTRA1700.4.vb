@@ -138,6 +138,163 @@ Partial Public Class VALNOTRA1700
         End If
     End Sub
 
+    ' Each editor control below writes its value back into the field of VALNOTRA1700_CONFIG that
+    ' ConfigToEditor fills it from, so Write, M+ and File Save carry the edit.
+    Private Sub TextBoxTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxTag.TextChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.device_tag = TextBoxTag.Text
+        End If
+    End Sub
+
+    Private Sub ComboBoxButtons_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxButtons.SelectedIndexChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.lock_trim = ComboBoxButtons.SelectedIndex
+        End If
+    End Sub
+
+    Private Sub NumUpDownSetpoint1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownSetpoint1.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip1_setpoint = NumUpDownSetpoint1.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownSetpoint2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownSetpoint2.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip2_setpoint = NumUpDownSetpoint2.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownDeadBand1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownDeadBand1.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip1_Hyst = NumUpDownDeadBand1.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownDeadBand2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownDeadBand2.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip2_Hyst = NumUpDownDeadBand2.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownDelayOn1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownDelayOn1.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip_1_on_delay = NumUpDownDelayOn1.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownDelayOn2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownDelayOn2.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip_2_on_delay = NumUpDownDelayOn2.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownDelayOff1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownDelayOff1.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip_1_off_delay = NumUpDownDelayOff1.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownDelayOff2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownDelayOff2.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip_2_off_delay = NumUpDownDelayOff2.Value
+        End If
+    End Sub
+
+    Private Sub ComboBoxTripAction1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxTripAction1.SelectedIndexChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip_1_action = ComboBoxTripAction1.SelectedIndex
+        End If
+    End Sub
+
+    Private Sub ComboBoxTripAction2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxTripAction2.SelectedIndexChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.trip_2_action = ComboBoxTripAction2.SelectedIndex
+        End If
+    End Sub
+
+    Private Sub NumUpDownErrorSignal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownErrorSignal.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.user_set_fault_signal = NumUpDownErrorSignal.Value
+        End If
+    End Sub
+
+    Private Sub NumericUpDownLowSignal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownLowSignal.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.display_lo_in = NumericUpDownLowSignal.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownHighSignal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownHighSignal.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.display_hi_in = NumUpDownHighSignal.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownLowProcess_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownLowProcess.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.display_lo_scale = NumUpDownLowProcess.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownHighProcess_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownHighProcess.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.display_hi_scale = NumUpDownHighProcess.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownProcessOutLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownProcessOutLow.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.output_lo_range = NumUpDownProcessOutLow.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownProcessOutHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownProcessOutHigh.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.output_hi_range = NumUpDownProcessOutHigh.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownLowSignalOut_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownLowSignalOut.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.user_output_lo = NumUpDownLowSignalOut.Value
+        End If
+    End Sub
+
+    Private Sub NumUpDownHighSignalOut_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDownHighSignalOut.ValueChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.user_output_hi = NumUpDownHighSignalOut.Value
+        End If
+    End Sub
+
+    ' The inverse of ConfigToEditor's resolution mapping: entry 2 is 10, entry 1 is 4, entry 0 is 1.
+    Private Sub ComboBoxSample_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxSample.SelectedIndexChanged
+        If (Not loading) Then
+            ToolStripWarning.Visible = True
+            VALNOTRA1700_CONFIG.resolution = If(ComboBoxSample.SelectedIndex = 2, 10, If(ComboBoxSample.SelectedIndex = 1, 4, 1))
+        End If
+    End Sub
+
     ''' <summary>
     ''' Polls for an attached device. The timer is stopped for the length of the tick, so a slow
     ''' probe or the sleep below cannot start a second tick on top of this one.

@@ -736,6 +736,8 @@ L0:
                     DataInBuffer_To_Cal_Array(CHANNEL_2)
                 End If
             End If
+            ' Channel 2's reply ends the operation, so FACTORY RESET may write again.
+            Active_operation = False
             USB_Busy = False
             Me.Cursor = Cursors.Default
         End If

@@ -2,7 +2,8 @@
 ' members the HID screens call, with one simulated HID device behind them, attached by
 ' SYSAREX_DEVICE = "HID:<PID hex>[:<version>]" (VID 2047; PID 088F, 0866 or 08A1; version 256
 ' single, 257 dual output, 288 the VALNOTRA160M). The device answers the 558-byte messages of ReadComms/WriteComms:
-' 104 read (block 0 live process floats, other blocks what was written there), 123 write block
+' 104 read (block 0 live process floats, other blocks what was written there, block 1 of a new unit
+' its factory configuration), 123 write block
 ' (ack &HFA); 23 output preset, 24 output cal point, 25 input self-cal point (the live input kept
 ' in the calibration block 2), 32 cal date and 33 serial number (kept in the information block 4)
 ' ack with code Or &H80; each reply goes to the host form's OnRead, nine 64-byte reports, CRCs as
@@ -38,14 +39,55 @@ Public Module HIDDLLInterface
         presets.Clear()
         incoming.Clear()
         reports.Clear()
+        ' A new unit holds the configuration (block 1) that its screen's FACTORY RESET writes; text
+        ' padded with spaces.
         If PID = &H866 Then
-            ' Its factory configuration, as the program's 4-20 mA defaults write it: each channel's
-            ' three linearisation segments (inputInt(2)) and 1000 ohm load (outAnaValue(6)).
+            ' VALNOTRA1750: each channel's three segments -55 to 55 (inputLin, inputValue, inputInt),
+            ' model and units, 4-20 mA in and out with 1000 ohm load, channel 2 in dual mode, tag.
             For channel As Integer = 0 To 1
-                BitConverter.GetBytes(3S).CopyTo(Image(channel, 1), 212)
-                BitConverter.GetBytes(1000.0F).CopyTo(Image(channel, 1), 264)
+                Put(channel, 0, -55.0F, -55.0F, 0.0F, 0.0F, 55.0F, 55.0F)
+                Put(channel, 192, -55.0F, 55.0F, -55.0F, 55.0F, CShort(channel + 1), 1S, 3S, 4S, "VALNOTRA1750    PV      ")
+                Put(channel, 240, 4.0F, 20.0F, 0.0F, 0.0F, 4.0F, 20.0F, 1000.0F, 0.0F, 0S, CShort(channel), 1S)
+                Put(channel, 432, ("Channel " & (channel + 1)).PadRight(20))
             Next
+        ElseIf PID = &H88F Then
+            ' VALNOTRA1720: input limits, type K on channel 1, model and units, output 0 to 100,
+            ' channel 2 on input 2, output units none (mathValue(4)), input 2 and 3 limits, blank tag.
+            For channel As Integer = 0 To 1
+                Dim limit As Single = If(channel = 0, 100000.0F, 10000.0F)
+                Put(channel, 0, -10000.0F, -10000.0F, 0.0F, 0.0F, 100.0F, 100.0F, 10000.0F, 10000.0F)
+                Put(channel, 192, -10000.0F, 10000.0F, If(channel = 0, 0.0F, -10000.0F), If(channel = 0, 0.0F, 10000.0F), 0S, 0S, CShort(If(channel = 0, 4, 0)), 0S, "VALNOTRA1720    **      ")
+                Put(channel, 240, 0.0F, 100.0F, 21.5F, 12.0F, 4.0F, 20.0F, 100000.0F, 0.0F, 0S, CShort(channel), CShort(channel))
+                Put(channel, 352, 10.0F)
+                Put(channel, 392, -limit, limit, -limit, limit)
+                Put(channel, 432, Space(20))
+            Next
+        ElseIf PID = &H8A1 AndAlso Version = 288 Then
+            ' VALNOTRA160M: input floats, the link ranges, signals 0-10 V (link 3 4-20 mA) and error
+            ' levels, sources and signals, blank tag and cal date.
+            Put(0, 0, 0.0F, 1.0F, 0.0F, 1.0F)
+            Put(0, 68, 1S)
+            Put(0, 96, 0.0F, 10.0F, 0.0F, 0.0F, 100.0F, 90.0F, 50.0F, 20.0F, 0.0F, 0.0F, 0.0F, 0.0F, 10.0F, 10.0F, 10.0F, 10.0F, 10.5F, 10.5F, 10.5F, 10.5F)
+            Put(0, 176, 0.0F, -30.0F, 0.0F, -30.0F, 50.0F, 70.0F, 50.0F, 70.0F, 0.0F, 0.0F, 4.0F, 0.0F, 10.0F, 10.0F, 20.0F, 10.0F, 10.5F, 10.5F, 21.5F, 10.5F)
+            Put(0, 256, 0S, 0S, 2S, 3S, 0S, 0S, 0S, 0S, 1S, 1S, 2S, 2S, 0S, 0S, 0S, 0S, Space(30))
+        ElseIf PID = &H8A1 Then
+            ' VALNOTRA160: input floats and RH correction points, the channel ranges, 4-20 mA signals
+            ' and 21.5 mA error levels, sources and signals, blank tag and cal date.
+            Put(0, 0, 0.0F, 1.0F, 0.0F, 1.0F, 50.0F, 25.0F, -1.0F, -1.0F, 11.0F, 11.0F, 50.0F, 50.0F, 75.0F, 75.0F, 101.0F, 101.0F)
+            Put(0, 96, 0.0F, 10.0F, 0.0F, 0.0F, 100.0F, 90.0F, 50.0F, 20.0F, 4.0F, 4.0F, 4.0F, 4.0F, 20.0F, 20.0F, 20.0F, 20.0F, 21.5F, 21.5F, 21.5F, 21.5F)
+            Put(0, 176, 0.0F, -30.0F, 0.0F, -25.0F, 50.0F, 70.0F, 100.0F, 75.0F, 4.0F, 4.0F, 4.0F, 4.0F, 20.0F, 20.0F, 20.0F, 20.0F, 21.5F, 21.5F, 21.5F, 21.5F)
+            Put(0, 256, 0S, 0S, 2S, 3S, 0S, 0S, 0S, 0S, 1S, 1S, 1S, 1S, 0S, 0S, 0S, 0S, Space(30))
         End If
+    End Sub
+
+    ''' <summary>Lays values (Single: 4 bytes, Short: 2, String: its characters) one after another into
+    ''' the configuration block of channel from offset.</summary>
+    Private Sub Put(ByVal channel As Integer, ByVal offset As Integer, ByVal ParamArray values() As Object)
+        For Each v As Object In values
+            Dim bytes() As Byte = If(TypeOf v Is String, Text.Encoding.ASCII.GetBytes(CStr(v)), If(TypeOf v Is Short, BitConverter.GetBytes(CShort(v)), BitConverter.GetBytes(CSng(v))))
+            bytes.CopyTo(Image(channel, 1), offset)
+            offset += bytes.Length
+        Next
     End Sub
 
     ''' <summary>The output preset the device drives on channel (0 or 1), NaN when none was set.</summary>

@@ -28,7 +28,7 @@ Partial Public Module SimDevice
         Serial = If(parts(0) = "" Or parts(0) = "HID", Nothing, parts(0))
         SwapDisplayMemory(previous)
         Model = If(parts.Length > 1 AndAlso Serial IsNot Nothing, Val(parts(1)), 0)
-        If Serial = "MODCON" Then ModbusFactory()
+        If Serial = "MODCON" OrElse Is1700() Then ModbusFactory()
     End Sub
 
     Public Function Crc16(ByVal b() As Byte, ByVal start As Integer, ByVal count As Integer) As Integer

@@ -92,7 +92,8 @@ Public Class HidModbusTests
         Return boxes.Length > 0 AndAlso Enumerable.Range(0, boxes.Length).All(Function(i) boxes(i).Text.Trim() = text & (i + 1))
     End Function
 
-    ''' <summary>Write sends the editor's tag of each channel to the device; Read brings back what the device holds.</summary>
+    ''' <summary>Write sends the editor's tag of each channel to the device; Read brings back what the device holds.
+    ''' From the freshly attached device no range dialog comes up.</summary>
     <Theory>
     <MemberData(NameOf(HidScreenNames))>
     Public Sub Hid_screen_writes_its_configuration_and_reads_it_back(ByVal screen As String)
@@ -104,6 +105,7 @@ Public Class HidModbusTests
                                 Mark(form, "")
                                 Click(form, s(4))
                                 Assert.True(StartTests.Pump(Function() Marked(form, "TAG ")), String.Join(",", Tags(form).Select(Function(t) t.Text)))
+                                Assert.DoesNotContain(StartTests.Closed, Function(c) c.Contains("same value"))
                             End Sub)
     End Sub
 
@@ -121,6 +123,7 @@ Public Class HidModbusTests
                                 StartTests.FileAnswer = file
                                 Click(form, load)
                                 Assert.True(Marked(form, "FILE "), String.Join(",", Tags(form).Select(Function(t) t.Text)))
+                                Assert.DoesNotContain(StartTests.Closed, Function(c) c.Contains("same value"))
                             End Sub)
     End Sub
 
@@ -296,27 +299,42 @@ Public Class HidModbusTests
         End Try
     End Sub
 
+    ''' <summary>The first Read shows a new unit's factory set; an edited tag, set point and units written to the
+    ''' device come back on Read after the editor was changed.</summary>
     <Theory>
     <InlineData("VALNOTRA1700")>
     <InlineData("DIN_UNIV")>
     <InlineData("KOS1700")>
     Public Sub VALNOTRA1700_writes_its_configuration_and_reads_it_back(ByVal device As String)
         On1700(Sub(form)
+                   form.TextBoxTag.Text = "OLD"
+                   form.ToolStripButtonRead.PerformClick()
+                   Assert.Equal("", form.TextBoxTag.Text.Trim())
+                   Assert.Equal(-200D, form.NumericUpDownLowSignal.Value)
                    form.ComboBoxInputUnits.SelectedIndex = 1
+                   form.TextBoxTag.Text = "DIN-1700-X"
+                   form.NumUpDownSetpoint1.Value = 125
                    form.ToolStripButtonWrite.PerformClick()
                    form.ComboBoxInputUnits.SelectedIndex = 0
+                   form.TextBoxTag.Text = ""
+                   form.NumUpDownSetpoint1.Value = 0
                    form.ToolStripButtonRead.PerformClick()
                    Assert.Equal(1, form.ComboBoxInputUnits.SelectedIndex)
+                   Assert.Equal("DIN-1700-X", form.TextBoxTag.Text.Trim())
+                   Assert.Equal(125D, form.NumUpDownSetpoint1.Value)
                    Assert.Equal(device, stuff.dserial)
+                   Assert.DoesNotContain(StartTests.Closed, Function(c) c.Contains("did not work"))
                End Sub, device)
     End Sub
 
-    ''' <summary>File save and load, then M+ and M: each brings back the units saved after they were changed.</summary>
+    ''' <summary>After the first Read, file save and load, then M+ and M: each brings back the units saved after
+    ''' they were changed.</summary>
     <Fact>
     Public Sub VALNOTRA1700_saves_to_a_file_and_to_quick_memory()
         Dim file As String = "/tmp/hidmod_VALNOTRA1700.xml"
         IO.File.Delete(file)
         On1700(Sub(form)
+                   form.ToolStripButtonRead.PerformClick()
                    For Each pair In {(form.ToolStripButtonFileSave, form.ToolStripButtonFileLoad), (form.ToolStripButtonWorkingSave, form.ToolStripButtonWorkingLoad)}
                        form.ComboBoxInputUnits.SelectedIndex = 2
                        StartTests.FileAnswer = file
