@@ -459,10 +459,12 @@ Public Class HidModbusTests
     End Sub
 
     ''' <summary>VALNOTRA1720 Advanced reads the configuration switch first: when it differs from the position
-    ''' the screen knows, No stops the read (the editor is not filled); Yes reads on.</summary>
+    ''' the screen knows (none: the device was not read on connecting), No stops the read (the editor is not
+    ''' filled); Yes reads on.</summary>
     <Fact>
     Public Sub VALNOTRA1720A_reads_only_after_the_switch_position_is_confirmed()
         HIDDLLInterface.Attach("HID:088F")
+        StartTests.Reply = DialogResult.No
         Try
             OnScreen("VALNOTRA1720AdvancedToolStripMenuItem", "VALNOTRA1720A", Sub(f)
                                                       Dim form As VALNOTRA1720A = CType(f, VALNOTRA1720A)
