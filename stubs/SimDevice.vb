@@ -29,6 +29,7 @@ Partial Public Module SimDevice
         SwapDisplayMemory(previous)
         Model = If(parts.Length > 1 AndAlso Serial IsNot Nothing, Val(parts(1)), 0)
         If Serial = "MODCON" Then ModbusFactory()
+        If Serial IsNot Nothing Then DinFactory()
     End Sub
 
     Public Function Crc16(ByVal b() As Byte, ByVal start As Integer, ByVal count As Integer) As Integer

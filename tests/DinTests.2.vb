@@ -243,8 +243,6 @@ Partial Public Class DinTests
     <Theory>
     <MemberData(NameOf(SelfCalScreens))>
     Public Sub Self_calibration_point_is_taken_by_the_unit(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal prepare As String, ByVal button As String, ByVal shown As String)
-        Array.Clear(SimDevice.Memory, &H1040, 64)
-        Array.Clear(SimDevice.Memory, &HE400, 64)
         OnCalibration(menu, screen, device,
                       Sub(f)
                           If prepare <> "" Then Member(Of Button)(f, prepare).PerformClick()
@@ -379,7 +377,6 @@ Partial Public Class DinTests
     Public Sub Sensor_type_sends_its_lin_table(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal prepare As String, ByVal combo As String, ByVal index As Integer, ByVal table As String)
         Dim lin = XDocument.Load(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "SysaRex/USB Speed Link Data/USB_Link/Lin", table))
         Dim process = lin.Descendants("PROCESS").First()
-        Array.Clear(SimDevice.Memory, &HE0C8, 8)
         OnDin(menu, screen, device,
               Sub(f)
                   If prepare <> "" Then Member(Of Button)(f, prepare).PerformClick()
@@ -390,6 +387,32 @@ Partial Public Class DinTests
               End Sub)
         Assert.Equal(Val(process.Element("LOW_LIMIT").Value), BitConverter.ToSingle(SimDevice.Memory, &HE0C8), 2)
         Assert.Equal(Val(process.Element("HIGH_LIMIT").Value), BitConverter.ToSingle(SimDevice.Memory, &HE0CC), 2)
+    End Sub
+
+    ''' <summary>A unit freshly attached holds its factory configuration: the first Read shows it without an error,
+    ''' and Write or File Save then works on it.</summary>
+    <Theory>
+    <InlineData("VALNOTRA1600B", "VALNOTRA1600B", "DIN_BRG", "SensorModel", "Model ?", "ToolStripButtonWrite")>
+    <InlineData("TemperatureConditionerToolStripMenuItem", "VALNOTRA1600T", "DIN_UNI", "UpDownOutHigh", "1000", "ToolStripButtonWrite")>
+    <InlineData("VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2", "SetPointA", "50", "ToolStripButtonFileSave")>
+    <InlineData("VALNOTRA1636_2", "VALNOTRA1636", "LOOPTRIP", "SetPointA", "50", "ToolStripButtonWrite")>
+    <InlineData("VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "HighRange", "100", "ToolStripButtonWrite")>
+    <InlineData("VALNOTRA1610", "VALNOTRA1610", "VALNOTRA1610", "HighRange", "100", "ToolStripButtonWrite")>
+    <InlineData("VALNOTRA1630_2", "VALNOTRA1630", "VALNOTRA1630", "SetPointA", "100", "ToolStripButtonFileSave")>
+    Public Sub First_read_of_a_new_unit_shows_its_factory_configuration(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal control As String, ByVal factory As String, ByVal job As String)
+        Dim file As String = "/tmp/dinnew_" & screen & ".xml"
+        IO.File.Delete(file)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  Member(Of ToolStripButton)(f, "ToolStripButtonRead").PerformClick()
+                  Dim shown As String = Member(Of Control)(f, control).Text
+                  If IsNumeric(factory) Then Assert.Equal(Val(factory), Val(shown)) Else Assert.Equal(factory, shown.Trim())
+                  StartTests.FileAnswer = file
+                  Member(Of ToolStripButton)(f, job).PerformClick()
+                  StartTests.Pump(Function() False, 300)
+                  Assert.DoesNotContain(StartTests.Closed, Function(c) c.Contains("rror"))
+              End Sub)
+        If job = "ToolStripButtonFileSave" Then Assert.True(IO.File.Exists(file))
     End Sub
 
     ''' <summary>Each name Quick Connect routes to the 1610, 1620 and 1630 screens is found by that screen.</summary>

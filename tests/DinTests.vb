@@ -115,13 +115,12 @@ Partial Public Class DinTests
         Return frqMode.Keys.Select(Function(k) New Object() {k})
     End Function
 
-    ''' <summary>OnDin with the DIN_FRQ unit set to the screen's mode, with two inputs measuring (no preset).</summary>
+    ''' <summary>OnDin with the DIN_FRQ unit as it leaves the factory, set to the screen's mode.</summary>
     Private Shared Sub OnFrq(ByVal name As String, ByVal act As Action(Of Form))
-        SimDevice.Memory(&HE000) = 0
-        SimDevice.Memory(&HE000 + 1) = frqMode(name)
-        SimDevice.Memory(&HE000 + 10) = 0
-        SimDevice.Memory(&HE000 + 20) = 0
-        OnDin(name, act)
+        OnDin(name, Sub(s)
+                        SimDevice.Memory(&HE000 + 1) = frqMode(name)
+                        act(s)
+                    End Sub)
     End Sub
 
     ''' <summary>Clicks a button as a user does, its tab page brought to the front first.</summary>
