@@ -30,6 +30,7 @@ Partial Public Module SimDevice
         SwapDisplayMemory(previous)
         AttachLoop(parts)
         If Serial = "MODCON" OrElse Is1700() Then ModbusFactory()
+        If Serial IsNot Nothing Then DinFactory()
     End Sub
 
     Public Function Crc16(ByVal b() As Byte, ByVal start As Integer, ByVal count As Integer) As Integer
