@@ -111,10 +111,13 @@ Partial Public Module SimDevice
             Case Else
                 Dim c() As Byte = u.Blocks(1)
                 c(1) = 1 : c(3) = CByte(Model) : PutFloat(c, 12, 100)
-                If {16, 26, 71}.Contains(Model) Then
-                    ' As the screens' DefaultToEditor (VALNOTRA206P, 206TC, 203W): relay actions 1, 0 to 100
-                    ' (1000 on the thermocouple 26); cal: 0/50 mV, 4/20 mA out, 100/300 ohm, 0/20 mA in.
+                If {16, 26, 71, 13, 23, 33}.Contains(Model) Then
+                    ' As the screens' DefaultToEditor (VALNOTRA206P, 206TC, 203W, 1603P, 1603TC, 1603I): relay
+                    ' actions 1, 0 to 100 (1000 on the thermocouple 26); the 1603 trips at 100, deadband 0.1,
+                    ' the 1603I units 3, 4 to 20 mA, trips at 12 mA; cal: 0/50 mV, 4/20 mA out, 100/300 ohm, 0/20 mA in.
                     c(5) = 1 : c(6) = 1 : PutFloat(c, 12, If(Model = 26, 1000, 100))
+                    If {13, 23}.Contains(Model) Then PutFloats(c, {100, 0.1F, 100, 0.1F}, 24)
+                    If Model = 33 Then c(2) = 3 : PutFloats(c, {4, 20, 0, 0, 12, 0.1F, 12, 0.1F}, 8)
                     PutFloats(u.Blocks(0), {0, 50, 4, 20, 100, 300, 0, 20}, 2)
                 End If
         End Select

@@ -399,6 +399,9 @@ Partial Public Class DinTests
     <InlineData("VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P", "HighRange", "100", "ToolStripButtonWrite")>
     <InlineData("VALNOTRA1610", "VALNOTRA1610", "VALNOTRA1610", "HighRange", "100", "ToolStripButtonWrite")>
     <InlineData("VALNOTRA1630_2", "VALNOTRA1630", "VALNOTRA1630", "SetPointA", "100", "ToolStripButtonFileSave")>
+    <InlineData("VALNOTRA1603I", "VALNOTRA1603I", "USBCON:33", "LowRange", "4", "ToolStripButtonWrite")>
+    <InlineData("VALNOTRA1603P", "VALNOTRA1603P", "USBCON:13", "HighRange", "100", "ToolStripButtonFileSave")>
+    <InlineData("VALNOTRA1603TC", "VALNOTRA1603TC", "USBCON:23", "HighRange", "100", "ToolStripButtonWrite")>
     Public Sub First_read_of_a_new_unit_shows_its_factory_configuration(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal control As String, ByVal factory As String, ByVal job As String)
         Dim file As String = "/tmp/dinnew_" & screen & ".xml"
         IO.File.Delete(file)
