@@ -32,7 +32,8 @@ Public Class CommsTests
 
     <Fact>
     Public Sub Smart_display_config_round_trip_and_process()
-        SimDevice.Attach("PRESS_IND1")
+        ' A unit of its own (the second number), so that the display screens find PRESS_IND1 as it left the factory.
+        SimDevice.Attach("PRESS_IND1:9")
         With Smart_Display_comms.DM600_config
             ReDim .fp(47), .config_input_float(3), .config_input_byte(3), .floats(15), .int(15), .display_message_float(6),
                   .display_message(10), .display_alert(7), .display_temperature_on(7), .display_messageA_on(7), .display_messageB_on(7),
