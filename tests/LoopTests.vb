@@ -287,30 +287,13 @@ Public Class LoopTests
                 New Object() {"VALNOTRA162DP", "VALNOTRA162DP", "USBCON:164", rh}}
     End Function
 
-    ''' <summary>The output the device gives now (channel 1 of a humidity probe), as a meter on it reads.</summary>
-    Private Shared Function Output(ByVal device As String) As Double
-        Dim code As Integer = CInt(device.Split(":"c)(1))
-        If {19, 24, 190, 230}.Contains(code) Then
-            Dim p As USB_FTDI.PROCESS_BLOCK
-            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
-            Return p.PROCESS_DATA(4)
-        ElseIf code >= 161 AndAlso code <= 164 Then
-            Dim h As stuff.READ_VALNOTRA160_PROCESS
-            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_PROCESS("USBCON", h))
-            Return h.ch1_mA_out
-        End If
-        Dim d As USB_FTDI.READ_PROCESS
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_PROCESS("USBCON", d))
-        Return d.ma_out
-    End Function
-
     <Theory>
     <MemberData(NameOf(TrimScreens))>
     Public Sub Output_trim_point_is_kept_by_the_device(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal names() As String)
         OnCalibration(menu, screen, device,
                       Sub(f)
                           Click(f, names(0))
-                          Dim measured As String = Format(Output(device), "0.000")
+                          Dim measured As String = Format(LoopTests.Measured(device, True), "0.000")
                           Member(Of TextBox)(f, names(1)).Text = measured
                           Click(f, names(2))
                           Click(f, names(3))
@@ -332,21 +315,22 @@ Public Class LoopTests
     End Function
 
     ''' <summary>The input the device measures now: the signal of a TTx200, the electrical value of a VALNOTRA2XX, the
-    ''' PT100 ohms of a humidity probe.</summary>
-    Private Shared Function Measured(ByVal device As String) As Double
+    ''' PT100 ohms of a humidity probe; with output, the output it gives now (channel 1 of a humidity probe), as a meter
+    ''' on it reads.</summary>
+    Private Shared Function Measured(ByVal device As String, Optional ByVal output As Boolean = False) As Double
         Dim code As Integer = CInt(device.Split(":"c)(1))
         If {19, 24, 190, 230}.Contains(code) Then
             Dim p As USB_FTDI.PROCESS_BLOCK
             Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
-            Return p.PROCESS_DATA(1)
+            Return p.PROCESS_DATA(If(output, 4, 1))
         ElseIf code >= 161 AndAlso code <= 164 Then
             Dim h As stuff.READ_VALNOTRA160_PROCESS
             Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_PROCESS("USBCON", h))
-            Return h.PT100_Ohms
+            Return If(output, h.ch1_mA_out, h.PT100_Ohms)
         End If
         Dim d As USB_FTDI.READ_PROCESS
         Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_PROCESS("USBCON", d))
-        Return d.elec_value
+        Return If(output, d.ma_out, d.elec_value)
     End Function
 
     <Theory>
