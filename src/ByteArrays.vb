@@ -52,21 +52,21 @@ ErrC:
     MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     Return Nothing
 End Function
-Function TransferByteArray2FourByteLong(ByVal StartP As Integer, ByRef bArray() As Byte, ByVal MSB_First As Boolean) As Integer
+Function TransferByteArray2FourByteLong(ByVal StartP As Integer, ByRef bArray() As Byte, ByVal MSB_First As Boolean) As Long
     On Error GoTo ErrC
     Dim Value As Integer = 0
-    Dim tmp_value As Integer = 0
+    Dim tmp_value As Long = 0
 
     If Not MSB_First Then
         tmp_value = bArray(StartP)
         tmp_value = tmp_value + (bArray(StartP + 1) * 256)
         tmp_value = tmp_value + (bArray(StartP + 2) * 65536)
-        tmp_value = tmp_value + (bArray(StartP + 3) * 16777216)
+        tmp_value = tmp_value + (bArray(StartP + 3) * 16777216L)
     Else
         tmp_value = bArray(StartP + 3)
         tmp_value = tmp_value + (bArray(StartP + 2) * 256)
         tmp_value = tmp_value + (bArray(StartP + 1) * 65536)
-        tmp_value = tmp_value + (bArray(StartP) * 16777216)
+        tmp_value = tmp_value + (bArray(StartP) * 16777216L)
     End If
     Return (tmp_value)
     Exit Function
@@ -173,7 +173,7 @@ Sub LoadHexString2ByteArray(ByRef nString As String, ByVal StrLen As Integer, By
     Dim c As Integer
     nString = Left(nString + StrDup(StrLen, " "), StrLen)
     c = 1
-    For i = StartP To StartP + (StrLen - 1)
+    For i = StartP To StartP + (StrLen \ 2 - 1)
         bArray(i) = Val("&H" & Mid(nString, c, 2))
         c = c + 2
     Next
@@ -296,7 +296,9 @@ Function TransfertwoByteInterger2ByteArray(ByRef value As Integer, ByVal i As Sh
     bArray(i + 1) = tmp / &H100
     Exit Function
 ErrC:
-    bArray(0) = 0 : bArray(1) = 0
+    On Error GoTo -1
+    On Error Resume Next
+    bArray(i) = 0 : bArray(i + 1) = 0
 End Function
 #End Region
 End Module
