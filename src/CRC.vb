@@ -54,7 +54,7 @@ ErrL:
         bArray(i) = tmp / &H100
         Exit Sub
 ErrC:
-        bArray(0) = 0 : bArray(1) = 0
+        USB_LOOP.RaiseError(Err.Number, Err.Description, "Transfer two byte integer", "")
     End Sub
 
     ''' <summary>
