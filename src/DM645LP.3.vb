@@ -184,12 +184,12 @@ Partial Public Class DM645LP
         Module1.DeviceData.config_float_11 = CDec(BitConverter.ToSingle(data_buffer, 130))
         Module1.DeviceData.config_float_12 = CDec(BitConverter.ToSingle(data_buffer, 134))
         Module1.DeviceData.config_float_13 = CDec(BitConverter.ToSingle(data_buffer, 138))
-        Dim string_bytes(6) As Byte
-        For i = 0 To 6
+        Dim string_bytes(5) As Byte
+        For i = 0 To 5
             string_bytes(i) = data_buffer(i + 142)
         Next
         Module1.DeviceData.config_string_1 = Encoding.Default.GetString(string_bytes)
-        For i = 0 To 6
+        For i = 0 To 5
             string_bytes(i) = data_buffer(i + 148)
         Next
         Module1.DeviceData.config_string_2 = Encoding.Default.GetString(string_bytes)
@@ -330,20 +330,18 @@ Partial Public Class DM645LP
                         Next
                         Module1.t = 0
                         update_data()
-                        ' Only model 50 is treated as this form's device. The lines after the If
-                        ' run whatever the model is.
+                        ' Only model 50 is treated as this form's device. Reassembly restarts
+                        ' after the If whatever the model is.
                         If Module1.DeviceData.model = 50 Then
                             update_form_data()
+                            write_config_to_read_editor()
                             open_form()
+                            ' TAG_DATA_READ goes to 1 only after a full record has been unpacked and
+                            ' shown.
+                            Module1.TAG_DATA_READ = 1
                         Else
                             MessageBox.Show("Wrong device - please close this form  and select applicable form for your device")
                         End If
-                        update_form_data()
-                        write_config_to_read_editor()
-                        open_form()
-                        ' TAG_DATA_READ goes to 1 only after a full record has been unpacked and
-                        ' shown.
-                        Module1.TAG_DATA_READ = 1
                         Module1.new_tag = 0
                     Else
                         Module1.new_tag = 0
