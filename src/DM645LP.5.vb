@@ -14,7 +14,7 @@ Partial Public Class DM645LP
         ' ReDim without Preserve gives a fresh zeroed buffer, so any byte not set below goes out
         ' as zero. Each field is placed at an absolute offset, so moving one field does not shift
         ' the others.
-        ReDim data_buffer(200)
+        ReDim data_buffer(206)
         ' This runs first so that DeviceData holds the editor's values before they are packed.
         Call write_editor_to_config()
 
@@ -48,8 +48,8 @@ Partial Public Class DM645LP
         data_buffer(72) = DeviceData.config_byte_15 'sensor specific byte
         TransfertwoByteInterger2ByteArray(DeviceData.config_int_0, 73, data_buffer) 'Sensor constant (dmm rang of sensor)
         TransfertwoByteInterger2ByteArray(DeviceData.config_int_1, 75, data_buffer) 'used obn analogue option
-        TransfertwoByteInterger2ByteArray(DeviceData.config_int_2, 76, data_buffer)
-        TransfertwoByteInterger2ByteArray(DeviceData.config_int_3, 77, data_buffer) 'sensor specific integer
+        TransfertwoByteInterger2ByteArray(DeviceData.config_int_2, 77, data_buffer)
+        TransfertwoByteInterger2ByteArray(DeviceData.config_int_3, 79, data_buffer) 'sensor specific integer
         TransfertwoByteInterger2ByteArray(DeviceData.config_int_4, 81, data_buffer)
         TransfertwoByteInterger2ByteArray(DeviceData.config_int_5, 83, data_buffer)
         TransfertwoByteInterger2ByteArray(DeviceData.config_int_6, 85, data_buffer) 'sensor specific integer
@@ -324,7 +324,12 @@ Partial Public Class DM645LP
 
 
 
-                        serialPort1 = My.Computer.Ports.OpenSerialPort(my_port_no, 115200) 'added 22-4-2019
+                        Try
+                            serialPort1 = My.Computer.Ports.OpenSerialPort(my_port_no, 115200) 'added 22-4-2019
+                        Catch ex As UnauthorizedAccessException
+                            ' serialPort1 keeps the closed port it had, so the next tick tries again.
+                        Catch ex As IOException
+                        End Try
                         ' comm_port_connected is set only once the port has really opened, so a
                         ' failed open is retried on the next tick.
                         If serialPort1.IsOpen Then
@@ -343,8 +348,8 @@ Partial Public Class DM645LP
 
             Next
         Catch err As ManagementException
-            ' Only WMI errors are caught here; an exception from opening the port leaves this
-            ' handler.
+            ' Only WMI errors are caught here; errors from opening the port are handled where
+            ' the port is opened.
             MessageBox.Show("An error occurred while querying for WMI data: " & err.Message)
         End Try
         ' Closing happens only when the reader was connected and is now missing. If it was never
