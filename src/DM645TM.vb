@@ -294,8 +294,8 @@ Public Class DM645TM
         DeviceData.config_float_13 = BitConverter.ToSingle(data_buffer, 138)
 
 
-        Dim my_nfc_char_array_1(6) As Byte
-        For i = 0 To 6
+        Dim my_nfc_char_array_1(5) As Byte
+        For i = 0 To 5
 
 
 
@@ -304,7 +304,7 @@ Public Class DM645TM
 
         Next
         DeviceData.config_string_1 = System.Text.Encoding.Default.GetString(my_nfc_char_array_1)
-        For i = 0 To 6
+        For i = 0 To 5
 
 
             my_nfc_char_array_1(i) = data_buffer(148 + i)
@@ -610,6 +610,7 @@ Public Class DM645TM
                                 Next
                                 t = 0
                                 update_manifeast()
+                                butReadDeviceInformation()
 
                                 TAG_DATA_READ = 1
                                 new_tag = 0
@@ -1465,36 +1466,6 @@ Public Class DM645TM
             lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 1) + "°C (" + FormatNumber(CDbl(smart_display_tag_manifest.min_PV_range) * 1.8 + 32, 1) + " °F) @ " + time_tens + " on " + time_units
         End If
 
-        If smart_display_tag_manifest.model = 8 Or smart_display_tag_manifest.model = 4 Then
-            If smart_display_tag_manifest.battery = 5 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 5) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            ElseIf smart_display_tag_manifest.battery = 4 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 4) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            ElseIf smart_display_tag_manifest.battery = 3 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 3) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            ElseIf smart_display_tag_manifest.battery = 2 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 2) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            Else
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            End If
-        ElseIf smart_display_tag_manifest.model = 5 Or smart_display_tag_manifest.model = 7 Then
-            If smart_display_tag_manifest.battery = 5 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 5) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            ElseIf smart_display_tag_manifest.battery = 4 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 4) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            ElseIf smart_display_tag_manifest.battery = 3 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 3) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            ElseIf smart_display_tag_manifest.battery = 2 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 2) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            Else
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + " " + unit_string + " @ " + time_tens + " on " + time_units
-            End If
-        ElseIf smart_display_tag_manifest.model = 6 Then
-            lblDeviceMaxReading.Text = ""
-        Else
-            lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + "°C (" + FormatNumber(CDbl(smart_display_tag_manifest.max_PV_range) * 1.8 + 32, 1) + " °F) @ " + time_tens + " on " + time_units
-        End If
-
 
         If smart_display_tag_manifest.max_log_time.hours > 9 Then
 
@@ -1545,7 +1516,37 @@ Public Class DM645TM
 
 
         time_tens = CStr(hour_tens + ":" + minute_tens + ":" + second_tens)
-        time_units = CStr(day_tens + "/" + month_tens + "/" + CStr(smart_display_tag_manifest.min_log_time.year))
+        time_units = CStr(day_tens + "/" + month_tens + "/" + CStr(smart_display_tag_manifest.max_log_time.year))
+
+        If smart_display_tag_manifest.model = 8 Or smart_display_tag_manifest.model = 4 Then
+            If smart_display_tag_manifest.battery = 5 Then
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 5) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            ElseIf smart_display_tag_manifest.battery = 4 Then
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 4) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            ElseIf smart_display_tag_manifest.battery = 3 Then
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 3) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            ElseIf smart_display_tag_manifest.battery = 2 Then
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 2) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            Else
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            End If
+        ElseIf smart_display_tag_manifest.model = 5 Or smart_display_tag_manifest.model = 7 Then
+            If smart_display_tag_manifest.battery = 5 Then
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 5) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            ElseIf smart_display_tag_manifest.battery = 4 Then
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 4) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            ElseIf smart_display_tag_manifest.battery = 3 Then
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 3) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            ElseIf smart_display_tag_manifest.battery = 2 Then
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 2) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            Else
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + " " + unit_string + " @ " + time_tens + " on " + time_units
+            End If
+        ElseIf smart_display_tag_manifest.model = 6 Then
+            lblDeviceMaxReading.Text = ""
+        Else
+            lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + "°C (" + FormatNumber(CDbl(smart_display_tag_manifest.max_PV_range) * 1.8 + 32, 1) + " °F) @ " + time_tens + " on " + time_units
+        End If
 
         If smart_display_tag_manifest.delayed_start = 0 Then
 
