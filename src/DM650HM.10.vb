@@ -207,11 +207,13 @@ Partial Public Class DM650HM
             Next
             DM650HM_data.Close()
         End Using
+        Cursor = Cursors.Default
     End Sub
 
     Private Sub ClearLogData_Click(sender As Object, e As System.EventArgs) Handles ClearLogData.Click
         Dim FT_STATUS As FT_ERRORS
         ' The timer is stopped while the command runs and re-enabled on the way out.
+        On Error GoTo ClearLogError
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
         FT_STATUS = Command_CLR_DM600_log(dserial, 0)
