@@ -20,23 +20,27 @@ Partial Public Class DM650HM
         ' The read fills smart_display_tag_manifest so that fields not edited here go back to the
         ' unit with the values just read.
         EI = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If EI <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Sending Configuration")
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
         smart_display_tag_manifest.Tag_No = ReadTag.Text
         smart_display_tag_manifest.web_address = ReadWebAddress.Text
 
         EI = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
 
-        ' Only the write result is checked. The result of the earlier read is overwritten.
+        ' The read result was checked above. EI now holds the write result.
         If EI <> FT_ERRORS.FT_OK Then
             MsgBox("Error Sending Configuration")
         End If
         Cursor = Cursors.Default
         Exit Sub
-' Resume Next continues with the statement after the one that raised the error, so the remaining
-' steps still run after the message is shown.
+' After the message is shown the handler leaves the sub, so the remaining steps do not run.
 ErrHandler:
         MsgBox("Error Sending Configuration")
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ReadTagButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadTagButton.Click
@@ -55,8 +59,9 @@ ErrHandler:
         ReadWebAddress.Text = smart_display_tag_manifest.web_address
         Cursor = Cursors.Default
         Exit Sub
-' A run-time error here only restores the cursor and shows no message.
+' A run-time error here shows a message and restores the cursor.
 ErrHandler:
+        MsgBox("Error reading calibration")
         Cursor = Cursors.Default
     End Sub
     Private Sub SetPassKeyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPassKeyButton.Click
@@ -69,11 +74,20 @@ ErrHandler:
         ' The manifest is read first so that smart_display_tag_manifest holds the unit's current
         ' tag and web address. Only ID is overwritten before the write.
         EI = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If EI <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+            Timer1.Enabled = True
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' The ID is built as text: a leading "1" and then the four password values. With digits 0,
         ' 0, 4, 5 this gives "10045", which is stored as 10045. Without the leading "1", "0045"
         ' would become 45 and the leading zeros would be lost.
         smart_display_tag_manifest.ID = 1 & NumericUpDownPassword1.Value & NumericUpDownPassword2.Value & NumericUpDownPassword3.Value & NumericUpDownPassword4.Value
         EI = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If EI <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+        End If
         Timer1.Enabled = True
         Cursor = Cursors.Default
         Exit Sub
@@ -95,9 +109,9 @@ ErrHandler:
             Cursor = Cursors.Default
             Exit Sub
         End If
-        ' An ID above 19999 cannot have the "1" plus four digits form written by
+        ' An ID above 19999 or below 10000 cannot have the "1" plus four digits form written by
         ' SetPassKeyButton_Click, so it is reported as a read error.
-        If smart_display_tag_manifest.ID > 19999 Then
+        If smart_display_tag_manifest.ID > 19999 Or smart_display_tag_manifest.ID < 10000 Then
             MsgBox("Error Reading ID")
             Timer1.Enabled = True
             Cursor = Cursors.Default
