@@ -232,12 +232,21 @@ Lend:
         Dim res As stuff.FT_ERRORS
         ' The manifest is read back first, and only latitude and longitude are changed before the
         ' whole manifest is written. Its other fields therefore go back as the device last
-        ' reported them. The read result is overwritten unchecked.
+        ' reported them. Nothing is written unless the read returns FT_OK.
         res = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If res <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' The textbox text is stored as typed, with no range or numeric parsing.
         smart_display_tag_manifest.latitude = TextBoxLatitude.Text
         smart_display_tag_manifest.longitude = TextBoxLongitude.Text
         res = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If res <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+        End If
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
@@ -246,9 +255,8 @@ slend:
         MsgBox("Error Setting Location")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that raised the error, after the
-        ' message has been shown.
-        Resume Next
+        ' After the message has been shown, the sub exits without writing anything further.
+        Exit Sub
     End Sub
 
     Private Sub LinkLabelLongLatSite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelLongLatSite.LinkClicked
