@@ -140,8 +140,8 @@ Partial Public Class DM650HM
         smart_display_tag_manifest.no_logs = 0
         smart_display_tag_manifest.spare_int = 0
         smart_display_tag_manifest.password_byte_0 = 0
+        smart_display_tag_manifest.password_byte_1 = 0
         smart_display_tag_manifest.password_byte_2 = 0
-        smart_display_tag_manifest.password_byte_3 = 0
         smart_display_tag_manifest.password_byte_3 = 0
         smart_display_tag_manifest.start_time = Nothing
         smart_display_tag_manifest.log_time_now = Nothing
@@ -226,7 +226,7 @@ Partial Public Class DM650HM
             ToolStripWarning.Visible = True
             ToolStripWarning.Text = "NO DEVICE CONNECTED"
             dserial = "NO_DEVICE"
-            ToolStripWarning.Visible = False
+            ToolStripWarning.Visible = True
             ToolStripButtonWrite.Enabled = False
             ToolStripButtonWrite.Visible = True
             ToolStripButtonRead.Enabled = False
@@ -315,6 +315,10 @@ HandleED1:
 
         Dim ftstat As FT_ERRORS
         ftstat = Command_READ_SMART_DISPLAY_PROCESS(dserial, 0)
+        If ftstat <> FT_OK Then
+            clear_process_data()
+            GoTo HandleED1
+        End If
 
         ' DATA(0) is shown as relative humidity, DATA(1) as temperature, DATA(3) as dew point and
         ' DATA(6) as relay state. All values arrive in °C.
