@@ -135,7 +135,7 @@ error1:
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
 
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not (readicon)
     End Sub
@@ -264,7 +264,6 @@ error1:
         ' edits.
         write_editor_into_DM600_config()
 
-        Save_DM600_Xml(False, Customise.DM650_MODEL)
         smart_display_tag_manifest.Tag_No = ReadTag.Text
         smart_display_tag_manifest.web_address = ReadWebAddress.Text
         smart_display_tag_manifest.password_byte_0 = NumericUpDownPassword1.Value
@@ -273,6 +272,7 @@ error1:
         smart_display_tag_manifest.password_byte_3 = NumericUpDownPassword4.Value
         smart_display_tag_manifest.latitude = TextBoxLatitude.Text
         smart_display_tag_manifest.longitude = TextBoxLongitude.Text
+        Save_DM600_Xml(False, Customise.DM650_MODEL)
 
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = True
