@@ -723,6 +723,8 @@ Partial Public Class DM650HM
 
 Save_Error:
 
+        If xmltextwriter IsNot Nothing Then xmltextwriter.Close()
+
         ' The user sees only this message, and the cause of the error is not reported.
         MessageBox.Show("Save did not work")
 
