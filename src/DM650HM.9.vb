@@ -383,6 +383,7 @@ Partial Public Class DM650HM
         loading = True
 
         DM600_config.floats(7) = HighBand_A.Value
+        DM600_config.floats(6) = LowBand_A.Value
         ' Clears the loading flag that SortBands_A leaves set, so later edits are handled again.
         loading = False
         ToolStripWarning.Visible = True
@@ -475,26 +476,26 @@ Partial Public Class DM650HM
         End If
 
         ' numbers
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
             Return
         End If
 
         ' uppercase alpha characters
-        If Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        If Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
             Return
         End If
 
         ' lowercase alpha characters
-        If Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        If Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
             Return
         End If
 
 
         'valid non alpha numeric characters allowed
-        If Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        If Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
 
             Return
@@ -546,8 +547,8 @@ Partial Public Class DM650HM
     ''' closed around every block.
     ''' </summary>
     Private Function Command_READ_DM650_LOG_DATA(ByVal dSerial As String, ByVal device_address As Byte, ByVal memory_address As Integer, ByVal No_logs As Integer) As FT_ERRORS
-        ' Any runtime error jumps to Error_clean_up, which closes the port and returns the enum's
-        ' default value of 0 rather than a status from the reads.
+        ' Any runtime error jumps to Error_clean_up, which closes the port and returns
+        ' FT_IO_ERROR.
         On Error GoTo Error_clean_up
         Dim block As Integer
         'Registers: Variable representing web control’s register values
@@ -592,10 +593,10 @@ Partial Public Class DM650HM
                         Else
 
 
-                            ' The loop carries on after a failed block, and the next block
-                            ' overwrites ftStatus. So the value returned is the status of the last
-                            ' block only.
+                            ' The loop stops at a failed block, so its status is the value
+                            ' returned.
                             ftStatus = FT_ERRORS.FT_IO_ERROR
+                            Exit For
 
 
                         End If
@@ -612,6 +613,7 @@ Partial Public Class DM650HM
 
 Error_clean_up:
         Smart_Display_comms.Close_Port_smart_display()
+        Return FT_ERRORS.FT_IO_ERROR
     End Function
 
 
