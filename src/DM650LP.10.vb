@@ -195,8 +195,13 @@ Partial Public Class DM650LP
 
         Me.Cursor = Cursors.WaitCursor
         ' The manifest is read first, so the write carries the other fields as last read and
-        ' changes only the tag and contact. Only the write's status decides the message.
+        ' changes only the tag and contact. A failed read stops before the write.
         ft_error = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If ft_error <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Sending Configuration")
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         smart_display_tag_manifest.Tag_No = Tag_No.Text
         smart_display_tag_manifest.web_address = Contact.Text
         ft_error = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
@@ -327,8 +332,17 @@ fail:
         ' Read first, so the write keeps the other manifest fields as last read and changes only
         ' the ID.
         ft_error = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If ft_error <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         smart_display_tag_manifest.ID = "1" & NumericUpDownPassword1.Value & NumericUpDownPassword2.Value & NumericUpDownPassword3.Value & NumericUpDownPassword4.Value
         ft_error = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If ft_error <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+        End If
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
