@@ -409,7 +409,7 @@ Partial Public Class DM650LP
 #End Region
 
     ''' <summary>
-    ''' Any run-time error jumps to closeport, which only restores the cursor and shows no message.
+    ''' Any run-time error jumps to closeport, which restores the cursor and shows an error message.
     ''' </summary>
     Private Sub ButtonGetCoordianates_Click(sender As Object, e As EventArgs) Handles ButtonGetCoordianates.Click
         Dim ftStatus As FT_ERRORS
@@ -427,6 +427,7 @@ Partial Public Class DM650LP
         Me.Cursor = Cursors.Default
         Exit Sub
 closeport:
+        MsgBox("Error reading calibration")
         Me.Cursor = Cursors.Default
         Exit Sub
     End Sub
@@ -458,10 +459,22 @@ closeport:
         ' The manifest is read again first so smart_display_tag_manifest holds the display's
         ' current values and only latitude and longitude are changed before it is written back.
         ftStatus = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If ftStatus <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         smart_display_tag_manifest.latitude = TextBoxLatitude.Text
         smart_display_tag_manifest.longitude = TextBoxLongitude.Text
 
         ftStatus = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If ftStatus <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -469,10 +482,9 @@ closeport:
         MsgBox("Error Setting Location")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next goes back to the statement after the one that failed, so the later steps,
-        ' including the write, still run after this message, and a second error shows the message
-        ' again.
-        Resume Next
+        ' Exit Sub ends the handler after this message, so the later steps, including the write,
+        ' do not run.
+        Exit Sub
     End Sub
 
     Private Sub LinkLabelLongLatSite_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelLongLatSite.LinkClicked
@@ -497,9 +509,10 @@ closeport:
         ' loading stays True while the limits and values change, so the ValueChanged and
         ' SelectedIndexChanged handlers skip their work until the end.
         loading = True
-        ' int(14) = 0 makes intTempDecPlace -1, which SortRangedValues shows with N0, while
-        ' InputRangedValuesFromSensor gives those controls one decimal place.
+        ' int(14) = 0 makes intTempDecPlace 1, matching the one decimal place that
+        ' InputRangedValuesFromSensor gives those controls.
         intTempDecPlace = DM600_config.int(14) - 1
+        If DM600_config.int(14) = 0 Then intTempDecPlace = 1
         If DM600_config.int(14) = 0 Then
             min_display_value = -9900
             max_display_value = 9900
