@@ -120,8 +120,8 @@ Partial Public Class DM650LP
 
 
         smart_display_tag_manifest.password_byte_0 = 0
+        smart_display_tag_manifest.password_byte_1 = 0
         smart_display_tag_manifest.password_byte_2 = 0
-        smart_display_tag_manifest.password_byte_3 = 0
         smart_display_tag_manifest.password_byte_3 = 0
 
         smart_display_tag_manifest.start_time = Nothing
@@ -326,7 +326,6 @@ program_error:
                 Display_PV.Text = Format(DM600_PROCESS_DATA.DATA(3), "###0.0")
             End If
 
-            Display_PV.Text = Format(DM600_PROCESS_DATA.DATA(3), "###0.000")
             If DM600_PROCESS_DATA.DATA(7) = 0 Then
                 Relay.Text = "Off"
             Else
