@@ -37,13 +37,12 @@ Partial Public Class DM650LP
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
-' Resume Next carries on at the statement after the one that failed, so a failure at the first
-' text box still lets the second one be filled.
+' The handler reports the failure and leaves, so neither text box is filled after a failure.
 err:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 #End Region
     ''' <summary>
@@ -109,6 +108,7 @@ err:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         ' This pause sits between the config write and the self-cal command and runs on the UI
@@ -130,13 +130,13 @@ err:
         Me.Cursor = Cursors.Default
         Exit Sub
 
-' Resume Next continues after the failing statement, so a failure before the self-cal can still
-' lead to the wait and the self-cal command.
+' The handler reports the failure and leaves, so a failure before the self-cal does not lead to
+' the wait or the self-cal command.
 err:
         MsgBox("0mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     ''' <summary>
     ''' Same sequence as the 0 mV handler but ends with the 50 mV self-calibration command.
@@ -163,6 +163,7 @@ err:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         Sleep(10000)
@@ -262,7 +263,7 @@ err:
             ' selects index 2 and 0 selects index 0.
             If Smart_Display_comms.DM600_config.int(12) And 4 Then
                 ComboBoxNullDigits.SelectedIndex = 1
-            ElseIf Smart_Display_comms.DM600_config.int(12) And 3 Then
+            ElseIf Smart_Display_comms.DM600_config.int(12) And 2 Then
                 ComboBoxNullDigits.SelectedIndex = 2
             ElseIf Smart_Display_comms.DM600_config.int(12) And 1 Then
                 ComboBoxNullDigits.SelectedIndex = 3
