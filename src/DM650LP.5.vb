@@ -230,7 +230,7 @@ Partial Public Class DM650LP
 
         For profile_write_counter As Byte = 8 To 42 Step 2
             DM600_config.fp(profile_write_counter) = 4
-            DM600_config.fp(profile_write_counter) = 0
+            DM600_config.fp(profile_write_counter + 1) = 0
         Next
 
 
@@ -560,7 +560,7 @@ a:      MsgBox("Clear Max Min did not work")
         Timer1.Enabled = 1
 
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
