@@ -565,6 +565,7 @@ Partial Public Class DM650LP
         Exit Sub
 
 Save_error:
+        If xmlWriter IsNot Nothing Then xmlWriter.Close()
         MessageBox.Show("Save did not work")
         Exit Sub
     End Sub
