@@ -275,6 +275,7 @@ error_catch:
         ' This one message covers every failure, including a file in the wrong format, not only an
         ' empty slot.
         MessageBox.Show("Read failed, memory may be empty")
+        If xml_reader IsNot Nothing Then xml_reader.Close()
     End Sub
 
 #End Region
