@@ -271,9 +271,10 @@ Partial Public Class DM650PM
         If Not loading Then
             SortBands_A(2)
             loading = True
-            ' SortBands_A leaves loading set to True, and this False clears it. The band value
-            ' stored is the one after sorting.
+            ' SortBands_A leaves loading set to True, and this False clears it. Both band values
+            ' stored are the ones after sorting.
             DM600_config.floats(7) = HighBand.Value
+            DM600_config.floats(6) = LowBand.Value
             loading = False
             ToolStripWarning.Visible = True
         End If
@@ -292,9 +293,10 @@ Partial Public Class DM650PM
         If Not loading Then
             SortBands_A(2)
             loading = True
-            ' SortBands_A leaves loading set to True, and this False clears it. The band value
-            ' stored is the one after sorting.
+            ' SortBands_A leaves loading set to True, and this False clears it. Both band values
+            ' stored are the ones after sorting.
             DM600_config.floats(6) = LowBand.Value
+            DM600_config.floats(7) = HighBand.Value
             loading = False
             ToolStripWarning.Visible = True
         End If
@@ -345,13 +347,13 @@ Partial Public Class DM650PM
     Private Sub RelayA_title_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Relay_title.KeyPress
 
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -395,12 +397,11 @@ Partial Public Class DM650PM
         Dim FTDI_return As stuff.FT_ERRORS
         Dim Address_val(0 To 3) As Int64
         ' Each log takes 15 bytes and each block read is 240 bytes, so 16 logs fit in a block. The
-        ' "/" gives a Double, and the conversion to Int64 rounds rather than truncates. For
-        ' example, 32 logs gives 480 / 240 + 1 = 3, and the loop below then runs m = 0 to 3, which
-        ' is four blocks.
-        Dim No_logs_count As Int64 = ((No_logs * 15) / 240) + 1
+        ' count is rounded up to whole blocks. For example, 32 logs gives (480 + 239) \ 240 = 2,
+        ' and the loop below then runs m = 0 to 1, which is two blocks.
+        Dim No_logs_count As Int64 = ((No_logs * 15) + 239) \ 240
 
-        For m = 0 To No_logs_count
+        For m = 0 To No_logs_count - 1
             ' The port is opened and closed around every block, so a failed block does not leave
             ' the port open for the next one.
             ftStatus = Open_Port_For_smart_display_Communications(dSerial)
@@ -427,17 +428,17 @@ Partial Public Class DM650PM
                 End If
             End If
             Close_Port_smart_display()
+            If ftStatus <> FT_ERRORS.FT_OK Then Exit For
         Next
         Close_Port_smart_display()
-        ' Only the status of the last block is returned, because ftStatus is overwritten on every
-        ' pass.
+        ' The loop stops at the first failed block, so a failure of any block is returned.
         Return (ftStatus)
 
 ErrorHandler:
 
         Close_Port_smart_display()
 
-        Return Command_READ_DM730_LOG_DATA
+        Return FT_ERRORS.FT_IO_ERROR
 
     End Function
 
