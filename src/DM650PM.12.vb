@@ -392,13 +392,14 @@ Partial Public Class DM650PM
                     PanelCorrect.Visible = False
                     DM600_config.int(9) = 0
                 End If
+                ToolStripWarning.Visible = True
             Else
                 System.Windows.Forms.MessageBox.Show("No device connected or device has not been read")
+                loading = True
                 UserCorrection.Checked = False
+                loading = False
             End If
         End If
-
-        ToolStripWarning.Visible = True
 
     End Sub
 
@@ -489,11 +490,11 @@ Partial Public Class DM650PM
         TX_min_BAR_five_percent = TX_min_BAR - five_percent
         TX_max_BAR_five_percent = TX_max_BAR + five_percent
 
-        ' Value is set before the limits. NumericUpDown clamps Value into the new
-        ' Minimum..Maximum, so it stays 0 only if the extended range includes 0.
-        PresetValue.Value = 0
+        ' The limits are set first. Value is then 0 clamped into the new
+        ' Minimum..Maximum, so it is 0 only if the extended range includes 0.
         PresetValue.Maximum = TX_max_BAR_five_percent
         PresetValue.Minimum = TX_min_BAR_five_percent
+        PresetValue.Value = Math.Min(Math.Max(0D, PresetValue.Minimum), PresetValue.Maximum)
 
     End Sub
 
