@@ -231,8 +231,7 @@ Partial Public Class DM650PM
         Dim status As FT_ERRORS
         status = Command_READ_SMART_DISPLAY_PROCESS(dserial, 0)
 
-        ' If the read fails, the labels keep their old values and the sample offered below is the
-        ' last DATA(1) already held.
+        ' If the read fails, the error is reported and no sample is offered.
         If status = FT_ERRORS.FT_OK Then
             ' set pressure on screen and temperature on screen
             PressureCount.Text = Format$(DM600_PROCESS_DATA.DATA(0), "###0.0")
@@ -254,6 +253,11 @@ Partial Public Class DM650PM
                 Relay.Text = "On"
             End If
 
+        Else
+            MsgBox("Error reading process data")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
         End If
         ' complete update readings displayed
 
@@ -271,7 +275,7 @@ Partial Public Class DM650PM
 
         nextRowIdx = Grid_Row + 1
 
-        If nextRowIdx > Grid.ColumnCount Then nextRowIdx = Grid.ColumnCount
+        If nextRowIdx > Grid.RowCount - 1 Then nextRowIdx = Grid.RowCount - 1
 
         If Grid_Column = 0 Then
             Question1 = "Do you want to accept sample ?"
@@ -293,6 +297,9 @@ Partial Public Class DM650PM
         Exit Sub
 
 Error_in_communication:
+        MsgBox("Error in communication")
+        ActiveSamplePanel.Visible = False
+        Me.Cursor = Cursors.Default
         Timer1.Enabled = True
     End Sub
 
@@ -484,6 +491,7 @@ Error_in_communication:
         If result = DialogResult.No Then Return
         If result = DialogResult.Yes Then
 
+            On Error GoTo Error_in_communication
             Timer1.Enabled = False
             Me.Cursor = Cursors.WaitCursor
 
@@ -551,12 +559,21 @@ Error_in_communication:
         ' The read first fills the rest of smart_display_tag_manifest from the device, so that
         ' only ID changes before the write.
         status = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If status <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         ' The leading "1" keeps leading zero digits. Digits 0, 0, 4 and 2 give "10042", not 42.
         ' ReadID_Click strips this 1 again.
         smart_display_tag_manifest.ID = "1" & NumericUpDownPassword1.Value & NumericUpDownPassword2.Value & NumericUpDownPassword3.Value & NumericUpDownPassword4.Value
 
         status = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If status <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+        End If
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
@@ -567,8 +584,8 @@ Error_in_communication:
         MsgBox("Error Setting Passkey")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next carries on with the statement after the one that failed.
-        Resume Next
+        ' Nothing after the failed statement runs, so no write follows a failed read.
+        Exit Sub
 
     End Sub
 #End Region
@@ -590,8 +607,8 @@ Error_in_communication:
             Exit Sub
         End If
 
-        ' A valid ID is "1" followed by four digits, so no value above 19999 is accepted.
-        If smart_display_tag_manifest.ID > 19999 Then
+        ' A valid ID is "1" followed by four digits, so no value outside 10000 to 19999 is accepted.
+        If smart_display_tag_manifest.ID > 19999 Or smart_display_tag_manifest.ID < 10000 Then
             MsgBox("Error Reading ID")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -600,9 +617,7 @@ Error_in_communication:
         End If
 
         ' Characters 1 to 4 are the passkey digits; character 0 is the leading 1. For example,
-        ' 11234 fills the boxes with 1, 2, 3 and 4. An ID shorter than five characters makes
-        ' Substring throw. Control then jumps to the handler with no message, and some boxes may
-        ' already be set.
+        ' 11234 fills the boxes with 1, 2, 3 and 4. The range check above ensures five characters.
         NumericUpDownPassword1.Value = smart_display_tag_manifest.ID.ToString.Substring(1, 1)
         NumericUpDownPassword2.Value = smart_display_tag_manifest.ID.ToString.Substring(2, 1)
         NumericUpDownPassword3.Value = smart_display_tag_manifest.ID.ToString.Substring(3, 1)
