@@ -11,8 +11,8 @@ Partial Public Class DM650PM
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
 
-        ' Any runtime error in the read or the formatting jumps to L0, which only restores the
-        ' timer and cursor. No message is shown, and a label already set keeps its new text.
+        ' Any runtime error in the read or the formatting jumps to L0, which shows a message and
+        ' restores the timer and cursor. A label already set keeps its new text.
         On Error GoTo L0
         Dim retCode As FT_ERRORS
         Dim tempstring As String
@@ -129,6 +129,7 @@ Partial Public Class DM650PM
         Cursor = Cursors.Default
         Exit Sub
 L0:
+        MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Cursor = Cursors.Default
     End Sub
@@ -393,6 +394,11 @@ L0:
         ' The manifest is read first, and only Tag_No and web_address are replaced before it is
         ' written back whole.
         retCode = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If retCode <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Sending Configuration")
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         smart_display_tag_manifest.Tag_No = Tag_No.Text ' set the Tag Number
         smart_display_tag_manifest.web_address = Contact.Text ' set the Contact Number
@@ -406,12 +412,11 @@ L0:
 
         Cursor = Cursors.Default
         Exit Sub
-' Resume Next continues with the statement after the one that failed, so the steps after a failed
-' call still run.
+' After a failed call the message is shown and the steps after it do not run.
 L0:
         MsgBox("Error Sending Configuration")
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ComboBoxMsgA0_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMsgA0.SelectedIndexChanged
