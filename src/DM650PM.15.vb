@@ -368,8 +368,8 @@ Partial Public Class DM650PM
     Private Sub ButtonGetCoordianates_Click(sender As Object, e As EventArgs) Handles ButtonGetCoordianates.Click
         Me.Cursor = Cursors.WaitCursor
 
-        ' Any runtime error, including a failed read, goes to err. That path only restores the
-        ' cursor and shows no message.
+        ' Any runtime error, including a failed read, goes to err. That path restores the
+        ' cursor and shows a message.
         On Error GoTo err
         Dim FT_res As FT_ERRORS
 
@@ -390,6 +390,7 @@ Partial Public Class DM650PM
         Exit Sub
 err:
         Me.Cursor = Cursors.Default
+        MsgBox("Error reading calibration")
 
     End Sub
 
@@ -432,6 +433,13 @@ err:
 
         FT_res = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
 
+        If FT_res <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
+
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
@@ -443,7 +451,7 @@ err:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub LinkLabelLongLatSite_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelLongLatSite.LinkClicked
