@@ -256,10 +256,10 @@ Partial Public Class DM650PM
                 'warn any data will be wiped
                 YesNo = (MsgBox("Present X - Y data will be lost, do you wish to proceed?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?"))
 
-                ' 7 is the No result of MsgBox. The unit list goes back to entry 0 and no table
+                ' 7 is the No result of MsgBox. The box is ticked again and no table
                 ' data is cleared.
                 If YesNo = 7 Then 'No 
-                    cboSelectUnits.SelectedIndex = 0 'user selects new unit from list and ends up in scale_ranges
+                    SetX_Y.Checked = True
                     loading = False
                     Exit Sub
                 Else
@@ -570,6 +570,7 @@ error1:
 
         Exit Sub
 reader_error1:
+        If xmlReader IsNot Nothing Then xmlReader.Close()
 
         MessageBox.Show("Read failed, memory may be empty")
 
