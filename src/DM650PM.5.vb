@@ -12,8 +12,9 @@ Partial Public Class DM650PM
             Exit Sub
         End If
 
-        ' The close is always cancelled, so this form is hidden rather than disposed and the same
+        ' A close by the user is cancelled, so this form is hidden rather than disposed and the same
         ' instance can be shown again later.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Polling stops before the port closes so no later timer tick works on a closed port.
         Timer1.Enabled = False
