@@ -242,8 +242,8 @@ Partial Public Class DM650PM
         smart_display_tag_manifest.spare_int = 0
 
         smart_display_tag_manifest.password_byte_0 = 0
+        smart_display_tag_manifest.password_byte_1 = 0
         smart_display_tag_manifest.password_byte_2 = 0
-        smart_display_tag_manifest.password_byte_3 = 0
         smart_display_tag_manifest.password_byte_3 = 0
 
         smart_display_tag_manifest.start_time = Nothing
@@ -490,8 +490,8 @@ L0:
 
     ''' <summary>
     ''' Writes configuration, then display correction, stopping at the first failure and closing the
-    ''' port. True reaches the caller only through the runtime-error handler at L0, which sends
-    ''' Write and Factory Reset to their error message.
+    ''' port. True reaches the caller on any failure, including the runtime-error handler at L0,
+    ''' which sends Write and Factory Reset to their error message.
     ''' </summary>
     Private Function config_to_device() As Boolean
         Dim result As FT_ERRORS
@@ -501,7 +501,7 @@ L0:
         If result <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             Close_Port()
             Exit Function
         End If
@@ -510,7 +510,7 @@ L0:
         If result <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             Close_Port()
             Exit Function
         End If
@@ -702,9 +702,8 @@ L0:
         MsgBox("0mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that raised the error, so later
-        ' steps still run after this message.
-        Resume Next
+        ' The handler ends the routine here, so later steps do not run after this message.
+        Exit Sub
     End Sub
 
 End Class
