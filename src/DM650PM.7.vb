@@ -32,6 +32,7 @@ Partial Public Class DM650PM
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Cursor = Cursors.Default
+            Exit Sub
         End If
 
         ' This blocks the UI thread for 10 seconds between the config write and the self-cal
@@ -326,14 +327,16 @@ not_completed:
 
         cboDecimalPlaces.SelectedIndex = DM600_config.int(10)
         DisplayRange.ForeColor = Color.Blue
+        scale_min_PV = DM600_config.floats(2)
+        scale_max_PV = DM600_config.floats(3)
+        pressure_units_string = DM600_config.title.TrimEnd(Nothing)
 
         ' The decimal place count sets the display limits. Each step trades one integer digit for
         ' one decimal, from ±999999 at 0 places down to ±9.99999 at 5 places. Any index other than
         ' 0 to 4 is treated as 5 places.
         If DM600_config.int(10) = 0 Then
-            ' scale_min_PV, scale_max_PV and pressure_units_string still hold their earlier values
-            ' at this point. They are reloaded from floats(2), floats(3) and title further down,
-            ' so this range text reflects the state from before this load.
+            ' scale_min_PV, scale_max_PV and pressure_units_string have been loaded from floats(2),
+            ' floats(3) and title just above, so this range text reflects this load.
             If scale_max_PV > 999999 Or scale_min_PV > 999999 Or scale_min_PV < -999999 Or scale_max_PV < -999999 Then
                 DisplayRange.Text = "Range too large"
                 DisplayRange.ForeColor = Color.Red
@@ -432,11 +435,11 @@ not_completed:
             TripAlert.Checked = False
         End If
 
-        ' Bit 2 takes priority. If it is clear, either of bits 0 and 1 gives index 2. Index 0 is
+        ' Bit 2 takes priority. If it is clear, bit 1 gives index 2 and bit 0 gives index 3. Index 0 is
         ' used only when all three bits are clear.
         If (DM600_config.int(12) And 4) <> 0 Then
             ComboBoxNullDigits.SelectedIndex = 1
-        ElseIf (DM600_config.int(12) And 3) <> 0 Then
+        ElseIf (DM600_config.int(12) And 2) <> 0 Then
             ComboBoxNullDigits.SelectedIndex = 2
         ElseIf (DM600_config.int(12) And 1) <> 0 Then
             ComboBoxNullDigits.SelectedIndex = 3
