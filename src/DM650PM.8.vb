@@ -249,10 +249,10 @@ Partial Public Class DM650PM
         DM600_config.fp(7) = 1.05
 
 
-        ' Zeros the even slots 8 to 42; fp(44) and fp(47) are not set by this routine.
+        ' Zeros slots 8 to 43; fp(44) and fp(47) are not set by this routine.
         For Counter = 8 To 42 Step 2
             DM600_config.fp(Counter) = 0
-            DM600_config.fp(Counter) = 0
+            DM600_config.fp(Counter + 1) = 0
         Next
 
         DM600_config.fp(45) = 1.00
