@@ -313,6 +313,7 @@ Partial Public Class DM650RT
     End Sub
 
     Private Sub Preset_mA_value_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim ft_error As FT_ERRORS
         If loading = False Then
             loading = True
             loading = False
@@ -320,9 +321,18 @@ Partial Public Class DM650RT
             Me.Cursor = Cursors.WaitCursor
             ' The preset is written to the device at once, not held back until the other settings
             ' are sent.
-            Command_WRITE_DM6x0PM_FLOAT(dserial, 0, 53544, DM600_config.floats(15))
+            On Error GoTo L1
+            ft_error = Command_WRITE_DM6x0PM_FLOAT(dserial, 0, 53544, DM600_config.floats(15))
+            If ft_error <> FT_OK Then
+                MsgBox("Error Sending Configuration")
+            End If
             Me.Cursor = Cursors.Default
         End If
+        Exit Sub
+L1:
+        MsgBox("Error Sending Configuration")
+        Me.Cursor = Cursors.Default
+        On Error Resume Next
     End Sub
     ''' <summary>
     ''' Applies the decimal-place setting like set_display_range, but loads the controls from the
@@ -612,6 +622,9 @@ L1:
         End With
 
         ft_error = Command_WRITE_SMART_DISPLAY_PASSKEY(dserial, 1)
+        If ft_error <> FT_OK Then
+            MsgBox("Error Setting Passkey")
+        End If
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
