@@ -26,17 +26,16 @@ Partial Public Class DM650RT
             Cursor = Cursors.Default
             Exit Sub
         End If
-        ' Larger values are reported as a read failure rather than shown.
-        If smart_display_tag_manifest.ID > 19999 Then
+        ' Values outside 10000 to 19999 are reported as a read failure rather than shown.
+        If smart_display_tag_manifest.ID > 19999 OrElse smart_display_tag_manifest.ID < 10000 Then
             MsgBox("Error Reading ID")
             Timer1.Enabled = True
             Cursor = Cursors.Default
             Exit Sub
         End If
-        ' ID is at most 19999 here, so its text is up to five characters. The first character is
+        ' ID is 10000 to 19999 here, so its text is five characters. The first character is
         ' skipped and characters 1 to 4 fill the four boxes, e.g. 12345 gives 2, 3, 4, 5. An ID
-        ' shorter than five characters makes Substring raise, which jumps to ER after only some
-        ' boxes are set.
+        ' shorter than five characters is rejected above.
         NumericUpDownPassword1.Value = CType(smart_display_tag_manifest.ID.ToString.Substring(1, 1), Decimal)
         NumericUpDownPassword2.Value = CType(smart_display_tag_manifest.ID.ToString.Substring(2, 1), Decimal)
         NumericUpDownPassword3.Value = CType(smart_display_tag_manifest.ID.ToString.Substring(3, 1), Decimal)
@@ -71,6 +70,7 @@ ER:
         Cursor = Cursors.Default
         Exit Sub
 ER:
+        MsgBox("Error reading calibration")
         Cursor = Cursors.Default
     End Sub
     Sub CheckForAdvanced()
