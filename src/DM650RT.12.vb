@@ -145,7 +145,7 @@ band_aid:
         Timer1.Enabled = False : Me.Cursor = Cursors.WaitCursor
         ' The 100 ms pause comes after Timer1 is stopped and before the command is sent.
         Sleep(100)
-        If (Not Loading) Then DM600_config.int(2) = 1
+        If (Not Loading) Then DM600_config.int(2) = 0
         ' Signal 0 is sent here for mA, while Set_10V_cal sends 1.
         cmd_status = Command_SMART_DISPLAY_SET_SIGNAL(dserial, 0, 1)
 
