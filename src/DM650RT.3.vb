@@ -18,12 +18,15 @@ Partial Public Class DM650RT
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled, so the form is hidden rather than disposed and the same
+    ''' Closing is cancelled, except on application exit, Windows shutdown or task manager close,
+    ''' so the form is hidden rather than disposed and the same
     ''' instance can be shown again later. While a connection wizard is open, the close is refused
     ''' and nothing is stopped.
     ''' </summary>
     Private Sub DM650VI_RT_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim openConnectionWizards = Application.OpenForms.OfType(Of DM650ConnectionWizard)().Any()
+
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.ApplicationExitCall OrElse e.CloseReason = CloseReason.TaskManagerClosing Then Exit Sub
 
         If openConnectionWizards = True Then
             MessageBox.Show("Please close connection diagram before exiting")
@@ -131,7 +134,7 @@ Partial Public Class DM650RT
         smart_display_tag_manifest.password_byte_0 = Nothing
         smart_display_tag_manifest.password_byte_2 = Nothing
 
-        smart_display_tag_manifest.password_byte_3 = Nothing
+        smart_display_tag_manifest.password_byte_1 = Nothing
         smart_display_tag_manifest.password_byte_3 = Nothing
         smart_display_tag_manifest.start_time = Nothing
         smart_display_tag_manifest.log_time_now = Nothing
@@ -232,7 +235,7 @@ Partial Public Class DM650RT
             ToolStripWarning.Visible = True
             ToolStripWarning.Text = "NO DEVICE CONNECTED"
             dserial = "NO_DEVICE"
-            ToolStripWarning.Visible = False
+            ToolStripWarning.Visible = True
             Me.ToolStripButtonWrite.Enabled = False
             Me.ToolStripButtonWrite.Visible = True
             Me.ToolStripButtonRead.Enabled = False
