@@ -115,12 +115,12 @@ instru:
         If state <> FT_ERRORS.FT_OK Then
             On Error GoTo ErrorHandler
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             Close_Port()
             Exit Function
         End If
         Exit Function
-' Only a runtime error reaches this label, and it is the one path that sets the result to True. A
+' Only a runtime error reaches this label. It and a failed write set the result to True. A
 ' successful write leaves the result at its default False. ButtonFactoryReset treats True as
 ' failure.
 ErrorHandler:
@@ -153,7 +153,7 @@ ErrorHandler:
         ' The load button stays red after a working save, because its hover handlers only swap
         ' between Black and Blue.
         Me.Cursor = Cursors.WaitCursor
-        write_DM650RT_config_to_editor()
+        write_editor_into_DM650RT_config()
         '
         Save_DM650RT_Xml(True, DM650LP_MODEL)
         'save editor as xml file
@@ -309,6 +309,7 @@ anyerror:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Me.Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
         ' The self-calibration command is sent only after this wait.
         Sleep(10000)
@@ -331,9 +332,8 @@ ErrorHandler2:
         MsgBox("0mV  Cal did not work")
         Me.Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that raised the error, so the
-        ' remaining steps of this routine can still run after the message.
-        Resume Next
+        ' The routine ends here, so no later step runs after the message.
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -363,6 +363,7 @@ ErrorHandler2:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Me.Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
         Sleep(10000)
         state = Command_SELF_CAL_VALNOTRA16xx_50mV(dserial)
@@ -383,9 +384,8 @@ ErrorHandler2:
         MsgBox("50mV  Cal did not work")
         Me.Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' As in ButtonCal0mV_Click, execution continues at the statement after the one that
-        ' failed.
-        Resume Next
+        ' As in ButtonCal0mV_Click, the routine ends after the message.
+        Exit Sub
     End Sub
     Private Sub Help_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Help.Click
         MessageBox.Show("For additional help please refer to suppliers web site for the latest issue data sheet and user manual. Web site address is printed on the product label.")
@@ -433,7 +433,7 @@ ErrorHandler2:
             ' stops Timer3 and puts back upload36.
             Me.ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            Me.ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            Me.ToolStripButtonRead.Image = My.Resources.upload36
         End If
         '
         readicon = readicon = False
