@@ -360,11 +360,20 @@ L0:
         ' smart_display_tag_manifest is sent back by the write with only latitude and longitude
         ' replaced.
         ftStatus = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If ftStatus <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' CDec parses with the current culture's decimal separator and raises on text it cannot
         ' read, such as an empty box or "1.2.3", which jumps to L0.
         smart_display_tag_manifest.latitude = CDec(TextBoxLatitude.Text)
         smart_display_tag_manifest.longitude = CDec(TextBoxLongitude.Text)
         ftStatus = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If ftStatus <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+        End If
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -372,9 +381,9 @@ L0:
         MsgBox("Error Setting Location")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that raised, so the rest of the
-        ' method still runs after this message is shown.
-        Resume Next
+        ' Exit Sub leaves the method here, so nothing after the statement that raised runs once
+        ' this message is shown.
+        Exit Sub
     End Sub
 
     Private Sub LinkLabelViewOnMaps_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelViewOnMaps.LinkClicked
