@@ -161,6 +161,7 @@ Partial Public Class DM650TM
 
                     ' The values in table 5 define the input profile: signal low and high, process
                     ' low and high, then the linearisation bytes.
+                    Smart_Display_comms.DM600_config.title = quick_config.Tables(5).Rows(index).Item("TAG")
                     Smart_Display_comms.DM600_config.title = quick_config.Tables(5).Rows(index).Item("PROFILE_TITLE")
                     Smart_Display_comms.DM600_config.units = quick_config.Tables(5).Rows(index).Item("PROFILE_UNITS")
 
@@ -177,8 +178,6 @@ Partial Public Class DM650TM
                     Smart_Display_comms.DM600_config.config_input_byte(1) = quick_config.Tables(5).Rows(index).Item("PROFILE_LIN_ORDER")
                     Smart_Display_comms.DM600_config.config_input_byte(2) = quick_config.Tables(5).Rows(index).Item("PROFILE_LIN_SEGMENTS")
                     Smart_Display_comms.DM600_config.config_input_byte(3) = quick_config.Tables(5).Rows(index).Item("PROFILE_LIN_INPUT_TYPE")
-
-                    Smart_Display_comms.DM600_config.title = quick_config.Tables(5).Rows(index).Item("TAG")
 
                     ' Columns C1 to C44 fill fp(0) to fp(43), so fp(j - 1) keeps the column number
                     ' one ahead of the array index.
