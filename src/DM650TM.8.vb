@@ -196,6 +196,7 @@ Partial Public Class DM650TM
             Next
             outputFile.Close()
         End Using
+        Me.Cursor = Cursors.Default
 
     End Sub
 
@@ -355,7 +356,9 @@ got_error:     'this catches any coms errors
         ' floats(15) always holds the Celsius value, whichever control was edited.
         DM600_config.floats(15) = updPresetSensorC.Value
         Me.Cursor = Cursors.WaitCursor
+        Command_WRITE_DM6x0PM_FLOAT(dserial, 0, 53544, updPresetSensorC.Value)
         Me.Cursor = Cursors.Default
+        ToolStripWarning.Visible = True
 
     End Sub
 
