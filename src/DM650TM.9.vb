@@ -308,6 +308,11 @@ Err_Handler:
         ' Read before write so that only Tag_No and web_address change and the rest of the
         ' manifest is written back as the device holds it.
         ftstat = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If ftstat <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Sending Configuration")
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         smart_display_tag_manifest.Tag_No = Tag_No.Text
         smart_display_tag_manifest.web_address = Contact.Text
 
@@ -483,12 +488,21 @@ Err_Handler:
         Me.Cursor = Cursors.WaitCursor
 
         ftstat = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If ftstat <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         smart_display_tag_manifest.model = enumSmartDisplayModel.DM650_TM
         ' The ID is written as "1" followed by the four passkey digits, so digits 2, 0, 4, 7 store
         ' 12047. The leading 1 keeps a passkey starting with 0 at five digits. The manifest is
         ' read first so every other field goes back to the device unchanged.
         smart_display_tag_manifest.ID = "1" & NumericUpDownPassword1.Value & NumericUpDownPassword2.Value & NumericUpDownPassword3.Value & NumericUpDownPassword4.Value
         ftstat = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If ftstat <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+        End If
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
