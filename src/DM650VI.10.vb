@@ -444,8 +444,8 @@ Partial Public Class DM650VI
                 PanelSignalSet.Visible = True
                 DM600_config.int(0) = 0
             End If
+            ToolStripWarning.Visible = True
         End If
-        ToolStripWarning.Visible = True
     End Sub
 
 
@@ -514,7 +514,7 @@ Partial Public Class DM650VI
         Me.Cursor = Cursors.WaitCursor
         d2xx.Sleep(100)
 
-        If loading = False Then DM600_config.int(2) = 1 'set to show mA
+        If loading = False Then DM600_config.int(2) = 0 'set to show mA
         ' The second argument is 0 here and 1 in the volts handler.
         answer = Command_SMART_DISPLAY_SET_SIGNAL(dserial, 0, 1)
 
