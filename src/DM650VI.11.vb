@@ -176,6 +176,7 @@ Partial Class DM650VI
         myresponse = MessageBox.Show("Are you sure you wish to clear Max / Min?", "Clear Max / Min", MessageBoxButtons.YesNo)
         If myresponse = DialogResult.No Then Exit Sub 'Cancel
         If myresponse = DialogResult.Yes Then 'Start the receive engine
+            On Error GoTo ERROR_HANDLER
 
             ' Timer1 is stopped for the device exchange and restarted before leaving.
             Timer1.Enabled = False
@@ -214,6 +215,11 @@ ERROR_HANDLER:
         ' The read fills smart_display_tag_manifest with the device's current fields. The write
         ' below then sends them back with only Tag_No and web_address replaced.
         read_return_value = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If read_return_value <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Sending Configuration")
+            Me.Cursor = Windows.Forms.Cursors.Default
+            Exit Sub
+        End If
         smart_display_tag_manifest.Tag_No = Tag_No.Text
         smart_display_tag_manifest.web_address = Contact.Text
 
@@ -274,12 +280,21 @@ ERROR_HANDLER:
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
         Dim read_return_value As FT_ERRORS
         read_return_value = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If read_return_value <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+            Timer1.Enabled = True
+            Me.Cursor = Windows.Forms.Cursors.Default
+            Exit Sub
+        End If
 
         ' A leading "1" is put before the four digits so a leading zero survives the integer, e.g.
         ' digits 0, 0, 1, 2 give 10012, not 12. ReadID_Click strips it again.
         smart_display_tag_manifest.ID = CInt("1" & NumericUpDownPassword1.Value & NumericUpDownPassword2.Value & NumericUpDownPassword3.Value & NumericUpDownPassword4.Value)
 
         read_return_value = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If read_return_value <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+        End If
         Timer1.Enabled = True
 
 
