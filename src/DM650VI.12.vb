@@ -597,10 +597,9 @@ Abort:  MsgBox(" Cal 20V did not work")
             ElseIf ComboBoxNullDigits.SelectedIndex = 3 Then
                 DM600_config.int(12) = 1
             End If
+            ' The warning shows only when the selection changes outside a load.
+            ToolStripWarning.Visible = True
         End If
-        ' This line is outside the loading check, so the warning also shows when the selection
-        ' changes during a load.
-        ToolStripWarning.Visible = True
     End Sub
 
     ''' <summary>
@@ -625,7 +624,7 @@ Abort:  MsgBox(" Cal 20V did not work")
 
     ''' <summary>
     ''' A failed status shows a message and leaves the coordinate boxes unchanged. A runtime error
-    ''' jumps to Not_Open, which only restores the cursor and shows nothing.
+    ''' jumps to Not_Open, which restores the cursor and shows a message.
     ''' </summary>
     Private Sub ButtonGetCoordianates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGetCoordianates.Click
         Cursor = Cursors.WaitCursor
@@ -646,6 +645,7 @@ Abort:  MsgBox(" Cal 20V did not work")
         Exit Sub
 Not_Open:
         Cursor = Cursors.Default
+        MsgBox("Error reading calibration")
     End Sub
 
 End Class
