@@ -36,6 +36,12 @@ Partial Public Class DM650VI
         ' The manifest is read first, then only latitude and longitude are set before the manifest
         ' is written back.
         Dim ftstat = Smart_Display_comms.Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If ftstat <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Cursor = Windows.Forms.Cursors.Default
+            Return
+        End If
         Smart_Display_comms.smart_display_tag_manifest.latitude = CDec(TextBoxLatitude.Text)
         Smart_Display_comms.smart_display_tag_manifest.longitude = CDec(TextBoxLongitude.Text)
         ftstat = Smart_Display_comms.Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
@@ -49,7 +55,7 @@ L0:
         Cursor = Windows.Forms.Cursors.Default
 
 
-        Resume Next
+        Exit Sub
 
 
     End Sub
