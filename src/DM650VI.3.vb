@@ -118,7 +118,7 @@ Partial Public Class DM650VI
         smart_display_tag_manifest.password_byte_0 = Nothing
         smart_display_tag_manifest.password_byte_2 = Nothing
         smart_display_tag_manifest.password_byte_3 = Nothing
-        smart_display_tag_manifest.password_byte_3 = Nothing
+        smart_display_tag_manifest.password_byte_1 = Nothing
         smart_display_tag_manifest.start_time = Nothing
         smart_display_tag_manifest.log_time_now = Nothing
         smart_display_tag_manifest.stop_time = Nothing
@@ -203,7 +203,6 @@ Partial Public Class DM650VI
             ToolStripWarning.Text = "NO DEVICE CONNECTED"
             ' Later read and write commands then target a serial that no device matches.
             dserial = "NO_DEVICE"
-            ToolStripWarning.Visible = False
             ToolStripButtonWrite.Enabled = False
             ToolStripButtonWrite.Visible = True
             ToolStripButtonRead.Enabled = False
