@@ -45,8 +45,6 @@ Partial Public Class DM650VI
                 Display_PV.Text = Format$(DM600_PROCESS_DATA.DATA(3), "###0.0")
             End If
 
-            Display_PV.Text = Format$(DM600_PROCESS_DATA.DATA(3), "###0.000")
-
             ' Zero in DATA(7) shows Off; any non-zero value shows On.
             If DM600_PROCESS_DATA.DATA(7) = 0 Then
                 Relay.Text = "Off"
@@ -415,6 +413,7 @@ EXIT_CLEAN:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         ' This blocks the UI thread for 10 seconds between the config write and the self-cal
@@ -445,9 +444,8 @@ ERROR_CATCH:
         MsgBox("0mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that failed, so the calibration
-        ' steps go on after this message.
-        Resume Next
+        ' The handler ends here, so no further calibration steps run after this message.
+        Exit Sub
 
 
     End Sub
@@ -480,6 +478,7 @@ ERROR_CATCH:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         ' Blocks the UI thread for 10 seconds, as in the 0mV handler.
@@ -508,8 +507,8 @@ ERROR_CATCH:
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Execution continues after the failing statement, as in the 0mV handler.
-        Resume Next
+        ' The handler ends here after the message, as in the 0mV handler.
+        Exit Sub
 
 
     End Sub
@@ -556,7 +555,7 @@ ERROR_CATCH:
         If (readicon) Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
 
         End If
         readicon = Not (readicon)
