@@ -61,7 +61,7 @@ Partial Public Class DM650VI
         TemperatureIcon.SelectedIndex = Smart_Display_comms.DM600_config.int(5)
 
         'this is not a y/n config thing
-        If (Smart_Display_comms.DM600_config.int(12) And 4) Then ComboBoxNullDigits.SelectedIndex = 1 Else If (Smart_Display_comms.DM600_config.int(12) And 3) Then ComboBoxNullDigits.SelectedIndex = 2 Else If (Smart_Display_comms.DM600_config.int(12) And 1) Then ComboBoxNullDigits.SelectedIndex = 3 Else ComboBoxNullDigits.SelectedIndex = 0
+        If (Smart_Display_comms.DM600_config.int(12) And 4) Then ComboBoxNullDigits.SelectedIndex = 1 Else If (Smart_Display_comms.DM600_config.int(12) And 2) Then ComboBoxNullDigits.SelectedIndex = 2 Else If (Smart_Display_comms.DM600_config.int(12) And 1) Then ComboBoxNullDigits.SelectedIndex = 3 Else ComboBoxNullDigits.SelectedIndex = 0
 
         If Smart_Display_comms.DM600_config.int(9) = 1 Then AlertMessageCheckBox.Checked = True Else AlertMessageCheckBox.Checked = False
         CheckForAdvanced()
