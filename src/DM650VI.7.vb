@@ -576,6 +576,7 @@ Partial Public Class DM650VI
       ' Needed so that a successful save does not fall through into the error message below.
       Exit Sub
 err:
+      If writer IsNot Nothing Then writer.Close()
       MessageBox.Show("Save did not work")
    End Sub
 
