@@ -234,6 +234,7 @@ Partial Public Class DM650VI
             ' floats(7) holds the high band, floats(6) the low band, floats(5) the dead band and
             ' floats(4) the set point.
             DM600_config.floats(7) = HighBand.Value
+            DM600_config.floats(6) = LowBand.Value
             ' loading is cleared here, after the band write, so later edits are handled again.
             loading = False
             ToolStripWarning.Visible = True
@@ -252,6 +253,7 @@ Partial Public Class DM650VI
             SortBands_A(2)
             loading = True
             DM600_config.floats(6) = LowBand.Value
+            DM600_config.floats(7) = HighBand.Value
             loading = False
             ToolStripWarning.Visible = True
         End If
@@ -285,13 +287,13 @@ Partial Public Class DM650VI
 
     Private Sub RelayA_title_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Relay_title.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
