@@ -76,11 +76,11 @@ Partial Public Class DM670PM
         TX_min_BAR_five_percent = TX_min_BAR - five_percent
         TX_max_BAR_five_percent = TX_max_BAR + five_percent
 
-        ' The new Value must lie within the old Minimum..Maximum, or NumericUpDown throws. Setting
-        ' the limits afterwards clamps Value, so it stays 0 only if 0 is inside the new range.
-        PresetValue.Value = 0
+        ' Value must lie within Minimum..Maximum, or NumericUpDown throws. The new limits are set
+        ' first, and Value is then 0, or the nearer limit when 0 is outside the new range.
         PresetValue.Maximum = TX_max_BAR_five_percent
         PresetValue.Minimum = TX_min_BAR_five_percent
+        PresetValue.Value = Math.Max(PresetValue.Minimum, Math.Min(PresetValue.Maximum, 0D))
     End Sub
     Private Sub DataGridProfile_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridProfile.CellContentClick
         ToolStripWarning.Visible = True
@@ -256,7 +256,7 @@ Partial Public Class DM670PM
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        ' Any run-time error from here jumps to error1, which only restarts Timer1.
+        ' Any run-time error from here jumps to error1, which restarts Timer1, restores the cursor and reports the error.
         On Error GoTo error1
         Dim ft_error1 As FT_ERRORS = FT_ERRORS.FT_OK
 
@@ -332,8 +332,8 @@ Partial Public Class DM670PM
 
         nextcellcolumn = thispoint.X
         nextcellrow = thispoint.Y + 1
-        If nextcellrow > Grid.ColumnCount Then
-            nextcellrow = Grid.ColumnCount
+        If nextcellrow > Grid.RowCount - 1 Then
+            nextcellrow = Grid.RowCount - 1
 
         End If
         ' Samples are accepted only into the input column (column 0).
@@ -356,6 +356,8 @@ Partial Public Class DM670PM
         Exit Sub
 error1:
         Timer1.Enabled = True
+        Me.Cursor = Cursors.Default
+        MessageBox.Show("Sample failed: " & Err.Description)
     End Sub
     Private Sub cboDecimalPlaces_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDecimalPlaces.SelectedIndexChanged
         Dim i As Byte
