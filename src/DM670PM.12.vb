@@ -172,6 +172,11 @@ Partial Public Class DM670PM
         ' The manifest is read first so that the write sends back the device's current values for
         ' every field except tag and contact.
         status = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If status <> FT_ERRORS.FT_OK Then
+            Interaction.MsgBox("Error Sending Configuration")
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         smart_display_tag_manifest.Tag_No = Tag_No.Text
         smart_display_tag_manifest.web_address = Contact.Text
@@ -216,7 +221,7 @@ error_handler:
         Exit Sub
 
 error_handler:
-
+        Interaction.MsgBox("Error reading calibration")
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -232,6 +237,12 @@ error_handler:
 
         ' The read fills the manifest so that only ID changes in the write that follows.
         status = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If status <> FT_ERRORS.FT_OK Then
+            Interaction.MsgBox("Error Setting Passkey")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         ' The ID is "1" followed by the four digits, for example 3, 0, 7, 2 gives "13072". The
         ' leading 1 keeps a first digit of 0 in its position, so ReadID_Click can take the digits
@@ -239,6 +250,9 @@ error_handler:
         smart_display_tag_manifest.ID = "1" & NumericUpDownPassword1.Value & NumericUpDownPassword2.Value & NumericUpDownPassword3.Value & NumericUpDownPassword4.Value
 
         status = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If status <> FT_ERRORS.FT_OK Then
+            Interaction.MsgBox("Error Setting Passkey")
+        End If
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
@@ -303,6 +317,7 @@ error_handler:
         ' Choosing No leaves the stored maximum and minimum on the device untouched.
         If result = DialogResult.No Then
         ElseIf result = DialogResult.Yes Then
+            On Error GoTo error_handler
             Timer1.Enabled = False
             Me.Cursor = Cursors.WaitCursor
 
@@ -471,6 +486,7 @@ error_handler:
             SortBands_B(1)
             loading = True
             DM600_config.floats(11) = HighBandB.Value
+            DM600_config.floats(10) = LowBandB.Value
             ' SortBands_B returns with loading still set, so it is cleared here; otherwise every
             ' later change handler would ignore user edits.
             loading = False
