@@ -270,7 +270,11 @@ Partial Public Class DM670PM
         Me.Cursor = Cursors.WaitCursor
         ' The preset goes to the device first, and floats(15) then keeps the editor's copy in step
         ' with it.
-        Command_WRITE_DM6x0PM_FLOAT(dserial, var, 53544, PresetValue.Value)
+        If Command_WRITE_DM6x0PM_FLOAT(dserial, var, 53544, PresetValue.Value) <> FT_ERRORS.FT_OK Then
+            MsgBox("Set Preset did not work")
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         DM600_config.floats(15) = PresetValue.Value
         Me.Cursor = Cursors.Default
     End Sub
@@ -328,7 +332,8 @@ Partial Public Class DM670PM
         TextBoxLongitude.Text = smart_display_tag_manifest.longitude
         Me.Cursor = Cursors.Default
         Exit Sub
-1:      Me.Cursor = Cursors.Default
+1:      MsgBox("Error reading calibration")
+        Me.Cursor = Cursors.Default
 
     End Sub
 
@@ -363,10 +368,17 @@ Partial Public Class DM670PM
         ' This read fills the other manifest fields from the device, so the write below carries
         ' them along with the new coordinates.
         stat = Command_READ_DM600_LOG_MANIFEST(dserial, var)
+        If stat <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         smart_display_tag_manifest.latitude = TextBoxLatitude.Text
         smart_display_tag_manifest.longitude = TextBoxLongitude.Text
 
         stat = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, var)
+        If stat <> FT_ERRORS.FT_OK Then MsgBox("Error Setting Location")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -426,7 +438,7 @@ Partial Public Class DM670PM
         loading = True
         sq_m.Value = Format(CType(sq_cm.Value, Double) * 0.0001, "0.0000000")
         ' Converts square centimetres to square millimetres by multiplying by 100.
-        sq_mm.Value = Format(sq_cm.Value * 100, "#0.1")
+        sq_mm.Value = Format(sq_cm.Value * 100, "0.0")
         sq_in.Value = Format(CType(sq_cm.Value, Double) * 0.15500031000062, "0.000")
         loading = False
         scale_to_units()
