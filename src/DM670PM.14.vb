@@ -432,6 +432,7 @@ Partial Public Class DM670PM
         textWritter1.WriteStartElement("FLOAT_13")
         textWritter1.WriteValue(DM6x0PM_CORRECTION.calibration_correction(13))
         textWritter1.WriteEndElement()
+        textWritter1.WriteEndElement()
         textWritter1.WriteStartElement("CORRECTION_INTS")
         textWritter1.WriteStartElement("SEGMENTS")
         ' The count is written as an Integer but read back with CByte, so a value above 255 fails
