@@ -130,8 +130,8 @@ Partial Public Class DM670PM
         smart_display_tag_manifest.no_logs = 0
         smart_display_tag_manifest.spare_int = 0
         smart_display_tag_manifest.password_byte_0 = 0
+        smart_display_tag_manifest.password_byte_1 = 0
         smart_display_tag_manifest.password_byte_2 = 0
-        smart_display_tag_manifest.password_byte_3 = 0
         smart_display_tag_manifest.password_byte_3 = 0
         smart_display_tag_manifest.start_time = Nothing
         smart_display_tag_manifest.log_time_now = Nothing
@@ -232,7 +232,7 @@ Partial Public Class DM670PM
             dserial = "NO_DEVICE"
             clear_process_data()
 
-            ToolStripWarning.Visible = False
+            ToolStripWarning.Visible = True
 
             ToolStripButtonWrite.Enabled = False
             ToolStripButtonWrite.Visible = True
@@ -337,7 +337,7 @@ write_error:
         Me.Cursor = Cursors.WaitCursor
 
         ' The manifest is read first because Display_PV below appends its log_unit_string.
-        Smart_Display_comms.Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If Smart_Display_comms.Command_READ_DM600_LOG_MANIFEST(dserial, 1) <> FT_ERRORS.FT_OK Then GoTo READ_PROCESS_ERROR
 
         If Smart_Display_comms.Command_READ_SMART_DISPLAY_PROCESS(dserial, 0) = FT_ERRORS.FT_OK Then
 
@@ -407,7 +407,7 @@ write_error:
 
         Me.Cursor = Cursors.Default
         Exit Sub
-' A failed process read leaves the fields as they were. Only a runtime error jumps here.
+' A failed process read leaves the fields as they were. A failed manifest read or a runtime error jumps here.
 READ_PROCESS_ERROR:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
@@ -426,6 +426,7 @@ READ_PROCESS_ERROR:
 
         If com_res <> FT_ERRORS.FT_OK Then GoTo ERR
         com_res = Smart_Display_comms.Command_WRITE_DM6x0PM_DISPLAY_CORRECTION(dserial, 0)
+        If com_res <> FT_ERRORS.FT_OK Then GoTo ERR
         com_res = Smart_Display_comms.Command_CLR_DM600_MAXMIN(dserial, 0)
         If com_res <> FT_ERRORS.FT_OK Then GoTo ERR
         Return False
@@ -451,7 +452,7 @@ ERR:
     Private Sub ToolStripButton1WorkingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
         Me.Cursor = Cursors.WaitCursor
-        write_DM670PM_config_to_editor()
+        write_editor_into_DM670PM_config()
         Save_DM670PM_Xml(True, Customise.DM670PM_MODEL)
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = True
@@ -637,6 +638,7 @@ write_error:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
         ' Sleep(10000) blocks the UI for 10 seconds between the config write and the calibration
         ' command.
@@ -657,13 +659,13 @@ write_error:
         Me.Cursor = Cursors.Default
         Exit Sub
 
-' Resume Next continues at the statement after the one that raised the error, so the remaining
-' steps still run after this message.
+' The handler leaves the calibration after this message, so the remaining
+' steps do not run.
 ERR_HANDLER:
         MsgBox("0mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ButtonCal50mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim sconfig As CONFIG_DATA
@@ -690,6 +692,7 @@ ERR_HANDLER:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
         ' This is the same 10 second blocking wait as the 0 mV calibration.
         Sleep(10000)
@@ -709,7 +712,7 @@ ERR_HANDLER:
 
         Exit Sub
 
-' As with the 0 mV handler, Resume Next carries on after the failing statement.
+' Resume Next carries on after the failing statement.
 ERR_HANDLER:
         MsgBox("50mV  Cal did not work")
         Timer1.Enabled = True
