@@ -47,7 +47,7 @@ Partial Public Class DM670PM
       If readicon Then
          ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
       Else
-         ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+         ToolStripButtonRead.Image = My.Resources.upload36
       End If
       readicon = Not readicon
    End Sub
@@ -258,14 +258,15 @@ Partial Public Class DM670PM
             End If
 
             cboDecimalPlaces.SelectedIndex = DM600_config.int(10)
+            scale_min_PV = DM600_config.floats(2)
+            scale_max_PV = DM600_config.floats(3)
             ' set now
             Me.DisplayRange.ForeColor = Color.Blue
             Select Case DM600_config.int(10)
                 Case Is = 0
                     ' Each decimal-place setting allows six digits on the meter. For example, two
                     ' places limit the range to -9999.99 to 9999.99. At this point scale_min_PV
-                    ' and scale_max_PV still hold the values from before this call, because they
-                    ' are reloaded from floats(2) and floats(3) further down.
+                    ' and scale_max_PV already hold floats(2) and floats(3) from this config.
                     If scale_max_PV > 999999 Or scale_min_PV > 999999 Or scale_min_PV < -999999 Or scale_max_PV < -999999 Then
                         Me.DisplayRange.Text = "Range too large"
                         DisplayRange.ForeColor = Color.Red
@@ -378,7 +379,7 @@ Partial Public Class DM670PM
             If (DM600_config.int(12) And 4) Then
                 ComboBoxNullDigits.SelectedIndex = 1
             Else
-                If (DM600_config.int(12) And 3) Then
+                If (DM600_config.int(12) And 2) Then
                     ComboBoxNullDigits.SelectedIndex = 2
                 Else
                     If (DM600_config.int(12) And 1) Then
