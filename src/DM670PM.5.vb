@@ -7,7 +7,7 @@ Partial Public Class DM670PM
 
     ''' <summary>
     ''' Copies the form into Smart_Display_comms.DM600_config and returns False when done. int(10)
-    ''' goes the other way, from the config into the decimal places combo.
+    ''' is taken from the decimal places combo like the other values.
     ''' </summary>
     Private Function write_editor_into_DM670PM_config() As Boolean
 
@@ -72,7 +72,7 @@ Partial Public Class DM670PM
             End If
         End If
 
-        Me.cboDecimalPlaces.SelectedIndex = Smart_Display_comms.DM600_config.int(10)
+        Smart_Display_comms.DM600_config.int(10) = Me.cboDecimalPlaces.SelectedIndex
 
         If Me.AlertMessageCheckBox.Checked Then
             ' Bit 1 (value 2) of int(11) holds the alert message flag. Or 2 sets it, and And 253
@@ -399,6 +399,7 @@ Partial Public Class DM670PM
         Smart_Display_comms.DM600_config.int(3) = 0
         Smart_Display_comms.DM600_config.int(4) = 0
         Smart_Display_comms.DM600_config.int(5) = 0
+        Smart_Display_comms.DM600_config.int(6) = 0
         Smart_Display_comms.DM600_config.int(7) = 0
 
         'CONFIGS set default
