@@ -232,13 +232,13 @@ Partial Public Class DM670PM
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
-        ElseIf Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        ElseIf Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -267,7 +267,7 @@ Partial Public Class DM670PM
 #Region " Log Data Functions and stuff"
     ''' <summary>
     ''' Reads the device log into smart_display_Log_buffer in 240-byte blocks. The port is opened
-    ''' and closed once per block. Only the status of the last block is returned, and the error path
+    ''' and closed once per block. Reading stops at the first failed block, whose status is returned, and the error path
     ''' returns the enum's default value instead of ftStatus.
     ''' </summary>
     Private Function Command_READ_DM670PM_LOG_DATA(ByVal dSerial As String, ByVal device_address As Byte, ByVal memory_address As Integer, ByVal No_logs As Integer) As FT_ERRORS
@@ -311,6 +311,7 @@ Partial Public Class DM670PM
                 End If
             End If
             Smart_Display_comms.Close_Port_smart_display()
+            If ftStatus <> FT_ERRORS.FT_OK Then Exit For
         Next
 
         Smart_Display_comms.Close_Port_smart_display()
@@ -459,6 +460,7 @@ ErrorHandler:
 
             file.Close()
         End Using
+        Me.Cursor = Cursors.Default
 
     End Sub
     ''' <summary>
