@@ -220,7 +220,7 @@ Partial Public Class DM670PM
             display_default = CDec(100)
             display_format_string = "N3"
             PanelNullDigits.Visible = True
-        ElseIf DM600_config.int(14) = 4 Then
+        ElseIf DM600_config.int(10) = 4 Then
             If scale_max_PV > 99.9999 Or scale_min_PV > 99.9999 Or scale_min_PV < -99.9999 Or scale_max_PV < -99.9999 Then
                 DisplayRange.Text = "Range too large"
                 DisplayRange.ForeColor = Color.Red
@@ -289,9 +289,11 @@ Partial Public Class DM670PM
             If SetX_Y.Checked = False Then
                 result = MsgBox("Present X - Y data will be lost, do you wish to proceed?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?")
                 If result = vbNo Then
-                    ' Setting Checked back re-enters this handler with loading False, which runs
-                    ' the enabled branch.
+                    ' Setting Checked back re-enters this handler with loading True, so the
+                    ' existing X-Y data is kept.
+                    loading = True
                     SetX_Y.Checked = True
+                    loading = False
                     Exit Sub
                 Else
                     loading = True
