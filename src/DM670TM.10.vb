@@ -251,6 +251,7 @@ Partial Public Class DM670TM
             HighBand_A.Value = ca(1)
             LowBand_A_F.Value = (LowBand_A.Value * 1.8) + 32
             HighBand_A_F.Value = (HighBand_A.Value * 1.8) + 32
+            DM600_config.floats(6) = LowBand_A.Value
 
         ElseIf ComboSelection = 2 Then 'cel from low
             LowBand_A.Value = ca(0)
@@ -537,16 +538,16 @@ Partial Public Class DM670TM
         If Asc(e.KeyChar) = Keys.Back Then
 
             'Do Nothing
-        ElseIf Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > Asc("9") Then
+        ElseIf Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
         Else
-            If Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+            If Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
                 e.Handled = False
             Else
-                If Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+                If Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
                     e.Handled = False
                 Else
-                    If (Asc(e.KeyChar) = Asc("-")) Or (Asc(e.KeyChar) = Asc(":")) Or (Asc(e.KeyChar) = Asc("_")) Or (Asc(e.KeyChar) = Asc("\")) Or (Asc(e.KeyChar) = Asc(vbNullChar)) Or (Asc(e.KeyChar) = 20) Or (Asc(e.KeyChar) = 127) Then
+                    If (Asc(e.KeyChar) = Asc("-")) Or (Asc(e.KeyChar) = Asc(":")) Or (Asc(e.KeyChar) = Asc("_")) Or (Asc(e.KeyChar) = Asc("\")) Or (Asc(e.KeyChar) = Asc(vbNullChar)) Or (Asc(e.KeyChar) = 20) Or (Asc(e.KeyChar) = 32) Or (Asc(e.KeyChar) = 127) Then
                         e.Handled = False
                     Else
                         e.Handled = True
@@ -560,16 +561,16 @@ Partial Public Class DM670TM
         If Asc(e.KeyChar) = Keys.Back Then
 
             'Do Nothing
-        ElseIf Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > Asc("9") Then
+        ElseIf Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
         Else
-            If Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+            If Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
                 e.Handled = False
             Else
-                If Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+                If Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
                     e.Handled = False
                 Else
-                    If (Asc(e.KeyChar) = Asc("-")) Or (Asc(e.KeyChar) = Asc(":")) Or (Asc(e.KeyChar) = Asc("_")) Or (Asc(e.KeyChar) = Asc("\")) Or (Asc(e.KeyChar) = Asc(vbNullChar)) Or (Asc(e.KeyChar) = 20) Or (Asc(e.KeyChar) = 127) Then
+                    If (Asc(e.KeyChar) = Asc("-")) Or (Asc(e.KeyChar) = Asc(":")) Or (Asc(e.KeyChar) = Asc("_")) Or (Asc(e.KeyChar) = Asc("\")) Or (Asc(e.KeyChar) = Asc(vbNullChar)) Or (Asc(e.KeyChar) = 20) Or (Asc(e.KeyChar) = 32) Or (Asc(e.KeyChar) = 127) Then
                         e.Handled = False
                     Else
                         e.Handled = True
