@@ -385,6 +385,11 @@ Write_er:
         ' The write below sends the whole manifest, so it is read first to keep every field other
         ' than the tag and contact as the device holds them.
         FT_Status = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If FT_Status <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Sending Configuration")
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         smart_display_tag_manifest.Tag_No = Tag_No.Text
         smart_display_tag_manifest.web_address = Contact.Text
@@ -456,12 +461,21 @@ read_er:
         ' The manifest is read first so that only the ID changes when the manifest is written
         ' back.
         FT_Status = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If FT_Status <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+            Timer1.Enabled = 1
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         ' The four passkey digits are joined behind a leading "1" so that a first digit of zero
         ' survives the conversion to Integer; for example, digits 0, 4, 7, 2 become "10472" and
         ' are stored as 10472. Every passkey written here therefore lies between 10000 and 19999.
         smart_display_tag_manifest.ID = CInt("1" & NumericUpDownPassword1.Value & NumericUpDownPassword2.Value & NumericUpDownPassword3.Value & NumericUpDownPassword4.Value)
         FT_Status = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If FT_Status <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Passkey")
+        End If
 
         Timer1.Enabled = 1
         Me.Cursor = Cursors.Default
@@ -499,9 +513,9 @@ write_er:
             Exit Sub
         End If
 
-        ' IDs of 20000 or more cannot have come from the "1" prefix scheme used when writing, so
-        ' they are reported as a read error.
-        If smart_display_tag_manifest.ID >= 20000 Then
+        ' IDs below 10000 or of 20000 or more cannot have come from the "1" prefix scheme used when
+        ' writing, so they are reported as a read error.
+        If smart_display_tag_manifest.ID < 10000 OrElse smart_display_tag_manifest.ID >= 20000 Then
             MsgBox("Error Reading ID")
             Timer1.Enabled = 1
             Me.Cursor = Cursors.Default
@@ -509,8 +523,8 @@ write_er:
         End If
 
         ' Character 0 is the leading "1" added by SetPassKeyButton_Click, so digits are taken from
-        ' positions 1 to 4; for example, ID 10472 gives 0, 4, 7 and 2. An ID below 10000 has fewer
-        ' than five characters, so Substring raises and control passes to read_er with no message.
+        ' positions 1 to 4; for example, ID 10472 gives 0, 4, 7 and 2. IDs below 10000 are rejected
+        ' above, so every ID reaching here has five characters.
         NumericUpDownPassword1.Value = smart_display_tag_manifest.ID.ToString.Substring(1, 1)
         NumericUpDownPassword2.Value = smart_display_tag_manifest.ID.ToString.Substring(2, 1)
         NumericUpDownPassword3.Value = smart_display_tag_manifest.ID.ToString.Substring(3, 1)
