@@ -509,6 +509,12 @@ L0:
         ' The manifest is read before it is changed, so the write below sends back the device's
         ' other manifest fields with only latitude and longitude replaced.
         ftstatus = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If ftstatus <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' CDec parses using the current culture's decimal and group separators, so the same text
         ' can give different values on differently configured machines.
         smart_display_tag_manifest.latitude = CDec(TextBoxLatitude.Text)
@@ -518,14 +524,13 @@ L0:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
-' After the message, Resume Next continues with the statement after the one that failed. The
-' remaining steps, including the manifest write, still run with whatever values are set at that
-' point.
+' After the message, the handler returns. The remaining steps, including the manifest write, do
+' not run.
 L0:
         MsgBox("Error Setting Location")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub LinkLabelLongLatSite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelLongLatSite.LinkClicked
