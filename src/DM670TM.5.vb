@@ -171,6 +171,7 @@ Partial Public Class DM670TM
             Else
                 MessageBox.Show(" Error loading ")
                 Me.Cursor = Cursors.Default
+                loading = False
                 Exit Sub
             End If
 
@@ -433,11 +434,10 @@ Partial Public Class DM670TM
             End If
         End If
 
-        ' This step goes the other way: int(12) is overwritten with the control's current value
-        ' rather than the control being set from int(12).
+        ' The averaging count control is set from int(12).
         Dim temp1 As Integer
-        temp1 = Convert.ToInt32(NoAvgReadings.Value)
-        DM600_config.int(12) = (temp1)
+        temp1 = DM600_config.int(12)
+        NoAvgReadings.Value = temp1
 
         ' Set up Relay A
         SetPoint_A.Value = DM600_config.floats(4)
