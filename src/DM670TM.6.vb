@@ -197,9 +197,8 @@ Partial Public Class DM670TM
         Else
             DM600_config.int(13) = 7200
         End If
-        ' This copies int(12) into the control, not the control into int(12). The averaging count
-        ' is not taken from the editor here.
-        NoAvgReadings.Value = DM600_config.int(12)
+        ' This copies the averaging count from the control into int(12).
+        DM600_config.int(12) = NoAvgReadings.Value
 
         ' Always returns False. Clearing loading lets later change events flag edits.
         write_editor_into_DM600_config = False
