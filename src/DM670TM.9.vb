@@ -134,6 +134,8 @@ Partial Public Class DM670TM
         Close_Port()
         Exit Function
 exit_sub:
+        If ftStatus = FT_ERRORS.FT_OK Then ftStatus = FT_ERRORS.FT_INVALID_PARAMETER
+        Command_READ_DM670TM_LOG_MANIFEST = ftStatus
         Close_Port()
         Exit Function
     End Function
@@ -371,13 +373,13 @@ exit_sub:
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
-        If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
