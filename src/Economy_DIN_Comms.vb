@@ -331,6 +331,7 @@ Errorhandler:
         Exit Function
 Errorhandler:
         Close_Port()
+        Command_READ_ECODIN_DATA = FT_ERRORS.FT_IO_ERROR
     End Function
     ''' <summary>
     ''' Packs the data read layout without the 3-byte header and sends 155 bytes.
@@ -421,7 +422,7 @@ Errorhandler:
                     ECODIN_PROFILE_CONFIG.units = ds.Tables.Item(7).Rows(i)("NAME")
                     Dim ii As Byte
                     For ii = 0 To 47
-                        TX_CONFIG.fp(i) = 0
+                        ECODIN_PROFILE_CONFIG.fp(ii) = 0
                     Next
 
                     For ii = 1 To 44
@@ -539,6 +540,9 @@ errorfound:
             GoTo rescan
         End If
 
+        If Open_Port_ecodin_Communications = FT_ERRORS.FT_OK Then
+            Open_Port_ecodin_Communications = FT_ERRORS.FT_INVALID_HANDLE
+        End If
         ' The handle is closed without letting a second error escape.
         On Error Resume Next
         FT_Close(FT_Handle)
@@ -569,9 +573,8 @@ errorfound:
 retransmit:
 
         System.Threading.Thread.Sleep(50)
-        ' Timer counts seconds since midnight, so this deadline falls 2.5 seconds after each
-        ' transmission, not after the first.
-        endtime = CDec(Microsoft.VisualBasic.Timer + 2.5)
+        ' This deadline falls 2.5 seconds after each transmission, not after the first.
+        endtime = CDec(System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency + 2.5)
         v_CRC = False
 
         BytesInrxQueue = 0
@@ -585,7 +588,7 @@ retransmit:
 
         Sleep(50)
         'Wait for response(s) and exit on timeout
-        Do Until Microsoft.VisualBasic.Timer >= endtime Or v_CRC
+        Do Until System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency >= endtime Or v_CRC
 
             'Get number of bytes in the input buffer
             ftStatus = FT_GetQueueStatus(FT_Handle, BytesInrxQueue)
@@ -718,19 +721,19 @@ errorhandler:
     End Function
     ''' <summary>
     ''' Compares the CRC that add_CRC computes over the first RX_Pointer - 2 bytes with a word built
-    ''' from RX_Data(RX_Pointer) as high byte and RX_Data(RX_Pointer - 1) as low byte. Any exception
+    ''' from RX_Data(RX_Pointer - 1) as high byte and RX_Data(RX_Pointer - 2) as low byte. Any exception
     ''' lands on bad_crc and returns False.
     ''' </summary>
     Public Function ECODIN_CRC_PASS(ByRef RX_Data() As Byte, ByVal RX_Pointer As Integer) As Boolean
         On Error GoTo bad_crc
         Dim crcWord, crc_now As Long
-        crcWord = USB_FTDI.add_CRC(RX_Data, RX_Pointer - 2, False)
+        crcWord = USB_FTDI.add_CRC(RX_Data, RX_Pointer - 3, False)
         ' Each byte is padded to two hex digits before joining, so bytes &H0A and &H3F give
         ' "&H0A3F", which is 2623.
-        crc_now = CLng("&H" & Right("0" & Hex(RX_Data(RX_Pointer)), 2) & Right("0" & Hex((RX_Data(RX_Pointer - 1))), 2))
+        crc_now = CLng("&H" & Right("0" & Hex(RX_Data(RX_Pointer - 1)), 2) & Right("0" & Hex((RX_Data(RX_Pointer - 2))), 2))
 
         If crcWord <> crc_now Then
-            ' This box is modal and halts the receive loop until dismissed, while the Timer
+            ' This box is modal and halts the receive loop until dismissed, while the
             ' deadline keeps running.
             MsgBox("CRC bad")
             Return False
@@ -786,6 +789,7 @@ Errorhandler:
 
         Dim reply_data(3) As Byte
         Dim i, JJ As Integer
+        Dim log_status As FT_ERRORS = FT_ERRORS.FT_OK
         Dim spare(3) As Long
 
         For i = 0 To 12
@@ -817,11 +821,14 @@ Errorhandler:
 
             End If
             Close_Port()
+            If ftStatus <> FT_ERRORS.FT_OK AndAlso log_status = FT_ERRORS.FT_OK Then
+                log_status = ftStatus
+            End If
         Next
         Close_Port()
-        ' ftStatus is overwritten on every pass, so the returned value is that of the last block.
+        ' The returned value is that of the first block that failed, or FT_OK when all succeed.
         ' A block that failed leaves its part of the buffer as it was.
-        Command_READ_ECODIN_LOG_DATA = ftStatus
+        Command_READ_ECODIN_LOG_DATA = log_status
         Exit Function
 Errorhandler:
         Close_Port()
@@ -928,7 +935,7 @@ Errorhandler:
                     ECODIN_PROFILE_CONFIG.units = ds.Tables.Item(7).Rows(i)("NAME")
                     Dim ii As Byte
                     For ii = 0 To 47
-                        TX_CONFIG.fp(i) = 0
+                        ECODIN_PROFILE_CONFIG.fp(ii) = 0
                     Next
 
                     For ii = 1 To 44
