@@ -514,8 +514,8 @@ error_exit:
     End Function
 
     ''' <summary>
-    ''' Writes CON to the device. It returns True only when an exception is raised. A non-OK reply
-    ''' shows a message, closes the port and returns False.
+    ''' Writes CON to the device. It returns True when an exception is raised or the reply is not
+    ''' OK. A non-OK reply shows a message, closes the port and returns True.
     ''' </summary>
     Private Function config_to_device() As Boolean
 
@@ -528,7 +528,7 @@ error_exit:
         If reply <> FT_ERRORS.FT_OK Then
             On Error GoTo error_exit
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False          'failed read
+            config_to_device = True          'failed read
             Call Close_Port()
             Exit Function
         End If
@@ -556,7 +556,6 @@ error_exit:
         'set all editor fields to equal configuration
         If CON.tc_code > 6 Then
             CON.tc_code = 0
-            ToolStripButtonWrite_Click(1, Nothing)
         End If
         'set all controls to values read from tranmitter
         cboTypeEdit.SelectedIndex = CON.tc_code
@@ -952,7 +951,7 @@ error_exit:
                 my_units = "°C"
             Else
 
-                min_process = -382
+                min_process = -328
                 max_process = 752
                 my_units = "°F"
             End If
@@ -966,7 +965,7 @@ error_exit:
                 my_units = "°C"
             Else
 
-                min_process = -14
+                min_process = 14
                 max_process = 3200
                 my_units = "°F"
             End If
@@ -1136,22 +1135,22 @@ error_exit:
 
         'ADD SET POINT A
         textWriter.WriteStartElement("TRIP_A_SETPOINT")
-        textWriter.WriteString(CON.setpoint_A)
+        textWriter.WriteValue(CON.setpoint_A)
         textWriter.WriteEndElement()
 
         'ADD HYST  A
         textWriter.WriteStartElement("TRIP_A_DEADBAND")
-        textWriter.WriteString(CON.hyst_A)
+        textWriter.WriteValue(CON.hyst_A)
         textWriter.WriteEndElement()
 
         'ADD SET POINT B
         textWriter.WriteStartElement("TRIP_B_SETPOINT")
-        textWriter.WriteString(CON.setpoint_B)
+        textWriter.WriteValue(CON.setpoint_B)
         textWriter.WriteEndElement()
 
         'ADD HYST  B
         textWriter.WriteStartElement("TRIP_B_DEADBAND")
-        textWriter.WriteString(CON.hyst_B)
+        textWriter.WriteValue(CON.hyst_B)
         textWriter.WriteEndElement()
 
         'end config
@@ -1287,8 +1286,6 @@ error_exit:
         start_scan()
 
         ToolStripButtonScan.ForeColor = Color.Black
-
-        Timerscan.Enabled = True
 
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
@@ -1457,7 +1454,7 @@ error_exit:
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
