@@ -370,8 +370,8 @@ Public Class HTR_PRO_V
 
         clear_process_data()
 
-        ' read_device_into_TX_CONFIG returns True only when an exception reaches its err_. A
-        ' non-OK status shows its own message, closes the port and returns False.
+        ' read_device_into_TX_CONFIG returns True when an exception reaches its err_ or the
+        ' status is not OK; both show their own message and close the port.
         If read_device_into_TX_CONFIG() = True Then GoTo err_
         '  Here we are checking which device is actually connected the correct configurator will be shown
         If TX_CONFIG.config_output_int(1) = 19 Then
@@ -655,8 +655,8 @@ err_:
 
     End Sub
     ''' <summary>
-    ''' Returns True only when an exception reaches err_. A non-OK status shows a message, closes
-    ''' the port and returns False.
+    ''' Returns True when an exception reaches err_ or the status is not OK. Both show a message
+    ''' and close the port.
     ''' </summary>
     Private Function read_device_into_TX_CONFIG() As Boolean
 
@@ -672,7 +672,7 @@ err_:
             Return False
         End If
         MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-        ret = False
+        ret = True
         USB_FTDI.Close_Port()
         Return ret
 
@@ -684,8 +684,8 @@ err_:
 
     End Function
     ''' <summary>
-    ''' Returns True only when an exception reaches err_. A non-OK status shows a message, closes
-    ''' the port and returns False.
+    ''' Returns True when an exception reaches err_ or the status is not OK. Both show a message
+    ''' and close the port.
     ''' </summary>
     Private Function write_TX_config_to_device() As Boolean
 
@@ -700,7 +700,7 @@ err_:
         End If
 
         MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-        ret = False
+        ret = True
         USB_FTDI.Close_Port()
         Return ret
 
@@ -789,7 +789,7 @@ err_:
             'each device has different min and max ranges
 
 
-            TX_CONFIG.config_input_float(2) = Convert.ToDecimal(min_process - (max_process - min_process) * (-0.1))
+            TX_CONFIG.config_input_float(2) = Convert.ToDecimal(min_process - (max_process - min_process) * (0.1))
             TX_CONFIG.config_input_float(3) = Convert.ToDecimal(max_process + (max_process - min_process) * (0.1))
 
             X_Y_Table1()
@@ -836,9 +836,9 @@ err_:
 
             ' NumericUpDown.Value throws ArgumentOutOfRangeException outside Minimum..Maximum, and
             ' that jumps to err_. For these assignments the stored values must lie inside the
-            ' limits: ErrorOutSignal 0 to 10.5, the two signal controls 0 to 10.1, the process
-            ' controls min_process to max_process.
-            ErrorOutSignal.Value = TX_CONFIG.config_output_floats(2)
+            ' limits: the two signal controls 0 to 10.1, the process controls min_process to
+            ' max_process. The error output is held to the control's 0 to 10.5 range.
+            ErrorOutSignal.Value = Math.Min(Math.Max(TX_CONFIG.config_output_floats(2), ErrorOutSignal.Minimum), ErrorOutSignal.Maximum)
 
             UpDownOutLow.Value = TX_CONFIG.config_output_floats(0)
             UpDownOutHigh.Value = TX_CONFIG.config_output_floats(1)
@@ -917,13 +917,13 @@ err_:
                 index = index + 2
             Next
 
-            ' Same margin rule as in write_TX_config_to_editor: min and max each plus 10% of the
-            ' span.
+            ' Same margin rule as in write_TX_config_to_editor: min lowered and max raised by 10%
+            ' of the span.
             min_process = VALNOTRA1600_min_process(TX_CONFIG.config_input_byte(2))
             max_process = VALNOTRA1600_max_process(TX_CONFIG.config_input_byte(2))
 
 
-            TX_CONFIG.config_input_float(2) = Convert.ToDecimal(min_process - (max_process - min_process) * (-0.1))
+            TX_CONFIG.config_input_float(2) = Convert.ToDecimal(min_process - (max_process - min_process) * (0.1))
             TX_CONFIG.config_input_float(3) = Convert.ToDecimal(max_process + (max_process - min_process) * (0.1))
 
         Else
@@ -955,6 +955,7 @@ err_:
         get_VALNOTRA16xx_xml(True, SELECTED_MODEL)
         write_TX_config_to_editor()
         Cursor = Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
 
     End Sub
@@ -1182,6 +1183,7 @@ err_:
         ''''''''''''''''SECTION PUT IN IN EACH PAGE'''''''''''''''''''
         Save_VALNOTRA16xx_Xml(False, SELECTED_MODEL)
         Cursor = Cursors.Default
+        Timer1.Enabled = True
 
     End Sub
 
@@ -1196,6 +1198,7 @@ err_:
         ' Loaded values go to the editor, not the device; Set_Update keeps the sync warning up.
         write_TX_config_to_editor()
         Cursor = Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
 
 
@@ -1216,6 +1219,7 @@ err_:
         ' True selects the working copy; ToolStripButtonFileSave_Click passes False for a file.
         Save_VALNOTRA16xx_Xml(True, SELECTED_MODEL)
         Cursor = Cursors.Default
+        Timer1.Enabled = True
 
     End Sub
     Private Sub RadButtInKohms_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadButtInKohms.CheckedChanged
@@ -1381,6 +1385,7 @@ err_:
         ' Takes a fresh reading through the READPROCESS handler, which also restores Timer1 and
         ' refreshes the live labels.
         ToolStripButton1_Click(1, Nothing)
+        Ft_status = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
 
         If Ft_status = FT_ERRORS.FT_OK Then
@@ -1417,6 +1422,7 @@ err_:
 
         On Error GoTo err_
         ToolStripButton1_Click(1, Nothing)
+        Ft_status = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
         If Ft_status = FT_ERRORS.FT_OK Then 'show data in correct units 
 
             ' Same rule as the Low button: the live process value must lie strictly inside the
@@ -1530,12 +1536,11 @@ err_:
         ' ScanRate is in minutes: 0.2, its minimum, gives 12,000 ms and 30 gives 1,800,000 ms. The
         ' minimum keeps Interval above zero, which Timer requires.
         Timerscan.Interval = ScanRate.Value * 60000
+        ' Enabled before start_scan, whose failure path disables it again.
+        Timerscan.Enabled = True
         start_scan()
 
         ToolStripButtonScan.ForeColor = Color.Black
-        ' This runs after start_scan returns, so it enables the timer even when start_scan's
-        ' failure path disabled it.
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
@@ -1625,7 +1630,7 @@ err_:
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
 
         readicon = Not readicon
