@@ -559,8 +559,13 @@ L0:
 
         stuff.TX_CONFIG.config_output_floats(5) = CDec(20) 'outputlimits.usl
 
-        min_process = stuff.TX_CONFIG.config_input_float(2)
-        max_process = stuff.TX_CONFIG.config_input_float(3)
+        If deg_F <> 0 Then
+            min_process = CDec(stuff.TX_CONFIG.config_input_float(2) * 1.8 + 32)
+            max_process = CDec(stuff.TX_CONFIG.config_input_float(3) * 1.8 + 32)
+        Else
+            min_process = stuff.TX_CONFIG.config_input_float(2)
+            max_process = stuff.TX_CONFIG.config_input_float(3)
+        End If
         UpDownOutLow.Minimum = CDec(min_process)
         UpDownOutLow.Maximum = CDec(max_process)
         UpDownOutHigh.Minimum = CDec(min_process)
@@ -829,12 +834,14 @@ L0:
             ' 100 would reject.
             min_process = CDec(stuff.TX_CONFIG.config_input_float(2) * 1.8 + 32)
             max_process = CDec(stuff.TX_CONFIG.config_input_float(3) * 1.8 + 32)
+            Dim newLowF As Decimal = CDec(UpDownOutLow.Value * 1.8 + 32)
+            Dim newHighF As Decimal = CDec(UpDownOutHigh.Value * 1.8 + 32)
             UpDownOutLow.Minimum = CDec(min_process)
             UpDownOutLow.Maximum = CDec(max_process)
             UpDownOutHigh.Minimum = CDec(min_process)
             UpDownOutHigh.Maximum = CDec(max_process)
-            UpDownOutLow.Value = CDec(UpDownOutLow.Value * 1.8 + 32)
-            UpDownOutHigh.Value = CDec(UpDownOutHigh.Value * 1.8 + 32)
+            UpDownOutLow.Value = newLowF
+            UpDownOutHigh.Value = newHighF
             txtSignalRangeLow.Text = (Format(min_process, "###0.0"))
             txtSignalRangeHigh.Text = (Format(max_process, "###0.0"))
 
@@ -853,15 +860,17 @@ skip:
                 min_process = stuff.TX_CONFIG.config_input_float(2)
                 max_process = stuff.TX_CONFIG.config_input_float(3)
 
-                ' Values are converted back to °C first and the bounds are narrowed afterwards.
-                ' The converted value is checked against the °F bounds still in force. Example:
-                ' 212 °F gives (212-32)*0.5555556 = 100.0 °C.
-                UpDownOutLow.Value = CDec(((UpDownOutLow.Value - 32) * 0.5555556))
-                UpDownOutHigh.Value = CDec(((UpDownOutHigh.Value - 32) * 0.5555556))
+                ' Values are converted back to °C first, the bounds are narrowed, and the
+                ' converted values are then held within the °C bounds. Example:
+                ' 212 °F gives (212-32)*0.5555556 = 100.000008, held to a 100 °C maximum.
+                Dim newLowC As Decimal = CDec(((UpDownOutLow.Value - 32) * 0.5555556))
+                Dim newHighC As Decimal = CDec(((UpDownOutHigh.Value - 32) * 0.5555556))
                 UpDownOutLow.Minimum = CDec(min_process)
                 UpDownOutLow.Maximum = CDec(max_process)
                 UpDownOutHigh.Minimum = CDec(min_process)
                 UpDownOutHigh.Maximum = CDec(max_process)
+                UpDownOutLow.Value = Math.Min(Math.Max(newLowC, UpDownOutLow.Minimum), UpDownOutLow.Maximum)
+                UpDownOutHigh.Value = Math.Min(Math.Max(newHighC, UpDownOutHigh.Minimum), UpDownOutHigh.Maximum)
                 txtSignalRangeLow.Text = (Format(min_process, "###0.0"))
                 txtSignalRangeHigh.Text = (Format(max_process, "###0.0"))
 
