@@ -315,7 +315,7 @@ oops_nk:
         ' ************************ 'WRITE NEW RANGE form SELECTION  to editior
 
         txtSignalRangeLow.Text = 10.0
-        txtSignalRangeLow.Text = 10000.0
+        txtSignalRangeHigh.Text = 10000.0
 
 
         input_units = "ohms"
@@ -662,7 +662,7 @@ oops:
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
 
         readicon = Not (readicon)
