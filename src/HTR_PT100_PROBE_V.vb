@@ -263,8 +263,8 @@ Public Class HTR_PT100_PROBE_V
         ' converting the readback twice.
         DegC.Checked = True
         deg_F = 0
-        ' read_device_into_TX_CONFIG returns True only when an exception is raised. A non-OK
-        ' status shows its own message and returns False.
+        ' read_device_into_TX_CONFIG returns True when an exception is raised or the status is
+        ' not OK. A non-OK status also shows its own message.
         If read_device_into_TX_CONFIG() Then
             GoTo mcu_err
         Else
@@ -393,7 +393,7 @@ mcu_err:
         If status Then
             On Error GoTo mcu_err
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            read_device_into_TX_CONFIG = False
+            read_device_into_TX_CONFIG = True
             USB_FTDI.Close_Port()
             Exit Function
         Else
@@ -412,7 +412,7 @@ mcu_err:
         If status Then
             On Error GoTo mcu_err
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            write_TX_config_to_device = False
+            write_TX_config_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
 
@@ -536,9 +536,14 @@ mcu_err:
         TX_CONFIG.config_output_floats(5) = UpDownOut1High.Value
 
 
-        ' The control limits are reset to the °C span from the input configuration.
-        min_process = TX_CONFIG.config_input_float(2)
-        max_process = TX_CONFIG.config_input_float(3)
+        ' The control limits are reset to the span from the input configuration, in the units shown.
+        If deg_F Then
+            min_process = TX_CONFIG.config_input_float(2) * 1.8 + 32
+            max_process = TX_CONFIG.config_input_float(3) * 1.8 + 32
+        Else
+            min_process = TX_CONFIG.config_input_float(2)
+            max_process = TX_CONFIG.config_input_float(3)
+        End If
 
         UpDownOutLow.Minimum = min_process
         UpDownOutLow.Maximum = max_process
@@ -758,8 +763,8 @@ mcu_err:
     End Sub
    
     ''' <summary>
-    ''' Copies the whole editor into TX_CONFIG and resets both process limits to the °C span before
-    ''' editing starts.
+    ''' Copies the whole editor into TX_CONFIG and resets both process limits to the span in the
+    ''' units shown before editing starts.
     ''' </summary>
     Private Sub UpDownOutLow_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpDownOutLow.GotFocus
         write_editor_into_TX_config()
@@ -845,8 +850,10 @@ mcu_err:
         Else
             ' Takes the live process value as the low end. The inequality is strict, so a reading
             ' exactly on a limit is rejected rather than assigned.
-            If MY_PROCESS_DATA.PROCESS_DATA(2) < UpDownOutLow.Maximum And MY_PROCESS_DATA.PROCESS_DATA(2) > UpDownOutLow.Minimum Then
-                UpDownOutLow.Value = MY_PROCESS_DATA.PROCESS_DATA(2)
+            Dim live_process As Decimal = MY_PROCESS_DATA.PROCESS_DATA(2)
+            If deg_F Then live_process = live_process * 1.8D + 32
+            If live_process < UpDownOutLow.Maximum And live_process > UpDownOutLow.Minimum Then
+                UpDownOutLow.Value = live_process
             Else
                 MessageBox.Show("value outside process range!")
             End If
@@ -875,8 +882,10 @@ mcu_err:
             GoTo mcu_err
         Else
             ' Same rule as the low end, applied to the high end of the process range.
-            If MY_PROCESS_DATA.PROCESS_DATA(2) < UpDownOutHigh.Maximum And MY_PROCESS_DATA.PROCESS_DATA(2) > UpDownOutHigh.Minimum Then
-                UpDownOutHigh.Value = MY_PROCESS_DATA.PROCESS_DATA(2)
+            Dim live_process As Decimal = MY_PROCESS_DATA.PROCESS_DATA(2)
+            If deg_F Then live_process = live_process * 1.8D + 32
+            If live_process < UpDownOutHigh.Maximum And live_process > UpDownOutHigh.Minimum Then
+                UpDownOutHigh.Value = live_process
             Else
                 MessageBox.Show("value outside process range!")
             End If
@@ -960,7 +969,6 @@ mcu_err:
 
 
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
 
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
