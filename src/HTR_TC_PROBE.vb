@@ -526,7 +526,7 @@ ERROR_HANDLER:
     ''' Copies the editor into TX_CONFIG, converting the process range to °C when °F is shown.
     ''' </summary>
     Public Function write_editor_into_TX_config() As Boolean
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         ' Inverse of the read mapping: 0 s is stored as 1, and 10 s is stored as 40.
         If filter.Value = 0 Then '''''''FILTER'''''''''
             TX_CONFIG.config_output_int(2) = 1 'UPDATE RATE'
@@ -560,8 +560,13 @@ ERROR_HANDLER:
         TX_CONFIG.config_output_floats(4) = 4
         TX_CONFIG.config_output_floats(5) = 20 ''AO' HIGH
 
-        min_process = TX_CONFIG.config_input_float(2)
-        max_process = TX_CONFIG.config_input_float(3)
+        If deg_F Then
+            min_process = TX_CONFIG.config_input_float(2) * 1.8 + 32
+            max_process = TX_CONFIG.config_input_float(3) * 1.8 + 32
+        Else
+            min_process = TX_CONFIG.config_input_float(2)
+            max_process = TX_CONFIG.config_input_float(3)
+        End If
         UpDownOutLow.Minimum = min_process
         UpDownOutLow.Maximum = max_process
         UpDownOutHigh.Minimum = min_process
@@ -1096,7 +1101,7 @@ ERROR_HANDLER:
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
 
         readicon = Not readicon
