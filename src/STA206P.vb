@@ -250,8 +250,9 @@ Public Class STA206P
         ' device is found, does not run in between.
         Timer1.Enabled = False
         Dim ftStatus As FT_ERRORS
+        Dim dev_config As USB_FTDI.CONFIG_DATA = New USB_FTDI.CONFIG_DATA()
 
-        ftStatus = USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG(dserial, CON)
+        ftStatus = USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG(dserial, dev_config)
 
         If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
@@ -262,7 +263,8 @@ Public Class STA206P
         End If
         ' 16 is the model code editorToconfig stamps before every write. Any other value means a
         ' different device, and the editor is left as it was.
-        If CON.model_type = 16 Then
+        If dev_config.model_type = 16 Then
+            CON = dev_config
             loading = True
 
             config_to_editor()
@@ -293,7 +295,7 @@ Public Class STA206P
         clear_process_data()
         If editorToconfig() Then
         Else
-            ' config_to_device returns True only after an exception. Both helpers use True for
+            ' config_to_device returns True after a failed write or an exception. Both helpers use True for
             ' failure.
             If config_to_device() Then GoTo L1
             Timer1.Enabled = True
@@ -393,7 +395,7 @@ L0:
         If ftStatus <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
         End If
@@ -646,6 +648,7 @@ L0:
 
         ElectricalSiganl.Text = "0.0"
         ProcessData.Text = "0.0"
+        mAOUT.Text = "0.0"
     End Sub
 
     Private Sub ToolStripButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help.Click
@@ -888,6 +891,7 @@ L0:
         ' parsing.
         settings.DtdProcessing = DtdProcessing.Prohibit
         settings.XmlResolver = Nothing
+        Try
         Using reader As XmlReader = XmlReader.Create(my_filename, settings)
             ds.ReadXml(reader)
         End Using
@@ -928,6 +932,9 @@ L0:
             Next
 
         End If
+        Catch ex As Exception
+            MessageBox.Show("Error reading file")
+        End Try
     End Sub
     Private Sub LowRange_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LowRange.ValueChanged
         Warning.Visible = True
@@ -958,6 +965,13 @@ L0:
         Timerscan.Interval = ScanRate.Value * 60000
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
+        If Not Timerscan.Enabled Then
+            Timer4.Enabled = False
+            ToolStripButtonScan.Image = My.Resources.record8
+            lblMonitor.Text = "RECORD"
+            lblMonitor.ForeColor = Color.Black
+            Exit Sub
+        End If
         Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
