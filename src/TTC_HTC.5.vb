@@ -68,6 +68,9 @@ Partial Public Class TTC_HTC
         e.Graphics.DrawString("Error Signal", printFont, Brushes.Black, 100, 550)
         e.Graphics.DrawString(Format(TX_CONFIG.config_output_floats(2), "###0.0") & " mA", printFont, Brushes.Black, 400, 550)
 
+        printFont.Dispose()
+        printFont1.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -144,10 +147,8 @@ ErrorHandler:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues with the statement after the one that raised, so a thrown error
-        ' still runs the rest of the routine.
-        Resume Next                     ' Resume execution at same line
-        ' that caused the error.
+        ' Exit Sub ends the routine here, so a thrown error skips the rest of the routine.
+        Exit Sub
 
     End Sub
 
@@ -237,7 +238,7 @@ ErrorHandler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next                     ' Resume execution at same line
+        Exit Sub
 
     End Sub
 
@@ -301,7 +302,7 @@ ErrorHandler:
         MsgBox(" Cal 0 mV did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next                     ' Resume execution at same line
+        Exit Sub
     End Sub
 
 
@@ -523,7 +524,7 @@ ErrorHandler:
     Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs) Handles Timer3.Tick
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.Resources.upload36_blue_no_arrow
-        Else : ToolStripButtonRead.Image = My.Resources.Resources.download61_blue_no_arrow
+        Else : ToolStripButtonRead.Image = My.Resources.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
