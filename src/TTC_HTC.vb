@@ -118,19 +118,19 @@ Partial Public Class TTC_HTC
     ''' Passed as the window handle, this sends the message to every top-level window instead of
     ''' one.
     ''' </summary>
-    Private Const HWND_BROADCAST As Long = &HFFFF&
+    Private Const HWND_BROADCAST As Integer = &HFFFF
     ''' <summary>
     ''' This message tells running applications that profile settings changed so they read them
     ''' again. It only takes effect if it is broadcast after the profile write.
     ''' </summary>
-    Private Const WM_WININICHANGE As Long = &H1A
+    Private Const WM_WININICHANGE As Integer = &H1A
     ''' <summary>
     ''' This is the ANSI variant, so lparam is marshalled as a pointer to an ANSI string.
     ''' SendMessage waits until each receiving window has handled the message, so a hung window
     ''' delays the caller.
     ''' </summary>
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, _
-        ByVal wParam As Long, ByVal lparam As String) As Long
+    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, _
+        ByVal wParam As Integer, ByVal lparam As String) As Integer
 
 
     Dim writeicon As Boolean
