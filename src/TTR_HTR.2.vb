@@ -800,6 +800,7 @@ error_reading_data_parameter:
 
 
         Cursor = Cursors.Default
+        Timer1.Enabled = True
 
         Set_Update()
 
