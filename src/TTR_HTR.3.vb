@@ -279,6 +279,7 @@ exitsub:
                                                     LloadFile = Welcome.LoadFileDialog.FileName
                                                 Else
                                                     MessageBox.Show(" Error loading ")
+                                                    loading = False
                                                     Me.Cursor = Cursors.Default
                                                     Exit Sub
                                                 End If
@@ -381,6 +382,7 @@ exitsub:
         ' ToolStripButton1_Click is relied on to refresh MY_PROCESS_DATA before the temperature is
         ' taken.
         ToolStripButton1_Click(1, Nothing)
+        status = Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
         If status <> FT_ERRORS.FT_OK Then GoTo exitsub
 
@@ -410,6 +412,7 @@ exitsub:
         On Error GoTo exitsub
         Dim status As FT_ERRORS
         ToolStripButton1_Click(1, Nothing)
+        status = Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
         If status <> FT_ERRORS.FT_OK Then GoTo exitsub
 
