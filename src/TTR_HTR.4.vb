@@ -35,10 +35,10 @@ Partial Public Class TTR_HTR
     End Sub
 
     ''' <summary>
-    ''' Items are appended without clearing, so each call adds the installed printers to whatever
-    ''' the list already holds.
+    ''' The list is cleared first, so each call shows the installed printers once.
     ''' </summary>
     Private Sub ListAvailablePrinters()
+        ListBox1.Items.Clear()
         For Each strPrinterNames As String In PrinterSettings.InstalledPrinters
 
             ListBox1.Items.Add(strPrinterNames)
@@ -128,6 +128,8 @@ Partial Public Class TTR_HTR
         ' The error current comes from config_output_floats(2), the value set through
         ' ErrorOutSignal.
         e.Graphics.DrawString(Format(TX_CONFIG.config_output_floats(2), "###0.0") & " " & "mA", fontTitle, System.Drawing.Brushes.Black, 400, 550)
+        fontTitle.Dispose()
+        fontindicator.Dispose()
 
     End Sub
 
@@ -196,9 +198,8 @@ ERROR_TRAP:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next returns to the statement after the one that raised, so the rest of the main
-        ' path still runs. Timer1 and the cursor are then set a second time before Exit Sub.
-        Resume Next
+        ' The handler ends here, so a failed preset leaves the Cal button for this point hidden.
+        Exit Sub
     End Sub
 
     Private Sub ButtonPreset19_5mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click
@@ -436,7 +437,7 @@ ERROR_TRAP:
         MsgBox(" Cal 50R did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal500R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal500R.Click
@@ -614,7 +615,7 @@ ERROR_TRAP:
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
