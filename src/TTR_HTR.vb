@@ -104,8 +104,8 @@ Partial Public Class TTR_HTR
     ''' string.
     ''' </summary>
     Private Declare Function SendMessage Lib "user32" Alias _
-    "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal _
-    wParam As Long, ByVal lparam As String) As Long
+    "SendMessageA" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal _
+    wParam As IntPtr, ByVal lparam As String) As IntPtr
 
     ''' <summary>
     ''' SendMessage to HWND_BROADCAST goes to every top-level window and returns only after each one
