@@ -23,9 +23,9 @@ Partial Public Class TTR_HTR_V
 
     Private Sub TTR_HTR_V_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Cancelling the close keeps this form and its settings alive, so closing only hides it
+        ' Cancelling a user close keeps this form and its settings alive, so closing only hides it
         ' and the same instance can be shown again.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
 
         ' Timers are stopped before the port is closed so that no tick fires after the port is
         ' shut.
