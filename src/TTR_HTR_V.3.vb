@@ -425,7 +425,7 @@ readError:
         If retcode <> FT_ERRORS.FT_OK Then
             On Error GoTo readerror
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            read_device_into_TX_CONFIG = False
+            read_device_into_TX_CONFIG = True
             USB_FTDI.Close_Port()
             Exit Function
         End If
@@ -449,7 +449,7 @@ readerror:
         If retcode4 <> FT_ERRORS.FT_OK Then
             On Error GoTo saveerror
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            write_TX_config_to_device = False
+            write_TX_config_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
         End If
@@ -611,6 +611,7 @@ endread:
         get_VALNOTRA16xx_xml(True, SELECTED_MODEL)
         write_TX_config_to_editor()
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
         Call Set_Update()
 
 
