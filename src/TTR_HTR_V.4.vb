@@ -576,7 +576,7 @@ Error_handler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -608,7 +608,7 @@ Error_handler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -816,7 +816,7 @@ my_error_handler:
         TX_CONFIG.config_input_byte(3) = 0
 
         txtSignalRangeLow.Text = 10
-        txtSignalRangeLow.Text = 10000
+        txtSignalRangeHigh.Text = 10000
         input_units = "ohms"
         TX_CONFIG.title = "Resistance"
 
