@@ -331,7 +331,11 @@ Public Class TTR_PRO
         clear_process_data()
 
         ' A True result means the read failed and the helper has already reported it.
-        If read_device_into_TX_CONFIG() Then Exit Sub
+        If read_device_into_TX_CONFIG() Then
+            Me.Cursor = Cursors.Default
+            Timer1.Enabled = True
+            Exit Sub
+        End If
 
         ' Model code 19 with sub-code 0 identifies this transmitter. Any other device is refused
         ' before its setup reaches the editor.
@@ -398,7 +402,11 @@ ERROR_HANDLER:
             ' The editor is copied into TX_CONFIG first so the device receives the on-screen
             ' setup.
             If write_editor_into_TX_config() Then Exit Sub
-            If write_TX_config_to_device() Then Exit Sub
+            If write_TX_config_to_device() Then
+                Me.Cursor = Cursors.Default
+                Timer1.Enabled = True
+                Exit Sub
+            End If
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
             clr_update()
@@ -553,17 +561,17 @@ ERROR_HANDLER:
             If x > 0 Then
 
                 xprev = CDec(DataGridChannel1.Rows(x - 1).Cells(1).Value)
-                x_new = CDec(e.FormattedValue)
-
-                If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
-                    System.Windows.Forms.MessageBox.Show("Values must be withing  input signal range")
-                    e.Cancel = True
-
-                Else
-                    DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
-                End If
-
             End If
+            x_new = CDec(e.FormattedValue)
+
+            If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
+                System.Windows.Forms.MessageBox.Show("Values must be withing  input signal range")
+                e.Cancel = True
+
+            Else
+                DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
+            End If
+
         End If
         If e.ColumnIndex = 1 Then
 
@@ -702,7 +710,7 @@ ERROR_HANDLER:
                 UpDownOutLow.Maximum = Math.Round(max_process, 2)
                 UpDownOutHigh.Minimum = Math.Round(min_process, 2)
                 UpDownOutHigh.Maximum = Math.Round(max_process, 2)
-                TX_CONFIG.config_input_float(2) = min_process - ((max_process - min_process) * -0.1)
+                TX_CONFIG.config_input_float(2) = min_process - ((max_process - min_process) * 0.1)
                 TX_CONFIG.config_input_float(3) = max_process + ((max_process - min_process) * 0.1)
 
                 X_Y_Table1()
@@ -779,7 +787,7 @@ ERROR_HANDLER:
         Dim breaks, i As Integer
         Dim y, x, x_new As Decimal
 
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = XML_file_Handler.CleanString(txtTagNumber1.Text)
 
         ' Inverse of the read mapping: 0 s is stored as 1, and 5 s is stored as 20.
         If filter.Value = 0 Then
@@ -794,7 +802,7 @@ ERROR_HANDLER:
             TX_CONFIG.config_input_byte(2) = Segments.Value
         End If
 
-        TX_CONFIG.units = txtIn1ProcessUnits.Text
+        TX_CONFIG.units = XML_file_Handler.CleanString(txtIn1ProcessUnits.Text)
         ' Stamps the model code that the read handlers check in config_output_int(1) before
         ' accepting a device.
         TX_CONFIG.config_output_int(1) = 19
@@ -836,7 +844,7 @@ ERROR_HANDLER:
             Next i
             min_process = VALNOTRA1600_min_process(TX_CONFIG.config_input_byte(2))
             max_process = VALNOTRA1600_max_process(TX_CONFIG.config_input_byte(2))
-            TX_CONFIG.config_input_float(2) = min_process - ((max_process - min_process) * -0.1)
+            TX_CONFIG.config_input_float(2) = min_process - ((max_process - min_process) * 0.1)
             TX_CONFIG.config_input_float(3) = max_process + ((max_process - min_process) * 0.1)
         Else
 
@@ -1205,9 +1213,10 @@ ERROR_HANDLER:
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo ERROR_HANDLER
         Dim xx As Integer
-        ' Reads live values into MY_PROCESS_DATA, and that handler re-enables Timer1 itself. The
-        ' process value it leaves is taken as the new low scale.
+        ' Reads live values into MY_PROCESS_DATA, and that handler re-enables Timer1 itself. A
+        ' second read supplies the status and the process value taken as the new low scale.
         ToolStripButton1_Click(1, Nothing)
+        xx = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
         If xx = FT_ERRORS.FT_OK Then
             ' The bounds are exclusive, so a reading equal to Minimum or Maximum is rejected.
@@ -1240,6 +1249,7 @@ ERROR_HANDLER:
         On Error GoTo ERROR_HANDLER
         Dim xx As Integer
         ToolStripButton1_Click(1, Nothing)
+        xx = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
         If xx = FT_ERRORS.FT_OK Then
             ' Same capture as the Low button, applied to the high scale. The bounds are again
             ' exclusive.
@@ -1367,10 +1377,10 @@ ERROR_HANDLER:
         EventCount = 0
         ' ScanRate is in minutes. Example: 0.2 gives 12,000 ms and 30 gives 1,800,000 ms.
         Timerscan.Interval = ScanRate.Value * 60000
+        Timerscan.Enabled = True
         start_scan()
 
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
@@ -1444,7 +1454,7 @@ ERROR_HANDLER:
         If readicon = True Then
             Me.ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            Me.ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            Me.ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
