@@ -291,6 +291,8 @@ L1:
                 GoTo L1
             End If
 
+        Else
+            GoTo L1
         End If
 
         Timer1.Enabled = True
@@ -416,7 +418,7 @@ L0:
 
         ecodin_int(6) = 0
         ecodin_int(7) = 0
-        ecodin_int(8) = CboOut_1_source.SelectedIndex
+        ecodin_int(8) = CboButtons.SelectedIndex
 
         ecodin_float(0) = Preset_signal_value.Value
         ecodin_float(1) = MinSignal.Value
@@ -511,7 +513,7 @@ L0:
             percent_out.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(4), "###0.00") & " " & "%"
             Data_4 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(4), "###0.00")
             percent_out_2.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(5), "###0.00") & " " & "%"
-            Data_4 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(5), "###0.00")
+            Data_6 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(5), "###0.00")
             mAOUT.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(6), "###0.000") & " " & "mA"
             Data_5 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(6), "###0.000")
 
