@@ -327,7 +327,7 @@ readexit:
         Warning.Visible = True
 
 
-        ecodin_float(11) = ErrorOutSignal_2.Value
+        ecodin_float(10) = ErrorOutSignal_2.Value
     End Sub
 
     Private Sub CboButtons_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboButtons.SelectedIndexChanged
