@@ -622,7 +622,10 @@ LogError:
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
 
-        Timerscan.Enabled = True
+        If Not Timerscan.Enabled Then
+            Timer4.Enabled = False
+            Exit Sub
+        End If
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
@@ -916,7 +919,7 @@ LogError:
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
 
         End If
-        sample_save = CSng(txtCalSample.Text)
+        If IsNumeric(txtCalSample.Text) Then sample_save = CSng(txtCalSample.Text) Else sample_save = 0
 
         If sample_save > 4.2 Or sample_save < 3.8 Then
             MessageBox.Show(" value out of range, Please re-enter")
