@@ -307,6 +307,7 @@ errorhandler:
         ' True from this call is treated as failure. It skips the whole write without a message
         ' here.
         If write_editor_into_TX_config() Then
+            Timer1.Enabled = True
 
 
         Else
