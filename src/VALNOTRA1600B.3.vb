@@ -21,7 +21,7 @@ Partial Public Class VALNOTRA1600B
         If writebuffer <> FT_ERRORS.FT_OK Then
             On Error GoTo ErrorHandle
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            write_TX_config_to_device = False
+            write_TX_config_to_device = True
             Close_Port()
             Exit Function
         Else
@@ -160,13 +160,15 @@ ErrorHandle:
             ProcessOutLow.Value = TX_CONFIG.config_output_floats(0)
             ProcessOutHigh.Value = TX_CONFIG.config_output_floats(1)
 
-            ' loading is False again from here, so each Value assignment below also runs its
-            ' ValueChanged handler.
+            ' loading is False again from here, so the SignalOut assignments below also run their
+            ' ValueChanged handlers. The tare values are assigned with loading set.
             SignalOutLow.Value = Format(TX_CONFIG.config_output_floats(4), "##0.000")
             SignalOutHigh.Value = Format(TX_CONFIG.config_output_floats(5), "##0.000")
 
+            loading = True
             Tare.Value = Format(TX_CONFIG.config_output_floats(6), "######0.000")
             TareOffset.Value = Format(TX_CONFIG.config_output_floats(7), "######0.000")
+            loading = False
 
             SensorModel.Text = TX_CONFIG.title
             lblOut1ProcessUnits.Text = TX_CONFIG.units
@@ -177,7 +179,7 @@ ErrorHandle:
 
             ' The sensitivity shown is five times the calibration factor, so a factor of 2 shows
             ' 10.
-            lblSensitivityValue.Text = Format(CDbl(CalibationFactor.Value) * 5, "###.000' update sensitivity")
+            lblSensitivityValue.Text = Format(CDbl(CalibationFactor.Value) * 5, "###.000") ' update sensitivity
 
         Else
             'no config
@@ -392,7 +394,7 @@ skiput1:
         Cursor = Cursors.WaitCursor
         On Error GoTo skiput1
         ' The True flag writes the column header row before the first reading.
-        log("Event", "In (mV)", "Filtered In (mV) ", "Process (" & TX_CONFIG.units & ")", "% Signal Out", "Signal Out (" & outputUnits & ")", "", "", "", "", "", True, VALNOTRA1600B_MODEL, Supplier_Name)
+        log("Event", "In (mV)", "Filtered In (mV) ", "Process (" & TX_CONFIG.units & ")", "Signal Out (" & outputUnits & ")", "% Signal Out", "", "", "", "", "", True, VALNOTRA1600B_MODEL, Supplier_Name)
 
 
         Dim writebuffer As FT_ERRORS = Command_READ_CHANNEL_PROCESS(dserial, MY_PROCESS_DATA, 1)
@@ -675,7 +677,7 @@ skiput1:
             ' hides it again.
             ToolStripWarning.Visible = True
             Set_Update()
-            TX_CONFIG.config_output_floats(7) = Tare.Value
+            TX_CONFIG.config_output_floats(6) = Tare.Value
         End If
 
     End Sub
