@@ -173,7 +173,7 @@ Partial Public Class VALNOTRA1600B
             ' update sensitivity".
             Me.lblSensitivityValue.Text = Format(CalibationFactor.Value * (5.0), "###.000' update sensitivity")
             TX_CONFIG.config_input_float(1) = CalibationFactor.Value
-            TX_CONFIG.fp(2) = TX_CONFIG.config_input_float(0)
+            TX_CONFIG.fp(2) = TX_CONFIG.config_input_float(0) * (5.0)
             TX_CONFIG.fp(3) = 0
             TX_CONFIG.fp(4) = TX_CONFIG.config_input_float(1) * (5.0)
             TX_CONFIG.fp(5) = 100
@@ -224,9 +224,9 @@ Partial Public Class VALNOTRA1600B
                 e.Cancel = True
             Else
                 Grid.Rows(e.RowIndex).ErrorText = Nothing
-                If rowselect > 0 Then
+                If rowselect >= 0 Then
                     Dim temp, temp1 As Decimal
-                    temp = Grid.Rows(rowselect - 1).Cells(1).Value
+                    If rowselect > 0 Then temp = Grid.Rows(rowselect - 1).Cells(1).Value
                     temp1 = e.FormattedValue
                     ' The ±38.5 mV limit matches the end points Grid_CellValueChanged places at
                     ' fp(0) and after the last point.
@@ -306,8 +306,8 @@ Partial Public Class VALNOTRA1600B
     Private Sub SensorBalance_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorBalance.ValueChanged
         ToolStripWarning.Visible = True
         If loading = False Then
-            TX_CONFIG.config_input_float(0) = SensorBalance.Value * (5)
-            TX_CONFIG.fp(2) = TX_CONFIG.config_input_float(0)
+            TX_CONFIG.config_input_float(0) = SensorBalance.Value
+            TX_CONFIG.fp(2) = TX_CONFIG.config_input_float(0) * (5)
             TX_CONFIG.fp(3) = 0
             TX_CONFIG.fp(4) = TX_CONFIG.config_input_float(1) * (5.0)
             TX_CONFIG.fp(5) = 100
@@ -428,6 +428,7 @@ Partial Public Class VALNOTRA1600B
                 Exit Sub
             End If
 100:        Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
         End If
     End Sub
 
@@ -481,14 +482,14 @@ Partial Public Class VALNOTRA1600B
     End Sub
 
     ''' <summary>
-    ''' Checks that the mV points fp(2), fp(4)... never descend. Equal neighbours pass, and fewer
+    ''' Checks that the mV points fp(2), fp(4)... strictly ascend. Equal neighbours fail, and fewer
     ''' than two points return True. With three points it compares fp(2) with fp(4) and fp(4) with
     ''' fp(6).
     ''' </summary>
     Private Function Check_data_acsends()
         Dim x As Integer
         For x = 2 To (TX_CONFIG.config_input_byte(2) - 1) * 2 Step 2
-            If TX_CONFIG.fp(x) > TX_CONFIG.fp(x + 2) Then Return (False)
+            If TX_CONFIG.fp(x) >= TX_CONFIG.fp(x + 2) Then Return (False)
         Next
         Return (True)
     End Function
@@ -519,9 +520,9 @@ Partial Public Class VALNOTRA1600B
             ' Lower end point. Its process value is the first segment's slope times -38.5. With
             ' points (0 mV, 0) and (10 mV, 100) the slope is 10 and fp(1) becomes -385.
             TX_CONFIG.fp(0) = -38.5!
-            ' Only the first two mV points are compared here. On failure the method leaves before
+            ' Every pair of neighbouring mV points is compared here. On failure the method leaves before
             ' anything is written or saved, but fp has already been refilled from the grid.
-            If TX_CONFIG.fp(4) - TX_CONFIG.fp(2) <= 0 Then
+            If TX_CONFIG.fp(4) - TX_CONFIG.fp(2) <= 0 Or Not Check_data_acsends() Then
                 MessageBox.Show("Calibration point entry incorrect - Please check mV calibration points are in asending order and values are different.")
                 Exit Sub
             Else
