@@ -65,8 +65,8 @@ Partial Public Class VALNOTRA1600B
 
 
     Private Sub ButtonCal18mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal18mV.Click
-        ' Resume Next in the handler returns to the statement after the one that failed. The
-        ' normal path then continues and restores Timer1 and the cursor itself.
+        ' The handler restores Timer1 and the cursor itself and leaves the button shown, so the
+        ' point can be retried.
         On Error GoTo ctrl
         ' Timer1 is stopped while the device command runs and is restarted on every exit path.
         Timer1.Enabled = False
@@ -91,7 +91,7 @@ ctrl:
         MsgBox(" Cal15mV did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ButtonCal38mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal38mV.Click
         On Error GoTo ctrl
@@ -151,7 +151,7 @@ ctrl:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click
         On Error GoTo ctrl
@@ -542,7 +542,7 @@ ctrl:
 
         Else
 
-            Me.ToolStripButtonRead.Image = My.Resources.Resources.download61_blue_no_arrow
+            Me.ToolStripButtonRead.Image = My.Resources.Resources.upload36
 
 
         End If
