@@ -64,6 +64,7 @@ Partial Public Class VALNOTRA1600F
         VALNOTRA1600F_DATA.float_data(1) = 1000D
         VALNOTRA1600F_DATA.float_data(2) = 0.01D
         VALNOTRA1600F_DATA.float_data(3) = 65000D
+        VALNOTRA1600F_DATA.float_data(4) = 0D
         VALNOTRA1600F_DATA.float_data(5) = 0D
         VALNOTRA1600F_DATA.float_data(6) = 1000D
         VALNOTRA1600F_DATA.float_data(7) = 0D
@@ -370,12 +371,13 @@ L1:
         Me.Cursor = Cursors.Default
         Exit Sub
 L0:
+        MsgBox("Error reading process data", vbExclamation)
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
-    ''' This returns True only when a runtime error is raised. A status other than FT_OK shows a
-    ''' message, closes the port and returns False, so the caller carries on.
+    ''' This returns True when a runtime error is raised or the status is not FT_OK. A status other
+    ''' than FT_OK shows a message and closes the port first, so the caller stops.
     ''' </summary>
     Private Function read_device_into_VALNOTRA1600F_CONFIG() As Boolean
         On Error GoTo L0
@@ -385,7 +387,7 @@ L0:
             Case Else
                 On Error GoTo L0
                 MsgBox("Error reading Config", vbExclamation)
-                read_device_into_VALNOTRA1600F_CONFIG = False
+                read_device_into_VALNOTRA1600F_CONFIG = True
                 Close_Port()
                 Exit Function
         End Select
@@ -396,9 +398,9 @@ L0:
         Return True
     End Function
     ''' <summary>
-    ''' This returns True only when a runtime error is raised. A status other than FT_OK shows a
-    ''' message, closes the port and returns False, so ToolStripButtonWrite_Click still reports
-    ''' success.
+    ''' This returns True when a runtime error is raised or the status is not FT_OK. A status other
+    ''' than FT_OK shows a message and closes the port first, so ToolStripButtonWrite_Click does
+    ''' not report success.
     ''' </summary>
     Private Function write_VALNOTRA1600F_DATA_to_device() As Boolean
         On Error GoTo L0
@@ -408,7 +410,7 @@ L0:
             Case Else
                 On Error GoTo L0
                 MsgBox("Error writing config", vbExclamation)
-                write_VALNOTRA1600F_DATA_to_device = False
+                write_VALNOTRA1600F_DATA_to_device = True
                 Close_Port()
                 Exit Function
         End Select
