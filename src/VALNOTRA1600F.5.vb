@@ -163,8 +163,8 @@ Partial Public Class VALNOTRA1600F
                         End If
                     End If
                 Else
-                    min_process = -1000000
-                    max_process = 1000000
+                    min_setpoint = -1000000
+                    max_setpoint = 1000000
                 End If
 
             Else
@@ -172,8 +172,8 @@ Partial Public Class VALNOTRA1600F
                     min_setpoint = Format(VALNOTRA1600F_DATA.float_data(9), "##########0.000")
                     max_setpoint = Format(VALNOTRA1600F_DATA.float_data(8), "##########0.000")
                 Else
-                    min_process = Format(VALNOTRA1600F_DATA.float_data(25), "##########0.000")
-                    max_process = Format(VALNOTRA1600F_DATA.float_data(24), "##########0.000")
+                    min_setpoint = Format(VALNOTRA1600F_DATA.float_data(25), "##########0.000")
+                    max_setpoint = Format(VALNOTRA1600F_DATA.float_data(24), "##########0.000")
                 End If
             End If
             totalUnits.Text = VALNOTRA1600F_DATA.total_units
