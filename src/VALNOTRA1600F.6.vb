@@ -466,9 +466,11 @@ L0:
     ''' </summary>
     Private Sub ToolStripButtonFileSave_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonFileSave.Click
         TagNumber.Focus()
-        write_editor_into_VALNOTRA1600F_DATA()
         Me.Cursor = Cursors.WaitCursor
-        write_editor_into_VALNOTRA1600F_DATA()
+        If write_editor_into_VALNOTRA1600F_DATA() Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' False selects the file profile; the working-profile buttons pass True.
         Save_VALNOTRA1600F_Xml(False, VALNOTRA1600F_MODEL)
         Me.Cursor = Cursors.Default
@@ -488,9 +490,11 @@ L0:
     Private Sub ToolStripButton1WorkingSave_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1WorkingSave.Click
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
         TagNumber.Focus()
-        write_editor_into_VALNOTRA1600F_DATA()
         Me.Cursor = Cursors.WaitCursor
-        write_editor_into_VALNOTRA1600F_DATA()
+        If write_editor_into_VALNOTRA1600F_DATA() Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         Save_VALNOTRA1600F_Xml(True, VALNOTRA1600F_MODEL)
         Me.Cursor = Cursors.Default
     End Sub
