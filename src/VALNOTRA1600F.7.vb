@@ -11,13 +11,13 @@ Partial Public Class VALNOTRA1600F
         ' exit.
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        ' From here on, any runtime error also jumps to err, which only restores Timer1 and the
-        ' cursor.
+        ' From here on, any runtime error also jumps to err, which tells the user and restores
+        ' Timer1 and the cursor.
         On Error GoTo err
         Dim rev1 As FT_ERRORS
         rev1 = Command_READ_CHANNEL_PROCESS(dserial, MY_PROCESS_DATA, 1)
         If (rev1 <> FT_ERRORS.FT_OK) Then
-            ' A failed read ends at err with no message, and ProcessOutLow keeps its previous
+            ' A failed read ends at err with a message, and ProcessOutLow keeps its previous
             ' value.
             GoTo err
         End If
@@ -40,6 +40,7 @@ Partial Public Class VALNOTRA1600F
 err:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
+        MessageBox.Show("Calibration value not taken!")
 
     End Sub
 
@@ -50,7 +51,7 @@ err:
         Dim rev1 As FT_ERRORS
         rev1 = Command_READ_CHANNEL_PROCESS(dserial, MY_PROCESS_DATA, 1)
         If (rev1 <> FT_ERRORS.FT_OK) Then
-            ' A failed read ends at err silently, and ProcessOutHigh keeps its old value.
+            ' A failed read ends at err with a message, and ProcessOutHigh keeps its old value.
             GoTo err
         End If
         ' Same exclusive bounds as the 4 mA handler: a reading equal to ProcessOutHigh.Minimum or
@@ -70,6 +71,7 @@ err:
 err:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
+        MessageBox.Show("Calibration value not taken!")
 
     End Sub
     ''' <summary>
@@ -342,9 +344,10 @@ err:
     Private Sub ProcessLow_B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessLow_B.ValueChanged
         If loading = False Then
 
-            ' Channel B range values are stored here without calling
-            ' write_VALNOTRA1600F_config_to_editor, unlike the channel A handlers.
+            ' Channel B range values are stored here and the editor is rewritten, as in the
+            ' channel A handlers.
             VALNOTRA1600F_DATA.float_data(21) = ProcessLow_B.Value
+            write_VALNOTRA1600F_config_to_editor()
             ToolStripWarning.Visible = True
         End If
 
@@ -354,6 +357,7 @@ err:
         If loading = False Then
 
             VALNOTRA1600F_DATA.float_data(17) = SignalInHigh_B.Value
+            write_VALNOTRA1600F_config_to_editor()
             ToolStripWarning.Visible = True
         End If
 
@@ -362,6 +366,7 @@ err:
     Private Sub ProcessHigh_B_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessHigh_B.ValueChanged
         If loading = False Then
             VALNOTRA1600F_DATA.float_data(22) = ProcessHigh_B.Value
+            write_VALNOTRA1600F_config_to_editor()
             ToolStripWarning.Visible = True
         End If
 
