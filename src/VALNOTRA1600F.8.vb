@@ -623,11 +623,11 @@ handle_error:
 
 handle_error:
         MsgBox("Error reading calibration")
-        ' Timer and cursor are restored here as well, because Resume Next may not reach the normal
-        ' exit.
+        ' Timer and cursor are restored here as well, because this path leaves without reaching the
+        ' normal exit.
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
     Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
@@ -718,7 +718,7 @@ handle_error:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click '19.5mA
