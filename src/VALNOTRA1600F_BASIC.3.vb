@@ -229,8 +229,8 @@ Partial Public Class VALNOTRA1600F_BASIC
 
         clear_process_data()
 
-        ' A True result only comes from an exception inside the read. A non-OK status has already
-        ' shown its own message and returns False, so execution continues here.
+        ' A True result comes from an exception or a non-OK status inside the read, and the read
+        ' has already shown its own message.
         If read_device_into_VALNOTRA1600F_CONFIG() = True Then
             GoTo L1
         End If
@@ -380,8 +380,8 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Returns True only when an exception was raised. A non-OK status shows a message and returns
-    ''' False. Both paths close the port.
+    ''' Returns True when an exception was raised or a non-OK status came back; both show a message
+    ''' and return True. Both paths close the port.
     ''' </summary>
     Private Function read_device_into_VALNOTRA1600F_CONFIG() As Boolean
         Dim errors As FT_ERRORS
@@ -390,7 +390,7 @@ L0:
         If errors <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            read_device_into_VALNOTRA1600F_CONFIG = False
+            read_device_into_VALNOTRA1600F_CONFIG = True
 
             USB_FTDI.Close_Port()
 
@@ -409,8 +409,8 @@ L0:
     End Function
 
     ''' <summary>
-    ''' Same convention as the read: True only after an exception, and a non-OK status returns
-    ''' False. Both close the port.
+    ''' Same convention as the read: True after an exception or a non-OK status. Both close the
+    ''' port.
     ''' </summary>
     Private Function write_VALNOTRA1600F_DATA_to_device() As Boolean
         Dim errors As FT_ERRORS
@@ -420,7 +420,7 @@ L0:
         If errors <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            write_VALNOTRA1600F_DATA_to_device = False
+            write_VALNOTRA1600F_DATA_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
         End If
