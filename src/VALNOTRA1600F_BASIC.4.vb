@@ -155,7 +155,7 @@ Partial Public Class VALNOTRA1600F_BASIC
         ' enable flag above.
         VALNOTRA1600F_DATA.float_data(4) = PresetA.Value
         loading = True
-        VALNOTRA1600F_DATA.tag_number = TagNumber.Text
+        VALNOTRA1600F_DATA.tag_number = XML_file_Handler.CleanString(TagNumber.Text)
         '**************************************************************************************************************************
         VALNOTRA1600F_DATA.byte_data(7) = SignalType_A.SelectedIndex
         VALNOTRA1600F_DATA.byte_data(8) = Excitation_A.SelectedIndex
@@ -381,7 +381,10 @@ mytimerError2:
         myCursor = Cursor.Current
         Cursor = Cursors.WaitCursor
 
-        write_editor_into_VALNOTRA1600F_DATA()
+        If write_editor_into_VALNOTRA1600F_DATA() Then
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         ' False selects the file save, as opposed to the working copy saved with True.
         XML_file_Handler.Save_VALNOTRA1600F_Xml(False, VALNOTRA1600F_MODEL)
@@ -541,6 +544,7 @@ mytimerError:
         ' Event numbering restarts at 0 for each recording. The header row does not advance it.
         EventCount = 0
         start_scan()
+        If Not Timerscan.Enabled Then Exit Sub
 
         ToolStripButtonScan.ForeColor = Color.Black
         Timerscan.Enabled = True
