@@ -1124,7 +1124,12 @@ Public Class DM645TM
 
                         ' serialPort1 is declared WithEvents, so assigning the newly opened port
                         ' moves the DataReceived handler onto it.
-                        serialPort1 = My.Computer.Ports.OpenSerialPort(my_port_no, 115200)
+                        Try
+                            serialPort1 = My.Computer.Ports.OpenSerialPort(my_port_no, 115200)
+                        Catch ex As UnauthorizedAccessException
+                            ' serialPort1 keeps the closed port it had, so the next tick tries again.
+                        Catch ex As System.IO.IOException
+                        End Try
 
                         ' open com port if not connected
                         If serialPort1.IsOpen Then
