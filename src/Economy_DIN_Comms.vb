@@ -126,6 +126,7 @@ Module Economy_DIN_Comms
         Exit Function
 Errorhandler:
         Close_Port()
+        Command_READ_ECODIN_CAL = FT_ERRORS.FT_IO_ERROR
         Call RaiseError(Err.Number, Err.Description, "Command READ_CHANNEL_CAL", "")
     End Function
     ''' <summary>
@@ -203,6 +204,7 @@ Errorhandler:
         Exit Function
 Errorhandler:
         Close_Port()
+        Command_READ_ECODIN_PROCESS = FT_ERRORS.FT_IO_ERROR
     End Function
 
     ''' <summary>
@@ -246,6 +248,7 @@ Errorhandler:
         Exit Function
 Errorhandler:
         Close_Port()
+        Command_READ_ECODIN_SENSOR_DATA = FT_ERRORS.FT_IO_ERROR
     End Function
     ''' <summary>
     ''' Uses the sensor read layout with offsets 3 lower. Floats sit at 0 to 191 and 192 to 207,
@@ -832,6 +835,7 @@ Errorhandler:
         Exit Function
 Errorhandler:
         Close_Port()
+        Command_READ_ECODIN_LOG_DATA = FT_ERRORS.FT_IO_ERROR
     End Function
     ''' <summary>
     ''' Sends RATE as a two-byte integer in a 4-byte rate write. Is_Error examines the reply before
@@ -898,6 +902,7 @@ Errorhandler:
         Exit Function
 Errorhandler:
         Close_Port()
+        Command_READ_ECODIN_TIME = FT_ERRORS.FT_IO_ERROR
     End Function
     ''' <summary>
     ''' Same loader as get_ecodin_rtd_xml, with the same table layout and row rules.
@@ -1141,5 +1146,6 @@ Errorhandler:
         Exit Function
 Errorhandler:
         Close_Port()
+        Command_READ_ECODIN_DATA_UNITS = FT_ERRORS.FT_IO_ERROR
     End Function
 End Module
