@@ -736,7 +736,7 @@ RetryLoop:
         System.Threading.Thread.Sleep(50)
         ' The deadline is taken before sending, so the 250 ms pause below falls inside this 2.5 s
         ' window rather than being added to it.
-        z = Microsoft.VisualBasic.Timer + 2.5
+        z = System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency + 2.5
 
         ' Parser state is reset on every attempt so that bytes from an earlier try are not carried
         ' into this one.
@@ -756,7 +756,7 @@ RetryLoop:
 
         ' Ends at the deadline or as soon as NAK_Received is set. It is set both when a good frame
         ' is accepted and when a bad CRC is reported with flag_crc_errors True.
-        Do While ((Microsoft.VisualBasic.Timer < z) And (NAK_Received = False))
+        Do While ((System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency < z) And (NAK_Received = False))
 
             ' EventStatus becomes the number of bytes waiting in the receive queue.
             ftStatus = FT_GetQueueStatus(FT_Handle, EventStatus)
