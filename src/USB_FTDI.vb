@@ -780,9 +780,9 @@ lp0:
 
         d2xx.Sleep(50) ' let the transceiver recover
 
-        ' Timer counts seconds since midnight. The 2.5 s window starts before the send, so the 200
+        ' The 2.5 s window starts before the send, so the 200
         ' ms pause after the send comes out of the same window.
-        TimeOutTimer = Microsoft.VisualBasic.DateAndTime.Timer + 2.5
+        TimeOutTimer = System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency + 2.5
 
         message_found = False
 
@@ -801,7 +801,7 @@ lp0:
         d2xx.Sleep(200) ' let the transceiver recover
 
 
-        While Microsoft.VisualBasic.DateAndTime.Timer < TimeOutTimer And message_found = False
+        While System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency < TimeOutTimer And message_found = False
 
             ftStatus = d2xx.FT_GetQueueStatus(d2xx.FT_Handle, nBytesAvailable)
 
