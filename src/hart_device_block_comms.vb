@@ -1138,8 +1138,8 @@ catch_error:
         retries = 4
 
 TryAgain:       ' Go for the intial Delay + an extra 500mS
-        ' Timer counts seconds since midnight, and the window ends 0.5 s after this reading.
-        Start_time = Microsoft.VisualBasic.DateAndTime.Timer + 0.5
+        ' The window ends 0.5 s after this reading.
+        Start_time = System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency + 0.5
         flag_rx_complete = False
         Bytes_In_Buffer = 0
         msgbox_response = False
@@ -1147,7 +1147,7 @@ TryAgain:       ' Go for the intial Delay + an extra 500mS
         STATE = COMMS_RX_STATE.WAITING
 
         ftStatus = SendOutBytesDirect(ByteArray)
-        While (Microsoft.VisualBasic.DateAndTime.Timer < Start_time And flag_rx_complete = False)
+        While (System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency < Start_time And flag_rx_complete = False)
             ftStatus = FT_GetQueueStatus(FT_Handle, Bytes_In_Buffer)
             If Bytes_In_Buffer <> 0 Then
 
