@@ -1084,10 +1084,10 @@ err_sub:
         Dim CRC_calculated As Long
         Dim CRC_received As Long
 
-        CRC_calculated = add_CRC(RX_Data, RX_Pointer - 2, False)
-        ' Rebuilds the received CRC with RX_Data(RX_Pointer) as the high byte and
-        ' RX_Data(RX_Pointer - 1) as the low byte. For example, &H1A and &H2B give &H1A2B.
-        CRC_received = CLng("&H" & crc.Right("0" & Hex(RX_Data(RX_Pointer)), 2) & crc.Right("0" & Hex(RX_Data(RX_Pointer - 1)), 2))
+        CRC_calculated = add_CRC(RX_Data, RX_Pointer - 3, False)
+        ' Rebuilds the received CRC with RX_Data(RX_Pointer - 1) as the high byte and
+        ' RX_Data(RX_Pointer - 2) as the low byte. For example, &H1A and &H2B give &H1A2B.
+        CRC_received = CLng("&H" & crc.Right("0" & Hex(RX_Data(RX_Pointer - 1)), 2) & crc.Right("0" & Hex(RX_Data(RX_Pointer - 2)), 2))
 
         If CRC_calculated <> CRC_received Then
             MsgBox("CRC bad", MsgBoxStyle.OkOnly)
