@@ -1275,10 +1275,10 @@ CatchError:
         On Error GoTo CatchError
         '
         ' add the calculated val check it, if it passes then fine.
-        RX_CRC = add_CRC(RX_Data, RX_Pointer - 2, False)
-        ' The received CRC word takes the byte at RX_Pointer as its high byte and the byte at
-        ' RX_Pointer - 1 as its low byte. For example, 34 then 12 gives 1234 hex.
-        CRC_WORD = CLng("&H" & Right("0" & Hex(RX_Data(RX_Pointer)), 2) & Right("0" & Hex(RX_Data(RX_Pointer - 1)), 2))
+        RX_CRC = add_CRC(RX_Data, RX_Pointer - 3, False)
+        ' The received CRC word takes the byte at RX_Pointer - 1 as its high byte and the byte at
+        ' RX_Pointer - 2 as its low byte. For example, 34 then 12 gives 1234 hex.
+        CRC_WORD = CLng("&H" & Right("0" & Hex(RX_Data(RX_Pointer - 1)), 2) & Right("0" & Hex(RX_Data(RX_Pointer - 2)), 2))
         If RX_CRC <> CRC_WORD Then
             ' The message box is modal and halts the receive loop. If it stays open past the
             ' window, the attempt ends as a timeout and is retried.
