@@ -64,6 +64,19 @@ Public Class CommsTests
         Assert.InRange(Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2), 29D, 31D)
     End Sub
 
+    ''' <summary>A float stored in the middle of a buffer leaves the bytes after it; four bytes with a top byte
+    ''' above 127 read back as their value; a 16-bit write out of range leaves the frame header.</summary>
+    <Fact>
+    Public Sub Byte_array_helpers_keep_neighbouring_bytes_and_read_a_high_top_byte()
+        Dim b() As Byte = {0, 0, 0, 0, 7, 7, 7, 7}
+        ByteArrays.LoadFloat2ByteArray(1D, 0, b)
+        Assert.Equal(New Byte() {0, 0, &H80, &H3F, 7, 7, 7, 7}, b)
+        Assert.Equal(3221225472L, CLng(ByteArrays.TransferByteArray2FourByteLong(0, New Byte() {0, 0, 0, &HC0}, False)))
+        Dim h() As Byte = {9, 9, 9, 9}, v As Integer = 70000
+        ByteArrays.TransfertwoByteInterger2ByteArray(v, 2, h)
+        Assert.Equal({9, 9}, {h(0), h(1)})
+    End Sub
+
     <Fact>
     Public Sub Loop_cable_model_config_round_trip_process_and_bad_crc()
         SimDevice.Attach("USBCON:19")

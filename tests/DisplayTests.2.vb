@@ -182,6 +182,22 @@ Partial Public Class DisplayTests
             End Sub)
     End Sub
 
+    ''' <summary>The maximum reading carries the time of the maximum (tag bytes 136 to 141), the minimum that of
+    ''' the minimum (130 to 135).</summary>
+    <Fact>
+    Public Sub DM645TM_labels_max_and_min_with_their_own_times()
+        OnNfc(Of DM645TM)("DM645TM",
+            Sub(screen, tag)
+                screen.ButtonMax.PerformClick()
+                StartTests.Pump(Function() False, 3000)
+                NfcReader.Contact(False)
+                NfcReader.Contact(True)
+                Dim at As Func(Of Integer, String) = Function(o) String.Format("@ {0:00}:{1:00}:{2:00} on {3:00}/{4:00}/{5}", tag.Data(o + 3), tag.Data(o + 4), tag.Data(o + 5), tag.Data(o), tag.Data(o + 1), tag.Data(o + 2))
+                Assert.True(StartTests.Pump(Function() Not tag.Data.Skip(130).Take(6).SequenceEqual(tag.Data.Skip(136).Take(6)) AndAlso
+                                                screen.lblDeviceMaxReading.Text.EndsWith(at(136)) AndAlso screen.lblDeviceMinReading.Text.EndsWith(at(130))))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub DM645TM_takes_the_four_calibration_points()
         Customise.CALIBRATION_ON = True
