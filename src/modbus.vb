@@ -259,10 +259,10 @@ NotValidate:
         n = 0
         local_RxDataCount = 0
         rx_state = COMMS_RX_STATE.WAITING
-        ' Timer counts seconds since midnight, so the window ends 2.5 s after the request is sent.
-        t = Microsoft.VisualBasic.DateAndTime.Timer + ((2.5))
+        ' The window ends 2.5 s after the request is sent.
+        t = System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency + ((2.5))
         ftStatus = SendOutBytesDirect(data_in)
-        While ((Microsoft.VisualBasic.DateAndTime.Timer < t) And (CRC_VALIDATE = False))
+        While ((System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency < t) And (CRC_VALIDATE = False))
             ftStatus = FT_GetQueueStatus(FT_Handle, n)
             If n Then
                 ftStatus = FT_Read_Bytes(FT_Handle, localBuffer(0), &H106, n)
