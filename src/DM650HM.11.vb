@@ -95,7 +95,7 @@ ErrHandler:
         MsgBox("Error Setting Passkey")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
         Dim EI As FT_ERRORS
