@@ -212,11 +212,10 @@ Partial Public Class DM650LP
         Me.Cursor = Cursors.Default
         Exit Sub
 skip:
-        ' Resume Next continues with the statement after the one that failed, so the remaining
-        ' steps still run after this message.
+        ' After this message the handler leaves the sub, so the remaining steps do not run.
         MsgBox("Error Sending Configuration")
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -350,7 +349,7 @@ skip:
         MsgBox("Error Setting Passkey")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
@@ -365,16 +364,15 @@ skip:
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        ' An ID above 19999 cannot be "1" followed by four digits, so it is rejected before any
-        ' digit is taken.
-        If smart_display_tag_manifest.ID > 19999 Then
+        ' An ID above 19999 or below 10000 cannot be "1" followed by four digits, so it is
+        ' rejected before any digit is taken.
+        If smart_display_tag_manifest.ID > 19999 Or smart_display_tag_manifest.ID < 10000 Then
             MsgBox("Error Reading ID")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        ' Characters 1 to 4 skip the leading 1, so 10042 fills the boxes with 0, 0, 4 and 2. An ID
-        ' shorter than five characters makes Substring throw, and the handler jumps to fail.
+        ' Characters 1 to 4 skip the leading 1, so 10042 fills the boxes with 0, 0, 4 and 2.
         NumericUpDownPassword1.Value = smart_display_tag_manifest.ID.ToString.Substring(1, 1)
         NumericUpDownPassword2.Value = smart_display_tag_manifest.ID.ToString.Substring(2, 1)
         NumericUpDownPassword3.Value = smart_display_tag_manifest.ID.ToString.Substring(3, 1)
@@ -389,8 +387,8 @@ fail:
     End Sub
 
     ''' <summary>
-    ''' Fills the tag and contact boxes from the device. Errors only restore the cursor, and Timer1
-    ''' is not touched here.
+    ''' Fills the tag and contact boxes from the device. Errors show a message and restore the cursor,
+    ''' and Timer1 is not touched here.
     ''' </summary>
     Private Sub ReadTagButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadTagButton.Click
         Dim ft_error As FT_ERRORS
@@ -408,6 +406,7 @@ fail:
         Me.Cursor = Cursors.Default
         Exit Sub
 fail:
+        MsgBox("Error reading calibration")
         Me.Cursor = Cursors.Default
 
     End Sub
