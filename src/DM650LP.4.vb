@@ -186,7 +186,7 @@ err:
         MsgBox("50mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 #End Region
 
