@@ -372,7 +372,7 @@ exitsub:
         MsgBox("Clear Max Min did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
 End Class
