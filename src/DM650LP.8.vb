@@ -283,6 +283,7 @@ Partial Public Class DM650LP
             ' This runs after the sort, so floats(7) always holds the larger band value and
             ' floats(6) the smaller.
             DM600_config.floats(7) = HighBand.Value
+            DM600_config.floats(6) = LowBand.Value
             ' SortBands_A returns with loading still True, so this reset is what re-arms the
             ' change handlers. It must stay after the sort and the store.
             loading = False
