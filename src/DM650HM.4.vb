@@ -482,7 +482,6 @@ HandleED1:
         Me.Cursor = Cursors.WaitCursor
 
         write_editor_into_DM600_config()
-        Save_DM600_Xml(True, DM650_MODEL)
 
         smart_display_tag_manifest.Tag_No = ReadTag.Text
         smart_display_tag_manifest.web_address = ReadWebAddress.Text
@@ -494,6 +493,7 @@ HandleED1:
 
         smart_display_tag_manifest.latitude = TextBoxLatitude.Text
         smart_display_tag_manifest.longitude = TextBoxLongitude.Text
+        Save_DM600_Xml(True, DM650_MODEL)
 
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = True
