@@ -178,8 +178,7 @@ Partial Public Class DM650HM
 
     Private Sub ButtonGetCoordianates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGetCoordianates.Click
         Me.Cursor = Cursors.WaitCursor
-        ' Any error jumps to Lend, which only restores the cursor, so a failed read shows no
-        ' message.
+        ' Any error jumps to Lend, which shows a message and restores the cursor.
         On Error GoTo lend
 
         Dim res As stuff.FT_ERRORS
@@ -197,6 +196,7 @@ Partial Public Class DM650HM
         Me.Cursor = Cursors.Default
         Exit Sub
 Lend:
+        MsgBox("Error reading calibration")
         Me.Cursor = Cursors.Default
 
     End Sub
