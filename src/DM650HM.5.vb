@@ -40,9 +40,8 @@ error1:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues with the statement after the one that failed. The remaining
-        ' assignments and the normal exit then still run.
-        Resume Next
+        ' The handler reports the failure and leaves, so no field is filled after a failure.
+        Exit Sub
 
 
     End Sub
