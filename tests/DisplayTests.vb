@@ -501,4 +501,49 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
+    ''' <summary>DM650HM: File Save keeps the tag as edited on the screen.</summary>
+    <Fact>
+    Public Sub DM650HM_file_save_keeps_the_edited_tag()
+        Dim file As String = "/tmp/sysarex_display_DM650HM_tag.xml"
+        IO.File.Delete(file)
+        OnDisplay("DM650HM", Sub(s)
+                                 Item(s, "ReadTag").Text = "HM-SAVED-7"
+                                 StartTests.FileAnswer = file
+                                 Click(s, "ToolStripButtonFileSave")
+                                 Assert.Contains("HM-SAVED-7", IO.File.ReadAllText(file))
+                             End Sub)
+    End Sub
+
+    ''' <summary>DM650LP: the display value shows the decimal places chosen (index 3: two).</summary>
+    <Fact>
+    Public Sub DM650LP_display_value_shows_the_chosen_decimals()
+        OnDisplay("DM650LP", Sub(s)
+                                 Item(s, "cboDecimalPlaces").SelectedIndex = 3
+                                 Click(s, "READPROCESS")
+                                 Assert.Matches("^-?[0-9]+\.[0-9]{2}$", Item(s, "Display_PV").Text.Trim())
+                             End Sub)
+    End Sub
+
+    ''' <summary>DM650LP: Read shows one null digit (config word 12 = 1) as the one-digit choice.</summary>
+    <Fact>
+    Public Sub DM650LP_reads_one_null_digit()
+        OnDisplay("DM650LP", Sub(s)
+                                 BitConverter.GetBytes(CShort(1)).CopyTo(SimDevice.Memory, 53484 + 64 + 2 * 12)
+                                 Click(s, "ToolStripButtonRead")
+                                 Assert.Equal(3, CInt(Item(s, "ComboBoxNullDigits").SelectedIndex))
+                             End Sub)
+    End Sub
+
+    ''' <summary>With the display unplugged after connecting, Sync reports that it did not work.</summary>
+    <Theory>
+    <InlineData("DM650HM")> <InlineData("DM650LP")>
+    Public Sub Clock_sync_without_the_display_reports_it(ByVal screen As String)
+        OnDisplay(screen, Sub(s)
+                              SimDevice.Attach(Nothing)
+                              StartTests.Closed.Clear()
+                              Click(s, Displays(screen).Sync)
+                              Assert.Contains(StartTests.Closed, Function(c) c.EndsWith("did not work"))
+                          End Sub)
+    End Sub
+
 End Class
