@@ -99,14 +99,13 @@ not_completed:
     End Sub
 
     ''' <summary>
-    ''' The read animation alternates an upload frame with a download frame, not an arrow and
-    ''' no-arrow pair of one icon.
+    ''' The read animation alternates the upload icon with its no-arrow frame.
     ''' </summary>
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not (readicon)
     End Sub
