@@ -331,7 +331,7 @@ Partial Public Class DM650PM
             ToolStripWarning.Visible = True
             ToolStripWarning.Text = "NO DEVICE CONNECTED"
             dserial = "NO_DEVICE"
-            ToolStripWarning.Visible = False
+            ToolStripWarning.Visible = True
 
             ToolStripButtonWrite.Enabled = False
             ToolStripButtonWrite.Visible = True
