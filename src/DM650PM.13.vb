@@ -542,6 +542,7 @@ Error_in_communication:
         Exit Sub
 
 Error_in_communication:
+        MsgBox("Error reading calibration")
         Me.Cursor = Cursors.Default
 
     End Sub
