@@ -427,6 +427,12 @@ err:
         ' Reading the manifest first refreshes smart_display_tag_manifest, so the write below
         ' sends the device's current values with only the two coordinates replaced.
         FT_res = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
+        If FT_res <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         smart_display_tag_manifest.latitude = CDec(TextBoxLatitude.Text)
         smart_display_tag_manifest.longitude = CDec(TextBoxLongitude.Text)
