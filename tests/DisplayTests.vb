@@ -466,6 +466,43 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
+    ''' <summary>DM650PM relay bands: a high band set below the low band swaps with it, and both bands are stored.</summary>
+    <Fact>
+    Public Sub DM650PM_band_order_stores_both_bands()
+        OnDisplay("DM650PM", Sub(s)
+                                 Item(s, "HighBand").Value = 30D
+                                 Item(s, "LowBand").Value = 20D
+                                 Item(s, "HighBand").Value = 10D
+                                 Assert.Equal(10D, CDec(Item(s, "LowBand").Value))
+                                 Assert.Equal(20D, CDec(Item(s, "HighBand").Value))
+                                 Assert.Equal(10D, CDec(Smart_Display_comms.DM600_config.floats(6)))
+                                 Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(7)))
+                             End Sub)
+    End Sub
+
+    ''' <summary>DM650PM: the null digits setting "Digit 6" written to the display reads back as itself.</summary>
+    <Fact>
+    Public Sub DM650PM_null_digits_read_back()
+        OnDisplay("DM650PM", Sub(s)
+                                 Item(s, "ComboBoxNullDigits").SelectedIndex = 3
+                                 Click(s, "ToolStripButtonWrite")
+                                 Item(s, "ComboBoxNullDigits").SelectedIndex = 0
+                                 Click(s, "ToolStripButtonRead")
+                                 Assert.Equal(3, Item(s, "ComboBoxNullDigits").SelectedIndex)
+                             End Sub)
+    End Sub
+
+    ''' <summary>DM650RT: Set mA stores the mA input (config int 2 is 0), Set V the volts input (1).</summary>
+    <Fact>
+    Public Sub DM650RT_set_mA_stores_the_mA_input()
+        OnCalibration("DM650RT", Sub(s)
+                                     Click(s, "Set_10V_cal")
+                                     Assert.Equal(1, CInt(Smart_Display_comms.DM600_config.int(2)))
+                                     Click(s, "Set_0_10_mA_cal")
+                                     Assert.Equal(0, CInt(Smart_Display_comms.DM600_config.int(2)))
+                                 End Sub)
+    End Sub
+
     ''' <summary>DM670TM preset input: the preset temperature shows in °F as well and goes to the display at once (config float 15).</summary>
     <Fact>
     Public Sub DM670TM_preset_temperature_goes_to_the_display()
