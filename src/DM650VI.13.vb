@@ -45,6 +45,9 @@ Partial Public Class DM650VI
         Smart_Display_comms.smart_display_tag_manifest.latitude = CDec(TextBoxLatitude.Text)
         Smart_Display_comms.smart_display_tag_manifest.longitude = CDec(TextBoxLongitude.Text)
         ftstat = Smart_Display_comms.Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If ftstat <> FT_ERRORS.FT_OK Then
+            MsgBox("Error Setting Location")
+        End If
         Timer1.Enabled = True
         Cursor = Windows.Forms.Cursors.Default
         Exit Sub
