@@ -165,6 +165,8 @@ Partial Public Class DM650VI
                     Smart_Display_comms.DM600_config.display_message(4) = ds.Tables(4).Rows(row)("MESSAGE_4")
                     Smart_Display_comms.DM600_config.display_message(5) = ds.Tables(4).Rows(row)("MESSAGE_5")
                     Smart_Display_comms.DM600_config.display_message(6) = ds.Tables(4).Rows(row)("MESSAGE_6")
+                    ' This runs before PROFILE_TITLE is assigned, so title ends up holding PROFILE_TITLE.
+                    Smart_Display_comms.DM600_config.title = ds.Tables(5).Rows(row)("TAG")
                     Smart_Display_comms.DM600_config.title = ds.Tables(5).Rows(row)("PROFILE_TITLE")
                     Smart_Display_comms.DM600_config.units = ds.Tables(5).Rows(row)("PROFILE_UNITS")
 
@@ -178,9 +180,6 @@ Partial Public Class DM650VI
                     Smart_Display_comms.DM600_config.config_input_byte(1) = ds.Tables(5).Rows(row)("PROFILE_LIN_ORDER")
                     Smart_Display_comms.DM600_config.config_input_byte(2) = ds.Tables(5).Rows(row)("PROFILE_LIN_SEGMENTS")
                     Smart_Display_comms.DM600_config.config_input_byte(3) = ds.Tables(5).Rows(row)("PROFILE_LIN_INPUT_TYPE")
-                    ' This runs after PROFILE_TITLE is assigned, so title ends up holding TAG.
-                    ' Reordering these two lines changes which value survives.
-                    Smart_Display_comms.DM600_config.title = ds.Tables(5).Rows(row)("TAG")
 
                     ' Columns C1 to C44 fill fp(0) to fp(43), since g starts at 1 and the index is
                     ' g - 1. A Byte counter is wide enough for 44.
