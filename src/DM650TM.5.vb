@@ -655,6 +655,7 @@ errorhandler:
         ' taken.
         Exit Sub
 ERR1:
+        If writer IsNot Nothing Then writer.Close()
         MessageBox.Show("Save did not work")
     End Sub
 End Class
