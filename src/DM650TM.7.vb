@@ -313,6 +313,7 @@ Partial Public Class DM650TM
         ' The config always stores the Celsius value. floats index 4 is the set point, 5 the dead
         ' band, 6 the low band and 7 the high band.
         DM600_config.floats(7) = HighBand_A.Value 'high band
+        DM600_config.floats(6) = LowBand_A.Value 'low band
         ' Shows that the settings on screen have changed.
         ToolStripWarning.Visible = True
     End Sub
@@ -341,6 +342,7 @@ Partial Public Class DM650TM
         LowBand_A_F.Value = (Convert.ToDouble(LowBand_A.Value) * 1.8) + 32
         loading = False
         DM600_config.floats(6) = LowBand_A.Value 'low band
+        DM600_config.floats(7) = HighBand_A.Value 'high band
         ToolStripWarning.Visible = True
     End Sub
 
@@ -426,6 +428,7 @@ Partial Public Class DM650TM
         HighBand_A.Value = Format(((HighBand_A_F.Value - 32) * 5) / 9, "#0000.0")
         loading = False
         DM600_config.floats(7) = HighBand_A.Value ' high band
+        DM600_config.floats(6) = LowBand_A.Value ' low band
         ToolStripWarning.Visible = True
     End Sub
 
@@ -449,6 +452,7 @@ Partial Public Class DM650TM
         LowBand_A.Value = Format(((LowBand_A_F.Value - 32) * 5) / 9, "#0000.00")
         loading = False
         DM600_config.floats(6) = LowBand_A.Value ' low band
+        DM600_config.floats(7) = HighBand_A.Value ' high band
         ToolStripWarning.Visible = True
     End Sub
 
