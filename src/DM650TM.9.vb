@@ -571,9 +571,12 @@ Err_Handler:
         ' Latitude and longitude are shown as the manifest holds them, with no formatting.
         TextBoxLatitude.Text = smart_display_tag_manifest.latitude
         TextBoxLongitude.Text = smart_display_tag_manifest.longitude
+        Me.Cursor = Cursors.Default
+        Exit Sub
 
 Err_Handler:
         Me.Cursor = Cursors.Default
+        MsgBox("Error reading calibration")
     End Sub
 
     Private Sub ButtonCal249R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal249R.Click
