@@ -583,4 +583,53 @@ Partial Public Class DisplayTests
                           End Sub)
     End Sub
 
+    ''' <summary>DM650TM/DM650VI: when a band change swaps the high and low bands, both go to the configuration.</summary>
+    <Theory>
+    <InlineData("DM650TM", "HighBand_A", "LowBand_A")> <InlineData("DM650VI", "HighBand", "LowBand")>
+    Public Sub A_band_swap_keeps_both_bands(ByVal screen As String, ByVal high As String, ByVal low As String)
+        OnDisplay(screen, Sub(s)
+                              Item(s, low).Value = 20D
+                              Item(s, high).Value = 30D
+                              Item(s, high).Value = 10D
+                              Assert.Equal(10D, Smart_Display_comms.DM600_config.floats(6))
+                              Assert.Equal(20D, Smart_Display_comms.DM600_config.floats(7))
+                          End Sub)
+    End Sub
+
+    ''' <summary>DM650TM: the sensor title saved in a configuration file comes back when the file is loaded.</summary>
+    <Fact>
+    Public Sub DM650TM_file_load_keeps_the_sensor_title()
+        Dim file As String = "/tmp/sysarex_title_DM650TM.xml"
+        IO.File.Delete(file)
+        OnDisplay("DM650TM", Sub(s)
+                                 Click(s, "butSensorTC")
+                                 StartTests.FileAnswer = file
+                                 Click(s, "ToolStripButtonFileSave")
+                                 StartTests.FileAnswer = file
+                                 Click(s, "ToolStripButtonFileLoad")
+                                 Assert.Equal("Type K", Smart_Display_comms.DM600_config.title.Trim())
+                             End Sub)
+    End Sub
+
+    ''' <summary>DM650TM preset input: the Celsius preset goes to the display at once (config float 15).</summary>
+    <Fact>
+    Public Sub DM650TM_preset_temperature_goes_to_the_display()
+        OnDisplay("DM650TM", Sub(s)
+                                 SetDeviceFloat(53484 + 4 * 15, 0)
+                                 Item(s, "updPresetSensorC").Value = 25D
+                                 Assert.Equal(25.0F, DeviceFloat(53484 + 4 * 15))
+                             End Sub)
+    End Sub
+
+    ''' <summary>DM650VI, behind the calibration gate: Set mA switches the display and the input type to mA (int 2 = 0).</summary>
+    <Fact>
+    Public Sub DM650VI_set_mA_sets_the_mA_input_type()
+        OnCalibration("DM650VI", Sub(s)
+                                     Click(s, "Set_10V_cal")
+                                     Click(s, "Set_0_10_mA_cal")
+                                     Assert.Equal(CByte(0), SimDevice.DisplaySignal)
+                                     Assert.Equal(0, CInt(Smart_Display_comms.DM600_config.int(2)))
+                                 End Sub)
+    End Sub
+
 End Class
