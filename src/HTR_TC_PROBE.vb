@@ -263,8 +263,8 @@ Public Class HTR_TC_PROBE
         ' back before the device data replaces them.
         DegC.Checked = True
         deg_F = 0
-        ' read_device_into_TX_CONFIG returns True only from its error handler. A non-OK reply
-        ' shows its own message, closes the port and returns False.
+        ' read_device_into_TX_CONFIG returns True from its error handler or on a non-OK reply,
+        ' which shows its own message and closes the port.
         If read_device_into_TX_CONFIG() = True Then GoTo ERROR_HANDLER
 
         ' Output ints 1 = 24 and 0 = 0 are the same pair that write_editor_into_TX_config and the
@@ -321,7 +321,7 @@ ERROR_HANDLER:
         If query_error = FT_ERRORS.FT_OK Then
 
             ' write_editor_into_TX_config always returns False in this class.
-            ' write_TX_config_to_device returns True only from its error handler.
+            ' write_TX_config_to_device returns True from its error handler or on a non-OK reply.
             If write_editor_into_TX_config() = True Then GoTo ERROR_HANDLER
 
             If write_TX_config_to_device() = True Then GoTo ERROR_HANDLER
@@ -396,8 +396,8 @@ ERROR_HANDLER:
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
-    ''' Returns True only when an exception reaches the handler. The port is closed on both failure
-    ''' paths.
+    ''' Returns True when an exception reaches the handler or the reply is not OK. The port is
+    ''' closed on both failure paths.
     ''' </summary>
     Private Function read_device_into_TX_CONFIG() As Boolean
         On Error GoTo ERROR_HANDLER
@@ -406,7 +406,7 @@ ERROR_HANDLER:
         If query_error <> FT_ERRORS.FT_OK Then
             On Error GoTo ERROR_HANDLER
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            read_device_into_TX_CONFIG = False
+            read_device_into_TX_CONFIG = True
             Close_Port()
             Exit Function
         End If
@@ -418,8 +418,8 @@ ERROR_HANDLER:
 
     End Function
     ''' <summary>
-    ''' Returns True only when an exception reaches the handler. A non-OK reply shows a message,
-    ''' closes the port and returns False.
+    ''' Returns True when an exception reaches the handler. A non-OK reply shows a message,
+    ''' closes the port and returns True.
     ''' </summary>
     Private Function write_TX_config_to_device() As Boolean
 
@@ -429,7 +429,7 @@ ERROR_HANDLER:
         If query_error <> FT_ERRORS.FT_OK Then
             On Error GoTo ERROR_HANDLER
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            write_TX_config_to_device = False
+            write_TX_config_to_device = True
             Close_Port()
             Exit Function
         End If
