@@ -428,8 +428,8 @@ errorhandler3:
         Return (True)
     End Function
     ''' <summary>
-    ''' Sends CON to the device. A non-OK reply is reported here and returns False. True is returned
-    ''' only when an exception was caught, and the port is closed in both cases.
+    ''' Sends CON to the device. A non-OK reply is reported here and returns True, as does a caught
+    ''' exception, and the port is closed in both cases.
     ''' </summary>
     Private Function config_to_device() As Boolean
         Dim response As FT_ERRORS
@@ -438,7 +438,7 @@ errorhandler3:
         If response <> FT_ERRORS.FT_OK Then
             On Error GoTo errorhandler3
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             USB_FTDI.Close_Port()
             Return config_to_device
         End If
