@@ -70,8 +70,8 @@ Partial Public Class VALNOTRA206TC
             Exit Sub
         Else
 
-            ' Both helpers return True only from their own error handler, so True means failure
-            ' and jumps to L1.
+            ' Both helpers return True on failure (config_to_device also on a non-OK reply), so
+            ' True jumps to L1.
             result_1 = editorToconfig()
             If result_1 = True Then GoTo L1
             result_1 = config_to_device()
@@ -178,8 +178,8 @@ L0:     System.Windows.Forms.MessageBox.Show("Error  reading device")
         Return True
     End Function
     ''' <summary>
-    ''' Returns True only when an exception reaches L0. The port is closed whenever the write does
-    ''' not succeed.
+    ''' Returns True when the reply is not OK or an exception reaches L0. The port is closed
+    ''' whenever the write does not succeed.
     ''' </summary>
     Private Function config_to_device() As Boolean
 
@@ -189,7 +189,7 @@ L0:     System.Windows.Forms.MessageBox.Show("Error  reading device")
         If e <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", vbExclamation)
-            config_to_device = False
+            config_to_device = True
             Close_Port()
             Exit Function
         End If
