@@ -304,9 +304,10 @@ Partial Public Class TTR_HTR_V
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo error_handler
         Call ToolStripButton1_Click(1, Nothing)
+        my_return = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
         If my_return <> FT_ERRORS.FT_OK Then
         Else
-            ' PROCESS_DATA(2) is the reading taken by ToolStripButton1_Click. It becomes the low
+            ' PROCESS_DATA(2) is the reading whose status was just checked. It becomes the low
             ' end only when it lies strictly inside the control's limits, so a reading exactly at
             ' Minimum or Maximum is refused.
             If (MY_PROCESS_DATA.PROCESS_DATA(2) < UpDownOutLow.Maximum) And (MY_PROCESS_DATA.PROCESS_DATA(2) > UpDownOutLow.Minimum) Then
@@ -338,6 +339,7 @@ error_handler:
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo error_handler
         Call ToolStripButton1_Click(1, Nothing)
+        my_return = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
         If my_return <> FT_ERRORS.FT_OK Then
         Else
 
