@@ -187,6 +187,7 @@ L0:
         ' On Error GoTo L0
         ToolStripButton1_Click(1, Nothing)
         Dim my_ftStatus As FT_ERRORS
+        my_ftStatus = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
         If my_ftStatus = FT_ERRORS.FT_OK Then
             ' Both limits are exclusive, so a value equal to Minimum or Maximum is rejected.
             ' Assigning Value outside Minimum..Maximum would throw.
@@ -217,6 +218,7 @@ L0:
         ' On Error GoTo L0
         ToolStripButton1_Click(1, Nothing)
         Dim my_ftStatus As FT_ERRORS
+        my_ftStatus = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
         If my_ftStatus = FT_ERRORS.FT_OK Then
             ' Both limits are exclusive, so a value equal to Minimum or Maximum is rejected.
             ' Assigning Value outside Minimum..Maximum would throw.
