@@ -738,6 +738,7 @@ jhs:
 
         ' The live reading comes from the READPROCESS handler, which fills MY_PROCESS_DATA.
         ToolStripButton1_Click(1, Nothing)
+        f = Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
         If f <> FT_ERRORS.FT_OK Then
             GoTo jhs
