@@ -22,6 +22,7 @@ Partial Public Class VALNOTRA206TH
         On Error GoTo ErrorLabel
 
         ToolStripButton1_Click(1, Nothing)
+        ftStatus = Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
         If (ftStatus = stuff.FT_ERRORS.FT_OK) Then
 
