@@ -220,7 +220,7 @@ ERROR_HANDLER:
         Next i
         min_process = VALNOTRA1600_min_process(TX_CONFIG.config_input_byte(2))
         max_process = VALNOTRA1600_max_process(TX_CONFIG.config_input_byte(2))
-        TX_CONFIG.config_input_float(2) = min_process - ((max_process - min_process) * -0.1)
+        TX_CONFIG.config_input_float(2) = min_process - ((max_process - min_process) * 0.1)
         TX_CONFIG.config_input_float(3) = max_process + ((max_process - min_process) * 0.1)
     End Sub
 
