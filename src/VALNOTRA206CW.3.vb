@@ -496,7 +496,7 @@ err_trap:
             UpDownOutHigh.Maximum = Math.Round(max_process, 2)
 
 
-            TX_CONFIG.config_input_float(2) = (min_process) - (max_process - min_process) * (-0.1)
+            TX_CONFIG.config_input_float(2) = (min_process) - (max_process - min_process) * (0.1)
             TX_CONFIG.config_input_float(3) = (max_process) + (max_process - min_process) * (0.1)
 
             X_Y_Table1()
@@ -639,7 +639,7 @@ err_trap:
             max_process = VALNOTRA1600_max_process(TX_CONFIG.config_input_byte(2))
 
 
-            TX_CONFIG.config_input_float(2) = (min_process) - (max_process - min_process) * (-0.1)
+            TX_CONFIG.config_input_float(2) = (min_process) - (max_process - min_process) * (0.1)
             TX_CONFIG.config_input_float(3) = (max_process) + (max_process - min_process) * (0.1)
 
 
