@@ -428,7 +428,6 @@ ErrorHandler:
         Timerscan.Interval = ScanRate.Value * 60000
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
