@@ -500,7 +500,7 @@ exitsub:
 
     Private Sub ButtonScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonScreen.Click
         ' Order matters. EventCount is reset before start_scan writes the header and first row,
-        ' and Timerscan is enabled after it.
+        ' and start_scan enables Timerscan only once that row is read.
         Timer4.Enabled = True
         EventCount = 0
         lblMonitor.Visible = True
@@ -512,7 +512,6 @@ exitsub:
         Timerscan.Interval = CInt(ScanRate.Value * CDec(60000))
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
