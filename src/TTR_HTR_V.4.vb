@@ -460,7 +460,6 @@ error_handler:
 
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
 
         PanelMonitor.Visible = True
 
