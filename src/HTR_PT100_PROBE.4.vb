@@ -133,7 +133,6 @@ oops6:
         Call start_scan()
 
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
