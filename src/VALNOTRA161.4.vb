@@ -271,7 +271,6 @@ problem:
         ' rate.
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
