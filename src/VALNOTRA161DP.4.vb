@@ -346,7 +346,6 @@ Cleanup:
         ' timed tick already uses the chosen rate.
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
