@@ -347,7 +347,6 @@ L0:
         ' Takes the first sample now instead of waiting one full interval.
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
