@@ -988,7 +988,6 @@ errorhandler:
         Timerscan.Interval = ((ScanRate.Value) * 60000)
         Call start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
