@@ -128,7 +128,6 @@ Partial Public Class VALNOTRA206TC
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
 
-        Timerscan.Enabled = True
 
         PanelMonitor.Visible = True
 
