@@ -105,7 +105,6 @@ ErrorLabel:
 
         ToolStripButtonScan.ForeColor = Color.Black
 
-        Timerscan.Enabled = True
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
