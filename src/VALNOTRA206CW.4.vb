@@ -415,7 +415,7 @@ L0:
     End Sub
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
-        If readicon Then ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow Else ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+        If readicon Then ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow Else ToolStripButtonRead.Image = My.Resources.upload36
         readicon = Not readicon
     End Sub
 
