@@ -1476,7 +1476,7 @@ errorfactory:
         If readicon Then
             ToolStripButtonRead.Image = My.Resources.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
