@@ -811,7 +811,7 @@ errorLabel:
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
 
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
 
         End If
 
