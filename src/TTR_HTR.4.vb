@@ -226,7 +226,7 @@ ERROR_TRAP:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal0_5mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal4_5mA_1.Click
@@ -369,7 +369,7 @@ ERROR_TRAP:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
 
@@ -465,7 +465,7 @@ ERROR_TRAP:
         MsgBox(" Cal 500R did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal2000R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal2000R.Click
@@ -492,7 +492,7 @@ ERROR_TRAP:
         MsgBox(" Cal 2000R  did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal10000R_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal10000R.Click
@@ -520,7 +520,7 @@ ERROR_TRAP:
         MsgBox(" Cal 10000R did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonFactoryReset_Click(sender As System.Object, e As System.EventArgs) Handles ButtonFactoryReset.Click
