@@ -271,7 +271,7 @@ ErrorHandler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next                     ' Resume execution at same line
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal0mV_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal0mV.Click
@@ -484,7 +484,7 @@ ErrorHandler:
         MsgBox(" Cal 50 mV did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next                     ' Resume execution at same line
+        Exit Sub
     End Sub
 
     Private Sub ToolStripButton1_MouseEnter(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.MouseEnter
