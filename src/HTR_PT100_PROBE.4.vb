@@ -213,9 +213,8 @@ oops_ss:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        ' Resume Next continues from the statement after the one that failed, so the rest of the
-        ' handler still runs.
-        Resume Next
+        ' The handler ends here, so a failed preset leaves the Cal button for this point hidden.
+        Exit Sub
 
 
     End Sub
@@ -245,7 +244,7 @@ oops_ss:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
     Private Sub ButtonCal0_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal4_5mA_1.Click
@@ -405,7 +404,7 @@ oops:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
 
     End Sub
@@ -480,7 +479,7 @@ oops:
         MsgBox(" Cal 50R did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
     Private Sub ButtonCal500R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal500R.Click
@@ -508,7 +507,7 @@ oops:
         MsgBox(" Cal 500R did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
 
     End Sub
@@ -535,7 +534,7 @@ oops:
         MsgBox(" Cal 2000R  did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
     Private Sub ButtonCal10000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10000R.Click
@@ -561,7 +560,7 @@ oops:
         MsgBox(" Cal 10000R did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
