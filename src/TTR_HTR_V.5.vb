@@ -32,9 +32,8 @@ CatchOpenError:
         MsgBox(" Cal 50R did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next carries on with the statement after the one that raised the error, so the
-        ' rest of the body still runs after this message.
-        Resume Next
+        ' The handler ends here, so a thrown error skips the rest of the body.
+        Exit Sub
 
 
     End Sub
@@ -60,7 +59,7 @@ CatchOpenError:
         MsgBox(" Cal 500R did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -85,7 +84,7 @@ CatchOpenError:
         MsgBox(" Cal 2000R  did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -110,7 +109,7 @@ CatchOpenError:
         MsgBox(" Cal 10000R did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
