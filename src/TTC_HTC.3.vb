@@ -531,6 +531,7 @@ WRERR:
         get_VALNOTRA16xx_xml(True, SELECTED_MODEL)      ' returns config files
         write_TX_config_to_editor()
         Cursor = Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
     End Sub
     Private Sub Timerscan_Tick(sender As System.Object, e As System.EventArgs) Handles Timerscan.Tick
