@@ -124,6 +124,7 @@ ErrorHandler:
         ' get_VALNOTRA16xx_xml.
         Save_VALNOTRA16xx_Xml(False, SELECTED_MODEL)
         Cursor = Cursors.Default
+        Timer1.Enabled = True
 
     End Sub
 
@@ -140,6 +141,7 @@ ErrorHandler:
         write_TX_config_to_editor()
 
         Cursor = Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
     End Sub
 
@@ -155,6 +157,7 @@ ErrorHandler:
 
         Save_VALNOTRA16xx_Xml(True, SELECTED_MODEL)
         Cursor = Cursors.Default
+        Timer1.Enabled = True
     End Sub
 
     ''' <summary>
