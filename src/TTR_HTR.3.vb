@@ -202,6 +202,7 @@ exitsub:
         write_editor_into_TX_config()
         Save_VALNOTRA16xx_Xml(False, SELECTED_MODEL)
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
     End Sub
 
     Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
@@ -226,6 +227,7 @@ exitsub:
         write_editor_into_TX_config()
         Save_VALNOTRA16xx_Xml(True, SELECTED_MODEL)
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
     End Sub
 
     Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
