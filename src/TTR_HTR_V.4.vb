@@ -66,6 +66,7 @@ Partial Public Class TTR_HTR_V
         write_editor_into_TX_config()
         Call Save_VALNOTRA16xx_Xml(False, SELECTED_MODEL)
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
 
     End Sub
     Private Sub ToolStripButtonFileLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
@@ -85,6 +86,7 @@ Partial Public Class TTR_HTR_V
 
 
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
 
 
         Set_Update()
@@ -112,6 +114,7 @@ Partial Public Class TTR_HTR_V
         ' the working-load button.
         Call Save_VALNOTRA16xx_Xml(True, SELECTED_MODEL)
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
 
     End Sub
 
