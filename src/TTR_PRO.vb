@@ -874,6 +874,7 @@ ERROR_HANDLER:
         XML_file_Handler.get_VALNOTRA16xx_xml(True, stuff.SELECTED_MODEL)
         write_TX_config_to_editor()
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
     End Sub
 
@@ -1058,6 +1059,7 @@ ERROR_HANDLER:
         ' False selects a user-chosen file. The M+ button passes True for the working copy.
         XML_file_Handler.Save_VALNOTRA16xx_Xml(False, stuff.SELECTED_MODEL)
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
 
     End Sub
 
@@ -1069,6 +1071,7 @@ ERROR_HANDLER:
         XML_file_Handler.get_VALNOTRA16xx_xml(False, SELECTED_MODEL)
         write_TX_config_to_editor()
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
     End Sub
 
@@ -1084,6 +1087,7 @@ ERROR_HANDLER:
         write_editor_into_TX_config()
         XML_file_Handler.Save_VALNOTRA16xx_Xml(True, SELECTED_MODEL)
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
 
     End Sub
 
