@@ -674,6 +674,7 @@ err_trap:
 
 
         Me.Cursor = System.Windows.Forms.Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
 
     End Sub
