@@ -123,6 +123,7 @@ L0:
         Save_VALNOTRA16xx_Xml(False, SELECTED_MODEL)
 
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
     End Sub
 
     Private Sub ToolStripButtonFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
@@ -137,6 +138,7 @@ L0:
         write_TX_config_to_editor()
 
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
     End Sub
 
@@ -154,6 +156,7 @@ L0:
         Save_VALNOTRA16xx_Xml(True, SELECTED_MODEL)
 
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
     End Sub
 
 
