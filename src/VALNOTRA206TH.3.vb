@@ -510,6 +510,7 @@ thy:
         write_TX_config_to_editor()
 
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
         Set_Update()
 
     End Sub
@@ -718,6 +719,7 @@ jhs:
         XML_file_Handler.Save_VALNOTRA16xx_Xml(True, SELECTED_MODEL)
 
         Me.Cursor = Cursors.Default
+        Timer1.Enabled = True
 
     End Sub
 
