@@ -46,6 +46,7 @@ Partial Public Class VALNOTRA206TH
         write_editor_into_TX_config()
         XML_file_Handler.Save_VALNOTRA16xx_Xml(False, stuff.SELECTED_MODEL)
         Me.Cursor = Cursors.Default()
+        Timer1.Enabled = True
 
     End Sub
 
