@@ -866,7 +866,7 @@ err_:
         Dim index As Byte
         Dim X_value As Decimal
         Dim Y_value As Decimal
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         If filter.Value = 0 Then
             TX_CONFIG.config_output_int(2) = 1
         Else
@@ -879,7 +879,7 @@ err_:
         ' set by write_TX_config_to_editor and the radio handlers.
         If Mode = "PROCESS" Then TX_CONFIG.config_input_byte(2) = Segments.Value
 
-        TX_CONFIG.units = txtIn1ProcessUnits.Text
+        TX_CONFIG.units = CleanString(txtIn1ProcessUnits.Text)
 
         ' Stamps model 19, the value the read and write paths check against.
         TX_CONFIG.config_output_int(1) = 19
