@@ -505,7 +505,7 @@ mcu_err:
 
     Public Function write_editor_into_TX_config() As Boolean
 
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
 
 
         ' Inverse of the load: 0 s is stored as 1, and otherwise seconds × 4. Example: 5 s becomes
