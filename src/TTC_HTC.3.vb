@@ -487,7 +487,7 @@ WRERR:
     ''' On Error target.
     ''' </summary>
     Function write_editor_into_TX_config() As Boolean
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         ' 0 s is stored as 1, not 0; other values are times 4, e.g. 2.5 s is stored as 10.
         ' Convert.ToInt32 rounds any fraction left after the multiply.
         If filter.Value = CDec(0) Then
