@@ -721,7 +721,7 @@ error_reading_data_parameter:
         '===================================================================================
         ' sets data in TX_CONFIG to values in editors
 
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         '=================================
         If filter.Value = 0 Then
             TX_CONFIG.config_output_int(2) = 1
