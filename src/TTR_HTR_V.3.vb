@@ -561,7 +561,7 @@ endread:
     ''' Copies the editor values into TX_CONFIG, always storing temperatures in °C.
     ''' </summary>
     Public Function write_editor_into_TX_config() As Boolean
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         If filter.Value = 0 Then
             ' The stored value 1 means no filtering, matching what the editor shows as 0.
             TX_CONFIG.config_output_int(2) = 1
