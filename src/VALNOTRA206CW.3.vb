@@ -565,7 +565,7 @@ err_trap:
 
     Public Function write_editor_into_TX_config() As Boolean
 
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
 
         ' The device stores the filter as four times the editor value, with 1 meaning off: 5 is
         ' sent as 20, and 0 as 1.
@@ -583,7 +583,7 @@ err_trap:
             TX_CONFIG.config_input_byte(2) = Segments.Value
         End If
 
-        TX_CONFIG.units = txtIn1ProcessUnits.Text
+        TX_CONFIG.units = CleanString(txtIn1ProcessUnits.Text)
         ' Stamps the model code that the read path checks.
         TX_CONFIG.config_output_int(1) = 230
 
