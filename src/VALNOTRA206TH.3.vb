@@ -459,7 +459,7 @@ thy:
     ''' </summary>
     Public Function write_editor_into_TX_config() As Boolean
 
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         TX_CONFIG.config_output_int(3) = 0
         TX_CONFIG.config_output_int(1) = 190
         If deg_F Then
