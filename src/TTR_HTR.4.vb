@@ -294,7 +294,7 @@ ERROR_TRAP:
 
 
         txtSignalRangeLow.Text = 10
-        txtSignalRangeLow.Text = 10000
+        txtSignalRangeHigh.Text = 10000
         input_units = "ohms"
         TX_CONFIG.title = "Resistance"
         TX_CONFIG.units = "PV"
