@@ -149,9 +149,9 @@ Partial Public Class VALNOTRA206TC
     ''' </summary>
     Private Declare Function SendMessage Lib "user32" _
     Alias "SendMessageA" _
-    (ByVal hwnd As Long,
-         ByVal wMsg As Long,
-         ByVal wParam As Long, ByVal lparam As String) As Long
+    (ByVal hwnd As Integer,
+         ByVal wMsg As Integer,
+         ByVal wParam As Integer, ByVal lparam As String) As Integer
 
 
     Private writeicon, readicon, recordicon, sync As Boolean
