@@ -1114,6 +1114,8 @@ errorhandler:
             e.Graphics.DrawString("Down Scale", Print_Font_BOLD, Brushes.Black, 400, 520)
 
         End If
+        Print_Font_BOLD.Dispose()
+        Print_Font.Dispose()
         Return
     End Sub
     ''' <summary>
