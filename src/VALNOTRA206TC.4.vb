@@ -353,6 +353,8 @@ Partial Public Class VALNOTRA206TC
         Else
             e.Graphics.DrawString("Down Scale", tcname_font, Brushes.Black, 400, 520)
         End If
+        span.Dispose()
+        tcname_font.Dispose()
 
 
     End Sub
