@@ -793,15 +793,16 @@ mcu_err:
             If deg_F = 0 Then
                 min_process = TX_CONFIG.config_input_float(2) * 1.8 + 32
                 max_process = TX_CONFIG.config_input_float(3) * 1.8 + 32
-                ' Limits are widened to the °F span before the values are scaled. Otherwise the
-                ' scaled value could fall outside the old °C limits and throw. Example: 100 °C
-                ' becomes 212 °F.
+                ' The values are scaled before the limits change, so a raised minimum cannot clamp
+                ' them first, and assigned once the limits span °F. Example: 100 °C becomes 212 °F.
+                Dim newLowF As Decimal = UpDownOutLow.Value * 1.8 + 32
+                Dim newHighF As Decimal = UpDownOutHigh.Value * 1.8 + 32
                 UpDownOutLow.Minimum = min_process
                 UpDownOutLow.Maximum = max_process
                 UpDownOutHigh.Minimum = min_process
                 UpDownOutHigh.Maximum = max_process
-                UpDownOutLow.Value = UpDownOutLow.Value * 1.8 + 32
-                UpDownOutHigh.Value = UpDownOutHigh.Value * 1.8 + 32
+                UpDownOutLow.Value = newLowF
+                UpDownOutHigh.Value = newHighF
                 txtSignalRangeLow.Text = Format(min_process, "###0.0")
                 txtSignalRangeHigh.Text = Format(max_process, "###0.0")
             End If
@@ -814,14 +815,16 @@ mcu_err:
             If deg_F <> 0 Then
                 min_process = TX_CONFIG.config_input_float(2)
                 max_process = TX_CONFIG.config_input_float(3)
-                ' Values are scaled down while the wider °F limits still apply, and only then are
-                ' the limits narrowed to the °C span. Reversing this order could clamp or throw.
-                UpDownOutLow.Value = (UpDownOutLow.Value - 32) * (0.5555556)
-                UpDownOutHigh.Value = (UpDownOutHigh.Value - 32) * (0.5555556)
+                ' Values are scaled down first, the limits are narrowed to the °C span, and the
+                ' scaled values are then held within those limits.
+                Dim newLowC As Decimal = (UpDownOutLow.Value - 32) * (0.5555556)
+                Dim newHighC As Decimal = (UpDownOutHigh.Value - 32) * (0.5555556)
                 UpDownOutLow.Minimum = min_process
                 UpDownOutLow.Maximum = max_process
                 UpDownOutHigh.Minimum = min_process
                 UpDownOutHigh.Maximum = max_process
+                UpDownOutLow.Value = Math.Min(Math.Max(newLowC, UpDownOutLow.Minimum), UpDownOutLow.Maximum)
+                UpDownOutHigh.Value = Math.Min(Math.Max(newHighC, UpDownOutHigh.Minimum), UpDownOutHigh.Maximum)
 
                 txtSignalRangeLow.Text = Format(min_process, "###0.0")
                 txtSignalRangeHigh.Text = Format(max_process, "###0.0")
