@@ -762,8 +762,8 @@ ERROR_HANDLER:
     End Sub
 
     ''' <summary>
-    ''' Only converts when coming from °C, so a repeated check does not convert twice. Limits are
-    ''' widened to the °F range before the values are converted. Example: a range of -270..1372 °C
+    ''' Only converts when coming from °C, so a repeated check does not convert twice. The values
+    ''' are converted first and assigned once the limits span °F. Example: a range of -270..1372 °C
     ''' becomes -454..2501.6 °F, so 1000 °C becomes 1832 °F and still fits. In the other order, 1832
     ''' would exceed the old maximum of 1372 and the assignment would throw.
     ''' </summary>
@@ -776,12 +776,14 @@ ERROR_HANDLER:
 
                 min_process = TX_CONFIG.config_input_float(2) * 1.8 + 32
                 max_process = TX_CONFIG.config_input_float(3) * 1.8 + 32
+                Dim newLowF As Decimal = (UpDownOutLow.Value * 1.8) + 32
+                Dim newHighF As Decimal = (UpDownOutHigh.Value * 1.8) + 32
                 UpDownOutLow.Minimum = min_process
                 UpDownOutLow.Maximum = max_process
                 UpDownOutHigh.Minimum = min_process
                 UpDownOutHigh.Maximum = max_process
-                UpDownOutLow.Value = (UpDownOutLow.Value * 1.8) + 32
-                UpDownOutHigh.Value = (UpDownOutHigh.Value * 1.8) + 32
+                UpDownOutLow.Value = newLowF
+                UpDownOutHigh.Value = newHighF
                 txtSignalRangeLow.Text = Format(min_process, "###0.0")
                 txtSignalRangeHigh.Text = Format(max_process, "###0.0")
             End If
@@ -799,16 +801,17 @@ ERROR_HANDLER:
             If deg_F Then
                 min_process = TX_CONFIG.config_input_float(2)
                 max_process = TX_CONFIG.config_input_float(3)
-                ' Values are converted back to °C while the wider °F limits still apply, and only
-                ' then are the limits narrowed. Example: 1832 °F becomes 1000.0001 °C. If the
-                ' limits were narrowed first, 1832 would be clamped to 1372 before conversion.
-                UpDownOutLow.Value = ((UpDownOutLow.Value - 32) * 0.5555556)
-                UpDownOutHigh.Value = ((UpDownOutHigh.Value - 32) * 0.5555556)
+                ' Values are converted back to °C first, the limits are narrowed, and the
+                ' converted values are then held within them. Example: 1832 °F becomes 1000.0001 °C.
+                Dim newLowC As Decimal = ((UpDownOutLow.Value - 32) * 0.5555556)
+                Dim newHighC As Decimal = ((UpDownOutHigh.Value - 32) * 0.5555556)
 
                 UpDownOutLow.Minimum = min_process
                 UpDownOutLow.Maximum = max_process
                 UpDownOutHigh.Minimum = min_process
                 UpDownOutHigh.Maximum = max_process
+                UpDownOutLow.Value = Math.Min(Math.Max(newLowC, UpDownOutLow.Minimum), UpDownOutLow.Maximum)
+                UpDownOutHigh.Value = Math.Min(Math.Max(newHighC, UpDownOutHigh.Minimum), UpDownOutHigh.Maximum)
                 txtSignalRangeLow.Text = Format(min_process, "###0.0")
                 txtSignalRangeHigh.Text = Format(max_process, "###0.0")
             End If
