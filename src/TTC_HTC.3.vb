@@ -7,7 +7,7 @@ Partial Public Class TTC_HTC
     Private Sub TTC_HTC_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The form is never disposed; it is only hidden, so the same instance and its field values
         ' remain when it is shown again.
-        e.Cancel = True 'this cancels the close event.
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True 'this cancels the close event.
         Timerscan.Enabled = False   ' if click red x whilst logging ack timer off to continue collecting data
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
