@@ -24,7 +24,7 @@ Partial Public Class TTR_HTR
         ' Cancelling the close keeps the form object alive so it can be shown again. It is only
         ' hidden after the timers stop and the port is closed, and the calling form comes back
         ' into view.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
