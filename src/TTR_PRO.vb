@@ -53,9 +53,9 @@ Public Class TTR_PRO
         Close_Port()
     End Sub
     Private Sub TTR_HTR_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled; the form is only hidden, so this instance and its TX_CONFIG
+        ' A user close is always cancelled; the form is only hidden, so this instance and its TX_CONFIG
         ' edits survive and the calling form is shown again in its place.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         Close_Port()
