@@ -69,7 +69,7 @@ Public Class HTC_PROBE_FRM
     ''' </summary>
     Private Sub HTC_PROBE_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Stops user closing the form. (you cannot use Me.Hide in the Form_Closed event)
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         Call Close_Port()
