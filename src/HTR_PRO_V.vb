@@ -67,7 +67,7 @@ Public Class HTR_PRO_V
     Private Sub HTR_V_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is cancelled and the form only hidden, so the same instance and its editor state
         ' remain for the next Show.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         ' Polling and logging stop and the port is released so the hidden form stops talking to
         ' the device.
         Me.Timerscan.Enabled = False
