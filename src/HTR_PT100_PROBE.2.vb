@@ -21,10 +21,10 @@ Partial Public Class HTR_PT100_PROBE
     End Sub
     Private Sub TTR_HTR_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Closing is always cancelled, so this instance is kept and hidden rather than disposed,
+        ' A user close is always cancelled, so this instance is kept and hidden rather than disposed,
         ' and the next show reuses it. The port and timers are shut down here because this path
         ' never reaches the FormClosed handler.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
 
         ' Both timers are stopped before the port is closed, the same order as in FormClosed.
         Timerscan.Enabled = False
