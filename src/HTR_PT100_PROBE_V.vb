@@ -59,9 +59,9 @@ Public Class HTR_PT100_PROBE_V
     End Sub
 
     Private Sub TTR_HTR_V_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled. The form is hidden and the calling form shown again, so
+        ' A user close is always cancelled. The form is hidden and the calling form shown again, so
         ' this instance and its editor values are reused next time.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
 
         Timerscan.Enabled = False
         Timer1.Enabled = False
