@@ -33,9 +33,9 @@ Public Class HTR_TC_PROBE
     Private mlabel() As Label
 
     Private Sub TTC_HTC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled. The form is hidden and kept, the calling form (if any) is
+        ' A user close is always cancelled. The form is hidden and kept, the calling form (if any) is
         ' shown again, and the reference is dropped.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         Close_Port()
