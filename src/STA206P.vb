@@ -57,7 +57,7 @@ Public Class STA206P
     Private Sub STA206P_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close keeps this form instance for reuse. It is hidden and the caller
         ' shown instead, so timers and the port are stopped here as well as in FormClosed.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
