@@ -12,11 +12,11 @@ Partial Public Class VALNOTRA161
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled, so the form is only hidden and the same instance is reused next
+    ''' A user close is always cancelled, so the form is only hidden and the same instance is reused next
     ''' time. Timers stop first so no poll or scan tick touches the port after it is closed.
     ''' </summary>
     Private Sub VALNOTRA161_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
