@@ -12,11 +12,11 @@ Partial Public Class VALNOTRA161DP
         USB_FTDI.Close_Port()
     End Sub
     ''' <summary>
-    ''' Closing is always cancelled, so the form is only hidden and can be shown again. Timers stop
+    ''' A user close is always cancelled, so the form is only hidden and can be shown again. Timers stop
     ''' before the port is closed, so no tick touches it afterwards.
     ''' </summary>
     Private Sub VALNOTRA161DP_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
