@@ -13,7 +13,7 @@ Partial Public Class VALNOTRA162
         ' Cancelling the close keeps this form alive so it can be shown again, so FormClosed does
         ' not run for a close that ends here. The timers are stopped and the port closed here
         ' instead.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         Close_Port()
