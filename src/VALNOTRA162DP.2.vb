@@ -18,7 +18,7 @@ Partial Public Class VALNOTRA162DP
         ' Cancelling keeps the form alive so it can be shown again, and it is hidden instead. This
         ' handler always cancels, so the FormClosed handler does not follow a close that passes
         ' through here.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         Close_Port()
