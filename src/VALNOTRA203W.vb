@@ -45,7 +45,7 @@ Public Class VALNOTRA203W
     Private Sub VALNOTRA206W_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close keeps this form alive so it can be shown again; it is hidden and
         ' the calling form is brought back instead.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timer1.Enabled = False
         Close_Port()
         Me.Hide()
