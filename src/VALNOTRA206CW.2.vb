@@ -23,7 +23,7 @@ Partial Public Class VALNOTRA206CW
     Private Sub VALNOTRA206CW_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close keeps this form alive so it is only hidden and can be shown again;
         ' the same instance is reused rather than rebuilt.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
