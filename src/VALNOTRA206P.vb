@@ -61,13 +61,13 @@ Public Class VALNOTRA206P
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled, so the form is hidden and kept, along with CON and the editor
+    ''' A user close is always cancelled, so the form is hidden and kept, along with CON and the editor
     ''' contents. Polling and recording stop, the port is closed, and the calling form is shown
     ''' again.
     ''' </summary>
     Private Sub VALNOTRA206P_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
