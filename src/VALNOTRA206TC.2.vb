@@ -11,7 +11,7 @@ Partial Public Class VALNOTRA206TC
     Private Sub VALNOTRA206TC_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close keeps the form alive so it can be shown again, and a cancelled
         ' close does not raise FormClosed.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         ' Polling stops before the port closes, so no later tick probes the device on a hidden
         ' form.
         Timerscan.Enabled = False
