@@ -15,8 +15,8 @@ Partial Public Class VALNOTRA206TH
     Private Sub VALNOTRA206TH_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Cancelling keeps this instance alive, so the screen is only hidden and can be shown
-        ' again. This handler always cancels.
-        e.Cancel = True
+        ' again. This handler cancels every user close.
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
 
         ' Both timers stop before the port is closed, so neither is left running once the port is
         ' released.
