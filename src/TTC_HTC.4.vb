@@ -581,6 +581,7 @@ ErrorHandler:
     ''' the list.
     ''' </summary>
     Private Sub ListAvailablePrinters()
+        ListBox1.Items.Clear()
         For Each strPrinterName As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
             ListBox1.Items.Add(strPrinterName)
         Next
