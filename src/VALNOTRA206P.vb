@@ -1026,6 +1026,7 @@ errorhandler:
     End Sub
 
     Private Sub ListAvailablePrinters()
+        ListBox1.Items.Clear()
         For Each s As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
             ListBox1.Items.Add(s)
         Next
