@@ -175,6 +175,7 @@ Partial Public Class VALNOTRA206TC
 
 
     Private Sub ListAvailablePrinters()
+        ListBox1.Items.Clear()
         For Each sPrinter As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
             ListBox1.Items.Add(sPrinter)
 
