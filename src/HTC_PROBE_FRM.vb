@@ -320,9 +320,10 @@ Public Class HTC_PROBE_FRM
         Me.Cursor = Cursors.WaitCursor
         Timer1.Enabled = False
         Dim reply As FT_ERRORS
+        Dim dev_config As CONFIG_DATA = New CONFIG_DATA()
         ' model_type 26 identifies this transmitter. Any other value is reported as the wrong
         ' device.
-        reply = Command_READ_VALNOTRA2XX_CONFIG(dserial, CON)
+        reply = Command_READ_VALNOTRA2XX_CONFIG(dserial, dev_config)
 
         If reply <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
@@ -332,7 +333,8 @@ Public Class HTC_PROBE_FRM
         End If
 
         'now need to load editor from CON
-        If CON.model_type = 26 Then
+        If dev_config.model_type = 26 Then
+            CON = dev_config
             ' loading is raised while config_to_editor fills the controls from CON.
             loading = True
             config_to_editor()
@@ -340,8 +342,7 @@ Public Class HTC_PROBE_FRM
             ' A matching read puts device and editor in step, so the sync warning is hidden.
             Warning.Visible = False
         Else
-            ' CON already holds the other device's data here, while the editor keeps its previous
-            ' values.
+            ' CON and the editor keep their previous values.
             MsgBox("Wrong device connected")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
