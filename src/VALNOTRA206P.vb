@@ -274,17 +274,19 @@ Public Class VALNOTRA206P
 
         Me.Cursor = Cursors.WaitCursor
         Timer1.Enabled = False
-        result = USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG(dserial, CON)
+        Dim dev_config As USB_FTDI.CONFIG_DATA = New USB_FTDI.CONFIG_DATA()
+        result = USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG(dserial, dev_config)
         If result <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected", MsgBoxStyle.OkOnly)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        ' Model type 16 is the only one this form accepts. Any other value leaves the editor
-        ' untouched and keeps the warning showing.
-        Select Case CON.model_type
+        ' Model type 16 is the only one this form accepts. Any other value leaves CON and the
+        ' editor untouched and keeps the warning showing.
+        Select Case dev_config.model_type
             Case 16
+                CON = dev_config
                 loading = True
                 Call config_to_editor()
                 loading = False
