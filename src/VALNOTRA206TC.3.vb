@@ -10,8 +10,10 @@ Partial Public Class VALNOTRA206TC
         Cursor = Cursors.WaitCursor
         Timer1.Enabled = False
         Dim result As stuff.FT_ERRORS
-        ' The read overwrites CON completely, so any unsaved edits held in CON are lost.
-        result = Command_READ_VALNOTRA2XX_CONFIG(stuff.dserial, CON)
+        ' The read overwrites CON completely once the model matches, so any unsaved edits held in
+        ' CON are lost.
+        Dim dev_config As USB_FTDI.CONFIG_DATA = New USB_FTDI.CONFIG_DATA()
+        result = Command_READ_VALNOTRA2XX_CONFIG(stuff.dserial, dev_config)
         If result <> stuff.FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
@@ -21,13 +23,14 @@ Partial Public Class VALNOTRA206TC
 
         ' Only a model_type of 26 is accepted. editorToconfig writes the same value, so a
         ' configuration built here passes this check.
-        If CON.model_type <> 26 Then
+        If dev_config.model_type <> 26 Then
             MsgBox("Wrong device connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
             Warning.Visible = True
             Exit Sub
         Else
+            CON = dev_config
             ' stuff.loading is held True only while config_to_editor fills the controls from CON,
             ' and is cleared straight after.
             stuff.loading = True
