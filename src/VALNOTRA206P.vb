@@ -693,6 +693,7 @@ errorhandler:
     Private Sub clear_process_data()
         ElectricalSiganl.Text = "0.0"
         ProcessData.Text = "0.0"
+        mAOUT.Text = "0.0"
 
     End Sub
     Private Sub ToolStripButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help.Click
