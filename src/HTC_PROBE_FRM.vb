@@ -1206,6 +1206,7 @@ error_exit:
         ' reading.
         readerSettings.DtdProcessing = DtdProcessing.Prohibit
         readerSettings.XmlResolver = Nothing
+        Try
         Using reader As XmlReader = XmlReader.Create(filename, readerSettings)
             ds.ReadXml(reader)
         End Using
@@ -1256,6 +1257,9 @@ error_exit:
                 End If
             Next
         End If 'If (ds.Tables.Count > 0) Then
+        Catch ex As Exception
+            MessageBox.Show("Error reading file")
+        End Try
     End Sub
 
     Private Sub LowRange_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowRange.ValueChanged
