@@ -919,6 +919,7 @@ errorhandler:
         ' load, and no external resource is fetched while reading.
         readerSettings.DtdProcessing = Xml.DtdProcessing.Prohibit
         readerSettings.XmlResolver = Nothing
+        Try
         Using xmlInput As Xml.XmlReader = Xml.XmlReader.Create(Xmlfile, readerSettings)
             XMLDATASET.ReadXml(xmlInput)
         End Using
@@ -956,6 +957,9 @@ errorhandler:
                 End If
             Next
         End If
+        Catch ex As Exception
+            MessageBox.Show("Error reading file")
+        End Try
 
 
     End Sub
