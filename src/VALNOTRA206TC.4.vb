@@ -56,6 +56,7 @@ Partial Public Class VALNOTRA206TC
         End If
 
 
+        Try
         ds.ReadXml(filename) 'load config file
 
         If ds.Tables.Count > 0 Then
@@ -96,6 +97,9 @@ Partial Public Class VALNOTRA206TC
             Next
 
         End If
+        Catch ex As Exception
+            MessageBox.Show("Error reading file")
+        End Try
 
     End Sub
 
