@@ -281,6 +281,7 @@ ErrorHandler:
                 Else
                     ' Cancelling the dialog ends the handler before any configuration is changed.
                     MessageBox.Show(" Error loading ")
+                    loading = False
                     Cursor = Cursors.Default
                     Exit Sub
                 End If
