@@ -945,8 +945,9 @@ ERROR_HANDLER:
             If Welcome.LoadFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 filename = Welcome.LoadFileDialog.FileName
             Else
-                ' A cancelled dialog exits here without loading anything or clearing loading.
+                ' A cancelled dialog clears loading and exits here without loading anything.
                 MessageBox.Show(" Error loading ")
+                loading = False
                 Me.Cursor = Cursors.Default
                 Exit Sub
 
