@@ -207,6 +207,7 @@ ErrorLabel:
             lin_file = Welcome.LoadFileDialog.FileName
         Else
             MessageBox.Show(" Error loading ")
+            loading = False
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
