@@ -818,19 +818,19 @@ L0:
         xmlw.WriteEndElement()
 
         xmlw.WriteStartElement("TRIP_A_SETPOINT")
-        xmlw.WriteString(CStr(CON.setpoint_A))
+        xmlw.WriteValue(CON.setpoint_A)
         xmlw.WriteEndElement()
 
         xmlw.WriteStartElement("TRIP_A_DEADBAND")
-        xmlw.WriteString(CStr(CON.hyst_A))
+        xmlw.WriteValue(CON.hyst_A)
         xmlw.WriteEndElement()
 
         xmlw.WriteStartElement("TRIP_B_SETPOINT")
-        xmlw.WriteString(CStr(CON.setpoint_B))
+        xmlw.WriteValue(CON.setpoint_B)
         xmlw.WriteEndElement()
 
         xmlw.WriteStartElement("TRIP_B_DEADBAND")
-        xmlw.WriteString(CStr(CON.hyst_B))
+        xmlw.WriteValue(CON.hyst_B)
         xmlw.WriteEndElement()
 
         xmlw.WriteStartElement("SERIAL_NUMBER")
