@@ -854,16 +854,16 @@ errorhandler:
         XMLWriter.WriteEndElement()   ' End HIGH_TRIM
 
         XMLWriter.WriteStartElement("TRIP_A_SETPOINT")
-        XMLWriter.WriteString(CON.setpoint_A)
+        XMLWriter.WriteValue(CON.setpoint_A)
         XMLWriter.WriteEndElement()
         XMLWriter.WriteStartElement("TRIP_A_DEADBAND")
-        XMLWriter.WriteString(CON.hyst_A)
+        XMLWriter.WriteValue(CON.hyst_A)
         XMLWriter.WriteEndElement()
         XMLWriter.WriteStartElement("TRIP_B_SETPOINT")
-        XMLWriter.WriteString(CON.setpoint_B)
+        XMLWriter.WriteValue(CON.setpoint_B)
         XMLWriter.WriteEndElement()
         XMLWriter.WriteStartElement("TRIP_B_DEADBAND")
-        XMLWriter.WriteString(CON.hyst_B)
+        XMLWriter.WriteValue(CON.hyst_B)
         XMLWriter.WriteEndElement()
 
         XMLWriter.WriteEndElement()   ' End Config
