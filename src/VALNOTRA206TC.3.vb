@@ -722,19 +722,19 @@ L0:     Timer1.Enabled = True
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_A_SETPOINT")
-        writer.WriteString(CON.setpoint_A)
+        writer.WriteValue(CON.setpoint_A)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_A_DEADBAND")
-        writer.WriteString(CON.hyst_A)
+        writer.WriteValue(CON.hyst_A)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_B_SETPOINT")
-        writer.WriteString(CON.setpoint_B)
+        writer.WriteValue(CON.setpoint_B)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_B_DEADBAND")
-        writer.WriteString(CON.hyst_B)
+        writer.WriteValue(CON.hyst_B)
         writer.WriteEndElement()
 
         writer.WriteEndElement() 'end of config
