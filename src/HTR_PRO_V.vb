@@ -618,21 +618,21 @@ err_:
             Else
                 DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
             End If
-            ' The range check runs only from the second row on; row 0 passes once it is numeric.
+            ' The range check runs for every row once the value is numeric.
             If row_no > 0 Then
                 Dim X_val_smaller As Decimal
                 X_val_smaller = DataGridChannel1.Rows(row_no - 1).Cells(1).Value
-                Dim X_val As Decimal
-                X_val = e.FormattedValue
+            End If
+            Dim X_val As Decimal
+            X_val = e.FormattedValue
 
-                ' in_min and in_max follow whichever of write_TX_config_to_editor or the mode
-                ' handlers ran last.
-                If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
-                    MessageBox.Show("X values must be withing selected input signal range")
-                    e.Cancel = True
-                Else
-                    DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
-                End If
+            ' in_min and in_max follow whichever of write_TX_config_to_editor or the mode
+            ' handlers ran last.
+            If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
+                MessageBox.Show("X values must be withing selected input signal range")
+                e.Cancel = True
+            Else
+                DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
             End If
         End If
 
