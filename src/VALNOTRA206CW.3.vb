@@ -335,21 +335,17 @@ err_trap:
 
                 DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
 
-                ' A is the current cell's row; the range check runs only when that is not the
-                ' first row.
+                ' A is the current cell's row; the range check runs for every row.
                 If A > 0 Then
                     x_1 = DataGridChannel1.Rows(A - 1).Cells(1).Value
-                    x_2 = e.FormattedValue
-                    If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
-                        MessageBox.Show("Values must be withing  input signal range")
-                        e.Cancel = True
-
-                    Else
-                        DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
-
-                    End If
+                End If
+                x_2 = e.FormattedValue
+                If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
+                    MessageBox.Show("Values must be withing  input signal range")
+                    e.Cancel = True
 
                 Else
+                    DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
 
                 End If
 
