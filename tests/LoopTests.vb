@@ -594,6 +594,39 @@ Public Class LoopTests
         OnLoop(menu, screen, device, Sub(f) Assert.False(Member(Of ToolStripButton)(f, "Calibration").Visible))
     End Sub
 
+    ''' <summary>M recalls the quick slot and the screen goes on watching the cable (its poll timer runs again).</summary>
+    <Theory>
+    <InlineData("TEMPERATUREToolStripMenuItem1", "TTR_HTR", "USBCON:19")>
+    <InlineData("TTR200V", "TTR_HTR_V", "USBCON:19:V")>
+    <InlineData("PROCESSToolStripMenuItem1", "TTR_PRO", "USBCON:19")>
+    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19:V")>
+    Public Sub Quick_memory_recall_keeps_watching_the_cable(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        OnLoop(menu, screen, device,
+               Sub(f)
+                   Click(f, "ToolStripButton1WorkingSave")
+                   Click(f, "ToolStripButton1WorkingLoad")
+                   Assert.True(Member(Of System.Windows.Forms.Timer)(f, "Timer1").Enabled)
+               End Sub)
+    End Sub
+
+    ''' <summary>In process mode the lower process limit sent to the device lies below the lowest process value of the
+    ''' table (10% of the span below it), as the upper one lies above the highest.</summary>
+    <Theory>
+    <InlineData("PROCESSToolStripMenuItem1", "TTR_PRO", "USBCON:19")>
+    <InlineData("PROCESSToolStripMenuItem3", "HTR_PRO_V", "USBCON:19:V")>
+    <InlineData("PROCESSToolStripMenuItem", "TTC_PRO", "USBCON:24")>
+    Public Sub Process_limits_lie_outside_the_table(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        Dim c As USB_FTDI.CONFIG_BLOCK
+        OnLoop(menu, screen, device,
+               Sub(f)
+                   Click(f, "ToolStripButtonWrite")
+                   Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
+               End Sub)
+        Dim values = Enumerable.Range(0, c.config_input_byte(2)).Select(Function(k) CDbl(c.fp(2 * k + 1))).ToList()
+        Assert.True(CDbl(c.config_input_float(2)) < values.Min(), "low limit " & c.config_input_float(2))
+        Assert.True(CDbl(c.config_input_float(3)) > values.Max(), "high limit " & c.config_input_float(3))
+    End Sub
+
     ''' <summary>The output span boxes keep the low end below the high end: each one, as it takes the focus, is
     ''' bounded by the other.</summary>
     <Theory>
