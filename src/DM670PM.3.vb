@@ -712,12 +712,12 @@ ERR_HANDLER:
 
         Exit Sub
 
-' Resume Next carries on after the failing statement.
+' As with the 0 mV handler, the calibration is left after this message.
 ERR_HANDLER:
         MsgBox("50mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help.Click
