@@ -47,7 +47,7 @@ Partial Public Class DM670TM
             ToolStripWarning.Visible = True
             ToolStripWarning.Text = "NO DEVICE CONNECTED"
             dserial = "NO_DEVICE"
-            ToolStripWarning.Visible = False
+            ToolStripWarning.Visible = True
             ToolStripButtonWrite.Enabled = False
             ToolStripButtonWrite.Visible = True
             ToolStripButtonRead.Enabled = False
