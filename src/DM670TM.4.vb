@@ -217,7 +217,7 @@ errorhandler:
         ' between Black and Blue, so the red stays through hovering.
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
         Me.Cursor = Cursors.WaitCursor
-        write_DM600_config_to_editor()
+        write_editor_into_DM600_config()
         Save_DM670_Xml(True, Customise.DM670_MODEL)
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = True
