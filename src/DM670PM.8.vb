@@ -28,15 +28,15 @@ Partial Public Class DM670PM
         ' Backspace falls through with Handled left False, so the box accepts it.
         If Asc(e.KeyChar) = 8 Then
             ' backspace
-        ElseIf Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        ElseIf Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             ' Leaving Handled False passes the key on to the text box, and setting it True would
             ' drop it.
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -47,13 +47,13 @@ Partial Public Class DM670PM
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
-        ElseIf Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        ElseIf Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -64,13 +64,13 @@ Partial Public Class DM670PM
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
-        ElseIf Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        ElseIf Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -81,13 +81,13 @@ Partial Public Class DM670PM
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
-        ElseIf Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        ElseIf Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -98,13 +98,13 @@ Partial Public Class DM670PM
 
         If Asc(e.KeyChar) = 8 Then
             ' backspace
-        ElseIf Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        ElseIf Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
