@@ -247,16 +247,16 @@ peekerror:
         System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         ' Asc value 8 is Backspace; it is never marked handled, so deleting always works.
         If Asc(e.KeyChar) <> 8 Then
-            If (Asc(e.KeyChar) < 47) Or (Asc(e.KeyChar) > 57) Then
+            If (Asc(e.KeyChar) >= 47) And (Asc(e.KeyChar) <= 57) Then
                 e.Handled = False
             Else
-                If ((Asc(e.KeyChar) < 65) Or (Asc(e.KeyChar) > 90)) Then
+                If ((Asc(e.KeyChar) >= 65) And (Asc(e.KeyChar) <= 90)) Then
                     e.Handled = False
                 Else
-                    If ((Asc(e.KeyChar) < 97) Or (Asc(e.KeyChar) > 122)) Then
+                    If ((Asc(e.KeyChar) >= 97) And (Asc(e.KeyChar) <= 122)) Then
                         e.Handled = False
                     Else
-                        If ((Asc(e.KeyChar) = 45) Or (Asc(e.KeyChar) = 58) Or (Asc(e.KeyChar) = 95) Or (Asc(e.KeyChar) = 92) Or (Asc(e.KeyChar) = 0) Or (Asc(e.KeyChar) = 20) Or (Asc(e.KeyChar) = 127)) Then
+                        If ((Asc(e.KeyChar) = 45) Or (Asc(e.KeyChar) = 58) Or (Asc(e.KeyChar) = 95) Or (Asc(e.KeyChar) = 92) Or (Asc(e.KeyChar) = 0) Or (Asc(e.KeyChar) = 20) Or (Asc(e.KeyChar) = 32) Or (Asc(e.KeyChar) = 127)) Then
                             e.Handled = False
                         Else
                             e.Handled = True
@@ -274,16 +274,16 @@ peekerror:
     Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As  _
         System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            If (Asc(e.KeyChar) < 47) Or (Asc(e.KeyChar) > 57) Then
+            If (Asc(e.KeyChar) >= 47) And (Asc(e.KeyChar) <= 57) Then
                 e.Handled = False
             Else
-                If ((Asc(e.KeyChar) < 65) Or (Asc(e.KeyChar) > 90)) Then
+                If ((Asc(e.KeyChar) >= 65) And (Asc(e.KeyChar) <= 90)) Then
                     e.Handled = False
                 Else
-                    If ((Asc(e.KeyChar) < 97) Or (Asc(e.KeyChar) > 122)) Then
+                    If ((Asc(e.KeyChar) >= 97) And (Asc(e.KeyChar) <= 122)) Then
                         e.Handled = False
                     Else
-                        If ((Asc(e.KeyChar) = 45) Or (Asc(e.KeyChar) = 58) Or (Asc(e.KeyChar) = 95) Or (Asc(e.KeyChar) = 92) Or (Asc(e.KeyChar) = 0) Or (Asc(e.KeyChar) = 20) Or (Asc(e.KeyChar) = 127)) Then
+                        If ((Asc(e.KeyChar) = 45) Or (Asc(e.KeyChar) = 58) Or (Asc(e.KeyChar) = 95) Or (Asc(e.KeyChar) = 92) Or (Asc(e.KeyChar) = 0) Or (Asc(e.KeyChar) = 20) Or (Asc(e.KeyChar) = 32) Or (Asc(e.KeyChar) = 127)) Then
                             e.Handled = False
                         Else
                             e.Handled = True
