@@ -390,13 +390,13 @@ exit_sub:
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
-        If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -407,13 +407,13 @@ exit_sub:
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
-        If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -424,13 +424,13 @@ exit_sub:
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
-        If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -441,13 +441,13 @@ exit_sub:
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
-        If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -458,13 +458,13 @@ exit_sub:
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
-        If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -476,13 +476,13 @@ exit_sub:
         If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
-        If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+        ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+        ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
