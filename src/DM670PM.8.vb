@@ -268,7 +268,7 @@ Partial Public Class DM670PM
     ''' <summary>
     ''' Reads the device log into smart_display_Log_buffer in 240-byte blocks. The port is opened
     ''' and closed once per block. Reading stops at the first failed block, whose status is returned, and the error path
-    ''' returns the enum's default value instead of ftStatus.
+    ''' returns a failed status as well.
     ''' </summary>
     Private Function Command_READ_DM670PM_LOG_DATA(ByVal dSerial As String, ByVal device_address As Byte, ByVal memory_address As Integer, ByVal No_logs As Integer) As FT_ERRORS
         Dim looper1 As Integer
@@ -318,6 +318,8 @@ Partial Public Class DM670PM
         Return ftStatus
 ' Any runtime error ends up here. The port is closed before leaving so the next open can succeed.
 ErrorHandler:
+        If ftStatus = FT_ERRORS.FT_OK Then ftStatus = FT_ERRORS.FT_INVALID_PARAMETER
+        Command_READ_DM670PM_LOG_DATA = ftStatus
         Smart_Display_comms.Close_Port_smart_display()
         Exit Function
     End Function
