@@ -282,9 +282,9 @@ error_handler:
             Exit Sub
         End If
 
-        ' Any value above 19999 cannot have the "1dddd" form written by SetPassKeyButton_Click, so
-        ' it is rejected before the digits are split.
-        If smart_display_tag_manifest.ID > 19999 Then
+        ' Any value below 10000 or above 19999 cannot have the "1dddd" form written by
+        ' SetPassKeyButton_Click, so it is rejected before the digits are split.
+        If smart_display_tag_manifest.ID < 10000 Or smart_display_tag_manifest.ID > 19999 Then
             Interaction.MsgBox("Error Reading ID")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -292,8 +292,6 @@ error_handler:
         End If
 
         ' Position 0 holds the leading 1 and is skipped. For 13072 the spinners get 3, 0, 7 and 2.
-        ' A value shorter than five characters makes Substring throw, and error_handler then
-        ' restores the timer and cursor without a message.
         NumericUpDownPassword1.Value = CStr(smart_display_tag_manifest.ID).Substring(1, 1)
         NumericUpDownPassword2.Value = CStr(smart_display_tag_manifest.ID).Substring(2, 1)
         NumericUpDownPassword3.Value = CStr(smart_display_tag_manifest.ID).Substring(3, 1)
