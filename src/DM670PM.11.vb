@@ -168,6 +168,7 @@ Partial Public Class DM670PM
         ' SortBands_A leaves loading set. It is cleared here after the store.
         loading = True
         DM600_config.floats(7) = HighBandA.Value
+        DM600_config.floats(6) = LowBandA.Value
         loading = False
         ToolStripWarning.Visible = True
     End Sub
