@@ -468,6 +468,7 @@ Partial Public Class DM670TM
             HighBand_B.Value = ca(1)
             LowBand_B_F.Value = (LowBand_B.Value * 1.8) + 32
             HighBand_B_F.Value = (HighBand_B.Value * 1.8) + 32
+            DM600_config.floats(10) = LowBand_B.Value
 
         ElseIf ComboSelection = 2 Then 'cel from low
             LowBand_B.Value = ca(0)
