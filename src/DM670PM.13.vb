@@ -386,7 +386,7 @@ Partial Public Class DM670PM
 1:      MsgBox("Error Setting Location")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub LinkLabelLongLatSite_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelLongLatSite.LinkClicked
