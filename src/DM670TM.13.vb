@@ -474,8 +474,9 @@ L0:
         TextBoxLongitude.Text = smart_display_tag_manifest.longitude
         Me.Cursor = Cursors.Default
         Exit Sub
-' This error path restores the cursor and returns without a message.
+' This error path reports the failure and restores the cursor.
 L0:
+        MsgBox("Error reading calibration")
         Me.Cursor = Cursors.Default
 
     End Sub
