@@ -521,6 +521,7 @@ L0:
         smart_display_tag_manifest.latitude = CDec(TextBoxLatitude.Text)
         smart_display_tag_manifest.longitude = CDec(TextBoxLongitude.Text)
         ftstatus = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, 1)
+        If ftstatus <> FT_ERRORS.FT_OK Then MsgBox("Error Setting Location")
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
