@@ -437,8 +437,9 @@ write_er:
         Me.Cursor = Cursors.Default
         Exit Sub
 
-' Errors here end silently; only the cursor is restored.
+' Errors here are reported and the cursor is restored.
 read_er:
+        MsgBox("Error reading calibration")
         Me.Cursor = Cursors.Default
 
     End Sub
