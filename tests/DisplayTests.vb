@@ -526,6 +526,30 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
+    ''' <summary>A high band set below the low band swaps with it, and both go to the configuration.</summary>
+    <Theory>
+    <InlineData("DM670TM", "LowBand_A", "HighBand_A", 6)> <InlineData("DM670PM", "LowBandB", "HighBandB", 10)>
+    Public Sub A_swapped_band_keeps_both_limits(ByVal screen As String, ByVal low As String, ByVal high As String, ByVal lowFloat As Integer)
+        OnDisplay(screen, Sub(s)
+                              Item(s, high).Value = 30D
+                              Item(s, low).Value = 20D
+                              Item(s, high).Value = 10D
+                              Assert.Equal(10D, CDec(Item(s, low).Value))
+                              Assert.Equal(10D, CDec(Smart_Display_comms.DM600_config.floats(lowFloat)))
+                              Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(lowFloat + 1)))
+                          End Sub)
+    End Sub
+
+    ''' <summary>DM670TM: Read shows the display's number of readings to average (config int 12).</summary>
+    <Fact>
+    Public Sub DM670TM_read_shows_the_averaging_count()
+        OnDisplay("DM670TM", Sub(s)
+                                 BitConverter.GetBytes(CShort(200)).CopyTo(SimDevice.Memory, 53484 + 64 + 2 * 12)
+                                 Click(s, "ToolStripButtonRead")
+                                 Assert.Equal(200D, CDec(Item(s, "NoAvgReadings").Value))
+                             End Sub)
+    End Sub
+
     ''' <summary>With the display unplugged after connecting, Read reports it and leaves the editor.</summary>
     <Fact>
     Public Sub Read_without_the_display_reports_it()
