@@ -453,9 +453,9 @@ Err_Handler:
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        ' Only IDs up to 19999 fit the "1" plus four digits layout. Anything larger is reported as
-        ' a read error and no passkey box is changed.
-        If smart_display_tag_manifest.ID > 19999 Then
+        ' Only IDs from 10000 to 19999 fit the "1" plus four digits layout. Anything else is
+        ' reported as a read error and no passkey box is changed.
+        If smart_display_tag_manifest.ID > 19999 Or smart_display_tag_manifest.ID < 10000 Then
             MsgBox("Error Reading ID")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -463,8 +463,7 @@ Err_Handler:
         Else
             smart_display_tag_manifest.model = enumSmartDisplayModel.DM650_TM
             ' Characters 1 to 4 skip the leading "1" added by SetPassKeyButton_Click, so ID 12047
-            ' fills the boxes with 2, 0, 4, 7. An ID under 10000 is too short, so Substring raises
-            ' and control jumps to Err_Handler.
+            ' fills the boxes with 2, 0, 4, 7.
             NumericUpDownPassword1.Value = (smart_display_tag_manifest.ID.ToString.Substring(1, 1))
             NumericUpDownPassword2.Value = (smart_display_tag_manifest.ID.ToString.Substring(2, 1))
             NumericUpDownPassword3.Value = (smart_display_tag_manifest.ID.ToString.Substring(3, 1))
