@@ -429,10 +429,8 @@ ERROR_HANDLER:
             Me.Cursor = Windows.Forms.Cursors.Default
             Exit Sub
         End If
-        ' The "1" & four digits form never goes above 19999. IDs below 10000 pass this test, but
-        ' then a Substring call throws. The handler then restores Timer1 and the cursor without a
-        ' message.
-        If smart_display_tag_manifest.ID > 19999 Then
+        ' The "1" & four digits form lies from 10000 to 19999; any other ID is reported.
+        If smart_display_tag_manifest.ID > 19999 Or smart_display_tag_manifest.ID < 10000 Then
 
             MsgBox("Error Reading ID")
             Timer1.Enabled = True
