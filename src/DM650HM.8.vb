@@ -171,6 +171,7 @@ Partial Public Class DM650HM
                     DM600_config.display_message(5) = data_set.Tables(4).Rows(i)("MESSAGE_5")
                     DM600_config.display_message(6) = data_set.Tables(4).Rows(i)("MESSAGE_6")
 
+                    DM600_config.title = data_set.Tables(5).Rows(i)("TAG")
                     DM600_config.title = data_set.Tables(5).Rows(i)("PROFILE_TITLE")
                     DM600_config.units = data_set.Tables(5).Rows(i)("PROFILE_UNITS")
 
@@ -185,7 +186,6 @@ Partial Public Class DM650HM
                     DM600_config.config_input_byte(3) = data_set.Tables(5).Rows(i)("PROFILE_LIN_INPUT_TYPE")
 
 
-                    DM600_config.title = data_set.Tables(5).Rows(i)("TAG")
 
                     ' Columns C1 to C44 map onto fp(0) to fp(43). For example, C1 goes to fp(0)
                     ' and C44 to fp(43). Cnt is a Byte, so this bound must stay at 255 or below.
