@@ -157,6 +157,7 @@ Partial Public Class DM650PM
                     DM600_config.display_message(5) = CStr(Data_Set_temp1.Tables(4).Rows(i).Item("MESSAGE_5"))
                     DM600_config.display_message(6) = CStr(Data_Set_temp1.Tables(4).Rows(i).Item("MESSAGE_6"))
 
+                    DM600_config.title = CStr(Data_Set_temp1.Tables(5).Rows(i).Item("TAG"))
                     DM600_config.title = CStr(Data_Set_temp1.Tables(5).Rows(i).Item("PROFILE_TITLE"))
                     DM600_config.units = CStr(Data_Set_temp1.Tables(5).Rows(i).Item("PROFILE_UNITS"))
 
@@ -169,9 +170,6 @@ Partial Public Class DM650PM
                     DM600_config.config_input_byte(1) = CInt(Data_Set_temp1.Tables(5).Rows(i).Item("PROFILE_LIN_ORDER"))
                     DM600_config.config_input_byte(2) = CInt(Data_Set_temp1.Tables(5).Rows(i).Item("PROFILE_LIN_SEGMENTS"))
                     DM600_config.config_input_byte(3) = CInt(Data_Set_temp1.Tables(5).Rows(i).Item("PROFILE_LIN_INPUT_TYPE"))
-                    ' This replaces the title read from PROFILE_TITLE, so title ends up holding
-                    ' the TAG value.
-                    DM600_config.title = CStr(Data_Set_temp1.Tables(5).Rows(i).Item("TAG"))
 
 
                     ' Column C1 goes to fp(0) and C44 to fp(43), so fp(0..43) hold the 44
