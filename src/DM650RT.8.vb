@@ -160,6 +160,7 @@ Partial Public Class DM650RT
                     DM600_config.display_message(5) = ds.Tables(4).Rows(j).Item("MESSAGE_5")
                     DM600_config.display_message(6) = ds.Tables(4).Rows(j).Item("MESSAGE_6")
 
+                    DM600_config.title = ds.Tables(5).Rows(j).Item("TAG")
                     DM600_config.title = ds.Tables(5).Rows(j).Item("PROFILE_TITLE")
                     DM600_config.units = ds.Tables(5).Rows(j).Item("PROFILE_UNITS")
                     DM600_config.config_input_float(0) = Convert.ToDecimal(ds.Tables(5).Rows(j).Item("PROFILE_SIGNAL_LOW"), CultureInfo.InvariantCulture)
@@ -170,8 +171,6 @@ Partial Public Class DM650RT
                     DM600_config.config_input_byte(1) = ds.Tables(5).Rows(j).Item("PROFILE_LIN_ORDER")
                     DM600_config.config_input_byte(2) = ds.Tables(5).Rows(j).Item("PROFILE_LIN_SEGMENTS")
                     DM600_config.config_input_byte(3) = ds.Tables(5).Rows(j).Item("PROFILE_LIN_INPUT_TYPE")
-                    ' This runs after PROFILE_TITLE was stored, so title keeps the TAG value.
-                    DM600_config.title = ds.Tables(5).Rows(j).Item("TAG")
 
                     ' Columns C1 to C44 fill fp(0) to fp(43), which is why the index is i - 1. For
                     ' example, C44 goes to fp(43). i is a Byte, which is wide enough for 44.
