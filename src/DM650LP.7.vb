@@ -187,6 +187,7 @@ Partial Public Class DM650LP
                         .display_message(5) = CStr(myData.Tables(4).Rows(x).Item("MESSAGE_5"))
                         .display_message(6) = CStr(myData.Tables(4).Rows(x).Item("MESSAGE_6"))
 
+                        .title = CStr(myData.Tables(5).Rows(x).Item("TAG"))
                         .title = CStr(myData.Tables(5).Rows(x).Item("PROFILE_TITLE"))
                         .units = CStr(myData.Tables(5).Rows(x).Item("PROFILE_UNITS"))
 
@@ -202,9 +203,6 @@ Partial Public Class DM650LP
                         .config_input_byte(2) = CInt(myData.Tables(5).Rows(x).Item("PROFILE_LIN_SEGMENTS"))
                         .config_input_byte(3) = CInt(myData.Tables(5).Rows(x).Item("PROFILE_LIN_INPUT_TYPE"))
 
-                        ' This replaces the PROFILE_TITLE value assigned above, so .title ends up
-                        ' holding TAG.
-                        .title = CStr(myData.Tables(5).Rows(x).Item("TAG"))
 
                         '44 calibration data
 
