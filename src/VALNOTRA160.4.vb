@@ -950,7 +950,7 @@ LogError:
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
 
         End If
-        sample_save = CSng(txtCalSample.Text)
+        If IsNumeric(txtCalSample.Text) Then sample_save = CSng(txtCalSample.Text) Else sample_save = 0
 
         If sample_save > 4.2 Or sample_save < 3.8 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -981,7 +981,7 @@ LogError:
 
 
         End If
-        sample_save = CSng(txtCalSample.Text)
+        If IsNumeric(txtCalSample.Text) Then sample_save = CSng(txtCalSample.Text) Else sample_save = 0
 
         If sample_save > 20.3 Or sample_save < 19.7 Then
             MessageBox.Show(" value out of range, Please re-enter")
