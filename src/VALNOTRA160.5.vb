@@ -19,7 +19,7 @@ Partial Public Class VALNOTRA160
             txtCalSample.Text = "20.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
-        sngTemp = txtCalSample.Text
+        If IsNumeric(txtCalSample.Text) Then sngTemp = txtCalSample.Text Else sngTemp = 0
         ' Accepted range is 19.7 to 20.3 mA inclusive, so the end values pass here but fail the
         ' strict check in StartTest.
         If (sngTemp > 20.3) Or (sngTemp < 19.7) Then
