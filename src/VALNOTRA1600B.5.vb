@@ -116,7 +116,7 @@ ctrl:
         MsgBox(" Cal 38 mV did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
 
@@ -179,7 +179,7 @@ ctrl:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ButtonPreset0_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset0_0V_1.Click
         On Error GoTo ctrl
@@ -205,7 +205,7 @@ ctrl:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ButtonPreset10_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset10_0V_1.Click
         On Error GoTo ctrl
@@ -231,7 +231,7 @@ ctrl:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -411,7 +411,7 @@ ctrl:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
