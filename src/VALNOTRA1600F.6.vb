@@ -57,7 +57,7 @@ Partial Public Class VALNOTRA1600F
 
         VALNOTRA1600F_DATA.total_units = totalUnits.Text
         VALNOTRA1600F_DATA.rate_units = RateUnits_A.Text
-        VALNOTRA1600F_DATA.tag_number = TagNumber.Text
+        VALNOTRA1600F_DATA.tag_number = XML_file_Handler.CleanString(TagNumber.Text)
         VALNOTRA1600F_DATA.byte_data(7) = SignalType_A.SelectedIndex
 
         VALNOTRA1600F_DATA.byte_data(8) = Excitation_A.SelectedIndex
