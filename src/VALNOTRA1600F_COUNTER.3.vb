@@ -446,7 +446,7 @@ handle_error:
         VALNOTRA1600F_DATA.float_data(29) = KfactorB.Value
 
         VALNOTRA1600F_DATA.total_units = totalUnits.Text  'lblProcessOutputUnits
-        VALNOTRA1600F_DATA.tag_number = TagNumber.Text
+        VALNOTRA1600F_DATA.tag_number = XML_file_Handler.CleanString(TagNumber.Text)
 
         'input A
         VALNOTRA1600F_DATA.byte_data(7) = CByte(SignalType_A.SelectedIndex) '7
