@@ -410,12 +410,14 @@ mytimerError2:
         ' Marks the working-load button red once a working copy has been saved.
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
         TagNumber.Focus()
-        write_editor_into_VALNOTRA1600F_DATA()
         Dim myCursor As System.Windows.Forms.Cursor
         myCursor = Cursor.Current
         Cursor = Cursors.WaitCursor
 
-        write_editor_into_VALNOTRA1600F_DATA()
+        If write_editor_into_VALNOTRA1600F_DATA() Then
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         XML_file_Handler.Save_VALNOTRA1600F_Xml(True, VALNOTRA1600F_MODEL)
         Cursor = Cursors.Default
