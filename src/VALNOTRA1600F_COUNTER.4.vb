@@ -64,9 +64,11 @@ Partial Public Class VALNOTRA1600F_COUNTER
         ' Moving focus away from the field being edited makes that control commit its typed text
         ' before the editor is copied into VALNOTRA1600F_DATA.
         TagNumber.Focus()
-        write_editor_into_VALNOTRA1600F_DATA()
         Me.Cursor = Cursors.WaitCursor
-        write_editor_into_VALNOTRA1600F_DATA()
+        If write_editor_into_VALNOTRA1600F_DATA() Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' False is passed from the file Save and Load buttons and True from the working Save. The
         ' two paths differ only in this flag.
         Save_VALNOTRA1600F_Xml(False, VALNOTRA1600F_MODEL)
@@ -90,9 +92,11 @@ Partial Public Class VALNOTRA1600F_COUNTER
         ' Marks the working Load button once a working copy has been saved.
         ToolStripButton1WorkingLoad.ForeColor = Color.Red
         TagNumber.Focus()
-        write_editor_into_VALNOTRA1600F_DATA()
         Me.Cursor = Cursors.WaitCursor
-        write_editor_into_VALNOTRA1600F_DATA()
+        If write_editor_into_VALNOTRA1600F_DATA() Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         Save_VALNOTRA1600F_Xml(True, VALNOTRA1600F_MODEL)
         Me.Cursor = Cursors.Default
 
