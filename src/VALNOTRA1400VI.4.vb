@@ -157,7 +157,7 @@ end_file:
         start_scan()
         ToolStripButtonScan.ForeColor = System.Drawing.Color.Black
 
-        Timerscan.Enabled = True
+        If Not Timerscan.Enabled Then Exit Sub
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
