@@ -116,7 +116,10 @@ Partial Public Class VALNOTRA1600B
         Timerscan.Interval = CInt(ScanRate.Value * 60000D)
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
+        If Not Timerscan.Enabled Then
+            Timer4.Enabled = False
+            Exit Sub
+        End If
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
