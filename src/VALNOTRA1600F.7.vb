@@ -590,7 +590,10 @@ err:
         Timerscan.Interval = (ScanRate.Value * 60000D)
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
+        If Not Timerscan.Enabled Then
+            Timer4.Enabled = False
+            Exit Sub
+        End If
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
