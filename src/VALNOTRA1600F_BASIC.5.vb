@@ -218,7 +218,10 @@ EndError:
         ' tick comes one full interval after start_scan.
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
+        If Not Timerscan.Enabled Then
+            Timer4.Enabled = False
+            Exit Sub
+        End If
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
