@@ -664,7 +664,10 @@ err_out:
         Timerscan.Interval = CInt(ScanRate.Value * 60000)
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
+        If Not Timerscan.Enabled Then
+            Timer4.Enabled = False
+            Exit Sub
+        End If
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
