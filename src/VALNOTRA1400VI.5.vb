@@ -143,7 +143,7 @@ Partial Public Class VALNOTRA1400VI
             percent_out.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(4), "###0.00") & " %"
             Data_4 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(4), "###0.00")
             percent_out_2.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(5), "###0.00") & " %"
-            Data_4 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(5), "###0.00")
+            Data_6 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(5), "###0.00")
             mAOUT.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(6), "###0.000") & " mA"
             Data_5 = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(6), "###0.000")
             mAOUT_2.Text = Format(MY_ECODIN_PROCESS_DATA.PROCESS_DATA(7), "###0.000") & " mA"
