@@ -85,6 +85,22 @@ Partial Public Class DinTests
               End Sub)
     End Sub
 
+    ''' <summary>The VALNOTRA1400VI buttons setting chosen in the editor is what Write sends (not the output 1
+    ''' source), and Read brings it back.</summary>
+    <Fact>
+    Public Sub VALNOTRA1400VI_buttons_setting_is_written_to_the_unit_and_read_back()
+        OnDin("VALNOTRA1400VI", "VALNOTRA1400VI", "VALNOTRA1400VI",
+              Sub(f)
+                  Dim buttons = Member(Of ComboBox)(f, "CboButtons")
+                  Member(Of ComboBox)(f, "CboOut_1_source").SelectedIndex = 0
+                  buttons.SelectedIndex = 1
+                  Member(Of ToolStripButton)(f, "ToolStripButtonWrite").PerformClick()
+                  buttons.SelectedIndex = 0
+                  Member(Of ToolStripButton)(f, "ToolStripButtonRead").PerformClick()
+                  Assert.Equal(1, buttons.SelectedIndex)
+              End Sub)
+    End Sub
+
     ''' <summary>M+ keeps the editor in the model's quick slot and M brings it back.</summary>
     <Theory>
     <MemberData(NameOf(ConfigScreens))>
