@@ -354,7 +354,7 @@ Partial Public Class VALNOTRA1615
 
         Else
 
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
 
         End If
 
