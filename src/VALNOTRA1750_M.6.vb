@@ -596,7 +596,7 @@ Partial Public Class VALNOTRA1750_M
         If readicon Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow   ' change icon picture at double speed
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
