@@ -376,7 +376,7 @@ Partial Public Class VALNOTRA310ATEX
     Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
-        Else : ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+        Else : ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
