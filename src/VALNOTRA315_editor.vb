@@ -453,7 +453,7 @@ cmdRealCal_error:
         If readicon = True Then
             Me.ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            Me.ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            Me.ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
