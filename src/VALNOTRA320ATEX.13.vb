@@ -317,7 +317,7 @@ Partial Public Class VALNOTRA320ATEX
         ' and restores the plain icon.
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
-        Else : ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+        Else : ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not (readicon)
     End Sub
