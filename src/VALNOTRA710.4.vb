@@ -528,7 +528,7 @@ Handler:
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ToolStripButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ToolStripButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not (readicon)
     End Sub
