@@ -511,7 +511,7 @@ exitHere:
         If readicon = True Then
             ButtonRead.Image = My.Resources.upload36_blue_no_arrow
         Else
-            ButtonRead.Image = My.Resources.download61_blue_no_arrow
+            ButtonRead.Image = My.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
