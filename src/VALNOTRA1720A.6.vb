@@ -516,7 +516,7 @@ Partial Public Class VALNOTRA1720A
             Read.Image = My.Resources.upload36_blue_no_arrow
         Else
 
-            Read.Image = My.Resources.download61_blue_no_arrow
+            Read.Image = My.Resources.upload36
         End If
         readicon = Not readicon
     End Sub
