@@ -562,6 +562,7 @@ error_1:
 ' Reached from any failure after On Error, whether the file could not be opened or a value could
 ' not be written, and the message is the same in both cases.
 Catch_error:
+        If out_file IsNot Nothing Then out_file.Close()
         MessageBox.Show("Save did not work")
 
     End Sub
