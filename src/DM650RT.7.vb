@@ -634,6 +634,7 @@ Partial Public Class DM650RT
       ' This keeps the normal path from falling through into the error message.
       Exit Sub
 abort:
+      If writer IsNot Nothing Then writer.Close()
       MessageBox.Show("Save did not work")
 
    End Sub
