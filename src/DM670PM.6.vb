@@ -585,6 +585,7 @@ cancelled:
 ' with this message.
 cancelled:
 
+        If writer IsNot Nothing Then writer.Close()
         MessageBox.Show("Save did not work")
     End Sub
 
