@@ -623,6 +623,7 @@ bad:
         Exit Sub
 ' Any runtime error from the path setup onward ends here, with this single message.
 DoneError:
+        If xmlW IsNot Nothing Then xmlW.Close()
         MessageBox.Show("Save did not work")
     End Sub
 End Class
