@@ -174,7 +174,7 @@ Partial Public Class DM670TM
         smart_display_tag_manifest.password_byte_0 = 0
         smart_display_tag_manifest.password_byte_2 = 0
         smart_display_tag_manifest.password_byte_3 = 0
-        smart_display_tag_manifest.password_byte_3 = 0
+        smart_display_tag_manifest.password_byte_1 = 0
         smart_display_tag_manifest.start_time = Nothing
         smart_display_tag_manifest.log_time_now = Nothing
         smart_display_tag_manifest.stop_time = Nothing
