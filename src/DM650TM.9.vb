@@ -327,9 +327,7 @@ Err_Handler:
 Err_Handler:
         MsgBox("Error Sending Configuration")
         Me.Cursor = Cursors.Default
-        ' Resume Next carries on at the statement after the one that failed, so the remaining
-        ' steps still run after the message.
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ReadSetup_Click(sender As System.Object, e As System.EventArgs) Handles ReadSetup.Click
@@ -512,7 +510,7 @@ Err_Handler:
         MsgBox("Error Setting Passkey")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub clrMaxMin_Click(sender As System.Object, e As System.EventArgs) Handles clrMaxMin.Click
