@@ -240,9 +240,7 @@ ERROR_HANDLER:
 
 
         Me.Cursor = Windows.Forms.Cursors.Default
-        ' Resume Next goes back to the statement after the one that failed, so the steps after it
-        ' still run once the message is shown.
-        Resume Next
+        Exit Sub
 
     End Sub
     ''' <summary>
@@ -307,9 +305,7 @@ ERROR_HANDLER:
 
         Timer1.Enabled = True
         Me.Cursor = Windows.Forms.Cursors.Default
-        ' Resume Next continues after the failing statement, so the remaining steps still run
-        ' after the message.
-        Resume Next
+        Exit Sub
 
     End Sub
 
