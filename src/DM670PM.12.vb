@@ -195,9 +195,7 @@ error_handler:
         Interaction.MsgBox("Error Sending Configuration")
 
         Me.Cursor = Cursors.Default
-        ' Resume Next continues after the failing statement, so the later cursor reset and Exit
-        ' Sub still run.
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -262,7 +260,7 @@ error_handler:
         Interaction.MsgBox("Error Setting Passkey")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadID.Click
