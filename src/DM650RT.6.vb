@@ -353,7 +353,7 @@ Partial Public Class DM650RT
             MsgBox("sync clock did not work")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
-            Resume Next
+            Exit Sub
         End If
 
         Timer1.Enabled = True
