@@ -124,7 +124,7 @@ SYNCCRTC_ERROR:
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
