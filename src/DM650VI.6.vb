@@ -311,7 +311,6 @@ Partial Public Class DM650VI
                 MsgBox("Clear Max Min did not work")
                 Timer1.Enabled = True
                 Me.Cursor = Cursors.Default
-                Resume Next
                 Exit Sub
 
         End Select
