@@ -135,7 +135,7 @@ cancelled:
 
         Me.Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
 
     End Sub
     ''' <summary>
