@@ -141,8 +141,7 @@ bad:
         MsgBox("Clear Max Min did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that raised the error.
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
