@@ -442,7 +442,7 @@ L0:
         If ftErrCode <> FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            write_TX_config_to_device = False
+            write_TX_config_to_device = True
             Close_Port()
             Exit Function
         End If
