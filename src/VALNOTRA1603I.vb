@@ -239,8 +239,8 @@ Public Class VALNOTRA1603I
         ' Old readings are blanked so they are not taken as readings for the configuration being
         ' sent.
         clear_process_data()
-        ' editorToconfig always returns False. config_to_device returns True only when an
-        ' exception was raised, so DError is reached only through an exception.
+        ' editorToconfig always returns False. config_to_device returns True when the reply is not
+        ' OK or an exception was raised.
         If editorToconfig = True Then GoTo DError
         If config_to_device() = True Then GoTo DError
 
@@ -314,8 +314,8 @@ DError:
     End Function
  
     ''' <summary>
-    ''' Returns True only on an exception. A non-OK status shows a message, closes the port and
-    ''' returns False, the same as success.
+    ''' Returns True on an exception, and on a non-OK status, which shows a message and closes the
+    ''' port.
     ''' </summary>
     Private Function config_to_device() As Boolean
 
@@ -326,7 +326,7 @@ DError:
         If ftStatus <> stuff.FT_ERRORS.FT_OK Then
             On Error GoTo DError
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
         End If
