@@ -363,8 +363,8 @@ ERROR_HANDLER:
 
     End Function
     ''' <summary>
-    ''' Same contract as read_device_into_TX_CONFIG: True only on an exception. The port is closed
-    ''' on either kind of failure.
+    ''' Returns True on a non-OK status or an exception. The port is closed on either kind of
+    ''' failure.
     ''' </summary>
     Private Function config_to_device() As Boolean
         Dim stat As stuff.FT_ERRORS
@@ -374,7 +374,7 @@ ERROR_HANDLER:
         If Not stat = stuff.FT_ERRORS.FT_OK Then
             On Error GoTo ERROR_HANDLER
             MsgBox("Error writing config", MsgBoxStyle.Exclamation, Nothing)
-            config_to_device = False
+            config_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
         Else
