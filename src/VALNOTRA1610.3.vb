@@ -326,7 +326,7 @@ err:
         If ret <> FT_ERRORS.FT_OK Then
             On Error GoTo err
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
         End If
