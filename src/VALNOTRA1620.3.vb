@@ -54,7 +54,7 @@ Partial Public Class VALNOTRA1620
 
         If error1 Then GoTo error_handler
 
-        ' config_to_device returns True only when an exception was caught. It shows its own
+        ' config_to_device returns True on a non-OK reply or a caught exception. It shows its own
         ' message and closes the port on any failure.
         error1 = config_to_device()
 
@@ -155,8 +155,8 @@ error_handler:
 #Region "write TX_CONFIG structure to the device"
 
     ''' <summary>
-    ''' A non-OK status shows a message, closes the port and returns False. True is returned only
-    ''' when an exception is caught.
+    ''' A non-OK status shows a message, closes the port and returns True, as does a caught
+    ''' exception.
     ''' </summary>
     Private Function config_to_device() As Boolean
         ' this function writes the VALNOTRA16x0_CONFIG structure to the device.
@@ -167,7 +167,7 @@ error_handler:
         If j <> FT_ERRORS.FT_OK Then
             On Error GoTo error_handler
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             Close_Port()
             Exit Function
         End If
