@@ -221,7 +221,7 @@ read_error:
         If Command_WRITE_VALNOTRA2XX_CONFIG(dserial, CON) <> FT_ERRORS.FT_OK Then
             On Error GoTo write_error
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             Close_Port()
             Exit Function
         Else
