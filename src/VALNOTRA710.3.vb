@@ -112,7 +112,7 @@ error_handler_read:
             On Error GoTo error_handler_read
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
 
-            config_to_device = False
+            config_to_device = True
             Close_Port()
             Exit Function
 
