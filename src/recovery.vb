@@ -125,8 +125,8 @@ Public Class recovery
         config_to_device()
     End Sub
     ''' <summary>
-    ''' Every caller ignores the return value. The error-code path returns False, the exception path
-    ''' returns True, and success returns the default False. Both failure paths show the same
+    ''' Every caller ignores the return value. The error-code path and the exception path return
+    ''' True, and success returns the default False. Both failure paths show the same
     ''' message and close the port.
     ''' </summary>
     Private Function config_to_device() As Boolean
@@ -138,7 +138,7 @@ Public Class recovery
         If retcode <> FT_ERRORS.FT_OK Then
             On Error GoTo problem
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            config_to_device = False
+            config_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
         End If
@@ -209,7 +209,7 @@ problem:
         If retcode <> FT_ERRORS.FT_OK Then
             On Error GoTo problem
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            write_TX_config_to_device = False
+            write_TX_config_to_device = True
             USB_FTDI.Close_Port()
             Exit Function
         End If
