@@ -24,7 +24,7 @@ Partial Public Class VALNOTRA1633
                     .config_input_float(1) = 10000
                     .config_input_byte(3) = 0
                     txtSignalRangeLow.Text = 10.0
-                    txtSignalRangeLow.Text = 10000.0
+                    txtSignalRangeHigh.Text = 10000.0
                     input_units = "ohms"
                     txtIn1ProcessUnits.Text = "PV"
                     ' Accepted input limits sit a little outside the default 10 to 10000 ohm
