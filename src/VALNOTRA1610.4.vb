@@ -282,8 +282,6 @@ Partial Public Class VALNOTRA1610
 
         ToolStripButtonScan.ForeColor = Color.Black
 
-        ' The interval is set before the timer is enabled so the first tick uses the chosen rate.
-        Timerscan.Enabled = True                    '  Start the scan rate timer 
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
