@@ -132,11 +132,9 @@ Partial Public Class VALNOTRA1620
         ' product no longer fits an Integer.
         Timerscan.Interval = ScanRate.Value * 60000
 
-        ' start_scan runs before Timerscan is enabled, so it does not wait a full interval for its
-        ' first run.
+        ' start_scan takes the first sample at once and starts Timerscan only when it succeeds.
         start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
-        Timerscan.Enabled = True
 
         PanelMonitor.Visible = True
 
