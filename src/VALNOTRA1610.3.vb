@@ -688,7 +688,7 @@ ERR:
             Else
                 'fahrenheit
 
-                min_process = -382
+                min_process = -328
                 max_process = 752
                 my_units = "°F"
 
@@ -709,7 +709,7 @@ ERR:
 
             Else
 
-                min_process = -14
+                min_process = 14
                 max_process = 3200
                 my_units = "°F"
 
