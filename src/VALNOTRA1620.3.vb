@@ -508,7 +508,7 @@ data_end:
                 max_process = 400
                 my_units = "°C"
             Else
-                min_process = -382
+                min_process = -328
                 max_process = 752
                 my_units = "°F"
             End If
@@ -523,7 +523,7 @@ data_end:
                 max_process = 1760
                 my_units = "°C"
             Else
-                min_process = -14
+                min_process = 14
                 max_process = 3200
                 my_units = "°F"
             End If
