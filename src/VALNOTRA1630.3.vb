@@ -697,7 +697,7 @@ L0:
                 max_process = 1760
                 my_units = "°C"
             Else
-                min_process = -14
+                min_process = 14
                 max_process = 3200
                 my_units = "°F"
             End If
