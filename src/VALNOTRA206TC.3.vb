@@ -554,7 +554,7 @@ L0:     Timer1.Enabled = True
                 max_process = 400
                 my_units = "°C"
             Else
-                min_process = -382
+                min_process = -328
                 max_process = 752
                 my_units = "°F"
             End If
@@ -565,7 +565,7 @@ L0:     Timer1.Enabled = True
                 max_process = 1760
                 my_units = "°C"
             Else
-                min_process = -14
+                min_process = 14
                 max_process = 3200
                 my_units = "°F"
             End If
