@@ -12,6 +12,10 @@ Public Class StartTests
 
     ''' <summary>The program's start: its settings file stands beside the exe, and Welcome (the main window) is shown.</summary>
     Public Shared Sub Start()
+        ' The fonts of the screens earlier tests left are finalized now, while no window is drawn: libgdiplus deletes
+        ' a font on the finalizer thread, and beside drawing on this one that crashed the host (a double free).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim settings As String = IO.Path.Combine(Application.StartupPath, "SysaRex_settings.xml")
         IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SysaRex_settings.xml"), settings, True)
         If Not SysaRex.My.MyProject.Forms.Welcome.Visible Then SysaRex.My.MyProject.Forms.Welcome.Show()
@@ -76,7 +80,7 @@ Public Class StartTests
     Public Shared Sub OnForm(ByVal screenType As Type, ByVal open As Action, ByVal act As Action(Of Form))
         Start()
         Closed.Clear()
-        Dim failure As Exception = Nothing, shown As Boolean = False
+        Dim failure As Exception = Nothing, shown As Boolean = False, answered As Integer = 0
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) If failure Is Nothing Then failure = e.Exception
         Dim watch As New Timer With {.Interval = 200}
         AddHandler watch.Tick, Sub()
@@ -84,6 +88,8 @@ Public Class StartTests
                                    If screen Is Nothing OrElse shown Then Return
                                    ' Mono shows the screen before its Load ends: act waits for the dialogs Load opens to be answered.
                                    If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso f.Visible AndAlso Not keepTypes.Contains(f.GetType())) Then Return
+                                   ' A dialog answered in this pass of the loop may still hold Load in its own modal loop: wait a tick.
+                                   If Closed.Count <> answered Then answered = Closed.Count : Return
                                    shown = True
                                    watch.Stop()
                                    Try
