@@ -18,7 +18,7 @@ Partial Public Class DM650HM
         Close_Port()
     End Sub
     ''' <summary>
-    ''' Closing is always cancelled in both branches, so the form is only ever hidden and keeps its
+    ''' A user close is always cancelled in both branches, so the form is only ever hidden and keeps its
     ''' state for the next Show. The calling form is shown again and the reference is dropped, so a
     ''' later close does not show it twice.
     ''' </summary>
@@ -28,6 +28,7 @@ Partial Public Class DM650HM
             MessageBox.Show("Please close connection diagram before exiting")
             e.Cancel = True
         Else
+            If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
             e.Cancel = True
 
             Timer1.Enabled = False
