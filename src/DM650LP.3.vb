@@ -10,7 +10,7 @@ Partial Public Class DM650LP
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled, and the form is hidden so the same instance can be shown again.
+    ''' A user close is always cancelled, and the form is hidden so the same instance can be shown again.
     ''' The form that opened it is shown again and the reference is dropped. Closing is refused
     ''' while the connection diagram is open.
     ''' </summary>
@@ -19,6 +19,7 @@ Partial Public Class DM650LP
             MessageBox.Show("Please close connection diagram before exiting")
             e.Cancel = True
         Else
+            If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
             e.Cancel = True
             Timer1.Enabled = False
             Call USB_FTDI.Close_Port()
