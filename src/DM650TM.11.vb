@@ -12,6 +12,7 @@ Partial Public Class DM650TM
 
     ''' <summary>As DM670TM: the window is hidden, not closed, and its polling stops (not while a diagram is open).</summary>
     Private Sub DM650TM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         If Application.OpenForms.OfType(Of DM650ConnectionWizard)().Any Then
             MessageBox.Show("Please close connection diagram before exiting")
