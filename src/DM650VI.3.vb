@@ -22,6 +22,7 @@ Partial Public Class DM650VI
         Else
             ' Cancelling keeps the form alive, so the same instance can be shown again later; the
             ' timer and port are still shut down before the form hides.
+            If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
             e.Cancel = True ' match form closing of dm600
             Timer1.Enabled = False
             Close_Port()
