@@ -71,6 +71,7 @@ Partial Public Class DM670PM
 
         ' The form is only ever hidden here, never closed, so the same instance keeps its state
         ' and can be shown again by the caller.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True 'stop the form from closing (it will just close to the main form)
         ' Polling stops before the USB port is released, so no timer tick tries to read a port
         ' that has just been closed.
