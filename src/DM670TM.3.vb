@@ -11,7 +11,7 @@ Partial Public Class DM670TM
 
     End Sub
     ''' <summary>
-    ''' Closing is always cancelled and the window is only hidden, so the same instance is reused
+    ''' A user close is always cancelled and the window is only hidden, so the same instance is reused
     ''' and Load does not run again when it is shown later.
     ''' </summary>
     Private Sub DM670TM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -23,6 +23,7 @@ Partial Public Class DM670TM
             Exit Sub
         End If
         ' The port is closed here as well because a cancelled close never raises FormClosed.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timer1.Enabled = False
 
