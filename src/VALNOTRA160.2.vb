@@ -43,6 +43,7 @@ Partial Public Class VALNOTRA160
     ''' </summary>
     Private Sub VALNOTRA160_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timer1.Enabled = False
         Timerscan.Enabled = False
