@@ -16,6 +16,7 @@ Partial Public Class VALNOTRA1600B
 
         ' Cancelling the close keeps this form instance alive so it can be shown again. The form
         ' is only hidden, after polling stops and the port is closed.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
