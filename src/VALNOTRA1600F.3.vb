@@ -23,6 +23,7 @@ Partial Public Class VALNOTRA1600F
 
         ' Cancelling keeps the form from being disposed, so the same instance, with its control
         ' values, can be shown again.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both timers stop before Close_Port, so no scan or data tick can run against the closed
         ' port once this handler returns.
