@@ -8,12 +8,13 @@ Partial Public Class VALNOTRA1600F_BASIC
         USB_FTDI.Close_Port()
     End Sub
     ''' <summary>
-    ''' Closing is always cancelled, so this instance is never disposed: it is hidden and handed
+    ''' A user close is always cancelled, so this instance is never disposed: it is hidden and handed
     ''' back to the caller, and the same form object is reused when shown again.
     ''' </summary>
     Private Sub VALNOTRA1600F_BASIC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Cancel the Closing event from closing the form.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True     ' Just in case since we are using menu level
         ' Both timers are stopped before the port is closed. Tick handlers run on the UI thread,
         ' so no tick can start once this handler is running.
