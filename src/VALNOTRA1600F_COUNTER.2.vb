@@ -10,6 +10,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
     Private Sub VALNOTRA1600F_COUNTER_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close keeps this form alive so it is only hidden and can be shown again;
         ' timers stop and the port closes just as if it had really closed.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
