@@ -11,9 +11,10 @@ Partial Public Class VALNOTRA1600T
 
     Private Sub VALNOTRA1600T_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Closing is always cancelled and the form is only hidden, so this instance and its state
+        ' A user close is cancelled and the form is only hidden, so this instance and its state
         ' are reused next time it is shown. Polling stops and the port closes first so no tick
         ' touches the device while the form is hidden.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
