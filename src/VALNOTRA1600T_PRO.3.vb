@@ -7,7 +7,7 @@ Partial Public Class VALNOTRA1600T_PRO
 
     ''' <summary>
     ''' Repeats the FormClosing cleanup; it runs only if a close is not cancelled, and FormClosing
-    ''' above always cancels.
+    ''' cancels a user close.
     ''' </summary>
     Private Sub VALNOTRA1600T_PRO_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Timer1.Enabled = False
@@ -17,8 +17,9 @@ Partial Public Class VALNOTRA1600T_PRO
 
     Private Sub VALNOTRA1600T_PRO_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Closing is always cancelled: the form is only hidden, so it can be shown again with its
+        ' A user close is cancelled: the form is only hidden, so it can be shown again with its
         ' state kept, and control goes back to the form that opened it.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
