@@ -26,6 +26,7 @@ Partial Class VALNOTRA1600VI
 
         ' Cancelling keeps the form and its controls alive, so closing only hides the window and
         ' the same instance can be shown again.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
 
         ' Both timers stop before the port is closed, so neither timer fires again after the port
