@@ -9,6 +9,7 @@ Partial Public Class VALNOTRA1600VI_AVA
     Private Sub VALNOTRA1600VI_AVA_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is cancelled and the form only hidden, so this instance stays alive to be shown
         ' again; FormClosed below runs only when a close is not cancelled.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
