@@ -34,6 +34,7 @@ Public Class VALNOTRA1603I
         ' Closing is cancelled and the form is only hidden, so the same instance and its editor
         ' values survive to the next Show. Both timers stop and the port closes first so no tick
         ' touches the link while hidden.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
