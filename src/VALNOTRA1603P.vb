@@ -46,9 +46,10 @@ Public Class VALNOTRA1603P
     End Sub
 
     Private Sub VALNOTRA1603P_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled and the form is only hidden, so this instance and its field
+        ' A user close is cancelled and the form is only hidden, so this instance and its field
         ' values survive for the next Show. Both timers stop and the port closes here, because a
         ' hidden form would otherwise keep polling the cable.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
