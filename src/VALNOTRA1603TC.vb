@@ -26,10 +26,11 @@ Public Class VALNOTRA1603TC
   End Sub
 
   ''' <summary>
-  ''' Closing is always cancelled: the form is hidden and kept for reuse, polling stops, the port is
+  ''' A user close is cancelled: the form is hidden and kept for reuse, polling stops, the port is
   ''' closed and the calling form is shown again.
   ''' </summary>
   Private Sub VALNOTRA1603TC_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
     e.Cancel = True
 
     Timerscan.Enabled = False
