@@ -18,8 +18,9 @@ Public Class VALNOTRA160M
     End Sub
 
     Private Sub VALNOTRA160M_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled and the form is only hidden, so this instance keeps its
+        ' A user close is cancelled and the form is only hidden, so this instance keeps its
         ' state and can be shown again by the caller.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both timers are stopped before disconnecting so no tick issues a request on a closed
         ' link.
