@@ -21,6 +21,7 @@ Partial Public Class VALNOTRA160V
 
         ' Cancelling the close keeps this form instance alive so it can be shown again; it is
         ' hidden instead of disposed.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both timers are stopped before the device is disconnected, so no tick can reach the
         ' device after the link is gone.
