@@ -24,6 +24,7 @@ Partial Public Class VALNOTRA1610
     Private Sub VALNOTRA1610_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close keeps this form instance alive so it can be shown again; the window
         ' is only hidden.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both timers are stopped before the port is closed, so no tick runs against a closed
         ' port.
