@@ -35,8 +35,9 @@ Partial Public Class VALNOTRA1615
     Private Sub VALNOTRA1615_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Cancelling the close keeps this form instance alive so it can be shown again; the user's
-        ' close only hides it. Because the close is always cancelled, the FormClosed handler does
+        ' close only hides it. Because a user close is cancelled, the FormClosed handler does
         ' not run from this path.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
