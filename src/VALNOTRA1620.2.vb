@@ -21,6 +21,7 @@ Partial Public Class VALNOTRA1620
     ''' stop before the port closes, so no poll tick runs on this hidden form afterwards.
     ''' </summary>
     Private Sub VALNOTRA1620_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
