@@ -18,6 +18,7 @@ Partial Public Class VALNOTRA1630
         ' Cancelling the close keeps this form instance alive so it can be shown again. The timers
         ' are stopped and the port closed before hiding, so no tick can run against the closed
         ' port while the form is hidden.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
 
