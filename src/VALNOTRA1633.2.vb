@@ -5,7 +5,7 @@ Partial Class VALNOTRA1633
 
     ''' <summary>
     ''' This repeats the shutdown from FormClosing. It runs only when a close is not cancelled, and
-    ''' the FormClosing handler here always cancels.
+    ''' the FormClosing handler here cancels a user close.
     ''' </summary>
     Private Sub VALNOTRA1633_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
@@ -20,6 +20,7 @@ Partial Class VALNOTRA1633
         ' Cancelling keeps the form instance alive. It is only hidden, so the same window and its
         ' control values can be shown again. Because the close is cancelled, FormClosed is not
         ' raised for it.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both timers are stopped before the port is released so neither keeps ticking while the
         ' form sits hidden.
