@@ -7,6 +7,7 @@ Partial Public Class VALNOTRA1636
 
     Private Sub VALNOTRA1636_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancel the Closing event from closing the form.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
