@@ -25,6 +25,7 @@ Partial Class VALNOTRA1700
     Private Sub VALNOTRA1700_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling here means the form is not disposed, so any state on it survives for the next
         ' time it is shown.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both timers are stopped before the port is closed, so no tick can start polling the port
         ' once it is closed.
