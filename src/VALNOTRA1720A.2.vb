@@ -7,7 +7,7 @@ Partial Public Class VALNOTRA1720A
     End Sub
 
     ''' <summary>
-    ''' FormClosing always sets Cancel, so this handler only runs if a later handler clears it. It
+    ''' FormClosing sets Cancel on a user close, so this handler runs on an exit or shutdown. It
     ''' repeats the same shutdown steps.
     ''' </summary>
     Private Sub VALNOTRA1720A_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -22,6 +22,7 @@ Partial Public Class VALNOTRA1720A
         ' Cancelling keeps this instance alive, so the close only hides it. Load runs only before
         ' the first showing, so showing this form again does not repeat the tooltip setup, the
         ' defaults or the HID connect.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Polling stops before the disconnect, so no scan is left enabled against a closed link.
         Timer1.Enabled = False
