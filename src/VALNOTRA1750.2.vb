@@ -8,7 +8,7 @@ Partial Public Class VALNOTRA1750
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Closing is always cancelled in FormClosing, so this handler is not reached by a normal close
+    ''' A user close is cancelled in FormClosing, so this handler is not reached by a normal close
     ''' of this form.
     ''' </summary>
     Private Sub VALNOTRA1750_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -19,8 +19,9 @@ Partial Public Class VALNOTRA1750
     End Sub
 
     Private Sub VALNOTRA1750_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The close is always cancelled and the form only hidden, so this same instance can be
+        ' A user close is cancelled and the form only hidden, so this same instance can be
         ' shown again later.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' The timers are stopped before the disconnect so that no later tick works on the HID
         ' connection after it closes.
