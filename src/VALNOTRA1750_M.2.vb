@@ -35,6 +35,7 @@ Partial Public Class VALNOTRA1750_M
         ' Cancelling the close keeps this form instance alive so it can be shown again. Because
         ' the close is cancelled, FormClosed does not fire for a user close, and all the cleanup
         ' for that case happens here.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
 
         ' Both timers are stopped before the disconnect and hide, so neither keeps ticking while
