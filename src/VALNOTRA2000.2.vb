@@ -18,9 +18,9 @@ Partial Public Class VALNOTRA2000
 
     End Sub
     Private Sub VALNOTRA2000_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The close is always cancelled, so the form is only hidden and this instance stays
-        ' alive for reuse. For the same reason, FormClosed does not follow a close that
-        ' reaches this handler.
+        ' A user close is cancelled, so the form is only hidden and this instance stays
+        ' alive for reuse. For the same reason, FormClosed does not follow a user close.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both polling timers stop before the port is closed. Otherwise a later tick could try
         ' to reach the device through a closed port.
