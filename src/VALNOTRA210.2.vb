@@ -16,11 +16,12 @@ Partial Public Class VALNOTRA210
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled and the window is only hidden, so this instance and its field
+    ''' A user close is cancelled and the window is only hidden, so this instance and its field
     ''' values are kept. Load runs only before the first show, so the warning and the defaults below
     ''' are not applied again when the form is shown later.
     ''' </summary>
     Private Sub VALNOTRA210_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both timers stop before the port is closed, so no tick can reach a port that is already
         ' shut.
