@@ -33,8 +33,9 @@ Partial Public Class VALNOTRA210ATEX
             e.Cancel = True
             Exit Sub
         End If
-        ' The close is always cancelled, so the form is only hidden and can be shown again without
+        ' A user close is cancelled, so the form is only hidden and can be shown again without
         ' being recreated.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
 
         ' Both timers are disabled before the port is closed, so no tick runs on this form after
