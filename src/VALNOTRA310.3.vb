@@ -3,7 +3,7 @@ Partial Public Class VALNOTRA310
 
     ''' <summary>
     ''' Shuts down the same way as the closing path below. A form only raises FormClosed when its
-    ''' close is not cancelled, and the closing handler below always cancels.
+    ''' close is not cancelled, and the closing handler below cancels a user close.
     ''' </summary>
     Private Sub VALNOTRA310_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Timer1.Enabled = False
@@ -12,7 +12,7 @@ Partial Public Class VALNOTRA310
     End Sub
 
     ''' <summary>
-    ''' Closing never destroys this form. The close is always cancelled, and the form is either kept
+    ''' Closing never destroys this form. A user close is cancelled, and the form is either kept
     ''' open or hidden, so the same instance can be shown again later.
     ''' </summary>
     Private Sub VALNOTRA310_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -31,6 +31,7 @@ Partial Public Class VALNOTRA310
         Else
             ' No form was found of the provided form type.
 
+            If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
             e.Cancel = True 'don't want to close!
             ' Polling stops before the port is closed, so no further tick runs after the port is
             ' gone.
