@@ -60,6 +60,7 @@ Partial Public Class VALNOTRA315
     ''' timers stop and the port closes, so the hidden screen no longer polls for its device.
     ''' </summary>
     Private Sub VALNOTRA315_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         If Application.OpenForms.OfType(Of VALNOTRA315VALNOTRA1615ConnectionWizard)().Any() Then
             MessageBox.Show("Please close connection diagram before exiting")
