@@ -32,8 +32,9 @@ Partial Public Class VALNOTRA320ATEX
             e.Cancel = True
             Exit Sub
         End If
-        ' Every close that gets past the wizard check is cancelled. The form is only hidden, so
+        ' Every user close that gets past the wizard check is cancelled. The form is only hidden, so
         ' this instance and its controls stay alive for the next time it is shown.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         ' Both timers are stopped and the port is closed before hiding, so neither is left running
         ' or open while the form is out of sight.
