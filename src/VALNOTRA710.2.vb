@@ -14,6 +14,7 @@ Partial Public Class VALNOTRA710
     Private Sub VALNOTRA710_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close hides the form rather than disposing it, so it can be shown again
         ' later; FormClosed does not run on this path.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timerscan.Enabled = False
         Timer1.Enabled = False
