@@ -11,6 +11,7 @@ Public Class recovery
         ' Closing is cancelled, so the form is only hidden and the same instance can be shown
         ' again. The timer stops and the port is closed because nothing polls the configurator
         ' while the form is hidden.
+        If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
