@@ -154,6 +154,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
             VALNOTRA1600F_DATA.float_data(1) = 65000
             VALNOTRA1600F_DATA.float_data(2) = 0.01
             VALNOTRA1600F_DATA.float_data(3) = 65000
+            VALNOTRA1600F_DATA.float_data(4) = 0
             VALNOTRA1600F_DATA.float_data(5) = 0
             VALNOTRA1600F_DATA.float_data(6) = 65000
             VALNOTRA1600F_DATA.float_data(7) = 0
@@ -289,10 +290,11 @@ Partial Public Class VALNOTRA1600F_COUNTER
                     Dim result As MsgBoxResult
                     result = MsgBox("Device set in advanced frequency  mode, do you wish to change to counter mode ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?")
 
-                    ' On No, the configuration just read from the other mode is still loaded into
-                    ' the editor below.
                     If result = vbNo Then
                         MessageBox.Show("Please close this form and select process mode  form")
+                        Timer1.Enabled = True
+                        Cursor = Cursors.Default
+                        Exit Sub
                     Else
                         Refresh()
                         ' Switching modes overwrites the device with defaults: DefaultToEditor
@@ -305,6 +307,9 @@ Partial Public Class VALNOTRA1600F_COUNTER
                     result = MsgBox("Device set in basic frequency mode, do you wish to change to counter mode ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?")
                     If result = vbNo Then
                         MessageBox.Show("Please close this form and select process mode  form")
+                        Timer1.Enabled = True
+                        Cursor = Cursors.Default
+                        Exit Sub
                     Else
                         Refresh()
                         DefaultToEditor()
