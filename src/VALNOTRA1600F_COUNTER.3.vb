@@ -277,12 +277,14 @@ Partial Public Class VALNOTRA1600F_COUNTER
 
             '  process output 
 
+            Dim storedOutLow = VALNOTRA1600F_DATA.float_data(40)
+            Dim storedOutHigh = VALNOTRA1600F_DATA.float_data(41)
             If VALNOTRA1600F_DATA.byte_data(32) = 0 Then   ' current
 
                 ' Each output type sets Minimum and Maximum before Value, so the new value always
-                ' fits the range. Each branch also overwrites float_data(40) and float_data(41)
-                ' with that type's defaults. For current, the values are 4 and 20, which 313 then
-                ' loads.
+                ' fits the range. Each branch also sets float_data(40) and float_data(41) to
+                ' that type's defaults. For current, the values are 4 and 20. Stored values that
+                ' fit the range are put back before 313 loads them.
                 mAOut.Checked = True
                 VoltsOut.Checked = False
                 BipolarVoltsOut.Checked = False
@@ -334,6 +336,9 @@ Partial Public Class VALNOTRA1600F_COUNTER
             End If
 
             loading = True
+
+            If storedOutLow >= SignalOutLow.Minimum And storedOutLow <= SignalOutLow.Maximum Then VALNOTRA1600F_DATA.float_data(40) = storedOutLow
+            If storedOutHigh >= SignalOutHigh.Minimum And storedOutHigh <= SignalOutHigh.Maximum Then VALNOTRA1600F_DATA.float_data(41) = storedOutHigh
 
             ' "###0.000" keeps three decimals. For example, 4 becomes "4.000", which converts to
             ' 4.
