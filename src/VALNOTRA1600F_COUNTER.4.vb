@@ -162,7 +162,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
 
         Me.Cursor = Cursors.WaitCursor
         ' Any runtime error from here on, including a NumericUpDown rejecting a value, jumps to
-        ' err_out. That path restores the timer and cursor and shows no message.
+        ' err_out. That path restores the timer and cursor and shows a message.
         On Error GoTo err_out
         Dim fstatus As FT_ERRORS
         ' Reads channel 1 into MY_PROCESS_DATA. Only element 2 is used below, as the live value to
@@ -195,6 +195,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
 err_out:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
+        MessageBox.Show("Calibration value not captured!")
 
     End Sub
     Private Sub cmdCal20mA_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -227,6 +228,7 @@ err_out:
 err_out:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
+        MessageBox.Show("Calibration value not captured!")
     End Sub
 
     ''' <summary>
@@ -723,7 +725,7 @@ err_out:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Dim fstatus As FT_ERRORS
-        Dim CMDMODE As Decimal = 4
+        Dim CMDMODE As Decimal = 7
         fstatus = Command_RESET_TOTAL_ADDRESS_MODE(dserial, CMDMODE, 1)
 
         If fstatus <> FT_ERRORS.FT_OK Then
