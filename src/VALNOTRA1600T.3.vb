@@ -269,7 +269,7 @@ err_:
                 Else
                     ' With a reversed range (in_max not above in_min), a reading is out of range
                     ' when it is above in_min or below in_max.
-                    If MY_PROCESS_DATA.PROCESS_DATA(1) > in_min Or MY_PROCESS_DATA.PROCESS_DATA(1) < in_max Then
+                    If MY_PROCESS_DATA.PROCESS_DATA(2) > in_min Or MY_PROCESS_DATA.PROCESS_DATA(2) < in_max Then
                         lblIn1Signal.Text = "Range"
                         Data_1 = "Range"
 
@@ -397,7 +397,7 @@ ErrorHandler:
                         Data_2 = Format(MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
                     End If
                 Else
-                    If MY_PROCESS_DATA.PROCESS_DATA(1) > in_min Or MY_PROCESS_DATA.PROCESS_DATA(1) < in_max Then
+                    If MY_PROCESS_DATA.PROCESS_DATA(2) > in_min Or MY_PROCESS_DATA.PROCESS_DATA(2) < in_max Then
                         lblIn1Signal.Text = "Range"
                         Data_1 = "Range"
 
