@@ -645,10 +645,13 @@ fail_dac_read:
             Exit Sub
         End If
         loading = True
-        ' 0.55555 stands in for 5/9. Example: 212 °F gives (212 - 32) * 0.55555 = 99.999 °C.
+        ' The factor 5/9 converts the difference. Example: 212 °F gives (212 - 32) * 5 / 9 = 100 °C.
         ' loading stops UpDownOutLow_ValueChanged from writing back to the °F control.
-        UpDownOutLow.Value = (updownlow_degF.Value - 32.0) * 0.55555
-        loading = False
+        Try
+            UpDownOutLow.Value = (updownlow_degF.Value - 32.0) * 5.0 / 9.0
+        Finally
+            loading = False
+        End Try
         Warning.Visible = True
     End Sub
 
@@ -659,8 +662,11 @@ fail_dac_read:
         loading = True
         ' Same guarded reverse conversion as the low limit. Example: 32 °F gives 0 °C. The loading
         ' flag keeps the two controls from updating each other in a loop.
-        UpDownOutHigh.Value = (updownhigh_degF.Value - 32.0) * 0.55555
-        loading = False
+        Try
+            UpDownOutHigh.Value = (updownhigh_degF.Value - 32.0) * 5.0 / 9.0
+        Finally
+            loading = False
+        End Try
         Warning.Visible = True
     End Sub
 
@@ -721,9 +727,9 @@ exit_0_5mA:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that failed. The rest of the method
-        ' still runs after the message, including re-enabling Timer1.
-        Resume Next
+        ' The method ends after the message, with Timer1 and the cursor already restored, so the
+        ' calibrate button stays hidden.
+        Exit Sub
 
     End Sub
 
