@@ -328,7 +328,7 @@ Err_Renamed:
             TX_CONFIG.config_input_float(1) = 10000L
             TX_CONFIG.config_input_byte(3) = Ranges.RES_10000
             txtSignalRangeLow.Text = CStr(10#)
-            txtSignalRangeLow.Text = CStr(10000#)
+            txtSignalRangeHigh.Text = CStr(10000#)
             input_units = "ohms"
             TX_CONFIG.config_input_float(2) = -0.5
             TX_CONFIG.config_input_float(3) = 10500L
@@ -398,7 +398,7 @@ Err_Renamed:
             TX_CONFIG.config_input_float(1) = 205L
             TX_CONFIG.config_input_byte(3) = Ranges.MV_200
             txtSignalRangeLow.Text = CStr(-100)
-            txtSignalRangeLow.Text = CStr(200#)
+            txtSignalRangeHigh.Text = CStr(200#)
             in_min = -105L
             in_max = 205L
 
