@@ -270,6 +270,9 @@ Partial Public Class VALNOTRA1600T_PRO
             dialog_result = MsgBox("Device set in temperature mode, do you wish to change to process mode ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?")
             If dialog_result = vbNo Then
                 MessageBox.Show("Please close this form and select temperature mode  form")
+                Timer1.Enabled = True
+                Me.Cursor = Cursors.Default
+                Exit Sub
             Else
                 Me.Refresh()
                 DefaultToEditor()
