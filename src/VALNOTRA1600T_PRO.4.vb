@@ -157,19 +157,19 @@ ERROR_HANDLER:
 			Else
 				DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
 
-				' The range check on the signal column is applied only when the current row is
-				' past the first.
+				' The range check on the signal column is applied to every row. The previous row's
+				' process value is read only when the current row is past the first.
 				If (row > 0) Then
 					process_value = Me.DataGridChannel1.Rows(row - 1).Cells(1).Value
+				End If
 
-					signal_value = e.FormattedValue
+				signal_value = e.FormattedValue
 
-					If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
-						MessageBox.Show("Values must be withing selected input signal range")
-						e.Cancel = True
-					Else
-						DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
-					End If
+				If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
+					MessageBox.Show("Values must be withing selected input signal range")
+					e.Cancel = True
+				Else
+					DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
 				End If
 
 			End If
@@ -202,7 +202,7 @@ ERROR_HANDLER:
 			On Error GoTo ERROR_HANDLER
 
 			MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-			Dim fs As Boolean = False
+			Dim fs As Boolean = True
 			USB_FTDI.Close_Port()
 
 			Return fs
