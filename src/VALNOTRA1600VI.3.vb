@@ -158,8 +158,8 @@ Partial Public Class VALNOTRA1600VI
                 TX_CONFIG.config_input_float(0) = 4
                 TX_CONFIG.config_input_float(1) = 20
 
-                TX_CONFIG.config_input_float(0) = TX_CONFIG.config_input_float(0)
-                TX_CONFIG.config_input_float(1) = TX_CONFIG.config_input_float(1)
+                TX_CONFIG.config_input_float(2) = TX_CONFIG.config_input_float(0)
+                TX_CONFIG.config_input_float(3) = TX_CONFIG.config_input_float(1)
 
 
                 TX_CONFIG.fp(0) = -55
@@ -213,8 +213,8 @@ Partial Public Class VALNOTRA1600VI
                 TX_CONFIG.config_input_float(1) = 10
 
 
-                TX_CONFIG.config_input_float(0) = TX_CONFIG.config_input_float(0)
-                TX_CONFIG.config_input_float(1) = TX_CONFIG.config_input_float(1)
+                TX_CONFIG.config_input_float(2) = TX_CONFIG.config_input_float(0)
+                TX_CONFIG.config_input_float(3) = TX_CONFIG.config_input_float(1)
 
                 TX_CONFIG.fp(0) = -55
                 TX_CONFIG.fp(1) = -55
@@ -603,7 +603,7 @@ L0:
         TX_CONFIG.config_input_float(0) = SignalInLow.Value
         TX_CONFIG.config_input_float(1) = SignalInHigh.Value
         TX_CONFIG.config_input_float(2) = TX_CONFIG.config_input_float(0)
-        TX_CONFIG.config_input_float(2) = TX_CONFIG.config_input_float(1)
+        TX_CONFIG.config_input_float(3) = TX_CONFIG.config_input_float(1)
         TX_CONFIG.config_output_int(1) = DampingRise.Value
         TX_CONFIG.config_output_int(2) = DampingFall.Value
         TX_CONFIG.config_output_int(3) = 0
