@@ -16,6 +16,8 @@ Partial Public Class VALNOTRA1600VI
         Logger.log("Event", "Signal In", "Electrical Value", "Signal Out", "% Signal out", "", "", "", "", "", "", True, VALNOTRA1600VI_MODEL, Supplier_Name)
         status = Command_READ_CHANNEL_PROCESS(dserial, MY_PROCESS_DATA, 1)
         If status <> FT_ERRORS.FT_OK Then
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             ' Index 5 decides for both input readings. If it is outside ±55, the input signal and
@@ -224,6 +226,8 @@ Chk_err:
 
         status = Command_READ_CHANNEL_PROCESS(dserial, MY_PROCESS_DATA, 1)
         If status <> FT_ERRORS.FT_OK Then
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             ' The comparison is strict, so a reading exactly at the spinner's Minimum or Maximum
@@ -385,6 +389,8 @@ Chk_err:
         status = Command_PRESET_ADDRESS_OUTPUT(dserial, temp, 1)
         If status <> FT_ERRORS.FT_OK Then
             MsgBox("preset 0.5mA  did not work due to communication error")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             ButtonCal0_5mA_1.Visible = True
@@ -396,9 +402,9 @@ Chk_error:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that failed. The remaining steps of
-        ' this handler still run after the message.
-        Resume Next
+        ' Exit Sub leaves the handler here, so the remaining steps of this handler do not run
+        ' after the message.
+        Exit Sub
     End Sub
 
     Private Sub ButtonPreset19_5mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click
@@ -412,6 +418,8 @@ Chk_error:
         status = Command_PRESET_ADDRESS_OUTPUT(dserial, temp, 1)
         If status <> FT_ERRORS.FT_OK Then
             MsgBox("preset  did not work due to communication error")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             ButtonCal19_5mA_1.Visible = True
@@ -423,7 +431,7 @@ Chk_error:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonPreset0_0V_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset0_0V_1.Click
@@ -437,6 +445,8 @@ Chk_error:
         status = Command_PRESET_ADDRESS_OUTPUT(dserial, temp, 1)
         If status <> FT_ERRORS.FT_OK Then
             MsgBox("preset  did not work due to communication error")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             ButtonCal0_0V_1.Visible = True
@@ -462,6 +472,8 @@ Chk_error:
         status = Command_PRESET_ADDRESS_OUTPUT(dserial, temp, 1)
         If status <> FT_ERRORS.FT_OK Then
             MsgBox("preset  did not work due to communication error")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             ButtonCal10_0V_1.Visible = True
@@ -487,6 +499,8 @@ Chk_error:
         status = Command_READ_CHANNEL_CAL(dserial, CALIB, 1)
         If status <> FT_ERRORS.FT_OK Then
             MsgBox("Error reading calibration")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             txt20mACal_1.Text = Format$(CALIB.IN_CAL_DATA(1), "###0.000")
