@@ -352,10 +352,9 @@ L1:
     ' the full span, so the stored ranges must be applied after it.
     InputSetup()
     ' The value must lie within the limits InputSetup just set; a stored range outside them raises
-    ' an error and ends at L1. HighRange is formatted to one decimal place, so 99.96 becomes
-    ' 100.0.
+    ' an error and ends at L1. Both ranges are formatted to two decimal places.
     LowRange.Value = Format(VALNOTRA16x0_CONFIG.low_range, "###0.00")
-    HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.0")
+    HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.00")
 
     ' Index 0 is DOWN SCALE and 1 is UP SCALE, in the order of the ErrorSignal list; any other
     ' value raises an error.
@@ -751,16 +750,16 @@ L1:
     W1.WriteValue(VALNOTRA16x0_CONFIG.high_trim)
     W1.WriteEndElement()
     W1.WriteStartElement("TRIP_A_SETPOINT")
-    W1.WriteString(VALNOTRA16x0_CONFIG.setpoint_A)
+    W1.WriteValue(VALNOTRA16x0_CONFIG.setpoint_A)
     W1.WriteEndElement()
     W1.WriteStartElement("TRIP_A_DEADBAND")
-    W1.WriteString(VALNOTRA16x0_CONFIG.hyst_A)
+    W1.WriteValue(VALNOTRA16x0_CONFIG.hyst_A)
     W1.WriteEndElement()
     W1.WriteStartElement("TRIP_B_SETPOINT")
-    W1.WriteString(VALNOTRA16x0_CONFIG.setpoint_B)
+    W1.WriteValue(VALNOTRA16x0_CONFIG.setpoint_B)
     W1.WriteEndElement()
     W1.WriteStartElement("TRIP_B_DEADBAND")
-    W1.WriteString(VALNOTRA16x0_CONFIG.hyst_B)
+    W1.WriteValue(VALNOTRA16x0_CONFIG.hyst_B)
     W1.WriteEndElement()
     W1.WriteEndElement()
     W1.WriteEndElement()
@@ -814,7 +813,7 @@ L1:
     Using reader As Xml.XmlReader = Xml.XmlReader.Create(config_apppath, settings)
       DataSet1.ReadXml(reader)
     End Using
-    If DataSet1.Tables.Count > 0 Then
+    If DataSet1.Tables.Count > 3 Then
       ' Row n of the DATE table is paired with row n of the MODEL and CONFIG tables; a file from
       ' Save_VALNOTRA1603TC_Xml has one of each.
       For rowCount = 0 To DataSet1.Tables(0).Rows.Count - 1
@@ -841,6 +840,8 @@ L1:
         End If
       Next
 
+    Else
+      MessageBox.Show("Incorrect  file for this model")
     End If
   End Sub
 
@@ -1117,6 +1118,7 @@ L2:
 
       Timer1.Enabled = True
       Me.Cursor = Cursors.Default
+      Exit Sub
     End If
 #End Region
 
@@ -1166,7 +1168,7 @@ L1:
 
       Timer1.Enabled = True
       Me.Cursor = Cursors.Default
-
+      Exit Sub
     End If
 #End Region
     Sleep(10000)
