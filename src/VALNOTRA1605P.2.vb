@@ -506,6 +506,8 @@ no_read2:
 
 save_failed:
 
+        On Error Resume Next
+        If FILE_WRITER IsNot Nothing Then FILE_WRITER.Close()
         MessageBox.Show("Save did not work")
 
 
