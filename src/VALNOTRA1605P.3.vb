@@ -256,10 +256,9 @@ L0:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next does not leave the sub. Execution goes on after the statement that failed,
-        ' so the remaining steps still run before Exit Sub, including the Timer1 and cursor
-        ' restore.
-        Resume Next
+        ' Timer1 and the cursor are restored above, so the sub is left here without writing the
+        ' text boxes.
+        Exit Sub
 
     End Sub
 
@@ -294,7 +293,7 @@ L0:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -324,7 +323,7 @@ L0:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
