@@ -6,6 +6,8 @@ Imports System.IO.Ports
 Partial Public Class VALNOTRA1605P
     Inherits System.Windows.Forms.Form
 
+    Private lastReadOk As Boolean
+
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         If readicon = True Then
             ToolStripButtonRead.Image = My.Resources.upload36_blue_no_arrow
@@ -149,9 +151,9 @@ Partial Public Class VALNOTRA1605P
     Private Sub SensorOffset_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset_degF.ValueChanged
         If stuff.loading = False Then
             stuff.loading = True
-            ' An offset is a temperature difference, so the conversion has no 32 shift; 0.55555
-            ' stands in for 5/9. Example: 18 °F gives 18 * 0.55555 = 9.9999 °C.
-            SensorOffset.Value = SensorOffset_degF.Value * 0.55555
+            ' An offset is a temperature difference, so the conversion has no 32 shift and
+            ' multiplies by 5/9. Example: 18 °F gives 18 * 5 / 9 = 10 °C.
+            SensorOffset.Value = SensorOffset_degF.Value * 5 / 9
             stuff.loading = False
             Warning.Visible = True
         End If
@@ -163,15 +165,16 @@ Partial Public Class VALNOTRA1605P
             ' Inverse of the °F handler: a 10 °C offset becomes 18 °F.
             SensorOffset_degF.Value = SensorOffset.Value * (9 / 5)
             stuff.loading = False
+            Warning.Visible = True
         End If
     End Sub
 
     Private Sub LowRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowRange_degF.ValueChanged
         If stuff.loading = False Then
             stuff.loading = True
-            ' (°F - 32) * 5/9, with 0.55555 for 5/9. Example: 212 °F gives 180 * 0.55555 = 99.999
+            ' (°F - 32) * 5/9. Example: 212 °F gives 180 * 5 / 9 = 100
             ' °C.
-            LowRange.Value = (LowRange_degF.Value - 32.0) * 0.55555
+            LowRange.Value = (LowRange_degF.Value - 32.0) * 5 / 9
             stuff.loading = False
             Warning.Visible = True
         End If
@@ -180,7 +183,7 @@ Partial Public Class VALNOTRA1605P
     Private Sub HighRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighRange_degF.ValueChanged
         If stuff.loading = False Then
             stuff.loading = True
-            HighRange.Value = (HighRange_degF.Value - 32.0) * 0.55555
+            HighRange.Value = (HighRange_degF.Value - 32.0) * 5 / 9
             stuff.loading = False
             Warning.Visible = True
         End If
@@ -283,7 +286,7 @@ Partial Public Class VALNOTRA1605P
     Private Sub Presetsensor_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Presetsensor_F.ValueChanged
         If stuff.loading = False Then
             stuff.loading = True
-            PresetSensor.Value = (Presetsensor_F.Value - 32.0) * 0.55555
+            PresetSensor.Value = (Presetsensor_F.Value - 32.0) * 5 / 9
             stuff.loading = False
             Warning.Visible = True
         End If
@@ -312,9 +315,11 @@ Partial Public Class VALNOTRA1605P
         On Error GoTo read_failed
         Me.Cursor = Cursors.WaitCursor
 
+        lastReadOk = False
         Result = Economy_DIN_Comms.Command_READ_ECODIN_PROCESS(stuff.dserial, Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA, 1)
         ' When the read is not FT_OK, the labels and Data_1 to Data_8 keep their previous values.
         If Result = stuff.FT_ERRORS.FT_OK Then
+            lastReadOk = True
             ' PROCESS_DATA layout used here: 0 ADC counts, 1 ohms, 2 °C, 3 percent, 4 mA output, 6
             ' trimmed mA. Element 5 is not shown.
             ADC_COUNTS.Text = Format(Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA.PROCESS_DATA(0), "######0")
@@ -360,14 +365,22 @@ read_failed:
 
     Private Sub cmdCal4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal4mA.Click
         ' The sender and e arguments are ignored by ReadLiveData_Click. The range then takes
-        ' element 2 (°C) whether or not the read succeeded.
+        ' element 2 (°C) only if the read succeeded.
         ReadLiveData_Click(1, Nothing)
-        LowRange.Value = Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        If lastReadOk Then
+            LowRange.Value = Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        Else
+            MessageBox.Show("The device could not be read, so the range was not changed.")
+        End If
     End Sub
 
     Private Sub cmdCal20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal20mA.Click
         ReadLiveData_Click(1, Nothing)
-        HighRange.Value = Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        If lastReadOk Then
+            HighRange.Value = Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        Else
+            MessageBox.Show("The device could not be read, so the range was not changed.")
+        End If
     End Sub
 
     Private Sub ConnectionWizardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionWizardButton.Click
