@@ -30,8 +30,8 @@ Partial Public Class VALNOTRA1605TC
         Dim RT As FT_ERRORS
 
 
-        ' If the read fails, the labels and Data_1 to Data_4 keep their previous values, so the
-        ' log line below repeats the last good reading. On a first failure it logs empty fields.
+        ' If the read fails, the labels and Data_1 to Data_4 keep their previous values and no
+        ' log line is written.
         RT = Command_READ_ECODIN_PROCESS(dserial, MY_ECODIN_PROCESS_DATA, 1)
         If (RT = FT_ERRORS.FT_OK) Then
             ' PROCESS_DATA layout used here: 0 ADC counts, 1 mV, 2 °C, 3 % output, 4 mA, 6 trimmed
@@ -53,13 +53,13 @@ Partial Public Class VALNOTRA1605TC
             Data_6 = ""
             Data_7 = ""
             Data_8 = ""
+            ' This runs only when the read succeeded. Data_9 and Data_10 are never set in this
+            ' routine.
+            Logger.log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605TC_MODEL, Supplier_Name)
+            ' The count advances only with a logged reading, so event numbers stay consecutive with
+            ' the log lines.
+            EventCount = EventCount + 1
         End If
-        ' This runs whether or not the read succeeded. Data_9 and Data_10 are never set in this
-        ' routine.
-        Logger.log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605TC_MODEL, Supplier_Name)
-        ' The count also advances for failed reads, so event numbers stay consecutive with the log
-        ' lines.
-        EventCount = EventCount + 1
 
         Timer1.Enabled = True
         Cursor = Cursors.Default
@@ -71,6 +71,7 @@ Partial Public Class VALNOTRA1605TC
         Timer1.Enabled = True
         Cursor = Cursors.Default
         Timerscan.Enabled = False
+        MessageBox.Show("Scan stopped: " & Err.Description)
 
     End Sub
 
