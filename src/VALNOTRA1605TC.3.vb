@@ -162,7 +162,6 @@ errorhandler:
     End Sub
 
     Private Sub Panel2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
-        Warning.Visible = True
 
     End Sub
 
