@@ -6,6 +6,9 @@ Imports DotNetUpdater
 Partial Public Class VALNOTRA1605TC
     Inherits System.Windows.Forms.Form
 
+    ' True only when the most recent ReadLiveData_Click read the device successfully.
+    Private liveReadSucceeded As Boolean
+
     ''' <summary>
     ''' This runs every 200 ms while the pointer is over the Read button.
     ''' </summary>
@@ -180,8 +183,8 @@ Partial Public Class VALNOTRA1605TC
         Warning.Visible = True
         Dim uof, info As String
         Dim titles As New specialfolder
-        ' Any failure from here on, such as a missing profile file, is skipped silently. Execution
-        ' continues, so loading is still reset at the end.
+        ' Any failure from here on is skipped, except that a missing or unreadable profile file is
+        ' reported below. Execution continues, so loading is still reset at the end.
         On Error Resume Next
         uof = Nothing
         ' This suppresses the °C/°F sync handlers while the sensor change is processed.
@@ -243,7 +246,15 @@ Partial Public Class VALNOTRA1605TC
             info = "Type G Thermocouple"
             Preset_or_Sensor = "G"
         End If
+        Err.Clear()
         get_ecodin_profile_xml(uof)
+        If Err.Number <> 0 Then
+            Err.Clear()
+            loading = False
+            Me.Cursor = Cursors.Default
+            MessageBox.Show("The sensor profile could not be loaded:" & vbCrLf & uof, "Sensor profile")
+            Exit Sub
+        End If
         ' in_min and in_max keep the profile limits unrounded.
         in_min = (ECODIN_PROFILE_CONFIG.config_input_float(2))
         in_max = (ECODIN_PROFILE_CONFIG.config_input_float(3))
@@ -315,6 +326,7 @@ Partial Public Class VALNOTRA1605TC
     End Sub
     Private Sub ReadLiveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadLiveData.Click 'Load data from the USB Speed link
         Dim res As FT_ERRORS
+        liveReadSucceeded = False
         Timer1.Enabled = 0
         Me.Cursor = Cursors.WaitCursor
 
@@ -354,6 +366,7 @@ Partial Public Class VALNOTRA1605TC
 
             Data_7 = ""
             Data_8 = ""
+            liveReadSucceeded = True
         End If
         Me.Cursor = Cursors.Default
         Timer1.Enabled = 1
@@ -376,17 +389,25 @@ jump:
     End Sub
 
     Private Sub cmdCal4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal4mA.Click
-        ' The read result is not passed back here, so LowRange takes whatever PROCESS_DATA(2)
-        ' holds after the call. That value must lie within LowRange's Minimum and Maximum.
+        ' LowRange takes PROCESS_DATA(2) only after a successful read, and only when the value
+        ' lies within LowRange's Minimum and Maximum.
         ReadLiveData_Click(1, Nothing)
-        LowRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        If liveReadSucceeded AndAlso MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2) >= LowRange.Minimum AndAlso MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2) <= LowRange.Maximum Then
+            LowRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        Else
+            MessageBox.Show("The live process value could not be read or is outside the allowed range.", "Calibrate")
+        End If
     End Sub
 
     Private Sub cmdCal20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal20mA.Click
-        ' As with the 4 mA button, the live process temperature becomes the high range, and the
-        ' read result is not checked.
+        ' As with the 4 mA button, the live process temperature becomes the high range after a
+        ' successful read, when it lies within HighRange's limits.
         ReadLiveData_Click(1, Nothing)
-        HighRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        If liveReadSucceeded AndAlso MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2) >= HighRange.Minimum AndAlso MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2) <= HighRange.Maximum Then
+            HighRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        Else
+            MessageBox.Show("The live process value could not be read or is outside the allowed range.", "Calibrate")
+        End If
     End Sub
 
     Private Sub ConnectionWizardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionWizardButton.Click
