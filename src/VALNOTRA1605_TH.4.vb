@@ -407,6 +407,7 @@ Partial Public Class VALNOTRA1605_TH
             filva = Welcome.LoadFileDialog.FileName
         Else
             MessageBox.Show(" Error loading ")
+            loading = False
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
