@@ -397,7 +397,7 @@ Partial Public Class VALNOTRA160V
         ' ms, Timer1_Tick frees the bus.
         Timer1.Enabled = True
         Timer1.Interval = 1000
-        USB_Busy = False
+        USB_Busy = True
     End Sub
 
 
