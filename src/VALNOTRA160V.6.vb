@@ -12,8 +12,11 @@ Partial Public Class VALNOTRA160V
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
 
-        ' Implicit conversion to Single; non-numeric text throws before the range check.
-        lValue = txtCalSample.Text
+        ' Conversion to Single; non-numeric text is rejected before the range check.
+        If Not Single.TryParse(txtCalSample.Text, lValue) Then
+            MessageBox.Show(" invalid value, Please re-enter")
+            Exit Sub
+        End If
         ' Accepts 0.0 to 1.0 inclusive.
         If lValue > 1.0 Or lValue < 0.0 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -44,7 +47,10 @@ Partial Public Class VALNOTRA160V
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
 
-        lValue = txtCalSample.Text
+        If Not Single.TryParse(txtCalSample.Text, lValue) Then
+            MessageBox.Show(" invalid value, Please re-enter")
+            Exit Sub
+        End If
         ' Accepts 9.0 to 10.5 inclusive.
         If lValue > 10.5 Or lValue < 9.0 Then
             MessageBox.Show(" value out of range, Please re-enter")
