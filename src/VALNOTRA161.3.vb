@@ -324,11 +324,11 @@ scan_failed:
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("CH2_LOW")
-        xmlWriter.WriteString(CStr(VALNOTRA160_CONFIG.low_ch2_range))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_CONFIG.low_ch2_range, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("CH1_HIGH")
-        xmlWriter.WriteString(CStr(VALNOTRA160_CONFIG.high_ch1_range))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_CONFIG.high_ch1_range, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("CH2_HIGH")
@@ -363,35 +363,35 @@ scan_failed:
 
         'Alignment
         xmlWriter.WriteStartElement("RH_OFFSET_POINT")
-        xmlWriter.WriteString(CStr(VALNOTRA160_ALIGNMENT.rh_alignment_1_point))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.rh_alignment_1_point, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("RH_SPAN_POINT")
-        xmlWriter.WriteString(CStr(VALNOTRA160_ALIGNMENT.rh_alignment_2_point))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.rh_alignment_2_point, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("RH_OFFSET_CORRECTION")
-        xmlWriter.WriteString(CStr(VALNOTRA160_ALIGNMENT.rh_alignment_1_correction))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.rh_alignment_1_correction, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("RH_SPAN_CORRECTION")
-        xmlWriter.WriteString(CStr(VALNOTRA160_ALIGNMENT.rh_alignment_2_correction))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.rh_alignment_2_correction, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("TEMP_OFFSET_POINT")
-        xmlWriter.WriteString(CStr(VALNOTRA160_ALIGNMENT.temperature_alignment_1_point))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.temperature_alignment_1_point, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("TEMP_SPAN_POINT")
-        xmlWriter.WriteString(CStr(VALNOTRA160_ALIGNMENT.temperature_alignment_2_point))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.temperature_alignment_2_point, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("TEMP_OFFSET_CORRECTION")
-        xmlWriter.WriteString(CStr(VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
         xmlWriter.WriteStartElement("TEMP_SPAN_CORRECTION")
-        xmlWriter.WriteString(CStr(VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction))
+        xmlWriter.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction, CultureInfo.InvariantCulture))
         xmlWriter.WriteEndElement()
 
 
