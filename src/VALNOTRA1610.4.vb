@@ -205,7 +205,7 @@ Partial Public Class VALNOTRA1610
 
 
 
-        If ds.Tables.Count > 0 Then
+        If ds.Tables.Count > 3 Then
 
 
             ' The loop runs over the rows of table 0, the DATE table, which Save writes once per
@@ -243,6 +243,8 @@ Partial Public Class VALNOTRA1610
 
                 End If
             Next
+        Else
+            MessageBox.Show("Incorrect  file for this model")
         End If
 
 
@@ -445,7 +447,7 @@ l0:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
@@ -548,7 +550,7 @@ l0:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
 
