@@ -247,7 +247,15 @@ Partial Public Class VALNOTRA1615
             profile_in_max = max_process(2) - min_process(2)
             prof_min = profile_in_min
             prof_max = profile_in_max
-            LblTempWizard.Visible = False
+
+            ProfileOutLo.ReadOnly = 0
+            ProfileOutHi.ReadOnly = 0
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
 
@@ -264,7 +272,15 @@ Partial Public Class VALNOTRA1615
             profile_in_max = max_process(2)
             prof_min = profile_in_min
             prof_max = profile_in_max
-            LblTempWizard.Visible = False
+
+            ProfileOutLo.ReadOnly = 0
+            ProfileOutHi.ReadOnly = 0
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
 
@@ -280,7 +296,15 @@ Partial Public Class VALNOTRA1615
             profile_in_max = max_process(2)
             prof_min = profile_in_min
             prof_max = profile_in_max
-            LblTempWizard.Visible = False
+
+            ProfileOutLo.ReadOnly = 0
+            ProfileOutHi.ReadOnly = 0
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
 
