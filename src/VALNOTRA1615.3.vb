@@ -318,6 +318,7 @@ found_error1:
         ButtonCal10000R.Visible = True
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
+        ButtonCal1000mV.Visible = False
 
         ' During loading, only the buttons change. The wiring choice and device data are left
         ' alone.
