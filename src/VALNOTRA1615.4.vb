@@ -418,8 +418,10 @@ Partial Public Class VALNOTRA1615
         If loading = False Then
             If PresetOutputcheckBox.Checked Then
                 PresetOutputValue.Visible = True
+                Panel_Loop_Range.Visible = False
             Else
                 PresetOutputValue.Visible = False
+                Panel_Loop_Range.Visible = True
             End If
         End If
     End Sub
