@@ -403,8 +403,13 @@ Partial Public Class VALNOTRA1615
             ProfileInHi.Value = profile_in_max
             ProfileOutHi.Value = profile_in_max
 
-            ' Types 7, 8 and 9 do not set ReadOnly, Increment or BackColor on the output controls.
-            ' Those controls keep whatever state the previous call left them in.
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+
             PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
@@ -452,6 +457,12 @@ Partial Public Class VALNOTRA1615
             lblSensorB.Visible = True
             SensorAFailLabel.Visible = True
             SensorA_Fail.Visible = True
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
             Call get_PV_units()
 
         ElseIf hart_int(5) = 9 Then
@@ -489,6 +500,12 @@ Partial Public Class VALNOTRA1615
             lblSensorB.Visible = True
             SensorAFailLabel.Visible = True
             SensorA_Fail.Visible = True
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
             Call get_PV_units()
 
         ElseIf hart_int(5) = 10 Then ' added TC DIFF
