@@ -69,6 +69,7 @@ Partial Public Class VALNOTRA1615
         user_in_high = ProfileInHi.Value
         user_out_low = ProfileOutLo.Value
         user_out_high = ProfileOutHi.Value
+        If user_in_high = user_in_low Then Exit Sub
 
         ' This clears entries 0 to 43, so fp must hold at least 44 values.
         For x As Byte = 0 To 43
@@ -77,9 +78,8 @@ Partial Public Class VALNOTRA1615
 
         ' create profile chart
         slope = ((user_out_high - user_out_low) / (user_in_high - user_in_low))
-        ' The slope comes from the user ranges. If the input low equals the input high, this
-        ' Decimal division throws DivideByZeroException. For example, input 0 to 100 mapped to 4
-        ' to 20 gives a slope of 0.16.
+        ' The slope comes from the user ranges. Equal input low and high have left the routine
+        ' above. For example, input 0 to 100 mapped to 4 to 20 gives a slope of 0.16.
         stuff.HART_PROFILE_CONFIG.fp(0) = Format(profile_in_min, "####0.00")                                                                        ' minimum hart sensor value for chart
         ' This extends the user line out to the chart minimum. With the example above, (-100000000
         ' - 0) * 0.16 + 4 = -15999996.
@@ -147,8 +147,8 @@ Partial Public Class VALNOTRA1615
     Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim specialfolder As New specialfolder
         Dim filename As String
-        ' With On Error Resume Next, any failing statement is skipped and the following steps
-        ' still run, including the device write below.
+        ' With On Error Resume Next, a failing statement is skipped and the following steps
+        ' still run, but a failing table load stops before the device write below.
         On Error Resume Next
         filename = Nothing
         ' Loading stays True until the end so that change handlers raised while the editor is
@@ -194,7 +194,14 @@ Partial Public Class VALNOTRA1615
         Else
             filename = specialfolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\PT100_3851_C.xml"
         End If
+        Err.Clear()
         input_xml.get_hart_rtd_xml(filename)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            stuff.loading = False
+            Exit Sub
+        End If
         ' Slot 4 of the range arrays holds the RTD table, and slot 3 holds the thermocouple table.
         in_min(4) = stuff.HART_RTD_CONFIG.config_input_float(2)                 ' save min range for RTD
         in_max(4) = stuff.HART_RTD_CONFIG.config_input_float(3)                ' save maximum range for RTD
@@ -242,8 +249,8 @@ Partial Public Class VALNOTRA1615
     Private Sub cboTC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTC.SelectedIndexChanged
         Dim specialfolder As New specialfolder
         Dim filename As String
-        ' With On Error Resume Next, a failing file load does not stop the steps below, including
-        ' the device write.
+        ' With On Error Resume Next, failing statements are skipped, but a failing file load stops
+        ' before the steps below, including the device write.
         On Error Resume Next
         filename = Nothing
         stuff.loading = True
@@ -293,7 +300,14 @@ Partial Public Class VALNOTRA1615
         Else
             filename = specialfolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml"
         End If
+        Err.Clear()
         input_xml.get_hart_tc_xml(filename)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            stuff.loading = False
+            Exit Sub
+        End If
         ' Slot 3 of the range arrays holds the thermocouple table.
         in_min(3) = stuff.HART_TC_CONFIG.config_input_float(2)                 ' save min range for TC
         in_max(3) = stuff.HART_TC_CONFIG.config_input_float(3)                ' save maximum range for TC
