@@ -8,8 +8,8 @@ Partial Public Class VALNOTRA1615
     Dim my_filename As String
 
     Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadLog.Click
-        ' After an error the message is shown and Resume Next carries on at the statement after
-        ' the one that failed, so the rest of the routine still runs.
+        ' After an error the message is shown and the routine ends without running the
+        ' remaining steps.
         On Error GoTo message
 
         Timer1.Enabled = False
@@ -62,7 +62,7 @@ message:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearLoggedData.Click
 
@@ -218,6 +218,9 @@ message:
         editor_to_config()
         Dim status As FT_ERRORS
         status = Command_HART_RESET_OP_DATA(dserial, 1)
+        If status <> FT_ERRORS.FT_OK Then
+            MsgBox("Reset operation data did not work due to communication error")
+        End If
         Timer1.Enabled = True
         Cursor = Cursors.Default
         Exit Sub
@@ -247,6 +250,9 @@ message:
         editor_to_config()
         Dim status As FT_ERRORS
         status = Command_HART_RESET_CAL_DATE(dserial, 1)
+        If status <> FT_ERRORS.FT_OK Then
+            MsgBox("Reset calibration date did not work due to communication error")
+        End If
         ButtonReadHistory_Click(1, Nothing)
         Timer1.Enabled = True
         Cursor = Cursors.Default
