@@ -239,11 +239,11 @@ err_proc:
         Me.Cursor = Cursors.Default
         Exit Sub
 err_proc:
-        ' Resume Next continues with the statement after the one that failed, so an error does not
-        ' stop the rest of the routine from running.
+        ' Any error stops the routine here and the user is told the calibration was not saved.
         loading = False
         Me.Cursor = Cursors.Default
-        Resume Next
+        MessageBox.Show("Calibration was not saved: " & Err.Description)
+        Exit Sub
     End Sub
 
     '******************************************************************
