@@ -302,7 +302,7 @@ Partial Public Class VALNOTRA1615
             ' Setting Value raises ValueChanged again. The second pass no longer sees equal
             ' values, so no further correction happens. The nudge of 1 keeps the value inside
             ' Minimum/Maximum: with a range of 0..100 and both values at 100, PVLow becomes 99.
-            PVLow.Value = PVLow.Minimum + 1
+            PVHigh.Value = PVLow.Minimum + 1
         ElseIf (PVLow.Value = PVHigh.Value And PVHigh.Value = PVLow.Maximum) Then
             PVLow.Value = PVLow.Maximum - 1
         ElseIf (PVHigh.Value = PVLow.Value) Then
@@ -356,17 +356,16 @@ Partial Public Class VALNOTRA1615
             End If
             If (PVHigh.Value = PVLow.Value And PVLow.Value = PVHigh.Minimum) Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-                ' Same zero-span handling as PVLow_ValueChanged, but here PVHigh is the value that
-                ' is moved.
+                ' Same zero-span handling as PVLow_ValueChanged.
                 PVHigh.Value = PVHigh.Minimum + 1
             ElseIf (PVHigh.Value = PVLow.Value And PVLow.Value = PVHigh.Maximum) Then
-                PVHigh.Value = PVHigh.Maximum - 1
+                PVLow.Value = PVHigh.Maximum - 1
             ElseIf (PVHigh.Value = PVLow.Value) Then
                 PVHigh.Value = PVLow.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             End If
+            Warning.Visible = True
         End If
-        Warning.Visible = True
     End Sub
 
     Private Sub SensorOffset_Leave(sender As Object, e As EventArgs) Handles SensorOffset.Leave
