@@ -152,7 +152,7 @@ Partial Public Class VALNOTRA1615
             Dim f As Integer = 0
             ' fp holds X,Y pairs back to back, so point 3 reads fp(4) and fp(5). A segment count
             ' of zero writes no rows.
-            For i As Byte = 0 To HART_PROFILE_CONFIG.config_input_byte(2) - 1
+            For i As Integer = 0 To CInt(HART_PROFILE_CONFIG.config_input_byte(2)) - 1
                 file.WriteLine((i + 1) & ";" & Format(HART_PROFILE_CONFIG.fp(f), "#0.000") & ";" & Format(HART_PROFILE_CONFIG.fp(f + 1), "#0.000"))
                 f = f + 2
             Next
@@ -258,14 +258,14 @@ Partial Public Class VALNOTRA1615
             
             process_mode = 0
 
-            ' Setting Minimum and Maximum afterwards pulls each Value into the input range. With
+            ' After the limits are set, 0 and 100 are pulled into the input range. With
             ' 50 to 200, PVLow ends at 50 and PVHigh stays at 100.
-            PVLow.Value = 0
             PVLow.Minimum = profile_in_min
             PVLow.Maximum = profile_in_max
-            PVHigh.Value = 100
+            PVLow.Value = Math.Min(Math.Max(0D, PVLow.Minimum), PVLow.Maximum)
             PVHigh.Minimum = profile_in_min
             PVHigh.Maximum = profile_in_max
+            PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
             update_device()
 
             HART_PROFILE_CONFIG.config_input_byte(1) = 0
