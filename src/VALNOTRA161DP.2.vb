@@ -113,7 +113,7 @@ Partial Public Class VALNOTRA161DP
         VALNOTRA160_CONFIG.install_date = " "
         VALNOTRA160_CONFIG.low_ch2_range = -30
         VALNOTRA160_CONFIG.high_ch2_range = 70
-        VALNOTRA160_CONFIG.model_type = &HA4
+        VALNOTRA160_CONFIG.model_type = &HA3
         VALNOTRA160_CONFIG.not_used2 = 0
         VALNOTRA160_CONFIG.up_scale = 1
 
