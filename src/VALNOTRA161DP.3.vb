@@ -111,7 +111,7 @@ fault:
 
         ' The header row, flagged True, must be written before the first data row so the columns
         ' are labelled.
-        log("Event", "% RH", "T(Amb) degC", "T(dp) degC", "(T(amb)-T(dp)) degC", "Ch1 mA", "Ch2 mA", "", "", "", "", True, VALNOTRA161DP_MODEL, Supplier_Name)
+        log("Event", "% RH", "T(Amb) degC", "(T(amb)-T(dp)) degC", "T(dp) degC", "Ch1 mA", "Ch2 mA", "", "", "", "", True, VALNOTRA161DP_MODEL, Supplier_Name)
 
         Dim return_value As FT_ERRORS
         return_value = Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
@@ -397,10 +397,10 @@ fault:
         Writer.WriteValue(VALNOTRA160_CONFIG.low_ch1_range)
         Writer.WriteEndElement()
         Writer.WriteStartElement("CH2_LOW")
-        Writer.WriteString(CStr(VALNOTRA160_CONFIG.low_ch2_range))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_CONFIG.low_ch2_range, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("CH1_HIGH")
-        Writer.WriteString(CStr(VALNOTRA160_CONFIG.high_ch1_range))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_CONFIG.high_ch1_range, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("CH2_HIGH")
         Writer.WriteValue(VALNOTRA160_CONFIG.high_ch2_range)
@@ -424,28 +424,28 @@ fault:
         Writer.WriteString(CStr(VALNOTRA160_CONFIG.display_units))
         Writer.WriteEndElement()
         Writer.WriteStartElement("RH_OFFSET_POINT")
-        Writer.WriteString(CStr(VALNOTRA160_ALIGNMENT.rh_alignment_1_point))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.rh_alignment_1_point, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("RH_SPAN_POINT")
-        Writer.WriteString(CStr(VALNOTRA160_ALIGNMENT.rh_alignment_2_point))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.rh_alignment_2_point, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("RH_OFFSET_CORRECTION")
-        Writer.WriteString(CStr(VALNOTRA160_ALIGNMENT.rh_alignment_1_correction))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.rh_alignment_1_correction, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("RH_SPAN_CORRECTION")
-        Writer.WriteString(CStr(VALNOTRA160_ALIGNMENT.rh_alignment_2_correction))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.rh_alignment_2_correction, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("TEMP_OFFSET_POINT")
-        Writer.WriteString(CStr(VALNOTRA160_ALIGNMENT.temperature_alignment_1_point))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.temperature_alignment_1_point, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("TEMP_SPAN_POINT")
-        Writer.WriteString(CStr(VALNOTRA160_ALIGNMENT.temperature_alignment_2_point))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.temperature_alignment_2_point, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("TEMP_OFFSET_CORRECTION")
-        Writer.WriteString(CStr(VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("TEMP_SPAN_CORRECTION")
-        Writer.WriteString(CStr(VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction))
+        Writer.WriteString(Convert.ToString(VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction, CultureInfo.InvariantCulture))
         Writer.WriteEndElement()
         Writer.WriteStartElement("TAG_NUMBER")
         Writer.WriteString(VALNOTRA160_DEVICE.board_ID)
@@ -500,6 +500,7 @@ fault:
         ' Nothing, no external resource named in the file is fetched.
         readerSettings.DtdProcessing = DtdProcessing.Prohibit
         readerSettings.XmlResolver = Nothing
+        Try
         Using reader As XmlReader = XmlReader.Create(Directory_file, readerSettings)
             ds.ReadXml(reader)
         End Using
@@ -557,6 +558,10 @@ fault:
             Next
 
         End If
+        Catch ex As Exception
+            MessageBox.Show("Incorrect  file for this model")
+            Exit Sub
+        End Try
 
     End Sub
 
