@@ -69,17 +69,22 @@ Partial Public Class VALNOTRA161DP
 
         Dim FT_ERR As FT_ERRORS
 
-        ' Any runtime error restores Timer1 and the cursor without a message.
+        ' Any runtime error shows a message and restores Timer1 and the cursor.
         On Error GoTo Cleanup
 
         Me.Cursor = Cursors.WaitCursor
         FT_ERR = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
-        config_to_editor()
+        If FT_ERR <> FT_ERRORS.FT_OK Then
+            MsgBox("Error reading alignment data")
+        Else
+            config_to_editor()
+        End If
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
         Exit Sub
 Cleanup:
+        MsgBox("Error reading alignment data")
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
