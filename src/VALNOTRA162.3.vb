@@ -252,6 +252,7 @@ Partial Public Class VALNOTRA162
         End If
         ' The warning is hidden only after all three reads and the model check pass.
         Warning.Visible = False
+        Timer1.Enabled = True
 
         Cursor = Cursors.Default
 
