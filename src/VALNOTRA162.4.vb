@@ -228,7 +228,7 @@ bye:
         ToolStripButtonRead_Click(1, Nothing)
         On Error GoTo bye ' overirdes read click
         ' The final True marks this as the header row; data rows pass False.
-        Logger.log("Event", "% RH", "T(Amb) degC", "T(dp) degC", "(T(amb)-T(dp)) degC", "Ch1 mA", "Ch2 mA", "", "", "", "", True, VALNOTRA162_MODEL, Supplier_Name)
+        Logger.log("Event", "% RH", "T(Amb) degC", "(T(amb)-T(dp)) degC", "T(dp) degC", "Ch1 mA", "Ch2 mA", "", "", "", "", True, VALNOTRA162_MODEL, Supplier_Name)
         Dim rc As FT_ERRORS
         rc = USB_LOOP.Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
         If (rc = FT_ERRORS.FT_OK) Then
@@ -484,11 +484,15 @@ bye:
 
     End Sub
     ''' <summary>
-    ''' Handles only Ch1Select. InputSetup still recomputes both channels, so changing channel 1
-    ''' also resets channel 2's Low and High.
+    ''' Handles only Ch1Select. InputSetup still recomputes both channels, so channel 2's Low and
+    ''' High are put back afterwards, kept within channel 2's range.
     ''' </summary>
     Private Sub cboUnitsEdit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ch1Select.SelectedIndexChanged
+        Dim ch2LowKeep As Decimal = Ch2Low.Value
+        Dim ch2HighKeep As Decimal = Ch2High.Value
         InputSetup()
+        Ch2Low.Value = Max(Ch2Low.Minimum, Min(Ch2Low.Maximum, ch2LowKeep))
+        Ch2High.Value = Max(Ch2High.Minimum, Min(Ch2High.Maximum, ch2HighKeep))
         Warning.Visible = True
     End Sub
 End Class
