@@ -105,11 +105,11 @@ Partial Public Class VALNOTRA162
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH2_LOW")
-        writer.WriteString(VALNOTRA160_CONFIG.low_ch2_range)
+        writer.WriteValue(VALNOTRA160_CONFIG.low_ch2_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH1_HIGH")
-        writer.WriteString(VALNOTRA160_CONFIG.high_ch1_range)
+        writer.WriteValue(VALNOTRA160_CONFIG.high_ch1_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH2_HIGH")
@@ -142,35 +142,35 @@ Partial Public Class VALNOTRA162
 
 
         writer.WriteStartElement("RH_OFFSET_POINT")
-        writer.WriteString(VALNOTRA160_ALIGNMENT.rh_alignment_1_point)
+        writer.WriteValue(VALNOTRA160_ALIGNMENT.rh_alignment_1_point)
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_SPAN_POINT")
-        writer.WriteString(VALNOTRA160_ALIGNMENT.rh_alignment_2_point)
+        writer.WriteValue(VALNOTRA160_ALIGNMENT.rh_alignment_2_point)
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_OFFSET_CORRECTION")
-        writer.WriteString(VALNOTRA160_ALIGNMENT.rh_alignment_1_correction)
+        writer.WriteValue(VALNOTRA160_ALIGNMENT.rh_alignment_1_correction)
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_SPAN_CORRECTION")
-        writer.WriteString(VALNOTRA160_ALIGNMENT.rh_alignment_2_correction)
+        writer.WriteValue(VALNOTRA160_ALIGNMENT.rh_alignment_2_correction)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_OFFSET_POINT")
-        writer.WriteString(VALNOTRA160_ALIGNMENT.temperature_alignment_1_point)
+        writer.WriteValue(VALNOTRA160_ALIGNMENT.temperature_alignment_1_point)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_SPAN_POINT")
-        writer.WriteString(VALNOTRA160_ALIGNMENT.temperature_alignment_2_point)
+        writer.WriteValue(VALNOTRA160_ALIGNMENT.temperature_alignment_2_point)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_OFFSET_CORRECTION")
-        writer.WriteString(VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction)
+        writer.WriteValue(VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_SPAN_CORRECTION")
-        writer.WriteString(VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction)
+        writer.WriteValue(VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TAG_NUMBER")
@@ -383,6 +383,9 @@ Partial Public Class VALNOTRA162
         Me.Cursor = Cursors.WaitCursor 'go to wait mode
 
         find_link = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
+        If find_link <> FT_ERRORS.FT_OK Then
+            GoTo ErrorHandler
+        End If
 
 
         config_to_editor()
@@ -391,6 +394,7 @@ Partial Public Class VALNOTRA162
         Me.Cursor = Cursors.Default
         Exit Sub
 ErrorHandler:
+        MsgBox("Error reading alignment data")
         Timer1.Enabled = True
 
         Me.Cursor = Cursors.Default
