@@ -209,9 +209,8 @@ err:
         MsgBox("Cal 0.5V  did not work ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that raised, so the rest of the sub
-        ' still runs after this message.
-        Resume Next
+        ' The handler ends here, so a thrown error skips the rest of the sub.
+        Exit Sub
 
     End Sub
 
@@ -240,7 +239,7 @@ err:
         MsgBox("Cal 9.5V  did not work ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal_4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_4mA.Click
@@ -295,7 +294,7 @@ err:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -341,7 +340,7 @@ err:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
 
     End Sub
@@ -394,7 +393,7 @@ err:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -463,12 +462,13 @@ err:
 
         Dim resp As FT_ERRORS
 
-        ' A failed write only shows a message. The pause and the self-cal still follow.
+        ' A failed write shows a message and ends the sub before the pause and the self-cal.
         resp = Command_WRITE_VALNOTRA16X0_CONFIG(dserial, uconfiguration)
         If resp <> FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to ohms input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         'wait 10 seconds
@@ -494,7 +494,7 @@ err:
         MsgBox("100 R  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -526,6 +526,7 @@ err:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         'wait 10 seconds
@@ -553,7 +554,7 @@ err:
         MsgBox("0mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal300R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal300R.Click
@@ -583,6 +584,7 @@ err:
             MsgBox("device did not load correctly to ohms input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         'wait 10 seconds
@@ -606,7 +608,7 @@ err:
         MsgBox("300 R  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ButtonCal50mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal50mV.Click
         Dim uconfiguration As CONFIG_DATA
@@ -635,6 +637,7 @@ err:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         'wait 10 seconds
@@ -656,7 +659,7 @@ err:
         MsgBox("50mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ButtonCal0mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal0mA.Click
         Dim uconfiguration As CONFIG_DATA
@@ -686,6 +689,7 @@ err:
             MsgBox("device did not load correctly to mA input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         'wait 10 seconds
@@ -712,7 +716,7 @@ err:
         MsgBox("0mA  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
 
