@@ -320,7 +320,7 @@ Partial Public Class VALNOTRA162DP
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
 
-        ' Any runtime error jumps to L1, which only restores the timer and cursor and shows no
+        ' Any runtime error jumps to L1, which restores the timer and cursor and shows a
         ' message.
         On Error GoTo L1
 
@@ -354,6 +354,8 @@ Partial Public Class VALNOTRA162DP
             Data_8 = ""
             Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA162DP_MODEL, Supplier_Name)
             EventCount += 1
+        Else
+            MsgBox("Process data read did not work, check device is connected")
         End If
         Cursor = Cursors.Default
         Timer1.Enabled = True
@@ -361,6 +363,7 @@ Partial Public Class VALNOTRA162DP
         Cursor = Cursors.Default
         Exit Sub
 L1:
+        MsgBox("Process data read did not work, check device is connected")
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
