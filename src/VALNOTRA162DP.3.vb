@@ -16,15 +16,15 @@ Partial Public Class VALNOTRA162DP
         On Error GoTo err_Renamed
         Dim FT_STATUS As FT_ERRORS
 
-        ' A non-OK status shows a message, closes the port and returns False. Only an exception
-        ' through err_Renamed returns True.
+        ' A non-OK status shows a message, closes the port and returns True. An exception
+        ' through err_Renamed also returns True.
         FT_STATUS = USB_FTDI.Command_READ_CONFIG(dserial, TX_CONFIG, 1)
 
         If FT_STATUS <> FT_ERRORS.FT_OK Then
 
             On Error GoTo err_Renamed
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            read_device_into_TX_CONFIG = False
+            read_device_into_TX_CONFIG = True
             USB_FTDI.Close_Port()
             Exit Function
         Else
@@ -348,7 +348,7 @@ err_Renamed:
 
         On Error GoTo err_Renamed
         'write headings once
-        log("Event", "% RH", "T(Amb) degC", "T(dp) degC", "(T(amb)-T(dp)) degC", "Ch1 mA", "Ch2 mA", "", "", "", "", True, VALNOTRA162DP_MODEL, Supplier_Name)
+        log("Event", "% RH", "T(Amb) degC", "(T(amb)-T(dp)) degC", "T(dp) degC", "Ch1 mA", "Ch2 mA", "", "", "", "", True, VALNOTRA162DP_MODEL, Supplier_Name)
 
         'scan button
 
