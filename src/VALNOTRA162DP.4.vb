@@ -103,11 +103,11 @@ Partial Public Class VALNOTRA162DP
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH2_LOW")
-        writer.WriteString(stuff.VALNOTRA160_CONFIG.low_ch2_range)
+        writer.WriteValue(stuff.VALNOTRA160_CONFIG.low_ch2_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH1_HIGH")
-        writer.WriteString(stuff.VALNOTRA160_CONFIG.high_ch1_range)
+        writer.WriteValue(stuff.VALNOTRA160_CONFIG.high_ch1_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH2_HIGH")
@@ -140,35 +140,35 @@ Partial Public Class VALNOTRA162DP
 
         ' The loader reads these back with Convert.ToDecimal and the invariant culture.
         writer.WriteStartElement("RH_OFFSET_POINT")
-        writer.WriteString(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_point) 'decimal
+        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_point) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_SPAN_POINT")
-        writer.WriteString(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_point) ' decimal
+        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_point) ' decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_OFFSET_CORRECTION")
-        writer.WriteString(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_correction) 'decimal
+        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_correction) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_SPAN_CORRECTION")
-        writer.WriteString(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_correction) 'decimal
+        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_correction) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_OFFSET_POINT")
-        writer.WriteString(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_point) 'decimal
+        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_point) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_SPAN_POINT")
-        writer.WriteString(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_point) 'decimal
+        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_point) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_OFFSET_CORRECTION")
-        writer.WriteString(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction) 'decimal
+        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_SPAN_CORRECTION")
-        writer.WriteString(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction) 'decimal
+        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction) 'decimal
         writer.WriteEndElement()
 
         'device level
