@@ -295,6 +295,7 @@ err_Handler:
             MsgBox("ch1 Cal 4mA  did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default ' back to normal
+            Exit Sub
         End If
 
         Timer1.Enabled = True
@@ -322,6 +323,7 @@ err_Handler:
             MsgBox("ch1 Cal 20mA  did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default ' back to normal
+            Exit Sub
         End If
 
         Timer1.Enabled = True
@@ -350,6 +352,7 @@ err_Handler:
             MsgBox("ch2 Cal 4mA  did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default ' back to normal
+            Exit Sub
         End If
 
         Timer1.Enabled = True
@@ -375,6 +378,7 @@ err_Handler:
             MsgBox("ch2 Cal 20mA  did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default ' back to normal
+            Exit Sub
         End If
 
         Timer1.Enabled = True
@@ -394,8 +398,10 @@ err_Handler:
 
         ' Every exit path turns Timer1 back on and restores the cursor. Keep that true when adding
         ' new exits.
+        On Error GoTo err_Handler
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
+        Dim scanOn As Boolean = Timerscan.Enabled
         Timerscan.Enabled = False
         Dim cal As VALNOTRA160_UNIVERSAL_CALIBRATION
 
@@ -416,10 +422,12 @@ err_Handler:
         End If
 
         Timer1.Enabled = True
+        Timerscan.Enabled = scanOn
         Me.Cursor = Cursors.Default
 
         Exit Sub
 
+err_Handler:
         MsgBox("Error reading cal")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
