@@ -124,7 +124,7 @@ Partial Public Class VALNOTRA1630
         Using reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(ConfigfileName, readerSettings)
             ds.ReadXml(reader)
         End Using
-        If ds.Tables.Count > 0 Then
+        If ds.Tables.Count > 3 Then
             Dim q As Integer = 0
             ' Loops over the DATE table's row count and indexes tables 2 and 3 by the same row
             ' number. A file from Save_VALNOTRA1630_Xml has one row per group, so this is a single
@@ -477,12 +477,13 @@ L1:
         VALNOTRA16x0_CONFIG.high_trim = Nothing
 
         Dim x As FT_ERRORS = Command_WRITE_VALNOTRA16X0_CONFIG(dserial, VALNOTRA16x0_CONFIG)
-        ' A failed write shows a warning but does not exit. The pause and the self-cal command
-        ' still run.
+        ' A failed write shows a warning and exits. The pause and the self-cal command do not
+        ' run.
         If x <> FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to ohms input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
         End If
         ' Pause between reconfiguring the input and triggering self-cal.
         Sleep(10000)
@@ -531,6 +532,7 @@ L0:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
         End If
         Sleep(10000)
         x = Command_SELF_CAL_VALNOTRA16xx_0mV(dserial)
@@ -578,6 +580,7 @@ L0:
             MsgBox("device did not load correctly to ohms input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
         End If
         Sleep(10000)
         x = Command_SELF_CAL_VALNOTRA16xx_300R(dserial)
