@@ -259,7 +259,11 @@ Partial Public Class VALNOTRA1633
         result = read_device_into_TX_CONFIG()
         ' The device helpers return False on success and True on failure, so True here means the
         ' read failed and the form is left as it was.
-        If result Then Exit Sub
+        If result Then
+            Me.Cursor = Cursors.Default
+            Timer1.Enabled = True
+            Exit Sub
+        End If
         ' A value above 3 in config_input_byte(3) is taken as a unit not set up for process use.
         ' The PT100 defaults are loaded and sent to the unit, and then the editor is filled from
         ' those defaults.
@@ -301,7 +305,11 @@ L1:
         result = write_editor_into_TX_config()
         ' True means the editor could not be turned into a configuration, so nothing is sent to
         ' the unit.
-        If result Then Exit Sub
+        If result Then
+            Me.Cursor = Cursors.Default
+            Timer1.Enabled = True
+            Exit Sub
+        End If
 
         result = write_TX_config_to_device()
         If result Then GoTo L1
@@ -444,22 +452,22 @@ L0:
             Else
                 DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
             End If
-            ' a is the row of the current cell. The signal-range check runs only for rows after
-            ' the first, so row 0 is only checked for being numeric.
+            ' a is the row of the current cell. The previous row is read only for rows after
+            ' the first; the signal-range check runs for every row.
             g = a > 0
             If g = True Then
                 f = CDec(DataGridChannel1.Rows(a - 1).Cells(1).Value) 'last value in
-                d = CDec(e.FormattedValue) 'current cell valaue
-                g = e.FormattedValue > in_max Or e.FormattedValue < in_min
-                If g = True Then
-                    MessageBox.Show("Values must be withing  input signal range")
-                    e.Cancel = True
-                    Exit Sub
-                End If
-
-                DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
-
             End If
+            d = CDec(e.FormattedValue) 'current cell valaue
+            g = e.FormattedValue > in_max Or e.FormattedValue < in_min
+            If g = True Then
+                MessageBox.Show("Values must be withing  input signal range")
+                e.Cancel = True
+                Exit Sub
+            End If
+
+            DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
+
         End If
         g = e.ColumnIndex = 1
         If g = True Then
@@ -476,7 +484,8 @@ L0:
             g = e.FormattedValue > 100000000.0 Or e.FormattedValue < -100000000.0
             If g = True Then
                 DataGridChannel1.Rows(e.RowIndex).ErrorText = _
-                CType(MessageBox.Show("Values must be withing  process range of -100000000.0 to 100000000.0 units"), String)
+                "Values must be withing  process range of -100000000.0 to 100000000.0 units"
+                MessageBox.Show(DataGridChannel1.Rows(e.RowIndex).ErrorText)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -500,7 +509,7 @@ L0:
 
             On Error GoTo L0
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            t = False
+            t = True
             GoTo cleanup
 
         End If
@@ -531,7 +540,7 @@ L0:
         If result <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            t = False
+            t = True
             GoTo cleanup
         End If
 
