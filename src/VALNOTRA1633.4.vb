@@ -211,24 +211,24 @@ Partial Public Class VALNOTRA1633
         ' Any nonzero relay state reads as ON and logs "1".
         If MY_PROCESS_DATA.PROCESS_DATA(3) = 0 Then
             TripAState.Text = "OFF"
-            Data_4 = "0"
+            Data_3 = "0"
 
             TripAState.ForeColor = Color.SpringGreen
         Else
             TripAState.Text = "ON"
-            Data_4 = "1"
+            Data_3 = "1"
 
             TripAState.ForeColor = Color.Red
         End If
 
         If MY_PROCESS_DATA.PROCESS_DATA(4) = 0 Then
             TripBState.Text = "OFF"
-            Data_5 = "0"
+            Data_4 = "0"
 
             TripBState.ForeColor = Color.SpringGreen
         Else
             TripBState.Text = "ON"
-            Data_5 = "1"
+            Data_4 = "1"
 
             TripBState.ForeColor = Color.Red
         End If
@@ -322,24 +322,24 @@ oops:
 
         If MY_PROCESS_DATA.PROCESS_DATA(3) = 0 Then
             TripAState.Text = "OFF"
-            Data_4 = "0"
+            Data_3 = "0"
 
             TripAState.ForeColor = Color.SpringGreen
         Else
             TripAState.Text = "ON"
-            Data_4 = "1"
+            Data_3 = "1"
 
             TripAState.ForeColor = Color.Red
         End If
 
         If MY_PROCESS_DATA.PROCESS_DATA(4) = 0 Then
             TripBState.Text = "OFF"
-            Data_5 = "0"
+            Data_4 = "0"
 
             TripBState.ForeColor = Color.SpringGreen
         Else
             TripBState.Text = "ON"
-            Data_5 = "1"
+            Data_4 = "1"
 
             TripBState.ForeColor = Color.Red
         End If
