@@ -159,7 +159,7 @@ Partial Public Class VALNOTRA1636
         MODE = "PROCESS"
         TX_CONFIG.TITLE = "Current"
         txtSignalRangeLow.Text = 4.0
-        txtSignalRangeLow.Text = 20.0
+        txtSignalRangeHigh.Text = 20.0
         input_units = "mA"
         lblInputUnits.Text = "mA"
 
