@@ -8,9 +8,8 @@ Partial Class VALNOTRA1636
     Function write_editor_into_TX_config() As Boolean
 
         TX_CONFIG.title = "VALNOTRA1636"
-        ' This stores the text as typed. The TextChanged handler stores it through CleanString,
-        ' and this line replaces that value.
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        ' This stores the text through CleanString, as the TextChanged handler does.
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         Dim i As Integer
 
         TX_CONFIG.config_input_byte(3) = 4
@@ -36,9 +35,8 @@ Partial Class VALNOTRA1636
 
         TX_CONFIG.config_input_byte(2) = Segments.Value ''number of segments
 
-        ' This stores the text as typed, replacing the CleanString value stored by the TextChanged
-        ' handler.
-        TX_CONFIG.units = txtIn1ProcessUnits.Text
+        ' This stores the text through CleanString, as the TextChanged handler does.
+        TX_CONFIG.units = CleanString(txtIn1ProcessUnits.Text)
 
         TX_CONFIG.config_input_float(2) = txtIn1ProcessLow.Text
         TX_CONFIG.config_input_float(3) = txtIn1ProcessHigh.Text
@@ -183,9 +181,10 @@ Partial Class VALNOTRA1636
         If ss <> FT_ERRORS.FT_OK Then
         Else
 
-            ' When the maths signal is out of range, the three labels show "Range" but Data_1 to
-            ' Data_3 keep their last values, and the log row below still carries them.
+            ' When the maths signal is out of range, the three labels show "Range" and Data_1 to
+            ' Data_3 carry "Range" into the log row below.
             If MY_PROCESS_DATA.PROCESS_DATA(1) > in_max Then
+                Data_1 = "Range" : Data_2 = "Range" : Data_3 = "Range"
                 lblInSignal.Text = "Range"
                 lblProcess.Text = "Range"
                 lblelecvalue.Text = "Range"
