@@ -200,9 +200,9 @@ Partial Public Class VALNOTRA1700
 
                 PanelInputProcessrange.Visible = True
 
-                If (ComboBoxInputUnits.SelectedIndex = 0) Then
+                If (VALNOTRA1700_CONFIG.units = 0) Then
                     my_process_Units = "°C"
-                ElseIf (ComboBoxInputUnits.SelectedIndex = 1) Then
+                ElseIf (VALNOTRA1700_CONFIG.units = 1) Then
                     my_process_Units = "°F"
                 Else
                     my_process_Units = "K"
@@ -223,9 +223,9 @@ Partial Public Class VALNOTRA1700
                 ComboBoxTcSelect.Visible = False
                 CheckBoxProcessType.Visible = False
                 PanelInputProcessrange.Visible = True
-                If (ComboBoxInputUnits.SelectedIndex = 0) Then
+                If (VALNOTRA1700_CONFIG.units = 0) Then
                     my_process_Units = "°C"
-                ElseIf (ComboBoxInputUnits.SelectedIndex = 1) Then
+                ElseIf (VALNOTRA1700_CONFIG.units = 1) Then
                     my_process_Units = "°F"
                 Else
                     my_process_Units = "K"
@@ -375,7 +375,7 @@ Partial Public Class VALNOTRA1700
 
                 CheckBoxOptComp.Visible = True
                 NumUpDownOutputLoad.Visible = True
-                LabelLoadUnits.Visible = False
+                LabelLoadUnits.Visible = True
 
                 LabelOutputUnit1.Text = "V"
                 LabelOutputUnits2.Text = "V"
@@ -391,7 +391,7 @@ Partial Public Class VALNOTRA1700
             Else
                 CheckBoxOptComp.Visible = True
                 NumUpDownOutputLoad.Visible = True
-                LabelLoadUnits.Visible = False
+                LabelLoadUnits.Visible = True
 
                 LabelOutputUnit1.Text = "V"
                 LabelOutputUnits2.Text = "V"
