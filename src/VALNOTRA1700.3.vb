@@ -240,7 +240,7 @@ error_handler:
                         VALNOTRA1700_CONFIG.display_hi_in = 2033
                     Else 'If farenheit
                         my_process_Units = "°F"
-                        VALNOTRA1700_CONFIG.display_lo_in = -14
+                        VALNOTRA1700_CONFIG.display_lo_in = 14
                         VALNOTRA1700_CONFIG.display_hi_in = 3200
                     End If
                 ElseIf input_type = 7 Then
@@ -268,7 +268,7 @@ error_handler:
                         VALNOTRA1700_CONFIG.display_hi_in = 1873
                     Else 'If farenheit
                         my_process_Units = "°F"
-                        VALNOTRA1700_CONFIG.display_lo_in = -14
+                        VALNOTRA1700_CONFIG.display_lo_in = 32
                         VALNOTRA1700_CONFIG.display_hi_in = 3000
                     End If
                 ElseIf input_type = 10 Or input_type = 11 Or input_type = 9 Then
@@ -367,7 +367,7 @@ error_handler:
                         VALNOTRA1700_CONFIG.display_hi_in = 1233
                     Else 'If farenheit
                         my_process_Units = "°F"
-                        VALNOTRA1700_CONFIG.display_lo_in = -320
+                        VALNOTRA1700_CONFIG.display_lo_in = -436
                         VALNOTRA1700_CONFIG.display_hi_in = 1760
                     End If
                 ElseIf input_type = 24 Then
@@ -425,7 +425,7 @@ error_handler:
                         VALNOTRA1700_CONFIG.display_hi_in = 453
                     Else 'If farenheit
                         my_process_Units = "°F"
-                        VALNOTRA1700_CONFIG.display_lo_in = -32
+                        VALNOTRA1700_CONFIG.display_lo_in = -58
                         VALNOTRA1700_CONFIG.display_hi_in = 356
                     End If
                 Else
