@@ -549,6 +549,7 @@ Partial Public Class VALNOTRA1700
 
             End If
 
+            If (VALNOTRA1700_CONFIG.display_lo_in < VALNOTRA1700_CONFIG.display_hi_in) Then
             If VALNOTRA1700_CONFIG.output_lo_range < VALNOTRA1700_CONFIG.display_lo_in Or _
                VALNOTRA1700_CONFIG.output_lo_range > VALNOTRA1700_CONFIG.display_hi_in Then
                 VALNOTRA1700_CONFIG.output_lo_range = VALNOTRA1700_CONFIG.display_lo_in
@@ -568,6 +569,7 @@ Partial Public Class VALNOTRA1700
             If VALNOTRA1700_CONFIG.trip2_setpoint < VALNOTRA1700_CONFIG.display_lo_in Or _
                VALNOTRA1700_CONFIG.trip2_setpoint > VALNOTRA1700_CONFIG.display_hi_in Then
                 VALNOTRA1700_CONFIG.trip2_setpoint = VALNOTRA1700_CONFIG.display_lo_in
+            End If
             End If
 
         End If
