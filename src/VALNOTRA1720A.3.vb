@@ -350,7 +350,7 @@ Partial Public Class VALNOTRA1720A
                 Panel2Sensor.Visible = False
                 panel2Profile.Visible = False
                 FixedOutputSignal_2.Visible = True
-                CboCH2OutputSource.Visible = False
+                cboProfileBSource.Visible = False
                 ProcessOut2degChigh.Visible = False
                 ProcessOut2DegCLow.Visible = False
                 CboCH2OutputSource.Visible = False
