@@ -515,6 +515,7 @@ handler:
                         EditorToConfig(2)
 
                         ' define request to write to block three to device
+                        BLOCK_ADDRESS = 1
                         write_config(1, VendorID, ProductID)
                         Me.Cursor = Cursors.Default
                         ToolStripWarning.Visible = False
@@ -675,7 +676,7 @@ handler:
         'usb comms is set with a timeout timer so the configuration program does not hang if there is a problem with usb coms.
         Timer1.Enabled = True
         Timer1.Interval = 1000
-        USB_Busy = False
+        USB_Busy = True
     End Sub
     Public Sub OnRead(ByVal pHandle As Integer)
 
