@@ -256,6 +256,7 @@ scan_error:
 
         If loading = False Then
             DATA_2.outAnaValue(5) = UpDownOut2High.Value
+            ToolStripWarning.Visible() = True
         End If
     End Sub
 
@@ -474,9 +475,9 @@ scan_error:
     ''' </summary>
     Private Sub ButtonScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         EventCount = 0
-        start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
         Timerscan.Enabled = True
+        start_scan()
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
