@@ -388,6 +388,7 @@ Partial Public Class VALNOTRA1720T
             PresetCH1InputF.Value = Convert.ToDouble(PresetCH1InputC.Value) * 1.8 + 32
 
             cboOut1Source.SelectedIndex = DATA_1.outAnaInt(1)
+            If DATA_1.outAnaValue(6) > ValueLoadComCH1.Maximum Then DATA_1.outAnaValue(6) = ValueLoadComCH1.Maximum
             ValueLoadComCH1.Value = DATA_1.outAnaValue(6)
             ' The stored high output is clamped to the Maximum just set for the mA or V mode,
             ' because an out-of-range Value raises. The clamped value is written back into DATA_1,
