@@ -88,7 +88,7 @@ Partial Public Class VALNOTRA1720T
                 DATA_2.outAnaValue(OutX.RangeMaxValue) = ProcessOut2degChigh.Value
 
                 DATA_2.outAnaValue(OutX.ErrorValue) = 0
-                DATA_2.outAnaValue(OutX.TrimOffset) = 0
+                DATA_2.outAnaValue(OutX.TrimOffset) = 12
                 If RadButtOut2mA.Checked = True Then
                     DATA_2.outAnaInt(OutX.Units) = 0
                 Else
@@ -115,7 +115,7 @@ Partial Public Class VALNOTRA1720T
                 ElseIf RadioButtonFailLow_2.Checked = True Then
                     DATA_2.expantionInt(7) = 0
                 End If
-                DATA_2.outAnaInt(OutX.trip_test) = OnOff.ON
+                DATA_2.outAnaInt(OutX.trip_test) = OnOff.OFF
             End If
 
         End If
@@ -492,9 +492,9 @@ ErrorExit:
                         Active_operation = True
                         USB_Busy = True
                         initiliseUsbTimeout()
-                        ' Set before the write so its replies are not handled as block 0, 1 or 2
-                        ' reads. With 3, an &HFA reply does not send part 2 of write_config.
-                        BLOCK_ADDRESS = 3
+                        ' Set to 1 before the write, as the switch path does, so an &HFA reply
+                        ' sends part 2 of write_config.
+                        BLOCK_ADDRESS = 1
                         ' DefaultToEditor ends with loading False, so these two calls do copy the
                         ' freshly defaulted controls into both blocks before the write.
                         EditorToConfig(1)
