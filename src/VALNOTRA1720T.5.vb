@@ -150,6 +150,7 @@ err_Renamed:
     End Sub
 
     Sub OnUnplugged(ByVal pHandle As Integer)
+        If Not ((hidGetVendorID(pHandle) = VendorID) And (hidGetProductID(pHandle) = ProductID)) Then Exit Sub
 
         Dim strNow As Date = Date.Now
         ' Stops read notifications for the unplugged device so OnRead is not raised for a dead
