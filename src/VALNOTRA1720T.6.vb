@@ -343,7 +343,7 @@ Partial Public Class VALNOTRA1720T
         DATA_2.expansionValue(0) = 0%
         DATA_2.expansionValue(1) = 0%
         DATA_2.expansionValue(2) = -15%
-        DATA_2.expansionValue(3) = 1370%
+        DATA_2.expansionValue(3) = 115%
         DATA_2.expansionValue(4) = -15%
         DATA_2.expansionValue(5) = 115%
         DATA_2.expansionValue(6) = 0%
@@ -461,8 +461,11 @@ Partial Public Class VALNOTRA1720T
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
         ' This converts the text to Single with the current culture. Text that is not a number
-        ' throws here, before any range check or USB write.
-        inputdata = txtCalSample_1.Text
+        ' is refused here, before any range check or USB write.
+        If Not Single.TryParse(txtCalSample_1.Text, inputdata) Then
+            MessageBox.Show(" value out of range, Please re-enter")
+            Exit Sub
+        End If
         ' The limits are inclusive, so 19.5 and 20.5 both pass. Outside them nothing is written
         ' and the button stays visible for another try.
         If (inputdata > 20.5) Or (inputdata < 19.5) Then
@@ -487,7 +490,7 @@ Partial Public Class VALNOTRA1720T
             txtCalSample_1.Text = "10.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
-        inputdata = txtCalSample_1.Text
+        If IsNumeric(txtCalSample_1.Text) Then inputdata = txtCalSample_1.Text Else inputdata = 0
         If (inputdata > 10.3) Or (inputdata < 9.7) Then
             MessageBox.Show(" value out of range, Please re-enter")
             Exit Sub
@@ -509,7 +512,7 @@ Partial Public Class VALNOTRA1720T
             txtCalSample_2.Text = "20.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
-        inputdata = txtCalSample_2.Text
+        If IsNumeric(txtCalSample_2.Text) Then inputdata = txtCalSample_2.Text Else inputdata = 0
         ' The channel 2 window is 19.4 to 20.3, not centred on 20 like channel 1.
         If (inputdata > 20.3) Or (inputdata < 19.4) Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -530,7 +533,7 @@ Partial Public Class VALNOTRA1720T
             txtCalSample_2.Text = "10.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
-        inputdata = txtCalSample_2.Text
+        If IsNumeric(txtCalSample_2.Text) Then inputdata = txtCalSample_2.Text Else inputdata = 0
         If (inputdata > 10.3) Or (inputdata < 9.7) Then
             MessageBox.Show(" value out of range, Please re-enter")
             Exit Sub
