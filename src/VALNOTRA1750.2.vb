@@ -92,8 +92,8 @@ Partial Public Class VALNOTRA1750
         TT.SetToolTip(txtTagNumber2, "Enter output 2 tag number (Up to 20 characters)")
         TT.SetToolTip(upDownOut1Low, "Select or enter output 1 low scale process output value")
         TT.SetToolTip(UpDownOut1High, "Select or enter output 1 high scale process output value")
-        TT.SetToolTip(UpDownIn2Low, "Select or enter Output 2 low scale process output value")
-        TT.SetToolTip(UpDownIn2High, "Select or enter output 2 high scale process output value")
+        TT.SetToolTip(UpDownOut2Low, "Select or enter Output 2 low scale process output value")
+        TT.SetToolTip(UpDownOut2High, "Select or enter output 2 high scale process output value")
         TT.SetToolTip(RadButtOut1mA, "Select Output 1 mA output signal- full range (0 to 20) mA")
         TT.SetToolTip(RadButtOut1Volts, "Select Output1 one V output signal- full range (0 to 10) V")
         TT.SetToolTip(RadButtOut2mA, "Select Output 2 mA output signal- full range (0 to 20) mA")
@@ -348,6 +348,7 @@ Partial Public Class VALNOTRA1750
                 DATA_1.outAnaValue(1) = UpDownIn1High.Value
                 DATA_1.outAnaValue(4) = upDownOut1Low.Value
                 DATA_1.outAnaValue(5) = UpDownOut1High.Value
+                DATA_1.outAnaValue(6) = ValueLoadComCH1.Value
                 DATA_1.outAnaValue(2) = 0 'reconfigure
 
             ElseIf channel = 2 Then
@@ -393,6 +394,7 @@ Partial Public Class VALNOTRA1750
                 DATA_2.outAnaValue(1) = UpDownIn2High.Value
                 DATA_2.outAnaValue(4) = UpDownOut2Low.Value
                 DATA_2.outAnaValue(5) = UpDownOut2High.Value
+                DATA_2.outAnaValue(6) = ValueLoadComCH2.Value
                 DATA_2.outAnaValue(2) = 0 'reconfigure
 
 
