@@ -107,8 +107,6 @@ Partial Public Class VALNOTRA1750
         Timer1.Enabled = True
         Timer1.Interval = 1000
 
-        USB_Busy = False
-
     End Sub
     Sub OnRead(ByVal pHandle As Integer)
         Dim Index As Short
