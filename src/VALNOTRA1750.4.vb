@@ -164,6 +164,7 @@ Partial Public Class VALNOTRA1750
 
     Private Sub UpDownOut2High_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpDownOut2High.ValueChanged
         DATA_2.outAnaValue(5) = UpDownOut2High.Value
+        ToolStripWarning.Visible = True 'The config has changed
     End Sub
 
     Private Sub USB_Timeout()
@@ -704,10 +705,10 @@ Partial Public Class VALNOTRA1750
             WriteComms.write_config(1, VendorID, ProductID)
             WriteComms.write_config(2, VendorID, ProductID)
             USB_Busy = False
-            Cursor = Cursors.Default
             Active_operation = False
+            ToolStripWarning.Visible = False      'writing the config so get rid of warning
         End If
-        ToolStripWarning.Visible = False      'writing the config so get rid of warning
+        Cursor = Cursors.Default
     End Sub
 
 
