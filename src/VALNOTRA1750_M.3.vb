@@ -280,6 +280,11 @@ Partial Public Class VALNOTRA1750_M
                 ' set outside Minimum..Maximum.
                 ProcessOut1low.Value = stuff.DATA_1.outAnaValue(0)
                 ProcessOut1high.Value = stuff.DATA_1.outAnaValue(1)
+
+                If stuff.DATA_1.outAnaValue(6) > ValueLoadComCH1.Maximum Then
+                    stuff.DATA_1.outAnaValue(6) = ValueLoadComCH1.Maximum
+                End If
+
                 ValueLoadComCH1.Value = stuff.DATA_1.outAnaValue(6)
 
                 ' Only the upper bound of the high value is enforced before it is written.
@@ -494,10 +499,8 @@ Partial Public Class VALNOTRA1750_M
                     stuff.DATA_2.outAnaValue(1) = ProcessOut2High.Minimum
                 End If
 
-            End If
-
-            ' This tail runs after the channel test for either channel value, so a call for
-            ' channel 1 also rewrites all of channel 2's process, load compensation and high value
+            ' This tail runs only for channel 2, after its bounds are set and its stored values
+            ' are clamped, and writes channel 2's process, load compensation and high value
             ' controls and redraws its grid.
             stuff.loading = False
 
@@ -522,6 +525,8 @@ Partial Public Class VALNOTRA1750_M
             UpDownOut2High.Value = stuff.DATA_2.outAnaValue(5)
 
             Draw_X_Y_Grid2()
+
+            End If
 
         End If
 
