@@ -380,6 +380,8 @@ err:
         Cursor = Cursors.Default
         Timerscan.Enabled = False
         ToolStripButtonScan.ForeColor = Color.Black
+        USB_Busy = False
+        MessageBox.Show("Scan could not be started: " + Err.Description)
     End Sub
 
     Private Sub Timerscan_Tick(sender As System.Object, e As System.EventArgs) Handles Timerscan.Tick
@@ -398,6 +400,7 @@ err:
             Timerscan.Enabled = False
             ButtonScreen.Text = "START"
             EventCount = 0
+            Cursor = Cursors.Default
             Exit Sub
         Else
 
