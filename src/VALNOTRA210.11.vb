@@ -222,14 +222,14 @@ Partial Public Class VALNOTRA210
             End If
             If Me.ScaleOff.Checked Then
                 process_mode = 0
-                ' NumericUpDown pulls Value into a new Minimum/Maximum range. With a range of -200
+                ' Value is held inside the new Minimum/Maximum range. With a range of -200
                 ' to 50, PVHigh ends at 50, not 100.
-                Me.PVLow.Value = 0
                 PVLow.Minimum = profile_in_min
                 PVLow.Maximum = profile_in_max
-                Me.PVHigh.Value = 100
+                Me.PVLow.Value = Math.Min(Math.Max(0D, PVLow.Minimum), PVLow.Maximum)
                 PVHigh.Minimum = profile_in_min
                 PVHigh.Maximum = profile_in_max
+                Me.PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
                 update_device()
                 HART_PROFILE_CONFIG.config_input_byte(1) = 0
                 update_for_PV_signal_change()
