@@ -274,6 +274,13 @@ Partial Public Class VALNOTRA210
 
         ElseIf (hart_device_block_comms.hart_int(2 + 3) = 7) Then 'Difference of 2 mV
 
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+
             Panel_RTD_Ohms_Select.Visible = False
             Panel_Res_wires.Visible = False
             Panel_TC_Select.Visible = False
@@ -297,6 +304,13 @@ Partial Public Class VALNOTRA210
 
         ElseIf (hart_device_block_comms.hart_int(2 + 3) = 8) Then 'A - mV
 
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+
             Panel_RTD_Ohms_Select.Visible = False
             Panel_Res_wires.Visible = False
             Panel_TC_Select.Visible = False
@@ -316,6 +330,13 @@ Partial Public Class VALNOTRA210
             lblSensorB.Visible = True
 
         ElseIf (hart_device_block_comms.hart_int(2 + 3) = 9) Then 'B - mV
+
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
 
             Panel_RTD_Ohms_Select.Visible = False
             Panel_Res_wires.Visible = False
