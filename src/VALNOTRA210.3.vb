@@ -20,18 +20,18 @@ Partial Public Class VALNOTRA210
         hart_device_block_comms.loopCurrentTrim.m = 1
         hart_device_block_comms.loopCurrentTrim.n = 0
 
-        input_units(3) = "ohms"
-        input_units(3) = "%"
-        input_units(3) = "mV"
+        input_units(0) = "ohms"
+        input_units(1) = "%"
+        input_units(2) = "mV"
         input_units(3) = "Deg C"
-        input_units(3) = "Deg C"
+        input_units(4) = "Deg C"
         in_min(0) = 0
         in_min(1) = -0.1
         in_min(2) = -100
         in_min(3) = -1010
         in_max(0) = 10500
-        in_max(2) = 100.1
-        in_max(3) = 150
+        in_max(1) = 100.1
+        in_max(2) = 150
         in_max(3) = 1010
         min_process(0) = 0
         min_process(1) = -0.1
