@@ -18,7 +18,7 @@ Partial Public Class VALNOTRA210
             ' NumericUpDown.Value throws when set outside Minimum..Maximum, so the live PV is
             ' checked first. The test is strict, so a reading exactly on a limit is also rejected.
             If MY_PROCESS_DATA.PROCESS_DATA(2) < PVHigh.Maximum And MY_PROCESS_DATA.PROCESS_DATA(2) > PVHigh.Minimum Then
-                PVHigh.Value = hart_float(11)
+                PVHigh.Value = MY_PROCESS_DATA.PROCESS_DATA(2)
             Else
                 MessageBox.Show("value outside process range!")
             End If
