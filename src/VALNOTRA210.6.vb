@@ -411,8 +411,13 @@ Partial Public Class VALNOTRA210
             ProfileOutLo.Value = profile_in_min
             ProfileInHi.Value = profile_in_max
             ProfileOutHi.Value = profile_in_max
-
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
 
             title = "mV "
@@ -447,7 +452,13 @@ Partial Public Class VALNOTRA210
             ProfileOutLo.Value = profile_in_min
             ProfileInHi.Value = profile_in_max
             ProfileOutHi.Value = profile_in_max
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
 
             title = "mV "
@@ -482,7 +493,13 @@ Partial Public Class VALNOTRA210
             ProfileOutLo.Value = profile_in_min
             ProfileInHi.Value = profile_in_max
             ProfileOutHi.Value = profile_in_max
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
 
             title = "mV "
