@@ -356,8 +356,8 @@ Partial Public Class VALNOTRA210
                 PVHigh.Value = PVLow.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             End If
+            Warning.Visible = True
         End If
-        Warning.Visible = True
 
 
     End Sub
