@@ -59,9 +59,8 @@ Error1:
     MsgBox("Error reading calibration")
     Timer1.Enabled = True
     Me.Cursor = Cursors.Default
-    ' Resume Next goes on with the statement after the one that failed, so later steps still run
-    ' after the message.
-    Resume Next
+    ' The handler leaves the sub after the message, so later steps do not run.
+    Exit Sub
   End Sub
   Private Sub ClearLoggedData_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearLoggedData.Click
     On Error GoTo Error1
@@ -209,7 +208,11 @@ Error1:
     ' Write block3 from our arrays
 
     editor_to_config()
-    hart_device_block_comms.Command_HART_RESET_OP_DATA(stuff.dserial, 1)
+    Dim ft_ret_state As stuff.FT_ERRORS
+    ft_ret_state = hart_device_block_comms.Command_HART_RESET_OP_DATA(stuff.dserial, 1)
+    If ft_ret_state <> stuff.FT_ERRORS.FT_OK Then
+      MsgBox("Reset operation data did not work due to communication error")
+    End If
 
     Timer1.Enabled = True
     Me.Cursor = Cursors.Default
@@ -243,7 +246,11 @@ Error1:
     ' Write block3 from our arrays
 
     editor_to_config()
-    hart_device_block_comms.Command_HART_RESET_CAL_DATE(stuff.dserial, 1)
+    Dim ft_ret_state As stuff.FT_ERRORS
+    ft_ret_state = hart_device_block_comms.Command_HART_RESET_CAL_DATE(stuff.dserial, 1)
+    If ft_ret_state <> stuff.FT_ERRORS.FT_OK Then
+      MsgBox("Reset calibration date did not work due to communication error")
+    End If
     ButtonReadHistory_Click(1, Nothing)
     Timer1.Enabled = True
     Me.Cursor = Cursors.Default
