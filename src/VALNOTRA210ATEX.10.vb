@@ -182,13 +182,13 @@ ErrorHandler:
         Me.Cursor = Cursors.Default
         Exit Sub
 
-' Resume Next goes on from the statement after the one that failed. A failed read or folder
-' creation still leads to the dialog and the file write.
+' Any error in the save path ends here. The remaining steps, including the file write, are
+' skipped and the error is reported.
 ErrorHandler:
-        ' loading is cleared on any error in the save path before execution resumes.
+        ' loading is cleared on any error in the save path.
         loading = False
         Me.Cursor = Cursors.Default
-        Resume Next
+        MessageBox.Show("Save did not work")
 
     End Sub
 
