@@ -248,15 +248,15 @@ Partial Public Class VALNOTRA210ATEX
         ' the one now checked acts.
         If ScaleOff.Checked = True Then
             process_mode = 0
-            ' Setting Minimum and Maximum afterwards pulls Value into the new range. With a range
+            ' The new range is set first and Value is then clamped into it. With a range
             ' of 50 to 400, PVLow ends at 50 and PVHigh at 100.
-            PVLow.Value = 0
             PVLow.Minimum = profile_in_min
             PVLow.Maximum = profile_in_max
+            PVLow.Value = Math.Max(PVLow.Minimum, Math.Min(PVLow.Maximum, 0D))
 
-            PVHigh.Value = 100
             PVHigh.Minimum = profile_in_min
             PVHigh.Maximum = profile_in_max
+            PVHigh.Value = Math.Max(PVHigh.Minimum, Math.Min(PVHigh.Maximum, 100D))
             update_device()
             HART_PROFILE_CONFIG.config_input_byte(1) = 0
             Call update_for_PV_signal_change()
