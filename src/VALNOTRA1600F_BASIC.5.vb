@@ -279,7 +279,7 @@ EndError:
         Me.Cursor = Cursors.WaitCursor
         Dim Address As Decimal
         Dim return_code As FT_ERRORS
-        Address = 4
+        Address = 7
         return_code = Command_RESET_TOTAL_ADDRESS_MODE(dserial, Address, 1)
         If return_code <> FT_ERRORS.FT_OK Then
             MsgBox("Reset  did not work due to communication error")
