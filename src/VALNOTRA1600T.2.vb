@@ -295,6 +295,8 @@ Partial Public Class VALNOTRA1600T
                 ' The write handler re-enables Timer1 and shows its own success message before the
                 ' editor is refreshed below.
                 ToolStripButtonWrite_Click(ToolStripButtonWrite, EventArgs.Empty)
+                ' A failed write leaves the warning shown and has already restored the form.
+                If Warning.Visible Then Exit Sub
             End If
         End If
 
