@@ -40,7 +40,7 @@ Partial Public Class VALNOTRA1600VI_AVA
                 TX_CONFIG.fp(3) = 4
                 TX_CONFIG.fp(4) = 20
                 TX_CONFIG.fp(5) = 20
-                TX_CONFIG.fp(8) = 50.5
+                TX_CONFIG.fp(6) = 50.5
                 TX_CONFIG.fp(7) = 55
 
                 For l = 8 To 43
@@ -91,7 +91,7 @@ Partial Public Class VALNOTRA1600VI_AVA
                 TX_CONFIG.fp(3) = 0
                 TX_CONFIG.fp(4) = 10
                 TX_CONFIG.fp(5) = 10
-                TX_CONFIG.fp(8) = 55.0
+                TX_CONFIG.fp(6) = 55.0
                 TX_CONFIG.fp(7) = 55.0
 
                 For l = 8 To 43
@@ -420,7 +420,7 @@ L0:
         If ftErrCode <> FT_OK Then
             On Error GoTo L0
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            read_device_into_TX_CONFIG = False
+            read_device_into_TX_CONFIG = True
             Close_Port()
             Exit Function
         End If
