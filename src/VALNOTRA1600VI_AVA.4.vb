@@ -449,7 +449,7 @@ L0:
 
         Cursor = Cursors.WaitCursor
         ' A runtime error or a bad status jumps to L0, which restores Timer1 and the cursor
-        ' without any message.
+        ' and shows a message.
         On Error GoTo L0
         Dim ftStatus As FT_ERRORS
 
@@ -483,6 +483,8 @@ L0:
         Timer1.Enabled = True
 
         Cursor = Cursors.Default
+
+        MessageBox.Show("Low point calibration failed!")
 
     End Sub
 
@@ -518,6 +520,8 @@ L0:
         Timer1.Enabled = True
 
         Cursor = Cursors.Default
+
+        MessageBox.Show("High point calibration failed!")
 
     End Sub
 
