@@ -71,6 +71,7 @@ Partial Public Class VALNOTRA1600F_BASIC
         VALNOTRA1600F_DATA.float_data(1) = 65000 'cut-high
         VALNOTRA1600F_DATA.float_data(2) = 0.01
         VALNOTRA1600F_DATA.float_data(3) = 65000
+        VALNOTRA1600F_DATA.float_data(4) = 0
         VALNOTRA1600F_DATA.float_data(5) = 0 'process_low
         VALNOTRA1600F_DATA.float_data(6) = 65000 'process_high
 
