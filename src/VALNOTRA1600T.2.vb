@@ -381,10 +381,10 @@ L1:
                 Data_2 = Format(MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
             End If
         Else
-            ' For a reversed range (in_min > in_max), the input signal at index 1 is checked. For
+            ' For a reversed range (in_min > in_max), the temperature at index 2 is checked. For
             ' example, with in_min = 10 and in_max = -2, a value of 12 or -3 shows "Range" and a
             ' value of 5 is shown.
-            If MY_PROCESS_DATA.PROCESS_DATA(1) > in_min Or MY_PROCESS_DATA.PROCESS_DATA(1) < in_max Then
+            If MY_PROCESS_DATA.PROCESS_DATA(2) > in_min Or MY_PROCESS_DATA.PROCESS_DATA(2) < in_max Then
                 lblIn1Signal.Text = "Range"
                 Data_1 = "Range"
                 lblCh1Proces.Text = "Range"
