@@ -289,6 +289,9 @@ Partial Public Class VALNOTRA1600T
             result = MsgBox("Device set in process mode, do you wish to change to temperature mode ?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "?")
             If result = MsgBoxResult.No Then
                 MessageBox.Show("Please close this form and select process mode  form")
+                Timer1.Enabled = True
+                Me.Cursor = Windows.Forms.Cursors.Default
+                Exit Sub
             Else
                 Me.Refresh()
                 DefaultToEditor()
@@ -301,7 +304,7 @@ Partial Public Class VALNOTRA1600T
         End If
 
         ' After a Yes, TX_CONFIG now holds the defaults, so the editor shows what was just
-        ' written. After a No, the process-mode config is still loaded into the editor.
+        ' written.
         If write_TX_config_to_editor() Then GoTo L1
         Me.Cursor = Windows.Forms.Cursors.Default
         Timer1.Enabled = True
