@@ -221,6 +221,9 @@ Partial Public Class VALNOTRA1600F
                 Select Case MsgBox("Device set in basic frequency  mode, do you wish to change to advanced  frequency mode ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "?")
                     Case MsgBoxResult.No
                         MessageBox.Show("Please close this form and select process mode  form")
+                        Timer1.Enabled = True
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
                     Case MsgBoxResult.Yes
                         'set overall config to default to change  to advanced frequency
                         Refresh()
@@ -232,6 +235,9 @@ Partial Public Class VALNOTRA1600F
                 Select Case MsgBox("Device set in counter mode, do you wish to change to advanced frequency mode ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "?")
                     Case MsgBoxResult.No
                         MessageBox.Show("Please close this form and select process mode  form")
+                        Timer1.Enabled = True
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
                     Case MsgBoxResult.Yes
                         'set overall config to default to change  to advanced frequency 
                         Refresh()
@@ -241,8 +247,7 @@ Partial Public Class VALNOTRA1600F
                 End Select
         End Select
 
-        ' This runs in every branch, including after a No answer. The editor then shows whatever
-        ' VALNOTRA1600F_DATA holds at this point.
+        ' The editor shows the configuration read, or the defaults just written.
         If write_VALNOTRA1600F_config_to_editor() Then GoTo L1
         Me.Cursor = Cursors.Default
         Timer1.Enabled = True
