@@ -241,10 +241,12 @@ Partial Public Class VALNOTRA1600F_BASIC
 
         ElseIf VALNOTRA1600F_DATA.byte_data(1) = 1 Then
             result = MsgBox("Device set in advanced frequency  mode, do you wish to change to basic frequency mode ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?")
-            ' After No, execution still falls through and fills the editor from the data just
-            ' read.
             If result = vbNo Then
                 MessageBox.Show("Please close this form and select process mode  form")
+                ReadingConfig = False
+                Timer1.Enabled = True
+                Me.Cursor = Cursors.Default
+                Exit Sub
             Else
                 Refresh()
                 DefaultToEditor()
@@ -257,6 +259,10 @@ Partial Public Class VALNOTRA1600F_BASIC
             result = MsgBox("Device set in counter mode, do you wish to change to basic frequency mode ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?")
             If result = vbNo Then
                 MessageBox.Show("Please close this form and select process mode  form")
+                ReadingConfig = False
+                Timer1.Enabled = True
+                Me.Cursor = Cursors.Default
+                Exit Sub
             Else
                 Refresh()
                 DefaultToEditor()
