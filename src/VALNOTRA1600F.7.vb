@@ -643,8 +643,8 @@ err:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Dim Rev As FT_ERRORS
-        ' This handler sends 4, the same value as ResetFunction_Click.
-        Dim da As Decimal = 4
+        ' 7 is the sum of the 1, 2 and 4 sent by the channel A, channel B and function resets.
+        Dim da As Decimal = 7
         Rev = Command_RESET_TOTAL_ADDRESS_MODE(dserial, da, 1)
         If (Rev <> FT_ERRORS.FT_OK) Then
             MsgBox("Reset  did not work due to communication error")
