@@ -105,6 +105,17 @@ Partial Public Class DinTests
         End Try
     End Sub
 
+    ''' <summary>The mV input sets the family's mV input range (-105 to 205) and Write sends its low end.</summary>
+    <Fact>
+    Public Sub Process_mV_input_sends_its_input_range_to_the_unit()
+        OnDin("VALNOTRA1600T_PRO", Sub(s)
+                                       CType(Ctl(s, "RadButtInSlide"), RadioButton).Checked = True
+                                       CType(Ctl(s, "RadioButtonmV"), RadioButton).Checked = True
+                                       Click(s, "ToolStripButtonWrite")
+                                       Assert.Equal(-105.0F, BitConverter.ToSingle(SimDevice.Memory, &HE000 + 192))
+                                   End Sub)
+    End Sub
+
 #Region "VALNOTRA1600F frequency and counter screens (DIN_FRQ)"
 
     ''' <summary>The mode each VALNOTRA1600F screen keeps the unit in (its configuration byte 1).</summary>
