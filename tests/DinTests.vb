@@ -116,6 +116,17 @@ Partial Public Class DinTests
                                    End Sub)
     End Sub
 
+    ''' <summary>The mA input's default table ends with the input 50.5 (float 6), and Write sends it.</summary>
+    <Fact>
+    Public Sub VI_advanced_mA_input_sends_its_default_table_to_the_unit()
+        OnDin("VALNOTRA1600VI_AVA", Sub(s)
+                                        CType(Ctl(s, "RadButtIn1Volts"), RadioButton).Checked = True
+                                        CType(Ctl(s, "RadButtIn1mA"), RadioButton).Checked = True
+                                        Click(s, "ToolStripButtonWrite")
+                                        Assert.Equal(50.5F, BitConverter.ToSingle(SimDevice.Memory, &HE000 + 24))
+                                    End Sub)
+    End Sub
+
 #Region "VALNOTRA1600F frequency and counter screens (DIN_FRQ)"
 
     ''' <summary>The mode each VALNOTRA1600F screen keeps the unit in (its configuration byte 1).</summary>
