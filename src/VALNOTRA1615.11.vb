@@ -611,17 +611,24 @@ Partial Public Class VALNOTRA1615
         End If
 
         ' This is reached only when the checks above passed. The loop reads committed cell values,
-        ' so the cell being validated still counts with its old value. MinValProfile and
-        ' MaxValProfile start at 0 as fields, and this loop only widens them and never narrows
-        ' them.
+        ' except that an edited output cell counts with its new value. MinValProfile and
+        ' MaxValProfile are recalculated from the rows on each pass.
+        MinValProfile = 0
+        MaxValProfile = 0
+        Dim firstVal As Boolean = True
         For Each row As DataGridViewRow In DataGridChannel.Rows
 
-            If row.Cells(1).Value > MaxValProfile Then
-                MaxValProfile = row.Cells(1).Value
+            Dim outVal As Object = row.Cells(1).Value
+            If e.ColumnIndex = 1 AndAlso row.Index = e.RowIndex Then outVal = e.FormattedValue
+            If Not IsNumeric(outVal) Then Continue For
+
+            If firstVal OrElse outVal > MaxValProfile Then
+                MaxValProfile = outVal
             End If
-            If row.Cells(1).Value < MinValProfile Then
-                MinValProfile = row.Cells(1).Value
+            If firstVal OrElse outVal < MinValProfile Then
+                MinValProfile = outVal
             End If
+            firstVal = False
 
         Next
 
