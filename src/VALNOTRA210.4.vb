@@ -249,6 +249,7 @@ data_transfer_failure:
         ButtonCal10000R.Visible = True
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
+        ButtonCal1000mV.Visible = False
         ' Setting RadioButton3Wire.Checked also raises its CheckedChanged handler, which writes
         ' the same wiring code.
         If loading = False Then
