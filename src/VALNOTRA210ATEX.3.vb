@@ -404,14 +404,15 @@ Err_handler:
 
     Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalResistance.Click
 
-        ' Resistance mode shows the four resistance point buttons and hides the 0mV and 200mV
-        ' buttons.
+        ' Resistance mode shows the four resistance point buttons and hides the 0mV, 200mV
+        ' and 1000mV buttons.
         ButtonCal50R.Visible = True
         ButtonCal500R.Visible = True
         ButtonCal2000R.Visible = True
         ButtonCal10000R.Visible = True
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
+        ButtonCal1000mV.Visible = False
 
         If Not loading Then
             RadioButton3Wire.Checked = True
