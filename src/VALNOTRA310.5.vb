@@ -115,6 +115,7 @@ preisdenten:
 
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
+        ButtonCal1000mV.Visible = False
         If Not loading Then
 
             RadioButton3Wire.Checked = True
