@@ -120,6 +120,7 @@ error_handler:
 
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
+        ButtonCal1000mV.Visible = False
 
 
         ' Nothing is sent while the form is loading. Otherwise the wiring is set to 3-wire (code
