@@ -88,6 +88,7 @@ skip2:
         ButtonCal10000R.Visible = True
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
+        ButtonCal1000mV.Visible = False
         ' While the form is loading the wiring is left alone. Otherwise 3-wire, code 0, is
         ' selected and sent through update_hart_data.
         If loading = False Then
