@@ -110,6 +110,7 @@ err_handler:
         ButtonCal10000R.Visible = True
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
+        ButtonCal1000mV.Visible = False
 
         ' Skipped while loading, so the control changes below do not write to the device during
         ' form setup.
