@@ -293,7 +293,13 @@ Partial Public Class VALNOTRA210ATEX
             maximum = profile_in_max
 
 
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
 
@@ -313,7 +319,13 @@ Partial Public Class VALNOTRA210ATEX
             minimum = profile_in_min
             maximum = profile_in_max
 
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
 
@@ -335,7 +347,13 @@ Partial Public Class VALNOTRA210ATEX
             minimum = profile_in_min
             maximum = profile_in_max
 
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
 
