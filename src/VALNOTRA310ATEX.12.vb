@@ -255,7 +255,13 @@ Partial Public Class VALNOTRA310ATEX
             max = profile_in_max
 
 
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
 
             LblTempWizard.Visible = False
 
@@ -278,7 +284,13 @@ Partial Public Class VALNOTRA310ATEX
             min = profile_in_min
             max = profile_in_max
 
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
             Panel_sensor_b.Visible = True
@@ -297,7 +309,13 @@ Partial Public Class VALNOTRA310ATEX
             min = profile_in_min
             max = profile_in_max
 
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
             Panel_sensor_b.Visible = True
