@@ -432,7 +432,13 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileInHi.Value = profile_in_max
                 ProfileOutHi.Value = profile_in_max
 
-                LblTempWizard.Visible = False
+                ProfileOutLo.ReadOnly = False
+                ProfileOutHi.ReadOnly = False
+                ProfileOutLo.Increment = 1
+                ProfileOutHi.Increment = 1
+                ProfileOutLo.BackColor = Color.White
+                ProfileOutHi.BackColor = Color.White
+                PanelTempWizard.Visible = False
                 LblTempWizard.Visible = False
                 title = "mV "
                 CboPVUnits.SelectedIndex = 36
@@ -468,7 +474,13 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileInHi.Value = profile_in_max
                 ProfileOutHi.Value = profile_in_max
 
-                LblTempWizard.Visible = False
+                ProfileOutLo.ReadOnly = False
+                ProfileOutHi.ReadOnly = False
+                ProfileOutLo.Increment = 1
+                ProfileOutHi.Increment = 1
+                ProfileOutLo.BackColor = Color.White
+                ProfileOutHi.BackColor = Color.White
+                PanelTempWizard.Visible = False
                 LblTempWizard.Visible = False
 
                 title = "mV "
@@ -505,7 +517,13 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileInHi.Value = profile_in_max
                 ProfileOutHi.Value = profile_in_max
 
-                LblTempWizard.Visible = False
+                ProfileOutLo.ReadOnly = False
+                ProfileOutHi.ReadOnly = False
+                ProfileOutLo.Increment = 1
+                ProfileOutHi.Increment = 1
+                ProfileOutLo.BackColor = Color.White
+                ProfileOutHi.BackColor = Color.White
+                PanelTempWizard.Visible = False
                 LblTempWizard.Visible = False
                 title = "mV "
                 CboPVUnits.SelectedIndex = 36
