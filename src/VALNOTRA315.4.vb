@@ -464,10 +464,13 @@ Partial Public Class VALNOTRA315
             ProfileInHi.Value = profile_in_max
             ProfileOutHi.Value = profile_in_max
 
-            ' Codes 7, 8 and 9 set neither ReadOnly, Increment nor BackColor on ProfileOutLo and
-            ' ProfileOutHi, and they leave PanelTempWizard alone. Those controls keep whatever
-            ' state the previous selection left.
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
 
             title = "mV "
@@ -507,7 +510,13 @@ Partial Public Class VALNOTRA315
             ProfileInHi.Value = profile_in_max
             ProfileOutHi.Value = profile_in_max
 
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
             CboPVUnits.SelectedIndex = 36
@@ -548,7 +557,13 @@ Partial Public Class VALNOTRA315
             ProfileOutHi.Value = profile_in_max
 
 
-            LblTempWizard.Visible = False
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
+            PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
             title = "mV "
             CboPVUnits.SelectedIndex = 36
