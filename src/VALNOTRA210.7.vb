@@ -287,12 +287,12 @@ Partial Public Class VALNOTRA210
             End If
 
             ' Zero-span guard. Both editors share the same limits, so equal values at the minimum
-            ' move PVLow up by 1, and equal values at the maximum move PVLow down by 1. Otherwise
+            ' move PVHigh up by 1, and equal values at the maximum move PVLow down by 1. Otherwise
             ' PVHigh becomes PVLow + 1. For example, with limits 0..100 and both values at 100,
             ' PVLow becomes 99.
             If PVLow.Value = PVHigh.Value And PVHigh.Value = PVLow.Minimum Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-                PVLow.Value = PVLow.Minimum + 1
+                PVHigh.Value = PVLow.Minimum + 1
             ElseIf PVLow.Value = PVHigh.Value And PVHigh.Value = PVLow.Maximum Then
                 PVLow.Value = PVLow.Maximum - 1
             ElseIf PVHigh.Value = PVLow.Value Then
@@ -343,14 +343,14 @@ Partial Public Class VALNOTRA210
                 PVHigh.Maximum = MaxValProfile
             End If
 
-            ' Mirror of the PVLow guard, but here PVHigh is moved. Setting Value inside this
+            ' Mirror of the PVLow guard. Setting Value inside this
             ' handler raises ValueChanged again, and that run passes because the span is no longer
             ' zero.
             If PVHigh.Value = PVLow.Value And PVLow.Value = PVHigh.Minimum Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
                 PVHigh.Value = PVHigh.Minimum + 1
             ElseIf PVHigh.Value = PVLow.Value And PVLow.Value = PVHigh.Maximum Then
-                PVHigh.Value = PVHigh.Maximum - 1
+                PVLow.Value = PVHigh.Maximum - 1
             ElseIf PVHigh.Value = PVLow.Value Then
 
                 PVHigh.Value = PVLow.Value + 1
