@@ -272,14 +272,14 @@ Partial Public Class VALNOTRA210ATEX
 
             End If
 
-            ' Zero-span guard. If both values sit at the lower limit, PVLow is raised by 1: with
-            ' limits 0 to 100 and both at 0, PVLow becomes 1. If both sit at the upper limit,
+            ' Zero-span guard. If both values sit at the lower limit, PVHigh is raised by 1: with
+            ' limits 0 to 100 and both at 0, PVHigh becomes 1. If both sit at the upper limit,
             ' PVLow is lowered by 1 without a message. Otherwise PVHigh is raised to PVLow + 1.
             ' After any of these the two values differ, so the guard does not fire again on the
             ' next change.
             If (PVLow.Value = PVHigh.Value) And PVHigh.Value = PVLow.Minimum Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-                PVLow.Value = PVLow.Minimum + 1
+                PVHigh.Value = PVLow.Minimum + 1
             ElseIf (PVLow.Value = PVHigh.Value) And PVHigh.Value = PVLow.Maximum Then
                 PVLow.Value = PVLow.Maximum - 1
             ElseIf (PVHigh.Value = PVLow.Value) Then
@@ -336,20 +336,18 @@ Partial Public Class VALNOTRA210ATEX
                 PVHigh.Maximum = MaxValProfile
 
             End If
-            ' Same zero-span guard as in PVLow_ValueChanged, but here PVHigh is the value moved.
-            ' At the lower limit it goes up by 1, at the upper limit down by 1, otherwise to PVLow
-            ' + 1.
+            ' Same zero-span guard as in PVLow_ValueChanged.
             If (PVHigh.Value = PVLow.Value) And PVLow.Value = PVHigh.Minimum Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
                 PVHigh.Value = PVHigh.Minimum + 1
             ElseIf (PVHigh.Value = PVLow.Value) And PVLow.Value = PVHigh.Maximum Then
-                PVHigh.Value = PVHigh.Maximum - 1
+                PVLow.Value = PVHigh.Maximum - 1
             ElseIf (PVHigh.Value = PVLow.Value) Then
                 PVHigh.Value = PVLow.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             End If
+            Warning.Visible = True
         End If
-        Warning.Visible = True
     End Sub
 
     Private Sub SensorOffset_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset.Leave
