@@ -261,13 +261,13 @@ Partial Public Class VALNOTRA310ATEX
                 PVHigh.Minimum = MinValProfile
                 PVHigh.Maximum = MaxValProfile
             End If
-            ' Zero-span repair. If both limits sit at the bottom of the range, Low moves up by 1,
-            ' which leaves Low one above High (range 0..100 with both at 0 gives Low 1, High 0).
+            ' Zero-span repair. If both limits sit at the bottom of the range, High moves up by 1
+            ' (range 0..100 with both at 0 gives Low 0, High 1).
             ' At the top, Low drops by 1 with no message. Otherwise High is put one above Low.
             ' Each of these assignments raises the ValueChanged handlers again.
             If (PVLow.Value = PVHigh.Value) And (PVHigh.Value = PVLow.Minimum) Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-                PVLow.Value = PVLow.Minimum + 1
+                PVHigh.Value = PVLow.Minimum + 1
             ElseIf (PVLow.Value = PVHigh.Value) And (PVHigh.Value = PVLow.Maximum) Then
                 PVLow.Value = PVLow.Maximum - 1
             ElseIf PVHigh.Value = PVLow.Value Then
@@ -321,20 +321,18 @@ Partial Public Class VALNOTRA310ATEX
                 PVHigh.Maximum = MaxValProfile
             End If
             ' The same repair seen from High. At the bottom High becomes Minimum + 1. At the top
-            ' High becomes Maximum - 1, below Low. Otherwise High is set to Low + 1.
+            ' Low becomes Maximum - 1. Otherwise High is set to Low + 1.
             If (PVHigh.Value = PVLow.Value) And (PVLow.Value = PVHigh.Minimum) Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
                 PVHigh.Value = PVHigh.Minimum + 1
             ElseIf (PVHigh.Value = PVLow.Value) And (PVLow.Value = PVHigh.Maximum) Then
-                PVHigh.Value = PVHigh.Maximum - 1
+                PVLow.Value = PVHigh.Maximum - 1
             ElseIf PVHigh.Value = PVLow.Value Then
                 PVHigh.Value = PVLow.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             End If
+            Warning.Visible = True
         End If
-        ' This sits outside the loading check, so the warning also appears while the form is
-        ' loading.
-        Warning.Visible = True
     End Sub
 
     Private Sub SensorOffset_Leave(ByVal sender As System.Object, _
