@@ -272,12 +272,12 @@ Partial Public Class VALNOTRA315
                 PVHigh.Minimum = MinValProfile
                 PVHigh.Maximum = MaxValProfile
             End If
-            ' Equal values at the bottom of the range move PVLow up by 1, and equal values at the
-            ' top move it down by 1, without a message. Any other equal pair moves PVHigh to PVLow
+            ' Equal values at the bottom of the range move PVHigh up by 1, and equal values at the
+            ' top move PVLow down by 1, without a message. Any other equal pair moves PVHigh to PVLow
             ' + 1. Each assignment raises ValueChanged again.
             If PVLow.Value = PVHigh.Value And PVHigh.Value = PVLow.Minimum Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-                PVLow.Value = PVLow.Minimum + 1
+                PVHigh.Value = PVLow.Minimum + 1
             ElseIf PVLow.Value = PVHigh.Value And PVHigh.Value = PVLow.Maximum Then
                 PVLow.Value = PVLow.Maximum - 1
             ElseIf PVHigh.Value = PVLow.Value Then
@@ -330,18 +330,18 @@ Partial Public Class VALNOTRA315
                 PVHigh.Minimum = MinValProfile
                 PVHigh.Maximum = MaxValProfile
             End If
-            ' This mirrors the PVLow check, but moves PVHigh in every case.
+            ' This mirrors the PVLow check.
             If PVHigh.Value = PVLow.Value And PVLow.Value = PVHigh.Minimum Then
                 MessageBox.Show("Your span will be zero, please enter span > 0")
                 PVHigh.Value = PVHigh.Minimum + 1
             ElseIf PVHigh.Value = PVLow.Value And PVLow.Value = PVHigh.Maximum Then
-                PVHigh.Value = PVHigh.Maximum - 1
+                PVLow.Value = PVHigh.Maximum - 1
             ElseIf PVHigh.Value = PVLow.Value Then
                 PVHigh.Value = PVLow.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             End If
+            Warning.Visible = True
         End If
-        Warning.Visible = True
     End Sub
 
     Private Sub SensorOffset_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorOffset.Leave
