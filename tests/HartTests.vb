@@ -413,6 +413,21 @@ Public Class HartTests
                End Sub)
     End Sub
 
+    ''' <summary>VALNOTRA1615: scaling off after a scaled range above 0 gives the PV range 0 - 100 back.</summary>
+    <Fact>
+    Public Sub VALNOTRA1615_scaling_off_after_a_range_above_zero()
+        OnHart("VALNOTRA1615ToolStripMenuItem", "VALNOTRA1615", "USB_DIN_TX", "VALNOTRA1615Alert",
+               Sub(s)
+                   Reveal(Member(s, "ScaleOn"))
+                   Member(s, "ScaleOn").Checked = True
+                   Member(s, "ProfileOutHi").Value = 300D
+                   Member(s, "ProfileOutLo").Value = 200D
+                   Member(s, "ScaleOff").Checked = True
+                   Assert.Equal(0D, Member(s, "PVLow").Value)
+                   Assert.Equal(100D, Member(s, "PVHigh").Value)
+               End Sub)
+    End Sub
+
     ''' <summary>Choosing an RTD type loads its table from Lin\Master_Lin and sends it to the device's RTD block.</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
