@@ -275,7 +275,7 @@ L0:
             ' Each segment point uses two consecutive fp entries. Point 3 reads fp(4) for X and
             ' fp(5) for Y.
             idx = 0
-            For idx2 As Byte = 0 To HART_PROFILE_CONFIG.config_input_byte(2) - 1
+            For idx2 As Integer = 0 To CInt(HART_PROFILE_CONFIG.config_input_byte(2)) - 1
                 ' idx2 + 1 is added numerically before joining, so numbering starts at 1.
                 sw.WriteLine(idx2 + 1 & ";" & Format(HART_PROFILE_CONFIG.fp(idx), "#0.000") & ";" & Format(HART_PROFILE_CONFIG.fp(idx + 1), "#0.000"))
                 idx = idx + 2
