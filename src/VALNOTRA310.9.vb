@@ -260,12 +260,12 @@ Partial Public Class VALNOTRA310
             response2 = ScaleOff.Checked
             If response2 Then
                 process_mode = 0  'disabled mode
-                PVLow.Value = 0
                 PVLow.Minimum = profile_in_min
                 PVLow.Maximum = profile_in_max
-                PVHigh.Value = 100
+                PVLow.Value = Math.Min(Math.Max(0D, PVLow.Minimum), PVLow.Maximum)
                 PVHigh.Minimum = profile_in_min
                 PVHigh.Maximum = profile_in_max
+                PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
                 update_device()
 
                 ' config_input_byte(1) mirrors process_mode: 0 fixed, 1 scaled, 2 profiled.
