@@ -220,12 +220,12 @@ Partial Public Class VALNOTRA310ATEX
 
                 process_mode = 0
 
-                PVLow.Value = 0
                 PVLow.Minimum = profile_in_min
                 PVLow.Maximum = profile_in_max
-                PVHigh.Value = 100
+                PVLow.Value = Math.Min(Math.Max(0D, PVLow.Minimum), PVLow.Maximum)
                 PVHigh.Minimum = profile_in_min
                 PVHigh.Maximum = profile_in_max
+                PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
                 update_device()
                 HART_PROFILE_CONFIG.config_input_byte(1) = 0
                 update_for_PV_signal_change()
