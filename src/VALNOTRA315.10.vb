@@ -241,15 +241,13 @@ Partial Public Class VALNOTRA315
             ' selected mode does the work.
             If ScaleOff.Checked = True Then
                 process_mode = 0
-                ' Value is set while the old limits still apply, so 0 and 100 must lie within them
-                ' or the assignment throws. The new limits then pull Value into the profile input
-                ' range.
-                PVLow.Value = 0
+                ' After the new limits are set, 0 and 100 are pulled into the profile input range.
                 PVLow.Minimum = profile_in_min
                 PVLow.Maximum = profile_in_max
-                PVHigh.Value = 100
+                PVLow.Value = Math.Min(Math.Max(0D, PVLow.Minimum), PVLow.Maximum)
                 PVHigh.Minimum = profile_in_min
                 PVHigh.Maximum = profile_in_max
+                PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
                 update_device()
                 HART_PROFILE_CONFIG.config_input_byte(1) = 0
                 Call update_for_PV_signal_change()
