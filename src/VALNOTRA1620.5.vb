@@ -9,8 +9,8 @@ Partial Public Class VALNOTRA1620
 
         Dim cal_Buff As New CONFIG_DATA
 
-        ' Any runtime error jumps to outit. Resume Next there continues at the statement after the
-        ' one that failed, so the remaining steps still run after the message.
+        ' Any runtime error jumps to outit. The handler shows the message and leaves the sub, so
+        ' no later step runs after a failure.
         On Error GoTo outit
         ' Timer1 stays off for the whole calibration. Every exit path, including the error
         ' handler, turns it back on and restores the cursor.
@@ -64,7 +64,7 @@ outit:
         MsgBox("20mA  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
 #End Region
