@@ -30,6 +30,7 @@ Partial Public Class VALNOTRA1630
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Cursor = Cursors.Default
+            Exit Sub
         End If
         ' Waits 10 s (10000 ms) between writing the input configuration and sending the self-cal
         ' command. This blocks the UI thread, so the form neither repaints nor takes input
@@ -51,9 +52,9 @@ noworky:
         MsgBox("50mV  Cal did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        ' Resume Next returns to the statement after the one that raised the error, so the steps
-        ' after it still run once this message is dismissed.
-        Resume Next
+        ' Exit Sub leaves the handler here, so the steps after the one that raised the error
+        ' do not run once this message is dismissed.
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -80,6 +81,7 @@ noworky:
             MsgBox("device did not load correctly to mA input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Cursor = Cursors.Default
+            Exit Sub
         End If
         Sleep(10000)
         ftstatus = USB_FTDI.Command_SELF_CAL_VALNOTRA16xx_0mA(dserial)
@@ -98,7 +100,7 @@ noworky:
         MsgBox("0mA  Cal did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -123,6 +125,7 @@ noworky:
             MsgBox("device did not load correctly to mA input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Cursor = Cursors.Default
+            Exit Sub
         End If
         Sleep(10000)
         ftstatus = USB_FTDI.Command_SELF_CAL_VALNOTRA16xx_20mA(dserial)
@@ -141,7 +144,7 @@ noworky:
         MsgBox("20mA  Cal did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ToolStripButton1_MouseEnter(sender As Object, e As System.EventArgs) Handles ToolStripButton1.MouseEnter
