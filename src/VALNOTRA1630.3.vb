@@ -685,7 +685,7 @@ L0:
                 max_process = 400
                 my_units = "°C"
             Else
-                min_process = -328 - 54
+                min_process = -328
                 max_process = 752
                 my_units = "°F"
             End If
