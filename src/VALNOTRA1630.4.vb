@@ -229,8 +229,8 @@ Partial Public Class VALNOTRA1630
     ''' then reveals ButtonCal_4mA for entering the measured value.
     ''' </summary>
     Private Sub ButtonPreset_4mA_Click(sender As Object, e As EventArgs) Handles ButtonPreset_4mA.Click
-        ' With Resume Next in L0, an error shows the message and then carries on after the failing
-        ' line. The remaining steps, including showing ButtonCal_4mA, still run.
+        ' L0 shows the message and ends the sub, so after an error the remaining steps, including
+        ' showing ButtonCal_4mA, do not run.
         On Error GoTo L0
         On Error GoTo L0
         ' Cleared so an old reading cannot be accepted for the new preset.
@@ -251,7 +251,7 @@ L0:
         MsgBox("Cal 0.5V  did not work ")
         Timer1.Enabled = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -279,7 +279,7 @@ L0:
         MsgBox("Cal 9.5V  did not work ")
         Timer1.Enabled = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -331,7 +331,7 @@ L0:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub cmdReadCal_Click(sender As Object, e As EventArgs) Handles cmdReadCal.Click
@@ -367,7 +367,7 @@ L0:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -415,7 +415,7 @@ L0:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -504,7 +504,7 @@ L0:
         MsgBox("100 R  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -552,7 +552,7 @@ L0:
         MsgBox("0mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -600,7 +600,7 @@ L0:
         MsgBox("300 R  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
 
