@@ -311,7 +311,7 @@ err_Handler:
         MsgBox("ch1 Cal 4mA  did not work ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default ' back to normal
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub PresetCH1_20mA_Click(sender As Object, e As EventArgs) Handles PresetCH1_20mA.Click
         On Error GoTo err_Handler
@@ -337,7 +337,7 @@ err_Handler:
         MsgBox("ch1 Cal 20mA  did not work ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default ' back to normal
-        Resume Next
+        Exit Sub
     End Sub
     ''' <summary>
     ''' Channel 2 version of the low-output preset, using the channel 2 command and sample box.
@@ -366,7 +366,7 @@ err_Handler:
         MsgBox("ch2 Cal 4mA  did not work ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default ' back to normal
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub PresetCH2_20mA_Click(sender As Object, e As EventArgs) Handles PresetCH2_20mA.Click
         On Error GoTo err_Handler
@@ -392,7 +392,7 @@ err_Handler:
         MsgBox("ch2 Cal 20mA  did not work ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default ' back to normal
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub cmdReadCal_Click(sender As Object, e As EventArgs) Handles cmdReadCal.Click
 
@@ -430,8 +430,9 @@ err_Handler:
 err_Handler:
         MsgBox("Error reading cal")
         Timer1.Enabled = True
+        Timerscan.Enabled = scanOn
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
     ''' <summary>
@@ -506,7 +507,7 @@ err_Handler:
         Me.Cursor = Cursors.Default
         txtCalSampleCH1.Text = ""
         CalCH1_4mA.Visible = False
-        Resume Next
+        Exit Sub
     End Sub
     ''' <summary>
     ''' Stores the measured channel 1 output at the 20 mA preset. The window is 19.1 to 21.0, which
@@ -576,7 +577,7 @@ err_Handler:
         Me.Cursor = Cursors.Default
         txtCalSampleCH1.Text = ""
         CalCH1_20mA.Visible = False
-        Resume Next
+        Exit Sub
     End Sub
     ''' <summary>
     ''' Channel 2 counterpart of the 4 mA calibration, with the same 3.8 to 4.2 window.
@@ -646,7 +647,7 @@ err_Handler:
         Me.Cursor = Cursors.Default
         txtCalSampleCH2.Text = ""
         CalCH2_4mA.Visible = False
-        Resume Next
+        Exit Sub
     End Sub
     ''' <summary>
     ''' Channel 2 counterpart of the 20 mA calibration, with the same 19.1 to 21.0 window.
@@ -716,7 +717,7 @@ err_Handler:
         Me.Cursor = Cursors.Default
         txtCalSampleCH2.Text = ""
         CalCH2_20mA.Visible = False
-        Resume Next
+        Exit Sub
     End Sub
 
 #End Region
