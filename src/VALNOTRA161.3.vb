@@ -27,7 +27,7 @@ Partial Public Class VALNOTRA161
         On Error GoTo scan_failed
         ' The True flag marks this call as the header row, with the column titles in the same
         ' order as the data written below.
-        Logger.log(("Event"), ("% RH"), ("T(Amb) degC"), ("T(dp) degC"), ("(T(amb)-T(dp)) degC"), ("Ch1 mA"), ("Ch2 mA"), (""), (""), (""), (""), (True), Customise.VALNOTRA161_MODEL, Customise.Supplier_Name)
+        Logger.log(("Event"), ("% RH"), ("T(Amb) degC"), ("(T(amb)-T(dp)) degC"), ("T(dp) degC"), ("Ch1 mA"), ("Ch2 mA"), (""), (""), (""), (""), (True), Customise.VALNOTRA161_MODEL, Customise.Supplier_Name)
 
         a = USB_LOOP.Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
 
