@@ -52,7 +52,7 @@ Partial Public Class VALNOTRA1620
         VALNOTRA16_data.ReadXml(fname)
 
 
-        If VALNOTRA16_data.Tables.Count > 0 Then
+        If VALNOTRA16_data.Tables.Count > 3 Then
 
             Dim i As Integer
             For i = 0 To VALNOTRA16_data.Tables(0).Rows.Count - 1
