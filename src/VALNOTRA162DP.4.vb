@@ -233,7 +233,7 @@ Partial Public Class VALNOTRA162DP
         End Using
         Dim j As Integer
 
-        If ds.Tables.Count > 0 Then
+        If ds.Tables.Count > 3 Then
             ' The loop runs over the rows of table 0. A file written by Save_VALNOTRA162DP_Xml has one
             ' DATE row, so one settings row is applied.
             For j = 0 To ds.Tables(0).Rows.Count - 1
