@@ -200,6 +200,24 @@ Partial Public Class DinTests
         Assert.InRange(Val(rows(1).Split(","c)(2)), 8.9, 31.1)
     End Sub
 
+    ''' <summary>DINTRIP2: the record's Relay A and Relay B columns hold the trip states the screen shows.</summary>
+    <Fact>
+    Public Sub Record_puts_each_relay_under_its_title()
+        Dim file As String = Logger.LogFilePath(Customise.VALNOTRA1633_MODEL, Customise.Supplier_Name)
+        Dim shown() As String = Nothing
+        OnDin("VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2",
+              Sub(f)
+                  IO.File.Delete(file)
+                  Member(Of ToolStripButton)(f, "ToolStripButtonScan").PerformClick()
+                  Member(Of Button)(f, "ButtonScreen").PerformClick()
+                  Member(Of Button)(f, "ButtonHalt").PerformClick()
+                  shown = {Member(Of Label)(f, "TripAState").Text, Member(Of Label)(f, "TripBState").Text}
+              End Sub)
+        Dim row() As String = IO.File.ReadAllLines(file)(1).Split(","c)
+        Assert.Equal(If(shown(0) = "ON", "1", "0"), row(4))
+        Assert.Equal(If(shown(1) = "ON", "1", "0"), row(5))
+    End Sub
+
     ''' <summary>Runs act on the screen opened behind the calibration gate (CAL shown and its panel opened).</summary>
     Private Shared Sub OnCalibration(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal act As Action(Of Form))
         Customise.CALIBRATION_ON = True
@@ -376,6 +394,18 @@ Partial Public Class DinTests
                   trip.ToolStripButtonWrite.PerformClick()
                   Assert.Equal(1, BitConverter.ToInt16(SimDevice.Memory, &HE000 + 214))
                   Assert.Equal(0, BitConverter.ToInt16(SimDevice.Memory, &HE000 + 208))
+              End Sub)
+    End Sub
+
+    ''' <summary>VALNOTRA1630: input type 4 in °F takes setpoints down to -328 °F (-200 °C), no lower.</summary>
+    <Fact>
+    Public Sub Fahrenheit_setpoint_limit_is_the_input_range()
+        OnDin("VALNOTRA1630_2", "VALNOTRA1630", "VALNOTRA1630",
+              Sub(f)
+                  Member(Of ComboBox)(f, "cboTypeEdit").SelectedIndex = 4
+                  Member(Of ComboBox)(f, "cboUnitsEdit").SelectedIndex = 0
+                  Member(Of ComboBox)(f, "cboUnitsEdit").SelectedIndex = 1
+                  Assert.Equal(-328D, Member(Of NumericUpDown)(f, "SetPointA").Minimum)
               End Sub)
     End Sub
 
