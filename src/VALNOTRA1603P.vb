@@ -1172,6 +1172,7 @@ ERROR_HANDLER:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation, Nothing)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
 
         End If
         ' A pause of 10000 separates the configuration write from the self-cal command.
@@ -1230,6 +1231,7 @@ ERROR_HANDLER:
             MsgBox("device did not load correctly to Ohms  input, check device is connected", MsgBoxStyle.Exclamation, Nothing)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
 
         End If
         Sleep(10000)
