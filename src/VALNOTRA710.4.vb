@@ -330,6 +330,7 @@ Finished:
             MsgBox("device did not load correctly to ohms input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         ' The UI thread blocks for 10 s between the config write and the self-cal command, and the
@@ -378,6 +379,7 @@ Handler:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         ' The delay matches the resistance calibration handlers. The mV self-cal command is sent
@@ -421,6 +423,7 @@ Handler:
             MsgBox("device did not load correctly to ohms input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         Sleep(10000)
@@ -462,6 +465,7 @@ Handler:
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         Sleep(10000)
