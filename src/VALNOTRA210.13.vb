@@ -109,12 +109,12 @@ Partial Public Class VALNOTRA210
             ProfileOutHi.Minimum = -1000000000
 
             ' Equal output values are separated by 1 in the same re-entrant way, and the limits
-            ' tested here are profile_in_min and profile_in_max. In the general case Lo steps
+            ' tested here are the output control limits. In the general case Lo steps
             ' down, so Lo 50 and Hi 50 gives Lo 49.
-            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_min Then
+            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Minimum Then
                 ProfileOutLo.Value = ProfileOutLo.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_max Then
+            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Maximum Then
                 ProfileOutLo.Value = ProfileOutLo.Value - 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             ElseIf ProfileOutLo.Value = ProfileOutHi.Value Then
@@ -138,10 +138,10 @@ Partial Public Class VALNOTRA210
                 PVLow.Maximum = ProfileOutLo.Value
             End If
 
-            ' Only the lower PV value is checked here; PVLow is raised to ProfileOutLo when it is
-            ' below it.
-            If PVLow.Value < ProfileOutLo.Value Then
-                PVLow.Value = ProfileOutLo.Value
+            ' Only the lower PV value is checked here; PVLow is raised to the smaller output value
+            ' when it is below it.
+            If PVLow.Value < PVLow.Minimum Then
+                PVLow.Value = PVLow.Minimum
             End If
 
             Warning.Visible = True
@@ -172,10 +172,10 @@ Partial Public Class VALNOTRA210
 
             ' Same pattern as ProfileOutLo, but Hi moves, and in the general case it steps up: Lo
             ' 50 and Hi 50 gives Hi 51.
-            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_min Then
+            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Minimum Then
                 ProfileOutHi.Value = ProfileOutHi.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_max Then
+            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Maximum Then
                 ProfileOutHi.Value = ProfileOutHi.Value - 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             ElseIf ProfileOutHi.Value = ProfileOutLo.Value Then
