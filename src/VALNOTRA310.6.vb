@@ -502,6 +502,12 @@ Partial Public Class VALNOTRA310
             ProfileOutHi.Value = profile_in_max
 
 
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
             PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
 
@@ -547,6 +553,12 @@ Partial Public Class VALNOTRA310
             ProfileInHi.Value = profile_in_max
             ProfileOutHi.Value = profile_in_max
 
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
             PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
 
@@ -590,6 +602,12 @@ Partial Public Class VALNOTRA310
             ProfileInHi.Value = profile_in_max
             ProfileOutHi.Value = profile_in_max
 
+            ProfileOutLo.ReadOnly = False
+            ProfileOutHi.ReadOnly = False
+            ProfileOutLo.Increment = 1
+            ProfileOutHi.Increment = 1
+            ProfileOutLo.BackColor = Color.White
+            ProfileOutHi.BackColor = Color.White
             PanelTempWizard.Visible = False
             LblTempWizard.Visible = False
 
