@@ -370,6 +370,12 @@ Partial Public Class VALNOTRA320ATEX
                 user_out_low = 0
                 user_out_high = 100
 
+                ProfileOutLo.ReadOnly = False
+                ProfileOutHi.ReadOnly = False
+                ProfileOutLo.Increment = 1
+                ProfileOutHi.Increment = 1
+                ProfileOutLo.BackColor = Color.White
+                ProfileOutHi.BackColor = Color.White
                 PanelTempWizard.Visible = False
                 LblTempWizard.Visible = False
 
@@ -399,6 +405,12 @@ Partial Public Class VALNOTRA320ATEX
                 user_out_low = 0
                 user_out_high = 100
 
+                ProfileOutLo.ReadOnly = False
+                ProfileOutHi.ReadOnly = False
+                ProfileOutLo.Increment = 1
+                ProfileOutHi.Increment = 1
+                ProfileOutLo.BackColor = Color.White
+                ProfileOutHi.BackColor = Color.White
                 PanelTempWizard.Visible = False
                 LblTempWizard.Visible = False
 
@@ -428,6 +440,12 @@ Partial Public Class VALNOTRA320ATEX
                 user_out_low = 0
                 user_out_high = 100
 
+                ProfileOutLo.ReadOnly = False
+                ProfileOutHi.ReadOnly = False
+                ProfileOutLo.Increment = 1
+                ProfileOutHi.Increment = 1
+                ProfileOutLo.BackColor = Color.White
+                ProfileOutHi.BackColor = Color.White
                 PanelTempWizard.Visible = False
                 LblTempWizard.Visible = False
 
