@@ -188,7 +188,7 @@ errorhandler:
         On Error GoTo errorhandler
         editor_to_config()
 
-        Command_HART_RESET_OP_DATA(dserial, 1)
+        If Command_HART_RESET_OP_DATA(dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset operation data did not work due to communication error")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
 
@@ -214,7 +214,7 @@ errorhandler:
         ' The date, certificate and name are assigned before editor_to_config and the reset
         ' command run.
         editor_to_config()
-        Command_HART_RESET_CAL_DATE(dserial, 1)
+        If Command_HART_RESET_CAL_DATE(dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset calibration date did not work due to communication error")
         ButtonReadHistory_Click(1, Nothing)
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
