@@ -273,7 +273,7 @@ bad2:
         On Error GoTo bad2
 
         editor_to_config()
-        Command_HART_RESET_OP_DATA(dserial, 1)
+        If Command_HART_RESET_OP_DATA(dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset operation data did not work due to communication error")
 
         Timer1.Enabled = True
 
@@ -302,7 +302,7 @@ bad2:
         cal_by = txtCalBy.Text
 
         editor_to_config()
-        Command_HART_RESET_CAL_DATE(dserial, 1)
+        If Command_HART_RESET_CAL_DATE(dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset calibration date did not work due to communication error")
         ButtonReadHistory_Click(1, Nothing)
 
         Timer1.Enabled = True
