@@ -375,7 +375,7 @@ handler:
 
         editor_to_config()
 
-        Command_HART_RESET_OP_DATA(dserial, 1)
+        If Command_HART_RESET_OP_DATA(dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset operation data did not work due to communication error")
 
         Timer1.Enabled = True
 
@@ -419,7 +419,7 @@ handler:
 
         editor_to_config()
 
-        Command_HART_RESET_CAL_DATE(dserial, 1)
+        If Command_HART_RESET_CAL_DATE(dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset calibration date did not work due to communication error")
 
         ' The history is read back so the form shows the reset values.
         ButtonReadHistory_Click(1, Nothing)
