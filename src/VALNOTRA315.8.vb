@@ -364,7 +364,7 @@ error_handler:
 
         editor_to_config()
 
-        Command_HART_RESET_OP_DATA(dserial, 1)
+        If Command_HART_RESET_OP_DATA(dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset operation data did not work due to communication error")
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
@@ -398,7 +398,7 @@ error_handler:
         'Update the configuration
         editor_to_config()
 
-        Command_HART_RESET_CAL_DATE(dserial, 1)
+        If Command_HART_RESET_CAL_DATE(dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset calibration date did not work due to communication error")
 
         ButtonReadHistory_Click(1, Nothing)
 
