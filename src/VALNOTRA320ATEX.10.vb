@@ -163,7 +163,7 @@ Partial Public Class VALNOTRA320ATEX
         On Error GoTo myerror
         ' Editor values go into the config before the reset command is sent.
         editor_to_config()
-        hart_device_block_comms.Command_HART_RESET_OP_DATA(stuff.dserial, 1)
+        If hart_device_block_comms.Command_HART_RESET_OP_DATA(stuff.dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset operation data did not work due to communication error")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -193,7 +193,7 @@ myerror:
         ' reset command, so both see the new values.
         editor_to_config()
         'Save Cal data to history
-        hart_device_block_comms.Command_HART_RESET_CAL_DATE(stuff.dserial, 1)
+        If hart_device_block_comms.Command_HART_RESET_CAL_DATE(stuff.dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset calibration date did not work due to communication error")
         ' History is read again so the new calibration entry shows at once.
         ButtonReadHistory_Click(1, Nothing)
 
