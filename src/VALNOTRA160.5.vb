@@ -299,11 +299,12 @@ errhand:
         Me.Cursor = Cursors.Default
         Exit Sub
 ' Any error clears loading, restores the cursor and resumes at the statement after the one that
-' failed, with no message.
+' failed, after a message.
 errhand:
         loading = False
 
         Me.Cursor = Cursors.Default
+        MessageBox.Show("Save did not work: " & Err.Description)
         Resume Next
     End Sub
     Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
