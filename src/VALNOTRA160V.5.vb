@@ -754,7 +754,8 @@ err_:
         stuff.loading = False
         Me.Cursor = Cursors.Default
         ' Resume Next continues at the statement after the one that failed, so a failed
-        ' WriteAllBytes ends the method with no message.
+        ' WriteAllBytes ends the method after the message.
+        MessageBox.Show("Save did not work: " & Err.Description)
         Resume Next
 
     End Sub
