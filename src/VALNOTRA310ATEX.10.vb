@@ -197,6 +197,7 @@ skip:
         ' steps, including the file write, still run.
         stuff.loading = False
         Cursor = Cursors.Default
+        MessageBox.Show("Save did not work: " & Err.Description)
         Resume Next
     End Sub
 
