@@ -188,6 +188,7 @@ error1:
         Me.Cursor = Cursors.Default
         ' Resume Next continues with the statement after the one that failed, so an error does not
         ' end the save by itself. The later steps still run.
+        MessageBox.Show("Save did not work: " & Err.Description)
         Resume Next
     End Sub
 
