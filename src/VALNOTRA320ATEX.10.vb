@@ -471,6 +471,7 @@ myerror:
         ' then resumes after the failing statement.
         loading = False
         Me.Cursor = Cursors.Default
+        MessageBox.Show("Save did not work: " & Err.Description)
         Resume Next
 
     End Sub
