@@ -145,11 +145,11 @@ Partial Public Class VALNOTRA1615
             ProfileOutHi.Minimum = -1000000000
 
             ' Equal outputs are a zero span too. The step direction is decided by comparing the
-            ' pair with profile_in_min and profile_in_max.
-            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_min Then
+            ' pair with the output control limits.
+            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Minimum Then
                 ProfileOutLo.Value += 1
                 MessageBox.Show("Your span will be zero, please enter span > 0") '' new message on 29-10-13 ''*fix limit check in linear profile form
-            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_max Then
+            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Maximum Then
                 ProfileOutLo.Value -= 1
                 MessageBox.Show("Your span will be zero, please enter span > 0") '' new message on 29-10-13 ''*fix limit check in linear profile form
             ElseIf ProfileOutLo.Value = ProfileOutHi.Value Then
@@ -178,9 +178,8 @@ Partial Public Class VALNOTRA1615
 
             End If
 
-            ' This can only raise PVLow. With reversed outputs ProfileOutLo is the upper bound, so
-            ' PVLow moves to the top of its range.
-            If PVLow.Value < ProfileOutLo.Value Then PVLow.Value = ProfileOutLo.Value
+            ' This can only raise PVLow, to the smaller output value.
+            If PVLow.Value < PVLow.Minimum Then PVLow.Value = PVLow.Minimum
 
             Warning.Visible = True
 
@@ -212,10 +211,10 @@ Partial Public Class VALNOTRA1615
             ProfileOutHi.Minimum = -1000000000
             ProfileOutHi.Maximum = 1000000000
 
-            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_min Then
+            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Minimum Then
                 ProfileOutHi.Value += 1
                 MessageBox.Show("Your span will be zero, please enter span > 0") '' new message on 29-10-13 ''*fix limit check in linear profile form
-            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_max Then
+            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Maximum Then
                 ProfileOutHi.Value -= 1
                 MessageBox.Show("Your span will be zero, please enter span > 0") '' new message on 29-10-13 ''*fix limit check in linear profile form
             ElseIf ProfileOutHi.Value = ProfileOutLo.Value Then
