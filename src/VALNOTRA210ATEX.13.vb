@@ -116,13 +116,13 @@ Partial Public Class VALNOTRA210ATEX
             ProfileOutHi.Maximum = 1000000000
             ProfileOutHi.Minimum = -1000000000
 
-            ' The output span is checked against profile_in_min and profile_in_max here. Setting
+            ' The output span is checked against the output control limits here. Setting
             ' Value from inside this handler raises ValueChanged again, and the second pass finds
             ' the two ends different and stops.
-            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_min Then
+            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Minimum Then
                 ProfileOutLo.Value = ProfileOutLo.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_max Then
+            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Maximum Then
                 ProfileOutLo.Value = ProfileOutLo.Value - 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             ElseIf ProfileOutLo.Value = ProfileOutHi.Value Then
@@ -145,9 +145,9 @@ Partial Public Class VALNOTRA210ATEX
                 PVLow.Maximum = ProfileOutLo.Value
             End If
 
-            ' PVLow is kept from sitting below the new ProfileOutLo after the limits change.
-            If PVLow.Value < ProfileOutLo.Value Then
-                PVLow.Value = ProfileOutLo.Value
+            ' PVLow is kept from sitting below the smaller output value after the limits change.
+            If PVLow.Value < PVLow.Minimum Then
+                PVLow.Value = PVLow.Minimum
             End If
 
             Warning.Visible = True
@@ -176,13 +176,13 @@ Partial Public Class VALNOTRA210ATEX
             ProfileOutHi.Minimum = -1000000000
             ProfileOutHi.Maximum = 1000000000
 
-            ' The output span is checked against profile_in_min and profile_in_max here. Setting
+            ' The output span is checked against the output control limits here. Setting
             ' Value from inside this handler raises ValueChanged again, and the second pass finds
             ' the two ends different and stops.
-            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_min Then
+            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Minimum Then
                 ProfileOutHi.Value = ProfileOutHi.Value + 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_max Then
+            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Maximum Then
                 ProfileOutHi.Value = ProfileOutHi.Value - 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             ElseIf ProfileOutHi.Value = ProfileOutLo.Value Then
