@@ -137,12 +137,12 @@ Partial Public Class VALNOTRA310
         ProfileOutHi.Minimum = -1000000000
 
 
-        ' The zero-span guard here compares against the input range limits. In the general case Lo
+        ' The zero-span guard here compares against the output control limits. In the general case Lo
         ' moves down by 1.
-        If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_min Then
+        If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Minimum Then
             ProfileOutLo.Value = ProfileOutLo.Value + 1
             MessageBox.Show("Your span will be zero, please enter span > 0")
-        ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_max Then
+        ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Maximum Then
             ProfileOutLo.Value = ProfileOutLo.Value - 1
             MessageBox.Show("Your span will be zero, please enter span > 0")
         ElseIf ProfileOutLo.Value = ProfileOutHi.Value Then
@@ -164,9 +164,9 @@ Partial Public Class VALNOTRA310
             PVLow.Maximum = ProfileOutLo.Value
         End If
 
-        ' Keeps PVLow at or above ProfileOutLo after the limits change.
-        If PVLow.Value < ProfileOutLo.Value Then
-            PVLow.Value = ProfileOutLo.Value
+        ' Keeps PVLow at or above the smaller output value after the limits change.
+        If PVLow.Value < PVLow.Minimum Then
+            PVLow.Value = PVLow.Minimum
         End If
 
 
@@ -199,10 +199,10 @@ Partial Public Class VALNOTRA310
         ProfileOutHi.Maximum = 1000000000
 
 
-        If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_min Then
+        If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Minimum Then
             ProfileOutHi.Value = ProfileOutHi.Value + 1
             MessageBox.Show("Your span will be zero, please enter span > 0")
-        ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_max Then
+        ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Maximum Then
             ProfileOutHi.Value = ProfileOutHi.Value - 1
             MessageBox.Show("Your span will be zero, please enter span > 0")
         ElseIf ProfileOutHi.Value = ProfileOutLo.Value Then
