@@ -119,10 +119,10 @@ Partial Public Class VALNOTRA310ATEX
             ProfileOutHi.Minimum = -1000000000
 
             'ensure no zero span
-            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_min Then  ' at min of range ?
+            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Minimum Then  ' at min of range ?
                 ProfileOutLo.Value = ProfileOutLo.Value + 1 ' push away from min
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_max Then  ' at max of range ?
+            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Maximum Then  ' at max of range ?
                 ProfileOutLo.Value = ProfileOutLo.Value - 1 ' push away from max
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             ElseIf ProfileOutLo.Value = ProfileOutHi.Value Then
@@ -145,8 +145,8 @@ Partial Public Class VALNOTRA310ATEX
                 PVHigh.Maximum = ProfileOutLo.Value
                 PVLow.Maximum = ProfileOutLo.Value
             End If
-            ' Keeps PVLow from sitting below the new low output value after the limits change.
-            If PVLow.Value < ProfileOutLo.Value Then PVLow.Value = ProfileOutLo.Value
+            ' Keeps PVLow from sitting below the smaller output value after the limits change.
+            If PVLow.Value < PVLow.Minimum Then PVLow.Value = PVLow.Minimum
             Warning.Visible = True
         End If
     End Sub
@@ -171,10 +171,10 @@ Partial Public Class VALNOTRA310ATEX
 
             ' Same zero-span rule as the low output, but a tie away from the limits moves the high
             ' value up.
-            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_min Then  ' at min of range ?
+            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Minimum Then  ' at min of range ?
                 ProfileOutHi.Value = ProfileOutHi.Value + 1 ' push away from min
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_max Then  ' at max of range ?
+            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Maximum Then  ' at max of range ?
                 ProfileOutHi.Value = ProfileOutHi.Value - 1 ' push away from max
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             ElseIf ProfileOutHi.Value = ProfileOutLo.Value Then
