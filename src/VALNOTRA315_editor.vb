@@ -105,10 +105,10 @@ Partial Public Class VALNOTRA315
             ProfileOutLo.Minimum = -1000000000
             ProfileOutHi.Maximum = 1000000000
             ProfileOutHi.Minimum = -1000000000
-            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_min Then
+            If ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Minimum Then
                 ProfileOutLo.Value += 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = profile_in_max Then
+            ElseIf ProfileOutLo.Value = ProfileOutHi.Value And ProfileOutHi.Value = ProfileOutLo.Maximum Then
                 ProfileOutLo.Value -= 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             ElseIf ProfileOutLo.Value = ProfileOutHi.Value Then
@@ -128,9 +128,9 @@ Partial Public Class VALNOTRA315
                 PVHigh.Maximum = ProfileOutLo.Value
                 PVLow.Maximum = ProfileOutLo.Value
             End If
-            ' PVLow is raised to ProfileOutLo when it falls below it. It is never lowered here.
-            If PVLow.Value < ProfileOutLo.Value Then
-                PVLow.Value = ProfileOutLo.Value
+            ' PVLow is raised to the smaller output value when it falls below it. It is never lowered here.
+            If PVLow.Value < PVLow.Minimum Then
+                PVLow.Value = PVLow.Minimum
             End If
             Warning.Visible = True
         End If
@@ -155,10 +155,10 @@ Partial Public Class VALNOTRA315
             ProfileOutHi.Minimum = -1000000000
             ProfileOutHi.Maximum = 1000000000
 
-            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_min Then
+            If ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Minimum Then
                 ProfileOutHi.Value += 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
-            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = profile_in_max Then
+            ElseIf ProfileOutHi.Value = ProfileOutLo.Value And ProfileOutLo.Value = ProfileOutHi.Maximum Then
                 ProfileOutHi.Value -= 1
                 MessageBox.Show("Your span will be zero, please enter span > 0")
             ElseIf ProfileOutHi.Value = ProfileOutLo.Value Then
