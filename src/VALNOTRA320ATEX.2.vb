@@ -350,11 +350,11 @@ Partial Public Class VALNOTRA320ATEX
         hart_device_block_comms.loopCurrentTrim.m = 1
         hart_device_block_comms.loopCurrentTrim.n = 0
 
-        input_units(3) = "ohms"
-        input_units(3) = "%"
-        input_units(3) = "mV"
+        input_units(0) = "ohms"
+        input_units(1) = "%"
+        input_units(2) = "mV"
         input_units(3) = "Deg C"
-        input_units(3) = "Deg C"
+        input_units(4) = "Deg C"
 
 
 
@@ -364,8 +364,8 @@ Partial Public Class VALNOTRA320ATEX
         in_min(3) = -1020         '-1020 degs C
 
         in_max(0) = 10500          '10500 ohms
-        in_max(2) = 100.1
-        in_max(3) = 150          '150 Degs C
+        in_max(1) = 100.1
+        in_max(2) = 150          '150 Degs C
         in_max(3) = 1020            '1020 Degs C
 
         min_process(0) = 0           '0
