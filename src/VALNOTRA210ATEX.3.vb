@@ -61,7 +61,7 @@ Partial Public Class VALNOTRA210ATEX
 
         If MY_PROCESS_DATA.PROCESS_DATA(2) < PVHigh.Maximum And MY_PROCESS_DATA.PROCESS_DATA(2) > PVHigh.Minimum Then
 
-            PVHigh.Value = hart_float(11)
+            PVHigh.Value = MY_PROCESS_DATA.PROCESS_DATA(2)
 
         Else
 
@@ -988,7 +988,7 @@ WRITE_ERROR:
         in_min(2) = -100
         in_min(3) = -1010
         in_max(0) = 10500
-        in_max(2) = 100.1
+        in_max(1) = 100.1
         in_max(3) = 1010
         min_process(0) = 0
         min_process(1) = -0.1
