@@ -53,7 +53,7 @@ Partial Public Class VALNOTRA1636
         TX_CONFIG.config_output_int(0) = 0          ' FAULT ENABLE
         TX_CONFIG.config_output_int(1) = 0          ' FAULT DEGLITCH
         TX_CONFIG.config_output_int(2) = 1          ' MID LOOP ENABLE
-        TX_CONFIG.config_output_int(1) = 0          ' MID LOOP DEGLITCH
+        TX_CONFIG.config_output_int(3) = 0          ' MID LOOP DEGLITCH
 
         ' The defaults must be in the editor before the write handler runs, so these two calls
         ' stay in this order.
