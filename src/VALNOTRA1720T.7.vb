@@ -64,7 +64,7 @@ Partial Public Class VALNOTRA1720T
 exitHere:
         loading = False
         Me.Cursor = Cursors.Default
-        Resume Next
+        MessageBox.Show("Save did not work")
 
     End Sub
     Private Sub LoadCalFromHex_Click(sender As System.Object, e As System.EventArgs) Handles LoadCalFromHex.Click
@@ -370,7 +370,7 @@ exitHere:
             txtCalSample_1.Text = "0.500"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
-        val = CSng(txtCalSample_1.Text)
+        If IsNumeric(txtCalSample_1.Text) Then val = CSng(txtCalSample_1.Text) Else val = 0
         ' Channel 1 accepts 0.1 to 0.8 inclusive, while channel 2 accepts 0.2 to 0.8. An empty box
         ' is filled with the default and written straight away, not left for the user to edit.
         If val > 0.8 Or val < 0.1 Then
@@ -393,7 +393,7 @@ exitHere:
             txtCalSample_1.Text = "10.0"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
-        val = CSng(txtCalSample_1.Text)
+        If IsNumeric(txtCalSample_1.Text) Then val = CSng(txtCalSample_1.Text) Else val = 0
         ' The 10 mA step accepts 9.2 to 10.8 inclusive.
         If val > 10.8 Or val < 9.2 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -415,7 +415,7 @@ exitHere:
             txtCalSample_2.Text = "0.5"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
-        val = CSng(txtCalSample_2.Text)
+        If IsNumeric(txtCalSample_2.Text) Then val = CSng(txtCalSample_2.Text) Else val = 0
         ' The lower limit here is 0.2, not the 0.1 used for channel 1.
         If val > 0.8 Or val < 0.2 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -437,7 +437,7 @@ exitHere:
             txtCalSample_2.Text = "10.0"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
         End If
-        val = CSng(txtCalSample_2.Text)
+        If IsNumeric(txtCalSample_2.Text) Then val = CSng(txtCalSample_2.Text) Else val = 0
         If val > 10.8 Or val < 9.2 Then
             MessageBox.Show(" value out of range, Please re-enter")
             Exit Sub
