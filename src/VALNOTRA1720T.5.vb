@@ -56,13 +56,13 @@ Partial Public Class VALNOTRA1720T
     End Sub
 
     ''' <summary>
-    ''' Restarts the 1 s timer that clears USB_Busy and blinks the sync warning. It also clears
-    ''' USB_Busy at once, after the callers have set it.
+    ''' Restarts the 1 s timer that clears USB_Busy and blinks the sync warning. USB_Busy stays
+    ''' set, as the callers have set it, until a reply or that tick clears it.
     ''' </summary>
     Sub initiliseUsbTimeout()
         Timer1.Enabled = True
         Timer1.Interval = 1000
-        USB_Busy = False
+        USB_Busy = True
     End Sub
 
     Sub OnRead(ByVal pHandle As Integer)
@@ -451,6 +451,7 @@ err_Renamed:
     Private Sub UpDownOut2High_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpDownOut2High.ValueChanged
         If loading = True Then Exit Sub
         DATA_2.outAnaValue(5) = UpDownOut2High.Value
+        ToolStripWarning.Visible = True
     End Sub
 
     Private Sub RadButtOut1mA_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadButtOut1mA.CheckedChanged
@@ -609,9 +610,9 @@ err_Renamed:
     Private Sub ButtonScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonScreen.Click
         ' The counter is reset before start_scan so the first data row is numbered 0.
         EventCount = 0
-        start_scan()
         ToolStripButtonScan.ForeColor = Color.Black
         Timerscan.Enabled = True
+        start_scan()
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
