@@ -781,6 +781,7 @@ err:
     End Sub
 
     Public Sub OnUnplugged(ByVal pHandle As Integer)
+        If Not ((HIDDLLInterface.hidGetVendorID(pHandle) = VendorID) And (HIDDLLInterface.hidGetProductID(pHandle) = ProductID)) Then Exit Sub
         Dim dt As DateTime = DateTime.Now
         ' Read notification is switched off for the handle found by the fixed IDs 8263 and 2191.
         ' OnChanged switches it back on for the same IDs.
