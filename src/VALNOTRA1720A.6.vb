@@ -182,11 +182,10 @@ Partial Public Class VALNOTRA1720A
         Timer4.Enabled = True
         EventCount = 0
 
-        ' start_scan runs before Timerscan is enabled, so the first timed tick follows an initial
-        ' scan.
-        start_scan()
+        ' start_scan runs after Timerscan is enabled, so a failed first scan leaves it stopped.
         ToolStripButtonScan.ForeColor = Color.Black
         Timerscan.Enabled = True
+        start_scan()
         PanelMonitor.Visible = True
         ButtonHalt.Visible = True
         ButtonScreen.Visible = False
