@@ -217,6 +217,7 @@ Partial Public Class VALNOTRA1720A
 
                 cboProfileASource.SelectedIndex = DATA_1.outAnaInt(1)
                 CboCH1OutputSource.SelectedIndex = DATA_1.outAnaInt(2)
+                If DATA_1.outAnaValue(6) > ValueLoadComCH1.Maximum Then DATA_1.outAnaValue(6) = ValueLoadComCH1.Maximum
                 ValueLoadComCH1.Value = DATA_1.outAnaValue(6)
                 ' Setting Value above Maximum throws, so a high range saved in mA is cut down
                 ' before it is shown in volts. A stored 20.0 becomes 10.1, and DATA_1 keeps the
