@@ -10,7 +10,7 @@ Partial Public Class VALNOTRA1633
 
 #Region "start values on form"
     Function write_editor_into_TX_config() As Boolean
-        TX_CONFIG.tag_number = txtTagNumber1.Text  'set output tag
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)  'set output tag
         'filter
         If filter.Value = 0 Then
             ' The stored filter is four times the editor value, and 0 is stored as 1; for example
@@ -29,7 +29,7 @@ Partial Public Class VALNOTRA1633
 
         End If
 
-        TX_CONFIG.units = txtIn1ProcessUnits.Text
+        TX_CONFIG.units = CleanString(txtIn1ProcessUnits.Text)
 
 
         ' Trip action B overwrites this slot further down.
@@ -40,7 +40,7 @@ Partial Public Class VALNOTRA1633
         TX_CONFIG.config_output_floats(3) = 0
 
 
-        TX_CONFIG.units = txtIn1ProcessUnits.Text   'copy units into OP into table grid
+        TX_CONFIG.units = CleanString(txtIn1ProcessUnits.Text)   'copy units into OP into table grid
 
 
         ' In Fahrenheit mode the editor values are turned back to Celsius before storing. Points
