@@ -594,7 +594,7 @@ L0:
     ''' </summary>
     Function write_editor_into_TX_config() As Boolean
 
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         If RadButtIn1mA.Checked = True Then
             TX_CONFIG.config_input_byte(3) = 4 ' V&I signal
         Else
