@@ -383,7 +383,7 @@ ERROR_HANDLER:
 	''' </summary>
 	Public Function write_editor_into_TX_config() As Boolean
 
-		TX_CONFIG.tag_number = txtTagNumber1.Text
+		TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
 
 		' A filter setting of 0 is stored as 1. Any other value is stored multiplied by 16, so a
 		' filter of 2 is stored as 32. The editor reverses this when loading.
@@ -397,7 +397,7 @@ ERROR_HANDLER:
 		TX_CONFIG.config_input_byte(2) = Segments.Value
 
 
-		TX_CONFIG.units = txtIn1ProcessUnits.Text
+		TX_CONFIG.units = CleanString(txtIn1ProcessUnits.Text)
 		TX_CONFIG.config_output_int(1) = 0
 
 		' When deg_F is nonzero, the output range is converted from °F to °C before it is stored.
