@@ -548,7 +548,7 @@ L0:
 
         TX_CONFIG.title = input_units
 
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
 
         If RadButtIn1mA.Checked = True Then
             TX_CONFIG.config_input_byte(3) = 4
@@ -565,7 +565,7 @@ L0:
         TX_CONFIG.config_input_float(2) = -50.0
         TX_CONFIG.config_input_float(3) = 50.0
 
-        TX_CONFIG.units = txtIn1ProcessUnits.Text
+        TX_CONFIG.units = CleanString(txtIn1ProcessUnits.Text)
 
         TX_CONFIG.config_output_floats(0) = upDownProcessOutLow.Value
         TX_CONFIG.config_output_floats(1) = UpDownProcessOutHigh.Value
