@@ -157,7 +157,7 @@ err_:
 
         'this lot are txt box entries so can be written into the screen without issue as we dont have acces to the transmitter
 
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
 
         ' The filter is stored as value × 16, e.g. 3 becomes 48. Zero is stored as 1 and read back
         ' as 0.
