@@ -253,9 +253,9 @@ ErrorHandle:
         TX_CONFIG.config_output_floats(7) = TareOffset.Value
 
         'text variables
-        TX_CONFIG.units = ProcessUnits.Text
+        TX_CONFIG.units = CleanString(ProcessUnits.Text)
         TX_CONFIG.title = SensorModel.Text
-        TX_CONFIG.tag_number = txtTagNumber1.Text
+        TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
 
 
         ' min_process and max_process come from the last write_TX_config_to_editor. Calibration
@@ -590,8 +590,7 @@ skiput1:
     End Sub
     Private Sub txtTagNumber1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTagNumber1.TextChanged
         If loading = False Then
-            ' Only this path stores the cleaned text. write_editor_into_TX_config copies the Text
-            ' as it was typed.
+            ' write_editor_into_TX_config stores the text through CleanString too.
             TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
             Set_Update()
         End If
