@@ -485,6 +485,19 @@ Public Class HidModbusTests
         End Try
     End Sub
 
+    ''' <summary>VALNOTRA1720 Basic writes channel 2 as channel 1: trim offset 12 and the trip test off, read back from the device.</summary>
+    <Fact>
+    Public Sub VALNOTRA1720T_writes_channel_2_with_trim_12_and_the_trip_test_off()
+        OnHidScreen("VALNOTRA1720T", Sub(form)
+                                         Answered(form, "ButtonWrite")
+                                         stuff.DATA_2.outAnaInt(2) = 9
+                                         Click(form, "ButtonRead")
+                                         Assert.True(StartTests.Pump(Function() stuff.DATA_2.outAnaInt(2) <> 9))
+                                         Assert.Equal(0, CInt(stuff.DATA_2.outAnaInt(2)))
+                                         Assert.Equal(12.0, CDbl(stuff.DATA_2.outAnaValue(3)))
+                                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub VALNOTRA1700_help_names_where_the_manual_is()
         On1700(Sub(form)
