@@ -225,6 +225,7 @@ Public Class VALNOTRA1603I
             MsgBox("Wrong device connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
+            Exit Sub
         End If
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
@@ -659,19 +660,19 @@ DError:
         FS.WriteEndElement() '/HIGH_TRIM
 
         FS.WriteStartElement("TRIP_A_SETPOINT")
-        FS.WriteString(stuff.VALNOTRA16x0_CONFIG.setpoint_A)
+        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.setpoint_A)
         FS.WriteEndElement() '/TRIP_A_SETPOINT
 
         FS.WriteStartElement("TRIP_A_DEADBAND")
-        FS.WriteString(stuff.VALNOTRA16x0_CONFIG.hyst_A)
+        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.hyst_A)
         FS.WriteEndElement() '/TRIP_A_DEADBAND
 
         FS.WriteStartElement("TRIP_B_SETPOINT")
-        FS.WriteString(stuff.VALNOTRA16x0_CONFIG.setpoint_B)
+        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.setpoint_B)
         FS.WriteEndElement() '/TRIP_B_SETPOINT
 
         FS.WriteStartElement("TRIP_B_DEADBAND")
-        FS.WriteString(stuff.VALNOTRA16x0_CONFIG.hyst_B)
+        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.hyst_B)
         FS.WriteEndElement() '/TRIP_B_DEADBAND
 
         FS.WriteEndElement() '/CONFIG
@@ -802,6 +803,9 @@ DError:
         ftStatus = USB_LOOP.Command_PRESET_20mA_COUNT(stuff.dserial)
         If ftStatus <> stuff.FT_ERRORS.FT_OK Then
             MsgBox("Cal 20 mA  did not work due to communication error")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         Timer1.Enabled = True
@@ -832,6 +836,9 @@ DError:
 
         If ftStatus <> stuff.FT_ERRORS.FT_OK Then
             MsgBox("Cal 4mA  did not work due to communication error")
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         Timer1.Enabled = True
@@ -1035,6 +1042,7 @@ DError:
             MsgBox("device did not load correctly to mA input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
 
 
         End If
@@ -1092,6 +1100,7 @@ DError:
             MsgBox("device did not load correctly to mA input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
 
 
         End If
