@@ -236,6 +236,7 @@ Public Class VALNOTRA1603P
         ' reason.
         Timer1.Enabled = False
 
+        Dim previous_config As USB_FTDI.CONFIG_DATA = VALNOTRA16x0_CONFIG
         stat = USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG(dserial, VALNOTRA16x0_CONFIG)
         If Not stat = stuff.FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
@@ -253,8 +254,10 @@ Public Class VALNOTRA1603P
 
         Else
             MsgBox("Wrong device connected")
+            VALNOTRA16x0_CONFIG = previous_config
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         Timer1.Enabled = True
@@ -771,19 +774,19 @@ ERROR_HANDLER:
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_A_SETPOINT")
-        writer.WriteString(VALNOTRA16x0_CONFIG.setpoint_A)
+        writer.WriteValue(VALNOTRA16x0_CONFIG.setpoint_A)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_A_DEADBAND")
-        writer.WriteString(VALNOTRA16x0_CONFIG.hyst_A)
+        writer.WriteValue(VALNOTRA16x0_CONFIG.hyst_A)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_B_SETPOINT")
-        writer.WriteString(VALNOTRA16x0_CONFIG.setpoint_B)
+        writer.WriteValue(VALNOTRA16x0_CONFIG.setpoint_B)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_B_DEADBAND")
-        writer.WriteString(VALNOTRA16x0_CONFIG.hyst_B)
+        writer.WriteValue(VALNOTRA16x0_CONFIG.hyst_B)
         writer.WriteEndElement()
 
         ' Closes CONFIG and then the DataSet root.
