@@ -238,9 +238,8 @@ problem:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next returns to the statement after the one that failed, so the rest of the
-        ' method still runs. Each further failure shows the message again.
-        Resume Next
+        ' The method ends here, so no values are shown after a failed read.
+        Exit Sub
     End Sub
 
  
