@@ -258,9 +258,8 @@ errorhandler:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues with the statement after the one that failed, so the remaining
-        ' lines still run after the message.
-        Resume Next
+        ' The method ends here, so no values are shown after a failed read.
+        Exit Sub
 
     End Sub
 
@@ -297,7 +296,7 @@ errorhandler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -330,7 +329,7 @@ errorhandler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
