@@ -145,9 +145,8 @@ Partial Public Class VALNOTRA1605TC
             ' setting Value throws.
             loading = True
             ' An offset is a temperature difference, so only the scale applies and no 32 is
-            ' subtracted. For example, 3.6 °F gives 3.6 * 0.55555 = 1.99998 °C, which is close to
-            ' 2 °C because 0.55555 is slightly under 5/9.
-            SensorOffset.Value = (Me.SensorOffset_degF.Value * 0.55555)
+            ' subtracted. For example, 3.6 °F gives 3.6 * 5 / 9 = 2 °C.
+            SensorOffset.Value = (Me.SensorOffset_degF.Value * 5 / 9)
             loading = False
             Warning.Visible = True
         End If
@@ -157,13 +156,14 @@ Partial Public Class VALNOTRA1605TC
             loading = True
             SensorOffset_degF.Value = (Me.SensorOffset.Value * 1.8)
             loading = False
+            Warning.Visible = True
         End If
     End Sub
     Private Sub LowRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowRange_degF.ValueChanged
         If loading = False Then
             loading = True
-            ' For example, 212 °F gives (212 - 32) * 0.55555 = 99.999 °C, not exactly 100.
-            LowRange.Value = ((Me.LowRange_degF.Value - 32) * 0.55555)
+            ' For example, 212 °F gives (212 - 32) * 5 / 9 = 100 °C.
+            LowRange.Value = ((Me.LowRange_degF.Value - 32) * 5 / 9)
             loading = False
             Warning.Visible = True
         End If
@@ -171,7 +171,7 @@ Partial Public Class VALNOTRA1605TC
     Private Sub HighRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighRange_degF.ValueChanged
         If loading = False Then
             loading = True
-            HighRange.Value = ((Me.HighRange_degF.Value - 32) * 0.55555)
+            HighRange.Value = ((Me.HighRange_degF.Value - 32) * 5 / 9)
             loading = False
             Warning.Visible = True
         End If
@@ -306,7 +306,7 @@ Partial Public Class VALNOTRA1605TC
     Private Sub Presetsensor_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Presetsensor_F.ValueChanged
         If loading = False Then
             loading = True
-            PresetSensor.Value = ((Me.Presetsensor_F.Value - 32) * 0.55555)
+            PresetSensor.Value = ((Me.Presetsensor_F.Value - 32) * 5 / 9)
             loading = False
             Warning.Visible = True
         End If
