@@ -128,9 +128,9 @@ Partial Public Class VALNOTRA1605_TH
 
             ' The loading flag stops the °C and °F controls from re-triggering each other: setting
             ' one Value raises the other's ValueChanged, which returns at once while loading is
-            ' True. 0.55555 stands in for 5/9, so 212 °F gives (212 - 32) * 0.55555 = 99.999 °C.
+            ' True. 212 °F gives (212 - 32) * 5 / 9 = 100 °C.
             loading = True
-            SensorOffset.Value = SensorOffset_degF.Value * 0.55555
+            SensorOffset.Value = SensorOffset_degF.Value * 5 / 9
             loading = False
             Warning.Visible = True
         End If
@@ -146,6 +146,7 @@ Partial Public Class VALNOTRA1605_TH
             SensorOffset_degF.Value = SensorOffset.Value * 1.8
 
             loading = False
+            Warning.Visible = True
         End If
     End Sub
 
@@ -154,7 +155,7 @@ Partial Public Class VALNOTRA1605_TH
         If loading = False Then
 
             loading = True
-            LowRange.Value = (LowRange_degF.Value - 32) * 0.55555
+            LowRange.Value = (LowRange_degF.Value - 32) * 5 / 9
             loading = False
 
             Warning.Visible = True
@@ -165,7 +166,7 @@ Partial Public Class VALNOTRA1605_TH
         If loading = False Then
 
             loading = True
-            HighRange.Value = (HighRange_degF.Value - 32) * 0.55555
+            HighRange.Value = (HighRange_degF.Value - 32) * 5 / 9
             loading = False
             Warning.Visible = True
         End If
@@ -211,7 +212,7 @@ Partial Public Class VALNOTRA1605_TH
 
             loading = True
 
-            PresetSensor.Value = (Presetsensor_F.Value - 32) * 0.55555
+            PresetSensor.Value = (Presetsensor_F.Value - 32) * 5 / 9
             loading = False
             Warning.Visible = True
         End If
