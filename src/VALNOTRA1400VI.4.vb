@@ -136,9 +136,6 @@ end_file:
 
 
     Private Sub Panel2_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
-        ' Every repaint of Panel2 makes Warning visible again, so hiding it elsewhere lasts only
-        ' until the next paint.
-        Warning.Visible = True
     End Sub
 
     Private Sub ButtonScreen_Click(sender As System.Object, e As System.EventArgs) Handles ButtonScreen.Click
