@@ -32,8 +32,7 @@ Partial Public Class VALNOTRA1605P
         Dim s_error As FT_ERRORS
         s_error = Command_READ_ECODIN_PROCESS(dserial, MY_ECODIN_PROCESS_DATA, 1)
 
-        ' On a failed read the labels keep their old text, and no_read logs whatever Data_1 to
-        ' Data_4 still hold from the last good reading.
+        ' On a failed read the labels keep their old text and no row is logged.
         If s_error <> FT_ERRORS.FT_OK Then GoTo no_read
 
         ' PROCESS_DATA holds ADC counts at 0, ohms at 1, °C at 2, percent output at 3, output mA
@@ -62,12 +61,11 @@ Partial Public Class VALNOTRA1605P
         Data_7 = ""
         Data_8 = ""
 
-no_read:
-
         Logger.log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605P_MODEL, Supplier_Name)
 
-        ' EventCount goes up on every logged row, including rows from failed reads.
+        ' EventCount goes up on every logged row.
         EventCount = EventCount + 1
+no_read:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         ' Scanning stays enabled only on this path; the error path below disables it.
@@ -78,6 +76,7 @@ no_read2:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Timerscan.Enabled = False
+        MessageBox.Show("Scan stopped: " & Err.Description)
 
     End Sub
 
