@@ -437,6 +437,8 @@ Partial Public Class VALNOTRA1605TC
 
         Exit Sub
 fin:
+        On Error Resume Next
+        If writer IsNot Nothing Then writer.Close()
         MessageBox.Show("Save did not work")
 
     End Sub
