@@ -378,6 +378,8 @@ l0:
       writer.Close()
       Exit Sub
 l0:
+      On Error Resume Next
+      If writer IsNot Nothing Then writer.Close()
       MessageBox.Show("Save did not work")
       Exit Sub
    End Sub
