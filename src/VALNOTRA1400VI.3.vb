@@ -485,6 +485,8 @@ Scan_Error:
         Exit Sub
 
 error_save:
+        On Error Resume Next
+        If writer IsNot Nothing Then writer.Close()
         MessageBox.Show("Save did not work")
 
     End Sub
