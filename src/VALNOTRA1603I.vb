@@ -350,9 +350,9 @@ DError:
         ' Minimum/Maximum raises an error.
         InputSetup()
         ' Formatting rounds before the value goes back to Decimal. For example, high_range 12.345
-        ' shows as 12.3, and low_range 4.006 shows as 4.01.
+        ' shows as 12.35, and low_range 4.006 shows as 4.01.
         LowRange.Value = Format(stuff.VALNOTRA16x0_CONFIG.low_range, "###0.00")
-        HighRange.Value = Format(stuff.VALNOTRA16x0_CONFIG.high_range, "###0.0")
+        HighRange.Value = Format(stuff.VALNOTRA16x0_CONFIG.high_range, "###0.00")
 
         ' Index 0 is "DOWN SCALE" and 1 is "UP SCALE", so up_scale must be 0 or 1.
         ErrorSignal.SelectedIndex = stuff.VALNOTRA16x0_CONFIG.up_scale
