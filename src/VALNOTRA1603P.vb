@@ -403,9 +403,9 @@ ERROR_HANDLER:
         ' units, and a Value outside them raises an exception that lands in ERROR_HANDLER. It also
         ' resets both ranges to 0 and 100, so if the order is swapped the stored values are lost.
         LowRange.Value = Format(VALNOTRA16x0_CONFIG.low_range, "###0.00")
-        ' This uses one decimal where LowRange uses two, so a stored 99.96 is shown as 100.0.
+        ' Both ranges use two decimals, as the controls show.
         ' Format yields a string in the current culture, which is then converted back to Decimal.
-        HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.0")
+        HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.00")
 
         ' Index 0 is "DOWN SCALE" and 1 is "UP SCALE", so up_scale must be 0 or 1 or an exception
         ' follows.
