@@ -354,10 +354,10 @@ err:
         ' later, it would overwrite them with the full span of the type.
         InputSetup()
         cboUserTrim.SelectedIndex = VALNOTRA16x0_CONFIG.action_B
-        ' The stored values are rounded to text and converted back: LowRange keeps two decimals
-        ' and HighRange one. For example, -12.345 loads as -12.35 and 1200.47 as 1200.5.
+        ' The stored values are rounded to text and converted back with two decimals. For
+        ' example, -12.345 loads as -12.35 and 1200.47 as 1200.47.
         LowRange.Value = Format(VALNOTRA16x0_CONFIG.low_range, "###0.00")
-        HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.0")
+        HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.00")
         cboUserTrim.SelectedIndex = VALNOTRA16x0_CONFIG.spare
         ErrorSignal.SelectedIndex = VALNOTRA16x0_CONFIG.up_scale
         Return False
