@@ -201,7 +201,7 @@ error_handler:
         ' value outside them raises ArgumentOutOfRangeException and jumps to the handler, leaving
         ' the rest of the editor unfilled.
         LowRange.Value = Format(VALNOTRA16x0_CONFIG.low_range, "###0.00")
-        HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.0")
+        HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.00")
         cboUserTrim.SelectedIndex = VALNOTRA16x0_CONFIG.spare
         ErrorSignal.SelectedIndex = VALNOTRA16x0_CONFIG.up_scale   'error signal
         OutputRange.SelectedIndex = VALNOTRA16x0_CONFIG.vout_range
