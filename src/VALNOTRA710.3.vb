@@ -148,7 +148,7 @@ error_handler_read:
         ' The stored range must lie within the limits that InputSetup just set. A value outside
         ' them makes the Value setter throw, and the handler below then closes the port.
         LowRange.Value = Format(VALNOTRA16x0_CONFIG.low_range, "###0.00")
-        HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.0")
+        HighRange.Value = Format(VALNOTRA16x0_CONFIG.high_range, "###0.00")
 
         cboUserTrim.SelectedIndex = VALNOTRA16x0_CONFIG.spare
         ErrorSignal.SelectedIndex = VALNOTRA16x0_CONFIG.up_scale
