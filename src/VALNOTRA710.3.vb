@@ -715,19 +715,19 @@ timer_scan_error:
 
 
         writer.WriteStartElement("TRIP_A_SETPOINT")
-        writer.WriteString(VALNOTRA16x0_CONFIG.setpoint_A)
+        writer.WriteValue(VALNOTRA16x0_CONFIG.setpoint_A)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_A_DEADBAND")
-        writer.WriteString(VALNOTRA16x0_CONFIG.hyst_A)
+        writer.WriteValue(VALNOTRA16x0_CONFIG.hyst_A)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_B_SETPOINT")
-        writer.WriteString(VALNOTRA16x0_CONFIG.setpoint_B)
+        writer.WriteValue(VALNOTRA16x0_CONFIG.setpoint_B)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TRIP_B_DEADBAND")
-        writer.WriteString(VALNOTRA16x0_CONFIG.hyst_B)
+        writer.WriteValue(VALNOTRA16x0_CONFIG.hyst_B)
         writer.WriteEndElement()
 
         writer.WriteEndElement()
