@@ -860,7 +860,10 @@ err_:
 
         ' An empty box has already been replaced with the default, because VB compares Nothing
         ' equal to an empty string. Accepted readings run from 0 to 1 inclusive.
-        Value_0V = CType(txtCalSample.Text, Single)
+        If Not Single.TryParse(txtCalSample.Text, Value_0V) Then
+            MessageBox.Show(" invalid value, Please re-enter")
+            Exit Sub
+        End If
 
         If Value_0V > 1 Or Value_0V < 0 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -895,7 +898,10 @@ err_:
 
         ' Accepted readings for this point run from 9 to 10.5 inclusive. Anything outside that
         ' range is refused before the device is touched.
-        Value_10V = CType(txtCalSample.Text, Single)
+        If Not Single.TryParse(txtCalSample.Text, Value_10V) Then
+            MessageBox.Show(" invalid value, Please re-enter")
+            Exit Sub
+        End If
 
         If Value_10V < 9 Or Value_10V > 10.5 Then
             MessageBox.Show(" value out of range, Please re-enter")
