@@ -1,6 +1,7 @@
 Partial Public Class VALNOTRA1605_TH
     Inherits System.Windows.Forms.Form
 
+    Private lastReadOk As Boolean
 
     ''' <summary>
     ''' Alternates the scan button image on each tick to make it blink.
@@ -239,8 +240,10 @@ Partial Public Class VALNOTRA1605_TH
 
 
         Dim status As FT_ERRORS
+        lastReadOk = False
         status = Command_READ_ECODIN_PROCESS(dserial, MY_ECODIN_PROCESS_DATA, 1)
         If status = FT_ERRORS.FT_OK Then
+            lastReadOk = True
 
             ' PROCESS_DATA layout used here: 0 ADC counts, 1 ohms, 2 °C, 3 percent, 4 mA, 6
             ' trimmed mA. Index 5 is not shown.
@@ -285,11 +288,14 @@ Partial Public Class VALNOTRA1605_TH
     End Sub
 
     Private Sub cmdCal4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal4mA.Click
-        ' Takes the live °C reading as the 4 mA point. If the read fails, the previous contents of
-        ' MY_ECODIN_PROCESS_DATA are used. The reading must lie within LowRange's
-        ' Minimum..Maximum.
+        ' Takes the live °C reading as the 4 mA point, only if the read succeeded. The reading
+        ' must lie within LowRange's Minimum..Maximum.
         ReadLiveData_Click(1, Nothing)
-        LowRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        If lastReadOk Then
+            LowRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        Else
+            MessageBox.Show("The device could not be read, so the range was not changed.")
+        End If
 
     End Sub
 
@@ -297,7 +303,11 @@ Partial Public Class VALNOTRA1605_TH
     Private Sub cmdCal20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCal20mA.Click
         ' Same as the 4 mA capture, but the live °C reading becomes the 20 mA point.
         ReadLiveData_Click(1, Nothing)
-        HighRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        If lastReadOk Then
+            HighRange.Value = MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2)
+        Else
+            MessageBox.Show("The device could not be read, so the range was not changed.")
+        End If
 
     End Sub
 
