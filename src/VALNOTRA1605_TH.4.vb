@@ -766,8 +766,10 @@ L1:
     ''' </summary>
     Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
         Call ReadLiveData_Click(1, Nothing)
-        Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605TH_MODEL, Supplier_Name)
-        EventCount = EventCount + 1
+        If lastReadOk Then
+            Logger.log(CStr(EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, VALNOTRA1605TH_MODEL, Supplier_Name)
+            EventCount = EventCount + 1
+        End If
     End Sub
 
     ''' <summary>
