@@ -227,7 +227,7 @@ Partial Public Class VALNOTRA160
         ' read timer and counter
         Timer1.Enabled = True
         Timer1.Interval = 1000
-        USB_Busy = False
+        USB_Busy = True
     End Sub
     ''' <summary>
     ''' Builds the configuration reply from successive HID reports. Each report adds bytes 2 to 63,
