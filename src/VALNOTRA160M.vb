@@ -345,7 +345,7 @@ Public Class VALNOTRA160M
     Public Sub initiliseUsbTimeout()
         Timer1.Enabled = True
         Timer1.Interval = 1000
-        USB_Busy = False
+        USB_Busy = True
     End Sub
 
     Public Sub OnRead(ByVal pHandle As Integer)
