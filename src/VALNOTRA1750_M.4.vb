@@ -401,7 +401,7 @@ Partial Public Class VALNOTRA1750_M
     Public Sub initiliseUsbTimeout()
         Timer1.Enabled = True
         Timer1.Interval = 1000
-        USB_Busy = False
+        USB_Busy = True
     End Sub
     'USB MESSAGE HAS BEEN RECEIVED
     Public Sub OnRead(ByVal pHandle As Integer)
