@@ -479,4 +479,35 @@ Partial Public Class DinTests
         OnDin(menu, screen, device, Sub(f) Assert.Equal(device, stuff.dserial))
     End Sub
 
+    ''' <summary>A high range with two decimals written to the unit is read back with both decimals.</summary>
+    <Theory>
+    <InlineData("VALNOTRA1603I", "VALNOTRA1603I", "USBCON:33")>
+    <InlineData("VALNOTRA1603P", "VALNOTRA1603P", "USBCON:13")>
+    <InlineData("VALNOTRA1603TC", "VALNOTRA1603TC", "USBCON:23")>
+    Public Sub High_range_keeps_its_two_decimals_through_a_read(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  Dim box = Member(Of NumericUpDown)(f, "HighRange")
+                  Dim wanted As Decimal = Math.Round((box.Minimum + box.Maximum) / 2) + 0.25D
+                  box.Value = wanted
+                  Member(Of ToolStripButton)(f, "ToolStripButtonWrite").PerformClick()
+                  box.Value = box.Minimum
+                  Member(Of ToolStripButton)(f, "ToolStripButtonRead").PerformClick()
+                  Assert.Equal(wanted, box.Value)
+              End Sub)
+    End Sub
+
+    ''' <summary>A high range entered in °F is the exact °C value: 122 °F is 50 °C.</summary>
+    <Theory>
+    <InlineData("VALNOTRA1605P", "VALNOTRA1605P", "VALNOTRA1605P")>
+    <InlineData("VALNOTRA1605TC", "VALNOTRA1605TC", "VALNOTRA1605TC")>
+    <InlineData("VALNOTRA1605TH", "VALNOTRA1605_TH", "VALNOTRA1605TH")>
+    Public Sub High_range_entered_in_Fahrenheit_is_the_exact_Celsius_value(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        OnDin(menu, screen, device,
+              Sub(f)
+                  Member(Of NumericUpDown)(f, "HighRange_degF").Value = 122
+                  Assert.Equal(50D, Member(Of NumericUpDown)(f, "HighRange").Value)
+              End Sub)
+    End Sub
+
 End Class
