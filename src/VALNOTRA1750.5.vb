@@ -134,14 +134,13 @@ Partial Public Class VALNOTRA1750
     End Sub
     Private Sub ButtonCal2mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal0_5mA_1.Click
         Dim inputcodeavalue As Single
-        ' An empty box gets the default, which is then checked and written without asking again.
+        ' An empty box gets the default, which is written only when the button is clicked again.
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "0.500"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
-        ' CSng raises an exception on text that is not a number; nothing in this handler catches
-        ' it.
-        inputcodeavalue = CSng(txtCalSample_1.Text)
+        If IsNumeric(txtCalSample_1.Text) Then inputcodeavalue = CSng(txtCalSample_1.Text) Else inputcodeavalue = 0
         ' Accepts 0.1 to 0.8 inclusive; the value is written as calibration point 0 for channel 1.
         If inputcodeavalue > 0.8 Or inputcodeavalue < 0.1 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -165,8 +164,9 @@ Partial Public Class VALNOTRA1750
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "20.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
-        inputcodeavalue = CSng(txtCalSample_1.Text)
+        If IsNumeric(txtCalSample_1.Text) Then inputcodeavalue = CSng(txtCalSample_1.Text) Else inputcodeavalue = 0
         If inputcodeavalue > 20.5 Or inputcodeavalue < 19.5 Then
             MessageBox.Show(" value out of range, Please re-enter")
         Else
@@ -189,8 +189,9 @@ Partial Public Class VALNOTRA1750
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "10.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
-        inputcodeavalue = CSng(txtCalSample_1.Text)
+        If IsNumeric(txtCalSample_1.Text) Then inputcodeavalue = CSng(txtCalSample_1.Text) Else inputcodeavalue = 0
         If inputcodeavalue > 10.3 Or inputcodeavalue < 9.7 Then
             MessageBox.Show(" value out of range, Please re-enter")
         Else
@@ -211,8 +212,9 @@ Partial Public Class VALNOTRA1750
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "0.5"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
-        inputcodeavalue = CSng(txtCalSample_2.Text)
+        If IsNumeric(txtCalSample_2.Text) Then inputcodeavalue = CSng(txtCalSample_2.Text) Else inputcodeavalue = 0
         ' Channel 2 accepts 0.2 to 0.8 here, a narrower band than channel 1.
         If inputcodeavalue > 0.8 Or inputcodeavalue < 0.2 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -234,8 +236,9 @@ Partial Public Class VALNOTRA1750
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "20.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
-        inputcodeavalue = CSng(txtCalSample_2.Text)
+        If IsNumeric(txtCalSample_2.Text) Then inputcodeavalue = CSng(txtCalSample_2.Text) Else inputcodeavalue = 0
         ' Channel 2 accepts 19.4 to 20.3, not the 19.5 to 20.5 used on channel 1.
         If inputcodeavalue > 20.3 Or inputcodeavalue < 19.4 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -257,8 +260,9 @@ Partial Public Class VALNOTRA1750
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "10.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
-        inputcodeavalue = CSng(txtCalSample_2.Text)
+        If IsNumeric(txtCalSample_2.Text) Then inputcodeavalue = CSng(txtCalSample_2.Text) Else inputcodeavalue = 0
         If inputcodeavalue > 10.3 Or inputcodeavalue < 9.7 Then
             MessageBox.Show(" value out of range, Please re-enter")
         Else
@@ -415,8 +419,9 @@ err1:
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "10.0"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
-        inputcodeavalue = CSng(txtCalSample_1.Text)
+        If IsNumeric(txtCalSample_1.Text) Then inputcodeavalue = CSng(txtCalSample_1.Text) Else inputcodeavalue = 0
         If inputcodeavalue > 10.8 Or inputcodeavalue < 9.2 Then
             MessageBox.Show(" value out of range, Please re-enter")
         Else
@@ -438,8 +443,9 @@ err1:
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "10.0"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
-        inputcodeavalue = CSng(txtCalSample_2.Text)
+        If IsNumeric(txtCalSample_2.Text) Then inputcodeavalue = CSng(txtCalSample_2.Text) Else inputcodeavalue = 0
         If inputcodeavalue > 10.8 Or inputcodeavalue < 9.2 Then
             MessageBox.Show(" value out of range, Please re-enter")
         Else
@@ -488,6 +494,7 @@ err1:
 error1:
         loading = False
         Me.Cursor = Cursors.Default
+        MessageBox.Show("File save did not work")
         ' Resume Next continues with the statement after the one that failed, with loading cleared
         ' and the default cursor back.
         Resume Next
