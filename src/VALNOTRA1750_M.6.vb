@@ -4,9 +4,12 @@ Partial Public Class VALNOTRA1750_M
 
 
     Private Sub USB_Timeout()                       '   If we havn't got the data after many tries something is wrong
-        Dim timeoutCount As Integer = 0
+        Static timeoutCount As Integer = 0
         timeoutCount += 1
-        If timeoutCount > 100000 Then USB_Busy = False
+        If timeoutCount > 100000 Then
+            USB_Busy = False
+            timeoutCount = 0
+        End If
     End Sub
 
     ''' <summary>
@@ -349,12 +352,14 @@ Partial Public Class VALNOTRA1750_M
     End Sub
 
     Private Sub DampingFall1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DampingFall1.ValueChanged
-        ' Read the whole editor into DATA_1 first, so other unsaved edits survive the refresh
-        ' after this one value is changed.
-        EditorToConfig(1)
-        DATA_1.outAnaInt(5) = CType(DampingFall1.Value, Integer)
-        ConfigToEditor(1) '   only need to get this information
-        ToolStripWarning.Visible = True
+        If Not loading Then
+            ' Read the whole editor into DATA_1 first, so other unsaved edits survive the refresh
+            ' after this one value is changed.
+            EditorToConfig(1)
+            DATA_1.outAnaInt(5) = CType(DampingFall1.Value, Integer)
+            ConfigToEditor(1) '   only need to get this information
+            ToolStripWarning.Visible = True
+        End If
     End Sub
 
     Private Sub DampingFall2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DampingFall2.ValueChanged
