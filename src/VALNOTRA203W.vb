@@ -202,7 +202,7 @@ timer_restart:
         If Command_READ_CONFIG(dserial, TX_CONFIG, 1) <> FT_ERRORS.FT_OK Then
             On Error GoTo read_error
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            read_device_into_TX_CONFIG = False
+            read_device_into_TX_CONFIG = True
             Close_Port()
             Exit Function
         Else
