@@ -275,8 +275,7 @@ Partial Public Class VALNOTRA1600B
 
         On Error GoTo errorhandler
         clear_process_data()
-        ' Only a runtime error in the read returns True. A non-OK status shows its own message and
-        ' returns False, so the editor is still loaded from TX_CONFIG.
+        ' A runtime error or a non-OK status in the read returns True, and the editor is not loaded.
         If read_device_into_TX_CONFIG() = True Then
 
         Else
@@ -433,9 +432,8 @@ L0:     Timer1.Enabled = True
             Case Else
                 On Error GoTo L0
                 MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-                read_device_into_TX_CONFIG = False
-                ' The port is closed on a failed read. The False result means the caller does not
-                ' report a second error.
+                read_device_into_TX_CONFIG = True
+                ' The port is closed on a failed read.
                 Call USB_FTDI.Close_Port()
                 Exit Function
 
