@@ -123,6 +123,7 @@ Partial Public Class VALNOTRA206CW
             If TX_CONFIG.config_input_byte(0) = 0 Then
 
                 result = write_TX_config_to_editor()
+                If result = True Then GoTo err_trap
 
                 Warning.Visible = False
 
