@@ -1243,7 +1243,7 @@ errorhandler1:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
@@ -1291,7 +1291,7 @@ errorhandler1:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     ''' <summary>
