@@ -276,7 +276,7 @@ Partial Public Class VALNOTRA206TC
                 range = "(-200 to 400)"
             Else
                 units = "°F"
-                range = "(-382 to 752)"
+                range = "(-328 to 752)"
             End If
 
 
