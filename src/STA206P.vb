@@ -1107,7 +1107,7 @@ L0:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub ButtonCal19_5mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCal19_5mA_1.Click
 
@@ -1155,7 +1155,7 @@ L0:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
     ''' <summary>
     ''' Drives the output to its fixed 4 mA count and reveals the matching CAL button for the meter
