@@ -506,7 +506,7 @@ errorLabel2:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -563,7 +563,7 @@ errorLabel3:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
 
     End Sub
