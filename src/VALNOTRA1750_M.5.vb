@@ -472,6 +472,7 @@ err:
     Private Sub UpDownOut2High_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpDownOut2High.ValueChanged
         If loading = True Then Exit Sub
         DATA_2.outAnaValue(5) = UpDownOut2High.Value
+        ToolStripWarning.Visible = True
     End Sub
 
     Private Sub UpDownOut2Error_GotFocus(sender As System.Object, e As System.EventArgs)
