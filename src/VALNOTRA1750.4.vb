@@ -168,10 +168,11 @@ Partial Public Class VALNOTRA1750
     End Sub
 
     Private Sub USB_Timeout()
-        Dim TimeOut As Integer = 0
+        Static TimeOut As Integer = 0
         TimeOut += 1
         If TimeOut > 100000 Then
             USB_Busy = False
+            TimeOut = 0
         End If
     End Sub
 
