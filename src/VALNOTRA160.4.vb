@@ -604,11 +604,12 @@ LogError:
 
         ' function to use a counter to clear a busy flag
         ' this routine can be called when ever required
-        Dim USBcount As Integer = 0
+        Static USBcount As Integer = 0
 
         USBcount += 1
         If USBcount > 100000 Then
             USB_Busy = False
+            USBcount = 0
 
         End If
 
