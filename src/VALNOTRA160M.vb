@@ -620,11 +620,12 @@ wrong:
         ToolStripWarning.Visible = True
     End Sub
     Private Sub USB_Timeout()
-        Dim Long_count As Integer = 0
+        Static Long_count As Integer = 0
 
         Long_count += 1
         If Long_count > 100000 Then
             USB_Busy = False
+            Long_count = 0
         End If
 
     End Sub
