@@ -236,10 +236,13 @@ err_:
 
 
     Private Sub USB_Timeout()
-        Dim USB_Timeout_Counter As Integer = 0
+        Static USB_Timeout_Counter As Integer = 0
 
         USB_Timeout_Counter += 1
-        If USB_Timeout_Counter > 100000 Then USB_Busy = False
+        If USB_Timeout_Counter > 100000 Then
+            USB_Busy = False
+            USB_Timeout_Counter = 0
+        End If
 
     End Sub
 
