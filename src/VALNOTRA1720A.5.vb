@@ -460,11 +460,12 @@ scan_error:
 
     Private Sub USB_Timeout()
 
-        Dim count As Integer
+        Static count As Integer
         count = count + 1
 
         If count > 100000 Then
             USB_Busy = False
+            count = 0
         End If
 
     End Sub
