@@ -600,10 +600,11 @@ err_Renamed:
     End Sub
 
     Private Sub USB_Timeout()
-        Dim NoComsCount As Int32 = 0
+        Static NoComsCount As Int32 = 0
         NoComsCount = NoComsCount + 1
         If NoComsCount > 100000 Then
             USB_Busy = False
+            NoComsCount = 0
         End If
     End Sub
 
