@@ -909,7 +909,7 @@ LogError:
 
     ''' <summary>
     ''' Accepts 3.8 to 4.2 mA, which is 0.2 either side of 4 mA. An empty box is filled with 4.000
-    ''' and that value is used. On success the button hides, so each point is stored once per
+    ''' for the next click. On success the button hides, so each point is stored once per
     ''' preset, and the box is cleared for the next channel.
     ''' </summary>
     Private Sub CalCH1_4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalCH1_4mA.Click
@@ -918,6 +918,7 @@ LogError:
         If txtCalSample.Text = Nothing Then
             txtCalSample.Text = "4.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
 
         End If
         If IsNumeric(txtCalSample.Text) Then sample_save = CSng(txtCalSample.Text) Else sample_save = 0
@@ -949,6 +950,7 @@ LogError:
         If txtCalSample.Text = Nothing Then
             txtCalSample.Text = "4.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
 
         End If
         If IsNumeric(txtCalSample.Text) Then sample_save = CSng(txtCalSample.Text) Else sample_save = 0
@@ -979,6 +981,7 @@ LogError:
         If txtCalSample.Text = Nothing Then
             txtCalSample.Text = "20.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
 
 
         End If
