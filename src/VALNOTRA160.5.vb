@@ -18,6 +18,7 @@ Partial Public Class VALNOTRA160
         If txtCalSample.Text = Nothing Then
             txtCalSample.Text = "20.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         If IsNumeric(txtCalSample.Text) Then sngTemp = txtCalSample.Text Else sngTemp = 0
         ' Accepted range is 19.7 to 20.3 mA inclusive, so the end values pass here but fail the
