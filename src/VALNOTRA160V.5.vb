@@ -859,14 +859,12 @@ err_:
         If txtCalSample.Text = Nothing Then
             txtCalSample.Text = "0.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
 
         ' An empty box has already been replaced with the default, because VB compares Nothing
         ' equal to an empty string. Accepted readings run from 0 to 1 inclusive.
-        If Not Single.TryParse(txtCalSample.Text, Value_0V) Then
-            MessageBox.Show(" invalid value, Please re-enter")
-            Exit Sub
-        End If
+        If IsNumeric(txtCalSample.Text) Then Value_0V = CType(txtCalSample.Text, Single) Else Value_0V = 0
 
         If Value_0V > 1 Or Value_0V < 0 Then
             MessageBox.Show(" value out of range, Please re-enter")
@@ -897,14 +895,12 @@ err_:
         If txtCalSample.Text = Nothing Then
             txtCalSample.Text = "10.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
 
         ' Accepted readings for this point run from 9 to 10.5 inclusive. Anything outside that
         ' range is refused before the device is touched.
-        If Not Single.TryParse(txtCalSample.Text, Value_10V) Then
-            MessageBox.Show(" invalid value, Please re-enter")
-            Exit Sub
-        End If
+        If IsNumeric(txtCalSample.Text) Then Value_10V = CType(txtCalSample.Text, Single) Else Value_10V = 0
 
         If Value_10V < 9 Or Value_10V > 10.5 Then
             MessageBox.Show(" value out of range, Please re-enter")
