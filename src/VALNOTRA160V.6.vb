@@ -5,11 +5,12 @@ Partial Public Class VALNOTRA160V
 
         Dim lValue As Single
 
-        ' Nothing equals an empty string here, so an empty box gets the default, which passes the
-        ' range check and is written without further input.
+        ' Nothing equals an empty string here, so an empty box gets the default, which is written
+        ' only when the button is clicked again.
         If txtCalSample.Text = Nothing Then
             txtCalSample.Text = "0.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
 
         ' Conversion to Single; non-numeric text is rejected before the range check.
@@ -45,6 +46,7 @@ Partial Public Class VALNOTRA160V
         If txtCalSample.Text = Nothing Then
             txtCalSample.Text = "10.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
 
         If Not Single.TryParse(txtCalSample.Text, lValue) Then
