@@ -454,11 +454,12 @@ Partial Public Class VALNOTRA1720T
     End Sub
     Private Sub ButtonCal20mA_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal20mA_1.Click
         Dim inputdata As Single
-        ' An empty box gets the nominal 20.000 and a message, then the code carries on, so an
-        ' empty box still writes 20.000 to the device.
+        ' An empty box gets the nominal 20.000 and a message; it is written only when the button is
+        ' clicked again.
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "20.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         ' This converts the text to Single with the current culture. Text that is not a number
         ' is refused here, before any range check or USB write.
@@ -489,6 +490,7 @@ Partial Public Class VALNOTRA1720T
         If txtCalSample_1.Text = vbNullString Then
             txtCalSample_1.Text = "10.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         If IsNumeric(txtCalSample_1.Text) Then inputdata = txtCalSample_1.Text Else inputdata = 0
         If (inputdata > 10.3) Or (inputdata < 9.7) Then
@@ -511,6 +513,7 @@ Partial Public Class VALNOTRA1720T
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "20.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         If IsNumeric(txtCalSample_2.Text) Then inputdata = txtCalSample_2.Text Else inputdata = 0
         ' The channel 2 window is 19.4 to 20.3, not centred on 20 like channel 1.
@@ -532,6 +535,7 @@ Partial Public Class VALNOTRA1720T
         If txtCalSample_2.Text = vbNullString Then
             txtCalSample_2.Text = "10.000"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         If IsNumeric(txtCalSample_2.Text) Then inputdata = txtCalSample_2.Text Else inputdata = 0
         If (inputdata > 10.3) Or (inputdata < 9.7) Then
