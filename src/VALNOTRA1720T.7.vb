@@ -369,10 +369,11 @@ exitHere:
         If txtCalSample_1.Text = Nothing Then
             txtCalSample_1.Text = "0.500"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         If IsNumeric(txtCalSample_1.Text) Then val = CSng(txtCalSample_1.Text) Else val = 0
         ' Channel 1 accepts 0.1 to 0.8 inclusive, while channel 2 accepts 0.2 to 0.8. An empty box
-        ' is filled with the default and written straight away, not left for the user to edit.
+        ' is filled with the default and left for the user to check before the next click.
         If val > 0.8 Or val < 0.1 Then
             MessageBox.Show(" value out of range, Please re-enter")
             Exit Sub
@@ -392,6 +393,7 @@ exitHere:
         If txtCalSample_1.Text = Nothing Then
             txtCalSample_1.Text = "10.0"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         If IsNumeric(txtCalSample_1.Text) Then val = CSng(txtCalSample_1.Text) Else val = 0
         ' The 10 mA step accepts 9.2 to 10.8 inclusive.
@@ -414,6 +416,7 @@ exitHere:
         If txtCalSample_2.Text = Nothing Then
             txtCalSample_2.Text = "0.5"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         If IsNumeric(txtCalSample_2.Text) Then val = CSng(txtCalSample_2.Text) Else val = 0
         ' The lower limit here is 0.2, not the 0.1 used for channel 1.
@@ -436,6 +439,7 @@ exitHere:
         If txtCalSample_2.Text = Nothing Then
             txtCalSample_2.Text = "10.0"
             MessageBox.Show("Please ensure you enter a value into the text box, default has been set")
+            Exit Sub
         End If
         If IsNumeric(txtCalSample_2.Text) Then val = CSng(txtCalSample_2.Text) Else val = 0
         If val > 10.8 Or val < 9.2 Then
