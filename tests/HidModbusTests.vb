@@ -220,6 +220,23 @@ Public Class HidModbusTests
                               End Sub)
     End Sub
 
+    ''' <summary>VALNOTRA1750: a cal button clicked with the sample box empty only fills in the default; the
+    ''' device keeps the point measured before.</summary>
+    <Fact>
+    Public Sub VALNOTRA1750_empty_sample_box_writes_no_calibration_point()
+        OnCalibration("VALNOTRA1750", Sub(form)
+                                          Answered(form, "ButtonPreset20mAOut")
+                                          Field(Of Control)(form, "txtCalSample_1").Text = "20.100"
+                                          Answered(form, "ButtonCal20mA_1")
+                                          Answered(form, "ButtonPreset20mAOut")
+                                          Field(Of Control)(form, "txtCalSample_1").Text = ""
+                                          Answered(form, "ButtonCal20mA_1")
+                                          Field(Of Control)(form, "TxtCalData_19_5mA_1").Text = ""
+                                          Answered(form, "cmdReadCal")
+                                          Assert.True(StartTests.Pump(Function() Field(Of Control)(form, "TxtCalData_19_5mA_1").Text = "20.100"), Field(Of Control)(form, "TxtCalData_19_5mA_1").Text)
+                                      End Sub)
+    End Sub
+
     ''' <summary>A range button writes the range's defaults, a point button has the device measure its input
     ''' there; READ CAL shows the measurement.</summary>
     <Theory>
