@@ -475,6 +475,21 @@ Public Class HidModbusTests
                                     End Sub)
     End Sub
 
+    ''' <summary>VALNOTRA1750 writes each channel's load compensation with its configuration.</summary>
+    <Fact>
+    Public Sub VALNOTRA1750_load_compensation_reaches_the_device()
+        OnHidScreen("VALNOTRA1750", Sub(form)
+                                        Field(Of NumericUpDown)(form, "ValueLoadComCH1").Value = 500
+                                        Field(Of NumericUpDown)(form, "ValueLoadComCH2").Value = 600
+                                        Click(form, "ToolStripButtonWrite")
+                                        StartTests.Pump(Function() False, 1000)
+                                        Field(Of NumericUpDown)(form, "ValueLoadComCH1").Value = 10
+                                        Field(Of NumericUpDown)(form, "ValueLoadComCH2").Value = 10
+                                        Click(form, "ToolStripButtonRead")
+                                        Assert.True(StartTests.Pump(Function() Field(Of NumericUpDown)(form, "ValueLoadComCH1").Value = 500 AndAlso Field(Of NumericUpDown)(form, "ValueLoadComCH2").Value = 600))
+                                    End Sub)
+    End Sub
+
     ''' <summary>VALNOTRA1720 Advanced reads the configuration switch first: when it differs from the position
     ''' the screen knows (none: the device was not read on connecting), No stops the read (the editor is not
     ''' filled); Yes reads on.</summary>
