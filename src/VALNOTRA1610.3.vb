@@ -673,6 +673,8 @@ ERR:
                 my_units = "°F"
 
             End If
+            ErrorSignal.Visible = True
+            lblerrorsignal.Visible = True
         ElseIf cboTypeEdit.SelectedIndex = 4 Then
             lblselectedunits.Visible = True
             cboUnitsEdit.Visible = True
