@@ -110,7 +110,7 @@ Partial Public Class VALNOTRA162
         VALNOTRA160_CONFIG.install_date = " "
         VALNOTRA160_CONFIG.low_ch2_range = -30
         VALNOTRA160_CONFIG.high_ch2_range = 70
-        VALNOTRA160_CONFIG.model_type = 164
+        VALNOTRA160_CONFIG.model_type = 162
         VALNOTRA160_CONFIG.not_used2 = 0
         VALNOTRA160_CONFIG.up_scale = 1
         VALNOTRA160_CONFIG.user_alignment_rh = 0
