@@ -201,9 +201,7 @@ Handler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that raised the error. The steps
-        ' that follow it still run after the message box.
-        Resume Next
+        Exit Sub
     End Sub
 
 
@@ -277,7 +275,7 @@ Handler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
