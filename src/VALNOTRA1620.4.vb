@@ -94,6 +94,8 @@ Partial Public Class VALNOTRA1620
             Next
 
 
+        Else
+            MessageBox.Show("Incorrect  file for this model")
         End If
 
     End Sub
