@@ -457,7 +457,7 @@ scan_failed:
         Dim iTotalRows As Integer
 
         'looking for xml settings for our input model
-        If (myDataSet.Tables.Count > 0) Then
+        If (myDataSet.Tables.Count > 3) Then
             ' A file written by Save_VALNOTRA161_Xml holds one row per table, so this loop normally
             ' runs once. The DATE row count is also used as the row index into tables 2 and 3.
             iTotalRows = myDataSet.Tables(0).Rows.Count - 1
@@ -502,6 +502,8 @@ scan_failed:
                     MessageBox.Show("Incorrect  file for this model")
                 End If
             Next
+        Else
+            MessageBox.Show("Incorrect  file for this model")
         End If
 
 
