@@ -238,7 +238,7 @@ Partial Public Class VALNOTRA162
         ' Save_VALNOTRA162_Xml therefore gives one row in each of tables 0 to 3.
         xmlds.ReadXml(name)
 
-        If xmlds.Tables.Count > 0 Then
+        If xmlds.Tables.Count > 3 Then
 
             ' Row i of table 0 is paired with row i of tables 2 and 3. A file from Save_VALNOTRA162_Xml
             ' has one row, so this runs once.
@@ -282,6 +282,8 @@ Partial Public Class VALNOTRA162
                 End If
 
             Next
+        Else
+            MessageBox.Show("Incorrect  file for this model")
         End If
 
     End Sub
