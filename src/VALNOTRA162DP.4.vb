@@ -277,6 +277,8 @@ Partial Public Class VALNOTRA162DP
                     MessageBox.Show("Incorrect  file for this model")
                 End If
             Next j
+        Else
+            MessageBox.Show("Incorrect  file for this model")
         End If
 
 
