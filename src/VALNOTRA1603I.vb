@@ -724,7 +724,7 @@ DError:
         ' method.
         myDataSet.ReadXml(my_filename)
 
-        If myDataSet.Tables.Count > 0 Then
+        If myDataSet.Tables.Count > 3 Then
             Dim vindex As Integer
             ' One row is expected, since each save writes one record.
             For vindex = 0 To myDataSet.Tables(0).Rows.Count - 1
@@ -755,6 +755,8 @@ DError:
                 End If
             Next
 
+        Else
+            MessageBox.Show("Incorrect  file for this model")
         End If
     End Sub
 
