@@ -841,7 +841,7 @@ ERROR_HANDLER:
 
         ' Table indices follow the element order Save_VALNOTRA1603PT_Xml writes under the root: 0 DATE,
         ' 1 FILE, 2 MODEL (holding TYPE) and 3 CONFIG. Reordering the writer breaks these indices.
-        If ds.Tables.Count > 0 Then
+        If ds.Tables.Count > 3 Then
 
             ' The row count of DATE drives the loop, and the writer produces one row per file.
             For i = 0 To ds.Tables(0).Rows.Count - 1
@@ -876,6 +876,8 @@ ERROR_HANDLER:
                 End If
             Next
 
+        Else
+            MessageBox.Show("Incorrect  file for this model")
         End If
 
     End Sub
