@@ -669,9 +669,12 @@ err_Renamed:
     ''' from here.
     ''' </summary>
     Private Sub cboUnitsEdit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ch1Select.SelectedIndexChanged
-
+        Dim ch2LowKeep As Decimal = Ch2Low.Value
+        Dim ch2HighKeep As Decimal = Ch2High.Value
 
         Call InputSetup()
+        Ch2Low.Value = Max(Ch2Low.Minimum, Min(Ch2Low.Maximum, ch2LowKeep))
+        Ch2High.Value = Max(Ch2High.Minimum, Min(Ch2High.Maximum, ch2HighKeep))
         Warning.Visible = True
 
     End Sub
