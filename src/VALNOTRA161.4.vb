@@ -549,7 +549,7 @@ exitcal:
         Me.Cursor = Cursors.Default
         txtCalSampleCH1.Text = ""
         CalCH1_4mA.Visible = False
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -629,7 +629,7 @@ exitcal:
         Me.Cursor = Cursors.Default
         txtCalSampleCH1.Text = ""
         CalCH1_20mA.Visible = False
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
