@@ -573,7 +573,7 @@ Cleanup:
         Me.Cursor = Cursors.Default
         txtCalSampleCH1.Text = ""
         CalCH1_4mA.Visible = False
-        Resume Next
+        Exit Sub
     End Sub
 
 End Class
