@@ -59,15 +59,13 @@ Partial Public Class VALNOTRA161DP
         Me.Cursor = Cursors.Default  'restore pointer to cursors default
         CalCH1_20mA.Visible = False
         Exit Sub
-' Resume Next continues with the statement after the one that raised the error, not at the end of
-' the Sub.
 load_error:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default  'restore pointer to cursors default
         txtCalSampleCH1.Text = ""
         CalCH1_20mA.Visible = False
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
