@@ -609,6 +609,33 @@ Public Class LoopTests
                End Sub)
     End Sub
 
+    ''' <summary>Read fills the editor from the device and the screen goes on watching the cable.</summary>
+    <Theory>
+    <InlineData("VALNOTRA162", "VALNOTRA162", "USBCON:162")>
+    Public Sub Read_keeps_watching_the_cable(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        OnLoop(menu, screen, device,
+               Sub(f)
+                   Click(f, "ToolStripButtonRead")
+                   Assert.True(Member(Of System.Windows.Forms.Timer)(f, "Timer1").Enabled)
+               End Sub)
+    End Sub
+
+    ''' <summary>Another channel 1 output keeps the channel 2 span the user set.</summary>
+    <Theory>
+    <InlineData("VALNOTRA162", "VALNOTRA162", "USBCON:162")>
+    <InlineData("VALNOTRA162DP", "VALNOTRA162DP", "USBCON:164")>
+    Public Sub Channel_1_output_keeps_the_channel_2_span(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        OnLoop(menu, screen, device,
+               Sub(f)
+                   Dim low = Member(Of NumericUpDown)(f, "Ch2Low"), high = Member(Of NumericUpDown)(f, "Ch2High")
+                   low.Value = low.Minimum + 5 : high.Value = high.Maximum - 5
+                   Dim ch1 = Member(Of ComboBox)(f, "Ch1Select")
+                   ch1.SelectedIndex = If(ch1.SelectedIndex = 1, 2, 1)
+                   Assert.Equal(low.Minimum + 5, low.Value)
+                   Assert.Equal(high.Maximum - 5, high.Value)
+               End Sub)
+    End Sub
+
     ''' <summary>In process mode the lower process limit sent to the device lies below the lowest process value of the
     ''' table (10% of the span below it), as the upper one lies above the highest.</summary>
     <Theory>
