@@ -181,8 +181,8 @@ Partial Public Class VALNOTRA210ATEX
         Dim fname As String
         Dim fldr As New specialfolder
 
-        ' Any failure below is skipped and execution goes on. This is how loading and the cursor
-        ' still get reset at the end after a bad file or a failed call.
+        ' Any failure below is skipped and execution goes on, but a failing table load stops before
+        ' the device write, with loading and the cursor reset.
         On Error Resume Next
 
 
@@ -238,7 +238,14 @@ Partial Public Class VALNOTRA210ATEX
         Else
             fname = (fldr.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) + "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Master_Lin\PT100_3851_C.xml")
         End If
+        Err.Clear()
         get_hart_rtd_xml(fname)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            loading = False
+            Exit Sub
+        End If
 
         ' Slot 4 of in_min, in_max, min_process and max_process belongs to the RTD table. The
         ' thermocouple handler uses slot 3.
@@ -349,7 +356,14 @@ Partial Public Class VALNOTRA210ATEX
         End If
         ' Same flow as the RTD handler: indexes 0 to 12 select a fixed table, 13 asks for a file,
         ' and any other index loads Type K.
+        Err.Clear()
         get_hart_tc_xml(fname)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            loading = False
+            Exit Sub
+        End If
 
         in_min(3) = HART_TC_CONFIG.config_input_float(2)
         in_max(3) = HART_TC_CONFIG.config_input_float(3)
