@@ -166,9 +166,8 @@ Partial Public Class VALNOTRA210
     Private Sub cboRTD_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim RTDfilepath As String
         Dim sf As New specialfolder
-        ' With On Error Resume Next, any runtime error, such as a missing or unreadable XML file,
-        ' moves on to the next statement. The steps below then still run with whatever config the
-        ' load left behind.
+        ' With On Error Resume Next, any runtime error moves on to the next statement, but a
+        ' missing or unreadable XML file stops before the steps below, including the device write.
         On Error Resume Next
         RTDfilepath = Nothing
         ' This is set before the combo and check box are changed below, so handlers that test
@@ -214,7 +213,14 @@ Partial Public Class VALNOTRA210
             ' table.
             RTDfilepath = sf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\PT100_3851_C.xml"
         End If
+        Err.Clear()
         input_xml.get_hart_rtd_xml(RTDfilepath)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            stuff.loading = False
+            Exit Sub
+        End If
         ' Slot 4 of in_min, in_max, min_process and max_process holds the resistance sensor range.
         ' Slot 3 holds the thermocouple range.
         in_min(4) = stuff.HART_RTD_CONFIG.config_input_float(2)
@@ -311,7 +317,14 @@ Partial Public Class VALNOTRA210
             ' Any index outside 0 to 13, including -1, falls back to the type K table.
             TCfilepath = sf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml"
         End If
+        Err.Clear()
         input_xml.get_hart_tc_xml(TCfilepath)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            stuff.loading = False
+            Exit Sub
+        End If
         in_min(3) = stuff.HART_TC_CONFIG.config_input_float(2)
         in_max(3) = stuff.HART_TC_CONFIG.config_input_float(3)
         Me.Cursor = Cursors.Default
