@@ -170,8 +170,8 @@ Partial Public Class VALNOTRA310ATEX
 #Region "new sensor selection "
     Private Sub cboRTD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim special As New specialfolder
-        ' Any failing statement is skipped and execution continues with the next one, so a failed
-        ' XML load still reaches the range copy and the device write below.
+        ' Any failing statement is skipped and execution continues with the next one, but a failed
+        ' XML load stops before the range copy and the device write below.
         On Error Resume Next
         Dim path As String = Nothing
         ' loading is held True until the end so that handlers which check it do not react while
@@ -225,7 +225,14 @@ Partial Public Class VALNOTRA310ATEX
         End If
 
 
+        Err.Clear()
         input_xml.get_hart_rtd_xml(path)
+        If Err.Number <> 0 Then
+            System.Windows.Forms.MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            loading = False
+            Exit Sub
+        End If
         ' Slot 4 of the range arrays holds resistance thermometers; thermocouples use slot 3.
         in_min(4) = HART_RTD_CONFIG.config_input_float(2)  'min range
         in_max(4) = HART_RTD_CONFIG.config_input_float(3)  'max range
@@ -324,7 +331,14 @@ Partial Public Class VALNOTRA310ATEX
         End If
 
 
+        Err.Clear()
         input_xml.get_hart_tc_xml(path)
+        If Err.Number <> 0 Then
+            System.Windows.Forms.MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            loading = False
+            Exit Sub
+        End If
         ' Slot 3 of the range arrays holds thermocouples; resistance thermometers use slot 4.
         in_min(3) = HART_TC_CONFIG.config_input_float(2)  'min range
         in_max(3) = HART_TC_CONFIG.config_input_float(3)  'max range
