@@ -140,8 +140,8 @@ Partial Public Class VALNOTRA315
     Private Sub cboRTD_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRTD.SelectedIndexChanged
         Dim loadname As String
         Dim Supplier_data_folder As New specialfolder
-        ' Any error, including a missing or unreadable curve file, does not stop this handler. The
-        ' rest runs with whatever HART_RTD_CONFIG already holds.
+        ' Any error does not stop this handler, but a missing or unreadable curve file stops it
+        ' before the range copy and the device write.
         On Error Resume Next
         loadname = Nothing
         ' loading stays True while the controls are changed from code, so the handlers that check
@@ -203,7 +203,14 @@ Partial Public Class VALNOTRA315
             "\USB Speed Link Data\USB_Link\Lin\Master_Lin\PT100_3851_C.xml"
         End If
 
+        Err.Clear()
         get_hart_rtd_xml(loadname)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Cursor = Cursors.Default
+            loading = False
+            Exit Sub
+        End If
         ' Slot 4 of the range arrays holds the RTD limits and slot 3 holds the thermocouple
         ' limits. in_min and in_max keep the full value, while the process limits are rounded to
         ' one decimal.
@@ -324,7 +331,14 @@ Partial Public Class VALNOTRA315
             "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml"
         End If
 
+        Err.Clear()
         get_hart_tc_xml(loadname)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Cursor = Cursors.Default
+            loading = False
+            Exit Sub
+        End If
         in_min(3) = HART_TC_CONFIG.config_input_float(2)
         in_max(3) = HART_TC_CONFIG.config_input_float(3)
         Cursor = Cursors.Default
