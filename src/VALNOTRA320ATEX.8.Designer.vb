@@ -107,7 +107,14 @@ Partial Public Class VALNOTRA320ATEX
         Else
             hart_Sensor_type = specialfolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\" & "PT100_3851_C.xml"
         End If
+        Err.Clear()
         input_xml.get_hart_rtd_xml(hart_Sensor_type)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            stuff.loading = False
+            Exit Sub
+        End If
         in_min(4) = stuff.HART_RTD_CONFIG.config_input_float(2)
         in_max(4) = stuff.HART_RTD_CONFIG.config_input_float(3)
 
@@ -222,7 +229,14 @@ Partial Public Class VALNOTRA320ATEX
             hart_Sensor_type = specialfolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\" & "Type_K_C.xml"
         End If
 
+        Err.Clear()
         input_xml.get_hart_tc_xml(hart_Sensor_type)
+        If Err.Number <> 0 Then
+            MessageBox.Show(" Error loading ")
+            Me.Cursor = Cursors.Default
+            stuff.loading = False
+            Exit Sub
+        End If
         in_min(3) = stuff.HART_TC_CONFIG.config_input_float(2)
         in_max(3) = stuff.HART_TC_CONFIG.config_input_float(3)
 
