@@ -282,15 +282,17 @@ Partial Public Class VALNOTRA1615
             End If
 
         ElseIf ScalieProfileOn.Checked Then
-            ' MinValProfile and MaxValProfile are only widened here and never reset. The range
-            ' therefore keeps the extremes seen on earlier passes.
+            ' MinValProfile and MaxValProfile are recalculated from the rows on each pass.
+            Dim firstVal As Boolean = True
             For Each row In DataGridChannel.Rows
-                If row.Cells(1).Value > MaxValProfile Then
+                If Not IsNumeric(row.Cells(1).Value) Then Continue For
+                If firstVal OrElse row.Cells(1).Value > MaxValProfile Then
                     MaxValProfile = row.Cells(1).Value
                 End If
-                If row.Cells(1).Value < MinValProfile Then
+                If firstVal OrElse row.Cells(1).Value < MinValProfile Then
                     MinValProfile = row.Cells(1).Value
                 End If
+                firstVal = False
             Next row
             PVLow.Minimum = MinValProfile
             PVLow.Maximum = MaxValProfile
@@ -341,13 +343,16 @@ Partial Public Class VALNOTRA1615
                 End If
 
             ElseIf ScalieProfileOn.Checked Then
+                Dim firstVal As Boolean = True
                 For Each row In DataGridChannel.Rows
-                    If row.Cells(1).Value > MaxValProfile Then
+                    If Not IsNumeric(row.Cells(1).Value) Then Continue For
+                    If firstVal OrElse row.Cells(1).Value > MaxValProfile Then
                         MaxValProfile = row.Cells(1).Value
                     End If
-                    If row.Cells(1).Value < MinValProfile Then
+                    If firstVal OrElse row.Cells(1).Value < MinValProfile Then
                         MinValProfile = row.Cells(1).Value
                     End If
+                    firstVal = False
                 Next row
                 PVLow.Minimum = MinValProfile
                 PVLow.Maximum = MaxValProfile
