@@ -274,11 +274,13 @@ Partial Public Class VALNOTRA210
                     PVLow.Maximum = ProfileOutLo.Value
                 End If
             ElseIf ScalieProfileOn.Checked = True Then
-                ' The field values are not reset before this scan, so the range only widens over
-                ' repeated calls and, since both start at 0, it always includes 0.
+                ' The field values are recalculated from the rows on each scan.
+                Dim firstVal As Boolean = True
                 For Each row2 As DataGridViewRow In DataGridChannel.Rows
-                    If (row2.Cells(1).Value > MaxValProfile) Then MaxValProfile = row2.Cells(1).Value
-                    If (row2.Cells(1).Value < MinValProfile) Then MinValProfile = row2.Cells(1).Value
+                    If Not IsNumeric(row2.Cells(1).Value) Then Continue For
+                    If firstVal OrElse (row2.Cells(1).Value > MaxValProfile) Then MaxValProfile = row2.Cells(1).Value
+                    If firstVal OrElse (row2.Cells(1).Value < MinValProfile) Then MinValProfile = row2.Cells(1).Value
+                    firstVal = False
                 Next
                 PVLow.Minimum = MinValProfile
                 PVLow.Maximum = MaxValProfile
@@ -333,9 +335,12 @@ Partial Public Class VALNOTRA210
                     PVLow.Maximum = ProfileOutLo.Value
                 End If
             ElseIf ScalieProfileOn.Checked = True Then
+                Dim firstVal As Boolean = True
                 For Each row2 As DataGridViewRow In DataGridChannel.Rows
-                    If (row2.Cells(1).Value > MaxValProfile) Then MaxValProfile = row2.Cells(1).Value
-                    If (row2.Cells(1).Value < MinValProfile) Then MinValProfile = row2.Cells(1).Value
+                    If Not IsNumeric(row2.Cells(1).Value) Then Continue For
+                    If firstVal OrElse (row2.Cells(1).Value > MaxValProfile) Then MaxValProfile = row2.Cells(1).Value
+                    If firstVal OrElse (row2.Cells(1).Value < MinValProfile) Then MinValProfile = row2.Cells(1).Value
+                    firstVal = False
                 Next
                 PVLow.Minimum = MinValProfile
                 PVLow.Maximum = MaxValProfile
