@@ -250,17 +250,20 @@ Partial Public Class VALNOTRA210ATEX
 
             ElseIf ScalieProfileOn.Checked = True Then
                 ' The limits come from the largest and smallest values in column 1 across every
-                ' row of DataGridChannel. MinValProfile and MaxValProfile are fields and are not
-                ' set back before this scan.
+                ' row of DataGridChannel. MinValProfile and MaxValProfile are recalculated on each
+                ' scan.
+                Dim firstVal As Boolean = True
                 For Each param As DataGridViewRow In DataGridChannel.Rows
+                    If Not IsNumeric(param.Cells(1).Value) Then Continue For
 
-                    If param.Cells(1).Value > MaxValProfile Then
+                    If firstVal OrElse param.Cells(1).Value > MaxValProfile Then
                         MaxValProfile = param.Cells(1).Value
                     End If
 
-                    If param.Cells(1).Value < MinValProfile Then
+                    If firstVal OrElse param.Cells(1).Value < MinValProfile Then
                         MinValProfile = param.Cells(1).Value
                     End If
+                    firstVal = False
 
 
                 Next
@@ -319,15 +322,18 @@ Partial Public Class VALNOTRA210ATEX
                 End If
 
             ElseIf ScalieProfileOn.Checked = True Then
+                Dim firstVal As Boolean = True
                 For Each param As DataGridViewRow In DataGridChannel.Rows
+                    If Not IsNumeric(param.Cells(1).Value) Then Continue For
 
-                    If param.Cells(1).Value > MaxValProfile Then
+                    If firstVal OrElse param.Cells(1).Value > MaxValProfile Then
                         MaxValProfile = param.Cells(1).Value
                     End If
 
-                    If param.Cells(1).Value < MinValProfile Then
+                    If firstVal OrElse param.Cells(1).Value < MinValProfile Then
                         MinValProfile = param.Cells(1).Value
                     End If
+                    firstVal = False
                 Next
 
                 PVLow.Minimum = MinValProfile
