@@ -246,15 +246,17 @@ Partial Public Class VALNOTRA310ATEX
                 End If
             ElseIf ScalieProfileOn.Checked = True Then
                 ' Column 1 of the profile table sets the allowed limit range. MaxValProfile and
-                ' MinValProfile are not reset first, so the range can only widen over repeated
-                ' calls.
+                ' MinValProfile are recalculated from the rows on each call.
+                Dim firstVal As Boolean = True
                 For Each row In DataGridChannel.Rows
-                    If row.Cells(1).Value > MaxValProfile Then
+                    If Not IsNumeric(row.Cells(1).Value) Then Continue For
+                    If firstVal OrElse row.Cells(1).Value > MaxValProfile Then
                         MaxValProfile = row.Cells(1).Value
                     End If
-                    If row.Cells(1).Value < MinValProfile Then
+                    If firstVal OrElse row.Cells(1).Value < MinValProfile Then
                         MinValProfile = row.Cells(1).Value
                     End If
+                    firstVal = False
                 Next
                 PVLow.Minimum = MinValProfile
                 PVLow.Maximum = MaxValProfile
@@ -307,13 +309,16 @@ Partial Public Class VALNOTRA310ATEX
                     PVLow.Maximum = ProfileOutLo.Value
                 End If
             ElseIf ScalieProfileOn.Checked = True Then
+                Dim firstVal As Boolean = True
                 For Each row In DataGridChannel.Rows
-                    If row.Cells(1).Value > MaxValProfile Then
+                    If Not IsNumeric(row.Cells(1).Value) Then Continue For
+                    If firstVal OrElse row.Cells(1).Value > MaxValProfile Then
                         MaxValProfile = row.Cells(1).Value
                     End If
-                    If row.Cells(1).Value < MinValProfile Then
+                    If firstVal OrElse row.Cells(1).Value < MinValProfile Then
                         MinValProfile = row.Cells(1).Value
                     End If
+                    firstVal = False
                 Next
                 PVLow.Minimum = MinValProfile
                 PVLow.Maximum = MaxValProfile
