@@ -256,16 +256,18 @@ Partial Public Class VALNOTRA315
                     PVLow.Maximum = ProfileOutLo.Value
                 End If
             ElseIf ScalieProfileOn.Checked Then
-                ' MinValProfile and MaxValProfile start at 0 and are only widened here. The range
-                ' always contains 0 and keeps extremes found by earlier scans.
+                ' MinValProfile and MaxValProfile are recalculated from the rows on each scan.
                 Dim dgvr As DataGridViewRow
+                Dim firstVal As Boolean = True
                 For Each dgvr In DataGridChannel.Rows
-                    If dgvr.Cells(1).Value > MaxValProfile Then
+                    If Not IsNumeric(dgvr.Cells(1).Value) Then Continue For
+                    If firstVal OrElse dgvr.Cells(1).Value > MaxValProfile Then
                         MaxValProfile = dgvr.Cells(1).Value
                     End If
-                    If dgvr.Cells(1).Value < MinValProfile Then
+                    If firstVal OrElse dgvr.Cells(1).Value < MinValProfile Then
                         MinValProfile = dgvr.Cells(1).Value
                     End If
+                    firstVal = False
                 Next
                 PVLow.Minimum = MinValProfile
                 PVLow.Maximum = MaxValProfile
@@ -317,13 +319,16 @@ Partial Public Class VALNOTRA315
                 End If
             ElseIf ScalieProfileOn.Checked Then
                 Dim dgvr As DataGridViewRow
+                Dim firstVal As Boolean = True
                 For Each dgvr In DataGridChannel.Rows
-                    If dgvr.Cells(1).Value > MaxValProfile Then
+                    If Not IsNumeric(dgvr.Cells(1).Value) Then Continue For
+                    If firstVal OrElse dgvr.Cells(1).Value > MaxValProfile Then
                         MaxValProfile = dgvr.Cells(1).Value
                     End If
-                    If dgvr.Cells(1).Value < MinValProfile Then
+                    If firstVal OrElse dgvr.Cells(1).Value < MinValProfile Then
                         MinValProfile = dgvr.Cells(1).Value
                     End If
+                    firstVal = False
                 Next
                 PVLow.Minimum = MinValProfile
                 PVLow.Maximum = MaxValProfile
