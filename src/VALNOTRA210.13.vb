@@ -509,14 +509,17 @@ Partial Public Class VALNOTRA210
 
         End If
 
-        ' The scan reads stored cell values. During cell validation the value being checked is not
-        ' yet committed, so the edited cell still counts with its previous value. MinValProfile
-        ' and MaxValProfile are fields kept between calls, so these limits can only widen;
-        ' removing an extreme row does not narrow them. The scan runs after validating either
-        ' column.
+        ' The scan reads stored cell values, except that an edited output cell counts with its new
+        ' value. MinValProfile and MaxValProfile are recalculated from the rows on each pass. The
+        ' scan runs after validating either column.
+        Dim firstVal As Boolean = True
         For Each r As DataGridViewRow In DataGridChannel.Rows
-            If r.Cells(1).Value > MaxValProfile Then MaxValProfile = r.Cells(1).Value
-            If r.Cells(1).Value < MinValProfile Then MinValProfile = r.Cells(1).Value
+            Dim outVal As Object = r.Cells(1).Value
+            If e.ColumnIndex = 1 AndAlso r.Index = e.RowIndex Then outVal = e.FormattedValue
+            If Not IsNumeric(outVal) Then Continue For
+            If firstVal OrElse outVal > MaxValProfile Then MaxValProfile = outVal
+            If firstVal OrElse outVal < MinValProfile Then MinValProfile = outVal
+            firstVal = False
         Next
 
         PVLow.Minimum = MinValProfile
