@@ -529,12 +529,16 @@ Partial Public Class VALNOTRA210ATEX
             End If
         End If
 
-        ' MaxValProfile and MinValProfile are never reset in this method, so across calls they
-        ' only widen. The scan reads committed cell values, and the value being validated is not
-        ' in the cell yet.
+        ' MaxValProfile and MinValProfile are recalculated on each call. The scan reads committed
+        ' cell values, except that an edited output cell counts with its new value.
+        Dim firstVal As Boolean = True
         For Each row As DataGridViewRow In DataGridChannel.Rows
-            If row.Cells(1).Value > MaxValProfile Then MaxValProfile = row.Cells(1).Value
-            If row.Cells(1).Value < MinValProfile Then MinValProfile = row.Cells(1).Value
+            Dim outVal As Object = row.Cells(1).Value
+            If e.ColumnIndex = 1 AndAlso row.Index = e.RowIndex Then outVal = e.FormattedValue
+            If Not IsNumeric(outVal) Then Continue For
+            If firstVal OrElse outVal > MaxValProfile Then MaxValProfile = outVal
+            If firstVal OrElse outVal < MinValProfile Then MinValProfile = outVal
+            firstVal = False
         Next
 
         'Lets Change the PV on calibrate screen too. 
