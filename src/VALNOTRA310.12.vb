@@ -173,17 +173,21 @@ Partial Public Class VALNOTRA310
 
         Dim gridRow As DataGridViewRow
 
-        ' Validating fires before the edited value is committed, so this scan sees the previous
-        ' contents of column 1, not the value just typed.
+        ' Validating fires before the edited value is committed, so this scan takes the value just
+        ' typed from e for the edited cell of column 1.
+        Dim firstVal As Boolean = True
         For Each gridRow In Me.DataGridChannel.Rows()
-            ' The profile bounds only ever widen. Lowering the largest value in the table does not
-            ' shrink them.
-            If gridRow.Cells(1).Value > MaxValProfile Then
-                MaxValProfile = gridRow.Cells(1).Value
+            Dim outVal As Object = gridRow.Cells(1).Value
+            If e.ColumnIndex = 1 AndAlso gridRow.Index = e.RowIndex Then outVal = e.FormattedValue
+            If Not IsNumeric(outVal) Then Continue For
+            ' The profile bounds are recalculated from the rows on each pass.
+            If firstVal OrElse outVal > MaxValProfile Then
+                MaxValProfile = outVal
             End If
-            If gridRow.Cells(1).Value < MinValProfile Then
-                MinValProfile = gridRow.Cells(1).Value
+            If firstVal OrElse outVal < MinValProfile Then
+                MinValProfile = outVal
             End If
+            firstVal = False
         Next
 
         ' NumericUpDown raises Maximum when Minimum is set above it, and it clamps Value to the
