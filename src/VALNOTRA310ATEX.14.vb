@@ -171,15 +171,20 @@ Partial Public Class VALNOTRA310ATEX
                 DataGridChannel.Rows(e.RowIndex).ErrorText = Nothing
             End If
         End If
-        ' MaxValProfile and MinValProfile are only ever widened here, so deleting or lowering a
-        ' row never narrows the PV limits.
+        ' MaxValProfile and MinValProfile are recalculated from the rows on each pass, with the
+        ' edited output cell's new value.
+        Dim firstVal As Boolean = True
         For Each row As DataGridViewRow In DataGridChannel.Rows
-            If row.Cells(1).Value > MaxValProfile Then
-                MaxValProfile = row.Cells(1).Value
+            Dim outVal As Object = row.Cells(1).Value
+            If e.ColumnIndex = 1 AndAlso row.Index = e.RowIndex Then outVal = e.FormattedValue
+            If Not IsNumeric(outVal) Then Continue For
+            If firstVal OrElse outVal > MaxValProfile Then
+                MaxValProfile = outVal
             End If
-            If row.Cells(1).Value < MinValProfile Then
-                MinValProfile = row.Cells(1).Value
+            If firstVal OrElse outVal < MinValProfile Then
+                MinValProfile = outVal
             End If
+            firstVal = False
         Next
         ' Both PV controls are limited to the span of the table's column 1 values. NumericUpDown
         ' pulls any current Value into the new range.
