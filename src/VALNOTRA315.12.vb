@@ -185,13 +185,18 @@ Partial Public Class VALNOTRA315
         End If
 
         'when exitting grid, set x axis of profile to max and min signals
+        Dim firstVal As Boolean = True
         For Each DR As DataGridViewRow In DataGridChannel.Rows
-            If DR.Cells(1).Value > MaxValProfile Then
-                MaxValProfile = DR.Cells(1).Value
+            Dim outVal As Object = DR.Cells(1).Value
+            If e.ColumnIndex = 1 AndAlso DR.Index = e.RowIndex Then outVal = e.FormattedValue
+            If Not IsNumeric(outVal) Then Continue For
+            If firstVal OrElse outVal > MaxValProfile Then
+                MaxValProfile = outVal
             End If
-            If DR.Cells(1).Value < MinValProfile Then
-                MinValProfile = DR.Cells(1).Value
+            If firstVal OrElse outVal < MinValProfile Then
+                MinValProfile = outVal
             End If
+            firstVal = False
         Next
         ' MinValProfile is never above MaxValProfile, so setting these Minimum and Maximum values
         ' cannot invert either control's range.
