@@ -334,11 +334,11 @@ Partial Public Class VALNOTRA310
         loopCurrentTrim.n = 0
 
 
-        input_units(3) = "ohms"       'res
-        input_units(3) = "%"          '2
-        input_units(3) = "mV"         ' volts
+        input_units(0) = "ohms"       'res
+        input_units(1) = "%"          '2
+        input_units(2) = "mV"         ' volts
         input_units(3) = "Deg C"      '5
-        input_units(3) = "Deg C"      '5
+        input_units(4) = "Deg C"      '5
 
 
         ' Slots 0 to 2 keep these fixed limits. Slots 3 and 4 are taken from the thermocouple and
@@ -350,8 +350,8 @@ Partial Public Class VALNOTRA310
 
 
         in_max(0) = 10050
-        in_max(2) = 100.1
-        in_max(3) = 150
+        in_max(1) = 100.1
+        in_max(2) = 150
         in_max(3) = 1020
 
 
