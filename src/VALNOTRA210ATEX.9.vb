@@ -57,9 +57,9 @@ errorhandler:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that failed, so the remaining loop
-        ' steps and get_chart still run after the message.
-        Resume Next
+        ' The handler leaves the sub after the message, so the remaining loop steps and get_chart
+        ' do not run.
+        Exit Sub
     End Sub
 
 
