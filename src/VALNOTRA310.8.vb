@@ -73,9 +73,9 @@ bad2:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues with the statement after the one that failed, so later steps,
-        ' including get_chart, can still run after this message.
-        Resume Next
+        ' The handler leaves the sub after the message, so later steps, including get_chart, do
+        ' not run.
+        Exit Sub
     End Sub
 
 
