@@ -75,9 +75,8 @@ handler:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues at the statement after the one that failed, so the rest of the
-        ' routine still runs after the message.
-        Resume Next
+        ' The handler leaves the sub after the message, so the rest of the routine does not run.
+        Exit Sub
     End Sub
 
 
