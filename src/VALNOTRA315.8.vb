@@ -36,8 +36,8 @@ Partial Public Class VALNOTRA315
     ''' to get_chart for charting and the optional save.
     ''' </summary>
     Private Sub ButtonReadLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReadLog.Click
-        ' Resume Next in the handler carries on at the statement after the one that failed, so the
-        ' rest of the routine still runs after the message.
+        ' After an error the handler shows the message and the routine ends without running the
+        ' remaining steps.
         On Error GoTo error_handler
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
@@ -91,7 +91,7 @@ error_handler:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
 
