@@ -516,21 +516,20 @@ L0:
                 ' If initial test passed, I clear the error text in the cell
 
                 DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
-                ' Only rows after the first are checked against in_min and in_max (3.5 to 23 at
-                ' load), so the first row's signal is not range limited here.
+                ' Every row is checked against in_min and in_max (3.5 to 23 at load).
                 If current > 0 Then
                     '   quick test on corresponding process value of previous
                     Dim process As Decimal = DataGridChannel1.Rows(current - 1).Cells(1).Value
-                    Dim signal As Decimal = e.FormattedValue
-                    ' do range test
-                    If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
-                        MessageBox.Show("Values must be input signal range")
-                        e.Cancel = True
-                        Exit Sub
-                    Else
-                        ' If initial test passed, I clear the error text in the cell
-                        DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
-                    End If
+                End If
+                Dim signal As Decimal = e.FormattedValue
+                ' do range test
+                If e.FormattedValue > in_max Or e.FormattedValue < in_min Then
+                    MessageBox.Show("Values must be input signal range")
+                    e.Cancel = True
+                    Exit Sub
+                Else
+                    ' If initial test passed, I clear the error text in the cell
+                    DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
                 End If
             End If
         ElseIf e.ColumnIndex = 1 Then
