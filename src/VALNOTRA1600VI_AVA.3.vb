@@ -369,21 +369,20 @@ L0:
                 Me.DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
             End If
 
-            ' The ±55 input limit is checked only from the second row on. The first row is checked
-            ' only for being numeric.
+            ' The ±55 input limit is checked for every row.
             If Count > 0 Then
 
                 Dim cell As Decimal = DataGridChannel1.Rows(Count - 1).Cells(1).Value 'previous cell
-                Dim process_value As Decimal = e.FormattedValue
-                If e.FormattedValue > 55.0 Or e.FormattedValue < -55.0 Then
+            End If
+            Dim process_value As Decimal = e.FormattedValue
+            If e.FormattedValue > 55.0 Or e.FormattedValue < -55.0 Then
 
-                    MessageBox.Show("Values must be withing selected input signal range")
-                    e.Cancel = True
-                    Exit Sub
+                MessageBox.Show("Values must be withing selected input signal range")
+                e.Cancel = True
+                Exit Sub
 
-                Else
-                    Me.DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
-                End If
+            Else
+                Me.DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
             End If
         End If
 
