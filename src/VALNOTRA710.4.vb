@@ -128,7 +128,7 @@ Handler:
         MsgBox("Cal 4mA  did not work ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -155,7 +155,7 @@ Handler:
         MsgBox("Cal 20mA  did not work ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal_4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_4mA.Click
@@ -201,6 +201,7 @@ Handler:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
+        ' The handler ends the sub, so the steps after the one that raised the error do not run.
         Exit Sub
     End Sub
 
@@ -232,7 +233,7 @@ Handler:
         MsgBox("Error reading calibration")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
 
@@ -352,7 +353,7 @@ Handler:
         MsgBox("100 R  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -399,7 +400,7 @@ Handler:
         MsgBox("0mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal300R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal300R.Click
@@ -441,7 +442,7 @@ Handler:
         MsgBox("300 R  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal50mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal50mV.Click
@@ -483,7 +484,7 @@ Handler:
         MsgBox("50mV  Cal did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help.Click
