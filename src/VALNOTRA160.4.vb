@@ -320,6 +320,7 @@ ERROR_OnRead:
     ''' readings are cleared, and both tabs are restored so a layout can be picked by hand.
     ''' </summary>
     Public Sub OnUnplugged(ByVal pHandle As Integer)
+        If Not ((HIDDLLInterface.hidGetVendorID(pHandle) = VendorID) And (HIDDLLInterface.hidGetProductID(pHandle) = ProductID)) Then Exit Sub
 
         TextBoxType.Text = Customise.VALNOTRA160_MODEL & " No Device Connected"
         ToolStripButtonWrite.Enabled = False
