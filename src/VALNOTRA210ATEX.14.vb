@@ -44,6 +44,7 @@ Partial Public Class VALNOTRA210ATEX
             If ff <> FT_ERRORS.FT_OK Then
                 MsgBox("Read logged data did not work")
                 Timer1.Enabled = True
+                Me.Cursor = Cursors.Default
                 Exit Sub
             Else
                 Timer1.Enabled = True
