@@ -428,7 +428,9 @@ Partial Public Class VALNOTRA210ATEX
             '* refresh the x y grid for the current main screen containing a list of grid screens 
             '********************************
 
+            Dim oldHeaderFont As System.Drawing.Font = DataGridChannel.ColumnHeadersDefaultCellStyle.Font
             DataGridChannel.ColumnHeadersDefaultCellStyle.Font = New System.Drawing.Font(PanelProfile.Font, FontStyle.Regular)
+            If oldHeaderFont IsNot Nothing AndAlso oldHeaderFont IsNot PanelProfile.Font AndAlso oldHeaderFont IsNot DataGridChannel.Font AndAlso oldHeaderFont IsNot DataGridChannel.DefaultCellStyle.Font Then oldHeaderFont.Dispose()
 
             DataGridChannel.DataSource = X_Y_Table()
 
