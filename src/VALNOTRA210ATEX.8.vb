@@ -12,7 +12,7 @@ Partial Public Class VALNOTRA210ATEX
         ' Code 0 gives an empty label, so the value is shown without units. This differs from the
         ' "Not Used" text that unlisted codes get.
         If code = 0 Then Return ""
-        If code = 1 Then Return "inH2"
+        If code = 1 Then Return "inH2O"
         If code = 2 Then Return "inHg"
         If code = 3 Then Return "ftH2O"
         If code = 4 Then Return "mmH2O"
