@@ -269,9 +269,9 @@ Partial Public Class VALNOTRA310
         hpsNetmanInfo.LongSlaveAddress.DeviceId(0) = bytes(0)
         hpsNetmanInfo.LongSlaveAddress.DeviceId(1) = bytes(1)
         hpsNetmanInfo.LongSlaveAddress.DeviceId(2) = bytes(2)
-        ID_0.Text = Hex(bytes(0))
-        ID_1.Text = Hex(bytes(1))
-        ID_2.Text = Hex(bytes(2))
+        ID_2.Text = Hex(bytes(0)).PadLeft(2, "0"c)
+        ID_1.Text = Hex(bytes(1)).PadLeft(2, "0"c)
+        ID_0.Text = Hex(bytes(2)).PadLeft(2, "0"c)
 
         write_ID()
 
