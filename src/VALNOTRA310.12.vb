@@ -37,6 +37,7 @@ Partial Public Class VALNOTRA310
             autoReadVis = True
             ButtonAutoRead.Image = My.Resources._stop
             Call AutoRead()
+            ButtonAutoRead.Text = "Stop Auto Read"
         ElseIf ReadRefreshTimer.Enabled = False Then
             ButtonMiniusSeconds.Visible = False
             ButtonPlusSeconds.Visible = False
@@ -44,7 +45,7 @@ Partial Public Class VALNOTRA310
             autoReadVis = False
             ButtonAutoRead.Image = My.Resources.player4
             ReadRefreshTimer.Enabled = False
-
+            ButtonAutoRead.Text = "Auto Read"
         End If
     End Sub
 
