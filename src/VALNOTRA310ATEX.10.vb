@@ -193,12 +193,11 @@ skip:
         Cursor = Cursors.Default
         Exit Sub
 skip:
-        ' On an error, loading is cleared and execution resumes after the failing statement. Later
-        ' steps, including the file write, still run.
+        ' On an error, loading is cleared, the user is told, and the routine ends without writing
+        ' the file.
         stuff.loading = False
         Cursor = Cursors.Default
         MessageBox.Show("Save did not work: " & Err.Description)
-        Resume Next
     End Sub
 
     Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
