@@ -3,6 +3,8 @@ Option Explicit On
 Partial Public Class VALNOTRA310ATEX
     Inherits System.Windows.Forms.Form
 
+    Private configStatusToolTip As ToolTip
+
     ''' <summary>
     ''' Fills every editor field from message_data, the address records, hpsSlaveInfo, hart_float
     ''' and hart_int, then redraws the profile grid.
@@ -28,7 +30,7 @@ Partial Public Class VALNOTRA310ATEX
         ' which is what reset_form also sets.
         TagDateyear.Value = message_data.tag_date.year + TagDateyear.Minimum
 
-        lblUnqID.Text = Hex(currentLongAddress.ExpandedDeviceType) + Hex(currentLongAddress.DeviceId(0)) + Hex(currentLongAddress.DeviceId(1)) + Hex(currentLongAddress.DeviceId(2))
+        lblUnqID.Text = Hex(currentLongAddress.ExpandedDeviceType) + Hex(currentLongAddress.DeviceId(0)).PadLeft(2, "0"c) + Hex(currentLongAddress.DeviceId(1)).PadLeft(2, "0"c) + Hex(currentLongAddress.DeviceId(2)).PadLeft(2, "0"c)
         lblShortDeviceID.Text = Hex(currentLongAddress.ExpandedDeviceType And &HFFL)
         lblManfID.Text = Hex((currentLongAddress.ExpandedDeviceType And &HFF00) / 256)
 
@@ -66,7 +68,7 @@ Partial Public Class VALNOTRA310ATEX
         lblextDevStatus.Text = extended_device_status
 
         lblExtdManID.Text = Hex((hpsSlaveInfo.ManufacturerId And &HFF00L) / 256)
-        lblExtdDistrID.Text = Hex(hpsSlaveInfo.DistributerId And &HFF00L)
+        lblExtdDistrID.Text = Hex((hpsSlaveInfo.DistributerId And &HFF00L) / 256)
         lblDeviceProfile.Text = hpsSlaveInfo.DeviceProfile
 
         FinalAssyNumber.Value = hpsSlaveInfo.AssemblyNumber
@@ -286,7 +288,10 @@ Partial Public Class VALNOTRA310ATEX
             HighTrimApplied.Visible = True
         End If
 
-        Dim tt As ToolTip = New ToolTip()
+        If configStatusToolTip Is Nothing Then
+            configStatusToolTip = New ToolTip()
+        End If
+        Dim tt As ToolTip = configStatusToolTip
 
         'Status Byte
         CfgChangeCount.Text = configurationChangedCounter
@@ -331,8 +336,10 @@ Partial Public Class VALNOTRA310ATEX
             tt.SetToolTip(DevStaBit4PicBox, "OFF")
         End If
         If (hpsSlaveInfo.FieldDeviceStatus And FIELD_DEVICE_STATUS.DeviceConfigChanged) = FIELD_DEVICE_STATUS.DeviceConfigChanged Then
+            DevStaBit5PicBox.Image = My.Resources.stateon
             tt.SetToolTip(DevStaBit5PicBox, "ON")
         Else
+            DevStaBit5PicBox.Image = My.Resources.stateoff
             tt.SetToolTip(DevStaBit5PicBox, "OFF")
         End If
 
@@ -352,9 +359,10 @@ Partial Public Class VALNOTRA310ATEX
         End If
         'step through the bits in turn
         If (extended_device_status >> 0) And &H1 Then
-
+            EXDevStaBit0PicBox.Image = My.Resources.stateon
             tt.SetToolTip(EXDevStaBit0PicBox, "ON")
         Else
+            EXDevStaBit0PicBox.Image = My.Resources.stateoff
             tt.SetToolTip(EXDevStaBit0PicBox, "OFF")
         End If
         If (extended_device_status >> 1) And &H1 Then
@@ -369,19 +377,21 @@ Partial Public Class VALNOTRA310ATEX
             tt.SetToolTip(EXDevStaBit2PicBox, "ON")
         Else
             EXDevStaBit2PicBox.Image = My.Resources.stateoff
-            tt.SetToolTip(EXDevStaBit1PicBox, "OFF")
+            tt.SetToolTip(EXDevStaBit2PicBox, "OFF")
         End If
         If (extended_device_status >> 3) And &H1 Then
             EXDevStaBit3PicBox.Image = My.Resources.stateon
             tt.SetToolTip(EXDevStaBit3PicBox, "ON")
         Else
             EXDevStaBit3PicBox.Image = My.Resources.stateoff
-            tt.SetToolTip(EXDevStaBit1PicBox, "OFF")
+            tt.SetToolTip(EXDevStaBit3PicBox, "OFF")
         End If
         If (extended_device_status >> 4) And &H1 Then
+            EXDevStaBit4PicBox.Image = My.Resources.stateon
             tt.SetToolTip(EXDevStaBit4PicBox, "ON")
         Else
-            tt.SetToolTip(EXDevStaBit1PicBox, "OFF")
+            EXDevStaBit4PicBox.Image = My.Resources.stateoff
+            tt.SetToolTip(EXDevStaBit4PicBox, "OFF")
         End If
 
         ' This is the same point count that X_Y_Table uses for its rows.
