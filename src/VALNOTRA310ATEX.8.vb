@@ -26,7 +26,7 @@ Partial Public Class VALNOTRA310ATEX
         If (code = 0) Then Return ""       ' case of Graph, with a variable, which is not attributed.
         ' Codes 1 to 89 form an unbroken run of pressure, flow, temperature, electrical, volume,
         ' length, time, viscosity, mass and mass-flow units, with no gaps.
-        If (code = 1) Then Return "inH2"
+        If (code = 1) Then Return "inH2O"
         If (code = 2) Then Return "inHg"
         If (code = 3) Then Return "ftH2O"
         If (code = 4) Then Return "mmH2O"
