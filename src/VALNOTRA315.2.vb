@@ -89,11 +89,11 @@ skip2:
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
         ButtonCal1000mV.Visible = False
-        ' While the form is loading the wiring is left alone. Otherwise 3-wire, code 0, is
+        ' While the form is loading the wiring is left alone. Otherwise 4-wire, code 1, is
         ' selected and sent through update_hart_data.
         If loading = False Then
-            RadioButton3Wire.Checked = True
-            hart_int(1) = 0
+            RadioButton4Wire.Checked = True
+            hart_int(1) = 1
             update_hart_data()
         End If
         MessageBox.Show("Please ensure " & VALNOTRA315_MODEL & " is wired with a 4 wire RTD")
