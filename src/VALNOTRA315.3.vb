@@ -11,6 +11,8 @@ Imports System.Drawing.Drawing2D
 Partial Public Class VALNOTRA315
     Inherits System.Windows.Forms.Form
 
+    Private configToolTip As ToolTip
+
     ''' <summary>
     ''' Copies the connected device's data into the editor, but also writes back into
     ''' hart_device_block_comms: deviceMask, hart_int(12) and hart_float(8) can change here.
@@ -35,10 +37,10 @@ Partial Public Class VALNOTRA315
         ' of 1900 a stored 24 shows 1924. reset_form sets Minimum, which matches a stored 0.
         TagDateyear.Value = TagDateyear.Minimum + stuff.message_data.tag_date.year
 
-        ' Hex does not pad here, so a byte below &H10 adds one digit instead of two. For example,
-        ' DeviceId(0) = 5 adds "5", not "05". The padded per-byte labels below are read from
+        ' Each device id byte is padded to two hex digits. For example,
+        ' DeviceId(0) = 5 adds "05". The padded per-byte labels below are read from
         ' stuff.hpsNetmanInfo instead.
-        lblUnqID.Text = Hex(hart_device_block_comms.currentLongAddress.ExpandedDeviceType) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(0)) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(1)) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(2))
+        lblUnqID.Text = Hex(hart_device_block_comms.currentLongAddress.ExpandedDeviceType) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(0)).PadLeft(2, "0"c) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(1)).PadLeft(2, "0"c) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(2)).PadLeft(2, "0"c)
 
         ' Keeps the low byte. For example, &H1234 gives "34".
         lblShortDeviceID.Text = Hex(hart_device_block_comms.currentLongAddress.ExpandedDeviceType And &HFF)
@@ -81,7 +83,7 @@ Partial Public Class VALNOTRA315
         lblHardwareRev.Text = stuff.hpsSlaveInfo.RevisionInfo.HardwareRevisionLevel.ToString
         lblextDevStatus.Text = hart_device_block_comms.extended_device_status
         lblExtdManID.Text = Hex((stuff.hpsSlaveInfo.ManufacturerId And &HFF00&) / 256.0)
-        lblExtdDistrID.Text = Hex(stuff.hpsSlaveInfo.DistributerId And &HFF00&)
+        lblExtdDistrID.Text = Hex((stuff.hpsSlaveInfo.DistributerId And &HFF00&) / 256.0)
         lblDeviceProfile.Text = stuff.hpsSlaveInfo.DeviceProfile
         FinalAssyNumber.Value = stuff.hpsSlaveInfo.AssemblyNumber
         ' The mask clears bit 8 of the poll address and keeps the rest. For example, &H0105 And
@@ -305,7 +307,9 @@ Partial Public Class VALNOTRA315
             HighTrimApplied.Visible = True
         End If
 
+        If configToolTip IsNot Nothing Then configToolTip.Dispose()
         Dim toolTip1 As New ToolTip
+        configToolTip = toolTip1
 
 
         CfgChangeCount.Text = hart_device_block_comms.configurationChangedCounter
@@ -352,11 +356,11 @@ Partial Public Class VALNOTRA315
         End If
 
         If (stuff.hpsSlaveInfo.FieldDeviceStatus And &H20) = &H20 Then
-
+            DevStaBit5PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(DevStaBit5PicBox, "ON")
 
         Else
-
+            DevStaBit5PicBox.Image = My.Resources.Resources.stateoff
             toolTip1.SetToolTip(DevStaBit5PicBox, "OFF")
 
         End If
@@ -370,7 +374,7 @@ Partial Public Class VALNOTRA315
             toolTip1.SetToolTip(DevStaBit6PicBox, "OFF")
         End If
 
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And &H80) = hart_device_block_comms.FIELD_DEVICE_STATUS.NonPVOutOfLimit Then
+        If (stuff.hpsSlaveInfo.FieldDeviceStatus And &H80) = &H80 Then
             DevStaBit7PicBox.Image = My.Resources.Resources.stateon
 
             toolTip1.SetToolTip(DevStaBit7PicBox, "ON")
@@ -382,11 +386,11 @@ Partial Public Class VALNOTRA315
 
         ' Shifts bit n down to bit 0 and masks it, so any non-zero result counts as on.
         If ((hart_device_block_comms.extended_device_status >> 0) And &H1) Then
-
+            EXDevStaBit0PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(EXDevStaBit0PicBox, "ON")
 
         Else
-
+            EXDevStaBit0PicBox.Image = My.Resources.Resources.stateoff
             toolTip1.SetToolTip(EXDevStaBit0PicBox, "OFF")
         End If
         If ((hart_device_block_comms.extended_device_status >> 1) And &H1) Then
@@ -424,11 +428,11 @@ Partial Public Class VALNOTRA315
 
         End If
         If ((hart_device_block_comms.extended_device_status >> 4) And &H1) Then
-
+            EXDevStaBit4PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(EXDevStaBit4PicBox, "ON")
 
         Else
-
+            EXDevStaBit4PicBox.Image = My.Resources.Resources.stateoff
             toolTip1.SetToolTip(EXDevStaBit4PicBox, "OFF")
 
         End If
