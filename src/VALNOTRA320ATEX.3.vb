@@ -301,6 +301,9 @@ WriteError:
         ButtonReadHistory_Click(1, Nothing)
 
         ftStatus = Command_READ_HART_CHANNEL_PROCESS(dserial, MY_HART_PROCESS_DATA, 1)
+        If ftStatus <> FT_ERRORS.FT_OK Then
+            GoTo ScanError
+        End If
 
         'If the value is set then switch off the sub correlation stuff
         If MY_HART_PROCESS_DATA.HART_PROCESS_DATA(16) = 0 Then
@@ -352,6 +355,21 @@ WriteError:
         Else
             lblLoopOff.Text = ""
         End If
+
+        Logger.log(CStr(EventCount),
+                   CStr(Data_1),
+                   CStr(Data_2),
+                   CStr(Data_3),
+                   CStr(Data_4),
+                   CStr(Data_5),
+                   CStr(Data_6),
+                   CStr(Data_7),
+                   CStr(Data_8),
+                   CStr(Data_9),
+                   CStr(Data_10), False, VALNOTRA320_MODEL, Customise.Supplier_Name)
+
+        EventCount = 1 + EventCount
+
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -439,7 +457,7 @@ ScanError:
                    CStr(Data_7),
                    CStr(Data_8),
                    CStr(Data_9),
-                   CStr(Data_10), False, VALNOTRA210_MODEL, Customise.Supplier_Name)
+                   CStr(Data_10), False, VALNOTRA320_MODEL, Customise.Supplier_Name)
 
         ' EventCount numbers the logged rows; it goes up once per logged sample.
         EventCount = 1 + EventCount
@@ -718,9 +736,8 @@ calError:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
 
-        ' Resume Next continues at the statement after the one that raised, so the remaining steps
-        ' still run after the message.
-        Resume Next
+        ' The sub ends after the message, since the remaining steps depend on the preset result.
+        Exit Sub
 
 
     End Sub
@@ -752,7 +769,7 @@ calError:
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
 
