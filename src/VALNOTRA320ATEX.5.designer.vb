@@ -241,7 +241,7 @@ Partial Class VALNOTRA320ATEX
         Me.FinalAssyNumber.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.FinalAssyNumber.Font = New System.Drawing.Font("MS Reference Sans Serif", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.FinalAssyNumber.Location = New System.Drawing.Point(167, 100)
-        Me.FinalAssyNumber.Maximum = New Decimal(New Integer() {16777216, 0, 0, 0})
+        Me.FinalAssyNumber.Maximum = New Decimal(New Integer() {16777215, 0, 0, 0})
         Me.FinalAssyNumber.Name = "FinalAssyNumber"
         Me.FinalAssyNumber.Size = New System.Drawing.Size(153, 22)
         Me.FinalAssyNumber.TabIndex = 36
