@@ -90,9 +90,9 @@ Partial Public Class VALNOTRA320ATEX
         lblHardwareRev.Text = hpsSlaveInfo.RevisionInfo.HardwareRevisionLevel.ToString
         lblextDevStatus.Text = CStr(extended_device_status)
         lblExtdManID.Text = Hex((hpsSlaveInfo.ManufacturerId And &HFF00) / 256)
-        ' The value is masked but not shifted, so &H1234 shows as "1200", unlike the manufacturer
-        ' ID, which is divided by 256.
-        lblExtdDistrID.Text = Hex(hpsSlaveInfo.DistributerId And &HFF00)
+        ' The high byte is masked and divided by 256, as for the manufacturer ID, so &H1234 shows
+        ' as "12".
+        lblExtdDistrID.Text = Hex((hpsSlaveInfo.DistributerId And &HFF00) / 256)
         lblDeviceProfile.Text = CStr(hpsSlaveInfo.DeviceProfile)
         FinalAssyNumber.Value = hpsSlaveInfo.AssemblyNumber
 
@@ -316,7 +316,7 @@ Partial Public Class VALNOTRA320ATEX
 
         'ADD STATUS
         'add status display condition for the current condition
-        Dim tooltip1 As New ToolTip()
+        Static tooltip1 As New ToolTip()
 
         CfgChangeCount.Text = CStr(hart_device_block_comms.configurationChangedCounter)
 
