@@ -32,8 +32,8 @@ Partial Public Class VALNOTRA320ATEX
                 Next
             End If
         End If
-        ' This line runs even while loading.
-        Warning.Visible = True
+        ' This line is skipped while loading.
+        If Not loading Then Warning.Visible = True
     End Sub
     ''' <summary>
     ''' Each setting follows one pattern: ValueChanged only shows Warning, and Leave writes to the
