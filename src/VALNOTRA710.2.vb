@@ -192,7 +192,7 @@ Partial Public Class VALNOTRA710
                 ToolStripWarning.Visible = True
                 ToolStripWarning.Text = "NO DEVICE CONNECTED"
                 dserial = "NO_DEVICE"
-                ToolStripWarning.Visible = False
+                ToolStripWarning.Visible = True
                 ToolStripButtonWrite.Enabled = False
                 ToolStripButtonWrite.Visible = True
                 ToolStripButtonRead.Enabled = False
