@@ -127,10 +127,11 @@ Partial Public Class Welcome
                 Debug.Print("File Deleted")
             End If
 
-            Dim ltotal As Double = CDbl(Latestversion.Substring(0, 1) & Latestversion.Substring(2, 1) & Latestversion.Substring(4, 1) & Latestversion.Substring(6, 1))
-            Dim ccmptotal As Double = CDbl(Customise.Supplier_version.Substring(0, 1) & Customise.Supplier_version.Substring(2, 1) & Customise.Supplier_version.Substring(4, 1) & Customise.Supplier_version.Substring(6, 1))
+            Dim ltotal As System.Version = Nothing
+            Dim ccmptotal As System.Version = Nothing
+            Dim versionsread As Boolean = System.Version.TryParse(Latestversion.Trim(), ltotal) And System.Version.TryParse(Customise.Supplier_version.Trim(), ccmptotal)
 
-            If ccmptotal < ltotal Then
+            If versionsread AndAlso ccmptotal < ltotal Then
                 Debug.Print(CStr(3))
                 Select Case MessageBox.Show("A newer version of the software is available. Would you like to update Speedlink?", "Update Available", MessageBoxButtons.YesNoCancel)
                     Case Windows.Forms.DialogResult.Cancel
