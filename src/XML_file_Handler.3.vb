@@ -819,6 +819,7 @@ Partial Module XML_file_Handler
 
 ' The user sees only this generic message; the error detail is not shown.
 save_error:
+        If writer IsNot Nothing Then writer.Close()
         MessageBox.Show("Save did not work")
         Exit Sub
 
