@@ -87,6 +87,7 @@ Module hart_display_comms
 ' Every failure closes the port before returning ftStatus, including runtime errors caught by On
 ' Error.
 comms_error:
+        If Err.Number <> 0 Then ftStatus = FT_ERRORS.FT_IO_ERROR
         Call Close_Port_smart_display()
         Return ftStatus
 
@@ -161,6 +162,7 @@ comms_error:
         Return ftStatus
 
 comms_error:
+        If Err.Number <> 0 Then ftStatus = FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
         Call Close_Port_smart_display()
         Return ftStatus
     End Function
