@@ -39,7 +39,7 @@ Module input_xml
 
                     Dim counter As Byte = 0
                     While counter <= 47
-                        TX_CONFIG.fp(index) = 0.0
+                        TX_CONFIG.fp(counter) = 0.0
                         counter += 1
                     End While
 
@@ -121,7 +121,7 @@ Module input_xml
 
                     Dim counter As Byte = 0
                     While counter <= 47
-                        TX_CONFIG.fp(index) = 0.0
+                        HART_RTD_CONFIG.fp(counter) = 0.0
                         counter += 1
                     End While
 
@@ -175,7 +175,7 @@ Module input_xml
 
                     Dim counter As Byte = 0
                     While counter <= 47
-                        TX_CONFIG.fp(index) = 0.0
+                        HART_TC_CONFIG.fp(counter) = 0.0
                         counter += 1
                     End While
 
@@ -230,7 +230,7 @@ Module input_xml
 
                     Dim counter As Byte = 0
                     While counter <= 47
-                        TX_CONFIG.fp(index) = 0.0
+                        HART_PROFILE_CONFIG.fp(counter) = 0.0
                         counter += 1
                     End While
 
