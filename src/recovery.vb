@@ -2,15 +2,16 @@ Imports System.Threading
 Public Class recovery
     Dim CON As CONFIG_DATA
     Private CallingForm As Object
+    Private curve_load_failed As Boolean
     Private Sub recovery_loop_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Timer1.Enabled = False
         USB_FTDI.Close_Port()
 
     End Sub
     Private Sub recovery_loop_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled, so the form is only hidden and the same instance can be shown
-        ' again. The timer stops and the port is closed because nothing polls the configurator
-        ' while the form is hidden.
+        ' When the user closes the form, closing is cancelled, so the form is only hidden and the
+        ' same instance can be shown again. The timer stops and the port is closed because nothing
+        ' polls the configurator while the form is hidden.
         If e.CloseReason <> System.Windows.Forms.CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Timer1.Enabled = False
@@ -227,7 +228,7 @@ problem:
         Dim appdatadir As New specialfolder
         Dim full_path_name As String
         ' Errors in the path lookup or the XML load are skipped. The fixed output settings below
-        ' are still applied, and the click handler still writes to the device.
+        ' are still applied, and the click handler writes to the device only if neither failed.
         On Error Resume Next
         full_path_name = Nothing
 
@@ -237,6 +238,7 @@ problem:
 
 
         get_input_xml(full_path_name)
+        curve_load_failed = (Err.Number <> 0)
 
         TX_CONFIG.config_output_floats(0) = 0 'Output low
         TX_CONFIG.config_output_floats(1) = 1000 'Output high
@@ -266,6 +268,7 @@ problem:
         full_path_name = appdatadir.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\PT100_3851_C.xml"
 
         get_input_xml(full_path_name)
+        curve_load_failed = (Err.Number <> 0)
         TX_CONFIG.config_output_floats(0) = 0 'Output low
         TX_CONFIG.config_output_floats(1) = 100 'Output high
         TX_CONFIG.config_output_floats(2) = 21
@@ -298,6 +301,7 @@ problem:
 
 
         get_input_xml(full_path_name)
+        curve_load_failed = (Err.Number <> 0)
 
         TX_CONFIG.config_output_floats(0) = 0 'Output low
         TX_CONFIG.config_output_floats(1) = 100 'Output high
@@ -325,21 +329,33 @@ problem:
         Me.Cursor = Cursors.WaitCursor
 
         TTR200_DefaultToEditor()
-        write_TX_config_to_device()
+        If curve_load_failed Then
+            MsgBox("Error loading curve", MsgBoxStyle.Exclamation)
+        Else
+            write_TX_config_to_device()
+        End If
         Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub HTR200V_Default_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HTR200V_Default.Click
         Me.Cursor = Cursors.WaitCursor
         TTR200V_DefaultToEditor()
-        write_TX_config_to_device()
+        If curve_load_failed Then
+            MsgBox("Error loading curve", MsgBoxStyle.Exclamation)
+        Else
+            write_TX_config_to_device()
+        End If
         Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub TTC200_Default_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TTC200_Default.Click
         Me.Cursor = Cursors.WaitCursor
         TTC200_DefaultToEditor()
-        write_TX_config_to_device()
+        If curve_load_failed Then
+            MsgBox("Error loading curve", MsgBoxStyle.Exclamation)
+        Else
+            write_TX_config_to_device()
+        End If
         Me.Cursor = Cursors.Default
     End Sub
 
