@@ -322,6 +322,7 @@ CherR:
     Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         Dim ok As FT_ERRORS
         Dim cal As VALNOTRA160_UNIVERSAL_CALIBRATION
+        Dim scanWasOn As Boolean = Timerscan.Enabled
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -340,6 +341,7 @@ CherR:
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
+        Timerscan.Enabled = scanWasOn
         Exit Sub
 
         MsgBox("Error reading cal")
