@@ -123,12 +123,12 @@ error_handler:
         ButtonCal1000mV.Visible = False
 
 
-        ' Nothing is sent while the form is loading. Otherwise the wiring is set to 3-wire (code
-        ' 0) and pushed to the device at once. If 2-wire was checked, checking RadioButton3Wire
+        ' Nothing is sent while the form is loading. Otherwise the wiring is set to 4-wire (code
+        ' 1) and pushed to the device at once. If 2-wire was checked, checking RadioButton4Wire
         ' also fires RadioButton2Wire_CheckedChanged.
         If (loading = False) Then
-            RadioButton3Wire.Checked = True
-            hart_int(1) = 0
+            RadioButton4Wire.Checked = True
+            hart_int(1) = 1
             update_hart_data()
         End If
 
