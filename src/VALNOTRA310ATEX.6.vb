@@ -81,6 +81,7 @@ Partial Public Class VALNOTRA310ATEX
         user_in_high = ProfileInHi.Value
         user_out_low = ProfileOutLo.Value
         user_out_high = ProfileOutHi.Value
+        If user_in_high = user_in_low Then Exit Sub
 
         'clear fp
         For i = 0 To 43
@@ -218,6 +219,7 @@ Partial Public Class VALNOTRA310ATEX
             Else
                 System.Windows.Forms.MessageBox.Show(" Error loading ")
                 Me.Cursor = Cursors.Default
+                loading = False
                 Exit Sub
             End If
 
@@ -325,6 +327,7 @@ Partial Public Class VALNOTRA310ATEX
             Else
                 System.Windows.Forms.MessageBox.Show(" Error loading ")
                 Me.Cursor = Cursors.Default
+                loading = False
                 Exit Sub
             End If
         Else : path = special.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml"
