@@ -142,7 +142,7 @@ Partial Public Class VALNOTRA310ATEX
             writer.WriteLine("Profiler;;")
             writer.WriteLine("Point ;X " & profile_input_Units & " ;Y " & Convert_to_PV_units(logged_PV_units))
             Dim x As Integer = 0
-            Dim y As Byte = 0
+            Dim y As Integer = 0
             ' fp holds the points as interleaved X,Y pairs, so point n uses fp(2n-2) and fp(2n-1).
             ' x moves forward by two for each point.
             For y = 0 To HART_PROFILE_CONFIG.config_input_byte(2) - 1
@@ -226,7 +226,6 @@ Partial Public Class VALNOTRA310ATEX
                 PVHigh.Minimum = profile_in_min
                 PVHigh.Maximum = profile_in_max
                 PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
-                update_device()
                 HART_PROFILE_CONFIG.config_input_byte(1) = 0
                 update_for_PV_signal_change()
                 PanelScaling.Visible = False
@@ -237,7 +236,7 @@ Partial Public Class VALNOTRA310ATEX
                 CboPVUnits.Visible = False
                 lblInfoProcessUnits.Visible = False
                 Warning.Visible = True
-
+                update_device()
 
             End If
         End If
