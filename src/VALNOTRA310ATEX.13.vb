@@ -231,9 +231,9 @@ Partial Public Class VALNOTRA310ATEX
         hpsNetmanInfo.LongSlaveAddress.DeviceId(0) = address(0)
         hpsNetmanInfo.LongSlaveAddress.DeviceId(1) = address(1)
         hpsNetmanInfo.LongSlaveAddress.DeviceId(2) = address(2)
-        ID_0.Text = Hex(address(0))
-        ID_1.Text = Hex(address(1))
-        ID_2.Text = Hex(address(2))
+        ID_0.Text = Hex(address(2)).PadLeft(2, "0"c)
+        ID_1.Text = Hex(address(1)).PadLeft(2, "0"c)
+        ID_2.Text = Hex(address(0)).PadLeft(2, "0"c)
         write_ID()
     End Sub
     Private Sub write_ID()
