@@ -88,7 +88,7 @@ Partial Public Class VALNOTRA310ATEX
             writer.WriteLine(";Hart Revision ;" & hpsSlaveInfo.RevisionInfo.UniversalCommandDocument.ToString)
             writer.WriteLine(";Device Revision ;" & hpsSlaveInfo.RevisionInfo.TransmitterSpecificDocument.ToString)
             writer.WriteLine(";Software  Revision ;" & hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel.ToString + ";;;")
-            writer.WriteLine(";Unique ID ;" & Hex(SysaRex.hart_device_block_comms.currentLongAddress.ExpandedDeviceType) + Hex(SysaRex.hart_device_block_comms.currentLongAddress.DeviceId(0)) + Hex(SysaRex.hart_device_block_comms.currentLongAddress.DeviceId(1)) + Hex(SysaRex.hart_device_block_comms.currentLongAddress.DeviceId(2)))
+            writer.WriteLine(";Unique ID ;" & Hex(SysaRex.hart_device_block_comms.currentLongAddress.ExpandedDeviceType) + Hex(SysaRex.hart_device_block_comms.currentLongAddress.DeviceId(0)).PadLeft(2, "0"c) + Hex(SysaRex.hart_device_block_comms.currentLongAddress.DeviceId(1)).PadLeft(2, "0"c) + Hex(SysaRex.hart_device_block_comms.currentLongAddress.DeviceId(2)).PadLeft(2, "0"c))
             writer.WriteLine(";No Pre Ambles ;" & hpsSlaveInfo.NumOfRequestPreambles)
             writer.WriteLine(";Device ID0 ;" & Hex(SysaRex.hart_device_block_comms.currentLongAddress.DeviceId(0)))
             writer.WriteLine(";Device ID1 ;" & Hex(SysaRex.hart_device_block_comms.currentLongAddress.DeviceId(1)))
