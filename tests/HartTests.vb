@@ -428,6 +428,39 @@ Public Class HartTests
                End Sub)
     End Sub
 
+    ''' <summary>Scaling off after scaling on puts the device back in fixed mode (mode byte 0).</summary>
+    <Theory>
+    <MemberData(NameOf(LogScreens))>
+    Public Sub Scaling_off_puts_the_device_in_fixed_mode(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   Reveal(Member(s, "ScaleOn"))
+                   Member(s, "ScaleOn").Checked = True
+                   Assert.Equal(1, HeldInt(&H5500 + 210))
+                   Member(s, "ScaleOff").Checked = True
+                   Assert.Equal(0, HeldInt(&H5500 + 210))
+               End Sub)
+    End Sub
+
+    ''' <summary>Behind Customise.CALIBRATION_ON, resistance calibration sets the device to the 4-wire RTD wiring
+    ''' (code 1) that the user is asked to connect.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub Resistance_calibration_sets_the_4_wire_wiring(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        Customise.CALIBRATION_ON = True
+        Try
+            OnHart(menu, screen, device, alert,
+                   Sub(s)
+                       Click(s, "Calibration")
+                       Click(s, "ButtonCalResistance")
+                       Assert.True(Member(s, "RadioButton4Wire").Checked)
+                       Assert.Equal(1, HeldInt(&H5600 + 66))
+                   End Sub)
+        Finally
+            Customise.CALIBRATION_ON = False
+        End Try
+    End Sub
+
     ''' <summary>Choosing an RTD type loads its table from Lin\Master_Lin and sends it to the device's RTD block.</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
