@@ -402,10 +402,10 @@ Partial Public Class VALNOTRA320ATEX
             Panel_Res_wires.Visible = False
             Panel_TC_Select.Visible = True
             profile_input_Units = "Deg C"
-            signal_min = (min_process(3) + max_process(3))
-            signal_max = (max_process(3) + min_process(3))
-            profile_min = (min_process(3) + max_process(3))
-            profile_max = (max_process(3) + min_process(3))
+            signal_min = (min_process(3) + min_process(3))
+            signal_max = (max_process(3) + max_process(3))
+            profile_min = (min_process(3) + min_process(3))
+            profile_max = (max_process(3) + max_process(3))
             min_sensor_range = min_process(3)
             max_sensor_range = max_process(3)
             ProfileOutLo.ReadOnly = True
