@@ -120,8 +120,8 @@ err_handler:
             ' in editor_to_config.
             hart_int(5) = 0
             hart_int(14) = 3
-            RadioButton3Wire.Checked = True
-            hart_int(1) = 0
+            RadioButton4Wire.Checked = True
+            hart_int(1) = 1
 
             update_for_PV_signal_change()
             HART_PROFILE_CONFIG.config_input_byte(1) = 0
