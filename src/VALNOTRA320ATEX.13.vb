@@ -169,11 +169,11 @@ Partial Public Class VALNOTRA320ATEX
         hpsNetmanInfo.LongSlaveAddress.DeviceId(0) = y(0)
         hpsNetmanInfo.LongSlaveAddress.DeviceId(1) = y(1)
         hpsNetmanInfo.LongSlaveAddress.DeviceId(2) = y(2)
-        ' Hex adds no leading zero here, so a byte below 16 shows as one digit, for example 5
-        ' rather than 05.
-        ID_0.Text = Hex(y(0))
-        ID_1.Text = Hex(y(1))
-        ID_2.Text = Hex(y(2))
+        ' Each box shows two digits, for example 5 shows as 05. DeviceId(0) goes to ID_2 and
+        ' DeviceId(2) to ID_0, as in the read path.
+        ID_0.Text = y(2).ToString("X2")
+        ID_1.Text = y(1).ToString("X2")
+        ID_2.Text = y(0).ToString("X2")
         write_ID()
     End Sub
     Private Sub write_ID()
@@ -688,6 +688,7 @@ ERRORHAND:
             autoReadVis = False
             ButtonAutoRead.Image = My.Resources.player4
             ReadRefreshTimer.Enabled = False
+            ButtonAutoRead.Text = "Auto Read"
 
         End If
 
