@@ -10,7 +10,7 @@ Partial Public Class VALNOTRA310
 
         Dim sf As New specialfolder
         Dim destination As System.IO.StreamWriter
-        Dim i As Byte
+        Dim i As Integer
         Dim Question As String
         Dim response As Boolean
         Dim index As Integer
@@ -266,10 +266,10 @@ Partial Public Class VALNOTRA310
                 PVHigh.Minimum = profile_in_min
                 PVHigh.Maximum = profile_in_max
                 PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
-                update_device()
 
                 ' config_input_byte(1) mirrors process_mode: 0 fixed, 1 scaled, 2 profiled.
                 HART_PROFILE_CONFIG.config_input_byte(1) = 0
+                update_device()
                 update_for_PV_signal_change()
                 PanelScaling.Visible = False
                 PanelSegments.Visible = False
