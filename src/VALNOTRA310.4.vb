@@ -19,6 +19,7 @@ Partial Public Class VALNOTRA310
             Dim GND As New VALNOTRA310GroundLoopWarning
             ' ShowDialog blocks, so the rest of Load waits until the warning is closed.
             GND.ShowDialog()
+            GND.Dispose()
         End If
 
         ' Timer1 resumes only after the warning dialog has returned.
@@ -253,6 +254,7 @@ Partial Public Class VALNOTRA310
         PresetOutputcheckBox.Checked = False
         PresetOutputValue.Visible = False
         DefaultToEditor()
+        loading = True
         process_mode = 0     '0 process off '1 process on '2 profile on
         Panel_USB_Connected_Data.Visible = False
         PanelHartInfo.Visible = False
