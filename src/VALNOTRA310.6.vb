@@ -263,7 +263,7 @@ Partial Public Class VALNOTRA310
             ' ReadOnly on a NumericUpDown only blocks typing. The up/down buttons and arrow keys
             ' can still change the value. Increment = 0 makes those steps do nothing, and the grey
             ' background marks the box as fixed. The TC and RTD branches lock the outputs this
-            ' way. The ohms, slide wire and mV branches 0, 1, 2, 5 and 6 unlock them with
+            ' way. The ohms, slide wire and mV branches 0, 1, 2 and 5 to 9 unlock them with
             ' Increment 1 and a white background.
             ProfileOutLo.ReadOnly = True
             ProfileOutHi.ReadOnly = True
