@@ -248,8 +248,8 @@ Partial Public Class VALNOTRA315
                 PVHigh.Minimum = profile_in_min
                 PVHigh.Maximum = profile_in_max
                 PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
-                update_device()
                 HART_PROFILE_CONFIG.config_input_byte(1) = 0
+                update_device()
                 Call update_for_PV_signal_change()
                 PanelScaling.Visible = False
                 PanelSegments.Visible = False
@@ -345,7 +345,11 @@ Partial Public Class VALNOTRA315
         Call clear_process_data()
 
         editor_to_config()
-        If dserial = "NO_DEVICE" Then Exit Sub
+        If dserial = "NO_DEVICE" Then
+            Timer1.Enabled = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         Dim ftStatus As FT_ERRORS
         ' The sensor data is written only if the device write succeeds, and a failure of either
         ' call goes to L1 with Warning left visible.
