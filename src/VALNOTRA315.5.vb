@@ -57,12 +57,13 @@ Partial Public Class VALNOTRA315
 
         user_out_low = ProfileOutLo.Value
         user_out_high = ProfileOutHi.Value
+        If user_in_high = user_in_low Then Exit Sub
 
         Dim i As Byte
         For i = 0 To 43
             HART_PROFILE_CONFIG.fp(i) = 0
         Next i
-        ' ProfileInHi must differ from ProfileInLo, because Decimal division by zero throws. For
+        ' ProfileInHi differs from ProfileInLo here (equal ends leave the profile as it was). For
         ' example, in 0..100 and out 32..212 give a gain of 1.8.
         gain = (user_out_high - user_out_low) / (user_in_high - user_in_low)
 
@@ -195,6 +196,7 @@ Partial Public Class VALNOTRA315
             Else
                 MessageBox.Show(" Error loading ")
                 Cursor = Cursors.Default
+                loading = False
                 Exit Sub
             End If
         Else
@@ -323,6 +325,7 @@ Partial Public Class VALNOTRA315
             Else
                 MessageBox.Show(" Error loading ")
                 Cursor = Cursors.Default
+                loading = False
                 Exit Sub
             End If
         Else
