@@ -618,7 +618,7 @@ error_handler:
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
 
     End Sub
 
