@@ -186,10 +186,9 @@ errhand:
 error1:
         loading = False
         Me.Cursor = Cursors.Default
-        ' Resume Next continues with the statement after the one that failed, so an error does not
-        ' end the save by itself. The later steps still run.
+        ' An error ends the save here, and the user is told that the file was not saved.
         MessageBox.Show("Save did not work: " & Err.Description)
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
