@@ -217,9 +217,9 @@ Partial Public Class VALNOTRA315
         hpsNetmanInfo.LongSlaveAddress.DeviceId(0) = buffer_bytes(0)
         hpsNetmanInfo.LongSlaveAddress.DeviceId(1) = buffer_bytes(1)
         hpsNetmanInfo.LongSlaveAddress.DeviceId(2) = buffer_bytes(2)
-        ID_0.Text = Hex(buffer_bytes(0))
-        ID_1.Text = Hex(buffer_bytes(1))
-        ID_2.Text = Hex(buffer_bytes(2))
+        ID_2.Text = buffer_bytes(0).ToString("X2")
+        ID_1.Text = buffer_bytes(1).ToString("X2")
+        ID_0.Text = buffer_bytes(2).ToString("X2")
         ' write_ID takes no ID argument, so hpsNetmanInfo must hold the new bytes before it is
         ' called.
         write_ID()
