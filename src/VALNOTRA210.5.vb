@@ -407,7 +407,9 @@ Partial Public Class VALNOTRA210
     Public Sub Draw_X_Y_Grid_1()
         ' Skipped while loading, so the grid is built once, after all values are in place.
         If loading = False Then
+            Dim oldHeaderFont As Font = DataGridChannel.ColumnHeadersDefaultCellStyle.Font
             DataGridChannel.ColumnHeadersDefaultCellStyle.Font = New Font(PanelProfile.Font, FontStyle.Regular)
+            If oldHeaderFont IsNot Nothing AndAlso oldHeaderFont IsNot PanelProfile.Font AndAlso oldHeaderFont IsNot DataGridChannel.Font AndAlso oldHeaderFont IsNot DataGridChannel.DefaultCellStyle.Font Then oldHeaderFont.Dispose()
             DataGridChannel.DataSource = X_Y_Table()
             DataGridChannel.Columns(0).Width = 60
             DataGridChannel.Columns(0).DefaultCellStyle.ForeColor = Blue
