@@ -23,7 +23,7 @@ Partial Public Class VALNOTRA210
         If code = 0 Then Return "" 'no code
         ' Codes 1 through 89 run without gaps; a new unit within this range needs its own line
         ' with a code not already listed.
-        If code = 1 Then Return "inH2"
+        If code = 1 Then Return "inH2O"
         If code = 2 Then Return "inHg"
         If code = 3 Then Return "ftH2O"
         If code = 4 Then Return "mmH2O"
