@@ -71,7 +71,7 @@ Partial Public Class VALNOTRA210ATEX
             ' chart_state 1 fills all four rows and 2 writes only "No Loop", leaving PV, cold
             ' junction and mA empty. Any other value is shown as "Off" with blank readings.
             If chart_state(i - 1) = 1 Then
-                X_Y_Table1.Rows(0).Item(i) = "✓"
+                X_Y_Table1.Rows(0).Item(i) = "OK"
                 X_Y_Table1.Rows(1).Item(i) = Format(chart_PV(i - 1), "#0.00")
                 X_Y_Table1.Rows(2).Item(i) = Format(chart_TV(i - 1), "#0.0")
                 X_Y_Table1.Rows(3).Item(i) = Format(chart_mA(i - 1), "#0.000")
