@@ -59,6 +59,7 @@ Partial Public Class VALNOTRA210
 
         user_out_low = ProfileOutLo.Value
         user_out_high = ProfileOutHi.Value
+        If user_in_high = user_in_low Then Exit Sub
 
         ' clear previous calculations
         Dim k As Byte = 0
@@ -69,9 +70,8 @@ Partial Public Class VALNOTRA210
             k += 1
         End While
 
-        ' ProfileInHi must differ from ProfileInLo, because equal values make this Decimal
-        ' division throw DivideByZeroException. Example: input 0 to 100 mapped to output 32 to 212
-        ' gives a slope of 1.8.
+        ' Equal input ends returned above, before this Decimal division. Example: input 0 to 100
+        ' mapped to output 32 to 212 gives a slope of 1.8.
         slope = (user_out_high - user_out_low) / (user_in_high - user_in_low)
 
         ' calculate scaled end points
@@ -204,6 +204,7 @@ Partial Public Class VALNOTRA210
                 RTDfilepath = Welcome.LoadFileDialog.FileName
             Else
                 MessageBox.Show(" Error loading ")
+                stuff.loading = False
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -309,6 +310,7 @@ Partial Public Class VALNOTRA210
                 TCfilepath = Welcome.LoadFileDialog.FileName
             Else
                 MessageBox.Show(" Error loading ")
+                stuff.loading = False
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
