@@ -61,6 +61,7 @@ Partial Public Class VALNOTRA210ATEX
             user_in_high = ProfileInHi.Value
             user_out_low = ProfileOutLo.Value
             user_out_high = ProfileOutHi.Value
+            If user_in_high = user_in_low Then Exit Sub
 
             'Clear the calibration data.
 
