@@ -239,13 +239,13 @@ L0:
         End If
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        txtCalSample.Text = ""
+        If txtCalSample.Text <> "Error" Then txtCalSample.Text = ""
         Exit Sub
 L0:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -287,13 +287,13 @@ L0:
         End If
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        txtCalSample.Text = ""
+        If txtCalSample.Text <> "Error" Then txtCalSample.Text = ""
         Exit Sub
 L0:
         MsgBox("Exit Cal ")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
