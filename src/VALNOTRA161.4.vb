@@ -432,6 +432,7 @@ zzzz:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
+        Dim scanWasOn As Boolean = Timerscan.Enabled
         Timerscan.Enabled = False
 
         Dim cal As stuff.VALNOTRA160_UNIVERSAL_CALIBRATION
@@ -455,6 +456,7 @@ zzzz:
 
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
+        Timerscan.Enabled = scanWasOn
         Exit Sub
 
 
