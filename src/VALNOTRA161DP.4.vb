@@ -480,8 +480,7 @@ Cleanup:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        ' Reading the calibration stops any recording in progress, and this method does not
-        ' restart it.
+        Dim scanWasOn As Boolean = Timerscan.Enabled
         Timerscan.Enabled = False
 
         FT_ERR = Command_READ_VALNOTRA160_UNIVERSAL_CAL(dserial, cal)
@@ -498,6 +497,7 @@ Cleanup:
         End If
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
+        Timerscan.Enabled = scanWasOn
         Exit Sub
         MsgBox("Error reading cal")
         Timer1.Enabled = True
