@@ -303,6 +303,7 @@ Partial Module XML_file_Handler
         ' Without this exit, a successful load would fall through into the failure message.
         Exit Sub
 L0:
+        If reader IsNot Nothing Then reader.Close()
         MessageBox.Show("Read failed, memory may be empty")
     End Sub
 End Module
