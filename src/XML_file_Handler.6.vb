@@ -211,6 +211,7 @@ Partial Module XML_file_Handler
         End If
         Exit Sub
 30:
+        If reader IsNot Nothing Then reader.Close()
         MessageBox.Show("Read failed, memory may be empty")
     End Sub
 
@@ -618,6 +619,7 @@ Partial Module XML_file_Handler
         writer.Close()
         Exit Sub
 30:
+        If writer IsNot Nothing Then writer.Close()
         MessageBox.Show("Save did not work")
     End Sub
 
@@ -718,6 +720,7 @@ Partial Module XML_file_Handler
         VALNOTRA1700_CONFIG = CType(config, USB_FTDI.VALNOTRA1700_CONFIG_DATA)
         Exit Sub
 30:
+        If reader IsNot Nothing Then reader.Close()
         MessageBox.Show("Read failed, memory may be empty")
     End Sub
 
