@@ -496,6 +496,7 @@ Partial Module XML_file_Handler
         ' Without this, a successful save would fall through into err and report a failure.
         Exit Sub
 err:
+        If xml_record IsNot Nothing Then xml_record.Close()
         MessageBox.Show("Save did not work")
 
     End Sub
