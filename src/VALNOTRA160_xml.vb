@@ -672,6 +672,7 @@ Read_Error:
         Exit Sub
 
 Save_Error:
+        If xmlout IsNot Nothing Then xmlout.Close()
         MessageBox.Show("Save did not work")
         Exit Sub
 
