@@ -620,6 +620,24 @@ Public Class LoopTests
                End Sub)
     End Sub
 
+    ''' <summary>Read Cal during a recording shows the calibration and the recording goes on scanning.</summary>
+    <Theory>
+    <InlineData("VALNOTRA161", "VALNOTRA161", "USBCON:161")>
+    <InlineData("VALNOTRA161DP", "VALNOTRA161DP", "USBCON:163")>
+    <InlineData("VALNOTRA162", "VALNOTRA162", "USBCON:162")>
+    <InlineData("VALNOTRA162DP", "VALNOTRA162DP", "USBCON:164")>
+    Public Sub Read_cal_keeps_the_recording_scanning(ByVal menu As String, ByVal screen As String, ByVal device As String)
+        OnCalibration(menu, screen, device,
+                      Sub(f)
+                          Click(f, "ToolStripButtonScan")
+                          Click(f, "ButtonScreen")
+                          Click(f, "cmdReadCal")
+                          Assert.NotEqual("", Member(Of TextBox)(f, "TxtCalData_4mA_CH1").Text)
+                          Assert.True(Member(Of Timer)(f, "Timerscan").Enabled)
+                          Click(f, "ButtonHalt")
+                      End Sub)
+    End Sub
+
     ''' <summary>Another channel 1 output keeps the channel 2 span the user set.</summary>
     <Theory>
     <InlineData("VALNOTRA162", "VALNOTRA162", "USBCON:162")>
