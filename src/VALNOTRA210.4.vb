@@ -250,11 +250,11 @@ data_transfer_failure:
         ButtonCal200mV.Visible = False
         ButtonCal0mV.Visible = False
         ButtonCal1000mV.Visible = False
-        ' Setting RadioButton3Wire.Checked also raises its CheckedChanged handler, which writes
+        ' Setting RadioButton4Wire.Checked also raises its CheckedChanged handler, which writes
         ' the same wiring code.
         If loading = False Then
-            RadioButton3Wire.Checked = True
-            hart_int(1) = 0
+            RadioButton4Wire.Checked = True
+            hart_int(1) = 1
             update_hart_data()
         End If
         MessageBox.Show("Please ensure " & Customise.VALNOTRA210_MODEL & " is wired with a 4 wire RTD")
