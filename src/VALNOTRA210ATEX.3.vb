@@ -415,8 +415,8 @@ Err_handler:
         ButtonCal1000mV.Visible = False
 
         If Not loading Then
-            RadioButton3Wire.Checked = True
-            hart_int(1) = 0
+            RadioButton4Wire.Checked = True
+            hart_int(1) = 1
             update_hart_data()
         End If
         MessageBox.Show("Please ensure " & VALNOTRA210X_MODEL & " is wired with a 4 wire RTD")
