@@ -19,7 +19,7 @@ Partial Public Class VALNOTRA210
 
         Dim mySWapps, mySWdevice As String
         Dim sws As IO.StreamWriter
-        Dim pno As Byte
+        Dim pno As Integer
 
         If MsgBox(MyChar, MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -230,8 +230,8 @@ Partial Public Class VALNOTRA210
                 PVHigh.Minimum = profile_in_min
                 PVHigh.Maximum = profile_in_max
                 Me.PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
-                update_device()
                 HART_PROFILE_CONFIG.config_input_byte(1) = 0
+                update_device()
                 update_for_PV_signal_change()
                 Me.PanelScaling.Visible = False
                 Me.PanelSegments.Visible = False
