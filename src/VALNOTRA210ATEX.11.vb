@@ -12,7 +12,7 @@ Partial Public Class VALNOTRA210ATEX
         Dim files As specialfolder = New specialfolder
         Dim myFolder As String
         Dim question As String = "Save Transducer Data to file?"
-        Dim Sum As Byte
+        Dim Sum As Integer
         Dim start_index As Integer
         ' The editor contents are copied into the config even if the user answers No below.
         editor_to_config()
@@ -257,8 +257,8 @@ Partial Public Class VALNOTRA210ATEX
             PVHigh.Minimum = profile_in_min
             PVHigh.Maximum = profile_in_max
             PVHigh.Value = Math.Max(PVHigh.Minimum, Math.Min(PVHigh.Maximum, 100D))
-            update_device()
             HART_PROFILE_CONFIG.config_input_byte(1) = 0
+            update_device()
             Call update_for_PV_signal_change()
 
 
