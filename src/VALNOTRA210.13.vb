@@ -560,8 +560,8 @@ Partial Public Class VALNOTRA210
 
     ''' <summary>
     ''' Brings the toolbar in line with whether ReadRefreshTimer is running. When it is running,
-    ''' AutoRead re-applies the interval for the stored state. Unlike ButtonAutoRead_Click, this
-    ''' does not change the button text.
+    ''' AutoRead re-applies the interval for the stored state. When it is stopped, the button text
+    ''' goes back to Auto Read.
     ''' </summary>
     Sub CheckTimerState()
         If ReadRefreshTimer.Enabled = True Then
@@ -578,6 +578,7 @@ Partial Public Class VALNOTRA210
             autoReadVis = False
             ButtonAutoRead.Image = My.Resources.player4
             ReadRefreshTimer.Enabled = False
+            ButtonAutoRead.Text = "Auto Read"
         End If
     End Sub
     Sub AutoRead()
