@@ -606,6 +606,7 @@ Partial Public Class VALNOTRA210ATEX
             autoReadVis = False
             ButtonAutoRead.Image = My.Resources.player4
             ReadRefreshTimer.Enabled = False
+            ButtonAutoRead.Text = "Auto Read"
         End If
        
     End Sub
