@@ -52,6 +52,7 @@ Partial Public Class VALNOTRA210
             Dim GL As New VALNOTRA310GroundLoopWarning
             ' ShowDialog blocks, so the rest of Load waits until the warning is dismissed.
             GL.ShowDialog()
+            GL.Dispose()
         End If
         ' Timer1 is turned back on whether or not the warning was shown.
         Timer1.Enabled = True
@@ -264,6 +265,7 @@ Partial Public Class VALNOTRA210
         ' This is the second call to DefaultToEditor in this method. It runs again after the
         ' tooltips, columns and toolbar state above have been set.
         DefaultToEditor()
+        loading = True
         process_mode = 0 '0 = off mode
         '1 = scale mode 2= Profile mode
         Panel_USB_Connected_Data.Visible = False
