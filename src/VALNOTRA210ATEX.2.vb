@@ -138,6 +138,7 @@ Chk:
 
             Dim frm As New VALNOTRA310GroundLoopWarning
             frm.ShowDialog()
+            frm.Dispose()
         End If
 
         Timer1.Enabled = True
@@ -333,6 +334,7 @@ Chk:
         PresetOutputValue.Visible = False
 
         DefaultToEditor()
+        loading = True
 
 
         process_mode = 0
