@@ -277,15 +277,13 @@ error123:
 
         Exit Sub
 
-' Resume Next continues with the statement after the one that failed, so a failed write still
-' reaches the cursor reset and Exit Sub. An error earlier carries on into the following steps. A
-' message is shown, and loading is cleared.
+' An error ends the save here. A message is shown, and loading is cleared.
 error1:
 
         MessageBox.Show("Save did not work: " & Err.Description)
         loading = False
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
