@@ -434,7 +434,7 @@ Error1:
     MsgBox(" Cal 1000mV did not work")
     Timer1.Enabled = True
     Me.Cursor = Cursors.Default
-    Resume Next
+    Exit Sub
   End Sub
   Private Sub DegC2DegFunits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegFunits.Click
     If loading Then Exit Sub
