@@ -403,7 +403,7 @@ errorhandler:
         MsgBox(" Cal 1000mV did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
