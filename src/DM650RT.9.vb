@@ -214,7 +214,9 @@ Partial Public Class DM650RT
     Public Sub Draw_X_Y_Grid_Profile()
         If loading = False Then
 
+            Dim oldHeaderFont As Font = DataGridProfile.ColumnHeadersDefaultCellStyle.Font
             DataGridProfile.ColumnHeadersDefaultCellStyle.Font = New Font(Me.Font, FontStyle.Regular)
+            If oldHeaderFont IsNot Nothing AndAlso oldHeaderFont IsNot Me.Font AndAlso oldHeaderFont IsNot DataGridProfile.Font AndAlso oldHeaderFont IsNot DataGridProfile.DefaultCellStyle.Font Then oldHeaderFont.Dispose()
 
             ' Binding the new table fires cell events; loading stays True across the bind so
             ' CellValidating1 and the value handlers skip their checks and writes.
