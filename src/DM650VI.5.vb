@@ -298,7 +298,9 @@ gid_err:
     Sub Draw_X_Y_Grid_Profile()
         If loading = True Then Exit Sub
 
+        Dim oldHeaderFont As Font = DataGridProfile.ColumnHeadersDefaultCellStyle.Font
         DataGridProfile.ColumnHeadersDefaultCellStyle.Font = New Font(Font, FontStyle.Regular)
+        If oldHeaderFont IsNot Nothing AndAlso oldHeaderFont IsNot Font AndAlso oldHeaderFont IsNot DataGridProfile.Font AndAlso oldHeaderFont IsNot DataGridProfile.DefaultCellStyle.Font Then oldHeaderFont.Dispose()
         loading = True
         ' loading is held True while the data source is bound, so grid draw routines that check it
         ' return early if reached during binding.
