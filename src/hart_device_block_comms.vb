@@ -201,6 +201,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_READ_HART_TIME_DATE = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -238,6 +239,7 @@ exit_point:
 
         Return ftStatus
 catch_error:
+        If Err.Number <> 0 Then Command_SET_HART_TIME_DATE = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -288,6 +290,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_READ_HART_DEVICE = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -341,6 +344,7 @@ exit_point:
 
         Return ftStatus
 catch_error:
+        If Err.Number <> 0 Then Command_SET_HART_DEVICE = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -382,6 +386,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_READ_HART_DATA = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -421,6 +426,7 @@ exit_point:
 
         Return ftStatus
 catch_error:
+        If Err.Number <> 0 Then Command_SET_HART_DATA = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -543,6 +549,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_READ_DEV_VAR = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -583,6 +590,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_HART_SENSOR_DATA = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -621,6 +629,7 @@ exit_point:
 
         Return ftStatus
 catch_error:
+        If Err.Number <> 0 Then Command_WRITE_HART_SENSOR_DATA = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -683,6 +692,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_READ_HART_CAL = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command READ_CHANNEL_CAL", "")
         Exit Function
@@ -748,6 +758,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_READ_HART_INFO = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -871,6 +882,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_READ_HART_CHANNEL_PROCESS = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -898,6 +910,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_HART_SELF_CAL_ADDRESS_INPUT_POINT = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "error doing  Command_SELF_CAL_INPUT", "")
         Exit Function
@@ -924,6 +937,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_HART_PRESET_ADDRESS_OUTPUT = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "cal error", "")
         Exit Function
@@ -951,6 +965,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_HART_WRITE_ADDRESS_OUTPUT_CAL = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command Output CAL", "")
         Exit Function
@@ -996,6 +1011,7 @@ exit_point:
         Exit Function
 
 catch_error:
+        If Err.Number <> 0 Then Command_READ_HART_HISTORY = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command READ_CHANNEL_CAL", "")
         Exit Function
@@ -1062,6 +1078,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_HART_UPDATE_LOG_RATE = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Update Rate Error", "")
         Exit Function
@@ -1087,6 +1104,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_HART_RESET_OP_DATA = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Update Rate Error", "")
         Exit Function
@@ -1118,6 +1136,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_HART_RESET_CAL_DATE = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Update Rate Error", "")
         Exit Function
@@ -1320,6 +1339,7 @@ exit_point:
 
         Return ftStatus
 catch_error:
+        If Err.Number <> 0 Then Command_WRITE_HART_CAL_DATA = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
@@ -1350,6 +1370,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_HART_WRITE_ID = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Error writing ID", "")
         Exit Function
@@ -1379,6 +1400,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_TX_SERIAL = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Error writing ID", "")
         Exit Function
@@ -1407,6 +1429,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_TRIM_4mA = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "4mA Trim did not work", "")
         Exit Function
@@ -1434,6 +1457,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_TRIM_20mA = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "20mA Trim did not work", "")
         Exit Function
@@ -1469,6 +1493,7 @@ exit_point:
         Close_Port()
         Exit Function
 catch_error:
+        If Err.Number <> 0 Then Command_TX_ASSY_NO = FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Error writing ID", "")
         Exit Function
