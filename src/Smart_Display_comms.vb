@@ -356,6 +356,7 @@ Module Smart_Display_comms
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_SMART_DISPLAY_CONFIG = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -410,6 +411,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_SMART_DISPLAY_FLOATS = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -601,6 +603,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_SMART_DISPLAY_CONFIG = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -890,6 +893,7 @@ RetryLoop:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Send_smart_display_block_Message = FT_ERRORS.FT_IO_ERROR
 
         Close_Port_smart_display()
         Exit Function
@@ -945,6 +949,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_SMART_DISPLAY_PROCESS = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
     End Function
 
@@ -1076,6 +1081,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_SYNC_DM600_RTC = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -1128,6 +1134,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_DM600_TIME = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -1174,6 +1181,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_UPDATE_LOG_RATE = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
         RaiseError(Err.Number, Err.Description, "Update Rate Error", "")
 
@@ -1248,6 +1256,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_DM600_LOG_DATA = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -1368,6 +1377,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_DM600_LOG_MANIFEST = FT_ERRORS.FT_IO_ERROR
         Close_Port()
     End Function
 
@@ -1413,6 +1423,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_CLR_DM600_MAXMIN = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -1458,6 +1469,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_CLR_DM600_LATCHED_RELAYS = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -1646,6 +1658,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_SMART_DISPLAY_DM650_CONFIG = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -1819,6 +1832,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_SMART_DM650_DISPLAY_CONFIG = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -1867,6 +1881,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_SMART_DISPLAY_PASSKEY = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -1990,6 +2005,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_SMART_DISPLAY_MANIFEST = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -2037,6 +2053,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_CLR_DM600_log = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -2113,6 +2130,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_SMART_DISPLAY_CAL = FT_ERRORS.FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command READ_CHANNEL_CAL", "")
 
@@ -2156,6 +2174,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_PRESET_ADDRESS_OUTPUT = FT_ERRORS.FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "cal error", "")
 
@@ -2197,6 +2216,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_WRITE_ADDRESS_OUTPUT_CAL = FT_ERRORS.FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command Output CAL", "")
 
@@ -2238,6 +2258,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_SMART_DISPLAY_SELF_CAL_ADDRESS_INPUT_POINT = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
         RaiseError(Err.Number, Err.Description, "error doing  Command_SELF_CAL_INPUT", "")
 
@@ -2279,6 +2300,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_SMART_DISPLAY_SET_SIGNAL = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
         RaiseError(Err.Number, Err.Description, "error doing  Command_SELF_CAL_INPUT", "")
 
@@ -2346,6 +2368,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_DM6x0PM_DISPLAY_CORRECTION = FT_ERRORS.FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command READ DM6x0PM Correction", "")
 
@@ -2398,6 +2421,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_DM6x0PM_DISPLAY_CORRECTION = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -2442,6 +2466,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_DM6x0PM_FLOAT = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -2493,6 +2518,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_DM6x0PM_INT = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -2676,6 +2702,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_DM650LP_DISPLAY_CONFIG = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -2886,6 +2913,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_DM650LP_DISPLAY_CONFIG = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -2933,6 +2961,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_SET_RTD = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -2976,6 +3005,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_SET_TC = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -3020,6 +3050,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_Reset_DM600_TOTAL = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -3068,6 +3099,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_DM600_INT = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -3113,6 +3145,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_Reset_DM600_BATCH = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
     End Function
@@ -3161,6 +3194,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_CORRECT_RH_LOW = FT_ERRORS.FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command Output CAL", "")
 
@@ -3198,6 +3232,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_CORRECT_RH_MID = FT_ERRORS.FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command Output CAL", "")
 
@@ -3237,6 +3272,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_CORRECT_RH_HIGH = FT_ERRORS.FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command Output CAL", "")
 
@@ -3275,6 +3311,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_DM600_CORRECT_RH_RESET = FT_ERRORS.FT_IO_ERROR
         Close_Port()
         RaiseError(Err.Number, Err.Description, "Command Output CAL", "")
 
@@ -3458,6 +3495,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_READ_DM650RT_DISPLAY_CONFIG = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
 
 
@@ -3667,6 +3705,7 @@ err_routine:
         Exit Function
 
 err_routine:
+        If Err.Number <> 0 Then Command_WRITE_DM650RT_DISPLAY_CONFIG = FT_ERRORS.FT_IO_ERROR
         Close_Port_smart_display()
     End Function
 
