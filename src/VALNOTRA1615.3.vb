@@ -324,10 +324,10 @@ found_error1:
         ' alone.
         If Not loading Then
 
-            ' Resistance calibration forces wiring code 0 and sends it before the user is
+            ' Resistance calibration forces wiring code 1 (4-wire) and sends it before the user is
             ' prompted.
-            RadioButton3Wire.Checked = True
-            HART_INT(1) = &H0
+            RadioButton4Wire.Checked = True
+            HART_INT(1) = &H1
 
             update_hart_data()
         End If
