@@ -266,9 +266,9 @@ Partial Public Class VALNOTRA1615
             PVHigh.Minimum = profile_in_min
             PVHigh.Maximum = profile_in_max
             PVHigh.Value = Math.Min(Math.Max(100D, PVHigh.Minimum), PVHigh.Maximum)
-            update_device()
 
             HART_PROFILE_CONFIG.config_input_byte(1) = 0
+            update_device()
             update_for_PV_signal_change()
 
             PanelScaling.Visible = False
