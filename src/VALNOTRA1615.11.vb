@@ -692,7 +692,8 @@ Partial Public Class VALNOTRA1615
 
     ''' <summary>
     ''' This brings the toolbar in line with ReadRefreshTimer. When the timer is running it also
-    ''' reapplies the interval for autoReadSecState. The button text is not changed here.
+    ''' reapplies the interval for autoReadSecState. When it is stopped the button text goes back to
+    ''' Auto Read.
     ''' </summary>
     Public Sub CheckTimerState()
         If ReadRefreshTimer.Enabled = True Then
@@ -715,7 +716,7 @@ Partial Public Class VALNOTRA1615
             ButtonAutoRead.Image = My.Resources.player4
 
             ReadRefreshTimer.Enabled = False
-
+            ButtonAutoRead.Text = "Auto Read"
         End If
 
     End Sub
