@@ -73,6 +73,7 @@ Partial Public Class VALNOTRA1615
             ' ShowDialog blocks here until the warning is dismissed, so nothing below runs while
             ' it is open.
             NewForm.ShowDialog()
+            NewForm.Dispose()
         End If
         ' Timer1 runs from here on, whether or not the warning was shown.
         Timer1.Enabled = True
