@@ -459,7 +459,7 @@ message:
         MsgBox(" Cal 1000mV did not work")
         Timer1.Enabled = True
         Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
