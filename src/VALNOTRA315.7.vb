@@ -13,7 +13,7 @@ Partial Class VALNOTRA315
         If code = 0 Then
             Return "" 'error
         ElseIf code = 1 Then
-            Return "inH2"
+            Return "inH2O"
         ElseIf code = 2 Then
             Return "inHg"
         ElseIf code = 3 Then
