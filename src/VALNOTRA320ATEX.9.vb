@@ -37,7 +37,7 @@ Partial Public Class VALNOTRA320ATEX
         If code = 0 Then
             Return ""
         ElseIf code = 1 Then
-            Return "inH2"
+            Return "inH2O"
         ElseIf code = 2 Then
             Return "inHg"
         ElseIf code = 3 Then
