@@ -147,7 +147,7 @@ Partial Public Class VALNOTRA315
             fp.WriteLine("Profiler;;")
             fp.WriteLine("Point ;X " & profile_input_Units & " ;Y " & Convert_to_PV_units(logged_PV_units))
             Dim floatindex As Integer = 0
-            Dim i As Byte
+            Dim i As Integer
             ' config_input_byte(2) is the segment count. fp holds X,Y pairs back to back, so point
             ' n reads fp(2n-2) and fp(2n-1).
             For i = 0 To (HART_PROFILE_CONFIG.config_input_byte(2) - 1) 'gauage profile original data: config_input_byte is index 2, fp is index 0
