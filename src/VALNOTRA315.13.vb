@@ -14,6 +14,7 @@ Partial Public Class VALNOTRA315
             loading = True
             Dim GND As New VALNOTRA1605GroundLoopWarning
             GND.ShowDialog()
+            GND.Dispose()
         End If
         Timer1.Enabled = True
         Me.Text = Customise.VALNOTRA315_MODEL & " " & Customise.VALNOTRA315_TITLE
