@@ -24,6 +24,7 @@ Partial Public Class VALNOTRA320ATEX
             loading = True
             Dim MyForm As New VALNOTRA320GroundWarning
             MyForm.ShowDialog()
+            MyForm.Dispose()
 
         End If
 
