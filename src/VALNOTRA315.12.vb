@@ -50,6 +50,7 @@ Partial Public Class VALNOTRA315
             autoReadVis = False
             ButtonAutoRead.Image = My.Resources.player4
             ReadRefreshTimer.Enabled = False
+            ButtonAutoRead.Text = "Auto Read"
 
 
 
