@@ -607,7 +607,9 @@ Partial Public Class VALNOTRA315
 
         If stuff.loading = False Then
 
+            Dim oldHeaderFont As Font = DataGridChannel.ColumnHeadersDefaultCellStyle.Font
             DataGridChannel.ColumnHeadersDefaultCellStyle.Font = New Font(PanelProfile.Font, FontStyle.Regular)
+            If oldHeaderFont IsNot Nothing AndAlso oldHeaderFont IsNot PanelProfile.Font AndAlso oldHeaderFont IsNot DataGridChannel.Font AndAlso oldHeaderFont IsNot DataGridChannel.DefaultCellStyle.Font Then oldHeaderFont.Dispose()
             DataGridChannel.DataSource = X_Y_Table()
 
             DataGridChannel.Columns(0).Width = 60
