@@ -3,7 +3,9 @@ Partial Public Class VALNOTRA320ATEX
 
     Sub Draw_X_Y_Grid_1()
         If loading Then Exit Sub
+        Dim oldHeaderFont As Font = DataGridChannel.ColumnHeadersDefaultCellStyle.Font
         DataGridChannel.ColumnHeadersDefaultCellStyle.Font = New Font(PanelProfile.Font, FontStyle.Regular)
+        If oldHeaderFont IsNot Nothing AndAlso oldHeaderFont IsNot PanelProfile.Font AndAlso oldHeaderFont IsNot DataGridChannel.Font AndAlso oldHeaderFont IsNot DataGridChannel.DefaultCellStyle.Font Then oldHeaderFont.Dispose()
         DataGridChannel.DataSource = X_Y_Table()
         ' Columns are generated when DataSource is set, so widths and colours must be applied
         ' after binding.
