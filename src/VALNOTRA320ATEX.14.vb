@@ -486,8 +486,8 @@ Partial Public Class VALNOTRA320ATEX
     ''' Builds a four-point straight-line profile from the user's two points, extended out to
     ''' signal_min and signal_max and held inside the -9999 to 99999 display range. Example: input 4
     ''' to 20 mapped to 0 to 100 gives a gradient of 100 / 16 = 6.25. With signal_min 3.8 the low
-    ''' end point is (3.8 - 4) * 6.25 + 0 = -1.25. ProfileInHi must differ from ProfileInLo, because
-    ''' Decimal division by zero throws.
+    ''' end point is (3.8 - 4) * 6.25 + 0 = -1.25. Equal ProfileInHi and ProfileInLo leave the
+    ''' profile as it was.
     ''' </summary>
     Private Sub set_lin_profile()
 
@@ -506,6 +506,7 @@ Partial Public Class VALNOTRA320ATEX
         user_in_high = HART_PROFILE_CONFIG.fp(45)
         user_out_low = HART_PROFILE_CONFIG.fp(46)
         user_out_high = HART_PROFILE_CONFIG.fp(47)
+        If user_in_high = user_in_low Then Exit Sub
 
         HART_PROFILE_CONFIG.config_input_float(0) = signal_min
         HART_PROFILE_CONFIG.config_input_float(1) = signal_max
