@@ -100,6 +100,7 @@ Partial Public Class VALNOTRA320ATEX
                 Else
                     MessageBox.Show(" Error loading ")
                     Me.Cursor = Cursors.Default
+                    stuff.loading = False
                     Exit Sub
                 End If
 
@@ -222,6 +223,7 @@ Partial Public Class VALNOTRA320ATEX
                 Else
                     MessageBox.Show(" Error loading ")
                     Me.Cursor = Cursors.Default
+                    stuff.loading = False
                     Exit Sub
                 End If
             End With
