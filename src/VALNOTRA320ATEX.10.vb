@@ -233,9 +233,7 @@ myerror:
         MsgBox(" Cal 1000mV did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        ' Resume Next continues with the statement after the one that failed, so the remaining
-        ' steps still run.
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -467,12 +465,12 @@ myerror:
         Exit Sub
 
 myerror:
-        ' loading is cleared on error so the edit handlers respond to the user again. Execution
-        ' then resumes after the failing statement.
+        ' loading is cleared on error so the edit handlers respond to the user again. An error
+        ' ends the save here, and the user is told that the file was not saved.
         loading = False
         Me.Cursor = Cursors.Default
         MessageBox.Show("Save did not work: " & Err.Description)
-        Resume Next
+        Exit Sub
 
     End Sub
 
