@@ -189,7 +189,7 @@ err_handler:
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal500R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal500R.Click
@@ -220,7 +220,7 @@ err_handler:
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -250,7 +250,7 @@ err_handler:
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal10000R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal10000R.Click
@@ -279,7 +279,7 @@ err_handler:
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal0mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal0mV.Click
@@ -308,7 +308,7 @@ err_handler:
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub ButtonCal200mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal200mV.Click
@@ -337,7 +337,7 @@ err_handler:
         Timer1.Enabled = True
         Cursor = Cursors.Default
 
-        Resume Next
+        Exit Sub
     End Sub
 
 
