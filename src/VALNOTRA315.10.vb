@@ -86,7 +86,7 @@ Partial Public Class VALNOTRA315
             fp.WriteLine(";Device Revision ;" & hpsSlaveInfo.RevisionInfo.TransmitterSpecificDocument.ToString)
             fp.WriteLine(";Software  Revision ;" & hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel.ToString & ";;;") 'Subrev serves as software
 
-            fp.WriteLine(";Unique ID ;" & Hex$(currentLongAddress.ExpandedDeviceType) & Hex$(currentLongAddress.DeviceId(0)) & Hex$(currentLongAddress.DeviceId(1)) & Hex$(currentLongAddress.DeviceId(2)))
+            fp.WriteLine(";Unique ID ;" & Hex$(currentLongAddress.ExpandedDeviceType) & Hex$(currentLongAddress.DeviceId(0)).PadLeft(2, "0"c) & Hex$(currentLongAddress.DeviceId(1)).PadLeft(2, "0"c) & Hex$(currentLongAddress.DeviceId(2)).PadLeft(2, "0"c))
             fp.WriteLine(";No Pre Ambles ;" & hpsSlaveInfo.NumOfRequestPreambles)
             fp.WriteLine(";Device ID0 ;" & Hex$(currentLongAddress.DeviceId(0)))
             fp.WriteLine(";Device ID1 ;" & Hex$(currentLongAddress.DeviceId(1)))
