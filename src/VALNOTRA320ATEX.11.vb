@@ -211,7 +211,7 @@ L0:
             sw.WriteLine(";Hart Revision ;" & hpsSlaveInfo.RevisionInfo.UniversalCommandDocument.ToString)
             sw.WriteLine(";Device Revision ;" & hpsSlaveInfo.RevisionInfo.TransmitterSpecificDocument.ToString)
             sw.WriteLine(";Software  Revision ;" & hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel.ToString & ";;;")
-            sw.WriteLine(";Unique ID ;" & Hex(currentLongAddress.ExpandedDeviceType) & Hex(currentLongAddress.DeviceId(0)) & Hex(currentLongAddress.DeviceId(1)) & Hex(currentLongAddress.DeviceId(2)))
+            sw.WriteLine(";Unique ID ;" & Hex(currentLongAddress.ExpandedDeviceType) & Hex(currentLongAddress.DeviceId(0)).PadLeft(2, "0"c) & Hex(currentLongAddress.DeviceId(1)).PadLeft(2, "0"c) & Hex(currentLongAddress.DeviceId(2)).PadLeft(2, "0"c))
             sw.WriteLine(";No Pre Ambles ;" & hpsSlaveInfo.NumOfRequestPreambles)
             sw.WriteLine(";Device ID0 ;" & Hex(currentLongAddress.DeviceId(0)))
             sw.WriteLine(";Device ID1 ;" & Hex(currentLongAddress.DeviceId(1)))
