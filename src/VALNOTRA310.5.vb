@@ -104,8 +104,8 @@ preisdenten:
 
 
     ''' <summary>
-    ''' Shows only the resistance points. Outside of loading it also selects the 3 wire radio
-    ''' button, which is hart_int(1) = 0, and pushes the change through update_hart_data.
+    ''' Shows only the resistance points. Outside of loading it also selects the 4 wire radio
+    ''' button, which is hart_int(1) = 1, and pushes the change through update_hart_data.
     ''' </summary>
     Private Sub ButtonCalResistance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCalResistance.Click
         ButtonCal50R.Visible = True
@@ -118,8 +118,8 @@ preisdenten:
         ButtonCal1000mV.Visible = False
         If Not loading Then
 
-            RadioButton3Wire.Checked = True
-            hart_int(1) = 0
+            RadioButton4Wire.Checked = True
+            hart_int(1) = 1
             update_hart_data()
 
         End If
