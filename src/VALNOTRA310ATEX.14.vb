@@ -40,6 +40,7 @@ Partial Public Class VALNOTRA310ATEX
 
             ButtonAutoRead.Image = My.Resources._stop
             AutoRead()
+            ButtonAutoRead.Text = "Stop Auto Read"
         ElseIf ReadRefreshTimer.Enabled = False Then
             ButtonMiniusSeconds.Visible = False
             ButtonPlusSeconds.Visible = False
@@ -47,6 +48,7 @@ Partial Public Class VALNOTRA310ATEX
             autoReadVis = False
             ButtonAutoRead.Image = My.Resources.player4
             ReadRefreshTimer.Enabled = False
+            ButtonAutoRead.Text = "Auto Read"
         End If
     End Sub
 
