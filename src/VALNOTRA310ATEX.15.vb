@@ -14,6 +14,7 @@ Partial Public Class VALNOTRA310ATEX
             loading = True
             Dim GND As New VALNOTRA310GroundLoopWarning
             GND.ShowDialog()
+            GND.Dispose()
         End If
         Timer1.Enabled = True
         Me.Text = Customise.VALNOTRA310X_MODEL & " " & Customise.VALNOTRA310X_TITLE
