@@ -1,6 +1,8 @@
 Partial Public Class VALNOTRA310
     Inherits System.Windows.Forms.Form
 
+    Private configStatusToolTip As ToolTip
+
     Private Sub clear_process_data()
         SensorA.Text = ""
         SensorB.Text = ""
@@ -114,7 +116,7 @@ WRITE_ERROR:
         ' which is what reset_form also sets.
         TagDateyear.Value = message_data.tag_date.year + TagDateyear.Minimum
 
-        lblUnqID.Text = Hex(currentLongAddress.ExpandedDeviceType) + Hex(currentLongAddress.DeviceId(0)) + Hex(currentLongAddress.DeviceId(1)) + Hex(currentLongAddress.DeviceId(2))
+        lblUnqID.Text = Hex(currentLongAddress.ExpandedDeviceType) + Hex(currentLongAddress.DeviceId(0)).PadLeft(2, "0"c) + Hex(currentLongAddress.DeviceId(1)).PadLeft(2, "0"c) + Hex(currentLongAddress.DeviceId(2)).PadLeft(2, "0"c)
         lblShortDeviceID.Text = Hex(currentLongAddress.ExpandedDeviceType And &HFFL)
         lblManfID.Text = Hex((currentLongAddress.ExpandedDeviceType And &HFF00) / 256)
 
@@ -152,7 +154,7 @@ WRITE_ERROR:
         lblextDevStatus.Text = extended_device_status
 
         lblExtdManID.Text = Hex((hpsSlaveInfo.ManufacturerId And &HFF00L) / 256)
-        lblExtdDistrID.Text = Hex(hpsSlaveInfo.DistributerId And &HFF00L)
+        lblExtdDistrID.Text = Hex((hpsSlaveInfo.DistributerId And &HFF00L) / 256)
         lblDeviceProfile.Text = hpsSlaveInfo.DeviceProfile
 
         FinalAssyNumber.Value = hpsSlaveInfo.AssemblyNumber
@@ -372,7 +374,10 @@ WRITE_ERROR:
             HighTrimApplied.Visible = True
         End If
 
-        Dim tt As ToolTip = New ToolTip()
+        If configStatusToolTip Is Nothing Then
+            configStatusToolTip = New ToolTip()
+        End If
+        Dim tt As ToolTip = configStatusToolTip
 
         'Status Byte
         CfgChangeCount.Text = configurationChangedCounter
@@ -417,8 +422,10 @@ WRITE_ERROR:
             tt.SetToolTip(DevStaBit4PicBox, "OFF")
         End If
         If (hpsSlaveInfo.FieldDeviceStatus And FIELD_DEVICE_STATUS.DeviceConfigChanged) = FIELD_DEVICE_STATUS.DeviceConfigChanged Then
+            DevStaBit5PicBox.Image = My.Resources.stateon
             tt.SetToolTip(DevStaBit5PicBox, "ON")
         Else
+            DevStaBit5PicBox.Image = My.Resources.stateoff
             tt.SetToolTip(DevStaBit5PicBox, "OFF")
         End If
 
@@ -438,9 +445,10 @@ WRITE_ERROR:
         End If
         'step through the bits in turn
         If (extended_device_status >> 0) And &H1 Then
-
+            EXDevStaBit0PicBox.Image = My.Resources.stateon
             tt.SetToolTip(EXDevStaBit0PicBox, "ON")
         Else
+            EXDevStaBit0PicBox.Image = My.Resources.stateoff
             tt.SetToolTip(EXDevStaBit0PicBox, "OFF")
         End If
         If (extended_device_status >> 1) And &H1 Then
@@ -455,19 +463,21 @@ WRITE_ERROR:
             tt.SetToolTip(EXDevStaBit2PicBox, "ON")
         Else
             EXDevStaBit2PicBox.Image = My.Resources.stateoff
-            tt.SetToolTip(EXDevStaBit1PicBox, "OFF")
+            tt.SetToolTip(EXDevStaBit2PicBox, "OFF")
         End If
         If (extended_device_status >> 3) And &H1 Then
             EXDevStaBit3PicBox.Image = My.Resources.stateon
             tt.SetToolTip(EXDevStaBit3PicBox, "ON")
         Else
             EXDevStaBit3PicBox.Image = My.Resources.stateoff
-            tt.SetToolTip(EXDevStaBit1PicBox, "OFF")
+            tt.SetToolTip(EXDevStaBit3PicBox, "OFF")
         End If
         If (extended_device_status >> 4) And &H1 Then
+            EXDevStaBit4PicBox.Image = My.Resources.stateon
             tt.SetToolTip(EXDevStaBit4PicBox, "ON")
         Else
-            tt.SetToolTip(EXDevStaBit1PicBox, "OFF")
+            EXDevStaBit4PicBox.Image = My.Resources.stateoff
+            tt.SetToolTip(EXDevStaBit4PicBox, "OFF")
         End If
 
         ' This is the same point count that X_Y_Table uses for its rows.
@@ -536,7 +546,9 @@ WRITE_ERROR:
             '2 Set up Datagrid display and access values for Input OutputGrid
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
+            Dim oldHeaderFont As Font = DataGridChannel.ColumnHeadersDefaultCellStyle.Font
             DataGridChannel.ColumnHeadersDefaultCellStyle.Font = New Font(PanelProfile.Font, FontStyle.Regular)
+            If oldHeaderFont IsNot Nothing AndAlso oldHeaderFont IsNot PanelProfile.Font AndAlso oldHeaderFont IsNot DataGridChannel.Font AndAlso oldHeaderFont IsNot DataGridChannel.DefaultCellStyle.Font Then oldHeaderFont.Dispose()
             ' The data source is replaced from the stored config on every call, so edits in the
             ' grid are not kept between redraws.
             DataGridChannel.DataSource = X_Y_Table()
@@ -566,6 +578,7 @@ WRITE_ERROR:
         user_in_high = ProfileInHi.Value
         user_out_low = ProfileOutLo.Value
         user_out_high = ProfileOutHi.Value
+        If user_in_high = user_in_low Then Exit Sub
 
         'clear fp
         For i = 0 To 43
