@@ -616,7 +616,9 @@ Partial Public Class VALNOTRA310ATEX
             '2 Set up Datagrid display and access values for Input OutputGrid
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
+            Dim oldHeaderFont As Font = DataGridChannel.ColumnHeadersDefaultCellStyle.Font
             DataGridChannel.ColumnHeadersDefaultCellStyle.Font = New Font(PanelProfile.Font, FontStyle.Regular)
+            If oldHeaderFont IsNot Nothing AndAlso oldHeaderFont IsNot PanelProfile.Font AndAlso oldHeaderFont IsNot DataGridChannel.Font AndAlso oldHeaderFont IsNot DataGridChannel.DefaultCellStyle.Font Then oldHeaderFont.Dispose()
             ' The data source is replaced from the stored config on every call, so edits in the
             ' grid are not kept between redraws.
             DataGridChannel.DataSource = X_Y_Table()
