@@ -524,7 +524,7 @@ bad2:
         MsgBox(" Cal 1000mV did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
-        Resume Next
+        Exit Sub
 
     End Sub
 
