@@ -187,6 +187,7 @@ Partial Public Class VALNOTRA310
             Else
                 System.Windows.Forms.MessageBox.Show(" Error loading ")
                 Me.Cursor = Cursors.Default
+                loading = False
                 Exit Sub
             End If
 
@@ -294,6 +295,7 @@ Partial Public Class VALNOTRA310
             Else
                 System.Windows.Forms.MessageBox.Show(" Error loading ")
                 Me.Cursor = Cursors.Default
+                loading = False
                 Exit Sub
             End If
         Else : path = special.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml"
@@ -658,12 +660,12 @@ Partial Public Class VALNOTRA310
         Cursor = Cursors.Default
         Exit Sub
 skip:
-        ' On an error, loading is cleared and execution resumes after the failing statement. Later
-        ' steps, including the file write, still run.
+        ' On an error, loading is cleared, the user is told, and the routine ends without writing
+        ' the file.
         stuff.loading = False
         Cursor = Cursors.Default
         MessageBox.Show("Save did not work: " & Err.Description)
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub LoadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCal.Click
