@@ -440,6 +440,7 @@ Partial Public Class DM650PM
         writer.Close()
         Exit Sub
 error1:
+        If writer IsNot Nothing Then writer.Close()
 
         MessageBox.Show("Save did not work")
 
