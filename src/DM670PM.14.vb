@@ -445,6 +445,7 @@ Partial Public Class DM670PM
         textWritter1.Close()
         Exit Sub
 save_error:
+        If textWritter1 IsNot Nothing Then textWritter1.Close()
 
         MessageBox.Show("Save did not work")
     End Sub
