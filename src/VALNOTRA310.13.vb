@@ -1,8 +1,6 @@
 Partial Public Class VALNOTRA310
     Inherits System.Windows.Forms.Form
 
-    Private configStatusToolTip As ToolTip
-
     Private Sub clear_process_data()
         SensorA.Text = ""
         SensorB.Text = ""
@@ -374,10 +372,7 @@ WRITE_ERROR:
             HighTrimApplied.Visible = True
         End If
 
-        If configStatusToolTip Is Nothing Then
-            configStatusToolTip = New ToolTip()
-        End If
-        Dim tt As ToolTip = configStatusToolTip
+        Static tt As New ToolTip()
 
         'Status Byte
         CfgChangeCount.Text = configurationChangedCounter

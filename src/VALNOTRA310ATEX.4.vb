@@ -3,8 +3,6 @@ Option Explicit On
 Partial Public Class VALNOTRA310ATEX
     Inherits System.Windows.Forms.Form
 
-    Private configStatusToolTip As ToolTip
-
     ''' <summary>
     ''' Fills every editor field from message_data, the address records, hpsSlaveInfo, hart_float
     ''' and hart_int, then redraws the profile grid.
@@ -288,10 +286,7 @@ Partial Public Class VALNOTRA310ATEX
             HighTrimApplied.Visible = True
         End If
 
-        If configStatusToolTip Is Nothing Then
-            configStatusToolTip = New ToolTip()
-        End If
-        Dim tt As ToolTip = configStatusToolTip
+        Static tt As New ToolTip()
 
         'Status Byte
         CfgChangeCount.Text = configurationChangedCounter

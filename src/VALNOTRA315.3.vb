@@ -11,8 +11,6 @@ Imports System.Drawing.Drawing2D
 Partial Public Class VALNOTRA315
     Inherits System.Windows.Forms.Form
 
-    Private configToolTip As ToolTip
-
     ''' <summary>
     ''' Copies the connected device's data into the editor, but also writes back into
     ''' hart_device_block_comms: deviceMask, hart_int(12) and hart_float(8) can change here.
@@ -307,9 +305,7 @@ Partial Public Class VALNOTRA315
             HighTrimApplied.Visible = True
         End If
 
-        If configToolTip IsNot Nothing Then configToolTip.Dispose()
-        Dim toolTip1 As New ToolTip
-        configToolTip = toolTip1
+        Static toolTip1 As New ToolTip
 
 
         CfgChangeCount.Text = hart_device_block_comms.configurationChangedCounter
