@@ -428,7 +428,8 @@ Public Class HartTests
                End Sub)
     End Sub
 
-    ''' <summary>Scaling off after scaling on puts the device back in fixed mode (mode byte 0).</summary>
+    ''' <summary>Scaling off after scaling on puts the device back in fixed mode (mode byte 0). Over LogScreens: every
+    ''' screen but VALNOTRA320ATEX, whose scaling off writes nothing to the device.</summary>
     <Theory>
     <MemberData(NameOf(LogScreens))>
     Public Sub Scaling_off_puts_the_device_in_fixed_mode(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
