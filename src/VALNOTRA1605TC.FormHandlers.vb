@@ -181,12 +181,12 @@ Partial Public Class VALNOTRA1605TC
     ''' </summary>
     Private Sub cboSensorType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTC.SelectedIndexChanged
         Warning.Visible = True
-        Dim uof, info As String
+        Dim lin_definition, info As String
         Dim titles As New specialfolder
         ' Any failure from here on is skipped, except that a missing or unreadable profile file is
         ' reported below. Execution continues, so loading is still reset at the end.
         On Error Resume Next
-        uof = Nothing
+        lin_definition = Nothing
         ' This suppresses the °C/°F sync handlers while the sensor change is processed.
         loading = True
         ' This stores the selected index; the item order in cboTC must match the branches below.
@@ -194,65 +194,65 @@ Partial Public Class VALNOTRA1605TC
         Dim Preset_or_Sensor As String
         Me.Cursor = Cursors.WaitCursor
         If cboTC.SelectedIndex = 0 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml"
             info = "Type K Thermocouple"
             Preset_or_Sensor = "K"             '''Used for the titles
         ElseIf cboTC.SelectedIndex = 1 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_J_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_J_C.xml"
             info = "Type J Thermocouple"
             Preset_or_Sensor = "J"
         ElseIf cboTC.SelectedIndex = 2 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_N_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_N_C.xml"
             info = "Type N Thermocouple"
             Preset_or_Sensor = "N"
         ElseIf cboTC.SelectedIndex = 3 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_E_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_E_C.xml"
             info = "Type E Thermocouple"
             Preset_or_Sensor = "E"
         ElseIf cboTC.SelectedIndex = 4 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_T_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_T_C.xml"
             info = "Type T Thermocouple"
             Preset_or_Sensor = "T"
         ElseIf cboTC.SelectedIndex = 5 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_R_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_R_C.xml"
             info = "Type R Thermocouple"
             Preset_or_Sensor = "R"
         ElseIf cboTC.SelectedIndex = 6 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_S_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_S_C.xml"
             info = "Type S Thermocouple"
             Preset_or_Sensor = "S"
         ElseIf cboTC.SelectedIndex = 7 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_L_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_L_C.xml"
             info = "Type L Thermocouple"
             Preset_or_Sensor = "L"
         ElseIf cboTC.SelectedIndex = 8 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_U_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_U_C.xml"
             info = "Type U Thermocouple"
             Preset_or_Sensor = "U"
         ElseIf cboTC.SelectedIndex = 9 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_B_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_B_C.xml"
             info = "Type B Thermocouple"
             Preset_or_Sensor = "B"
         ElseIf cboTC.SelectedIndex = 10 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_C_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_C_C.xml"
             info = "Type C Thermocouple"
             Preset_or_Sensor = "C"
         ElseIf cboTC.SelectedIndex = 11 Then
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_D_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_D_C.xml"
             info = "Type D Thermocouple"
             Preset_or_Sensor = "D"
         Else
-            uof = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_G_C.xml"
+            lin_definition = titles.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_G_C.xml"
             info = "Type G Thermocouple"
             Preset_or_Sensor = "G"
         End If
         Err.Clear()
-        get_ecodin_profile_xml(uof)
+        get_ecodin_profile_xml(lin_definition)
         If Err.Number <> 0 Then
             Err.Clear()
             loading = False
             Me.Cursor = Cursors.Default
-            MessageBox.Show("The sensor profile could not be loaded:" & vbCrLf & uof, "Sensor profile")
+            MessageBox.Show("The sensor profile could not be loaded:" & vbCrLf & lin_definition, "Sensor profile")
             Exit Sub
         End If
         ' in_min and in_max keep the profile limits unrounded.
