@@ -318,7 +318,7 @@ Partial Public Class VALNOTRA1605_TH
         Warning.Visible = True
         Dim folderUtility As New specialfolder
         On Error Resume Next
-        Dim filva As String = Nothing
+        Dim lin_definition As String = Nothing
 
         ' loading stays True for the whole reload so config_to_editor does not set off the °C/°F
         ' cross-updates. On Error Resume Next skips failing statements, so the reset to False at
@@ -331,25 +331,25 @@ Partial Public Class VALNOTRA1605_TH
         ' Indexes 0 to 5 each map to one curve file. Any other index, including -1 for no
         ' selection, falls back to the index 0 file.
         If cboSensorType.SelectedIndex = 0 Then
-            filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\3KB 44005 44030.xml"
+            lin_definition = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\3KB 44005 44030.xml"
         Else
 
             If cboSensorType.SelectedIndex = 1 Then
-                filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\5KB 44007 44034.xml"
+                lin_definition = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\5KB 44007 44034.xml"
             Else
                 If cboSensorType.SelectedIndex = 2 Then
-                    filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\10KB 44016 44036.xml"
+                    lin_definition = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\10KB 44016 44036.xml"
                 Else
                     If cboSensorType.SelectedIndex = 3 Then
-                        filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\10KH 44006 44031.xml"
+                        lin_definition = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\10KH 44006 44031.xml"
                     Else
                         If cboSensorType.SelectedIndex = 4 Then
-                            filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\30KH 44008.xml"
+                            lin_definition = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\30KH 44008.xml"
                         Else
                             If cboSensorType.SelectedIndex = 5 Then
-                                filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\2252KB 44004 44033.xml"
+                                lin_definition = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\2252KB 44004 44033.xml"
                             Else
-                                filva = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\3KB 44005 44030.xml"
+                                lin_definition = folderUtility.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" + Customise.Supplier_Name + "\USB Speed Link Data\USB_Link\Lin\Extended_Lin\Thermistor_Lin\44000 Series\3KB 44005 44030.xml"
 
                             End If
 
@@ -362,7 +362,7 @@ Partial Public Class VALNOTRA1605_TH
         End If
 
 
-        get_ecodin_profile_xml(filva)
+        get_ecodin_profile_xml(lin_definition)
 
         in_min = (ECODIN_PROFILE_CONFIG.config_input_float(2))
         in_max = (ECODIN_PROFILE_CONFIG.config_input_float(3))
@@ -405,7 +405,7 @@ Partial Public Class VALNOTRA1605_TH
     Private Sub ChangeSensor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeSensor.Click
         Dim folderUtility As New specialfolder
         On Error Resume Next
-        Dim filva As String = Nothing
+        Dim lin_definition As String = Nothing
 
         loading = True
         Me.Cursor = Cursors.WaitCursor
@@ -415,7 +415,7 @@ Partial Public Class VALNOTRA1605_TH
 
 
         If Welcome.LoadFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            filva = Welcome.LoadFileDialog.FileName
+            lin_definition = Welcome.LoadFileDialog.FileName
         Else
             MessageBox.Show(" Error loading ")
             loading = False
@@ -427,7 +427,7 @@ Partial Public Class VALNOTRA1605_TH
         ' and only closes the port while loading is True.
         loading = False
 
-        get_input_xml(filva)
+        get_input_xml(lin_definition)
 
         ' A loaded lin file always sets Mode "RTD" and ohms input units, whatever the file holds.
         Mode = "RTD"
