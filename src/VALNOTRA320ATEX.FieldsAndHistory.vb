@@ -146,7 +146,7 @@ Partial Public Class VALNOTRA320ATEX
         On Error GoTo CAL_ERROR
         Dim hart_error As FT_ERRORS
         Dim error_message As String
-        Dim diag_remaining_bits As UInt64
+        Dim remaining_seconds As UInt64
         Dim seconds As Int64
         Dim minutes As Int64
         Dim hours As Int64
@@ -178,8 +178,8 @@ Partial Public Class VALNOTRA320ATEX
         years += Total_Operation_time \ (365 * 24 * 3600)
         ' The remainder is always less than one year, so the second Mod on the next line leaves it
         ' unchanged.
-        diag_remaining_bits = Total_Operation_time Mod (365 * 24 * 3600)
-        seconds = CType((diag_remaining_bits Mod (365 * 24 * 3600)), Int64)
+        remaining_seconds = Total_Operation_time Mod (365 * 24 * 3600)
+        seconds = CType((remaining_seconds Mod (365 * 24 * 3600)), Int64)
         days += seconds \ (24 * 3600)
         seconds = seconds - days * (24 * 3600)
         hours += seconds \ 3600
@@ -198,15 +198,15 @@ Partial Public Class VALNOTRA320ATEX
         ' This is the same split as above, with each remainder taken by subtraction instead of
         ' Mod.
         years += operation_time \ (365 * 24 * 3600)
-        diag_remaining_bits = CType(operation_time - years * (365 * 24 * 3600), Int64)
-        days += diag_remaining_bits \ (24 * 3600)
-        diag_remaining_bits = diag_remaining_bits - days * (24 * 3600)
-        hours += diag_remaining_bits \ 3600
-        diag_remaining_bits = diag_remaining_bits - hours * 3600
-        minutes += diag_remaining_bits \ 60
-        diag_remaining_bits = diag_remaining_bits - minutes * 60
+        remaining_seconds = CType(operation_time - years * (365 * 24 * 3600), Int64)
+        days += remaining_seconds \ (24 * 3600)
+        remaining_seconds = remaining_seconds - days * (24 * 3600)
+        hours += remaining_seconds \ 3600
+        remaining_seconds = remaining_seconds - hours * 3600
+        minutes += remaining_seconds \ 60
+        remaining_seconds = remaining_seconds - minutes * 60
 
-        TxtOperationTime.Text = "Years " + Format((years), "00") + " ; " + "Days " + Format((days), "000") + " ; " + "Hours " + Format(hours, "00") + " ; " + "Mins " + Format((minutes), "00") + " ; " + "Secs " + Format(diag_remaining_bits, "00")
+        TxtOperationTime.Text = "Years " + Format((years), "00") + " ; " + "Days " + Format((days), "000") + " ; " + "Hours " + Format(hours, "00") + " ; " + "Mins " + Format((minutes), "00") + " ; " + "Secs " + Format(remaining_seconds, "00")
         lblHistoryUnits.Text = "PV units = " + Convert_to_PV_units(logged_PV_units)
 
         error_message = ""
