@@ -357,16 +357,16 @@ WriteError:
         End If
 
         Logger.log(CStr(EventCount),
-                   CStr(Data_1),
-                   CStr(Data_2),
-                   CStr(Data_3),
-                   CStr(Data_4),
-                   CStr(Data_5),
-                   CStr(Data_6),
-                   CStr(Data_7),
-                   CStr(Data_8),
-                   CStr(Data_9),
-                   CStr(Data_10), False, VALNOTRA320_MODEL, Customise.Supplier_Name)
+                   Data_1,
+                   Data_2,
+                   Data_3,
+                   Data_4,
+                   Data_5,
+                   Data_6,
+                   Data_7,
+                   Data_8,
+                   Data_9,
+                   Data_10, False, VALNOTRA320_MODEL, Customise.Supplier_Name)
 
         EventCount = 1 + EventCount
 
@@ -448,16 +448,16 @@ ScanError:
         End If
 
         Logger.log(CStr(EventCount),
-                   CStr(Data_1),
-                   CStr(Data_2),
-                   CStr(Data_3),
-                   CStr(Data_4),
-                   CStr(Data_5),
-                   CStr(Data_6),
-                   CStr(Data_7),
-                   CStr(Data_8),
-                   CStr(Data_9),
-                   CStr(Data_10), False, VALNOTRA320_MODEL, Customise.Supplier_Name)
+                   Data_1,
+                   Data_2,
+                   Data_3,
+                   Data_4,
+                   Data_5,
+                   Data_6,
+                   Data_7,
+                   Data_8,
+                   Data_9,
+                   Data_10, False, VALNOTRA320_MODEL, Customise.Supplier_Name)
 
         ' EventCount numbers the logged rows; it goes up once per logged sample.
         EventCount = 1 + EventCount
