@@ -227,8 +227,8 @@ Partial Public Class VALNOTRA320ATEX
             PanelSensorConfig.Visible = False
             lblsensorrange_profile.Visible = False
             PanelSensorSelect.Visible = False
-            SensorA.ForeColor = Color.FromArgb(CType(167, Byte), CType(205, Byte), CType(248, Byte))
-            SensorB.ForeColor = Color.FromArgb(CType(167, Byte), CType(205, Byte), CType(248, Byte))
+            SensorA.ForeColor = Color.FromArgb(167, 205, 248)
+            SensorB.ForeColor = Color.FromArgb(167, 205, 248)
         End If
 
         SensorA_Fail.Value = hart_float(3)
