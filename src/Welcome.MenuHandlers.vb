@@ -12,24 +12,24 @@ Partial Public Class Welcome
     ''' </summary>
     Private Sub VALNOTRA1603TCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1603TC.Click
         loading = True
-        Dim welcome As New VALNOTRA1603TC
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1603TC
+        screen.ShowDialog()
 
 
     End Sub
 
     Public Sub VALNOTRA1605PToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1605P.Click
         loading = True
-        Dim welcome As New VALNOTRA1605P
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1605P
+        screen.ShowDialog()
 
     End Sub
 
 
     Public Sub VALNOTRA1605TC_Click(sender As Object, e As EventArgs) Handles VALNOTRA1605TC.Click
         loading = True
-        Dim welcome As New VALNOTRA1605TC
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1605TC
+        screen.ShowDialog()
 
 
     End Sub
@@ -40,8 +40,8 @@ Partial Public Class Welcome
     Private Sub DM650_Click(sender As Object, e As EventArgs)
 
         loading = True
-        Dim welcome As New DM650TM
-        welcome.ShowDialog()
+        Dim screen As New DM650TM
+        screen.ShowDialog()
 
     End Sub
 
@@ -52,8 +52,8 @@ Partial Public Class Welcome
     Private Sub VolumeCalculatorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VolumeCalculatorToolStripMenuItem.Click
         loading = True
 
-        Dim welcome As New Volume_Calc
-        welcome.ShowDialog()
+        Dim screen As New Volume_Calc
+        screen.ShowDialog()
 
     End Sub
 
@@ -81,8 +81,8 @@ Partial Public Class Welcome
             ' DIN_FRQ, DIN_UNI, DIN_VI and ATEX_CONFIG open a selection dialog rather than one
             ' device screen.
             loading = True
-            Dim welcome As New VALNOTRA1600F_Selection_Dialog()
-            welcome.ShowDialog()
+            Dim screen As New VALNOTRA1600F_Selection_Dialog()
+            screen.ShowDialog()
         ElseIf device = "VALNOTRA1610" Then
             ' VALNOTRA1610, DIN_TX, TXDIN1610, ASCON_ZTT53 and KOS1610 all open the same VALNOTRA1610
             ' screen.
@@ -98,8 +98,8 @@ Partial Public Class Welcome
 
         ElseIf device = "DIN_UNI" Then
             loading = True
-            Dim welcome As New VALNOTRA1600T_Selection_Dialog()
-            welcome.ShowDialog()
+            Dim screen As New VALNOTRA1600T_Selection_Dialog()
+            screen.ShowDialog()
         ElseIf device = "LOOPTRIP" Then
             ' LOOPTRIP and DINTRIP2 each have their own handler, separate from the VALNOTRA1630 group
             ' below.
@@ -127,8 +127,8 @@ Partial Public Class Welcome
 
         ElseIf device = "DIN_VI" Then
             loading = True
-            Dim welcome As New VALNOTRA1600VI_Selection_Dialog()
-            welcome.ShowDialog()
+            Dim screen As New VALNOTRA1600VI_Selection_Dialog()
+            screen.ShowDialog()
         ElseIf device = "HART_HEAD" Then
             VALNOTRA310ToolStripMenuItem_Click(sender, New System.EventArgs())
         ElseIf device = "USB_HEAD" Then
@@ -144,16 +144,16 @@ Partial Public Class Welcome
         ElseIf device = "USBCON" Then
             ' USBCON and USBCON_KOS both open the QuickSelect form.
             loading = True
-            Dim welcome As New QuickSelect()
-            welcome.ShowDialog()
+            Dim screen As New QuickSelect()
+            screen.ShowDialog()
         ElseIf device = "USBCON_KOS" Then
             loading = True
-            Dim welcome As New QuickSelect()
-            welcome.ShowDialog()
+            Dim screen As New QuickSelect()
+            screen.ShowDialog()
         ElseIf device = "ATEX_CONFIG" Then
             loading = True
-            Dim welcome As New ATEX_Config_Selection_Dialog()
-            welcome.ShowDialog()
+            Dim screen As New ATEX_Config_Selection_Dialog()
+            screen.ShowDialog()
         ElseIf device = "RH_TEMP_IND1" Then
             DM650HM_Click(sender, New System.EventArgs())
         ElseIf device = "mA_IND1" Then
@@ -182,32 +182,32 @@ Partial Public Class Welcome
             ' reached when the name matched none of the cases above (Get_Connected_Device gives
             ' an error code as text when no FTDI device is attached). With no USB device at all
             ' the message shows here, once.
-            Dim your_ArrayList As New System.Collections.ArrayList()
-            your_ArrayList = Win32_UsbControllerDevice.GetList()
-            If your_ArrayList.Count = 0 Then MessageBox.Show("No Device Connected")
+            Dim usb_device_ids As New System.Collections.ArrayList()
+            usb_device_ids = Win32_UsbControllerDevice.GetList()
+            If usb_device_ids.Count = 0 Then MessageBox.Show("No Device Connected")
             Dim lastitem As Integer = 0
-            lastitem = your_ArrayList.Count - 1
+            lastitem = usb_device_ids.Count - 1
             For i As Integer = 0 To lastitem
-                Dim thing As String = your_ArrayList(i)
+                Dim device_id As String = usb_device_ids(i)
                 ' StartsWith compares only the vendor and product prefix, so any text after it in
                 ' the ID still matches.
-                If thing.StartsWith("HID\VID_2047&PID_088F") Then
+                If device_id.StartsWith("HID\VID_2047&PID_088F") Then
                     loading = True
-                    Dim welcome As New VALNOTRA1720_Selection_Dialog()
-                    welcome.ShowDialog()
+                    Dim screen As New VALNOTRA1720_Selection_Dialog()
+                    screen.ShowDialog()
                     ' Returning here leaves before the last-item check, so a match on the final
                     ' entry does not also show the message.
                     Me.Enabled = True
                     Return
                 End If
-                If thing.StartsWith("HID\VID_2047&PID_0866") Then
+                If device_id.StartsWith("HID\VID_2047&PID_0866") Then
                     loading = True
-                    Dim welcome As New VALNOTRA1750_Selection_Dialog()
-                    welcome.ShowDialog()
+                    Dim screen As New VALNOTRA1750_Selection_Dialog()
+                    screen.ShowDialog()
                     Me.Enabled = True
                     Return
                 End If
-                If thing.StartsWith("HID\VID_2047&PID_08A1") Then
+                If device_id.StartsWith("HID\VID_2047&PID_08A1") Then
                     VALNOTRA160_mA_Click(sender, New System.EventArgs())
                     Exit For
                 End If
@@ -226,13 +226,13 @@ Partial Public Class Welcome
 
     Private Sub VALNOTRA206CWToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA206CWToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA206CW
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA206CW
+        screen.ShowDialog()
     End Sub
     Private Sub VALNOTRA1605TH_Click(sender As Object, e As EventArgs) Handles VALNOTRA1605TH.Click
         loading = True
-        Dim welcome As New VALNOTRA1605_TH
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1605_TH
+        screen.ShowDialog()
     End Sub
     ''' <summary>
     ''' Opens DM670TM, the same form DM670TM_Click opens.
@@ -240,8 +240,8 @@ Partial Public Class Welcome
     Private Sub DM670_Click(sender As Object, e As EventArgs)
 
         loading = True
-        Dim welcome As New DM670TM
-        welcome.ShowDialog()
+        Dim screen As New DM670TM
+        screen.ShowDialog()
 
 
     End Sub
@@ -252,8 +252,8 @@ Partial Public Class Welcome
     Private Sub DM600_1_Click(sender As Object, e As EventArgs)
 
         loading = True
-        Dim welcome As New DM650HM
-        welcome.ShowDialog()
+        Dim screen As New DM650HM
+        screen.ShowDialog()
 
     End Sub
 
@@ -264,8 +264,8 @@ Partial Public Class Welcome
     Private Sub DM730_Click(sender As Object, e As EventArgs)
 
         loading = True
-        Dim welcome As New DM650LP
-        welcome.ShowDialog()
+        Dim screen As New DM650LP
+        screen.ShowDialog()
 
     End Sub
 
@@ -279,30 +279,30 @@ Partial Public Class Welcome
 
     Private Sub VALNOTRA210ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA210ToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA210
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA210
+        screen.ShowDialog()
 
     End Sub
 
     Public Sub VALNOTRA210XToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA210XToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA210ATEX
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA210ATEX
+        screen.ShowDialog()
 
     End Sub
 
     Public Sub VALNOTRA310ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA310ToolStripMenuItem.Click
 
         loading = True
-        Dim welcome As New VALNOTRA310
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA310
+        screen.ShowDialog()
 
     End Sub
 
     Public Sub VALNOTRA310XToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA310XToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA310ATEX
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA310ATEX
+        screen.ShowDialog()
 
     End Sub
 
@@ -348,34 +348,34 @@ Partial Public Class Welcome
 
     Private Sub Recovery_Click(sender As Object, e As EventArgs) Handles Recovery.Click
         loading = True
-        Dim welcome As New recovery
-        welcome.ShowDialog()
+        Dim screen As New recovery
+        screen.ShowDialog()
         ' recovery hides itself instead of closing, which under Mono leaves this window disabled.
         Me.Enabled = True
     End Sub
 
     Private Sub CalculatorPVToSignalSignalToPVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CalculatorPVToSignalSignalToPVToolStripMenuItem.Click
         loading = True
-        Dim welcome As New Calculators
-        welcome.ShowDialog()
+        Dim screen As New Calculators
+        screen.ShowDialog()
     End Sub
 
     Private Sub TemperatureConverterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TemperatureConverterToolStripMenuItem.Click
         loading = True
-        Dim welcome As New Temperature_Converter
-        welcome.ShowDialog()
+        Dim screen As New Temperature_Converter
+        screen.ShowDialog()
     End Sub
 
     Private Sub ThermocoupleCableSearchToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ThermocoupleCableSearchToolStripMenuItem.Click
         loading = True
-        Dim welcome As New Thermcouple_Cable_Search
-        welcome.ShowDialog()
+        Dim screen As New Thermcouple_Cable_Search
+        screen.ShowDialog()
     End Sub
 
     Private Sub RTDCalculatorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RTDCalculatorToolStripMenuItem.Click
         loading = True
-        Dim welcome As New RTD_Calc
-        welcome.ShowDialog()
+        Dim screen As New RTD_Calc
+        screen.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -383,68 +383,68 @@ Partial Public Class Welcome
     ''' </summary>
     Private Sub DM670PMToolStripMenuItem_Click(sender As Object, e As EventArgs)
         loading = True
-        Dim welcome As New DM670PM
-        welcome.ShowDialog()
+        Dim screen As New DM670PM
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM650TM_Click(sender As Object, e As EventArgs) Handles DM650TM.Click
         loading = True
-        Dim welcome As New DM650TM
-        welcome.ShowDialog()
+        Dim screen As New DM650TM
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM650HM_Click(sender As Object, e As EventArgs) Handles DM650HM.Click
         loading = True
-        Dim welcome As New DM650HM
-        welcome.ShowDialog()
+        Dim screen As New DM650HM
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM650LP_Click(sender As Object, e As EventArgs) Handles DM650LP.Click
         loading = True
-        Dim welcome As New DM650LP
-        welcome.ShowDialog()
+        Dim screen As New DM650LP
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM670TM_Click(sender As Object, e As EventArgs) Handles DM670TM.Click
         loading = True
-        Dim welcome As New DM670TM
-        welcome.ShowDialog()
+        Dim screen As New DM670TM
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM670PM_Click(sender As Object, e As EventArgs) Handles DM670PM.Click
         loading = True
-        Dim welcome As New DM670PM
-        welcome.ShowDialog()
+        Dim screen As New DM670PM
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM650RT_Click(sender As Object, e As EventArgs) Handles DM650RT.Click
         loading = True
-        Dim welcome As New DM650RT
-        welcome.ShowDialog()
+        Dim screen As New DM650RT
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM650VI_Click(sender As Object, e As EventArgs) Handles DM650VI.Click
         loading = True
-        Dim welcome As New DM650VI
-        welcome.ShowDialog()
+        Dim screen As New DM650VI
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM650PM_Click(sender As Object, e As EventArgs) Handles DM650PM.Click
         loading = True
-        Dim welcome As New DM650PM
-        welcome.ShowDialog()
+        Dim screen As New DM650PM
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1615ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1615ToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA1615
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1615
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA315ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA315ToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA315
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA315
+        screen.ShowDialog()
     End Sub
     ''' <summary>
     ''' The model and its description are assigned before VALNOTRA206P is constructed, so they already
@@ -455,40 +455,40 @@ Partial Public Class Welcome
         SELECTED_MODEL_DESCRIPTION = VALNOTRA106P_TITLE
 
         loading = True
-        Dim welcome As New VALNOTRA206P
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA206P
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1400VI_Click(sender As Object, e As EventArgs) Handles VALNOTRA1400VI.Click
         loading = True
-        Dim welcome As New VALNOTRA1400VI
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1400VI
+        screen.ShowDialog()
     End Sub
 
     Private Sub PressureCalculatorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PressureCalculatorToolStripMenuItem.Click
         loading = True
-        Dim welcome As New Pressure_Converter
-        welcome.ShowDialog()
+        Dim screen As New Pressure_Converter
+        screen.ShowDialog()
     End Sub
 
 
     Public Sub VALNOTRA320ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA320ToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA320ATEX
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA320ATEX
+        screen.ShowDialog()
     End Sub
 
 
     Private Sub DM645TM_Click(sender As Object, e As EventArgs) Handles DM645TM.Click
         loading = True
-        Dim welcome As New DM645TM
-        welcome.ShowDialog()
+        Dim screen As New DM645TM
+        screen.ShowDialog()
     End Sub
 
     Private Sub DM645LP_Click(sender As Object, e As EventArgs) Handles DM645LP.Click
         loading = True
-        Dim welcome As New DM645LP
-        welcome.ShowDialog()
+        Dim screen As New DM645LP
+        screen.ShowDialog()
     End Sub
 
     Private Sub NFC_Click(sender As Object, e As System.EventArgs) Handles NFC.Click
@@ -497,337 +497,337 @@ Partial Public Class Welcome
 
     Public Sub VALNOTRA1600FToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1600F.Click, VALNOTRA1600F_2.Click
         loading = True
-        Dim welcome As New VALNOTRA1600F_BASIC
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1600F_BASIC
+        screen.ShowDialog()
         ' The screen hides itself instead of closing, which under Mono leaves this window disabled.
         Me.Enabled = True
     End Sub
 
     Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1600F_Frequency.Click, VALNOTRA1600F_Frequency_2.Click
         loading = True
-        Dim welcome As New VALNOTRA1600F
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1600F
+        screen.ShowDialog()
         ' The screen hides itself instead of closing, which under Mono leaves this window disabled.
         Me.Enabled = True
     End Sub
 
     Public Sub VALNOTRA1600FCounterModeToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles VALNOTRA1600FCounter.Click, VALNOTRA1600FCounter_2.Click
         loading = True
-        Dim welcome As New VALNOTRA1600F_COUNTER
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1600F_COUNTER
+        screen.ShowDialog()
         ' The screen hides itself instead of closing, which under Mono leaves this window disabled.
         Me.Enabled = True
     End Sub
 
     Public Sub TemperatureConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TemperatureConditionerToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA1600T
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1600T
+        screen.ShowDialog()
     End Sub
 
     Public Sub ProcessSignalConditionerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProcessSignalConditionerToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA1600T_PRO
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1600T_PRO
+        screen.ShowDialog()
     End Sub
 
     Public Sub BasicSetupToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles BasicSetupToolStripMenuItem1.Click
         loading = True
-        Dim welcome As New VALNOTRA1600VI
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1600VI
+        screen.ShowDialog()
     End Sub
 
     Public Sub AdvancedSetupToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AdvancedSetupToolStripMenuItem1.Click
         loading = True
-        Dim welcome As New VALNOTRA1600VI_AVA
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1600VI_AVA
+        screen.ShowDialog()
     End Sub
 
     Public Sub VALNOTRA1720ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1720ToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA1720T
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1720T
+        screen.ShowDialog()
     End Sub
 
     Public Sub VALNOTRA1720AdvancedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA1720AdvancedToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA1720A
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1720A
+        screen.ShowDialog()
     End Sub
 
     Public Sub VALNOTRA1750ToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles VALNOTRA1750ToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA1750
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1750
+        screen.ShowDialog()
     End Sub
 
     Public Sub VALNOTRA1750AdvancedToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles VALNOTRA1750AdvancedToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA1750_M
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1750_M
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1600B_Click(sender As Object, e As EventArgs) Handles VALNOTRA1600B.Click
         loading = True
-        Dim welcome As New VALNOTRA1600B
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1600B
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1610_Click(sender As Object, e As EventArgs) Handles VALNOTRA1610.Click
         loading = True
-        Dim welcome As New VALNOTRA1610
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1610
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1636_2_Click(sender As Object, e As EventArgs) Handles VALNOTRA1636_2.Click, VALNOTRA1636.Click
         loading = True
-        Dim welcome As New VALNOTRA1636
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1636
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1633_2_Click(sender As Object, e As EventArgs) Handles VALNOTRA1633_2.Click, VALNOTRA1633.Click
         loading = True
-        Dim welcome As New VALNOTRA1633
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1633
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1630_2_Click(sender As Object, e As EventArgs) Handles VALNOTRA1630_2.Click, VALNOTRA1630.Click
         loading = True
-        Dim welcome As New VALNOTRA1630
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1630
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1620_Click(sender As Object, e As EventArgs) Handles VALNOTRA1620.Click
         loading = True
-        Dim welcome As New VALNOTRA1620
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1620
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1700_Click(sender As Object, e As EventArgs) Handles VALNOTRA1700.Click, VALNOTRA1700_2.Click
         loading = True
-        Dim welcome As New VALNOTRA1700
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1700
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA710_1_Click(sender As Object, e As EventArgs) Handles VALNOTRA710_1.Click
         loading = True
-        Dim welcome As New VALNOTRA710
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA710
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA160_mA_Click(sender As Object, e As EventArgs) Handles VALNOTRA160_mA.Click
         loading = True
-        Dim welcome As New VALNOTRA160
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA160
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA206P_Click(sender As Object, e As EventArgs) Handles VALNOTRA206P.Click
         SELECTED_MODEL = Customise.VALNOTRA206P_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA206P_TITLE
         loading = True
-        Dim welcome As New VALNOTRA206P
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA206P
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA206TC_Click(sender As Object, e As EventArgs) Handles VALNOTRA206TC.Click
         loading = True
-        Dim welcome As New VALNOTRA206TC
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA206TC
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA206TH_Click(sender As Object, e As EventArgs) Handles VALNOTRA206TH.Click
         SELECTED_MODEL = Customise.VALNOTRA206TH_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA206TH_TITLE
         loading = True
-        Dim welcome As New VALNOTRA206TH
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA206TH
+        screen.ShowDialog()
     End Sub
 
     Private Sub TEMPERATUREToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TEMPERATUREToolStripMenuItem1.Click
         SELECTED_MODEL = Customise.TTR200_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.TTR200
         loading = True
-        Dim welcome As New TTR_HTR
-        welcome.ShowDialog()
+        Dim screen As New TTR_HTR
+        screen.ShowDialog()
     End Sub
 
     Private Sub PROCESSToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PROCESSToolStripMenuItem1.Click
         SELECTED_MODEL = Customise.TTR200_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.TTR200
         loading = True
-        Dim welcome As New TTR_PRO
-        welcome.ShowDialog()
+        Dim screen As New TTR_PRO
+        screen.ShowDialog()
     End Sub
 
     Private Sub TEMPERATUREToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TEMPERATUREToolStripMenuItem.Click
         SELECTED_MODEL = Customise.TTC200_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.TTC200
         loading = True
-        Dim welcome As New TTC_HTC
-        welcome.ShowDialog()
+        Dim screen As New TTC_HTC
+        screen.ShowDialog()
     End Sub
 
     Private Sub PROCESSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PROCESSToolStripMenuItem.Click
         SELECTED_MODEL = Customise.TTC200_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.TTC200
         loading = True
-        Dim welcome As New TTC_PRO
-        welcome.ShowDialog()
+        Dim screen As New TTC_PRO
+        screen.ShowDialog()
     End Sub
 
     Private Sub TTR200V_Click(sender As Object, e As EventArgs) Handles TTR200V.Click
         SELECTED_MODEL = Customise.TTR200V_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.TTR200V
         loading = True
-        Dim welcome As New TTR_HTR_V
-        welcome.ShowDialog()
+        Dim screen As New TTR_HTR_V
+        screen.ShowDialog()
     End Sub
 
     Private Sub TemperatureToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles TemperatureToolStripMenuItem2.Click
         SELECTED_MODEL = Customise.HTR200_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.HTR200
         loading = True
-        Dim welcome As New TTR_HTR
-        welcome.ShowDialog()
+        Dim screen As New TTR_HTR
+        screen.ShowDialog()
     End Sub
 
     Private Sub PROCESSToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles PROCESSToolStripMenuItem2.Click
         SELECTED_MODEL = Customise.HTR200_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.HTR200
         loading = True
-        Dim welcome As New TTR_PRO
-        welcome.ShowDialog()
+        Dim screen As New TTR_PRO
+        screen.ShowDialog()
     End Sub
 
     Private Sub TEMPERTUREToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TEMPERTUREToolStripMenuItem.Click
         SELECTED_MODEL = Customise.HTR200V_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.HTR200V
         loading = True
-        Dim welcome As New TTR_HTR_V
-        welcome.ShowDialog()
+        Dim screen As New TTR_HTR_V
+        screen.ShowDialog()
     End Sub
 
     Private Sub PROCESSToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles PROCESSToolStripMenuItem3.Click
         SELECTED_MODEL = Customise.HTR200V_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.HTR200V
         loading = True
-        Dim welcome As New HTR_PRO_V
-        welcome.ShowDialog()
+        Dim screen As New HTR_PRO_V
+        screen.ShowDialog()
     End Sub
 
     Private Sub HTR200TC_Click(sender As Object, e As EventArgs) Handles HTR200TC.Click
         SELECTED_MODEL = Customise.HTC200_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.HTC200
         loading = True
-        Dim welcome As New TTC_HTC
-        welcome.ShowDialog()
+        Dim screen As New TTC_HTC
+        screen.ShowDialog()
     End Sub
 
     Private Sub PT100Probe_Click(sender As Object, e As EventArgs) Handles PT100Probe.Click
         loading = True
-        Dim welcome As New HTR_PT100_PROBE
-        welcome.ShowDialog()
+        Dim screen As New HTR_PT100_PROBE
+        screen.ShowDialog()
     End Sub
 
     Private Sub PT100ProbeVolts_Click(sender As Object, e As EventArgs) Handles PT100ProbeVolts.Click
         loading = True
-        Dim welcome As New HTR_PT100_PROBE_V
-        welcome.ShowDialog()
+        Dim screen As New HTR_PT100_PROBE_V
+        screen.ShowDialog()
     End Sub
 
     Private Sub STA206P_Click(sender As Object, e As EventArgs) Handles STA206P.Click
         loading = True
-        Dim welcome As New STA206P
-        welcome.ShowDialog()
+        Dim screen As New STA206P
+        screen.ShowDialog()
     End Sub
 
     Private Sub ThermocoupleProbe_Click(sender As Object, e As EventArgs) Handles ThermocoupleProbe.Click
         loading = True
-        Dim welcome As New HTC_PROBE_FRM
-        welcome.ShowDialog()
+        Dim screen As New HTC_PROBE_FRM
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA160_V_Click(sender As Object, e As EventArgs) Handles VALNOTRA160_V.Click
         loading = True
-        Dim welcome As New VALNOTRA160V
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA160V
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA160_M_Click(sender As Object, e As EventArgs) Handles VALNOTRA160_M.Click
         loading = True
-        Dim welcome As New VALNOTRA160M
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA160M
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA161_Click(sender As Object, e As EventArgs) Handles VALNOTRA161.Click
         loading = True
-        Dim welcome As New VALNOTRA161
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA161
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA161DP_Click(sender As Object, e As EventArgs) Handles VALNOTRA161DP.Click
         loading = True
-        Dim welcome As New VALNOTRA161DP
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA161DP
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA162_Click(sender As Object, e As EventArgs) Handles VALNOTRA162.Click
         loading = True
-        Dim welcome As New VALNOTRA162
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA162
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA162DP_Click(sender As Object, e As EventArgs) Handles VALNOTRA162DP.Click
         loading = True
-        Dim welcome As New VALNOTRA162DP
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA162DP
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA203WToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VALNOTRA203WToolStripMenuItem.Click
         loading = True
-        Dim welcome As New VALNOTRA203W
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA203W
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1603P_Click(sender As Object, e As EventArgs) Handles VALNOTRA1603P.Click
         loading = True
-        Dim welcome As New VALNOTRA1603P
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1603P
+        screen.ShowDialog()
     End Sub
 
     Private Sub VALNOTRA1603I_Click(sender As Object, e As EventArgs) Handles VALNOTRA1603I.Click
         loading = True
-        Dim welcome As New VALNOTRA1603I
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA1603I
+        screen.ShowDialog()
     End Sub
 
     Private Sub Temperature_VALNOTRA180xR_Click(sender As Object, e As EventArgs) Handles Temperature_VALNOTRA180xR.Click
         SELECTED_MODEL = Customise.VALNOTRA1800XR_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA1800XR
         loading = True
-        Dim welcome As New TTR_HTR
-        welcome.ShowDialog()
+        Dim screen As New TTR_HTR
+        screen.ShowDialog()
     End Sub
 
     Private Sub ProcessVALNOTRA180xR_Click(sender As Object, e As EventArgs) Handles ProcessVALNOTRA180xR.Click
         SELECTED_MODEL = Customise.VALNOTRA1800XR_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA1800XR
         loading = True
-        Dim welcome As New TTR_PRO
-        welcome.ShowDialog()
+        Dim screen As New TTR_PRO
+        screen.ShowDialog()
     End Sub
 
     Private Sub TEMPERATURESEM180xTC_Click(sender As Object, e As EventArgs) Handles TEMPERATURESEM180xTC.Click
         SELECTED_MODEL = Customise.VALNOTRA1800XTC_MODEL
         SELECTED_MODEL_DESCRIPTION = Customise.VALNOTRA1800XTC
         loading = True
-        Dim welcome As New TTC_HTC
-        welcome.ShowDialog()
+        Dim screen As New TTC_HTC
+        screen.ShowDialog()
     End Sub
 
     Private Sub VELNOTRO_Click(sender As Object, e As EventArgs) Handles VELNOTRO.Click
         loading = True
-        Dim welcome As New VALNOTRA2000
-        welcome.ShowDialog()
+        Dim screen As New VALNOTRA2000
+        screen.ShowDialog()
     End Sub
 End Class
