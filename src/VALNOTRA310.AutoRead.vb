@@ -129,8 +129,8 @@ Partial Public Class VALNOTRA310
    
     Private Sub DataGridChannel_Validating(sender As System.Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridChannel.CellValidating
         If e.ColumnIndex = 0 Then
-            Dim ptOne As Point = Me.DataGridChannel.CurrentCellAddress
-            Dim Row As Integer = ptOne.Y
+            Dim cell_address As Point = Me.DataGridChannel.CurrentCellAddress
+            Dim Row As Integer = cell_address.Y
             If Not IsNumeric(e.FormattedValue) Then
                 MessageBox.Show("Signal value must be a numeric value.")
                 e.Cancel = True '//try to stay the same column you currently are in

@@ -391,11 +391,11 @@ preisdenten:
     Private Sub editor_to_config()
 
         Dim config_input_byte_active(3) As Byte
-        Dim jack As Byte
+        Dim fp_index As Byte
         Dim key As Decimal
         Dim i As Integer
         Dim index As Integer
-        Dim last As Decimal
+        Dim point_value As Decimal
         config_input_byte_active(0) = 0
         config_input_byte_active(1) = 0
         config_input_byte_active(2) = 0
@@ -519,17 +519,17 @@ preisdenten:
             HART_PROFILE_CONFIG.fp(i) = 0
         Next
 
-        jack = 0
+        fp_index = 0
         ' Each segment takes two fp entries, the key from column 0 and the value from column 1.
         ' For example, 3 segments fill fp(0..5) as x0, y0, x1, y1, x2, y2 and the rest stay 0. The
         ' grid must have at least that many rows, and 48 entries hold at most 24 segments.
         For index = 0 To (HART_PROFILE_CONFIG.config_input_byte(2) - 1) Step 1
             key = CDec(DataGridChannel.Rows(index).Cells(0).Value)
-            last = CDec(DataGridChannel.Rows(index).Cells(1).Value)
+            point_value = CDec(DataGridChannel.Rows(index).Cells(1).Value)
 
-            HART_PROFILE_CONFIG.fp(jack) = key
-            HART_PROFILE_CONFIG.fp(jack + 1) = last
-            jack = CByte(jack + 2)
+            HART_PROFILE_CONFIG.fp(fp_index) = key
+            HART_PROFILE_CONFIG.fp(fp_index + 1) = point_value
+            fp_index = CByte(fp_index + 2)
         Next
 
     End Sub

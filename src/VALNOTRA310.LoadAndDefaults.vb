@@ -16,10 +16,10 @@ Partial Public Class VALNOTRA310
             ' Set before ShowDialog so the product code is in place when the warning dialog opens.
             My.Settings.groundloopwarningproductcode = "VALNOTRA310"
             loading = True
-            Dim GND As New VALNOTRA310GroundLoopWarning
+            Dim ground_loop_warning As New VALNOTRA310GroundLoopWarning
             ' ShowDialog blocks, so the rest of Load waits until the warning is closed.
-            GND.ShowDialog()
-            GND.Dispose()
+            ground_loop_warning.ShowDialog()
+            ground_loop_warning.Dispose()
         End If
 
         ' Timer1 resumes only after the warning dialog has returned.

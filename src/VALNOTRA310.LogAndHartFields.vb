@@ -11,17 +11,17 @@ Partial Public Class VALNOTRA310
 
         Dim byte_counter As Integer
         Dim BufferIndex As Integer
-        Dim l As FT_ERRORS
+        Dim ft_status As FT_ERRORS
 
         Dim log_index As Integer
 
 
-        l = Command_READ_LOG_DATA(dserial, 1)
+        ft_status = Command_READ_LOG_DATA(dserial, 1)
 
         ' This runs before the result check, so it runs whether or not the log read succeeded.
         ToolStripButtonRead_Click(1, Nothing)
 
-        If l <> FT_ERRORS.FT_OK Then
+        If ft_status <> FT_ERRORS.FT_OK Then
             MsgBox("Error reading calibration")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -89,13 +89,13 @@ bad2:
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim person As Object
+        Dim result As Object
         Dim rate As Single
-        Dim l As FT_ERRORS
+        Dim ft_status As FT_ERRORS
 
-        person = MsgBox("Clear log and set new log period ?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, Microsoft.VisualBasic.MsgBoxStyle), "Reset")
+        result = MsgBox("Clear log and set new log period ?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, Microsoft.VisualBasic.MsgBoxStyle), "Reset")
 
-        If person = vbNo Then
+        If result = vbNo Then
             'No, do nothing
         Else
             Me.Cursor = Cursors.WaitCursor
@@ -123,9 +123,9 @@ bad2:
             Else : rate = 3600
             End If
 
-            l = Command_HART_UPDATE_LOG_RATE(dserial, rate, 1)
+            ft_status = Command_HART_UPDATE_LOG_RATE(dserial, rate, 1)
 
-            If l <> FT_ERRORS.FT_OK Then
+            If ft_status <> FT_ERRORS.FT_OK Then
                 MsgBox("Read logged data did not work")
                 Timer1.Enabled = True
             Else
@@ -254,8 +254,8 @@ bad2:
 
     Private Sub CalDateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If loading = False Then
-            Dim person As Object = MsgBox("Write new calibration data ?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, Microsoft.VisualBasic.MsgBoxStyle), "Reset")
-            If person = vbNo Then
+            Dim result As Object = MsgBox("Write new calibration data ?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, Microsoft.VisualBasic.MsgBoxStyle), "Reset")
+            If result = vbNo Then
             Else
             End If
         End If
