@@ -129,8 +129,8 @@ Partial Public Class VALNOTRA310ATEX
 
         If e.ColumnIndex = 0 Then
 
-            Dim pP As Point = DataGridChannel.CurrentCellAddress
-            Dim currentrow As Integer = pP.Y
+            Dim cell_address As Point = DataGridChannel.CurrentCellAddress
+            Dim currentrow As Integer = cell_address.Y
             If Not IsNumeric(e.FormattedValue) Then 'add new row
                 MessageBox.Show("Signal value must be a numeric value.")
                 ' Cancelling keeps the edit in the cell until a valid value is entered.
@@ -197,10 +197,10 @@ Partial Public Class VALNOTRA310ATEX
     End Sub
 
     Private Sub RadVALNOTRA210X_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadVALNOTRA210X.Click
-        Dim pass As String
-        pass = CStr(MsgBox("Are you sure you wish to set the identity as a VALNOTRA210X ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?"))
+        Dim answer As String
+        answer = CStr(MsgBox("Are you sure you wish to set the identity as a VALNOTRA210X ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?"))
         ' 7 is the No result of MsgBox. Any other answer goes on to write the identity.
-        If pass = 7 Then
+        If answer = 7 Then
             Exit Sub
         End If
         Cursor = Cursors.WaitCursor
@@ -211,9 +211,9 @@ Partial Public Class VALNOTRA310ATEX
         Cursor = Cursors.Default
     End Sub
     Private Sub RadVALNOTRA310X_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadVALNOTRA310X.Click
-        Dim pass As String
-        pass = CStr(MsgBox("Are you sure you wish to set the identity as a VALNOTRA310X ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?"))
-        If pass = 7 Then
+        Dim answer As String
+        answer = CStr(MsgBox("Are you sure you wish to set the identity as a VALNOTRA310X ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?"))
+        If answer = 7 Then
             Exit Sub
         End If
         Cursor = Cursors.WaitCursor

@@ -12,9 +12,9 @@ Partial Public Class VALNOTRA310ATEX
             Timer1.Enabled = False
             My.Settings.groundloopwarningproductcode = "VALNOTRA310X"
             loading = True
-            Dim GND As New VALNOTRA310GroundLoopWarning
-            GND.ShowDialog()
-            GND.Dispose()
+            Dim ground_loop_warning As New VALNOTRA310GroundLoopWarning
+            ground_loop_warning.ShowDialog()
+            ground_loop_warning.Dispose()
         End If
         Timer1.Enabled = True
         Me.Text = Customise.VALNOTRA310X_MODEL & " " & Customise.VALNOTRA310X_TITLE

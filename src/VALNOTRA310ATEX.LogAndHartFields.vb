@@ -19,14 +19,14 @@ Partial Public Class VALNOTRA310ATEX
 
         Dim No_of_bytes As Integer
 
-        Dim flow_id As FT_ERRORS
+        Dim ftStatus As FT_ERRORS
 
-        flow_id = Command_READ_LOG_DATA(dserial, 1)
+        ftStatus = Command_READ_LOG_DATA(dserial, 1)
 
         ' This refresh runs whether or not the log read succeeded.
         ToolStripButtonRead_Click(1, Nothing)
 
-        If Not flow_id = FT_ERRORS.FT_OK Then
+        If Not ftStatus = FT_ERRORS.FT_OK Then
             MsgBox("Error reading calibration")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -98,7 +98,7 @@ handler:
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
-        Dim flow_id As FT_ERRORS
+        Dim ftStatus As FT_ERRORS
         Dim log_period As Single
 
         ' These periods in seconds must stay in the same order as the CboDataLogRate items and
@@ -125,9 +125,9 @@ handler:
         Else : log_period = 3600
         End If
 
-        flow_id = Command_HART_UPDATE_LOG_RATE(dserial, log_period, 1)
+        ftStatus = Command_HART_UPDATE_LOG_RATE(dserial, log_period, 1)
 
-        If Not flow_id = FT_ERRORS.FT_OK Then
+        If Not ftStatus = FT_ERRORS.FT_OK Then
             MsgBox("Read logged data did not work")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -639,11 +639,11 @@ handler:
 
         d2xx.Sleep(100)
 
-        Dim flow_id As FT_ERRORS
-        flow_id = Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 6, 1)
+        Dim ftStatus As FT_ERRORS
+        ftStatus = Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 6, 1)
 
 
-        If Not flow_id = FT_ERRORS.FT_OK Then
+        If Not ftStatus = FT_ERRORS.FT_OK Then
 
             MsgBox(" Cal 1000mV did not work due to communication error")
             ButtonCal1000mV.Visible = True
