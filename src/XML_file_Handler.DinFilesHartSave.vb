@@ -7,8 +7,8 @@ Partial Module XML_file_Handler
     ''' </summary>
     Public Sub Save_VALNOTRA1600F_Xml(ByVal quick As Boolean, ByVal filename_quick As String)
         Dim my_special_folder As New specialfolder
-        Dim av As Decimal
-        Dim s As Date = Date.Now
+        Dim element_no As Decimal
+        Dim save_time As Date = Date.Now
         Dim thisdocument As New Xml.XmlDocument
         Dim my_config_stream As String
         If quick = True Then
@@ -48,7 +48,7 @@ Partial Module XML_file_Handler
         writer.WriteStartElement("FILE_CREATED")
         ' The date is written as text in the current culture's format. get_VALNOTRA1600F_xml never
         ' reads it back.
-        writer.WriteString(s)
+        writer.WriteString(save_time)
         writer.WriteEndElement()
         writer.WriteEndElement()
 
@@ -70,17 +70,17 @@ Partial Module XML_file_Handler
 
         writer.WriteStartElement("BYTE_DATA")
         Dim a As Byte = 0
-        ' Elements run from Byte40 down to Byte1: a = 0 gives av = 40 and byte_data(39). The
+        ' Elements run from Byte40 down to Byte1: a = 0 gives element_no = 40 and byte_data(39). The
         ' reader looks each one up by name, so this descending order does not matter on load.
         For a = 0 To 39
             Dim d As Integer
             Dim m As Decimal
-            av = 40 - a
-            d = VALNOTRA1600F_DATA.byte_data(av - 1)
+            element_no = 40 - a
+            d = VALNOTRA1600F_DATA.byte_data(element_no - 1)
             ' Copying through an Integer into a Decimal makes WriteValue emit a plain number in
             ' invariant format.
             m = d
-            writer.WriteStartElement("Byte" & av)
+            writer.WriteStartElement("Byte" & element_no)
             writer.WriteValue(m)
             writer.WriteEndElement()
         Next
@@ -89,9 +89,9 @@ Partial Module XML_file_Handler
 
         For a = 0 To 45
             Dim d As Decimal
-            av = 46 - a
-            d = VALNOTRA1600F_DATA.float_data(av - 1)
-            writer.WriteStartElement("float" & av)
+            element_no = 46 - a
+            d = VALNOTRA1600F_DATA.float_data(element_no - 1)
+            writer.WriteStartElement("float" & element_no)
             writer.WriteValue(d)
             writer.WriteEndElement()
         Next
@@ -118,9 +118,9 @@ Partial Module XML_file_Handler
         writer.WriteStartElement("M_FACTOR")
         For a = 0 To 29
             Dim d As Decimal
-            av = 30 - a
-            d = VALNOTRA1600F_DATA.Lin_data(av - 1)
-            writer.WriteStartElement("M_FACT" & av)
+            element_no = 30 - a
+            d = VALNOTRA1600F_DATA.Lin_data(element_no - 1)
+            writer.WriteStartElement("M_FACT" & element_no)
             writer.WriteValue(d)
             writer.WriteEndElement()
         Next
@@ -222,9 +222,9 @@ Partial Module XML_file_Handler
     ''' </summary>
     Public Sub Save_Hart_Xml(ByVal quick As Boolean, ByVal filename_quick As String)
         Dim my_special_folder As New specialfolder
-        Dim av As Decimal
+        Dim element_no As Decimal
         Dim a As Byte
-        Dim s As Date = Date.Now
+        Dim save_time As Date = Date.Now
         Dim thisdocument As New Xml.XmlDocument
         Dim my_config_stream As String
         Dim short_address As String = Hex(currentLongAddress.ExpandedDeviceType) & Hex(currentLongAddress.DeviceId(0)) & Hex(currentLongAddress.DeviceId(1)) & Hex(currentLongAddress.DeviceId(2))
@@ -264,7 +264,7 @@ Partial Module XML_file_Handler
         writer.WriteStartElement("DataSet")
         writer.WriteStartElement("DATE")
         writer.WriteStartElement("FILE_CREATED")
-        writer.WriteString(s)
+        writer.WriteString(save_time)
         writer.WriteEndElement()
         writer.WriteEndElement()
 
@@ -414,15 +414,15 @@ Partial Module XML_file_Handler
         writer.WriteEndElement()
         writer.WriteStartElement("COEFFICIENTS_TC")
 
-        ' C44 down to C1 hold fp(43) to fp(0): a = 0 gives av = 44. fp(44) to fp(47) are written
+        ' C44 down to C1 hold fp(43) to fp(0): a = 0 gives element_no = 44. fp(44) to fp(47) are written
         ' separately below as CJ_TC_1 to CJ_TC_4.
         For a = 0 To 43
             Dim d As Decimal
-            av = 44 - a
+            element_no = 44 - a
             ' Passing through Format rounds each coefficient to nine decimal places, e.g.
             ' 0.1234567891234 is stored as 0.123456789.
-            d = Format(HART_TC_CONFIG.fp(av - 1), "###0.000000000")
-            writer.WriteStartElement("C" & av)
+            d = Format(HART_TC_CONFIG.fp(element_no - 1), "###0.000000000")
+            writer.WriteStartElement("C" & element_no)
             writer.WriteValue(Format(d, "###0.000000000"))
             writer.WriteEndElement()
         Next
@@ -490,9 +490,9 @@ Partial Module XML_file_Handler
         ' decimals.
         For a = 0 To 43
             Dim d As Decimal
-            av = 44 - a
-            d = Format(HART_RTD_CONFIG.fp(av - 1), "###0.000000000")
-            writer.WriteStartElement("C" & av)
+            element_no = 44 - a
+            d = Format(HART_RTD_CONFIG.fp(element_no - 1), "###0.000000000")
+            writer.WriteStartElement("C" & element_no)
             writer.WriteValue(Format(d, "###0.000000000"))
             writer.WriteEndElement()
         Next
@@ -557,9 +557,9 @@ Partial Module XML_file_Handler
 
         For a = 0 To 43
             Dim d As Decimal
-            av = 44 - a
-            d = Format(HART_PROFILE_CONFIG.fp(av - 1), "###0.000000000")
-            writer.WriteStartElement("C" & av)
+            element_no = 44 - a
+            d = Format(HART_PROFILE_CONFIG.fp(element_no - 1), "###0.000000000")
+            writer.WriteStartElement("C" & element_no)
             writer.WriteValue(Format(d, "###0.000000000"))
             writer.WriteEndElement()
         Next

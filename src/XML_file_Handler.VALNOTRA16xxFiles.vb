@@ -168,17 +168,17 @@ Partial Module XML_file_Handler
             xmlwriter.WriteEndElement()
         xmlwriter.WriteEndElement()
         Dim z As Byte
-        Dim H As Decimal
-        Dim N As Decimal
+        Dim element_no As Decimal
+        Dim coefficient As Decimal
         xmlwriter.WriteStartElement("COEFFICIENTS_1")
-        ' Coefficients are written in descending order. z = 0 gives H = 44, so C44 is written from
+        ' Coefficients are written in descending order. z = 0 gives element_no = 44, so C44 is written from
         ' fp(43); z = 43 gives C1 from fp(0). Loading looks them up by name, so the order within
         ' the section does not matter.
         For z = 0 To 43
-            H = 44 - z
-            N = TX_CONFIG.fp(H - 1)
-            xmlwriter.WriteStartElement("C" & H)
-            xmlwriter.WriteValue(N)
+            element_no = 44 - z
+            coefficient = TX_CONFIG.fp(element_no - 1)
+            xmlwriter.WriteStartElement("C" & element_no)
+            xmlwriter.WriteValue(coefficient)
             xmlwriter.WriteEndElement()
         Next
         xmlwriter.WriteEndElement()
