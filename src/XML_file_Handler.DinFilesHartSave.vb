@@ -9,7 +9,6 @@ Partial Module XML_file_Handler
         Dim my_special_folder As New specialfolder
         Dim element_no As Decimal
         Dim save_time As Date = Date.Now
-        Dim thisdocument As New Xml.XmlDocument
         Dim my_config_stream As String
         If quick = True Then
             ' Quick files sit under the common application data folder, one per model name:
@@ -225,7 +224,6 @@ Partial Module XML_file_Handler
         Dim element_no As Decimal
         Dim a As Byte
         Dim save_time As Date = Date.Now
-        Dim thisdocument As New Xml.XmlDocument
         Dim my_config_stream As String
         Dim short_address As String = Hex(currentLongAddress.ExpandedDeviceType) & Hex(currentLongAddress.DeviceId(0)) & Hex(currentLongAddress.DeviceId(1)) & Hex(currentLongAddress.DeviceId(2))
 

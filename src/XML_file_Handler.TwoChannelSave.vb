@@ -17,8 +17,6 @@ Partial Module XML_file_Handler
         ' when the user confirmed the file name.
         Dim dateandtime As Date = Date.Now
 
-        Dim thisdoc As New System.Xml.XmlDocument ' set up for if a new file or an update 
-
         'get the file name 
 
         Dim filename As String = "default"

@@ -28,7 +28,6 @@ Partial Module XML_file_Handler
         Dim filename As String
         Dim specialfolder As specialfolder = New specialfolder
         Dim timedate As DateTime = DateTime.Now
-        Dim myXmlDoc As XmlDocument = New XmlDocument()
         ' Write the file using an XmlTextWriter.
         Dim xmlwriter As XmlTextWriter
         If (quick) Then

@@ -13,7 +13,6 @@ Partial Module XML_file_Handler
         Dim current_time As Date = Date.Now
         Dim coeff_float As Decimal
         Dim position As Decimal
-        Dim xml_record_index As New Xml.XmlDocument
 
         'create file path and path
         file_name = "default"
