@@ -92,8 +92,8 @@ Partial Public Class VALNOTRA310ATEX
             Lbl_Profile_out_Range.Visible = False
             PanelSensorSelect.Visible = False
             ' Sensor names turn light blue while the preset input is on, and black when it is off.
-            SensorA.ForeColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
-            SensorB.ForeColor = System.Drawing.Color.FromArgb(CType(CType(167, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(248, Byte), Integer))
+            SensorA.ForeColor = System.Drawing.Color.FromArgb(167, 205, 248)
+            SensorB.ForeColor = System.Drawing.Color.FromArgb(167, 205, 248)
         Else
             PanelSensorConfig.Visible = True
             lblsensorrange_profile.Visible = True
