@@ -287,10 +287,10 @@ Partial Public Class VALNOTRA310
         ' Arrays must have at least 151 elements. Only index 150 is written here.
         log_state(150) = 0
 
-        log_PV(150) = CDec(0)
-        log_mA(150) = CDec(0)
-        log_PV(150) = CDec(0)
-        log(150) = CDec(0)
+        log_PV(150) = 0
+        log_mA(150) = 0
+        log_PV(150) = 0
+        log(150) = 0
 
         Trim4mA.Visible = False
         Trim20mA.Visible = False
