@@ -195,16 +195,16 @@ Partial Public Class VALNOTRA1600B
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim non As Byte
+        Dim deviceStatus As Byte
 
         ' The timer is stopped for the whole poll, including the 200 ms sleep, and restarted at
         ' the end of every pass.
         Timer1.Enabled = False
 
-        non = USB_FTDI.IsDeviceConnected("DIN_BRG")
+        deviceStatus = USB_FTDI.IsDeviceConnected("DIN_BRG")
 
         ' IsDeviceConnected returns 0 when the device is found.
-        If non = 0 Then
+        If deviceStatus = 0 Then
 
             dserial = ("DIN_BRG")
             ToolStripButtonWrite.Enabled = True
