@@ -116,11 +116,11 @@ Partial Public Class VALNOTRA1600T_PRO
         ' Polling stops while the detection call runs so a slow check cannot overlap the next
         ' tick; every path re-enables it at the end.
         Timer1.Enabled = False
-        Dim muff As Byte
+        Dim deviceStatus As Byte
 
         ' A return of 0 means the device was found; any other value is treated as no device.
-        muff = USB_FTDI.IsDeviceConnected("DIN_UNI")
-        If muff = 0 Then
+        deviceStatus = USB_FTDI.IsDeviceConnected("DIN_UNI")
+        If deviceStatus = 0 Then
             dserial = "DIN_UNI"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
@@ -253,15 +253,15 @@ Partial Public Class VALNOTRA1600T_PRO
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor
         txtTagNumber1.Focus()
-        Dim muff As Boolean
+        Dim failed As Boolean
         ' Runtime errors in the read or editor update land at L1 too, not just the failure flags.
         On Error GoTo L1
         clear_process_data()
         ' Returns True on failure, not success; the same holds for write_TX_config_to_editor
         ' below.
-        muff = read_device_into_TX_CONFIG()
+        failed = read_device_into_TX_CONFIG()
 
-        If muff = True Then GoTo L1
+        If failed = True Then GoTo L1
 
         ' A non-zero first input byte is treated as temperature mode. Answering Yes loads the
         ' editor defaults and writes them to the device at once, replacing its stored settings.
@@ -282,9 +282,9 @@ Partial Public Class VALNOTRA1600T_PRO
 
         Warning.Visible = False
 
-        muff = write_TX_config_to_editor()
+        failed = write_TX_config_to_editor()
 
-        If muff = True Then GoTo L1 Else Me.Cursor = Cursors.Default
+        If failed = True Then GoTo L1 Else Me.Cursor = Cursors.Default
 
         Timer1.Enabled = True
         Warning.Visible = False
