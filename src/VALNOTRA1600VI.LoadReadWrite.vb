@@ -266,11 +266,11 @@ Partial Public Class VALNOTRA1600VI
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
         Timer1.Enabled = False
-        Dim m As Byte
+        Dim deviceStatus As Byte
         ' A return of 0 means the device was found. dserial then names it for every later command;
         ' otherwise it is set to NO_DEVICE.
-        m = IsDeviceConnected("DIN_VI")
-        If m = 0 Then
+        deviceStatus = IsDeviceConnected("DIN_VI")
+        If deviceStatus = 0 Then
             dserial = "DIN_VI"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
