@@ -210,8 +210,8 @@ Partial Public Class VALNOTRA1600F_COUNTER
         Timer1.Enabled = False
         ' A return of 0 means a device with serial "DIN_FRQ" was found; any other value is treated
         ' as no device.
-        Dim VID_USB As Byte = CByte(USB_FTDI.IsDeviceConnected("DIN_FRQ"))
-        If VID_USB = 0 Then
+        Dim deviceStatus As Byte = CByte(USB_FTDI.IsDeviceConnected("DIN_FRQ"))
+        If deviceStatus = 0 Then
             dserial = "DIN_FRQ"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
