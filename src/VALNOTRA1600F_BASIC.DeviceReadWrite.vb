@@ -160,10 +160,10 @@ Partial Public Class VALNOTRA1600F_BASIC
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
-        Dim device_count As Byte = USB_FTDI.IsDeviceConnected("DIN_FRQ") 'find model serial #
-        ' A count of 0 is handled as the device being present and the buttons are enabled. Any
+        Dim deviceStatus As Byte = USB_FTDI.IsDeviceConnected("DIN_FRQ") 'find model serial #
+        ' A status of 0 is handled as the device being present and the buttons are enabled. Any
         ' other value is handled as no device.
-        If device_count = 0 Then
+        If deviceStatus = 0 Then
             dserial = "DIN_FRQ"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
