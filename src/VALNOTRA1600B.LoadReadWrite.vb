@@ -204,7 +204,7 @@ Partial Public Class VALNOTRA1600B
         deviceStatus = USB_FTDI.IsDeviceConnected("DIN_BRG")
 
         ' IsDeviceConnected returns 0 when the device is found.
-        If deviceStatus = 0 Then
+        If deviceStatus = FT_ERRORS.FT_OK Then
 
             dserial = ("DIN_BRG")
             ToolStripButtonWrite.Enabled = True
