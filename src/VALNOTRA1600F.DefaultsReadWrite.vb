@@ -153,7 +153,7 @@ Partial Public Class VALNOTRA1600F
         Timer1.Enabled = False
         dwErrorCode = IsDeviceConnected("DIN_FRQ")
 
-        If dwErrorCode = 0 Then 'VALNOTRA1600F DEVICE DETECTED
+        If dwErrorCode = FT_ERRORS.FT_OK Then 'VALNOTRA1600F DEVICE DETECTED
             ' All later read and write commands use dserial as the device name.
             dserial = "DIN_FRQ"
             ToolStripButtonWrite.Enabled = True
