@@ -163,7 +163,7 @@ Partial Public Class VALNOTRA1600F_BASIC
         Dim deviceStatus As Byte = USB_FTDI.IsDeviceConnected("DIN_FRQ") 'find model serial #
         ' A status of 0 is handled as the device being present and the buttons are enabled. Any
         ' other value is handled as no device.
-        If deviceStatus = 0 Then
+        If deviceStatus = FT_ERRORS.FT_OK Then
             dserial = "DIN_FRQ"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
