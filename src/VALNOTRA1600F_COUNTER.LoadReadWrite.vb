@@ -211,7 +211,7 @@ Partial Public Class VALNOTRA1600F_COUNTER
         ' A return of 0 means a device with serial "DIN_FRQ" was found; any other value is treated
         ' as no device.
         Dim deviceStatus As Byte = CByte(USB_FTDI.IsDeviceConnected("DIN_FRQ"))
-        If deviceStatus = 0 Then
+        If deviceStatus = FT_ERRORS.FT_OK Then
             dserial = "DIN_FRQ"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
