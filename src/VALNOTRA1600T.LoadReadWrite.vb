@@ -213,7 +213,7 @@ Partial Public Class VALNOTRA1600T
 
         ret = USB_FTDI.IsDeviceConnected("DIN_UNI")
 
-        If ret = 0 Then
+        If ret = FT_ERRORS.FT_OK Then
             dserial = "DIN_UNI"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
