@@ -120,7 +120,7 @@ Partial Public Class VALNOTRA1600T_PRO
 
         ' A return of 0 means the device was found; any other value is treated as no device.
         deviceStatus = USB_FTDI.IsDeviceConnected("DIN_UNI")
-        If deviceStatus = 0 Then
+        If deviceStatus = FT_ERRORS.FT_OK Then
             dserial = "DIN_UNI"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
