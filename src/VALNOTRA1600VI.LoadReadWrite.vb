@@ -270,7 +270,7 @@ Partial Public Class VALNOTRA1600VI
         ' A return of 0 means the device was found. dserial then names it for every later command;
         ' otherwise it is set to NO_DEVICE.
         deviceStatus = IsDeviceConnected("DIN_VI")
-        If deviceStatus = 0 Then
+        If deviceStatus = FT_ERRORS.FT_OK Then
             dserial = "DIN_VI"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
