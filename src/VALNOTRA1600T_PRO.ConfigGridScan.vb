@@ -202,10 +202,9 @@ ERROR_HANDLER:
 			On Error GoTo ERROR_HANDLER
 
 			MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-			Dim fs As Boolean = True
 			USB_FTDI.Close_Port()
 
-			Return fs
+			Return True
 		End If
 		Return False
 
@@ -231,25 +230,22 @@ ERROR_HANDLER:
 			On Error GoTo ERROR_HANDLER
 
 			MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-			Dim fs As Boolean = True
 
 			USB_FTDI.Close_Port()
 
-			Return fs
+			Return True
 		End If
-		Dim fe As Boolean = False
 
 		Warning.Visible = False
 
-		Return fe
+		Return False
 
 ERROR_HANDLER:
 		MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-		Dim ff As Boolean = True
 
 		USB_FTDI.Close_Port()
 
-		Return ff
+		Return True
 
 	End Function
 	''' <summary>
