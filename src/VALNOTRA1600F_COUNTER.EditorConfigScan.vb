@@ -379,9 +379,8 @@ Partial Public Class VALNOTRA1600F_COUNTER
             Return False
         End If
 
-        Dim errorstate = False
         loading = False
-        Return errorstate
+        Return False
 
 handle_error:
         MessageBox.Show("Error  reading config")
@@ -502,9 +501,8 @@ handle_error:
         VALNOTRA1600F_DATA.float_data(40) = SignalOutLow.Value
         VALNOTRA1600F_DATA.float_data(41) = SignalOutHigh.Value
 
-        Dim errorstate = False ' no error  is good
         loading = False
-        Return errorstate
+        Return False
 
 write_editor_into_VALNOTRA1600F_DATA:
         MessageBox.Show("Error  writing editor into config")
