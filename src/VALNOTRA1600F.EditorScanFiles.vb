@@ -271,14 +271,14 @@ L0:
                     Frequency_B.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0") & " =  High"
                 End If
                 Data_5 = Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0")
-                rate_B.Text = CStr(0)
-                Data_6 = CStr(0)
-                total_B.Text = CStr(0)
-                Data_7 = CStr(0)
-                RateFunction_Data.Text = CStr(0)
-                Data_8 = CStr(0)
-                TotalFunction_Data.Text = CStr(0)
-                Data_9 = CStr(0)
+                rate_B.Text = "0"
+                Data_6 = "0"
+                total_B.Text = "0"
+                Data_7 = "0"
+                RateFunction_Data.Text = "0"
+                Data_8 = "0"
+                TotalFunction_Data.Text = "0"
+                Data_9 = "0"
 
             End If
             OutSignal.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(9), "####0.000") & " " & outputUnits
@@ -383,14 +383,14 @@ L0:
                     Frequency_B.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0") & " =  High"
                 End If
                 Data_5 = Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0")
-                rate_B.Text = CStr(0)
-                Data_6 = CStr(0)
-                total_B.Text = CStr(0)
-                Data_7 = CStr(0)
-                RateFunction_Data.Text = CStr(0)
-                Data_8 = CStr(0)
-                TotalFunction_Data.Text = CStr(0)
-                Data_9 = CStr(0)
+                rate_B.Text = "0"
+                Data_6 = "0"
+                total_B.Text = "0"
+                Data_7 = "0"
+                RateFunction_Data.Text = "0"
+                Data_8 = "0"
+                TotalFunction_Data.Text = "0"
+                Data_9 = "0"
 
             End If
             OutSignal.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(9), "####0.000") & " " & outputUnits
