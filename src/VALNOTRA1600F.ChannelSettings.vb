@@ -147,15 +147,15 @@ err:
 
     Private Sub EditorGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditorGuideToolStripMenuItem.Click
         Dim filepath As String
-        Dim a2f As New specialfolder
-        Dim f1 As String
+        Dim sfolder As New specialfolder
+        Dim pdfPath As String
         filepath = "\" + "Help"
         ' The path is built from the common application data folder, then Supplier_Name, then the
         ' fixed USB Speed Link Data\USB_Link\Help folder and the PDF name.
-        f1 = a2f.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) + "\" + Supplier_Name + "\USB Speed Link Data\USB_Link" + filepath + "\VALNOTRA1600F Advanced frequency.pdf"
+        pdfPath = sfolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) + "\" + Supplier_Name + "\USB Speed Link Data\USB_Link" + filepath + "\VALNOTRA1600F Advanced frequency.pdf"
         ' Process.Start opens the file with the program registered for .pdf files. A missing file
         ' or a missing viewer raises an exception here.
-        System.Diagnostics.Process.Start(f1)
+        System.Diagnostics.Process.Start(pdfPath)
     End Sub
 
     Private Sub SampleTime_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
