@@ -7,9 +7,7 @@ Partial Public Class VALNOTRA161
         Dim stmessage As String
 
 
-        ' Inside this handler VALNOTRA161 is the local structure filled by the read-back, not the form
-        ' class.
-        Dim VALNOTRA161 As stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As stuff.VALNOTRA160_ALIGNMENT_DATA
 
         stmessage = "Are you sure you want to Align High RH offset  at " & Format(RHLowPoint.Value, "###0.0") & " % RH ?"
         ' Resume Next in the problem handler continues at the statement after the one that failed,
@@ -36,7 +34,7 @@ Partial Public Class VALNOTRA161
             MsgBox("Alignment did not work")
         End If
         'read back data to verify
-        lstatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA161)
+        lstatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
         If (lstatus <> FT_ERRORS.FT_OK) Then
             MsgBox("Error reading alignment data")
         Else
@@ -44,14 +42,14 @@ Partial Public Class VALNOTRA161
             ' value differs from the control, the ValueChanged handlers run and show Warning. A
             ' value outside the control's Minimum or Maximum raises an error, which goes to
             ' problem and then carries on with the next field.
-            RHLowPoint.Value = Format(VALNOTRA161.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format(VALNOTRA161.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format(VALNOTRA161.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format(VALNOTRA161.temperature_alignment_2_point, "###0.0")
-            RHalignCalLow.Text = Format(VALNOTRA161.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format(VALNOTRA161.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format(VALNOTRA161.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format(VALNOTRA161.temperature_alignment_2_correction, "###0.0")
+            RHLowPoint.Value = Format(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format(readBack.temperature_alignment_2_point, "###0.0")
+            RHalignCalLow.Text = Format(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format(readBack.temperature_alignment_2_correction, "###0.0")
         End If
         ToolStripButton1_Click(1, Nothing)
 
@@ -74,7 +72,7 @@ problem:
         Dim stmessage As String
 
 
-        Dim VALNOTRA161 As stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As stuff.VALNOTRA160_ALIGNMENT_DATA
 
         stmessage = "Are you sure you want to Align High RH span at " & Format(RHHighPoint.Value, "###0.0") & " % RH ?"
         On Error GoTo problem
@@ -93,18 +91,18 @@ problem:
             MsgBox("Alignment did not work")
         End If
         'read back data to verify
-        lstatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA161)
+        lstatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
         If (lstatus <> FT_ERRORS.FT_OK) Then
             MsgBox("Error reading alignment data")
         Else
-            RHLowPoint.Value = Format(VALNOTRA161.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format(VALNOTRA161.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format(VALNOTRA161.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format(VALNOTRA161.temperature_alignment_2_point, "###0.0")
-            RHalignCalLow.Text = Format(VALNOTRA161.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format(VALNOTRA161.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format(VALNOTRA161.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format(VALNOTRA161.temperature_alignment_2_correction, "###0.0")
+            RHLowPoint.Value = Format(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format(readBack.temperature_alignment_2_point, "###0.0")
+            RHalignCalLow.Text = Format(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format(readBack.temperature_alignment_2_correction, "###0.0")
         End If
         ToolStripButton1_Click(1, Nothing)
 
@@ -127,7 +125,7 @@ problem:
         Dim stmessage As String
 
 
-        Dim VALNOTRA161 As stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As stuff.VALNOTRA160_ALIGNMENT_DATA
 
         stmessage = "Are you sure you want to Align temperature offset  at " & Format(TempLowPoint.Value, "###0.0") & " °C ?"
         On Error GoTo problem
@@ -146,18 +144,18 @@ problem:
             MsgBox("Alignment did not work")
         End If
         'read back data to verify
-        lstatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA161)
+        lstatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
         If (lstatus <> FT_ERRORS.FT_OK) Then
             MsgBox("Error reading alignment data")
         Else
-            RHLowPoint.Value = Format(VALNOTRA161.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format(VALNOTRA161.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format(VALNOTRA161.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format(VALNOTRA161.temperature_alignment_2_point, "###0.0")
-            RHalignCalLow.Text = Format(VALNOTRA161.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format(VALNOTRA161.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format(VALNOTRA161.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format(VALNOTRA161.temperature_alignment_2_correction, "###0.0")
+            RHLowPoint.Value = Format(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format(readBack.temperature_alignment_2_point, "###0.0")
+            RHalignCalLow.Text = Format(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format(readBack.temperature_alignment_2_correction, "###0.0")
         End If
         ToolStripButton1_Click(1, Nothing)
 
@@ -180,7 +178,7 @@ problem:
         Dim stmessage As String
 
 
-        Dim VALNOTRA161 As stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As stuff.VALNOTRA160_ALIGNMENT_DATA
 
         stmessage = "Are you sure you want to Align Temperature spant  at " & Format(TempHighpoint.Value, "###0.0") & " °C ?"
         On Error GoTo problem
@@ -199,18 +197,18 @@ problem:
             MsgBox("Alignment did not work")
         End If
         'read back data to verify
-        lstatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA161)
+        lstatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
         If (lstatus <> FT_ERRORS.FT_OK) Then
             MsgBox("Error reading alignment data")
         Else
-            RHLowPoint.Value = Format(VALNOTRA161.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format(VALNOTRA161.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format(VALNOTRA161.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format(VALNOTRA161.temperature_alignment_2_point, "###0.0")
-            RHalignCalLow.Text = Format(VALNOTRA161.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format(VALNOTRA161.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format(VALNOTRA161.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format(VALNOTRA161.temperature_alignment_2_correction, "###0.0")
+            RHLowPoint.Value = Format(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format(readBack.temperature_alignment_2_point, "###0.0")
+            RHalignCalLow.Text = Format(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format(readBack.temperature_alignment_2_correction, "###0.0")
         End If
         ToolStripButton1_Click(1, Nothing)
 

@@ -12,7 +12,7 @@ Partial Public Class VALNOTRA161
     Inherits System.Windows.Forms.Form
 
     Private Sub start_scan()
-        Dim a As FT_ERRORS
+        Dim ftStatus As FT_ERRORS
         ' Timer1 is held off for the whole scan and switched back on at both exits.
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -29,9 +29,9 @@ Partial Public Class VALNOTRA161
         ' order as the data written below.
         Logger.log(("Event"), ("% RH"), ("T(Amb) degC"), ("(T(amb)-T(dp)) degC"), ("T(dp) degC"), ("Ch1 mA"), ("Ch2 mA"), (""), (""), (""), (""), (True), Customise.VALNOTRA161_MODEL, Customise.Supplier_Name)
 
-        a = USB_LOOP.Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
+        ftStatus = USB_LOOP.Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
 
-        If a = FT_ERRORS.FT_OK Then
+        If ftStatus = FT_ERRORS.FT_OK Then
 
             RH_data.Text = Format((VALNOTRA160_DATA.relative_humidity), ("###0.0"))
             Data_1 = (Format((VALNOTRA160_DATA.relative_humidity), ("###0.0")))
@@ -588,7 +588,7 @@ scan_failed:
     End Sub
 
     Private Sub ReadAlignment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim a As FT_ERRORS
+        Dim ftStatus As FT_ERRORS
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -596,7 +596,7 @@ scan_failed:
         On Error GoTo ER1
 
         Me.Cursor = Cursors.WaitCursor
-        a = (USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT))
+        ftStatus = (USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT))
 
         ' The editor is refreshed whatever status the read returned.
         config_to_editor()
