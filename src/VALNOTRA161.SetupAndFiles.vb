@@ -530,7 +530,7 @@ scan_failed:
 
     Private Sub SetDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetDate.Click
         ' The date is shown in the current culture's short date format.
-        lblDate.Text = CStr(Today.ToShortDateString)
+        lblDate.Text = Today.ToShortDateString
         Warning.Visible = True
     End Sub
 
