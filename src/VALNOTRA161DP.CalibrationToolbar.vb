@@ -3,7 +3,7 @@ Partial Public Class VALNOTRA161DP
 
 
     Private Sub CalCH1_20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalCH1_20mA.Click
-        Dim stuff2 As VALNOTRA160_UNIVERSAL_CALIBRATION
+        Dim cal As VALNOTRA160_UNIVERSAL_CALIBRATION
         Dim ftStatus As FT_ERRORS
         On Error GoTo load_error
         ' Timer1 stays off for the whole device exchange. Every exit path below turns it back on
@@ -25,7 +25,7 @@ Partial Public Class VALNOTRA161DP
         Refresh()
         ' This is a read-modify-write: the device's current calibration is read first, so the
         ' write below changes only cal_ch1_hi_out and keeps every other field.
-        ftStatus = Command_READ_VALNOTRA160_UNIVERSAL_CAL(dserial, stuff2) 'gets the current calibration from the device
+        ftStatus = Command_READ_VALNOTRA160_UNIVERSAL_CAL(dserial, cal) 'gets the current calibration from the device
         If Not (ftStatus = FT_ERRORS.FT_OK) Then
             MsgBox("Cal did not work ")
             Timer1.Enabled = True
@@ -36,8 +36,8 @@ Partial Public Class VALNOTRA161DP
         End If
         ' The measured value is stored as Single. The range check above used Double on the same
         ' text.
-        stuff2.cal_ch1_hi_out = CSng(txtCalSampleCH1.Text)
-        ftStatus = Command_WRITE_VALNOTRA160_CALIBRATION(dserial, stuff2) 'updates the eeprom in the device
+        cal.cal_ch1_hi_out = CSng(txtCalSampleCH1.Text)
+        ftStatus = Command_WRITE_VALNOTRA160_CALIBRATION(dserial, cal) 'updates the eeprom in the device
         If Not (ftStatus = FT_ERRORS.FT_OK) Then
             MsgBox("Cal did not work ")
             txtCalSampleCH1.Text = ""
@@ -69,7 +69,7 @@ load_error:
     End Sub
 
     Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
-        Dim computer_stuff As Boolean
+        Dim failed As Boolean
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         ' DefaultToEditor runs before On Error is set, so an error inside it is not handled by
@@ -82,11 +82,11 @@ load_error:
         clear_process_data()
         ' editorToconfig and config_to_device report failure by returning True. A True result from
         ' either one reaches ERROR1.
-        computer_stuff = editorToconfig()
-        If computer_stuff Then
+        failed = editorToconfig()
+        If failed Then
         Else
-            computer_stuff = config_to_device()
-            If computer_stuff Then GoTo ERROR1
+            failed = config_to_device()
+            If failed Then GoTo ERROR1
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default  'restore pointer to cursors default
             ' On success only the warning text is cleared. Visible is left as it was.

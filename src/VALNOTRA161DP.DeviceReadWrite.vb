@@ -213,24 +213,24 @@ Partial Public Class VALNOTRA161DP
     Private Sub ToolStripButtonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
         Me.Cursor = Cursors.WaitCursor
         Timer1.Enabled = False
-        Dim RES As FT_ERRORS
-        RES = USB_LOOP.Command_READ_VALNOTRA160_CONFIG(dserial, VALNOTRA160_CONFIG)
-        If RES <> FT_ERRORS.FT_OK Then
+        Dim ftStatus As FT_ERRORS
+        ftStatus = USB_LOOP.Command_READ_VALNOTRA160_CONFIG(dserial, VALNOTRA160_CONFIG)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
-        RES = USB_LOOP.Command_READ_VALNOTRA160_DEVICE(dserial, VALNOTRA160_DEVICE)
-        If RES <> FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_READ_VALNOTRA160_DEVICE(dserial, VALNOTRA160_DEVICE)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        RES = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
-        If RES <> FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -295,10 +295,10 @@ Final:
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo Final
         Me.Cursor = Cursors.WaitCursor
-        Dim r As FT_ERRORS
-        r = USB_LOOP.Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
+        Dim ftStatus As FT_ERRORS
+        ftStatus = USB_LOOP.Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
         ' On a failed read, the display and Data_1 to Data_8 keep their previous values.
-        If r = FT_ERRORS.FT_OK Then
+        If ftStatus = FT_ERRORS.FT_OK Then
 
             RH_data.Text = Format(VALNOTRA160_DATA.relative_humidity, "###0.0")
             Data_1 = Format(VALNOTRA160_DATA.relative_humidity, "###0.0")
