@@ -212,26 +212,26 @@ Partial Public Class VALNOTRA162
     Private Sub ToolStripButtonRead_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonRead.Click
         'Send Read Data Command
         Cursor = Cursors.WaitCursor
-        Dim x As FT_ERRORS
+        Dim ftStatus As FT_ERRORS
 
         Timer1.Enabled = False
-        x = Command_READ_VALNOTRA160_CONFIG(dserial, VALNOTRA160_CONFIG)
-        If x <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_READ_VALNOTRA160_CONFIG(dserial, VALNOTRA160_CONFIG)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
             Exit Sub
         End If
-        x = Command_READ_VALNOTRA160_DEVICE(dserial, VALNOTRA160_DEVICE)
-        If x <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_READ_VALNOTRA160_DEVICE(dserial, VALNOTRA160_DEVICE)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
 
             Exit Sub
         End If
-        x = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
-        If x <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
@@ -315,9 +315,9 @@ get_out:
         On Error GoTo get_out
         Cursor = Cursors.WaitCursor
 
-        Dim x As FT_ERRORS
-        x = Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
-        If x = FT_ERRORS.FT_OK Then
+        Dim ftStatus As FT_ERRORS
+        ftStatus = Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
+        If ftStatus = FT_ERRORS.FT_OK Then
             RH_data.Text = Format(VALNOTRA160_DATA.relative_humidity, "###0.0")
             Data_1 = Format(VALNOTRA160_DATA.relative_humidity, "###0.0")
             Tamb_DataC.Text = Format(VALNOTRA160_DATA.PT100_temperature_C, "###0.0")

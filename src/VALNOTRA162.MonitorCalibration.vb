@@ -14,7 +14,7 @@ Partial Public Class VALNOTRA162
     ''' </summary>
     Private Sub SetTempUserHigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetTempUserHigh.Click
         Dim msgText As String
-        Dim cal As VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As VALNOTRA160_ALIGNMENT_DATA
         Dim ok As FT_ERRORS
 
         msgText = "Are you sure you want to Align Temperature spant  at " + Format(TempHighpoint.Value, "###0.0") + " °C ?"
@@ -38,20 +38,20 @@ Partial Public Class VALNOTRA162
 
         ' The read-back runs even when the alignment command failed, so the form always shows what
         ' the device now holds.
-        ok = Command_READ_VALNOTRA160_ALIGNMENT(dserial, cal)
+        ok = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
         If ok <> FT_ERRORS.FT_OK Then
             MsgBox("Error reading alignment data")
         Else
             ' Assigning these point controls fires their ValueChanged handlers, each of which
             ' shows Warning, so reloading from the device also raises the warning.
-            RHLowPoint.Value = Format(cal.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format(cal.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format(cal.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format(cal.temperature_alignment_2_point, "###0.0")
-            RHalignCalLow.Text = Format(cal.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format(cal.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format(cal.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format(cal.temperature_alignment_2_correction, "###0.0")
+            RHLowPoint.Value = Format(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format(readBack.temperature_alignment_2_point, "###0.0")
+            RHalignCalLow.Text = Format(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format(readBack.temperature_alignment_2_correction, "###0.0")
         End If
 
         ' Called with sender 1 and no event arguments.

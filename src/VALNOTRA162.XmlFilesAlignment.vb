@@ -379,13 +379,13 @@ Partial Public Class VALNOTRA162
     Private Sub ReadAlignment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor 'go to wait mode
-        Dim find_link As FT_ERRORS
+        Dim ftStatus As FT_ERRORS
 
         On Error GoTo ErrorHandler
         Me.Cursor = Cursors.WaitCursor 'go to wait mode
 
-        find_link = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
-        If find_link <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             GoTo ErrorHandler
         End If
 
@@ -456,15 +456,15 @@ ErrorHandler:
     ''' </summary>
     Private Sub SetRHUserLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetRHUserLow.Click
 
-        Dim dummy1 As VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As VALNOTRA160_ALIGNMENT_DATA
         Dim retval As FT_ERRORS
-        Dim newstring As String
+        Dim prompt As String
 
-        newstring = "Are you sure you want to Align High RH offset  at " +
+        prompt = "Are you sure you want to Align High RH offset  at " +
                     Format(RHLowPoint.Value, "###0.0") + " % RH ?"
         On Error GoTo ErrorHandler
 
-        If MsgBox(newstring, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+        If MsgBox(prompt, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
             Exit Sub
         End If
 
@@ -486,21 +486,21 @@ ErrorHandler:
 
         ' All eight fields are refreshed, not just the RH low point, because the device returns
         ' the full alignment block.
-        retval = Command_READ_VALNOTRA160_ALIGNMENT(dserial, dummy1)
+        retval = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
         If retval <> FT_ERRORS.FT_OK Then
             MsgBox("Error reading alignment data")
         Else
             ' Format rounds to one decimal before the text is converted back to a Decimal, so a
             ' stored 10.04 shows as 10.0. A value outside the control's Minimum/Maximum throws and
             ' lands in ErrorHandler.
-            RHLowPoint.Value = Format(dummy1.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format(dummy1.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format(dummy1.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format(dummy1.temperature_alignment_2_point, "###0.0")
-            RHalignCalLow.Text = Format(dummy1.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format(dummy1.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format(dummy1.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format(dummy1.temperature_alignment_2_correction, "###0.0")
+            RHLowPoint.Value = Format(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format(readBack.temperature_alignment_2_point, "###0.0")
+            RHalignCalLow.Text = Format(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format(readBack.temperature_alignment_2_correction, "###0.0")
         End If
 
 
@@ -522,15 +522,15 @@ ErrorHandler:
     ''' Command_ALIGN_RH_2.
     ''' </summary>
     Private Sub SetRHUserhigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetRHUserhigh.Click
-        Dim dummy1 As VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As VALNOTRA160_ALIGNMENT_DATA
         Dim retval As FT_ERRORS
-        Dim newstring As String
+        Dim prompt As String
 
-        newstring = "Are you sure you want to Align High RH span at " +
+        prompt = "Are you sure you want to Align High RH span at " +
                     Format(RHHighPoint.Value, "###0.0") + " % RH ?"
         On Error GoTo ErrorHandler
 
-        If MsgBox(newstring, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+        If MsgBox(prompt, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
             Exit Sub
         End If
 
@@ -547,18 +547,18 @@ ErrorHandler:
             MsgBox("Alignment did not work")
         End If
 
-        retval = Command_READ_VALNOTRA160_ALIGNMENT(dserial, dummy1)
+        retval = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
         If retval <> FT_ERRORS.FT_OK Then
             MsgBox("Error reading alignment data")
         Else
-            RHLowPoint.Value = Format(dummy1.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format(dummy1.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format(dummy1.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format(dummy1.temperature_alignment_2_point, "###0.0")
-            RHalignCalLow.Text = Format(dummy1.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format(dummy1.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format(dummy1.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format(dummy1.temperature_alignment_2_correction, "###0.0")
+            RHLowPoint.Value = Format(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format(readBack.temperature_alignment_2_point, "###0.0")
+            RHalignCalLow.Text = Format(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format(readBack.temperature_alignment_2_correction, "###0.0")
         End If
 
 
@@ -580,15 +580,15 @@ ErrorHandler:
     ''' Command_ALIGN_T_1.
     ''' </summary>
     Private Sub SetTempUserLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetTempUserLow.Click
-        Dim dummy1 As VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As VALNOTRA160_ALIGNMENT_DATA
         Dim retval As FT_ERRORS
-        Dim newstring As String
+        Dim prompt As String
 
-        newstring = "Are you sure you want to Align temperature offset  at " +
+        prompt = "Are you sure you want to Align temperature offset  at " +
                     Format(TempLowPoint.Value, "###0.0") + " °C ?"
         On Error GoTo ErrorHandler
 
-        If MsgBox(newstring, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+        If MsgBox(prompt, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
             Exit Sub
         End If
 
@@ -605,18 +605,18 @@ ErrorHandler:
             MsgBox("Alignment did not work")
         End If
 
-        retval = Command_READ_VALNOTRA160_ALIGNMENT(dserial, dummy1)
+        retval = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
         If retval <> FT_ERRORS.FT_OK Then
             MsgBox("Error reading alignment data")
         Else
-            RHLowPoint.Value = Format(dummy1.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format(dummy1.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format(dummy1.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format(dummy1.temperature_alignment_2_point, "###0.0")
-            RHalignCalLow.Text = Format(dummy1.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format(dummy1.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format(dummy1.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format(dummy1.temperature_alignment_2_correction, "###0.0")
+            RHLowPoint.Value = Format(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format(readBack.temperature_alignment_2_point, "###0.0")
+            RHalignCalLow.Text = Format(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format(readBack.temperature_alignment_2_correction, "###0.0")
         End If
 
 
