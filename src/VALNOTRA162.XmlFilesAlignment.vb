@@ -368,7 +368,6 @@ Partial Public Class VALNOTRA162
         DewPointF.ForeColor = Color.Black
         CH1_data.ForeColor = Color.Black
         CH2_Data.ForeColor = Color.Black
-        Dim x As Color
 
     End Sub
 
