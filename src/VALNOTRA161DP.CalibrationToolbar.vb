@@ -246,19 +246,16 @@ load_error:
 
 
     Private Sub ToolStripButton1WorkingSave_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseEnter
-        Dim mycolor As Color
         ToolStripButton1WorkingSave.ForeColor = Color.Blue
 
     End Sub
 
 
     Private Sub ToolStripButton1WorkingSave_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingSave.MouseLeave
-        Dim mycolor As Color
         ToolStripButton1WorkingSave.ForeColor = Color.Black
     End Sub
 
     Private Sub ToolStripButton1WorkingLoad_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseEnter
-        Dim mycolor As Color
         ' The colour changes only from Black to Blue, so any other colour set elsewhere is left
         ' alone.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Black Then
@@ -270,7 +267,6 @@ load_error:
 
 
     Private Sub ToolStripButton1WorkingLoad_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.MouseLeave
-        Dim mycolor As Color
         ' Blue is reverted to Black only if it is still Blue.
         If ToolStripButton1WorkingLoad.ForeColor = Color.Blue Then
             ToolStripButton1WorkingLoad.ForeColor = Color.Black
