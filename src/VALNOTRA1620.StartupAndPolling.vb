@@ -56,7 +56,6 @@ Partial Public Class VALNOTRA1620
         Me.Text = VALNOTRA1620_MODEL & " " & VALNOTRA1620_TITLE
 
         Dim ToolTip1 = New ToolTip
-        Dim BackC As Color
 
         ToolStripWarning.Visible = True
 
