@@ -155,13 +155,13 @@ Partial Public Class VALNOTRA162DP
         ' The timer is off for the whole tick and turned back on at the end, so polls never
         ' overlap. The next interval counts from the end of this poll.
         Timer1.Enabled = False
-        Dim RET As Byte
-        RET = CByte(IsDeviceConnected("USBCON"))
+        Dim ftStatus As Byte
+        ftStatus = CByte(IsDeviceConnected("USBCON"))
 
 
         ' IsDeviceConnected returns 0 when the configurator is found. Any other value takes the
         ' disconnected branch and closes the port.
-        If (RET = 0) Then 'device found
+        If (ftStatus = 0) Then 'device found
             dserial = "USBCON"
 
             ToolStripButtonWrite.Enabled = True
@@ -236,28 +236,28 @@ Partial Public Class VALNOTRA162DP
         Timer1.Enabled = False
 
 
-        Dim t As FT_ERRORS
+        Dim ftStatus As FT_ERRORS
 
         ' The three reads run in order, and the first failure stops the rest. Every exit path
         ' turns Timer1 back on and restores the cursor.
-        t = Command_READ_VALNOTRA160_CONFIG(dserial, VALNOTRA160_CONFIG)
-        If t <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_READ_VALNOTRA160_CONFIG(dserial, VALNOTRA160_CONFIG)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
             Exit Sub
         End If
 
-        t = Command_READ_VALNOTRA160_DEVICE(dserial, VALNOTRA160_DEVICE)
-        If t <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_READ_VALNOTRA160_DEVICE(dserial, VALNOTRA160_DEVICE)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
             Exit Sub
         End If
 
-        t = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
-        If t <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, VALNOTRA160_ALIGNMENT)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
@@ -326,10 +326,10 @@ Partial Public Class VALNOTRA162DP
 
         Cursor = Cursors.WaitCursor
 
-        Dim t As FT_ERRORS = Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
+        Dim ftStatus As FT_ERRORS = Command_READ_VALNOTRA160_PROCESS(dserial, VALNOTRA160_DATA)
         ' A row is logged only on a good read, so EventCount counts logged rows rather than
         ' attempts.
-        If t = FT_ERRORS.FT_OK Then
+        If ftStatus = FT_ERRORS.FT_OK Then
             ' "###0.0" rounds to one decimal, e.g. 23.46 becomes "23.5".
             RH_data.Text = Format(VALNOTRA160_DATA.relative_humidity, "###0.0")
             Data_1 = Format(VALNOTRA160_DATA.relative_humidity, "###0.0")

@@ -15,17 +15,17 @@ Partial Public Class VALNOTRA162DP
     ''' </summary>
     Private Sub SetTempUserLow_Click(sender As Object, e As EventArgs) Handles SetTempUserLow.Click
 
-        Dim ALX As VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As VALNOTRA160_ALIGNMENT_DATA
 
         Dim answer As Integer
-        Dim Xtitle As String
-        Xtitle = "Are you sure you want to Align temperature offset  at " + Format$(TempLowPoint.Value, "###0.0") + " °C ?"
+        Dim prompt As String
+        prompt = "Are you sure you want to Align temperature offset  at " + Format$(TempLowPoint.Value, "###0.0") + " °C ?"
 
         ' With Resume Next in the handler, a failing step shows the message and then runs on from
         ' the next statement. It does not abandon the rest of the method.
         On Error GoTo err_Handler
 
-        answer = MsgBox(Xtitle, MsgBoxStyle.YesNo)
+        answer = MsgBox(prompt, MsgBoxStyle.YesNo)
 
         If answer = MsgBoxResult.No Then
             Exit Sub
@@ -50,7 +50,7 @@ Partial Public Class VALNOTRA162DP
 
         ' This read runs even if the alignment failed, so the fields always show the device's
         ' current values rather than what was typed.
-        ftStatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, ALX)
+        ftStatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
 
         If ftStatus <> FT_ERRORS.FT_OK Then  ' if we had an error
 
@@ -62,15 +62,15 @@ Partial Public Class VALNOTRA162DP
             ' to one decimal. A value outside the control's Minimum/Maximum throws, goes to
             ' err_Handler and resumes at the next field. Each assignment also fires the
             ' ValueChanged handlers below, which show Warning.
-            RHLowPoint.Value = Format$(ALX.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format$(ALX.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format$(ALX.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format$(ALX.temperature_alignment_2_point, "###0.0")
+            RHLowPoint.Value = Format$(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format$(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format$(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format$(readBack.temperature_alignment_2_point, "###0.0")
 
-            RHalignCalLow.Text = Format$(ALX.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format$(ALX.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format$(ALX.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format$(ALX.temperature_alignment_2_correction, "###0.0")
+            RHalignCalLow.Text = Format$(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format$(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format$(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format$(readBack.temperature_alignment_2_correction, "###0.0")
 
         End If
 
@@ -91,15 +91,15 @@ err_Handler:
     ''' </summary>
     Private Sub SetTempUserHigh_Click(sender As Object, e As EventArgs) Handles SetTempUserHigh.Click
 
-        Dim ALX As VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As VALNOTRA160_ALIGNMENT_DATA
 
         Dim answer As Integer
-        Dim Xtitle As String
-        Xtitle = "Are you sure you want to Align Temperature spant  at " + Format$(TempHighpoint.Value, "###0.0") + " °C ?"
+        Dim prompt As String
+        prompt = "Are you sure you want to Align Temperature spant  at " + Format$(TempHighpoint.Value, "###0.0") + " °C ?"
 
         On Error GoTo err_Handler
 
-        answer = MsgBox(Xtitle, MsgBoxStyle.YesNo)
+        answer = MsgBox(prompt, MsgBoxStyle.YesNo)
 
         If answer = MsgBoxResult.No Then
             Exit Sub
@@ -121,7 +121,7 @@ err_Handler:
         End If
 
         ' Read back even after a failed alignment so the screen matches the device.
-        ftStatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, ALX)
+        ftStatus = Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
 
         If ftStatus <> FT_ERRORS.FT_OK Then  ' if we had an error
 
@@ -129,15 +129,15 @@ err_Handler:
 
         Else
 
-            RHLowPoint.Value = Format$(ALX.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format$(ALX.rh_alignment_2_point, "###0.0")
-            TempLowPoint.Value = Format$(ALX.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format$(ALX.temperature_alignment_2_point, "###0.0")
+            RHLowPoint.Value = Format$(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format$(readBack.rh_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format$(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format$(readBack.temperature_alignment_2_point, "###0.0")
 
-            RHalignCalLow.Text = Format$(ALX.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format$(ALX.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format$(ALX.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format$(ALX.temperature_alignment_2_correction, "###0.0")
+            RHalignCalLow.Text = Format$(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format$(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format$(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format$(readBack.temperature_alignment_2_correction, "###0.0")
 
         End If
 

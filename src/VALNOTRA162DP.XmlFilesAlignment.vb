@@ -461,13 +461,13 @@ error_point:
     ''' back from it.
     ''' </summary>
     Private Sub SetRHUserLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetRHUserLow.Click
-        Dim temp_mp As New stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As New stuff.VALNOTRA160_ALIGNMENT_DATA
         Dim msg As String
-        Dim ro As MsgBoxResult
+        Dim answer As MsgBoxResult
         msg = "Are you sure you want to Align High RH offset  at " & Format$(RHLowPoint.Value, "###0.0") & " % RH ?"
         On Error GoTo error_trap
-        ro = MsgBox(msg, MsgBoxStyle.YesNo)
-        If (ro = MsgBoxResult.No) Then
+        answer = MsgBox(msg, MsgBoxStyle.YesNo)
+        If (answer = MsgBoxResult.No) Then
             Exit Sub
         End If
 
@@ -490,9 +490,9 @@ error_point:
         End If
 
         ' The alignment is read back even when the align command failed, so the fields show what
-        ' the device actually holds. It is read into temp_mp, so stuff.VALNOTRA160_ALIGNMENT is not
+        ' the device actually holds. It is read into readBack, so stuff.VALNOTRA160_ALIGNMENT is not
         ' changed here.
-        ftdi_error = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, temp_mp)
+        ftdi_error = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
 
         If (ftdi_error <> stuff.FT_ERRORS.FT_OK) Then
             MsgBox("Error reading alignment data")
@@ -500,17 +500,17 @@ error_point:
             ' Format$ rounds to one decimal, and the text is converted back to Decimal for Value.
             ' A value outside the control's Minimum and Maximum raises an error, which goes to
             ' error_trap.
-            RHLowPoint.Value = Format$(temp_mp.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format$(temp_mp.rh_alignment_2_point, "###0.0")
+            RHLowPoint.Value = Format$(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format$(readBack.rh_alignment_2_point, "###0.0")
 
 
-            TempLowPoint.Value = Format$(temp_mp.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format$(temp_mp.temperature_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format$(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format$(readBack.temperature_alignment_2_point, "###0.0")
 
-            RHalignCalLow.Text = Format$(temp_mp.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format$(temp_mp.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format$(temp_mp.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format$(temp_mp.temperature_alignment_2_correction, "###0.0")
+            RHalignCalLow.Text = Format$(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format$(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format$(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format$(readBack.temperature_alignment_2_correction, "###0.0")
 
         End If
 
@@ -536,13 +536,13 @@ error_trap:
     ''' RHHighPoint.
     ''' </summary>
     Private Sub SetRHUserhigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetRHUserhigh.Click
-        Dim temp_mp As New stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As New stuff.VALNOTRA160_ALIGNMENT_DATA
         Dim msg As String
-        Dim ro As MsgBoxResult
+        Dim answer As MsgBoxResult
         msg = "Are you sure you want to Align High RH span at " & Format$(RHHighPoint.Value, "###0.0") & " % RH ?"
         On Error GoTo error_trap
-        ro = MsgBox(msg, MsgBoxStyle.YesNo)
-        If (ro = MsgBoxResult.No) Then
+        answer = MsgBox(msg, MsgBoxStyle.YesNo)
+        If (answer = MsgBoxResult.No) Then
             Exit Sub
         End If
 
@@ -562,23 +562,23 @@ error_trap:
             MsgBox("Alignment did not work")
         End If
 
-        ' This is read back whatever the align result was, and into temp_mp only.
-        ftdi_error = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, temp_mp)
+        ' This is read back whatever the align result was, and into readBack only.
+        ftdi_error = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
 
         If (ftdi_error <> stuff.FT_ERRORS.FT_OK) Then
             MsgBox("Error reading alignment data")
         Else
-            RHLowPoint.Value = Format$(temp_mp.rh_alignment_1_point, "###0.0")
-            RHHighPoint.Value = Format$(temp_mp.rh_alignment_2_point, "###0.0")
+            RHLowPoint.Value = Format$(readBack.rh_alignment_1_point, "###0.0")
+            RHHighPoint.Value = Format$(readBack.rh_alignment_2_point, "###0.0")
 
 
-            TempLowPoint.Value = Format$(temp_mp.temperature_alignment_1_point, "###0.0")
-            TempHighpoint.Value = Format$(temp_mp.temperature_alignment_2_point, "###0.0")
+            TempLowPoint.Value = Format$(readBack.temperature_alignment_1_point, "###0.0")
+            TempHighpoint.Value = Format$(readBack.temperature_alignment_2_point, "###0.0")
 
-            RHalignCalLow.Text = Format$(temp_mp.rh_alignment_1_correction, "###0.0")
-            RHalignCalhigh.Text = Format$(temp_mp.rh_alignment_2_correction, "###0.0")
-            TempAlignCalLow.Text = Format$(temp_mp.temperature_alignment_1_correction, "###0.0")
-            TempAlignCalHigh.Text = Format$(temp_mp.temperature_alignment_2_correction, "###0.0")
+            RHalignCalLow.Text = Format$(readBack.rh_alignment_1_correction, "###0.0")
+            RHalignCalhigh.Text = Format$(readBack.rh_alignment_2_correction, "###0.0")
+            TempAlignCalLow.Text = Format$(readBack.temperature_alignment_1_correction, "###0.0")
+            TempAlignCalHigh.Text = Format$(readBack.temperature_alignment_2_correction, "###0.0")
 
         End If
 
