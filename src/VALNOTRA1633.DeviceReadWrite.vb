@@ -435,15 +435,15 @@ L0:
             Handles DataGridChannel1.CellValidating
 
         Dim g As Boolean
-        Dim a As Integer
-        Dim d As Decimal
-        Dim f As Decimal
+        Dim currentRow As Integer
+        Dim currentValue As Decimal
+        Dim previousValue As Decimal
 
         g = e.ColumnIndex = 0
         If g = True Then
             Dim pt As Point
             pt = DataGridChannel1.CurrentCellAddress
-            a = pt.Y
+            currentRow = pt.Y
             g = Not IsNumeric(e.FormattedValue)
             If g = True Then
                 MessageBox.Show("Signal value must be a numeric value.")
@@ -452,13 +452,13 @@ L0:
             Else
                 DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
             End If
-            ' a is the row of the current cell. The previous row is read only for rows after
+            ' currentRow is the row of the current cell. The previous row is read only for rows after
             ' the first; the signal-range check runs for every row.
-            g = a > 0
+            g = currentRow > 0
             If g = True Then
-                f = CDec(DataGridChannel1.Rows(a - 1).Cells(1).Value) 'last value in
+                previousValue = CDec(DataGridChannel1.Rows(currentRow - 1).Cells(1).Value) 'last value in
             End If
-            d = CDec(e.FormattedValue) 'current cell valaue
+            currentValue = CDec(e.FormattedValue) 'current cell valaue
             g = e.FormattedValue > in_max Or e.FormattedValue < in_min
             If g = True Then
                 MessageBox.Show("Values must be withing  input signal range")
@@ -502,14 +502,14 @@ L0:
     ''' </summary>
     Private Function read_device_into_TX_CONFIG() As Boolean
         Dim result As FT_ERRORS
-        Dim t As Boolean
+        Dim failed As Boolean
         On Error GoTo L0
         result = Command_READ_CONFIG(dserial, TX_CONFIG, 1)
         If result <> FT_ERRORS.FT_OK Then
 
             On Error GoTo L0
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            t = True
+            failed = True
             GoTo cleanup
 
         End If
@@ -517,7 +517,7 @@ L0:
 cleanup:
 
         Close_Port()
-        read_device_into_TX_CONFIG = t
+        read_device_into_TX_CONFIG = failed
         Exit Function
 
 L0:
@@ -533,14 +533,14 @@ L0:
     ''' </summary>
     Private Function write_TX_config_to_device() As Boolean
         Dim result As FT_ERRORS
-        Dim t As Boolean
+        Dim failed As Boolean
 
         On Error GoTo L0
         result = Command_WRITE_CONFIG(dserial, TX_CONFIG, 1)
         If result <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-            t = True
+            failed = True
             GoTo cleanup
         End If
 
@@ -548,7 +548,7 @@ L0:
 cleanup:
 
         Close_Port()
-        write_TX_config_to_device = t
+        write_TX_config_to_device = failed
         Exit Function
 
 L0:

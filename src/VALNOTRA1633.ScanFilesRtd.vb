@@ -68,7 +68,7 @@ Partial Public Class VALNOTRA1633
 
         TX_CONFIG.config_output_int(0) = cboTripActionA.SelectedIndex
         TX_CONFIG.config_output_int(1) = cboTripActionB.SelectedIndex
-        Dim a As Byte
+        Dim slot As Byte
         Dim i As Integer
 
         If Mode = "PROCESS" Then
@@ -78,22 +78,22 @@ Partial Public Class VALNOTRA1633
             For i = 0 To 47
                 TX_CONFIG.fp(i) = 0
             Next i
-            a = 0
-            Dim b As Decimal
-            Dim c As Decimal
+            slot = 0
+            Dim inputValue As Decimal
+            Dim outputValue As Decimal
             ' Each grid row supplies one input/output pair, stored at fp(2*row) and fp(2*row+1);
             ' with 4 segments rows 0 to 3 fill fp(0) to fp(7). The grid needs at least
             ' config_input_byte(2) rows, and a segment count of 0 skips the loop and leaves the
             ' table all zero.
             For i = 0 To TX_CONFIG.config_input_byte(2) - 1
                 '24 segments '48 points '0-47
-                b = DataGridChannel1.Rows(i).Cells(0).Value
-                c = DataGridChannel1.Rows(i).Cells(1).Value
+                inputValue = DataGridChannel1.Rows(i).Cells(0).Value
+                outputValue = DataGridChannel1.Rows(i).Cells(1).Value
 
 
-                TX_CONFIG.fp(a) = b
-                TX_CONFIG.fp(a + 1) = c
-                a = a + 2
+                TX_CONFIG.fp(slot) = inputValue
+                TX_CONFIG.fp(slot + 1) = outputValue
+                slot = slot + 2
             Next
 
             ' For a process input the limits come from the segment count rather than from the
