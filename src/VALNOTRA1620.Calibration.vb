@@ -412,17 +412,17 @@ err:
 
         clear_process_data()
 
-        Dim b As Boolean
+        Dim failed As Boolean
 
         ' editorToconfig and config_to_device are treated as returning True on failure. The editor
         ' is copied to the configuration before the configuration is sent to the device.
-        b = editorToconfig()
-        If b = True Then
+        failed = editorToconfig()
+        If failed = True Then
             GoTo err
         End If
 
-        b = config_to_device()
-        If b = True Then
+        failed = config_to_device()
+        If failed = True Then
             GoTo err
         End If
 

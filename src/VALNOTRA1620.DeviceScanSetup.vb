@@ -635,90 +635,90 @@ data_end:
         End If
 
         ' Creates the file, or overwrites it if it already exists.
-        Dim w As XmlTextWriter = New XmlTextWriter(sfn, System.Text.Encoding.UTF8)
+        Dim writer As XmlTextWriter = New XmlTextWriter(sfn, System.Text.Encoding.UTF8)
 
         ' True writes standalone="yes" in the declaration.
-        w.WriteStartDocument(True)
-        w.Formatting = Formatting.Indented
-        w.Indentation = 2
+        writer.WriteStartDocument(True)
+        writer.Formatting = Formatting.Indented
+        writer.Indentation = 2
 
-        w.WriteStartElement("DataSet")      'START DATA SET
-        w.WriteStartElement("DATE")     ' start date
-        w.WriteStartElement("FILE_CREATED")
+        writer.WriteStartElement("DataSet")      'START DATA SET
+        writer.WriteStartElement("DATE")     ' start date
+        writer.WriteStartElement("FILE_CREATED")
         ' The DateTime is turned into text using the current culture's date and time format.
-        w.WriteString(file_date)
-        w.WriteEndElement()             'file_created
-        w.WriteEndElement()             'date
-        w.WriteStartElement("FILE")     'start file
-        w.WriteStartElement("NAME")
-        w.WriteString(sfn)
-        w.WriteEndElement()             'name
-        w.WriteEndElement()             'file
+        writer.WriteString(file_date)
+        writer.WriteEndElement()             'file_created
+        writer.WriteEndElement()             'date
+        writer.WriteStartElement("FILE")     'start file
+        writer.WriteStartElement("NAME")
+        writer.WriteString(sfn)
+        writer.WriteEndElement()             'name
+        writer.WriteEndElement()             'file
 
-        w.WriteStartElement("MODEL")    'start model
-        w.WriteStartElement("TYPE")
+        writer.WriteStartElement("MODEL")    'start model
+        writer.WriteStartElement("TYPE")
         ' Both callers pass VALNOTRA1620_MODEL here, so TYPE holds the model name.
-        w.WriteString(filename_quick)
-        w.WriteEndElement()             'type
-        w.WriteEndElement()             'model
+        writer.WriteString(filename_quick)
+        writer.WriteEndElement()             'type
+        writer.WriteEndElement()             'model
 
-        w.WriteStartElement("CONFIG")           'START CONFIG
-        w.WriteStartElement("RANGE")        'start of a subset in "config
-        w.WriteValue(VALNOTRA16x0_CONFIG.tc_code)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("ERROR")
-        w.WriteValue(VALNOTRA16x0_CONFIG.up_scale)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("UNITS")
-        w.WriteString(VALNOTRA16x0_CONFIG.units)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("MODEL")
-        w.WriteValue(VALNOTRA16x0_CONFIG.model_type)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("OUTPUT_RANGE")
-        w.WriteValue(VALNOTRA16x0_CONFIG.vout_range)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("TRIP_A_ACTION")
-        w.WriteValue(VALNOTRA16x0_CONFIG.action_A)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("TRIP_B_ACTION")
-        w.WriteValue(VALNOTRA16x0_CONFIG.action_B)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("SPARE")
-        w.WriteValue(VALNOTRA16x0_CONFIG.spare)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("LOW_RANGE")
-        w.WriteValue(VALNOTRA16x0_CONFIG.low_range)
-        w.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("CONFIG")           'START CONFIG
+        writer.WriteStartElement("RANGE")        'start of a subset in "config
+        writer.WriteValue(VALNOTRA16x0_CONFIG.tc_code)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("ERROR")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.up_scale)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("UNITS")
+        writer.WriteString(VALNOTRA16x0_CONFIG.units)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("MODEL")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.model_type)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("OUTPUT_RANGE")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.vout_range)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("TRIP_A_ACTION")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.action_A)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("TRIP_B_ACTION")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.action_B)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("SPARE")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.spare)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("LOW_RANGE")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.low_range)
+        writer.WriteEndElement()             ' end of asubset in config
 
-        w.WriteStartElement("HIGH_RANGE")
-        w.WriteValue(VALNOTRA16x0_CONFIG.high_range)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("LOW_TRIM")
-        w.WriteValue(VALNOTRA16x0_CONFIG.low_trim)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("HIGH_TRIM")
-        w.WriteValue(VALNOTRA16x0_CONFIG.high_trim)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("TRIP_A_SETPOINT")
-        w.WriteValue(VALNOTRA16x0_CONFIG.setpoint_A)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("TRIP_A_DEADBAND")
-        w.WriteValue(VALNOTRA16x0_CONFIG.hyst_A)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("TRIP_B_SETPOINT")
-        w.WriteValue(VALNOTRA16x0_CONFIG.setpoint_B)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteStartElement("TRIP_B_DEADBAND")
-        w.WriteValue(VALNOTRA16x0_CONFIG.hyst_B)
-        w.WriteEndElement()             ' end of asubset in config
-        w.WriteEndElement()             ' end config
+        writer.WriteStartElement("HIGH_RANGE")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.high_range)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("LOW_TRIM")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.low_trim)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("HIGH_TRIM")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.high_trim)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("TRIP_A_SETPOINT")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.setpoint_A)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("TRIP_A_DEADBAND")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.hyst_A)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("TRIP_B_SETPOINT")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.setpoint_B)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteStartElement("TRIP_B_DEADBAND")
+        writer.WriteValue(VALNOTRA16x0_CONFIG.hyst_B)
+        writer.WriteEndElement()             ' end of asubset in config
+        writer.WriteEndElement()             ' end config
 
-        w.WriteEndElement()             ' end data set
+        writer.WriteEndElement()             ' end data set
         'END DOCUMENT
-        w.WriteEndDocument()
+        writer.WriteEndDocument()
         'END THE FILE
-        w.Close()
+        writer.Close()
     End Sub
 
 End Class
