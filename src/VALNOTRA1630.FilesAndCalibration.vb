@@ -458,28 +458,28 @@ L1:
     ''' using the values below.
     ''' </summary>
     Private Sub ButtonCal100R_Click(sender As Object, e As EventArgs) Handles ButtonCal100R.Click
-        ' This local CONFIG_DATA hides the form-level VALNOTRA16x0_CONFIG. The user's edited
+        ' This local CONFIG_DATA is not the form-level VALNOTRA16x0_CONFIG, so the user's edited
         ' configuration is not changed, and fields not set here keep their defaults.
-        Dim VALNOTRA16x0_CONFIG As New CONFIG_DATA
+        Dim selfCalConfig As New CONFIG_DATA
 
         On Error GoTo L0
         On Error GoTo L0
         Timer1.Enabled = False
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-        VALNOTRA16x0_CONFIG.tc_code = 8
-        VALNOTRA16x0_CONFIG.up_scale = 1
-        VALNOTRA16x0_CONFIG.units = 0
-        VALNOTRA16x0_CONFIG.spare = 0
-        VALNOTRA16x0_CONFIG.low_range = Nothing
-        VALNOTRA16x0_CONFIG.high_range = 555.68D
-        VALNOTRA16x0_CONFIG.low_trim = Nothing
-        VALNOTRA16x0_CONFIG.high_trim = Nothing
+        selfCalConfig.tc_code = 8
+        selfCalConfig.up_scale = 1
+        selfCalConfig.units = 0
+        selfCalConfig.spare = 0
+        selfCalConfig.low_range = Nothing
+        selfCalConfig.high_range = 555.68D
+        selfCalConfig.low_trim = Nothing
+        selfCalConfig.high_trim = Nothing
 
-        Dim x As FT_ERRORS = Command_WRITE_VALNOTRA16X0_CONFIG(dserial, VALNOTRA16x0_CONFIG)
+        Dim ftStatus As FT_ERRORS = Command_WRITE_VALNOTRA16X0_CONFIG(dserial, selfCalConfig)
         ' A failed write shows a warning and exits. The pause and the self-cal command do not
         ' run.
-        If x <> FT_ERRORS.FT_OK Then
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to ohms input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -487,8 +487,8 @@ L1:
         End If
         ' Pause between reconfiguring the input and triggering self-cal.
         Sleep(10000)
-        x = Command_SELF_CAL_VALNOTRA16xx_100R(dserial)
-        If x <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_SELF_CAL_VALNOTRA16xx_100R(dserial)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("100 R  Cal did not work")
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -512,31 +512,31 @@ L0:
     ''' follows the same sequence as ButtonCal100R_Click.
     ''' </summary>
     Private Sub ButtonCal0mV_Click(sender As Object, e As EventArgs) Handles ButtonCal0mV.Click
-        Dim VALNOTRA16x0_CONFIG As New CONFIG_DATA
+        Dim selfCalConfig As New CONFIG_DATA
         On Error GoTo L0
         On Error GoTo L0
         Timer1.Enabled = False
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-        VALNOTRA16x0_CONFIG.tc_code = 7
-        VALNOTRA16x0_CONFIG.up_scale = 1
-        VALNOTRA16x0_CONFIG.units = 2
-        VALNOTRA16x0_CONFIG.spare = 0
-        VALNOTRA16x0_CONFIG.low_range = Nothing
-        VALNOTRA16x0_CONFIG.high_range = 50
-        VALNOTRA16x0_CONFIG.low_trim = Nothing
-        VALNOTRA16x0_CONFIG.high_trim = Nothing
+        selfCalConfig.tc_code = 7
+        selfCalConfig.up_scale = 1
+        selfCalConfig.units = 2
+        selfCalConfig.spare = 0
+        selfCalConfig.low_range = Nothing
+        selfCalConfig.high_range = 50
+        selfCalConfig.low_trim = Nothing
+        selfCalConfig.high_trim = Nothing
 
-        Dim x As FT_ERRORS = Command_WRITE_VALNOTRA16X0_CONFIG(dserial, VALNOTRA16x0_CONFIG)
-        If x <> FT_ERRORS.FT_OK Then
+        Dim ftStatus As FT_ERRORS = Command_WRITE_VALNOTRA16X0_CONFIG(dserial, selfCalConfig)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Exit Sub
         End If
         Sleep(10000)
-        x = Command_SELF_CAL_VALNOTRA16xx_0mV(dserial)
-        If x <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_SELF_CAL_VALNOTRA16xx_0mV(dserial)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("0mV  Cal did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -560,31 +560,31 @@ L0:
     ''' ButtonCal100R_Click, so only the self-cal command differs.
     ''' </summary>
     Private Sub ButtonCal300R_Click(sender As Object, e As EventArgs) Handles ButtonCal300R.Click
-        Dim VALNOTRA16x0_CONFIG As New CONFIG_DATA
+        Dim selfCalConfig As New CONFIG_DATA
 
         On Error GoTo L0
         On Error GoTo L0
         Timer1.Enabled = False
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-        VALNOTRA16x0_CONFIG.tc_code = 8
-        VALNOTRA16x0_CONFIG.up_scale = 1
-        VALNOTRA16x0_CONFIG.units = 0
-        VALNOTRA16x0_CONFIG.spare = 0
-        VALNOTRA16x0_CONFIG.low_range = Nothing
-        VALNOTRA16x0_CONFIG.high_range = 555.68D
-        VALNOTRA16x0_CONFIG.low_trim = Nothing
-        VALNOTRA16x0_CONFIG.high_trim = Nothing
+        selfCalConfig.tc_code = 8
+        selfCalConfig.up_scale = 1
+        selfCalConfig.units = 0
+        selfCalConfig.spare = 0
+        selfCalConfig.low_range = Nothing
+        selfCalConfig.high_range = 555.68D
+        selfCalConfig.low_trim = Nothing
+        selfCalConfig.high_trim = Nothing
 
-        Dim x As FT_ERRORS = Command_WRITE_VALNOTRA16X0_CONFIG(dserial, VALNOTRA16x0_CONFIG)
-        If x <> FT_ERRORS.FT_OK Then
+        Dim ftStatus As FT_ERRORS = Command_WRITE_VALNOTRA16X0_CONFIG(dserial, selfCalConfig)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to ohms input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Exit Sub
         End If
         Sleep(10000)
-        x = Command_SELF_CAL_VALNOTRA16xx_300R(dserial)
-        If x <> FT_ERRORS.FT_OK Then
+        ftStatus = Command_SELF_CAL_VALNOTRA16xx_300R(dserial)
+        If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("300R  Cal did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
