@@ -399,13 +399,13 @@ got_error:     'this catches any coms errors
     Public Sub SortRangedValues(ByVal ComboSelection As Integer)
 
 
-        Dim secondhighestNumber As Decimal
-        Dim thirdhighestNumber As Decimal
-        Dim deltaNumber As Decimal
-        Dim qureNumber As Decimal
-        Dim xdeltaNumber As Decimal
-        Dim ydeltaNumber As Decimal
-        Dim negativeNumber As Decimal
+        Dim Value1 As Decimal
+        Dim Value2 As Decimal
+        Dim Value3 As Decimal
+        Dim Value4 As Decimal
+        Dim Value5 As Decimal
+        Dim Value6 As Decimal
+        Dim Value7 As Decimal
 
 
         ' Only the column for the selected unit is sorted. In °F mode the Celsius column is then
@@ -431,23 +431,23 @@ got_error:     'this catches any coms errors
             End If
 
             ' These seven hold the values of range controls 1 to 7, in that order.
-            secondhighestNumber = NumericUpDownRange1.Value
-            thirdhighestNumber = NumericUpDownRange2.Value
-            deltaNumber = NumericUpDownRange3.Value
-            qureNumber = NumericUpDownRange4.Value
-            xdeltaNumber = NumericUpDownRange5.Value
-            ydeltaNumber = NumericUpDownRange6.Value
+            Value1 = NumericUpDownRange1.Value
+            Value2 = NumericUpDownRange2.Value
+            Value3 = NumericUpDownRange3.Value
+            Value4 = NumericUpDownRange4.Value
+            Value5 = NumericUpDownRange5.Value
+            Value6 = NumericUpDownRange6.Value
 
-            negativeNumber = NumericUpDownRange7.Value
+            Value7 = NumericUpDownRange7.Value
 
             Dim ary1(6) As Decimal
-            ary1(0) = secondhighestNumber
-            ary1(1) = thirdhighestNumber
-            ary1(2) = deltaNumber
-            ary1(3) = qureNumber
-            ary1(4) = xdeltaNumber
-            ary1(5) = ydeltaNumber
-            ary1(6) = negativeNumber
+            ary1(0) = Value1
+            ary1(1) = Value2
+            ary1(2) = Value3
+            ary1(3) = Value4
+            ary1(4) = Value5
+            ary1(5) = Value6
+            ary1(6) = Value7
 
             Dim ary() As Decimal = ary1
 
@@ -508,22 +508,22 @@ got_error:     'this catches any coms errors
                 originalNumberF = NumericUpDownRange7_F.Value
             End If
 
-            secondhighestNumber = NumericUpDownRange1_F.Value
-            thirdhighestNumber = NumericUpDownRange2_F.Value
-            deltaNumber = NumericUpDownRange3_F.Value
-            qureNumber = NumericUpDownRange4_F.Value
-            xdeltaNumber = NumericUpDownRange5_F.Value
-            ydeltaNumber = NumericUpDownRange6_F.Value
-            negativeNumber = NumericUpDownRange7_F.Value
+            Value1 = NumericUpDownRange1_F.Value
+            Value2 = NumericUpDownRange2_F.Value
+            Value3 = NumericUpDownRange3_F.Value
+            Value4 = NumericUpDownRange4_F.Value
+            Value5 = NumericUpDownRange5_F.Value
+            Value6 = NumericUpDownRange6_F.Value
+            Value7 = NumericUpDownRange7_F.Value
 
             Dim ary1(6) As Decimal
-            ary1(0) = secondhighestNumber
-            ary1(1) = thirdhighestNumber
-            ary1(2) = deltaNumber
-            ary1(3) = qureNumber
-            ary1(4) = xdeltaNumber
-            ary1(5) = ydeltaNumber
-            ary1(6) = negativeNumber
+            ary1(0) = Value1
+            ary1(1) = Value2
+            ary1(2) = Value3
+            ary1(3) = Value4
+            ary1(4) = Value5
+            ary1(5) = Value6
+            ary1(6) = Value7
             Dim ary() As Decimal = ary1
             Array.Sort(ary)
             NumericUpDownRange1_F.Value = ary(0)

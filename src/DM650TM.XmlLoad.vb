@@ -21,7 +21,7 @@ Partial Public Class DM650TM
         Dim index As Integer
         ' A Byte is enough because the calibration loop below only counts 1 to 44.
         Dim j As Byte
-        Dim sdtest As New specialfolder
+        Dim special_folder As New specialfolder
         Dim config_file As String
         ' Any runtime error in the method jumps to no_file. This covers a missing table or column,
         ' an empty value, or a value that will not convert. Fields assigned before the failing
@@ -30,7 +30,7 @@ Partial Public Class DM650TM
         If quick = True Then
             ' The quick slot lives under the common application data folder, in Supplier_Name\USB
             ' Speed Link Data\USB_Link\quick, as filename_quick plus ".xml".
-            config_file = sdtest.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            config_file = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
             ' A missing slot file ends the load here with no configuration fields changed.
             If (System.IO.File.Exists(config_file)) = False Then
                 MessageBox.Show("Memory is empty.")
