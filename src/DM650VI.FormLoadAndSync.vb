@@ -162,7 +162,7 @@ Partial Public Class DM650VI
         ' The timer is paused for the whole tick so a slow device check or the modal prompt cannot
         ' start a second tick on top of this one; it is re-enabled at the end on every path.
         Timer1.Enabled = False
-        Dim Mbox3 As String
+        Dim reply As String
         If USB_FTDI.IsDeviceConnected("VA_IND1") = FT_ERRORS.FT_OK Then
 
             dserial = "VA_IND1"
@@ -180,9 +180,9 @@ Partial Public Class DM650VI
             If connection = 0 Then
                 System.Threading.Thread.Sleep(200)
 
-                Mbox3 = MsgBox("New device connected, read device ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?")
+                reply = MsgBox("New device connected, read device ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?")
 
-                If Mbox3 = vbNo Then
+                If reply = vbNo Then
                     ToolStripWarning.Visible = True
                     ToolStripWarning.Text = "SYNC DEVICE"
                 Else

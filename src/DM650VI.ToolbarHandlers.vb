@@ -18,10 +18,10 @@ Partial Public Class DM650VI
         Dim returnval As FT_ERRORS
 
         On Error GoTo ERROR_CATCH
-        Dim gg As Int32
+        Dim device_address As Int32
 
         Me.Cursor = Cursors.WaitCursor
-        returnval = Command_READ_SMART_DISPLAY_PROCESS(dserial, gg)
+        returnval = Command_READ_SMART_DISPLAY_PROCESS(dserial, device_address)
 
         ' On a non-OK result no message is shown and the labels keep their previous readings.
         If returnval = FT_ERRORS.FT_OK Then       'now verify data
@@ -89,7 +89,7 @@ ERROR_CATCH:                'this can catch an device comms timeout over another
         Dim days As String
         Dim month As String
 
-        Dim gg As Int32
+        Dim device_address As Int32
 
         Me.ActiveControl = Nothing
         Timer1.Enabled = False
@@ -97,7 +97,7 @@ ERROR_CATCH:                'this can catch an device comms timeout over another
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo ERROR_CATCH
         Dim returnval As FT_ERRORS
-        returnval = Command_READ_DM600_TIME(dserial, gg)
+        returnval = Command_READ_DM600_TIME(dserial, device_address)
 
 
         ' A non-OK reply takes the same path as a raised error, so ReadTime and ReadDate keep
@@ -318,11 +318,11 @@ ERROR_CATCH:
 
         Dim returnval As FT_ERRORS
 
-        Dim gg As Int32
+        Dim device_address As Int32
 
         ' The &H1980 argument is passed through as given. On success all six calibration values
         ' are shown with three decimals.
-        returnval = Command_READ_SMART_DISPLAY_CAL(dserial, gg, &H1980)
+        returnval = Command_READ_SMART_DISPLAY_CAL(dserial, device_address, &H1980)
 
         If returnval <> FT_ERRORS.FT_OK Then GoTo ERROR_CATCH
 

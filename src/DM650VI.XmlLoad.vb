@@ -19,16 +19,16 @@ Partial Public Class DM650VI
         ' their new values.
         On Error GoTo L0
 
-        Dim conf As New specialfolder
+        Dim special_folder As New specialfolder
         Dim ds As New DataSet
         Dim row As Integer
         ' Quick slots live under the common application data folder, in the supplier's folder, as
         ' quick\<filename_quick>.xml. When not in quick mode, this path is replaced by the picked
         ' file or the method exits.
-        Dim filename_in As String = conf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+        Dim filename_in As String = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
 
         If quick = True Then
-            filename_in = conf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            filename_in = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
             ' A missing slot file counts as empty memory, so the method returns before anything is
             ' read or changed.
             If System.IO.File.Exists(filename_in) = True Then
