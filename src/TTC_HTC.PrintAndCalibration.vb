@@ -158,7 +158,7 @@ ErrorHandler:
     ''' then the editor is copied into TX_CONFIG, and only then is TX_CONFIG sent to the device.
     ''' </summary>
     Private Sub ButtonFactoryReset_Click(sender As System.Object, e As System.EventArgs) Handles ButtonFactoryReset.Click
-        Dim ea As Boolean
+        Dim error_found As Boolean
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
@@ -175,15 +175,15 @@ ErrorHandler:
         Me.Cursor = Cursors.WaitCursor
         Me.Cursor = Cursors.WaitCursor
 
-        ea = write_editor_into_TX_config()
+        error_found = write_editor_into_TX_config()
         'write_editor_into_TX_config changes the contents of tx_config
 
-        If ea = True Then GoTo ErrorHandler
+        If error_found = True Then GoTo ErrorHandler
 
-        ea = write_TX_config_to_device()
+        error_found = write_TX_config_to_device()
 
         'write_TX_config_to_device changes the contents of the device
-        If ea = True Then GoTo ErrorHandler
+        If error_found = True Then GoTo ErrorHandler
 
 
         Timer1.Enabled = True
@@ -207,7 +207,7 @@ ErrorHandler:
     End Sub
 
     Private Sub ButtonPreset4_5mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonPreset4_5mA_1.Click
-        Dim ag As Single
+        Dim preset As Single
         Dim ftStatus As FT_ERRORS
 
         On Error GoTo ErrorHandler
@@ -220,9 +220,9 @@ ErrorHandler:
         Me.Cursor = Cursors.WaitCursor
 
         ' Raw preset value passed straight to the device for the low output point.
-        ag = 12738
+        preset = 12738
 
-        ftStatus = Command_PRESET_OUTPUT(dserial, ag)
+        ftStatus = Command_PRESET_OUTPUT(dserial, preset)
         If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("preset 4.5mA  did not work due to communication error")
         Else
@@ -243,7 +243,7 @@ ErrorHandler:
     End Sub
 
     Private Sub ButtonPreset19_5mA_1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonPreset19_5mA_1.Click
-        Dim ag As Single
+        Dim preset As Single
         Dim ftStatus As FT_ERRORS
 
         On Error GoTo ErrorHandler
@@ -255,9 +255,9 @@ ErrorHandler:
         Me.Cursor = Cursors.WaitCursor
 
         ' Raw preset value passed straight to the device for the high output point.
-        ag = 55200
+        preset = 55200
 
-        ftStatus = Command_PRESET_OUTPUT(dserial, ag)
+        ftStatus = Command_PRESET_OUTPUT(dserial, preset)
         If ftStatus <> FT_ERRORS.FT_OK Then
             MsgBox("preset 19.5mA  did not work due to communication error")
         Else
