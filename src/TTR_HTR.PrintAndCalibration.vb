@@ -178,12 +178,12 @@ Partial Public Class TTR_HTR
         ' the error path.
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        Dim current_58 As Single
+        Dim current4_5 As Single
         Dim status As FT_ERRORS
         ' Value sent to the device for the 4.5 mA preset; the 19.5 mA preset sends 55200.
-        current_58 = 12738
+        current4_5 = 12738
 
-        status = Command_PRESET_OUTPUT(dserial, current_58)
+        status = Command_PRESET_OUTPUT(dserial, current4_5)
         If status <> FT_ERRORS.FT_OK Then
             MsgBox("preset 4.5mA  did not work due to communication error")
         Else
