@@ -51,10 +51,10 @@ Partial Public Class HTR_PT100_PROBE
         ' The bounds are widened before write_TX_config_to_editor assigns the values.
         min_process = -205
         max_process = 1000
-        UpDownOutLow.Minimum = CDec(min_process)
-        UpDownOutLow.Maximum = CDec(max_process)
-        UpDownOutHigh.Minimum = CDec(min_process)
-        UpDownOutHigh.Maximum = CDec(max_process)
+        UpDownOutLow.Minimum = min_process
+        UpDownOutLow.Maximum = max_process
+        UpDownOutHigh.Minimum = min_process
+        UpDownOutHigh.Maximum = max_process
 
         write_TX_config_to_editor()
 
@@ -448,11 +448,11 @@ L0:
         End If
         ' Bounds are set before the values at 455-461, so those values are checked against this
         ' range. A value outside it raises an error and ends at L0.
-        UpDownOutLow.Minimum = CDec(min_process)
-        UpDownOutLow.Maximum = CDec(max_process)
-        UpDownOutHigh.Minimum = CDec(min_process)
+        UpDownOutLow.Minimum = min_process
+        UpDownOutLow.Maximum = max_process
+        UpDownOutHigh.Minimum = min_process
 
-        UpDownOutHigh.Maximum = CDec(max_process)
+        UpDownOutHigh.Maximum = max_process
         in_min = stuff.TX_CONFIG.config_input_float(0)
         in_max = stuff.TX_CONFIG.config_input_float(1)
 
@@ -472,7 +472,7 @@ L0:
 
         SensorOffset.Visible = True
 
-        SensorOffset.Value = CDec(stuff.TX_CONFIG.config_output_floats(3))
+        SensorOffset.Value = stuff.TX_CONFIG.config_output_floats(3)
 
         txtTagNumber1.Text = ((stuff.TX_CONFIG.tag_number))
 
@@ -498,13 +498,13 @@ L0:
             End If
         End If
 
-        UpDownOutLow.Value = CDec(stuff.TX_CONFIG.config_output_floats(0))
+        UpDownOutLow.Value = stuff.TX_CONFIG.config_output_floats(0)
 
-        UpDownOutHigh.Value = CDec(stuff.TX_CONFIG.config_output_floats(1))
+        UpDownOutHigh.Value = stuff.TX_CONFIG.config_output_floats(1)
 
-        upDownOut1Low.Value = CDec(stuff.TX_CONFIG.config_output_floats(4))
+        upDownOut1Low.Value = stuff.TX_CONFIG.config_output_floats(4)
 
-        UpDownOut1High.Value = CDec(stuff.TX_CONFIG.config_output_floats(5))
+        UpDownOut1High.Value = stuff.TX_CONFIG.config_output_floats(5)
 
         Exit Function 'all ok
 
@@ -566,10 +566,10 @@ L0:
             min_process = stuff.TX_CONFIG.config_input_float(2)
             max_process = stuff.TX_CONFIG.config_input_float(3)
         End If
-        UpDownOutLow.Minimum = CDec(min_process)
-        UpDownOutLow.Maximum = CDec(max_process)
-        UpDownOutHigh.Minimum = CDec(min_process)
-        UpDownOutHigh.Maximum = CDec(max_process)
+        UpDownOutLow.Minimum = min_process
+        UpDownOutLow.Maximum = max_process
+        UpDownOutHigh.Minimum = min_process
+        UpDownOutHigh.Maximum = max_process
 
 
     End Function
@@ -664,7 +664,7 @@ L0:
 
 
         ' The header row is written with the True flag, before any data row.
-        log(CStr("Event"), CStr("Signal"), CStr("Temperature."), CStr("mAOutput"), CStr("% Output"), CStr(""), CStr(""), CStr(""), CStr(""), CStr(""), CStr(""), True, PT100_PROBE_MODEL, Supplier_Name)
+        log("Event", "Signal", "Temperature.", "mAOutput", "% Output", "", "", "", "", "", "", True, PT100_PROBE_MODEL, Supplier_Name)
 
         ToolStripButtonScan.ForeColor = Color.Green
 
@@ -836,10 +836,10 @@ L0:
             max_process = CDec(stuff.TX_CONFIG.config_input_float(3) * 1.8 + 32)
             Dim newLowF As Decimal = CDec(UpDownOutLow.Value * 1.8 + 32)
             Dim newHighF As Decimal = CDec(UpDownOutHigh.Value * 1.8 + 32)
-            UpDownOutLow.Minimum = CDec(min_process)
-            UpDownOutLow.Maximum = CDec(max_process)
-            UpDownOutHigh.Minimum = CDec(min_process)
-            UpDownOutHigh.Maximum = CDec(max_process)
+            UpDownOutLow.Minimum = min_process
+            UpDownOutLow.Maximum = max_process
+            UpDownOutHigh.Minimum = min_process
+            UpDownOutHigh.Maximum = max_process
             UpDownOutLow.Value = newLowF
             UpDownOutHigh.Value = newHighF
             txtSignalRangeLow.Text = (Format(min_process, "###0.0"))
@@ -865,10 +865,10 @@ skip:
                 ' 212 °F gives (212-32)*0.5555556 = 100.000008, held to a 100 °C maximum.
                 Dim newLowC As Decimal = CDec(((UpDownOutLow.Value - 32) * 0.5555556))
                 Dim newHighC As Decimal = CDec(((UpDownOutHigh.Value - 32) * 0.5555556))
-                UpDownOutLow.Minimum = CDec(min_process)
-                UpDownOutLow.Maximum = CDec(max_process)
-                UpDownOutHigh.Minimum = CDec(min_process)
-                UpDownOutHigh.Maximum = CDec(max_process)
+                UpDownOutLow.Minimum = min_process
+                UpDownOutLow.Maximum = max_process
+                UpDownOutHigh.Minimum = min_process
+                UpDownOutHigh.Maximum = max_process
                 UpDownOutLow.Value = Math.Min(Math.Max(newLowC, UpDownOutLow.Minimum), UpDownOutLow.Maximum)
                 UpDownOutHigh.Value = Math.Min(Math.Max(newHighC, UpDownOutHigh.Minimum), UpDownOutHigh.Maximum)
                 txtSignalRangeLow.Text = (Format(min_process, "###0.0"))
