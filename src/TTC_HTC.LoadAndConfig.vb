@@ -498,8 +498,8 @@ WRERR:
         TX_CONFIG.config_output_int(3) = 0
         TX_CONFIG.config_output_int(1) = 24
         TX_CONFIG.units = "°C (°F)"
-        TX_CONFIG.config_output_floats(2) = CDec(ErrorOutSignal.Value)
-        TX_CONFIG.config_output_floats(3) = CDec(SensorOffset.Value)
+        TX_CONFIG.config_output_floats(2) = ErrorOutSignal.Value
+        TX_CONFIG.config_output_floats(3) = SensorOffset.Value
         TX_CONFIG.config_output_floats(4) = CDec(4)
         TX_CONFIG.config_output_floats(5) = CDec(20)
         ' The limits are re-applied before the values are read back; NumericUpDown pulls a Value
@@ -514,8 +514,8 @@ WRERR:
         updownhigh_degF.Minimum = CDec(Convert.ToDouble(min_process) * 1.8 + 32.0)
         UpDownOutHigh.Maximum = max_process
         updownhigh_degF.Maximum = CDec(Convert.ToDouble(max_process) * 1.8 + 32.0)
-        TX_CONFIG.config_output_floats(0) = CDec(UpDownOutLow.Value)
-        TX_CONFIG.config_output_floats(1) = CDec(UpDownOutHigh.Value)
+        TX_CONFIG.config_output_floats(0) = UpDownOutLow.Value
+        TX_CONFIG.config_output_floats(1) = UpDownOutHigh.Value
         write_editor_into_TX_config = False
     End Function
     ''' <summary>
