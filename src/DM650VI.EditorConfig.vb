@@ -194,7 +194,7 @@ gid_err:
         End If
         Smart_Display_comms.DM600_config.int(13) = cbo_I_phone.SelectedIndex
 
-        Smart_Display_comms.DM600_config.floats(14) = CDec(Preset_signal_value.Value)
+        Smart_Display_comms.DM600_config.floats(14) = Preset_signal_value.Value
 
         If BarGraph_Log_Vol.Checked = True Then Smart_Display_comms.DM600_config.int(15) = 1 Else Smart_Display_comms.DM600_config.int(15) = 0
 

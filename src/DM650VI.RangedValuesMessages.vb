@@ -347,7 +347,7 @@ Abort:  MsgBox(" Cal 20V did not work")
 
             If e.FormattedValue > max_value Or e.FormattedValue < min_value Then  ' not a valid number
                 e.Cancel = True
-                MessageBox.Show("Values must be withing  process range of " & Format(CDec(min_value), "###0.0") & " to " & Format(CDec(max_value), "###0.0"))
+                MessageBox.Show("Values must be withing  process range of " & Format(min_value, "###0.0") & " to " & Format(max_value, "###0.0"))
                 ' An out-of-range entry is replaced by the nearest bound. With a range of 0 to
                 ' 100, an entry of 150 becomes 100 and -20 becomes 0.
                 If e.FormattedValue > max_value Then
