@@ -15,14 +15,14 @@ Partial Public Class DM650RT
         On Error GoTo instru
         '
         Dim state As FT_ERRORS
-        Dim value As Integer
+        Dim device_address As Integer
 
         Me.Cursor = Cursors.WaitCursor
         '
-        value = 0
+        device_address = 0
         state = 0
         ' Labels are updated only on FT_OK. On any other status they keep their previous text.
-        state = Command_READ_SMART_DISPLAY_PROCESS(dserial, value)
+        state = Command_READ_SMART_DISPLAY_PROCESS(dserial, device_address)
         If state = FT_ERRORS.FT_OK Then
             '
             mA_Signal.Text = Format$(DM600_PROCESS_DATA.DATA(0), "###0.000") 'mA signal
