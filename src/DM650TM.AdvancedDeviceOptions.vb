@@ -514,19 +514,19 @@ Err_Handler:
     End Sub
 
     Private Sub clrMaxMin_Click(sender As System.Object, e As System.EventArgs) Handles clrMaxMin.Click
-        Dim A As Integer
+        Dim reply As Integer
         Dim ftstat As FT_ERRORS
 
 
         ' MessageBox.Show returns a DialogResult whose Yes and No values equal vbYes and vbNo, so
         ' the comparisons below work on the Integer.
-        A = MessageBox.Show("Are you sure you wish to clear Max / Min?", "Clear Max / Min", MessageBoxButtons.YesNo)
+        reply = MessageBox.Show("Are you sure you wish to clear Max / Min?", "Clear Max / Min", MessageBoxButtons.YesNo)
 
-        If A = vbNo Then
+        If reply = vbNo Then
             Exit Sub
         End If
 
-        If A = vbYes Then
+        If reply = vbYes Then
 
             On Error GoTo Err_Handler
             Timer1.Enabled = False
