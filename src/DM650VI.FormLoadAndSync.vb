@@ -15,8 +15,8 @@ Partial Public Class DM650VI
     Private Sub DM650VI_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused while any connection wizard window is open, and nothing is shut down
         ' in that case.
-        Dim connectionwiz = Application.OpenForms().OfType(Of DM650ConnectionWizard).Any
-        If connectionwiz Then
+        Dim openConnectionWizards = Application.OpenForms().OfType(Of DM650ConnectionWizard).Any
+        If openConnectionWizards Then
             MessageBox.Show("Please close connection diagram before exiting")
             e.Cancel = True
         Else

@@ -363,13 +363,13 @@ GET_OUT:
         ' Cleared so that readings from before the reset are not shown against the defaulted
         ' configuration.
         clear_process_data()
-        Dim t As Boolean
-        t = write_DM650VI_config_to_editor()
+        Dim error_found As Boolean
+        error_found = write_DM650VI_config_to_editor()
         ' As with config_to_device, True is treated as failure.
-        If t = True Then GoTo ERROR_CATCH
+        If error_found = True Then GoTo ERROR_CATCH
 
-        t = config_to_device()
-        If t = True Then GoTo ERROR_CATCH
+        error_found = config_to_device()
+        If error_found = True Then GoTo ERROR_CATCH
 
         GoTo EXIT_CLEAN
 
