@@ -750,26 +750,26 @@ Error_handler:
 
         DefaultToEditor()
         Me.Cursor = Cursors.WaitCursor
-        Dim my_Value As Boolean
+        Dim error_found As Boolean
         On Error GoTo my_error_handler
         clear_process_data()
         Me.Cursor = Cursors.WaitCursor
 
         Me.Cursor = Cursors.WaitCursor
-        my_Value = write_editor_into_TX_config()
+        error_found = write_editor_into_TX_config()
 
 
         ' Both write_editor_into_TX_config and write_TX_config_to_device report failure by
         ' returning True. Only when both return False are the live calibration buttons brought
         ' back through clr_update; every other path ends in Set_Update.
-        If my_Value = True Then
+        If error_found = True Then
 
 
         Else
 
-            my_Value = write_TX_config_to_device()
+            error_found = write_TX_config_to_device()
 
-            If my_Value = True Then
+            If error_found = True Then
                 GoTo my_error_handler
             End If
             Timer1.Enabled = True
