@@ -9,28 +9,28 @@ Partial Public Class VALNOTRA210
     ''' </summary>
     Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllDataToPC.Click
         Dim X As Integer
-        Dim MyChar As String
+        Dim prompt As String
         Dim SpecialObject As New specialfolder
 
-        MyChar = "Save Transducer Data to file?"
+        prompt = "Save Transducer Data to file?"
         ' Editor values are copied into the config before the prompt, so this happens even if the
         ' user answers No.
         editor_to_config()
 
-        Dim mySWapps, mySWdevice As String
+        Dim desktop, report_folder As String
         Dim sws As IO.StreamWriter
         Dim pno As Integer
 
-        If MsgBox(MyChar, MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+        If MsgBox(prompt, MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             ' The read handler runs before any value below is written to the report.
             ToolStripButtonRead_Click(1, Nothing)
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            mySWapps = SpecialObject.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
-            mySWdevice = IO.Path.Combine(mySWapps, VALNOTRA210_MODEL & " " & Supplier_Name & "\Transducer Data (.txt format)")
+            desktop = SpecialObject.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
+            report_folder = IO.Path.Combine(desktop, VALNOTRA210_MODEL & " " & Supplier_Name & "\Transducer Data (.txt format)")
 
-            If Not (System.IO.Directory.Exists(mySWdevice)) Then
-                System.IO.Directory.CreateDirectory(mySWdevice)
+            If Not (System.IO.Directory.Exists(report_folder)) Then
+                System.IO.Directory.CreateDirectory(report_folder)
             Else
 
             End If
@@ -39,10 +39,10 @@ Partial Public Class VALNOTRA210
             Welcome.SaveFileDialog.Filter = "All files (*.txt)|*.txt|All files (*.txt)|*.txt"
             ' Hex does not pad, so the default name joins variable-length pieces. Bytes 1 and 23
             ' give "123", the same as bytes 12 and 3.
-            Welcome.SaveFileDialog.FileName = IO.Path.Combine(mySWdevice, Hex(currentLongAddress.ExpandedDeviceType) & Hex(currentLongAddress.DeviceId(0)) & Hex(currentLongAddress.DeviceId(1)) & Hex(currentLongAddress.DeviceId(2)) & ".txt")
+            Welcome.SaveFileDialog.FileName = IO.Path.Combine(report_folder, Hex(currentLongAddress.ExpandedDeviceType) & Hex(currentLongAddress.DeviceId(0)) & Hex(currentLongAddress.DeviceId(1)) & Hex(currentLongAddress.DeviceId(2)) & ".txt")
             Welcome.SaveFileDialog.FilterIndex = 2
             Welcome.SaveFileDialog.RestoreDirectory = True
-            Welcome.SaveFileDialog.InitialDirectory = mySWdevice
+            Welcome.SaveFileDialog.InitialDirectory = report_folder
             If Welcome.SaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 my_filename = Welcome.SaveFileDialog.FileName
                 ' The chosen path is also kept in stuff.config_apppath.

@@ -515,7 +515,7 @@ Partial Public Class VALNOTRA210
     Private Sub ButtonReadHistory_Click(sender As System.Object, e As System.EventArgs) Handles ButtonReadHistory.Click
         Dim Return_State As FT_ERRORS
         Dim Total_seconds, secondsToDays, secondstohours, secondstominutes, secondsToYears As Long
-        Dim file, loop_adc_error As String
+        Dim wire_error, loop_adc_error As String
 
         ' With Resume Next, a failing statement is skipped and the rest still runs. The message
         ' appears once per failing statement, whatever field caused it.
@@ -576,23 +576,23 @@ Partial Public Class VALNOTRA210
             Total_seconds = Total_seconds - (secondstominutes * 60)
             TxtOperationTime.Text = "Years " & Format(secondsToYears, "00") & " ; Days " & Format(secondsToDays, "000") & " ; Hours " & Format(secondstohours, "00") & " ; Mins " & Format(secondstominutes, "00") & " ; Secs " & Format(Total_seconds, "00")
             lblHistoryUnits.Text = "PV units = " & Convert_to_PV_units(logged_PV_units)
-            file = ""
+            wire_error = ""
 
             ' Any of bits 16, 32, 64 or 128 gives the same "WIRE ERROR" text. The lower bits are
             ' not looked at here.
-            If ((diagnostics_error And 16UL) = 16UL) Then file = "WIRE ERROR"
-            If (diagnostics_error And 32UL) Then file = "WIRE ERROR"
-            If (diagnostics_error And 64UL) Then file = "WIRE ERROR"
-            If (diagnostics_error And 128UL) Then file = "WIRE ERROR"
+            If ((diagnostics_error And 16UL) = 16UL) Then wire_error = "WIRE ERROR"
+            If (diagnostics_error And 32UL) Then wire_error = "WIRE ERROR"
+            If (diagnostics_error And 64UL) Then wire_error = "WIRE ERROR"
+            If (diagnostics_error And 128UL) Then wire_error = "WIRE ERROR"
 
             lblSensorWireError.Text = ""
-            If file = "" Then
+            If wire_error = "" Then
                 lblSensorWireError.BackColor = Color.AliceBlue
             Else
                 lblSensorWireError.BackColor = Color.Yellow
             End If
 
-            lblSensorWireError.Text = file
+            lblSensorWireError.Text = wire_error
 
             loop_adc_error = ""
 

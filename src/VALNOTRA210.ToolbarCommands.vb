@@ -169,12 +169,12 @@ Partial Public Class VALNOTRA210
             ' ticks with the device still present just keep connection True.
             If connection = False Then
                 Thread.Sleep(200)
-                Dim MsgBoxResult As String
-                MsgBoxResult = MsgBox("New device connected, read device ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Device Connected")
+                Dim answer As String
+                answer = MsgBox("New device connected, read device ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Device Connected")
 
                 ' 7 is the No result. Declining leaves the Warning visible because the editor does
                 ' not match the device.
-                If MsgBoxResult = 7 Then
+                If answer = 7 Then
                     Warning.Visible = True
                 Else
                     Me.Cursor = Cursors.WaitCursor
