@@ -16,11 +16,11 @@ Partial Public Class VALNOTRA210ATEX
         DataGrid.Visible = False
         Dim i As Integer
         Dim addr As Integer
-        Dim Output As FT_ERRORS
+        Dim ft_status As FT_ERRORS
         Dim last_log_read As Integer
-        Output = hart_device_block_comms.Command_READ_LOG_DATA(dserial, 1)
+        ft_status = hart_device_block_comms.Command_READ_LOG_DATA(dserial, 1)
         ToolStripButtonRead_Click(1, Nothing)
-        If Output <> FT_ERRORS.FT_OK Then
+        If ft_status <> FT_ERRORS.FT_OK Then
             MsgBox("Error reading calibration")
             Timer1.Enabled = True
             Cursor = Cursors.Default
@@ -385,11 +385,11 @@ errorhandler:
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
         d2xx.Sleep(100)
-        Dim Output As FT_ERRORS
-        Output = Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 6, 1)
+        Dim ft_status As FT_ERRORS
+        ft_status = Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 6, 1)
         ' The button stays visible only after a communication error, so a successful calibration
         ' cannot be repeated from here.
-        If Output <> FT_ERRORS.FT_OK Then
+        If ft_status <> FT_ERRORS.FT_OK Then
             MsgBox(" Cal 1000mV did not work due to communication error")
             ButtonCal1000mV.Visible = True
         Else

@@ -26,22 +26,22 @@ Partial Public Class VALNOTRA210ATEX
             Timer1.Enabled = True
         Else
             Me.Cursor = Cursors.WaitCursor
-            Dim lograte_cal As Single
+            Dim new_log_period As Single
             ' Only indexes 0 to 9 set a rate. With no selection (index -1), 0 is sent. Entries
             ' from index 4 on are minutes times 60, so index 5 gives 300.
-            If CboDataLogRate.SelectedIndex = 0 Then lograte_cal = 5
-            If CboDataLogRate.SelectedIndex = 1 Then lograte_cal = 15
-            If CboDataLogRate.SelectedIndex = 2 Then lograte_cal = 30
-            If CboDataLogRate.SelectedIndex = 3 Then lograte_cal = 60
-            If CboDataLogRate.SelectedIndex = 4 Then lograte_cal = 2 * 60
-            If CboDataLogRate.SelectedIndex = 5 Then lograte_cal = 5 * 60
-            If CboDataLogRate.SelectedIndex = 6 Then lograte_cal = 10 * 60
-            If CboDataLogRate.SelectedIndex = 7 Then lograte_cal = 20 * 60
-            If CboDataLogRate.SelectedIndex = 8 Then lograte_cal = 30 * 60
-            If CboDataLogRate.SelectedIndex = 9 Then lograte_cal = 60 * 60
+            If CboDataLogRate.SelectedIndex = 0 Then new_log_period = 5
+            If CboDataLogRate.SelectedIndex = 1 Then new_log_period = 15
+            If CboDataLogRate.SelectedIndex = 2 Then new_log_period = 30
+            If CboDataLogRate.SelectedIndex = 3 Then new_log_period = 60
+            If CboDataLogRate.SelectedIndex = 4 Then new_log_period = 2 * 60
+            If CboDataLogRate.SelectedIndex = 5 Then new_log_period = 5 * 60
+            If CboDataLogRate.SelectedIndex = 6 Then new_log_period = 10 * 60
+            If CboDataLogRate.SelectedIndex = 7 Then new_log_period = 20 * 60
+            If CboDataLogRate.SelectedIndex = 8 Then new_log_period = 30 * 60
+            If CboDataLogRate.SelectedIndex = 9 Then new_log_period = 60 * 60
 
-            Dim ff = Command_HART_UPDATE_LOG_RATE(dserial, lograte_cal, 1)
-            If ff <> FT_ERRORS.FT_OK Then
+            Dim ft_status = Command_HART_UPDATE_LOG_RATE(dserial, new_log_period, 1)
+            If ft_status <> FT_ERRORS.FT_OK Then
                 MsgBox("Read logged data did not work")
                 Timer1.Enabled = True
                 Me.Cursor = Cursors.Default

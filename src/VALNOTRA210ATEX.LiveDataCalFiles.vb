@@ -124,16 +124,16 @@ ErrorHandler:
 
     Private Sub SaveCal_Click(sender As Object, e As EventArgs) Handles SaveCal.Click
         Dim res As Integer
-        Dim famous_message As String
-        Dim Rlocalfile As String
+        Dim prompt As String
+        Dim cal_directory As String
         Dim my_folder As New specialfolder
         Dim desktop As String
         On Error GoTo ErrorHandler
 
         Me.Cursor = Cursors.WaitCursor
 
-        famous_message = "Save Transducer Calibration to file?"
-        res = MsgBox(famous_message, vbQuestion Or vbYesNo)
+        prompt = "Save Transducer Calibration to file?"
+        res = MsgBox(prompt, vbQuestion Or vbYesNo)
 
         If res = vbYes Then
             Me.Cursor = Cursors.WaitCursor
@@ -144,21 +144,21 @@ ErrorHandler:
             desktop = my_folder.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
             ' Save and load build this folder path the same way. The default file name depends on
             ' that, so both lines must change together.
-            Rlocalfile = Path.Combine(desktop, VALNOTRA210X_MODEL + " " + Supplier_Name + "\ Calibration")
+            cal_directory = Path.Combine(desktop, VALNOTRA210X_MODEL + " " + Supplier_Name + "\ Calibration")
 
 
-            If (Not System.IO.Directory.Exists(Rlocalfile)) Then
-                System.IO.Directory.CreateDirectory(Rlocalfile)
+            If (Not System.IO.Directory.Exists(cal_directory)) Then
+                System.IO.Directory.CreateDirectory(cal_directory)
             End If
 
             Welcome.SaveFileDialog.Title = "Save File"
             ' Both filter entries are the same. FilterIndex counts from 1, so 2 selects the second
             ' entry.
             Welcome.SaveFileDialog.Filter = "All files (*.hex)|*.hex|All files (*.hex)|*.hex"
-            Welcome.SaveFileDialog.FileName = Path.Combine(Rlocalfile, Serial_Number & " Calibration.hex")
+            Welcome.SaveFileDialog.FileName = Path.Combine(cal_directory, Serial_Number & " Calibration.hex")
             Welcome.SaveFileDialog.FilterIndex = 2
             Welcome.SaveFileDialog.RestoreDirectory = True
-            Welcome.SaveFileDialog.InitialDirectory = Rlocalfile
+            Welcome.SaveFileDialog.InitialDirectory = cal_directory
             If (Welcome.SaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
 
@@ -197,27 +197,27 @@ ErrorHandler:
 
         Dim i As Integer
         Dim res As Integer
-        Dim famous_message As String
-        Dim Rlocalfile As String
+        Dim prompt As String
+        Dim cal_directory As String
         Dim my_folder As New specialfolder
         Dim desktop As String
         On Error GoTo ErrorHandler
         Me.Cursor = Cursors.WaitCursor
-        famous_message = "Load Transducer Calibration from file?"
-        res = MsgBox(famous_message, vbQuestion Or vbYesNo)
+        prompt = "Load Transducer Calibration from file?"
+        res = MsgBox(prompt, vbQuestion Or vbYesNo)
         If res = vbYes Then
             desktop = my_folder.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
-            Rlocalfile = Path.Combine(desktop, VALNOTRA210X_MODEL + " " + Supplier_Name + "\ Calibration")
+            cal_directory = Path.Combine(desktop, VALNOTRA210X_MODEL + " " + Supplier_Name + "\ Calibration")
 
             ' Loading goes on even when the default folder is missing, so the user can browse to
             ' another location.
-            If (Not System.IO.Directory.Exists(Rlocalfile)) Then
+            If (Not System.IO.Directory.Exists(cal_directory)) Then
 
                 Call MessageBox.Show("Normal file path does not exist, please search for your calibration data")
             End If
 
             Welcome.LoadFileDialog.Title = "Open Existing File"
-            Welcome.LoadFileDialog.FileName = Path.Combine(Rlocalfile, Serial_Number & " Calibration.hex")
+            Welcome.LoadFileDialog.FileName = Path.Combine(cal_directory, Serial_Number & " Calibration.hex")
             Welcome.LoadFileDialog.Filter = "All files (*.hex)|*.hex|All files (*.hex)|*.hex"
             Welcome.LoadFileDialog.FilterIndex = 2
             Welcome.LoadFileDialog.RestoreDirectory = True

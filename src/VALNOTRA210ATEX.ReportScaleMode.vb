@@ -9,10 +9,10 @@ Partial Public Class VALNOTRA210ATEX
     Private Sub SaveAllDataToPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllDataToPC.Click
 
 
-        Dim files As specialfolder = New specialfolder
+        Dim special As specialfolder = New specialfolder
         Dim myFolder As String
         Dim question As String = "Save Transducer Data to file?"
-        Dim Sum As Integer
+        Dim point As Integer
         Dim start_index As Integer
         ' The editor contents are copied into the config even if the user answers No below.
         editor_to_config()
@@ -28,7 +28,7 @@ Partial Public Class VALNOTRA210ATEX
 
             Dim Desktop As String
             Dim newdirectory As String
-            Desktop = files.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
+            Desktop = special.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
             newdirectory = Path.Combine(Desktop, Customise.VALNOTRA210X_MODEL & " " & Customise.Supplier_Name & "\Transducer Data (.txt format)")
 
             If Not (System.IO.Directory.Exists(newdirectory)) Then
@@ -134,8 +134,8 @@ Partial Public Class VALNOTRA210ATEX
             start_index = 0
             ' Each point takes two consecutive fp entries, X first and then Y. Point 3 reads fp(4)
             ' and fp(5).
-            For Sum = 0 To HART_PROFILE_CONFIG.config_input_byte(2) - 1
-                fs.WriteLine(Sum + 1 & ";" & Format(HART_PROFILE_CONFIG.fp(start_index), "#0.000") & ";" & Format(HART_PROFILE_CONFIG.fp(start_index + 1), "#0.000"))
+            For point = 0 To HART_PROFILE_CONFIG.config_input_byte(2) - 1
+                fs.WriteLine(point + 1 & ";" & Format(HART_PROFILE_CONFIG.fp(start_index), "#0.000") & ";" & Format(HART_PROFILE_CONFIG.fp(start_index + 1), "#0.000"))
                 start_index = start_index + 2
             Next
 

@@ -488,7 +488,7 @@ Partial Public Class VALNOTRA210ATEX
         Dim Operating_time_from_manufacture_hours As Long = 0
         Dim Operating_time_from_manufacture_min As Long = 0
         Dim Operating_time_from_manufacture_sec2 As Long = 0
-        Dim Diagnostics_error As String
+        Dim error_text As String
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -561,54 +561,54 @@ Partial Public Class VALNOTRA210ATEX
         lblHistoryUnits.Text = "PV units = " & Convert_to_PV_units(hart_device_block_comms.logged_PV_units)
 
 
-        Diagnostics_error = ""
+        error_text = ""
 
         ' Any of bits &H10, &H20, &H40 or &H80 produces the same "WIRE ERROR" text, so the box
         ' cannot say which bit was set. Bits below &H10 are not looked at here.
         If (hart_device_block_comms.diagnostics_error And &H10) = &H10 Then
-            Diagnostics_error = "WIRE ERROR"
+            error_text = "WIRE ERROR"
         End If
         If (hart_device_block_comms.diagnostics_error And &H20) <> 0 Then
-            Diagnostics_error = "WIRE ERROR"
+            error_text = "WIRE ERROR"
         End If
         If (hart_device_block_comms.diagnostics_error And &H40) <> 0 Then
-            Diagnostics_error = "WIRE ERROR"
+            error_text = "WIRE ERROR"
         End If
         If (hart_device_block_comms.diagnostics_error And &H80) <> 0 Then
-            Diagnostics_error = "WIRE ERROR"
+            error_text = "WIRE ERROR"
         End If
 
         lblSensorWireError.Text = ""
-        If Diagnostics_error = "" Then
+        If error_text = "" Then
             lblSensorWireError.BackColor = Color.AliceBlue
         Else
             lblSensorWireError.BackColor = Color.Yellow
         End If
-        lblSensorWireError.Text = Diagnostics_error
+        lblSensorWireError.Text = error_text
 
-        Diagnostics_error = ""
+        error_text = ""
         ' Each ADC flag appends its own tag, so several can show at once: ADC_error = &H5 gives
         ' "(No Loop or ADC) (ADC crc) ". Only bits &H1 to &H8 are examined.
         If (hart_device_block_comms.ADC_error And &H1) = &H1 Then
-            Diagnostics_error = "(No Loop or ADC) "
+            error_text = "(No Loop or ADC) "
         End If
         If (hart_device_block_comms.ADC_error And &H2) = &H2 Then
-            Diagnostics_error = Diagnostics_error + "(ADC) "
+            error_text = error_text + "(ADC) "
         End If
         If (hart_device_block_comms.ADC_error And &H4) = &H4 Then
-            Diagnostics_error = Diagnostics_error + "(ADC crc) "
+            error_text = error_text + "(ADC crc) "
         End If
         If (hart_device_block_comms.ADC_error And &H8) = &H8 Then
-            Diagnostics_error = Diagnostics_error + "(ADC timeout) "
+            error_text = error_text + "(ADC timeout) "
         End If
 
         txtLoopAdcError.Text = ""
-        If Diagnostics_error = "" Then
+        If error_text = "" Then
             txtLoopAdcError.BackColor = Color.AliceBlue
         Else
             txtLoopAdcError.BackColor = Color.Yellow
         End If
-        txtLoopAdcError.Text = Diagnostics_error
+        txtLoopAdcError.Text = error_text
 
         ' With loading True, change events raised by filling the calibration boxes are ignored by
         ' handlers that check loading, so reading history does not send anything back.
