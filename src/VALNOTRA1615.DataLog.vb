@@ -335,22 +335,22 @@ message:
 
 
         ' do the default Log Data file
-        Dim temp2 As String = Nothing
+        Dim log_folder As String = Nothing
         Dim filename As String = Nothing
-        Dim myDocsPath As String = specialfolders.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
+        Dim desktop As String = specialfolders.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
         ' Try to create the directory.
         Me.Cursor = Cursors.WaitCursor
         ' The base folder is the desktop. The second part contains a backslash, so CreateDirectory
         ' makes both folder levels.
-        temp2 = System.IO.Path.Combine(myDocsPath, Customise.VALNOTRA1615_MODEL + " " + Customise.Supplier_Name + "\Diagnostics Log (.txt format)")
+        log_folder = System.IO.Path.Combine(desktop, Customise.VALNOTRA1615_MODEL + " " + Customise.Supplier_Name + "\Diagnostics Log (.txt format)")
 
-        If System.IO.Directory.Exists((temp2)) = False Then
-            System.IO.Directory.CreateDirectory(temp2)
+        If System.IO.Directory.Exists((log_folder)) = False Then
+            System.IO.Directory.CreateDirectory(log_folder)
         Else
         End If
         ' Hex does not zero-pad, so each part adds one or two digits depending on its value; a
         ' DeviceId byte of 10 adds just "A".
-        filename = System.IO.Path.Combine(temp2, (Hex(currentLongAddress.ExpandedDeviceType) + Hex(currentLongAddress.DeviceId(0)) + Hex(currentLongAddress.DeviceId(1)) + Hex(currentLongAddress.DeviceId(2))) + " " + "Log.txt")
+        filename = System.IO.Path.Combine(log_folder, (Hex(currentLongAddress.ExpandedDeviceType) + Hex(currentLongAddress.DeviceId(0)) + Hex(currentLongAddress.DeviceId(1)) + Hex(currentLongAddress.DeviceId(2))) + " " + "Log.txt")
         If System.IO.File.Exists((filename)) = True Then
             question = "Log file already exists, do you wish to start a new log file?"
 
@@ -383,7 +383,7 @@ TryAgainCal:
         ' Set the filter to display only text files
         Welcome.SaveFileDialog.FilterIndex = 2
         Welcome.SaveFileDialog.RestoreDirectory = True
-        Welcome.SaveFileDialog.InitialDirectory = temp2
+        Welcome.SaveFileDialog.InitialDirectory = log_folder
 
         If Welcome.SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             my_filename = Welcome.SaveFileDialog.FileName
@@ -397,7 +397,7 @@ TryAgainCal:
         ' The counter is reset here and used again to number the file lines; it ends at the same
         ' count the chart loop gave.
         chart_log_No = 0
-        Dim Temp_string As String
+        Dim state_text As String
         Using LogOutputFile As System.IO.StreamWriter = _
                       New System.IO.StreamWriter(my_filename, True)
             ' Fields are separated by semicolons, and the header lines are padded with trailing
@@ -412,17 +412,17 @@ TryAgainCal:
             log_index = 149
             Do While log_state(log_index) <> 255
 
-                Temp_string = ""
+                state_text = ""
                 If log_state(log_index) = 0 Then
-                    Temp_string = "Off"
+                    state_text = "Off"
                 ElseIf log_state(log_index) = 1 Then
-                    Temp_string = "Ok"
-                Else : Temp_string = "Error"
+                    state_text = "Ok"
+                Else : state_text = "Error"
                 End If
                 ' The newest record is numbered 150 and each older one is one lower; the third
                 ' written gets 148. Records with status 255 are never reached, because the loop
                 ' stops at them.
-                LogOutputFile.WriteLine((150 - chart_log_No) & ";" & Temp_string + " ;" & log_PV(log_index) & ";" & log_TV(log_index) & ";" & Format(log_mA(log_index), "#0.000"))
+                LogOutputFile.WriteLine((150 - chart_log_No) & ";" & state_text + " ;" & log_PV(log_index) & ";" & log_TV(log_index) & ";" & Format(log_mA(log_index), "#0.000"))
                 chart_log_No += 1
                 log_index -= 1
                 If log_index < 0 Then Exit Do

@@ -473,8 +473,8 @@ Partial Public Class VALNOTRA1615
     Private Sub ResetCal_Click(sender As System.Object, e As System.EventArgs) Handles ResetCal.Click
         ' MsgBox returns a MsgBoxResult, and 7 is No. No leaves the calibration untouched, and any
         ' other answer writes the defaults.
-        Dim t As String = MsgBox("All cal data will be lost, Continue ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?")
-        If t = 7 Then
+        Dim answer As String = MsgBox("All cal data will be lost, Continue ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?")
+        If answer = 7 Then
         Else
             HART_CAL.out_cal(0) = 4 '' minimum
             HART_CAL.out_cal(1) = 20 '' maximum

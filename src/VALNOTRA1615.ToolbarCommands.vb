@@ -161,7 +161,7 @@ Partial Public Class VALNOTRA1615
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        Dim errorcode As String
+        Dim answer As String
         Dim my_byte As Byte
 
         Timer1.Enabled = False ' de_bounce timer bug fix
@@ -181,8 +181,8 @@ Partial Public Class VALNOTRA1615
             ' connection is False only on the first tick after the device appears, so the prompt
             ' shows once per plug-in.
             If connection = False Then
-                errorcode = MsgBox("New device connected, read device ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Device Connected")
-                If errorcode = vbNo Then
+                answer = MsgBox("New device connected, read device ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Device Connected")
+                If answer = vbNo Then
                     Warning.Visible = True
                 Else
 
