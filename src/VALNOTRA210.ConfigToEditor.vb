@@ -230,7 +230,7 @@ Partial Public Class VALNOTRA210
         ' CByte throws OverflowException for values outside 0 to 255.
         device_status = CByte(hart_device_block_comms.hart_int(7))
 
-        segments.Value = CDec(HART_PROFILE_CONFIG.config_input_byte(2))
+        segments.Value = HART_PROFILE_CONFIG.config_input_byte(2)
         loading = False
 
         ' Called only after loading is cleared, because Draw_X_Y_Grid_1 does nothing while loading

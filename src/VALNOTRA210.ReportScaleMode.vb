@@ -173,7 +173,7 @@ Partial Public Class VALNOTRA210
             Me.Cursor = System.Windows.Forms.Cursors.Default
         Finally
             If Not (sws Is Nothing) Then
-                DirectCast(sws, IDisposable).Dispose()
+                sws.Dispose()
             End If
         End Try
     End Sub
