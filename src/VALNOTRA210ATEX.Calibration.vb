@@ -760,10 +760,10 @@ ErrHandler:
         Dim endpoint As Integer
         Dim index As Integer
 
-        temp_bytes1(0) = CType(&H0, Byte)
-        temp_bytes1(1) = CType(&H0, Byte)
-        temp_bytes1(2) = CType(&H0, Byte)
-        temp_bytes1(3) = CType(&H0, Byte)
+        temp_bytes1(0) = &H0
+        temp_bytes1(1) = &H0
+        temp_bytes1(2) = &H0
+        temp_bytes1(3) = &H0
 
         ' PadRight pads a short tag with spaces to 8 characters. A tag longer than 8 characters is
         ' left at its full length.
@@ -854,14 +854,14 @@ ErrHandler:
         If poll_address = 0 Then
             ' Poll address 0 sets bit 2 of deviceMask, marks hart_int(12) as 0 and shows the loop
             ' output panel. Any other address does the opposite.
-            deviceMask = deviceMask Or (&H1 << CType(2, Int32))
+            deviceMask = deviceMask Or (&H1 << 2)
             hart_int(12) = 0
 
             Panel_Loop_output.Visible = True
         Else
             ' &H1 << 2 is 4, and 4 Xor &HFF is &HFB. The And therefore clears bit 2 and keeps the
             ' other low seven bits.
-            deviceMask = deviceMask And ((&H1 << CType(2, Int32)) Xor &HFF)
+            deviceMask = deviceMask And ((&H1 << 2) Xor &HFF)
 
             hart_int(12) = 1
             Panel_Loop_output.Visible = False
