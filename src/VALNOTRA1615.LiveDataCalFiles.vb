@@ -153,7 +153,7 @@ Partial Public Class VALNOTRA1615
             lbl_raw_TC_mV.Text = Format(MY_HART_PROCESS_DATA.HART_PROCESS_DATA(13), "####0.000")
             ' Element 19 above 0.1 is treated as multidrop. Otherwise the message is cleared, so
             ' it never stays from an earlier read.
-            If CDbl(MY_HART_PROCESS_DATA.HART_PROCESS_DATA(19)) > 0.1 Then
+            If MY_HART_PROCESS_DATA.HART_PROCESS_DATA(19) > 0.1 Then
                 lblLoopOff.Text = "Multidrop mode. Loop not enabled."
             Else
                 lblLoopOff.Text = ""
