@@ -410,7 +410,7 @@ Partial Public Class VALNOTRA1700
             ' Both trims at zero means no trim is applied. Any other value asks the user whether
             ' to clear it. Clearing only changes VALNOTRA1700_CONFIG in memory, and the device keeps
             ' its trim until the next write.
-            If (CDbl(VALNOTRA1700_CONFIG.output_lo_trim) = 0 And VALNOTRA1700_CONFIG.output_hi_trim = 0) Then
+            If (VALNOTRA1700_CONFIG.output_lo_trim = 0 And VALNOTRA1700_CONFIG.output_hi_trim = 0) Then
                 ' initialise
                 VALNOTRA1700_CONFIG.output_lo_trim = 0
                 VALNOTRA1700_CONFIG.output_hi_trim = 0
