@@ -849,7 +849,7 @@ ErrHandler:
 
         ' The segment count is written here, before the loop below reads it back as its upper
         ' bound. This order must be kept.
-        HART_PROFILE_CONFIG.config_input_byte(2) = CType(segments.Value, Int32)
+        HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS) = CType(segments.Value, Int32)
 
         If poll_address = 0 Then
             ' Poll address 0 sets bit 2 of deviceMask, marks hart_int(12) as 0 and shows the loop
@@ -879,7 +879,7 @@ ErrHandler:
         ' first. With segments = 3, rows 0..2 fill fp(0)..fp(5): row 0 goes to fp(0) and fp(1),
         ' and row 2 goes to fp(4) and fp(5). The grid must hold at least that many rows, and
         ' segments must stay at 24 or below to fit fp(0..47).
-        For index = 0 To (HART_PROFILE_CONFIG.config_input_byte(&H2) - 1) Step 1
+        For index = 0 To (HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS) - 1) Step 1
 
             range_high = CType(DataGridChannel.Rows(index).Cells(0).Value, Decimal)
             range_low = CType(DataGridChannel.Rows(index).Cells(1).Value, Decimal)

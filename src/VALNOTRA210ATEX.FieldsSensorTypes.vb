@@ -160,7 +160,7 @@ Partial Public Class VALNOTRA210ATEX
 
     Private Sub segments_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
         If Not loading Then
-            HART_PROFILE_CONFIG.config_input_byte(2) = Convert.ToInt32(segments.Value)
+            HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS) = Convert.ToInt32(segments.Value)
             Draw_X_Y_Grid_1()
             Warning.Visible = True
         End If

@@ -127,14 +127,14 @@ Partial Public Class VALNOTRA210ATEX
             fs.WriteLine(";Profiler Output Range;(" & Format(HART_PROFILE_CONFIG.config_input_float(2), "#0.0") & " To " & Format(HART_PROFILE_CONFIG.config_input_float(3), "#0.0") & ")")
             fs.WriteLine(";Profiler Output Units;" & _
                          Convert_to_PV_units(logged_PV_units))
-            fs.WriteLine(";Profiler No Segments;" & HART_PROFILE_CONFIG.config_input_byte(2))
+            fs.WriteLine(";Profiler No Segments;" & HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS))
 
             fs.WriteLine("Profiler;;")
             fs.WriteLine("Point ;X " & profile_input_Units & " ;Y " & Convert_to_PV_units(logged_PV_units))
             start_index = 0
             ' Each point takes two consecutive fp entries, X first and then Y. Point 3 reads fp(4)
             ' and fp(5).
-            For point = 0 To HART_PROFILE_CONFIG.config_input_byte(2) - 1
+            For point = 0 To HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS) - 1
                 fs.WriteLine(point + 1 & ";" & Format(HART_PROFILE_CONFIG.fp(start_index), "#0.000") & ";" & Format(HART_PROFILE_CONFIG.fp(start_index + 1), "#0.000"))
                 start_index = start_index + 2
             Next
