@@ -1,4 +1,0 @@
-Partial Class VALNOTRA161DP
-    Inherits System.Windows.Forms.Form
-
-End Class
