@@ -630,12 +630,12 @@ Partial Public Class DM645LP
 
             ' loading is True here, so cboDecimalPlaces_SelectedIndexChanged does not call
             ' initialise_display_range and wipe the stored low/high.
-            cboDecimalPlaces.SelectedIndex = CType(DeviceData.config_byte_3, Byte)
+            cboDecimalPlaces.SelectedIndex = DeviceData.config_byte_3
             ' From here on loading is False again, so the later assignments run with their change
             ' handlers live.
             set_display_range()
 
-            CBOSelectUnits.SelectedIndex = CType(DeviceData.config_byte_4, Byte)
+            CBOSelectUnits.SelectedIndex = DeviceData.config_byte_4
             set_units()
 
             CBOStringUnits.SelectedIndex = DeviceData.config_byte_5
@@ -643,8 +643,8 @@ Partial Public Class DM645LP
 
             ' Both values must lie within the spinners' current Minimum/Maximum, or NumericUpDown
             ' throws.
-            ProfileOutLo.Value = CType(DeviceData.config_float_0, Decimal)
-            ProfileOutHi.Value = CType(DeviceData.config_float_1, Decimal)
+            ProfileOutLo.Value = DeviceData.config_float_0
+            ProfileOutHi.Value = DeviceData.config_float_1
 
             TextBoxCustomUnits.Text = DeviceData.config_string_2
             CboFilter.SelectedIndex = DeviceData.config_byte_9
