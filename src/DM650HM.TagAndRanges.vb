@@ -589,7 +589,7 @@ ErrHandler:
 
     End Sub
     Private Sub TextBoxmessage1_KeyPress_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage6.KeyPress, TextBoxmessage5.KeyPress, TextBoxmessage4.KeyPress, TextBoxmessage3.KeyPress, TextBoxmessage2.KeyPress, TextBoxmessage0.KeyPress, TextBoxmessage1.KeyPress
-        If (CInt(Asc(e.KeyChar)) = 8) Then ' allow backspace key
+        If (Asc(e.KeyChar) = 8) Then ' allow backspace key
             'do nothing
         Else
             ' The key is lowercased before the lookup, so an upper-case letter passes when its
