@@ -602,21 +602,21 @@ Partial Public Class DM650LP
         Dim num As Integer
         Clean_string = s
         For num = 0 To 31
-            Clean_string = Clean_string.Replace(CStr(Chr(num)), CStr(" "))
+            Clean_string = Clean_string.Replace(CStr(Chr(num)), " ")
         Next num
         For num = 33 To 47
-            Clean_string = Clean_string.Replace(CStr(Chr(num)), CStr(" "))
+            Clean_string = Clean_string.Replace(CStr(Chr(num)), " ")
         Next num
         For num = 14 To 31
-            Clean_string = Clean_string.Replace(CStr(Chr(num)), CStr(" "))
+            Clean_string = Clean_string.Replace(CStr(Chr(num)), " ")
         Next num
         For num = 91 To 96
-            Clean_string = Clean_string.Replace(CStr(Chr(num)), CStr(" "))
+            Clean_string = Clean_string.Replace(CStr(Chr(num)), " ")
         Next num
         ' For codes 128 to 255, Chr maps through the current ANSI code page, so which characters
         ' are replaced depends on that page.
         For num = 123 To 255
-            Clean_string = Clean_string.Replace(CStr(Chr(num)), CStr(" "))
+            Clean_string = Clean_string.Replace(CStr(Chr(num)), " ")
         Next num
 
     End Function
