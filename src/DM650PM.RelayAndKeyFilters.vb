@@ -417,7 +417,7 @@ Partial Public Class DM650PM
                     If ftStatus = FT_ERRORS.FT_OK Then
                         ' A reply whose second byte is not 4 is treated as an I/O error and
                         ' nothing is copied. Log data starts at byte 3 of the reply.
-                        If input_buffer(1) <> 4 Then
+                        If input_buffer(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                             ftStatus = FT_ERRORS.FT_IO_ERROR
                         Else
                             For i = 0 To 239
