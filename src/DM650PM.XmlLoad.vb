@@ -10,7 +10,7 @@ Partial Public Class DM650PM
     ''' file. In both cases filename_quick is also the TYPE value that a row must hold to be loaded.
     ''' </summary>
     Public Sub get_DM650PM_xml(ByVal quick As Boolean, ByVal filename_quick As String)
-        Dim speed As New SpecialFolder
+        Dim special_folder As New SpecialFolder
         Dim Data_Set_temp1 As New DataSet
         Dim xml_location As String
 
@@ -21,10 +21,10 @@ Partial Public Class DM650PM
 
         ' The quick memory slot is a file named filename_quick + ".xml" in the quick folder under
         ' common application data for Customise.Supplier_Name.
-        xml_location = speed.GetSpecialFolderLocation(SpecialFolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" + filename_quick + ".xml"
+        xml_location = special_folder.GetSpecialFolderLocation(SpecialFolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" + filename_quick + ".xml"
 
         If quick = True Then
-            xml_location = speed.GetSpecialFolderLocation(SpecialFolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" + filename_quick + ".xml"
+            xml_location = special_folder.GetSpecialFolderLocation(SpecialFolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" + filename_quick + ".xml"
             ' A missing slot file means nothing was saved there. It is reported as empty memory
             ' and no settings change.
             If Not System.IO.File.Exists(xml_location) Then
