@@ -7,7 +7,7 @@ Partial Public Class DM650HM
     ''' chosen CSV file. Every early exit restores the cursor.
     ''' </summary>
     Private Sub write_text()
-        Dim text_Queue_Status As String
+        Dim text_relay_state As String
 
         Dim D_TA As Decimal
         Dim D_DP As Decimal
@@ -16,12 +16,12 @@ Partial Public Class DM650HM
         Dim text_Ta_inst As String
         Dim text_DP_inst As String
 
-        Dim saveFileDialog1 As New specialfolder
+        Dim special_folder As New specialfolder
         Dim question As String
         question = "Save log Data to file?"
 
         If MsgBox(question, MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            Dim startPath As String = saveFileDialog1.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
+            Dim startPath As String = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.DESKTOP)
             Cursor = Cursors.WaitCursor
             ' The folder is created when missing, so the save dialog always opens in an existing
             ' directory.
@@ -141,9 +141,9 @@ Partial Public Class DM650HM
 
                 ' Only bit 0 of the alarm flag is read as the relay state. Other bits are ignored.
                 If (log_alarm_flag(loop_cnt)) And 1 Then
-                    text_Queue_Status = "On"
+                    text_relay_state = "On"
                 Else
-                    text_Queue_Status = "Off"
+                    text_relay_state = "Off"
                 End If
                 If log_hours(loop_cnt) <= 9 Then
                     Hours = "0" + Convert.ToString(log_hours(loop_cnt))
@@ -201,7 +201,7 @@ Partial Public Class DM650HM
                 End If
 
                 ' Log numbers start at 1, while the array index starts at 0.
-                DM650HM_data.WriteLine((chart_log_No + 1).ToString + ";" + Date_temp + ";" + Time_temp + ";" + text_RH_inst + ";" + text_Ta_inst + ";" + text_DP_inst + ";" + text_Queue_Status)
+                DM650HM_data.WriteLine((chart_log_No + 1).ToString + ";" + Date_temp + ";" + Time_temp + ";" + text_RH_inst + ";" + text_Ta_inst + ";" + text_DP_inst + ";" + text_relay_state)
                 chart_log_No = chart_log_No + 1
 
             Next
