@@ -15,7 +15,6 @@ Partial Public Class VALNOTRA710
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles READPROCESS.Click
 
-        Dim xxx As Integer
         Dim ft As FT_ERRORS
 
         Timer1.Enabled = False
@@ -169,8 +168,6 @@ error_handler_read:
 
     Function editorToconfig() As Boolean
 
-        Dim temporary_add As Integer
-
         editorToconfig = False
 
         VALNOTRA16x0_CONFIG.tc_code = cboTypeEdit.SelectedIndex
@@ -210,7 +207,6 @@ error_handler_read:
     ''' </summary>
     Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
 
-        Dim xxx As Integer
         Dim ft As FT_ERRORS
 
         Timer1.Enabled = False
@@ -290,7 +286,6 @@ timer_scan_error:
     ''' </summary>
     Private Sub start_scan()
 
-        Dim xxx As Integer
         Dim ft As FT_ERRORS
 
         Timer1.Enabled = False
