@@ -36,17 +36,17 @@ Partial Public Class VALNOTRA710
 
         PanelCal.Visible = False
         Me.Text = Customise.VALNOTRA710_MODEL & " " & Customise.VALNOTRA710_TITLE
-        Dim w As ToolTip = New ToolTip
-        w.SetToolTip(Me.cboTypeEdit, " Select Input signal/sensor type ")
-        w.SetToolTip(Me.cboUnitsEdit, " Select units ")
-        w.SetToolTip(Me.txtSignalRangeLow, " Low scale temperature/signal ")
-        w.SetToolTip(Me.txtSignalRangeHigh, " High scale temperature/signal ")
-        w.SetToolTip(LowRange, "Select or enter low range temperature/process value for 4mA output")
-        w.SetToolTip(HighRange, "Select or enter high range temperature/process value for 20mA output")
-        w.SetToolTip(ErrorSignal, "Select either upscale or downscale error signal on sensor failure")
-        w.SetToolTip(cboUserTrim, "Set front panel user trim buttons on or off")
-        w.SetToolTip(ButtonScreen, "Start recording - Begin recording data.")
-        w.SetToolTip(ButtonHalt, "Stop recording - Stop recording data.")
+        Dim toolTips As ToolTip = New ToolTip
+        toolTips.SetToolTip(Me.cboTypeEdit, " Select Input signal/sensor type ")
+        toolTips.SetToolTip(Me.cboUnitsEdit, " Select units ")
+        toolTips.SetToolTip(Me.txtSignalRangeLow, " Low scale temperature/signal ")
+        toolTips.SetToolTip(Me.txtSignalRangeHigh, " High scale temperature/signal ")
+        toolTips.SetToolTip(LowRange, "Select or enter low range temperature/process value for 4mA output")
+        toolTips.SetToolTip(HighRange, "Select or enter high range temperature/process value for 20mA output")
+        toolTips.SetToolTip(ErrorSignal, "Select either upscale or downscale error signal on sensor failure")
+        toolTips.SetToolTip(cboUserTrim, "Set front panel user trim buttons on or off")
+        toolTips.SetToolTip(ButtonScreen, "Start recording - Begin recording data.")
+        toolTips.SetToolTip(ButtonHalt, "Stop recording - Stop recording data.")
         ' stuff.loading stays True while the combo boxes are set to their first entries, and is
         ' cleared before the defaults are loaded.
         stuff.loading = True
@@ -65,7 +65,7 @@ Partial Public Class VALNOTRA710
         ToolStripButtonScan.Visible = False
         ToolStripButtonScan.Enabled = False
         Panel3.Visible = False
-        w.SetToolTip(ScanRate, "Select or enter desired record update period in minutes")
+        toolTips.SetToolTip(ScanRate, "Select or enter desired record update period in minutes")
         ' Per its tooltip, ScanRate is the record period in minutes, so the default is one minute.
         ScanRate.Value = 1
         PanelMonitor.Visible = False
@@ -223,10 +223,10 @@ Partial Public Class VALNOTRA710
         ' paths.
         Timer1.Enabled = False
 
-        Dim x As stuff.FT_ERRORS
-        x = USB_FTDI.Command_READ_VALNOTRA16X0_CONFIG(dserial, stuff.VALNOTRA16x0_CONFIG)
+        Dim readStatus As stuff.FT_ERRORS
+        readStatus = USB_FTDI.Command_READ_VALNOTRA16X0_CONFIG(dserial, stuff.VALNOTRA16x0_CONFIG)
 
-        If x <> stuff.FT_ERRORS.FT_OK Then
+        If readStatus <> stuff.FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
