@@ -159,7 +159,7 @@ Partial Public Class VALNOTRA1400VI
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim tempser As String
+        Dim answer As String
         ' The tick shows a modal MsgBox and may run a full device read. Stopping Timer1 first
         ' keeps a pumped message loop from raising another tick and stacking prompts.
         Timer1.Enabled = False                                      'stop timer
@@ -183,8 +183,8 @@ Partial Public Class VALNOTRA1400VI
             ' and plugged back in is therefore offered for reading again, but only once per
             ' connection.
             If (connection = False) Then
-                tempser = MsgBox("New device connected, read device ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?")
-                If (tempser = vbNo) Then
+                answer = MsgBox("New device connected, read device ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "?")
+                If (answer = vbNo) Then
                     Warning.Visible = True
                     Warning.Text = "SYNC DEVICE"
                 Else

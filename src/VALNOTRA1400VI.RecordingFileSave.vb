@@ -155,7 +155,7 @@ Scan_Error:
         ' path. filename_quick is written as MODEL/TYPE in both cases.
         On Error GoTo error_save
 
-        Dim tom As Byte
+        Dim index As Byte
         Dim config_filename As String
         Dim dataval As Decimal
 
@@ -429,10 +429,10 @@ Scan_Error:
         'save 44 floating point cofficients
         writer.WriteStartElement("LIN")
 
-        ' Coefficients are written in descending order, C44 down to C1. For example, tom = 0
-        ' writes C44 from fp(43), and tom = 43 writes C1 from fp(0).
-        For tom = 0 To 43
-            LIN_number = 44 - tom
+        ' Coefficients are written in descending order, C44 down to C1. For example, index = 0
+        ' writes C44 from fp(43), and index = 43 writes C1 from fp(0).
+        For index = 0 To 43
+            LIN_number = 44 - index
             dataval = ECODIN_PROFILE_CONFIG.fp(LIN_number - 1)
             writer.WriteStartElement("C" & CStr(LIN_number))
             writer.WriteValue(dataval)
