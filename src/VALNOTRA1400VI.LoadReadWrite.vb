@@ -398,7 +398,6 @@ L0:
     ''' Always returns False.
     ''' </summary>
     Function editorToconfig() As Boolean
-        Dim dummy_flag As Boolean = False
         Dim ix_marker As Decimal
         Dim iy_marker As Decimal
         ecodin_int(0) = Cb0SignalSelect.SelectedIndex
@@ -465,7 +464,7 @@ L0:
         ECODIN_PROFILE_CONFIG.config_input_float(3) = max_process
         ' The display signal config byte is reset to 0 on every write.
         ECODIN_PROFILE_CONFIG.config_input_byte(0) = 0    ' signal smart display signal config
-        Return dummy_flag
+        Return False
     End Function
 
 
