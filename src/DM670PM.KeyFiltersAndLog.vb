@@ -271,29 +271,29 @@ Partial Public Class DM670PM
     ''' returns a failed status as well.
     ''' </summary>
     Private Function Command_READ_DM670PM_LOG_DATA(ByVal dSerial As String, ByVal device_address As Byte, ByVal memory_address As Integer, ByVal No_logs As Integer) As FT_ERRORS
-        Dim looper1 As Integer
+        Dim block As Integer
         Dim pDataOut(3) As Byte, I_loop As Integer
         Dim sData(3) As Long
-        Dim time480byte_block As Integer
+        Dim last_block As Integer
         Dim log_pointer As Integer
         On Error GoTo ErrorHandler
 
         ' Each log record takes 15 bytes and each read returns 240 bytes. The Double result is
         ' rounded on assignment. For example, 100 logs gives 1500 / 240 + 1 = 7.25, stored as 7.
-        time480byte_block = (No_logs * 15) / 240 + 1
+        last_block = (No_logs * 15) / 240 + 1
         ' The loop bound is inclusive, so 100 logs reads blocks 0 to 7. That is 8 x 240 = 1920
         ' bytes, which covers the 1500 needed, and the buffer must hold that many.
-        For looper1 = 0 To time480byte_block
+        For block = 0 To last_block
             ftStatus = Smart_Display_comms.Open_Port_For_smart_display_Communications(dSerial)
             ' The buffer offset moves 240 bytes per block, while the device address below moves by
             ' one per block.
-            log_pointer = looper1 * 240
+            log_pointer = block * 240
             ' read in a loop making up the log
             ReDim pDataOut(3)
             If ftStatus = FT_ERRORS.FT_OK Then
                 ' The memory address is the first block number plus the loop count, so the
                 ' caller's memory_address names a block, not a byte.
-                ftStatus = USB_FTDI.Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 240, memory_address + looper1, pDataOut, True)
+                ftStatus = USB_FTDI.Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 240, memory_address + block, pDataOut, True)
                 If ftStatus = FT_ERRORS.FT_OK Then
                     ftStatus = Send_smart_display_block_Message(pDataOut, False, device_address)
                     If ftStatus = FT_ERRORS.FT_OK Then

@@ -479,7 +479,7 @@ ERR:
         Dim ss As String
         Dim dd As String
         Dim hh As String
-        Dim ff As String
+        Dim mins As String
 
         Me.ActiveControl = Nothing
         Timer1.Enabled = False
@@ -497,9 +497,9 @@ ERR:
             hh = "0" & CStr((smart_display_tag_manifest.log_time_now.hours))
         End If
         If smart_display_tag_manifest.log_time_now.minutes > 9 Then
-            ff = (smart_display_tag_manifest.log_time_now.minutes)
+            mins = (smart_display_tag_manifest.log_time_now.minutes)
         Else
-            ff = "0" & CStr((smart_display_tag_manifest.log_time_now.minutes))
+            mins = "0" & CStr((smart_display_tag_manifest.log_time_now.minutes))
         End If
         If smart_display_tag_manifest.log_time_now.seconds > 9 Then
             ss = (smart_display_tag_manifest.log_time_now.seconds)
@@ -521,7 +521,7 @@ ERR:
 
         yy = CStr(smart_display_tag_manifest.log_time_now.year)
 
-        ecodin_time = hh & ":" & ff & ":" & ss
+        ecodin_time = hh & ":" & mins & ":" & ss
         ecodin_date = dd & "/" & mm & "/" & yy
 
         ReadTime.Text = ecodin_time

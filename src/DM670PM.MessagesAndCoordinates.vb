@@ -173,7 +173,7 @@ Partial Public Class DM670PM
 
     Private Sub ResetLatchedRelays_Click(sender As Object, e As EventArgs) Handles ResetLatchedRelays.Click
         Dim stat As FT_ERRORS
-        Dim var As Integer
+        Dim device_address As Integer
         ' With Resume Next, control returns after the failing statement once the handler has run,
         ' so the remaining steps still execute after the message.
         On Error GoTo 1
@@ -182,7 +182,7 @@ Partial Public Class DM670PM
         ' exit path.
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        stat = Smart_Display_comms.Command_CLR_DM600_LATCHED_RELAYS(dserial, var)
+        stat = Smart_Display_comms.Command_CLR_DM600_LATCHED_RELAYS(dserial, device_address)
         If stat <> FT_ERRORS.FT_OK Then
             MsgBox("Reset Latched Relays did not work")
         End If
@@ -196,7 +196,7 @@ Partial Public Class DM670PM
     End Sub
 
     Private Sub ToolStripButtonDownloadConfig_Click(sender As Object, e As EventArgs) Handles ToolStripButtonDownloadConfig.Click
-        Dim var As Integer
+        Dim device_address As Integer
         Dim stat As FT_ERRORS
         Dim temp_min, temp_max As Decimal
         Dim choice As String
@@ -209,7 +209,7 @@ Partial Public Class DM670PM
         Me.Cursor = Cursors.WaitCursor
         TabControl1.Focus()
         Timer1.Enabled = False
-        stat = Smart_Display_comms.Command_READ_SMART_DISPLAY_FLOATS(dserial, var)
+        stat = Smart_Display_comms.Command_READ_SMART_DISPLAY_FLOATS(dserial, device_address)
         If stat <> FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
@@ -265,12 +265,12 @@ Partial Public Class DM670PM
     End Sub
 
     Private Sub ButtonSetPreset_Click(sender As Object, e As EventArgs) Handles ButtonSetPreset.Click
-        Dim var As Integer
+        Dim device_address As Integer
         If loading = True Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         ' The preset goes to the device first, and floats(15) then keeps the editor's copy in step
         ' with it.
-        If Command_WRITE_DM6x0PM_FLOAT(dserial, var, 53544, PresetValue.Value) <> FT_ERRORS.FT_OK Then
+        If Command_WRITE_DM6x0PM_FLOAT(dserial, device_address, 53544, PresetValue.Value) <> FT_ERRORS.FT_OK Then
             MsgBox("Set Preset did not work")
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -317,11 +317,11 @@ Partial Public Class DM670PM
 
     Private Sub ButtonGetCoordianates_Click(sender As Object, e As EventArgs) Handles ButtonGetCoordianates.Click
         Dim stat As FT_ERRORS
-        Dim var As Integer
+        Dim device_address As Integer
 
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo 1
-        stat = Command_READ_DM600_LOG_MANIFEST(dserial, var)
+        stat = Command_READ_DM600_LOG_MANIFEST(dserial, device_address)
         If stat <> FT_ERRORS.FT_OK Then
             MsgBox("Error reading calibration")
             Me.Cursor = Cursors.Default
@@ -340,7 +340,7 @@ Partial Public Class DM670PM
     Private Sub ButtonWriteCoordianates_Click(sender As Object, e As EventArgs) Handles ButtonWriteCoordianates.Click
 
         Dim stat As FT_ERRORS
-        Dim var As Integer
+        Dim device_address As Integer
         On Error GoTo 1
         Timer1.Enabled = False
 
@@ -367,7 +367,7 @@ Partial Public Class DM670PM
 
         ' This read fills the other manifest fields from the device, so the write below carries
         ' them along with the new coordinates.
-        stat = Command_READ_DM600_LOG_MANIFEST(dserial, var)
+        stat = Command_READ_DM600_LOG_MANIFEST(dserial, device_address)
         If stat <> FT_ERRORS.FT_OK Then
             MsgBox("Error Setting Location")
             Timer1.Enabled = True
@@ -377,7 +377,7 @@ Partial Public Class DM670PM
         smart_display_tag_manifest.latitude = TextBoxLatitude.Text
         smart_display_tag_manifest.longitude = TextBoxLongitude.Text
 
-        stat = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, var)
+        stat = Command_WRITE_SMART_DISPLAY_MANIFEST(dserial, device_address)
         If stat <> FT_ERRORS.FT_OK Then MsgBox("Error Setting Location")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default

@@ -330,9 +330,9 @@ Partial Public Class DM670PM
         Next
 
         'set start point always 5%
-        Dim ii2 As Byte
-        ' ii2 advances by 2 per grid row and gives the x slot offset; the y slot is one above it.
-        ii2 = 0
+        Dim slot As Byte
+        ' slot advances by 2 per grid row and gives the x slot offset; the y slot is one above it.
+        slot = 0
         DM6x0PM_CORRECTION.calibration_correction(0) = TX_min_BAR_five_percent
         DM6x0PM_CORRECTION.calibration_correction(1) = TX_min_BAR_five_percent
 
@@ -342,14 +342,14 @@ Partial Public Class DM670PM
             y0 = Grid.Rows(ii).Cells(1).Value
 
 
-            DM6x0PM_CORRECTION.calibration_correction(ii2 + 2) = x0
-            DM6x0PM_CORRECTION.calibration_correction(ii2 + 3) = y0
-            ii2 = ii2 + 2
+            DM6x0PM_CORRECTION.calibration_correction(slot + 2) = x0
+            DM6x0PM_CORRECTION.calibration_correction(slot + 3) = y0
+            slot = slot + 2
         Next
 
         'set last to 95%
-        DM6x0PM_CORRECTION.calibration_correction(ii2 + 2) = TX_max_BAR_five_percent
-        DM6x0PM_CORRECTION.calibration_correction(ii2 + 3) = TX_max_BAR_five_percent
+        DM6x0PM_CORRECTION.calibration_correction(slot + 2) = TX_max_BAR_five_percent
+        DM6x0PM_CORRECTION.calibration_correction(slot + 3) = TX_max_BAR_five_percent
 
     End Sub
 

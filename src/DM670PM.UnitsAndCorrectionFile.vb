@@ -323,13 +323,13 @@ Partial Public Class DM670PM
 
 
         Dim specialized_dir As New specialfolder
-        Dim last_thursday As Date
-        last_thursday = Date.Now
+        Dim time_saved As Date
+        time_saved = Date.Now
 
         Dim xmlDoc As XmlDocument 'Declare an XML document
         xmlDoc = New XmlDocument
 
-        Dim soft_name As String = DM670PM_MODEL
+        Dim correction_file As String = DM670PM_MODEL
         Welcome.SaveFileDialog.Title = "Save File"
         Welcome.SaveFileDialog.InitialDirectory = specialized_dir.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\Config"
         Welcome.SaveFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
@@ -340,7 +340,7 @@ Partial Public Class DM670PM
 
         If (Welcome.SaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
-            soft_name = Welcome.SaveFileDialog.FileName
+            correction_file = Welcome.SaveFileDialog.FileName
             ' config_apppath is updated only when the user confirms the dialog. On cancel, nothing
             ' is written.
             config_apppath = Welcome.SaveFileDialog.FileName
@@ -353,7 +353,7 @@ Partial Public Class DM670PM
         ' get_DM670PM_Correction reads this file back by table position: DATE, FILE, MODEL,
         ' CORRECTION_FLOATS, CORRECTION_INTS. Keep the elements in this order. Close ends any
         ' elements that are still open.
-        Dim textWritter1 As XmlTextWriter = New XmlTextWriter(soft_name, System.Text.Encoding.UTF8)
+        Dim textWritter1 As XmlTextWriter = New XmlTextWriter(correction_file, System.Text.Encoding.UTF8)
         textWritter1.WriteStartDocument(True)
         textWritter1.Formatting = Formatting.Indented
         textWritter1.Indentation = 2
@@ -365,7 +365,7 @@ Partial Public Class DM670PM
         textWritter1.WriteStartElement("FILE_CREATED")
         ' CStr uses the current culture, so the date text depends on the machine that saved the
         ' file.
-        textWritter1.WriteString(CStr(last_thursday))
+        textWritter1.WriteString(CStr(time_saved))
         textWritter1.WriteEndElement()
         textWritter1.WriteEndElement()
 
@@ -374,7 +374,7 @@ Partial Public Class DM670PM
         textWritter1.WriteStartElement("FILE")
         textWritter1.WriteStartElement("NAME")
         ' This records the full path chosen in the dialog.
-        textWritter1.WriteString(soft_name)
+        textWritter1.WriteString(correction_file)
         textWritter1.WriteEndElement()
         textWritter1.WriteEndElement()
 
