@@ -107,12 +107,12 @@ Partial Public Class DM670TM
         clear_process_data()
         ' A True result means the editor could not be loaded into the structure. In that case the
         ' device write is skipped and control goes to errorhandler.
-        Dim bo As Boolean = write_editor_into_DM600_config()
+        Dim failed As Boolean = write_editor_into_DM600_config()
 
-        If bo = True Then GoTo errorhandler 'load structure from editor.
+        If failed = True Then GoTo errorhandler 'load structure from editor.
 
-        bo = config_to_device()
-        If bo = True Then GoTo errorhandler
+        failed = config_to_device()
+        If failed = True Then GoTo errorhandler
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = False
@@ -176,7 +176,7 @@ errorhandler:
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
-    ''' Returns False on success and True on failure, which is what the callers test for with "If bo
+    ''' Returns False on success and True on failure, which is what the callers test for with "If failed
     ''' = True". On failure the port is closed after the message.
     ''' </summary>
     Private Function config_to_device() As Boolean
@@ -401,10 +401,10 @@ error_:
         On Error GoTo errorhandler
 
         clear_process_data()
-        Dim bo As Boolean = write_DM600_config_to_editor()
-        If bo = True Then GoTo errorhandler
-        bo = config_to_device()
-        If bo = True Then GoTo errorhandler
+        Dim failed As Boolean = write_DM600_config_to_editor()
+        If failed = True Then GoTo errorhandler
+        failed = config_to_device()
+        If failed = True Then GoTo errorhandler
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
