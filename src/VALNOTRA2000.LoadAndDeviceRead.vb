@@ -72,7 +72,7 @@ Partial Public Class VALNOTRA2000
         ' A return of 0 is taken as the adapter being present. Any other value is treated as no
         ' device.
         detect_present = IsDeviceConnected("MODCON")
-        If detect_present = 0 Then
+        If detect_present = FT_ERRORS.FT_OK Then
             ' Later commands use dserial to find the adapter, and "NO_DEVICE" marks that none was
             ' found.
             dserial = "MODCON"
