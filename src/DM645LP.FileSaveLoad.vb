@@ -61,7 +61,7 @@ Partial Public Class DM645LP
         If quick = False Then
             Welcome.SaveFileDialog.Title = "Save File"
             Welcome.SaveFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
-            Welcome.SaveFileDialog.FileName = stuff.config_apppath
+            Welcome.SaveFileDialog.FileName = Globals.config_apppath
             Welcome.SaveFileDialog.FilterIndex = 2
             Welcome.SaveFileDialog.RestoreDirectory = True
             If Welcome.SaveFileDialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
@@ -69,7 +69,7 @@ Partial Public Class DM645LP
                 Exit Sub
             End If
             file_name = Welcome.SaveFileDialog.FileName
-            stuff.config_apppath = file_name
+            Globals.config_apppath = file_name
         End If
         Try
             Dim doc As New XDocument(New XElement("DataSet",
@@ -100,13 +100,13 @@ Partial Public Class DM645LP
         Else
             With Welcome.LoadFileDialog
                 .Title = "Open Existing File"
-                .FileName = stuff.config_apppath
+                .FileName = Globals.config_apppath
                 .Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
                 .FilterIndex = 2
                 .RestoreDirectory = True
                 If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
                 path_to_xml = .FileName
-                stuff.config_apppath = .FileName
+                Globals.config_apppath = .FileName
             End With
         End If
         Try

@@ -3,7 +3,7 @@ Imports System.Security.Cryptography
 Imports System.Threading
 Imports System.Windows.Forms.DataVisualization.Charting
 Imports DotNetUpdater
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 Imports System.ComponentModel.Design
 Imports System.Drawing.Design
@@ -19,44 +19,44 @@ Partial Public Class DM650HM
     ''' With nothing selected, SelectedIndex is -1 and that is what gets stored.
     ''' </summary>
     Private Sub ComboBoxMsgB0_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB0.SelectedIndexChanged
-        ' Every handler here is skipped while stuff.loading is True, so filling the controls from
+        ' Every handler here is skipped while Globals.loading is True, so filling the controls from
         ' DM600_config does not write the same values straight back into it.
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_messageB_on(0) = ComboBoxMsgB0.SelectedIndex
         End If
     End Sub
     Private Sub ComboBoxMsgB1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB1.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_messageB_on(1) = ComboBoxMsgB1.SelectedIndex
         End If
     End Sub
     Private Sub ComboBoxMsgB2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB2.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_messageB_on(2) = ComboBoxMsgB2.SelectedIndex
         End If
     End Sub
     Private Sub ComboBoxMsgB3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB3.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_messageB_on(3) = ComboBoxMsgB3.SelectedIndex
         End If
     End Sub
     Private Sub ComboBoxMsgB4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB4.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_messageB_on(4) = ComboBoxMsgB4.SelectedIndex
         End If
     End Sub
     Private Sub ComboBoxMsgB5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB5.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_messageB_on(5) = ComboBoxMsgB5.SelectedIndex
         End If
     End Sub
     Private Sub ComboBoxMsgB6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB6.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_messageB_on(6) = ComboBoxMsgB6.SelectedIndex
         End If
     End Sub
     Private Sub ComboBoxMsgB7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxMsgB7.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_messageB_on(7) = ComboBoxMsgB7.SelectedIndex
         End If
     End Sub
@@ -64,48 +64,48 @@ Partial Public Class DM650HM
     ''' Stores the CheckState enum, not a Boolean: 0 unchecked, 1 checked, 2 indeterminate.
     ''' </summary>
     Private Sub CheckBoxAlert0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAlert0.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_alert(0) = CheckBoxAlert0.CheckState
         End If
     End Sub
     Private Sub CheckBoxAlert1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAlert1.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_alert(1) = CheckBoxAlert1.CheckState
         End If
     End Sub
     Private Sub CheckBoxAlert2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAlert2.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_alert(2) = CheckBoxAlert2.CheckState
         End If
     End Sub
     Private Sub CheckBoxAlert3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAlert3.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_alert(3) = CheckBoxAlert3.CheckState
         End If
     End Sub
     Private Sub CheckBoxAlert4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAlert4.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_alert(4) = CheckBoxAlert4.CheckState
         End If
     End Sub
     Private Sub CheckBoxAlert5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAlert5.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_alert(5) = CheckBoxAlert5.CheckState
         End If
     End Sub
     Private Sub CheckBoxAlert6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAlert6.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_alert(6) = CheckBoxAlert6.CheckState
         End If
     End Sub
     Private Sub CheckBoxAlert7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAlert7.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_alert(7) = CheckBoxAlert7.CheckState
         End If
     End Sub
     Private Sub TextBoxmessage0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage0.TextChanged
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             ' Pads to at least 33 characters and never truncates: "HELLO" (5 chars) gets 28
             ' trailing spaces, empty text becomes 33 spaces, and text over 33 characters is stored
             ' at full length.
@@ -113,50 +113,50 @@ Partial Public Class DM650HM
         End If
     End Sub
     Private Sub TextBoxmessage1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage1.TextChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_message(1) = TextBoxmessage1.Text.PadRight(33)
         End If
     End Sub
     Private Sub TextBoxmessage2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage2.TextChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_message(2) = TextBoxmessage2.Text.PadRight(33)
         End If
     End Sub
     Private Sub TextBoxmessage3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage3.TextChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_message(3) = TextBoxmessage3.Text.PadRight(33)
         End If
     End Sub
     Private Sub TextBoxmessage4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage4.TextChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_message(4) = TextBoxmessage4.Text.PadRight(33)
         End If
     End Sub
     Private Sub TextBoxmessage5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage5.TextChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_message(5) = TextBoxmessage5.Text.PadRight(33)
         End If
     End Sub
     Private Sub TextBoxmessage6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxmessage6.TextChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.display_message(6) = TextBoxmessage6.Text.PadRight(33)
         End If
     End Sub
     Private Sub ComboBoxrelaymessage_on_A_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxrelaymessage_on_A.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             ' relay_message_on_A holds both relay A choices: slot 0 is the "on" message.
             DM600_config.relay_message_on_A(0) = ComboBoxrelaymessage_on_A.SelectedIndex
         End If
     End Sub
     Private Sub ComboBoxrelaymessage_off_A_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxrelaymessage_off_A.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             ' Slot 1 of the same array holds the "off" message, even though the array is named for
             ' "on".
             DM600_config.relay_message_on_A(1) = ComboBoxrelaymessage_off_A.SelectedIndex
         End If
     End Sub
     Private Sub AlertMessageCheckBox_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlertMessageCheckBox.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             ' DM600_config.int(8) is 1 when checked and 0 otherwise, so an indeterminate state
             ' counts as 0.
             If AlertMessageCheckBox.Checked = True Then
@@ -167,7 +167,7 @@ Partial Public Class DM650HM
         End If
     End Sub
     Private Sub RelayA_title_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RelayA_title.TextChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             DM600_config.relay_A_title = RelayA_title.Text
         End If
     End Sub
@@ -181,7 +181,7 @@ Partial Public Class DM650HM
         ' Any error jumps to Lend, which shows a message and restores the cursor.
         On Error GoTo lend
 
-        Dim res As stuff.FT_ERRORS
+        Dim res As Globals.FT_ERRORS
         ' The textboxes are only filled when the read returns FT_OK. On any other result they keep
         ' their previous text.
         res = Command_READ_DM600_LOG_MANIFEST(dserial, 1)
@@ -229,7 +229,7 @@ Lend:
             Exit Sub
         End If
 
-        Dim res As stuff.FT_ERRORS
+        Dim res As Globals.FT_ERRORS
         ' The manifest is read back first, and only latitude and longitude are changed before the
         ' whole manifest is written. Its other fields therefore go back as the device last
         ' reported them. Nothing is written unless the read returns FT_OK.
@@ -283,8 +283,8 @@ slend:
 
 
     Private Sub ButtonDisplayTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDisplayTest.Click
-        ' Ignored while stuff.loading is True, matching the config handlers.
-        If stuff.loading = True Then
+        ' Ignored while Globals.loading is True, matching the config handlers.
+        If Globals.loading = True Then
             Exit Sub
         End If
         ' Writes 1 at 6588 (the display-test flag, as on the other DM650 screens) on the device dserial;

@@ -1,4 +1,4 @@
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 Partial Public Class DM650HM
     Inherits System.Windows.Forms.Form

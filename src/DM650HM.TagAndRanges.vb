@@ -1,4 +1,4 @@
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports SysaRex.Smart_Display_comms
 Imports SysaRex.Smart_Display_graphics
 Imports SysaRex.Global_Variables

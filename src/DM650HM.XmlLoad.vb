@@ -41,7 +41,7 @@ Partial Public Class DM650HM
             Welcome.LoadFileDialog.Title = "Open Existing File"
             ' The dialog opens at the last file used. A cancelled dialog leaves that path
             ' unchanged.
-            Welcome.LoadFileDialog.FileName = stuff.config_apppath
+            Welcome.LoadFileDialog.FileName = Globals.config_apppath
 
             Welcome.LoadFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
             Welcome.LoadFileDialog.FilterIndex = 2
@@ -52,7 +52,7 @@ Partial Public Class DM650HM
 
                 filename = Welcome.LoadFileDialog.FileName
                 ' Remembers the chosen file so the next Open starts there.
-                stuff.config_apppath = Welcome.LoadFileDialog.FileName
+                Globals.config_apppath = Welcome.LoadFileDialog.FileName
             Else
                 Exit Sub
 

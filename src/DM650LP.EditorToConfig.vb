@@ -543,10 +543,10 @@ Partial Public Class DM650LP
         ' Weekday counts from Sunday as 1, so this gives 0 for Sunday up to 6 for Saturday.
         Economy_DIN_Comms.ecodin_Day = Weekday(Date.Now) - 1
 
-        Dim ftstatus As stuff.FT_ERRORS
+        Dim ftstatus As Globals.FT_ERRORS
 
         ftstatus = Command_SYNC_DM600_RTC(dserial, 1)
-        If ftstatus = stuff.FT_ERRORS.FT_OK Then
+        If ftstatus = Globals.FT_ERRORS.FT_OK Then
         Else : GoTo a
         End If
 

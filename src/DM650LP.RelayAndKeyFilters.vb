@@ -6,7 +6,7 @@ Imports System.Text
 Imports System.IO.IsolatedStorage
 Imports SysaRex.usb_modbus_comms
 Imports SysaRex.Smart_Display_comms
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports SysaRex.usr_auth
 Imports SysaRex.CommonDialogSample
 Imports System.Globalization

@@ -46,7 +46,7 @@ Partial Public Class DM650LP
             ' Cancel leaves every setting unchanged.
             With Welcome.LoadFileDialog     'standard //configs directory is a good place to save files
                 .Title = "Open Existing File"
-                .FileName = stuff.config_apppath
+                .FileName = Globals.config_apppath
                 .Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
                 ' FilterIndex counts from 1, so this selects the second entry. Both entries use
                 ' the same *.xml pattern.
@@ -54,7 +54,7 @@ Partial Public Class DM650LP
                 .RestoreDirectory = True 'open in last directory
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     path_to_xml = .FileName
-                    stuff.config_apppath = .FileName
+                    Globals.config_apppath = .FileName
                 Else ' cancel
                     Exit Sub
                 End If

@@ -50,7 +50,7 @@ Partial Public Class DM650LP
 
             ' The dialog opens on the path of the last save made through it, and the next line
             ' stores the chosen path back for the following save.
-            Welcome.SaveFileDialog.FileName = stuff.config_apppath
+            Welcome.SaveFileDialog.FileName = Globals.config_apppath
 
             Welcome.SaveFileDialog.FilterIndex = 2
             ' RestoreDirectory puts the process's current directory back after the dialog closes,
@@ -60,9 +60,9 @@ Partial Public Class DM650LP
                 file_name = Welcome.SaveFileDialog.FileName
                 ' This path is kept only after the user confirms with OK. A cancelled dialog
                 ' leaves the stored path as it was.
-                stuff.config_apppath = Welcome.SaveFileDialog.FileName
+                Globals.config_apppath = Welcome.SaveFileDialog.FileName
             Else
-                ' Returning here leaves both the file on disk and stuff.config_apppath untouched.
+                ' Returning here leaves both the file on disk and Globals.config_apppath untouched.
                 MessageBox.Show("File save abandoned")
                 Exit Sub
             End If

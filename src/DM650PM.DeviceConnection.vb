@@ -117,7 +117,7 @@ Partial Public Class DM650PM
         valid_device_connected = True
     End Sub
     Private Sub DM650PM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If stuff.HELP_ON = True Then
+        If Globals.HELP_ON = True Then
             Help.Visible = True
         Else
             Help.Visible = False

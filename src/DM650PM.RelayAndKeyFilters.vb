@@ -1,6 +1,6 @@
 Imports SysaRex.Network_Layer
 Imports SysaRex.USB_FTDI
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 Partial Public Class DM650PM
     Inherits System.Windows.Forms.Form
@@ -383,7 +383,7 @@ Partial Public Class DM650PM
     ByVal dSerial As String, _
     ByVal device_address As Byte, _
     ByVal memory_address As Int32, _
-    ByVal No_logs As Int32) As stuff.FT_ERRORS
+    ByVal No_logs As Int32) As Globals.FT_ERRORS
 
         On Error GoTo ErrorHandler:
 
@@ -394,7 +394,7 @@ Partial Public Class DM650PM
         Dim input_buffer(0 To 3) As Byte
         Dim device_address_val As Int64
 
-        Dim FTDI_return As stuff.FT_ERRORS
+        Dim FTDI_return As Globals.FT_ERRORS
         Dim Address_val(0 To 3) As Int64
         ' Each log takes 15 bytes and each block read is 240 bytes, so 16 logs fit in a block. The
         ' count is rounded up to whole blocks. For example, 32 logs gives (480 + 239) \ 240 = 2,
@@ -448,9 +448,9 @@ ErrorHandler:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        Dim FTDI_return As stuff.FT_ERRORS
-        FTDI_return = Command_CLR_DM600_log(stuff.dserial, 0)
-        If FTDI_return <> stuff.FT_ERRORS.FT_OK Then MsgBox("Clear log did not work")
+        Dim FTDI_return As Globals.FT_ERRORS
+        FTDI_return = Command_CLR_DM600_log(Globals.dserial, 0)
+        If FTDI_return <> Globals.FT_ERRORS.FT_OK Then MsgBox("Clear log did not work")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
 
@@ -563,12 +563,12 @@ ErrorHandler:
 
         On Error GoTo ErrorHandler:
 
-        Dim FTDI_return As stuff.FT_ERRORS
+        Dim FTDI_return As Globals.FT_ERRORS
 
-        FTDI_return = Command_READ_DM600_TIME(stuff.dserial, 1)
+        FTDI_return = Command_READ_DM600_TIME(Globals.dserial, 1)
         ' If the read fails, the previous time and date stay on screen, and the timer and cursor
         ' are still restored.
-        If FTDI_return <> stuff.FT_ERRORS.FT_OK Then GoTo ErrorHandler
+        If FTDI_return <> Globals.FT_ERRORS.FT_OK Then GoTo ErrorHandler
 
         'Time Date settings
 

@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Imports SysaRex.Common
 Imports SysaRex.Smart_Display_comms
 Imports SysaRex.DM600_config_functions
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 
 Partial Public Class DM650RT

@@ -9,7 +9,7 @@ Partial Public Class DM650TM
         Me.ActiveControl = Nothing
         ' In test mode the method returns before the timer is stopped, so there is nothing to
         ' restore.
-        If stuff.testing = True Then Exit Sub
+        If Globals.testing = True Then Exit Sub
         ' The timer is off for the whole exchange. Both exits, the success path and CLOCK_ERROR,
         ' turn it back on and reset the cursor, and any new exit has to do the same.
         Timer1.Enabled = False
@@ -24,7 +24,7 @@ Partial Public Class DM650TM
         Dim month As String
 
         Dim ftStatus As FT_ERRORS
-        ftStatus = Smart_Display_comms.Command_READ_DM600_TIME(stuff.dserial, 1)
+        ftStatus = Smart_Display_comms.Command_READ_DM600_TIME(Globals.dserial, 1)
         ' The time fields below are read only when the call returns FT_OK. Any other status skips
         ' the display update.
         If ftStatus <> FT_ERRORS.FT_OK Then
@@ -81,16 +81,16 @@ CLOCK_ERROR:
     End Sub
 
     Private Sub display_bias_F_ValueChanged(sender As System.Object, e As System.EventArgs) Handles updDisplaySetpointF.ValueChanged
-        If stuff.loading Then Exit Sub
-        ' The flag is raised around the write so that handlers checking stuff.loading ignore the
+        If Globals.loading Then Exit Sub
+        ' The flag is raised around the write so that handlers checking Globals.loading ignore the
         ' change this causes. It also makes this handler do nothing while the form is being
         ' populated.
-        stuff.loading = True
+        Globals.loading = True
         ' The factor is about 5/9 with no 32-degree offset, so this scales a Fahrenheit difference
         ' rather than an absolute reading: 18 F gives 9.9999 C. Assigning a result outside the
         ' Celsius control's Minimum to Maximum range raises an exception.
         updDisplaySetpointC.Value = updDisplaySetpointF.Value * 0.55555
-        stuff.loading = False
+        Globals.loading = False
         ' floats(1) takes the Celsius value after conversion, so the saved file and the meter hold
         ' Celsius even when the user edits Fahrenheit.
         Smart_Display_comms.DM600_config.floats(1) = updDisplaySetpointC.Value
@@ -98,7 +98,7 @@ CLOCK_ERROR:
     End Sub
 
     Private Sub butSyncClock_Click(sender As Object, e As EventArgs) Handles butSyncClock.Click
-        If stuff.testing = True Then Exit Sub
+        If Globals.testing = True Then Exit Sub
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         ' Sort out the date and time
@@ -110,7 +110,7 @@ CLOCK_ERROR:
         'sync clock should be SC<LF>11,22,33,06/11/12,19:53<LF><CR>
         ' The command is SC<lf>33,11,22,06/11/12,19:53<CR> Seconds,Minutes,hours,date,time
         Dim ftStatus As FT_ERRORS
-        ftStatus = Smart_Display_comms.Command_SYNC_DM600_RTC(stuff.dserial, 1)
+        ftStatus = Smart_Display_comms.Command_SYNC_DM600_RTC(Globals.dserial, 1)
         ' This call runs before the sync status is checked, so it happens whether or not the sync
         ' succeeded.
         ToolStripButton1_Click(sender, New System.EventArgs())
@@ -178,12 +178,12 @@ errorhandler:
                 ' FilterIndex is 1-based, so 2 selects the second entry. Both entries are the
                 ' same.
                 .Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
-                .FileName = stuff.config_apppath
+                .FileName = Globals.config_apppath
                 .FilterIndex = 2
                 .RestoreDirectory = True
                 If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     file_path = Welcome.SaveFileDialog.FileName
-                    stuff.config_apppath = Welcome.SaveFileDialog.FileName
+                    Globals.config_apppath = Welcome.SaveFileDialog.FileName
                 Else
                     MessageBox.Show("File save abandoned")
                     ' A cancelled dialog returns before the writer is created, so an existing file

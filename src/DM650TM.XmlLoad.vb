@@ -40,7 +40,7 @@ Partial Public Class DM650TM
             Welcome.LoadFileDialog.Title = "Open Existing File"
             ' Starting the dialog at the last file used lets repeated loads open in the same
             ' place.
-            Welcome.LoadFileDialog.FileName = StuFF.config_apppath
+            Welcome.LoadFileDialog.FileName = Globals.config_apppath
             Welcome.LoadFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
             ' FilterIndex counts from 1, so 2 selects the second filter entry.
             Welcome.LoadFileDialog.FilterIndex = 2
@@ -51,7 +51,7 @@ Partial Public Class DM650TM
                 config_file = Welcome.LoadFileDialog.FileName
                 ' Remembered only when the user confirms a file. Cancelling leaves both the stored
                 ' path and the configuration untouched.
-                StuFF.config_apppath = Welcome.LoadFileDialog.FileName
+                Globals.config_apppath = Welcome.LoadFileDialog.FileName
             Else
                 Exit Sub
             End If

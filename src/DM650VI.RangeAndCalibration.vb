@@ -503,7 +503,7 @@ Partial Public Class DM650VI
     ''' once the handler has run.
     ''' </summary>
     Private Sub Set_0_10_mA_cal_Click(sender As Object, e As System.EventArgs) Handles Set_0_10_mA_cal.Click
-        Dim answer As stuff.FT_ERRORS
+        Dim answer As Globals.FT_ERRORS
 
         ' this sub sets the processor output to 0 and 10 mA 
         On Error GoTo Err_Handler
@@ -518,7 +518,7 @@ Partial Public Class DM650VI
         ' The second argument is 0 here and 1 in the volts handler.
         answer = Command_SMART_DISPLAY_SET_SIGNAL(dserial, 0, 1)
 
-        If answer <> stuff.FT_ERRORS.FT_OK Then
+        If answer <> Globals.FT_ERRORS.FT_OK Then
             MsgBox(" Set mA did not work due to communication error")
         Else
 
@@ -538,7 +538,7 @@ Err_Handler:
     End Sub
 
     Private Sub Set_10V_cal_Click(sender As Object, e As System.EventArgs) Handles Set_10V_cal.Click
-        Dim answer As stuff.FT_ERRORS
+        Dim answer As Globals.FT_ERRORS
 
         On Error GoTo Err_Handler
 
@@ -549,7 +549,7 @@ Err_Handler:
         If loading = False Then DM600_config.int(2) = 1
         answer = Command_SMART_DISPLAY_SET_SIGNAL(dserial, 1, 1)
 
-        If answer <> stuff.FT_ERRORS.FT_OK Then
+        If answer <> Globals.FT_ERRORS.FT_OK Then
             MsgBox(" Set V did not work due to communication error")
         Else
 
@@ -572,7 +572,7 @@ Err_Handler:
     End Sub
 
     Private Sub ButtonCal20mA_Click(sender As Object, e As System.EventArgs) Handles ButtonCal20mA.Click
-        Dim answer As stuff.FT_ERRORS
+        Dim answer As Globals.FT_ERRORS
 
         On Error GoTo Err_Handler
 
@@ -584,7 +584,7 @@ Err_Handler:
         ' None of them sends 3.
         answer = Command_SMART_DISPLAY_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 1, 1)
 
-        If answer <> stuff.FT_ERRORS.FT_OK Then
+        If answer <> Globals.FT_ERRORS.FT_OK Then
             MsgBox(" Cal 20mA did not work due to communication error")
         Else
 
@@ -604,7 +604,7 @@ Err_Handler:
     End Sub
 
     Private Sub ButtonCal50mA_Click(sender As Object, e As System.EventArgs) Handles ButtonCal50mA.Click
-        Dim answer As stuff.FT_ERRORS
+        Dim answer As Globals.FT_ERRORS
 
         On Error GoTo Err_Handler
 
@@ -614,7 +614,7 @@ Err_Handler:
 
         answer = Command_SMART_DISPLAY_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 2, 1)
 
-        If answer <> stuff.FT_ERRORS.FT_OK Then
+        If answer <> Globals.FT_ERRORS.FT_OK Then
             MsgBox(" Cal 50mA did not work due to communication error")
         Else
 
@@ -635,7 +635,7 @@ Err_Handler:
     End Sub
 
     Private Sub ButtonCal_50V_Click(sender As Object, e As System.EventArgs) Handles ButtonCal_50V.Click
-        Dim answer As stuff.FT_ERRORS
+        Dim answer As Globals.FT_ERRORS
 
         On Error GoTo Err_Handler
 
@@ -645,7 +645,7 @@ Err_Handler:
 
         answer = Command_SMART_DISPLAY_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 4, 1)
 
-        If answer <> stuff.FT_ERRORS.FT_OK Then
+        If answer <> Globals.FT_ERRORS.FT_OK Then
             MsgBox(" Cal 50V did not work due to communication error")
         Else
 
@@ -665,7 +665,7 @@ Err_Handler:
     End Sub
 
     Private Sub ButtonCal_0mA_Click(sender As Object, e As System.EventArgs) Handles ButtonCal_0mA.Click
-        Dim answer As stuff.FT_ERRORS
+        Dim answer As Globals.FT_ERRORS
 
         On Error GoTo Err_Handler
 
@@ -675,7 +675,7 @@ Err_Handler:
 
         answer = Command_SMART_DISPLAY_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 0, 1)
 
-        If answer <> stuff.FT_ERRORS.FT_OK Then
+        If answer <> Globals.FT_ERRORS.FT_OK Then
             MsgBox(" Cal 0mA did not work due to communication error")
         Else
 
@@ -696,7 +696,7 @@ Err_Handler:
     End Sub
 
     Private Sub ButtonCal_0V_Click(sender As Object, e As System.EventArgs) Handles ButtonCal_0V.Click
-        Dim answer As stuff.FT_ERRORS
+        Dim answer As Globals.FT_ERRORS
 
         On Error GoTo Err_Handler
 
@@ -706,7 +706,7 @@ Err_Handler:
 
         answer = Command_SMART_DISPLAY_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 5, 1)
 
-        If answer <> stuff.FT_ERRORS.FT_OK Then
+        If answer <> Globals.FT_ERRORS.FT_OK Then
             MsgBox(" Cal 50V did not work due to communication error")
         Else
 

@@ -39,8 +39,8 @@ Partial Public Class DM650VI
         Else
             Welcome.LoadFileDialog.Title = "Open Existing File"
             ' The dialog opens at the last file chosen, and the path chosen here is stored back
-            ' into stuff.config_apppath for next time.
-            Welcome.LoadFileDialog.FileName = stuff.config_apppath
+            ' into Globals.config_apppath for next time.
+            Welcome.LoadFileDialog.FileName = Globals.config_apppath
             Welcome.LoadFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
             ' FilterIndex is 1-based, so 2 selects the second entry of the filter string.
             Welcome.LoadFileDialog.FilterIndex = 2
@@ -49,7 +49,7 @@ Partial Public Class DM650VI
             ' Cancelling leaves the current configuration untouched.
             If Welcome.LoadFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 filename_in = Welcome.LoadFileDialog.FileName
-                stuff.config_apppath = Welcome.LoadFileDialog.FileName
+                Globals.config_apppath = Welcome.LoadFileDialog.FileName
             Else
                 Exit Sub
             End If

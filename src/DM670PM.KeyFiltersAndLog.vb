@@ -1,4 +1,4 @@
-Imports USB_FTDI.stuff
+Imports USB_FTDI.Globals
 Imports USB_FTDI.USB_FTDI
 Imports USB_FTDI.Network_Layer
 Imports USB_FTDI.Smart_Display_comms

@@ -85,8 +85,8 @@ Partial Public Class DM670PM
 
     Private Sub txtTagNumber1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ' While stuff.loading is true, text changes do not show the unsaved-changes warning.
-        If stuff.loading = False Then
+        ' While Globals.loading is true, text changes do not show the unsaved-changes warning.
+        If Globals.loading = False Then
             ToolStripWarning.Visible = True
         End If
 
@@ -110,11 +110,11 @@ Partial Public Class DM670PM
         ' to 6.
         ecodin_Day = Weekday(Date.Now) - 1
 
-        Dim status As stuff.FT_ERRORS = Command_SYNC_DM600_RTC(dserial, 1)
+        Dim status As Globals.FT_ERRORS = Command_SYNC_DM600_RTC(dserial, 1)
 
         ' Any status other than FT_OK goes to the same error message and restore steps as a
         ' runtime error.
-        If status <> stuff.FT_ERRORS.FT_OK Then
+        If status <> Globals.FT_ERRORS.FT_OK Then
 
             GoTo cancelled
         Else

@@ -34,8 +34,8 @@ Partial Public Class DM670TM
         Else
             Welcome.LoadFileDialog.Title = "Open Existing File"
             ' The dialog opens at the last file picked, because the chosen name is saved back to
-            ' stuff.config_apppath below.
-            Welcome.LoadFileDialog.FileName = stuff.config_apppath
+            ' Globals.config_apppath below.
+            Welcome.LoadFileDialog.FileName = Globals.config_apppath
             Welcome.LoadFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
             ' FilterIndex is 1-based, so 2 selects the second filter entry. Both entries show only
             ' .xml files.
@@ -44,7 +44,7 @@ Partial Public Class DM670TM
             If Welcome.LoadFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 path_quick = Welcome.LoadFileDialog.FileName
                 ' Saving the choice here means the next Open starts from the same file.
-                stuff.config_apppath = Welcome.LoadFileDialog.FileName
+                Globals.config_apppath = Welcome.LoadFileDialog.FileName
 
             Else
                 Exit Sub

@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Math
 Imports System.Runtime.InteropServices
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Windows.Forms.DataVisualization.Charting.DataPoint
 Imports System.Windows.Forms.DataVisualization.Charting.Series

@@ -8,7 +8,7 @@ Imports DM600_Hub_CDM
 Imports Data_security
 Imports System.Net.Mail
 Imports DotNetUpdater
-Imports stuff
+Imports Globals
 
 
 Partial Public Class DM670TM

@@ -1,4 +1,4 @@
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports SysaRex.Smart_Display_comms
 Imports SysaRex.graph
 Imports System.Windows.Forms.DataVisualization.Charting

@@ -27,23 +27,23 @@ Partial Public Class HTR_PT100_PROBE
         Mode = "RTD"
         input_units = "ohms"
         deg_F = 0
-        in_min = stuff.TX_CONFIG.config_input_float(0)
-        in_max = stuff.TX_CONFIG.config_input_float(1)
-        stuff.TX_CONFIG.config_output_floats(0) = 0
-        stuff.TX_CONFIG.config_output_floats(1) = 100
-        stuff.TX_CONFIG.config_output_floats(2) = 20.5D
-        stuff.TX_CONFIG.config_output_floats(3) = 0
-        stuff.TX_CONFIG.config_output_floats(4) = 4
-        stuff.TX_CONFIG.config_output_floats(5) = 20
-        stuff.TX_CONFIG.config_output_floats(6) = 0
-        stuff.TX_CONFIG.config_output_floats(7) = 0
+        in_min = Globals.TX_CONFIG.config_input_float(0)
+        in_max = Globals.TX_CONFIG.config_input_float(1)
+        Globals.TX_CONFIG.config_output_floats(0) = 0
+        Globals.TX_CONFIG.config_output_floats(1) = 100
+        Globals.TX_CONFIG.config_output_floats(2) = 20.5D
+        Globals.TX_CONFIG.config_output_floats(3) = 0
+        Globals.TX_CONFIG.config_output_floats(4) = 4
+        Globals.TX_CONFIG.config_output_floats(5) = 20
+        Globals.TX_CONFIG.config_output_floats(6) = 0
+        Globals.TX_CONFIG.config_output_floats(7) = 0
 
-        stuff.TX_CONFIG.config_output_int(0) = 0
-        stuff.TX_CONFIG.config_output_int(1) = 19
-        stuff.TX_CONFIG.config_output_int(2) = 1
-        stuff.TX_CONFIG.config_output_int(3) = 0
+        Globals.TX_CONFIG.config_output_int(0) = 0
+        Globals.TX_CONFIG.config_output_int(1) = 19
+        Globals.TX_CONFIG.config_output_int(2) = 1
+        Globals.TX_CONFIG.config_output_int(3) = 0
 
-        stuff.TX_CONFIG.units = "PV"
+        Globals.TX_CONFIG.units = "PV"
 
         Me.Cursor = Cursors.Default
 
@@ -79,16 +79,16 @@ Partial Public Class HTR_PT100_PROBE
     Private Sub ProcessToEditor()
         '       TEXTBOX SHOWING PROCESS VALUES
 
-        lblIn1Signal.Text = Format(stuff.PROCESS_1.processValue(1), "0.000")
+        lblIn1Signal.Text = Format(Globals.PROCESS_1.processValue(1), "0.000")
 
 
-        lblCh1Proces.Text = Format(stuff.PROCESS_1.processValue(2), "0.000")
+        lblCh1Proces.Text = Format(Globals.PROCESS_1.processValue(2), "0.000")
 
 
-        lblCh1PerOut.Text = Format(stuff.PROCESS_1.processValue(3), "0.000")
+        lblCh1PerOut.Text = Format(Globals.PROCESS_1.processValue(3), "0.000")
 
 
-        lblOut1Signal.Text = Format(stuff.PROCESS_1.processValue(4), "0.000")
+        lblOut1Signal.Text = Format(Globals.PROCESS_1.processValue(4), "0.000")
 
 
     End Sub
@@ -101,7 +101,7 @@ Partial Public Class HTR_PT100_PROBE
         Dim tx As Byte = CByte(USB_FTDI.IsDeviceConnected("USBCON"))
 
         If tx = 0 Then
-            stuff.dserial = "USBCON"
+            Globals.dserial = "USBCON"
 
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
@@ -135,7 +135,7 @@ Partial Public Class HTR_PT100_PROBE
 
             End If
         Else
-            stuff.dserial = "NO_DEVICE"
+            Globals.dserial = "NO_DEVICE"
             ToolStripButtonWrite.Enabled = False
             ToolStripButtonWrite.Visible = True
 
@@ -189,11 +189,11 @@ Partial Public Class HTR_PT100_PROBE
         If failure = True Then GoTo L1 'return and show the form and dsiabled
         ' Only a configuration carrying the pair (19, 0) in config_output_int(1) and (0) is
         ' accepted as this model. The same pair gates the process display and logging below.
-        If stuff.TX_CONFIG.config_output_int(1) = 19 And stuff.TX_CONFIG.config_output_int(0) = 0 Then
+        If Globals.TX_CONFIG.config_output_int(1) = 19 And Globals.TX_CONFIG.config_output_int(0) = 0 Then
 
             ' Here the defaults replace TX_CONFIG and are written to the device at once. The
             ' editor is then refilled from those defaults, not from what was read.
-            If stuff.TX_CONFIG.fp(0) <> 17 Then
+            If Globals.TX_CONFIG.fp(0) <> 17 Then
                 MessageBox.Show("Device connected is not configured for process use - default process setting will now be downloaded to device")
                 Me.Refresh()
                 DefaultToEditor()
@@ -234,7 +234,7 @@ L1:
     End Sub
     Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
         Dim failure As Boolean
-        Dim my_write_result As stuff.FT_ERRORS
+        Dim my_write_result As Globals.FT_ERRORS
         Timer1.Enabled = False   'clear timer clock flag so timer clock can be enabled
         Me.Cursor = Cursors.WaitCursor
         ' Moving focus away makes a NumericUpDown commit any typed but unconfirmed text to Value
@@ -246,9 +246,9 @@ L1:
         clear_process_data()
 
         ' The model is read first, and the write is abandoned unless that read succeeds.
-        my_write_result = USB_LOOP.Command_READ_TTx200_MODEL(stuff.dserial, 19, 0) 'read model and form string
+        my_write_result = USB_LOOP.Command_READ_TTx200_MODEL(Globals.dserial, 19, 0) 'read model and form string
 
-        If my_write_result = stuff.FT_ERRORS.FT_OK Then
+        If my_write_result = Globals.FT_ERRORS.FT_OK Then
 
             failure = write_editor_into_TX_config() 'put editor screen into writing TX_CONFIG
 
@@ -300,26 +300,26 @@ L1:     ' fail
         ToolStripButtonRead_Click(1, Nothing)
 
 
-        If USB_LOOP.Command_READ_TTx200_PROCESS(stuff.dserial, stuff.MY_PROCESS_DATA) = stuff.FT_ERRORS.FT_OK Then
+        If USB_LOOP.Command_READ_TTx200_PROCESS(Globals.dserial, Globals.MY_PROCESS_DATA) = Globals.FT_ERRORS.FT_OK Then
 
-            If stuff.TX_CONFIG.config_output_int(1) = 19 And stuff.TX_CONFIG.config_output_int(0) = 0 Then
+            If Globals.TX_CONFIG.config_output_int(1) = 19 And Globals.TX_CONFIG.config_output_int(0) = 0 Then
 
                 ' An input outside in_min..in_max shows "Range" for signal and temperature. Output
                 ' mA and % are still shown.
-                If (stuff.MY_PROCESS_DATA.PROCESS_DATA(1) > in_max) Or (stuff.MY_PROCESS_DATA.PROCESS_DATA(1) < in_min) Then
+                If (Globals.MY_PROCESS_DATA.PROCESS_DATA(1) > in_max) Or (Globals.MY_PROCESS_DATA.PROCESS_DATA(1) < in_min) Then
                     lblIn1Signal.Text = "Range"
                     lblCh1Proces.Text = "Range"
                 Else
-                    lblIn1Signal.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
+                    lblIn1Signal.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
 
-                    lblCh1Proces.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
+                    lblCh1Proces.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
 
                 End If
 
 
-                lblOut1Signal.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
+                lblOut1Signal.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
 
-                lblCh1PerOut.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
+                lblCh1PerOut.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
 
             End If
 
@@ -341,12 +341,12 @@ L0:
         On Error GoTo L0
 
 
-        Dim my_write_result As stuff.FT_ERRORS
+        Dim my_write_result As Globals.FT_ERRORS
 
 
-        my_write_result = USB_LOOP.Command_READ_TTx200_CONFIG(stuff.dserial, stuff.TX_CONFIG)
+        my_write_result = USB_LOOP.Command_READ_TTx200_CONFIG(Globals.dserial, Globals.TX_CONFIG)
 
-        If my_write_result <> stuff.FT_ERRORS.FT_OK Then
+        If my_write_result <> Globals.FT_ERRORS.FT_OK Then
             On Error GoTo L0
 
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
@@ -379,11 +379,11 @@ L0:
         ' returns False if no error
 
         On Error GoTo L0
-        Dim my_write_result As stuff.FT_ERRORS
+        Dim my_write_result As Globals.FT_ERRORS
 
-        my_write_result = USB_LOOP.Command_SET_TTx200_CONFIG(stuff.dserial, stuff.TX_CONFIG)
+        my_write_result = USB_LOOP.Command_SET_TTx200_CONFIG(Globals.dserial, Globals.TX_CONFIG)
 
-        If my_write_result <> stuff.FT_ERRORS.FT_OK Then
+        If my_write_result <> Globals.FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
             write_TX_config_to_device = True
@@ -401,7 +401,7 @@ L0:
     End Function
 
     ''' <summary>
-    ''' Returns True on failure, and also when stuff.loading is set. In that case the editor is left
+    ''' Returns True on failure, and also when Globals.loading is set. In that case the editor is left
     ''' unchanged and the port is closed.
     ''' </summary>
     Private Function write_TX_config_to_editor() As Boolean
@@ -410,7 +410,7 @@ L0:
         On Error GoTo L0
         Set_Update()
 
-        If stuff.loading = True Then
+        If Globals.loading = True Then
             USB_FTDI.Close_Port()
             write_TX_config_to_editor = True
             Exit Function
@@ -423,10 +423,10 @@ L0:
         Mode = "RTD"
 
 
-        LBLtITLE.Text = stuff.TX_CONFIG.title
+        LBLtITLE.Text = Globals.TX_CONFIG.title
 
         ' config_input_byte(3) = 0 selects ohms, and any other value selects %.
-        If stuff.TX_CONFIG.config_input_byte(3) = 0 Then
+        If Globals.TX_CONFIG.config_input_byte(3) = 0 Then
             input_units = "ohms"
         Else
             input_units = "%"
@@ -436,14 +436,14 @@ L0:
         ' The device keeps its range in °C and only the editor shows °F. Example: -205 °C shows as
         ' -205*1.8+32 = -337 °F, and 1000 °C shows as 1832 °F.
         If deg_F <> 0 Then
-            min_process = CDec(stuff.TX_CONFIG.config_input_float(2) * 1.8 + 32)
+            min_process = CDec(Globals.TX_CONFIG.config_input_float(2) * 1.8 + 32)
 
-            max_process = CDec(stuff.TX_CONFIG.config_input_float(3) * 1.8 + 32)
+            max_process = CDec(Globals.TX_CONFIG.config_input_float(3) * 1.8 + 32)
         Else
 
 
-            min_process = stuff.TX_CONFIG.config_input_float(2)
-            max_process = stuff.TX_CONFIG.config_input_float(3)
+            min_process = Globals.TX_CONFIG.config_input_float(2)
+            max_process = Globals.TX_CONFIG.config_input_float(3)
 
         End If
         ' Bounds are set before the values at 455-461, so those values are checked against this
@@ -453,8 +453,8 @@ L0:
         UpDownOutHigh.Minimum = min_process
 
         UpDownOutHigh.Maximum = max_process
-        in_min = stuff.TX_CONFIG.config_input_float(0)
-        in_max = stuff.TX_CONFIG.config_input_float(1)
+        in_min = Globals.TX_CONFIG.config_input_float(0)
+        in_max = Globals.TX_CONFIG.config_input_float(1)
 
         PanelTempUnits.Visible = True
 
@@ -472,39 +472,39 @@ L0:
 
         SensorOffset.Visible = True
 
-        SensorOffset.Value = stuff.TX_CONFIG.config_output_floats(3)
+        SensorOffset.Value = Globals.TX_CONFIG.config_output_floats(3)
 
-        txtTagNumber1.Text = ((stuff.TX_CONFIG.tag_number))
+        txtTagNumber1.Text = ((Globals.TX_CONFIG.tag_number))
 
 
         ' A device filter value of 1 means the filter is off and shows as 0. Any other device
         ' value is four times the editor value, so 10 shows as 2.5.
-        If stuff.TX_CONFIG.config_output_int(2) = 1 Then 'filter
+        If Globals.TX_CONFIG.config_output_int(2) = 1 Then 'filter
             filter.Value = 0
         Else
-            filter.Value = (stuff.TX_CONFIG.config_output_int(2) / 4)
+            filter.Value = (Globals.TX_CONFIG.config_output_int(2) / 4)
         End If
 
         ' The stored error output is clamped to the control's range before assignment, because an
         ' out-of-range Value would throw and send the whole load to L0.
-        If stuff.TX_CONFIG.config_output_floats(2) > ErrorOutSignal.Maximum Then
+        If Globals.TX_CONFIG.config_output_floats(2) > ErrorOutSignal.Maximum Then
             ErrorOutSignal.Value = ErrorOutSignal.Maximum
         Else
 
-            If stuff.TX_CONFIG.config_output_floats(2) < ErrorOutSignal.Minimum Then
+            If Globals.TX_CONFIG.config_output_floats(2) < ErrorOutSignal.Minimum Then
                 ErrorOutSignal.Value = ErrorOutSignal.Minimum
             Else
-                ErrorOutSignal.Value = CDec(Format(stuff.TX_CONFIG.config_output_floats(2), "#0.0"))
+                ErrorOutSignal.Value = CDec(Format(Globals.TX_CONFIG.config_output_floats(2), "#0.0"))
             End If
         End If
 
-        UpDownOutLow.Value = stuff.TX_CONFIG.config_output_floats(0)
+        UpDownOutLow.Value = Globals.TX_CONFIG.config_output_floats(0)
 
-        UpDownOutHigh.Value = stuff.TX_CONFIG.config_output_floats(1)
+        UpDownOutHigh.Value = Globals.TX_CONFIG.config_output_floats(1)
 
-        upDownOut1Low.Value = stuff.TX_CONFIG.config_output_floats(4)
+        upDownOut1Low.Value = Globals.TX_CONFIG.config_output_floats(4)
 
-        UpDownOut1High.Value = stuff.TX_CONFIG.config_output_floats(5)
+        UpDownOut1High.Value = Globals.TX_CONFIG.config_output_floats(5)
 
         Exit Function 'all ok
 
@@ -520,51 +520,51 @@ L0:
     ''' </summary>
     Public Function write_editor_into_TX_config() As Boolean
 
-        stuff.TX_CONFIG.tag_number = (txtTagNumber1.Text)
+        Globals.TX_CONFIG.tag_number = (txtTagNumber1.Text)
 
 
         ' This is the reverse of the read mapping: 0 stores 1, otherwise editor*4 rounded by CInt.
         ' Example: 2.5 stores 10.
         If filter.Value = 0 Then
-            stuff.TX_CONFIG.config_output_int(2) = 1 'filter
+            Globals.TX_CONFIG.config_output_int(2) = 1 'filter
         Else
-            stuff.TX_CONFIG.config_output_int(2) = CInt(filter.Value * 4) 'filter
+            Globals.TX_CONFIG.config_output_int(2) = CInt(filter.Value * 4) 'filter
         End If
 
-        stuff.TX_CONFIG.config_output_int(3) = 0
+        Globals.TX_CONFIG.config_output_int(3) = 0
 
 
-        stuff.TX_CONFIG.config_output_int(1) = 19
+        Globals.TX_CONFIG.config_output_int(1) = 19
 
         ' The editor may hold °F, but the device always receives °C. Example: 212 °F gives
         ' (212-32)*0.55555556 = 100.0 °C.
         If deg_F <> 0 Then
-            stuff.TX_CONFIG.config_output_floats(0) = CDec((CDbl(UpDownOutLow.Value) - 32) * 0.55555556)
+            Globals.TX_CONFIG.config_output_floats(0) = CDec((CDbl(UpDownOutLow.Value) - 32) * 0.55555556)
 
-            stuff.TX_CONFIG.config_output_floats(1) = CDec((CDbl(UpDownOutHigh.Value) - 32) * 0.55555556)
+            Globals.TX_CONFIG.config_output_floats(1) = CDec((CDbl(UpDownOutHigh.Value) - 32) * 0.55555556)
 
         Else
 
-            stuff.TX_CONFIG.config_output_floats(0) = UpDownOutLow.Value
+            Globals.TX_CONFIG.config_output_floats(0) = UpDownOutLow.Value
 
-            stuff.TX_CONFIG.config_output_floats(1) = UpDownOutHigh.Value
+            Globals.TX_CONFIG.config_output_floats(1) = UpDownOutHigh.Value
 
         End If
 
-        stuff.TX_CONFIG.config_output_floats(2) = ErrorOutSignal.Value
+        Globals.TX_CONFIG.config_output_floats(2) = ErrorOutSignal.Value
 
-        stuff.TX_CONFIG.config_output_floats(3) = SensorOffset.Value
+        Globals.TX_CONFIG.config_output_floats(3) = SensorOffset.Value
 
-        stuff.TX_CONFIG.config_output_floats(4) = CDec(4) 'outputlimits.lsl
+        Globals.TX_CONFIG.config_output_floats(4) = CDec(4) 'outputlimits.lsl
 
-        stuff.TX_CONFIG.config_output_floats(5) = CDec(20) 'outputlimits.usl
+        Globals.TX_CONFIG.config_output_floats(5) = CDec(20) 'outputlimits.usl
 
         If deg_F <> 0 Then
-            min_process = CDec(stuff.TX_CONFIG.config_input_float(2) * 1.8 + 32)
-            max_process = CDec(stuff.TX_CONFIG.config_input_float(3) * 1.8 + 32)
+            min_process = CDec(Globals.TX_CONFIG.config_input_float(2) * 1.8 + 32)
+            max_process = CDec(Globals.TX_CONFIG.config_input_float(3) * 1.8 + 32)
         Else
-            min_process = stuff.TX_CONFIG.config_input_float(2)
-            max_process = stuff.TX_CONFIG.config_input_float(3)
+            min_process = Globals.TX_CONFIG.config_input_float(2)
+            max_process = Globals.TX_CONFIG.config_input_float(3)
         End If
         UpDownOutLow.Minimum = min_process
         UpDownOutLow.Maximum = max_process
@@ -600,34 +600,34 @@ L0:
 
         ' Each successful tick logs one row and advances EventCount. Nothing is logged when the
         ' model check fails.
-        If USB_LOOP.Command_READ_TTx200_PROCESS(stuff.dserial, stuff.MY_PROCESS_DATA) = stuff.FT_ERRORS.FT_OK Then
+        If USB_LOOP.Command_READ_TTx200_PROCESS(Globals.dserial, Globals.MY_PROCESS_DATA) = Globals.FT_ERRORS.FT_OK Then
 
-            If stuff.TX_CONFIG.config_output_int(1) = 19 And stuff.TX_CONFIG.config_output_int(0) = 0 Then
+            If Globals.TX_CONFIG.config_output_int(1) = 19 And Globals.TX_CONFIG.config_output_int(0) = 0 Then
 
-                If stuff.TX_CONFIG.config_output_int(1) = 19 And stuff.TX_CONFIG.config_output_int(0) = 0 Then
-                    If (stuff.MY_PROCESS_DATA.PROCESS_DATA(1) > in_max) Or (stuff.MY_PROCESS_DATA.PROCESS_DATA(1) < in_min) Then
+                If Globals.TX_CONFIG.config_output_int(1) = 19 And Globals.TX_CONFIG.config_output_int(0) = 0 Then
+                    If (Globals.MY_PROCESS_DATA.PROCESS_DATA(1) > in_max) Or (Globals.MY_PROCESS_DATA.PROCESS_DATA(1) < in_min) Then
                         lblIn1Signal.Text = "Range"
                         Data_1 = "Range"
                         lblCh1Proces.Text = "Range"
                         Data_2 = "Range"
                     Else
-                        lblIn1Signal.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
-                        Data_1 = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
+                        lblIn1Signal.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
+                        Data_1 = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
 
-                        lblCh1Proces.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
-                        Data_2 = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
+                        lblCh1Proces.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
+                        Data_2 = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
 
                     End If
-                    lblOut1Signal.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
-                    Data_3 = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
-                    lblCh1PerOut.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
-                    Data_4 = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
+                    lblOut1Signal.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
+                    Data_3 = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
+                    lblCh1PerOut.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
+                    Data_4 = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
                     Data_5 = ""
                     Data_6 = ""
                     Data_7 = ""
                     Data_8 = ""
-                    log(CStr(stuff.EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, PT100_PROBE_MODEL, Supplier_Name)
-                    stuff.EventCount = stuff.EventCount + 1
+                    log(CStr(Globals.EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, PT100_PROBE_MODEL, Supplier_Name)
+                    Globals.EventCount = Globals.EventCount + 1
 
 
                 End If
@@ -671,36 +671,36 @@ L0:
         ToolStripButtonRead_Click(1, Nothing)
 
 
-        If USB_LOOP.Command_READ_TTx200_PROCESS(stuff.dserial, stuff.MY_PROCESS_DATA) = stuff.FT_ERRORS.FT_OK Then
+        If USB_LOOP.Command_READ_TTx200_PROCESS(Globals.dserial, Globals.MY_PROCESS_DATA) = Globals.FT_ERRORS.FT_OK Then
 
-            If stuff.TX_CONFIG.config_output_int(1) = 19 And stuff.TX_CONFIG.config_output_int(0) = 0 Then
+            If Globals.TX_CONFIG.config_output_int(1) = 19 And Globals.TX_CONFIG.config_output_int(0) = 0 Then
 
-                If (stuff.MY_PROCESS_DATA.PROCESS_DATA(1) > in_max) Or (stuff.MY_PROCESS_DATA.PROCESS_DATA(1) < in_min) Then
+                If (Globals.MY_PROCESS_DATA.PROCESS_DATA(1) > in_max) Or (Globals.MY_PROCESS_DATA.PROCESS_DATA(1) < in_min) Then
                     lblIn1Signal.Text = "Range"
                     Data_1 = "Range"
                     lblCh1Proces.Text = "Range"
                     Data_2 = "Range"
                 Else
-                    lblIn1Signal.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
-                    Data_1 = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
-                    lblCh1Proces.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
-                    Data_2 = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
+                    lblIn1Signal.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
+                    Data_1 = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
+                    lblCh1Proces.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
+                    Data_2 = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
 
                 End If
 
 
-                lblOut1Signal.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
-                Data_3 = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
-                lblCh1PerOut.Text = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
-                Data_4 = Format(stuff.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
+                lblOut1Signal.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
+                Data_3 = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
+                lblCh1PerOut.Text = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
+                Data_4 = Format(Globals.MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
                 Data_5 = ""
                 Data_6 = ""
                 Data_7 = ""
                 Data_8 = ""
 
 
-                log(CStr(stuff.EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, PT100_PROBE_MODEL, Supplier_Name)
-                stuff.EventCount = stuff.EventCount + 1
+                log(CStr(Globals.EventCount), Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, PT100_PROBE_MODEL, Supplier_Name)
+                Globals.EventCount = Globals.EventCount + 1
 
 
             End If
@@ -735,7 +735,7 @@ L0:
     Private Sub txtTagNumber1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTagNumber1.TextChanged
         ' The tag goes into TX_CONFIG as it is typed, and Warning stays shown until a successful
         ' read or write hides it.
-        stuff.TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
+        Globals.TX_CONFIG.tag_number = CleanString(txtTagNumber1.Text)
         Set_Update()
         Warning.Visible = True
 
@@ -748,7 +748,7 @@ L0:
     End Sub
     Private Sub txtOut1ProcessLow_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        stuff.TX_CONFIG.config_output_floats(0) = upDownOut1Low.Value
+        Globals.TX_CONFIG.config_output_floats(0) = upDownOut1Low.Value
 
     End Sub
     Private Sub txtOut1ProcessHigh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -756,7 +756,7 @@ L0:
 
     End Sub
     Private Sub txtOut1ProcessHigh_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-        stuff.TX_CONFIG.config_output_floats(1) = UpDownOut1High.Value
+        Globals.TX_CONFIG.config_output_floats(1) = UpDownOut1High.Value
 
     End Sub
 
@@ -832,8 +832,8 @@ L0:
             ' because a NumericUpDown throws when Value is set outside Minimum..Maximum. Example:
             ' with a 0..100 °C range, a high of 100 °C becomes 212 °F, which the old maximum of
             ' 100 would reject.
-            min_process = CDec(stuff.TX_CONFIG.config_input_float(2) * 1.8 + 32)
-            max_process = CDec(stuff.TX_CONFIG.config_input_float(3) * 1.8 + 32)
+            min_process = CDec(Globals.TX_CONFIG.config_input_float(2) * 1.8 + 32)
+            max_process = CDec(Globals.TX_CONFIG.config_input_float(3) * 1.8 + 32)
             Dim newLowF As Decimal = CDec(UpDownOutLow.Value * 1.8 + 32)
             Dim newHighF As Decimal = CDec(UpDownOutHigh.Value * 1.8 + 32)
             UpDownOutLow.Minimum = min_process
@@ -857,8 +857,8 @@ skip:
             If deg_F <> 0 Then
 
 
-                min_process = stuff.TX_CONFIG.config_input_float(2)
-                max_process = stuff.TX_CONFIG.config_input_float(3)
+                min_process = Globals.TX_CONFIG.config_input_float(2)
+                max_process = Globals.TX_CONFIG.config_input_float(3)
 
                 ' Values are converted back to °C first, the bounds are narrowed, and the
                 ' converted values are then held within the °C bounds. Example:
@@ -886,7 +886,7 @@ skip:
 
 
         ' The error output is stored as soon as it changes, not only when the editor is copied.
-        stuff.TX_CONFIG.config_output_floats(2) = ErrorOutSignal.Value
+        Globals.TX_CONFIG.config_output_floats(2) = ErrorOutSignal.Value
 
         Set_Update()
         Warning.Visible = True

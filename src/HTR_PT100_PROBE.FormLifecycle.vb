@@ -97,7 +97,7 @@ Partial Public Class HTR_PT100_PROBE
         t0.SetToolTip(ButtonHalt, "Stop recording - Stop recording data.")
         ' The loading flag stays set while ScanRate and the units are set below. It is cleared
         ' before DefaultToEditor runs.
-        stuff.loading = True
+        Globals.loading = True
         t0.SetToolTip(ScanRate, "Select or enter desired record update period in minutes")
         ScanRate.Value = 1
 
@@ -134,7 +134,7 @@ Partial Public Class HTR_PT100_PROBE
         PanelTempUnits.Visible = True
         ' Units default to °C on every load, whatever was selected before.
         DegC.Checked = True
-        stuff.loading = False
+        Globals.loading = False
         DefaultToEditor()
 
     End Sub

@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 Imports SysaRex.d2xx
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 Partial Public Class TTC_HTC
     Inherits System.Windows.Forms.Form

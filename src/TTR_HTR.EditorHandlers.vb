@@ -1,6 +1,6 @@
 Imports SysaRex.XML_file_Handler
 Imports SysaRex.USB_LOOP
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 Partial Public Class TTR_HTR
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,5 @@
 Imports System.Resources
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Partial Public Class TTR_HTR_V
     Inherits System.Windows.Forms.Form
 
@@ -701,7 +701,7 @@ Error_handler:
         Me.Cursor = Cursors.WaitCursor
 
 
-        Dim my_Return As FT_ERRORS = Command_READ_TTx200_CAL(stuff.dserial, CALIB)
+        Dim my_Return As FT_ERRORS = Command_READ_TTx200_CAL(Globals.dserial, CALIB)
 
         If my_Return <> FT_ERRORS.FT_OK Then
 

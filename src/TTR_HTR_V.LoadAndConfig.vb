@@ -9,10 +9,10 @@ Partial Public Class TTR_HTR_V
 
     Private Sub TTR_HTR_V_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Help and calibration are shown only when the program settings allow them.
-        If stuff.HELP_ON = True Then Help.Visible = True Else Help.Visible = False
+        If Globals.HELP_ON = True Then Help.Visible = True Else Help.Visible = False
         If Customise.CALIBRATION_ON = False Then Calibration.Visible = False Else Calibration.Visible = True
         PanelCal.Visible = False
-        Me.Text = stuff.SELECTED_MODEL + " " + stuff.SELECTED_MODEL_DESCRIPTION
+        Me.Text = Globals.SELECTED_MODEL + " " + Globals.SELECTED_MODEL_DESCRIPTION
 
         Dim mytooltip As New ToolTip()
         mytooltip.ShowAlways = True
@@ -171,7 +171,7 @@ Partial Public Class TTR_HTR_V
 
         ' USBCON is tried before USBCON_KOS, and every later device command uses the dserial
         ' chosen here.
-        If USB_FTDI.IsDeviceConnected("USBCON") = stuff.FT_ERRORS.FT_OK Then
+        If USB_FTDI.IsDeviceConnected("USBCON") = Globals.FT_ERRORS.FT_OK Then
             dserial = "USBCON"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
@@ -199,7 +199,7 @@ Partial Public Class TTR_HTR_V
             ToolStripSeparator1.Visible = True
             ToolStripSeparator2.Visible = True
 
-        ElseIf USB_FTDI.IsDeviceConnected("USBCON_KOS") = stuff.FT_ERRORS.FT_OK Then
+        ElseIf USB_FTDI.IsDeviceConnected("USBCON_KOS") = Globals.FT_ERRORS.FT_OK Then
 
             dserial = "USBCON_KOS"
             ToolStripButtonWrite.Enabled = True
@@ -320,7 +320,7 @@ ToolButtonOpenErr1:
 
         ' The model is checked first, so a wrong unit is never overwritten.
         retcode = USB_LOOP.Command_READ_TTx200_MODEL(dserial, 19, 1)  'read units ID to determine if this software matches the hardware
-        If retcode = stuff.FT_ERRORS.FT_OK Then
+        If retcode = Globals.FT_ERRORS.FT_OK Then
 
             ' write_editor_into_TX_config always returns False, so this check never aborts.
             abort = write_editor_into_TX_config()
@@ -368,7 +368,7 @@ saveError:
         On Error GoTo readError 'set up error handling routine
 
         retcode = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
-        If retcode = stuff.FT_ERRORS.FT_OK Then
+        If retcode = Globals.FT_ERRORS.FT_OK Then
             ' Readings are shown only when TX_CONFIG holds this model in RTD output mode;
             ' otherwise the labels keep their old text.
             If TX_CONFIG.config_output_int(1) = 19 And TX_CONFIG.config_output_int(0) = 1 Then
@@ -628,7 +628,7 @@ endread:
 
         'GET CURRENT VALIDATED PROCESS VALUE
         retcode = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
-        If retcode = stuff.FT_ERRORS.FT_OK Then
+        If retcode = Globals.FT_ERRORS.FT_OK Then
             If TX_CONFIG.config_output_int(1) = 19 And TX_CONFIG.config_output_int(0) = 1 Then
                 If (MY_PROCESS_DATA.PROCESS_DATA(1) > in_max) Or (MY_PROCESS_DATA.PROCESS_DATA(1) < in_min) Then
                     lblIn1Signal.Text = "Range"
@@ -710,7 +710,7 @@ Scanerror:
         ToolStripButtonRead_Click(1, Nothing)
         'GET CURRENT VALIDATED PROCESS VALUE
         retcode = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
-        If retcode = stuff.FT_ERRORS.FT_OK Then
+        If retcode = Globals.FT_ERRORS.FT_OK Then
             If TX_CONFIG.config_output_int(1) = 19 And TX_CONFIG.config_output_int(0) = 1 Then
                 If (MY_PROCESS_DATA.PROCESS_DATA(1) > in_max) Or (MY_PROCESS_DATA.PROCESS_DATA(1) < in_min) Then
                     lblIn1Signal.Text = "Range"

@@ -871,7 +871,7 @@ ERROR_HANDLER:
         Refresh()
         Me.Cursor = Cursors.WaitCursor
         ' True loads the working copy saved by M+. File Load passes False.
-        XML_file_Handler.get_VALNOTRA16xx_xml(True, stuff.SELECTED_MODEL)
+        XML_file_Handler.get_VALNOTRA16xx_xml(True, Globals.SELECTED_MODEL)
         write_TX_config_to_editor()
         Me.Cursor = Cursors.Default
         Timer1.Enabled = True
@@ -927,7 +927,7 @@ ERROR_HANDLER:
                 Data_8 = ""
                 ' Windows Forms timers tick on the UI thread, so each sample blocks the form
                 ' during the USB read.
-                log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, stuff.SELECTED_MODEL, Customise.Supplier_Name)
+                log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, Globals.SELECTED_MODEL, Customise.Supplier_Name)
                 EventCount = EventCount + 1
 
             End If
@@ -961,7 +961,7 @@ ERROR_HANDLER:
 
         ' The header row is written with the True flag before any data row. Every later sample
         ' passes False.
-        log("Event", "Signal", "Temperature.", "mAOutput", "% Output", "", "", "", "", "", "", True, stuff.SELECTED_MODEL, Customise.Supplier_Name)
+        log("Event", "Signal", "Temperature.", "mAOutput", "% Output", "", "", "", "", "", "", True, Globals.SELECTED_MODEL, Customise.Supplier_Name)
         ToolStripButtonScan.ForeColor = Color.Green
         ' Re-reads the device setup before the first sample, so this can show the same dialogs as
         ' the Read button.
@@ -1000,7 +1000,7 @@ ERROR_HANDLER:
                 Data_6 = ""
                 Data_7 = ""
                 Data_8 = ""
-                log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, stuff.SELECTED_MODEL, Customise.Supplier_Name)
+                log(EventCount, Data_1, Data_2, Data_3, Data_4, Data_5, Data_6, Data_7, Data_8, Data_9, Data_10, False, Globals.SELECTED_MODEL, Customise.Supplier_Name)
                 EventCount = EventCount + 1
 
             End If
@@ -1057,7 +1057,7 @@ ERROR_HANDLER:
         Me.Cursor = Cursors.WaitCursor
         write_editor_into_TX_config()
         ' False selects a user-chosen file. The M+ button passes True for the working copy.
-        XML_file_Handler.Save_VALNOTRA16xx_Xml(False, stuff.SELECTED_MODEL)
+        XML_file_Handler.Save_VALNOTRA16xx_Xml(False, Globals.SELECTED_MODEL)
         Me.Cursor = Cursors.Default
         Timer1.Enabled = True
 

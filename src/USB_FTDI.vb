@@ -39,7 +39,7 @@ Module USB_FTDI
         TRIM_OUTPUT_LOW = 37
         TRIM_OUTPUT_HIGH = 38
         WRITE_ASSEMBLY_NUMBER = 39
-        RESET_TOTAL = 240 ' stuff.VALNOTRA_COMMANDS.cRESET_TOTAL; a short reply
+        RESET_TOTAL = 240 ' Globals.VALNOTRA_COMMANDS.cRESET_TOTAL; a short reply
     End Enum
 
     ''' <summary>Function code of a reply: a completed read echoes READ_DATA.</summary>
@@ -229,7 +229,7 @@ Module USB_FTDI
     ''' FT_DEVICE_NOT_FOUND. A serial mismatch gives FT_DEVICE_NOT_OPENED. An exception, such as a
     ''' string with no NUL, gives FT_OTHER_ERROR.
     ''' </summary>
-    Public Function IsDeviceConnected(ByVal serial_Number As String) As stuff.FT_ERRORS
+    Public Function IsDeviceConnected(ByVal serial_Number As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
         Dim DeviceIndex As Integer
@@ -244,17 +244,17 @@ Module USB_FTDI
         pcBufferDevInfo1 = Chr(0)
         ' DeviceIndex receives the count of attached devices, not an index.
         d2xx.FT_Status = d2xx.FT_GetNumberOfDevices(DeviceIndex, pcBufferDevInfo1, &H80000000)
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then
-            IsDeviceConnected = stuff.FT_ERRORS.FT_INVALID_HANDLE
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then
+            IsDeviceConnected = Globals.FT_ERRORS.FT_INVALID_HANDLE
             Exit Function
         End If
         If DeviceIndex = 0 Then
-            IsDeviceConnected = stuff.FT_ERRORS.FT_DEVICE_NOT_FOUND
+            IsDeviceConnected = Globals.FT_ERRORS.FT_DEVICE_NOT_FOUND
             Exit Function
         End If
         If DeviceIndex > 1 Then
             MessageBox.Show("More than one device connected")
-            IsDeviceConnected = stuff.FT_ERRORS.FT_DEVICE_NOT_FOUND
+            IsDeviceConnected = Globals.FT_ERRORS.FT_DEVICE_NOT_FOUND
             Exit Function
         End If
 
@@ -262,8 +262,8 @@ Module USB_FTDI
         ' DeviceIndex1 stays 0, which is the only device once the count is known to be 1.
         d2xx.FT_Status = d2xx.FT_GetDeviceString(DeviceIndex1, pcBufferDevInfo, &H40000001)
 
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then
-            IsDeviceConnected = stuff.FT_ERRORS.FT_DEVICE_NOT_FOUND
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then
+            IsDeviceConnected = Globals.FT_ERRORS.FT_DEVICE_NOT_FOUND
             Exit Function
         End If
 
@@ -272,20 +272,20 @@ Module USB_FTDI
             ' Get device description.
             pcBufferDevInfo = Space(64)
             d2xx.FT_Status = d2xx.FT_GetDeviceString(DeviceIndex1, pcBufferDevInfo, &H40000002)
-            If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then
-                IsDeviceConnected = stuff.FT_ERRORS.FT_DEVICE_NOT_OPENED
+            If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then
+                IsDeviceConnected = Globals.FT_ERRORS.FT_DEVICE_NOT_OPENED
                 Exit Function
             End If
             d2xx.FT_Description = Left$(pcBufferDevInfo, InStr(1, pcBufferDevInfo, Chr(0)) - 1)
         Else
-            IsDeviceConnected = stuff.FT_ERRORS.FT_DEVICE_NOT_OPENED
+            IsDeviceConnected = Globals.FT_ERRORS.FT_DEVICE_NOT_OPENED
             Exit Function
         End If
-        IsDeviceConnected = stuff.FT_ERRORS.FT_OK
+        IsDeviceConnected = Globals.FT_ERRORS.FT_OK
         Exit Function
         ' ------------------------------------------------------------------------------------
 err_sub:
-        IsDeviceConnected = stuff.FT_ERRORS.FT_OTHER_ERROR
+        IsDeviceConnected = Globals.FT_ERRORS.FT_OTHER_ERROR
         Exit Function
 
     End Function
@@ -311,25 +311,25 @@ err_sub:
 
         pcBufferDevInfo1 = Chr(0)
         d2xx.FT_Status = d2xx.FT_GetNumberOfDevices(DeviceIndex, pcBufferDevInfo1, &H80000000)
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then
-            Get_Connected_Device = stuff.FT_ERRORS.FT_INVALID_HANDLE
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then
+            Get_Connected_Device = Globals.FT_ERRORS.FT_INVALID_HANDLE
             Exit Function
         End If
         If DeviceIndex = 0 Then
-            Get_Connected_Device = stuff.FT_ERRORS.FT_DEVICE_NOT_FOUND
+            Get_Connected_Device = Globals.FT_ERRORS.FT_DEVICE_NOT_FOUND
             Exit Function
         End If
         If DeviceIndex > 1 Then
             MessageBox.Show("More than one device connected")
-            Get_Connected_Device = stuff.FT_ERRORS.FT_DEVICE_NOT_FOUND
+            Get_Connected_Device = Globals.FT_ERRORS.FT_DEVICE_NOT_FOUND
             Exit Function
         End If
 
         pcBufferDevInfo = Space(16)
         d2xx.FT_Status = d2xx.FT_GetDeviceString(DeviceIndex1, pcBufferDevInfo, &H40000001)
 
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then
-            Get_Connected_Device = stuff.FT_ERRORS.FT_DEVICE_NOT_FOUND
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then
+            Get_Connected_Device = Globals.FT_ERRORS.FT_DEVICE_NOT_FOUND
             Exit Function
         End If
 
@@ -339,7 +339,7 @@ err_sub:
         Exit Function
 
 err_sub:
-        Get_Connected_Device = stuff.FT_ERRORS.FT_OTHER_ERROR
+        Get_Connected_Device = Globals.FT_ERRORS.FT_OTHER_ERROR
         Exit Function
 
     End Function
@@ -349,18 +349,18 @@ err_sub:
     ''' sets up the line. The first failed step restarts the whole sequence once. A second failure
     ''' closes the handle and returns the last status held in ftStatus.
     ''' </summary>
-    Public Function Open_Port_For_fast_Communications(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Open_Port_For_fast_Communications(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
         Dim DeviceIndex As Integer
         Dim DeviceIndex1 As Integer
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
         Dim bFirstTimeThrough As Boolean
         bFirstTimeThrough = True
 
 lp1:
 
-        ftStatus = stuff.FT_ERRORS.FT_OK
+        ftStatus = Globals.FT_ERRORS.FT_OK
 
         ' Drops any session already open before re-enumerating.
         ftStatus = d2xx.FT_Close(d2xx.FT_Handle)
@@ -373,59 +373,59 @@ lp1:
         ' than one is not rejected here; the strings are always read for the first device.
         d2xx.FT_Status = d2xx.FT_GetNumberOfDevices(DeviceIndex, pcBufferDevInfo1, &H80000000)
 
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         pcBufferDevInfo = Space(16)
         ' DeviceIndex1 is never assigned, so this always reads device 0. The serial buffer holds
         ' 16 characters.
         d2xx.FT_Status = d2xx.FT_GetDeviceString(DeviceIndex1, pcBufferDevInfo, &H40000001)
 
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
         ' Keeps the text up to the first NUL. If there is no NUL, InStr gives 0 and Left$ receives
         ' -1 and throws, which goes to err_sub.
         d2xx.FT_Serial_Number = Left$(pcBufferDevInfo, InStr(1, pcBufferDevInfo, Chr(0)) - 1)
 
         ' A device with another serial number counts as a failure and uses up the one restart.
-        If d2xx.FT_Serial_Number <> dSerial Then d2xx.FT_Status = stuff.FT_ERRORS.FT_DEVICE_NOT_FOUND : GoTo err_sub
+        If d2xx.FT_Serial_Number <> dSerial Then d2xx.FT_Status = Globals.FT_ERRORS.FT_DEVICE_NOT_FOUND : GoTo err_sub
 
         ' Get device description.
         pcBufferDevInfo = Space(64)
         d2xx.FT_Status = d2xx.FT_GetDeviceString(DeviceIndex1, pcBufferDevInfo, &H40000002)
 
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
         d2xx.FT_Description = Left$(pcBufferDevInfo, InStr(1, pcBufferDevInfo, Chr(0)) - 1)
 
         ' Open USB port.
         d2xx.FT_Status = d2xx.FT_OpenByDescription(d2xx.FT_Description, 2, d2xx.FT_Handle)
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
         ' ------------------------------------------------------------------------------------
         ' Configure the port.
         ' ------------------------------------------------------------------------------------
         d2xx.FT_Status = d2xx.FT_ResetDevice(d2xx.FT_Handle)
-        If d2xx.FT_Status <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         ftStatus = d2xx.FT_ResetDevice(d2xx.FT_Handle)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
-        ftStatus = d2xx.FT_SetBaudRate(d2xx.FT_Handle, stuff.baudrate)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        ftStatus = d2xx.FT_SetBaudRate(d2xx.FT_Handle, Globals.baudrate)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         ftStatus = d2xx.FT_SetDataCharacteristics(d2xx.FT_Handle, 8, 0, 0)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         ftStatus = d2xx.FT_SetFlowControl(d2xx.FT_Handle, 0, 0, 0)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         ' Read and write timeouts of 250 ms each bound a single driver call.
         ftStatus = d2xx.FT_SetTimeouts(d2xx.FT_Handle, 250, 250)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         ' A 3 ms latency timer hands short reply frames to the host sooner than a longer setting
         ' would.
         ftStatus = d2xx.FT_SetLatencyTimer(d2xx.FT_Handle, 3)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then GoTo err_sub
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
-        Open_Port_For_fast_Communications = stuff.FT_ERRORS.FT_OK
+        Open_Port_For_fast_Communications = Globals.FT_ERRORS.FT_OK
 
         Exit Function
         ' ------------------------------------------------------------------------------------
@@ -434,7 +434,7 @@ err_sub:
         If bFirstTimeThrough = True Then
             bFirstTimeThrough = False
             Err.Clear()
-            ftStatus = stuff.FT_ERRORS.FT_INVALID_HANDLE
+            ftStatus = Globals.FT_ERRORS.FT_INVALID_HANDLE
             GoTo lp1
         End If
 
@@ -453,7 +453,7 @@ err_sub:
     Public Function Close_Port()
 
         On Error Resume Next
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
         ftStatus = d2xx.FT_Close(0)
         dHandle = 0
 
@@ -465,7 +465,7 @@ err_sub:
     ''' config_input_byte(0..3), config_output_floats(0..7) and config_output_int(0..3). A shorter
     ''' array throws, and the error handler closes the port.
     ''' </summary>
-    Public Function Command_WRITE_CONFIG(ByVal dSerial As String, ByVal CAL As CONFIG_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_WRITE_CONFIG(ByVal dSerial As String, ByVal CAL As CONFIG_BLOCK, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -494,16 +494,16 @@ err_sub:
         LoadString2ByteArray(CAL.units, 4, 232, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.WRITE_DATA, 236, &HE000, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
 
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
                         ' Byte 2 of the reply must be 1 for the device to have accepted the write.
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_IO_ERROR ' write flag failed
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_IO_ERROR ' write flag failed
                     End If
                 End If
             End If
@@ -529,18 +529,18 @@ err_sub:
         LoadString2ByteArray(CAL.tag_number, 20, 40, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.WRITE_DATA, 64, &H1000, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
 
                     ' Is_Error runs first, so an error frame reports its mapped status before the
                     ' write flag is looked at.
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE ' write flag failed
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE ' write flag failed
                     End If
                 End If
             End If
@@ -562,7 +562,7 @@ err_sub:
     ''' example, the title at 216 is read from 219..234. The CAL arrays must be pre-sized as for the
     ''' write.
     ''' </summary>
-    Public Function Command_READ_CONFIG(ByVal dSerial As String, ByRef CAL As CONFIG_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_READ_CONFIG(ByVal dSerial As String, ByRef CAL As CONFIG_BLOCK, ByVal device_address As Byte) As Globals.FT_ERRORS
 
 
         On Error GoTo err_sub
@@ -576,16 +576,16 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 236, &HE000, RxData, True)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ' A normal reply echoes read function 4. Anything else, an error frame
                     ' included, gives FT_IO_ERROR and leaves these CAL fields unchanged.
                     If RxData(1) <> 4 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
 
                         For i As Long = 0 To 47
@@ -613,14 +613,14 @@ lp10:
         ReDim RxData(0)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 64, &H1000, RxData, True)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 4 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
 
                     Else
 
@@ -660,7 +660,7 @@ err_sub:
     ''' reads (read True) no payload is copied, and the byte count tells the device how many bytes
     ''' to return. ByteArray is replaced by the frame.
     ''' </summary>
-    Public Function Build_block_message(ByVal device_address As Byte, ByVal COMMAND As COMMAND_FUNCTION, ByVal byte_count As Byte, ByVal BLOCK_ADDRESS As Long, ByRef ByteArray() As Byte, ByVal read As Boolean) As stuff.FT_ERRORS
+    Public Function Build_block_message(ByVal device_address As Byte, ByVal COMMAND As COMMAND_FUNCTION, ByVal byte_count As Byte, ByVal BLOCK_ADDRESS As Long, ByRef ByteArray() As Byte, ByVal read As Boolean) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -714,7 +714,7 @@ err_sub:
         Next i
 
         TEMPBUFF(i) = " " ' fudge value added to create end point in ByteArray (iPointer -1)
-        Build_block_message = stuff.FT_ERRORS.FT_OK
+        Build_block_message = Globals.FT_ERRORS.FT_OK
         Exit Function
 
 
@@ -725,12 +725,12 @@ err_sub:
 
     End Function
 
-    Public Function SendOutBytesDirect(ByVal BYTEBUFF() As Byte) As stuff.FT_ERRORS
+    Public Function SendOutBytesDirect(ByVal BYTEBUFF() As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
         Dim nBytes As Long
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
         Dim nBytesWritten As Long
 
         On Error Resume Next
@@ -754,7 +754,7 @@ err_sub:
     ''' timeout it still holds the request, so callers may read ByteArray only when FT_OK comes
     ''' back. The worst case blocks the calling thread for about 4 × (50 ms + 2.5 s) ≈ 10.2 s.
     ''' </summary>
-    Public Function Send_block_Message(ByRef ByteArray() As Byte, ByVal flag_crc_errors As Boolean, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Send_block_Message(ByRef ByteArray() As Byte, ByVal flag_crc_errors As Boolean, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -917,7 +917,7 @@ lp0:
                                 If flag_crc_errors = False Then
                                     message_found = False ' to capture unverified messages issue 007
                                 Else
-                                    ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                                    ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                                     message_found = True
                                 End If
                             Else
@@ -963,7 +963,7 @@ lp0:
             GoTo lp0
         End If
 
-        Return stuff.FT_ERRORS.FT_TIMEOUT
+        Return Globals.FT_ERRORS.FT_TIMEOUT
 
 err_sub:
 
@@ -978,7 +978,7 @@ err_sub:
     ''' needs at least 10 entries. A wrong function code gives FT_INVALID_PARAMETER here, not
     ''' FT_IO_ERROR.
     ''' </summary>
-    Public Function Command_READ_CHANNEL_PROCESS(ByVal dSerial As String, ByRef CAL As PROCESS_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_READ_CHANNEL_PROCESS(ByVal dSerial As String, ByRef CAL As PROCESS_BLOCK, ByVal device_address As Byte) As Globals.FT_ERRORS
         If CAL.PROCESS_DATA Is Nothing Then ReDim CAL.PROCESS_DATA(9)
 
         On Error GoTo err_sub
@@ -995,14 +995,14 @@ lp10:
 
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 40, 0, RxData, True)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 4 Then
-                        ftStatus = stuff.FT_ERRORS.FT_INVALID_PARAMETER
+                        ftStatus = Globals.FT_ERRORS.FT_INVALID_PARAMETER
                     Else
 
                         For i As Byte = 0 To 9
@@ -1108,23 +1108,23 @@ err_sub:
     ''' other function code returns FT_OK, so this only filters error frames and does not confirm
     ''' that a write took effect.
     ''' </summary>
-    Public Function Is_Error(ByVal bArray() As Byte) As stuff.FT_ERRORS
+    Public Function Is_Error(ByVal bArray() As Byte) As Globals.FT_ERRORS
 
-        Dim result As stuff.FT_ERRORS = stuff.FT_ERRORS.FT_NOT_SUPPORTED
+        Dim result As Globals.FT_ERRORS = Globals.FT_ERRORS.FT_NOT_SUPPORTED
 
         If bArray(1) = 5 Then
             Select Case bArray(3)
                 Case 1
-                    result = stuff.FT_ERRORS.FT_IO_ERROR
+                    result = Globals.FT_ERRORS.FT_IO_ERROR
                 Case 2
-                    result = stuff.FT_ERRORS.FT_IO_ERROR
+                    result = Globals.FT_ERRORS.FT_IO_ERROR
                 Case 3
-                    result = stuff.FT_ERRORS.FT_IO_ERROR
+                    result = Globals.FT_ERRORS.FT_IO_ERROR
                 Case Else
                     MsgBox("Error", MsgBoxStyle.OkOnly)
             End Select
         Else
-            result = stuff.FT_ERRORS.FT_OK
+            result = Globals.FT_ERRORS.FT_OK
         End If
 
         Return result
@@ -1136,7 +1136,7 @@ err_sub:
     ''' function code 33. Offsets are the write layout plus 3; for example, Damp_lower written at 60
     ''' is read at 63.
     ''' </summary>
-    Public Function Command_READ_VALNOTRA1700_CONFIG(ByVal dSerial As String, ByRef CAL As VALNOTRA1700_CONFIG_DATA) As stuff.FT_ERRORS
+    Public Function Command_READ_VALNOTRA1700_CONFIG(ByVal dSerial As String, ByRef CAL As VALNOTRA1700_CONFIG_DATA) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1146,14 +1146,14 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cREAD_DM2000_CONFIG, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cREAD_DM2000_CONFIG, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 33 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.trip_1_on_delay = RxData(3)
                         CAL.range_code = RxData(4)
@@ -1208,7 +1208,7 @@ err_sub:
     ''' Sends a 96-byte configuration. It is accepted when Is_Error finds no error frame and the
     ''' reply carries function code 10.
     ''' </summary>
-    Public Function Command_WRITE_VALNOTRA1700_CONFIG(ByVal dSerial As String, ByVal CAL As VALNOTRA1700_CONFIG_DATA) As stuff.FT_ERRORS
+    Public Function Command_WRITE_VALNOTRA1700_CONFIG(ByVal dSerial As String, ByVal CAL As VALNOTRA1700_CONFIG_DATA) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1250,15 +1250,15 @@ err_sub:
         LoadString2ByteArray(CAL.device_tag, 15, 78, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cWRITE_DM2000_CONFIG, ByteArray)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cWRITE_DM2000_CONFIG, ByteArray)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(ByteArray, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(1) <> 10 Then ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(1) <> 10 Then ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     End If
                 End If
             End If
@@ -1278,7 +1278,7 @@ err_sub:
     ''' The reply must carry function code 34 and holds five floats at 3..22. PRESET in the
     ''' structure is not set by this reader.
     ''' </summary>
-    Public Function Command_READ_VALNOTRA1700_PROCESS(ByVal dSerial As String, ByRef CAL As READ_PROCESS) As stuff.FT_ERRORS
+    Public Function Command_READ_VALNOTRA1700_PROCESS(ByVal dSerial As String, ByRef CAL As READ_PROCESS) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1288,14 +1288,14 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cREAD_PROCESS, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cREAD_PROCESS, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 34 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.adc_value = TransferByteArray2Float(3, RxData)
                         CAL.elec_value = TransferByteArray2Float(7, RxData)
@@ -1321,7 +1321,7 @@ err_sub:
     ''' The reply must carry code 33 and holds eight single bytes at 3..10, then eight floats at
     ''' 11..42. Serial_number and comment are not filled here.
     ''' </summary>
-    Public Function Command_READ_VALNOTRA16X0_CONFIG(ByVal dSerial As String, ByRef CAL As CONFIG_DATA) As stuff.FT_ERRORS
+    Public Function Command_READ_VALNOTRA16X0_CONFIG(ByVal dSerial As String, ByRef CAL As CONFIG_DATA) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1331,14 +1331,14 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cREAD_CONFIG, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cREAD_CONFIG, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 33 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.tc_code = RxData(3)
                         CAL.up_scale = RxData(4)
@@ -1376,7 +1376,7 @@ err_sub:
     ''' Sends PRESET as four float bytes with function PRESET at block address 0. Byte 2 of the
     ''' reply must be 1.
     ''' </summary>
-    Public Function Command_PRESET_ADDRESS_OUTPUT(ByVal dSerial As String, ByVal PRESET As Single, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_PRESET_ADDRESS_OUTPUT(ByVal dSerial As String, ByVal PRESET As Single, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1385,15 +1385,15 @@ err_sub:
         LoadFloat2ByteArray(PRESET, 0, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.PRESET, 4, 0, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
                     End If
                 End If
             End If
@@ -1413,7 +1413,7 @@ err_sub:
     ''' The single payload byte is the calibration point. Function 19 is passed as a raw value and
     ''' has no COMMAND_FUNCTION member.
     ''' </summary>
-    Public Function Command_SELF_CAL_ADDRESS_INPUT_POINT(ByVal dSerial As String, ByVal CAL_POINT As Byte, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_ADDRESS_INPUT_POINT(ByVal dSerial As String, ByVal CAL_POINT As Byte, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1421,15 +1421,15 @@ err_sub:
         ByteArray(0) = CAL_POINT
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, 19, 1, 0, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     End If
                 End If
             End If
@@ -1449,7 +1449,7 @@ err_sub:
     ''' Reads 16 floats: IN_CAL_DATA(0..7) at 3..34 and OUT_CAL_DATA(0..7) at 35..66. Both arrays
     ''' need 8 entries.
     ''' </summary>
-    Public Function Command_READ_CHANNEL_CAL(ByVal dSerial As String, ByRef CAL As CAL_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_READ_CHANNEL_CAL(ByVal dSerial As String, ByRef CAL As CAL_BLOCK, ByVal device_address As Byte) As Globals.FT_ERRORS
         If CAL.IN_CAL_DATA Is Nothing Then ReDim CAL.IN_CAL_DATA(7), CAL.OUT_CAL_DATA(7)
 
         On Error GoTo err_sub
@@ -1458,14 +1458,14 @@ err_sub:
         ReDim RxData(0)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 63, &H1040, RxData, True)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 4 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.IN_CAL_DATA(0) = TransferByteArray2Float(3, RxData)
                         CAL.IN_CAL_DATA(1) = TransferByteArray2Float(7, RxData)
@@ -1502,7 +1502,7 @@ err_sub:
     ''' start_address becomes the block address and must fit in 16 bits; for example, &amp;H1040
     ''' goes out as &amp;H10, then &amp;H40.
     ''' </summary>
-    Public Function Command_WRITE_ADDRESS_OUTPUT_CAL(ByVal dSerial As String, ByVal MA_CAL As Single, ByVal start_address As Long, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_WRITE_ADDRESS_OUTPUT_CAL(ByVal dSerial As String, ByVal MA_CAL As Single, ByVal start_address As Long, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1511,15 +1511,15 @@ err_sub:
         LoadFloat2ByteArray(MA_CAL, 0, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.CAL_OUT, 4, start_address, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
                     End If
                 End If
             End If
@@ -1538,7 +1538,7 @@ err_sub:
     ''' <summary>
     ''' Sends PRESET as four float bytes at block address 0. Byte 2 of the reply must be 1.
     ''' </summary>
-    Public Function Command_RESET_TOTAL_ADDRESS_MODE(ByVal dSerial As String, ByVal PRESET As Decimal, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_RESET_TOTAL_ADDRESS_MODE(ByVal dSerial As String, ByVal PRESET As Decimal, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1547,17 +1547,17 @@ err_sub:
         LoadFloat2ByteArray(PRESET, 0, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ' Function 240 has bit 7 set, so Send_block_Message parses the reply as function, one
             ' code byte and CRC. ByteArray(2) checked below is that code byte.
             ftStatus = Build_block_message(device_address, 240, 4, 0, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
                     End If
                 End If
             End If
@@ -1577,7 +1577,7 @@ err_sub:
     ''' A 42-byte frame: eight single bytes, then eight floats at 8..39; bytes 40 and 41 stay zero.
     ''' Acceptance is reply code 10.
     ''' </summary>
-    Public Function Command_WRITE_VALNOTRA16X0_CONFIG(ByVal dSerial As String, ByVal CAL As CONFIG_DATA) As stuff.FT_ERRORS
+    Public Function Command_WRITE_VALNOTRA16X0_CONFIG(ByVal dSerial As String, ByVal CAL As CONFIG_DATA) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1605,15 +1605,15 @@ err_sub:
         LoadFloat2ByteArray(CAL.hyst_B, 36, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSET_CONFIG, ByteArray)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSET_CONFIG, ByteArray)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(ByteArray, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(1) <> 10 Then ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(1) <> 10 Then ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     End If
                 End If
             End If
@@ -1632,7 +1632,7 @@ err_sub:
     ''' <summary>
     ''' Only the transport status is returned; the reply content is not checked.
     ''' </summary>
-    Public Function Command_PRESET_VALNOTRA16xx_4mA_COUNT(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_PRESET_VALNOTRA16xx_4mA_COUNT(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1642,12 +1642,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cPRESET_4ma_COUNT, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cPRESET_4ma_COUNT, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -1665,7 +1665,7 @@ err_sub:
     ''' <summary>
     ''' Only the transport status is returned; the reply content is not checked.
     ''' </summary>
-    Public Function Command_PRESET_VALNOTRA16xx_20mA_COUNT(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_PRESET_VALNOTRA16xx_20mA_COUNT(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1675,12 +1675,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cPRESET_20ma_COUNT, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cPRESET_20ma_COUNT, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -1699,7 +1699,7 @@ err_sub:
     ''' The reply must carry code 32. The eight floats start at index 5, which is the write offset 2
     ''' plus the 3 header bytes.
     ''' </summary>
-    Public Function Command_READ_VALNOTRA16xx_CAL(ByVal dSerial As String, ByRef CAL As stuff.UNIVERSAL_CALIBRATION) As stuff.FT_ERRORS
+    Public Function Command_READ_VALNOTRA16xx_CAL(ByVal dSerial As String, ByRef CAL As Globals.UNIVERSAL_CALIBRATION) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1707,14 +1707,14 @@ err_sub:
         ReDim RxData(0)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cREAD_CAL, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cREAD_CAL, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 32 Then
-                        ftStatus = stuff.FT_ERRORS.FT_INVALID_PARAMETER
+                        ftStatus = Globals.FT_ERRORS.FT_INVALID_PARAMETER
                     Else
                         CAL.lo_mv = TransferByteArray2Float(5, RxData)
                         CAL.hi_mv = TransferByteArray2Float(9, RxData)
@@ -1743,7 +1743,7 @@ err_sub:
     ''' 36 bytes: two zero bytes, then eight floats at 2..33. Acceptance is reply code 10; anything
     ''' else gives FT_INVALID_PARAMETER.
     ''' </summary>
-    Public Function Command_SET_VALNOTRA16xx_CAL(ByVal dSerial As String, ByVal CAL As stuff.UNIVERSAL_CALIBRATION) As stuff.FT_ERRORS
+    Public Function Command_SET_VALNOTRA16xx_CAL(ByVal dSerial As String, ByVal CAL As Globals.UNIVERSAL_CALIBRATION) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1761,15 +1761,15 @@ err_sub:
         LoadFloat2ByteArray(CAL.hi_mA_in, 30, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSET_CAL, ByteArray)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSET_CAL, ByteArray)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(ByteArray, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(1) <> 10 Then ftStatus = stuff.FT_ERRORS.FT_INVALID_PARAMETER
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(1) <> 10 Then ftStatus = Globals.FT_ERRORS.FT_INVALID_PARAMETER
                     End If
                 End If
             End If
@@ -1788,7 +1788,7 @@ err_sub:
     ''' <summary>
     ''' Only the transport status is returned; the reply content is not checked.
     ''' </summary>
-    Public Function Command_ENABLE_VALNOTRA16xx_RETRAN(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_ENABLE_VALNOTRA16xx_RETRAN(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1798,12 +1798,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cPRESET_ENABLE, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cPRESET_ENABLE, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -1822,7 +1822,7 @@ err_sub:
     ''' Only the transport status is returned; the reply content is not checked. The same holds for
     ''' the other VALNOTRA16xx self-calibration commands below.
     ''' </summary>
-    Public Function Command_SELF_CAL_VALNOTRA16xx_100R(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_100R(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1832,12 +1832,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_100R, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_100R, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -1852,7 +1852,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_300R(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_300R(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1862,12 +1862,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_300R, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_300R, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -1882,7 +1882,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_0mV(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_0mV(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1892,12 +1892,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_0mv, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_0mv, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -1912,7 +1912,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_50mV(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_50mV(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1922,12 +1922,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_50mv, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_50mv, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -1942,7 +1942,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_0mA(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_0mA(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1952,12 +1952,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_0mA, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_0mA, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -1972,7 +1972,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_20mA(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_20mA(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -1982,12 +1982,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_20mA, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_20mA, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -2006,7 +2006,7 @@ err_sub:
     ''' Uses the same cREAD_CAL command as Command_READ_VALNOTRA16xx_CAL, but reads thirteen floats at
     ''' 5..56 and narrows each to Single.
     ''' </summary>
-    Public Function Command_READ_DM2000_CAL(ByVal dSerial As String, ByRef CAL As stuff.VALNOTRA1700_CALIBRATION) As stuff.FT_ERRORS
+    Public Function Command_READ_DM2000_CAL(ByVal dSerial As String, ByRef CAL As Globals.VALNOTRA1700_CALIBRATION) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2014,14 +2014,14 @@ err_sub:
         ReDim RxData(0)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cREAD_CAL, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cREAD_CAL, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 32 Then
-                        ftStatus = stuff.FT_ERRORS.FT_INVALID_PARAMETER
+                        ftStatus = Globals.FT_ERRORS.FT_INVALID_PARAMETER
                     Else
                         CAL.lo_mv = CSng(TransferByteArray2Float(5, RxData))
                         CAL.hi_mv = CSng(TransferByteArray2Float(9, RxData))
@@ -2055,7 +2055,7 @@ err_sub:
     ''' 56 bytes: two zero bytes, then thirteen floats at 2..53; bytes 54 and 55 stay zero.
     ''' Acceptance is reply code 10.
     ''' </summary>
-    Public Function Command_SET_VALNOTRA1700_CAL(ByVal dSerial As String, ByVal CAL As stuff.VALNOTRA1700_CALIBRATION) As stuff.FT_ERRORS
+    Public Function Command_SET_VALNOTRA1700_CAL(ByVal dSerial As String, ByVal CAL As Globals.VALNOTRA1700_CALIBRATION) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2078,15 +2078,15 @@ err_sub:
         LoadFloat2ByteArray(CAL.hi_voltage_output, 50, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSET_CAL, ByteArray)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSET_CAL, ByteArray)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(ByteArray, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(1) <> 10 Then ftStatus = stuff.FT_ERRORS.FT_INVALID_PARAMETER
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(1) <> 10 Then ftStatus = Globals.FT_ERRORS.FT_INVALID_PARAMETER
                     End If
                 End If
             End If
@@ -2102,7 +2102,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_200mV(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_200mV(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2112,12 +2112,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_200mV, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_200mV, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -2132,7 +2132,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_1V(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_1V(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2142,12 +2142,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_1V, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_1V, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -2162,7 +2162,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_10V(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_10V(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2172,12 +2172,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_10V, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_10V, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -2192,7 +2192,7 @@ err_sub:
 
     End Function
 
-    Public Function Command_SELF_CAL_VALNOTRA16xx_slide_wire(ByVal dSerial As String) As stuff.FT_ERRORS
+    Public Function Command_SELF_CAL_VALNOTRA16xx_slide_wire(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2202,12 +2202,12 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ftStatus = USB_LOOP.Generate_message_to_Send(stuff.VALNOTRA_COMMANDS.cSELF_CAL_slide_wire, RxData)
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ftStatus = USB_LOOP.Generate_message_to_Send(Globals.VALNOTRA_COMMANDS.cSELF_CAL_slide_wire, RxData)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = USB_LOOP.Send_Bytes(RxData, False, USB_LOOP.detect_comms(dSerial))
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 End If
             End If
         End If
@@ -2225,24 +2225,24 @@ err_sub:
     ''' <summary>
     ''' Sends four zero payload bytes at block address 0.
     ''' </summary>
-    Public Function Command_RESET_RELAY_ADDRESS_MODE(ByVal dSerial As String, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_RESET_RELAY_ADDRESS_MODE(ByVal dSerial As String, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
         Dim ByteArray(3) As Byte
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ' Function 241 has bit 7 set, so Send_block_Message parses the reply as function, one
             ' code byte and CRC. ByteArray(2) checked below is that code byte.
             ftStatus = Build_block_message(device_address, 241, 4, 0, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ftStatus = Is_Error(ByteArray)
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
                     End If
                 End If
             End If
@@ -2264,7 +2264,7 @@ err_sub:
     ''' 239..246. Then &amp;HE100: 32 floats at 3..130 into Lin_data. byte_data needs 40 entries,
     ''' float_data 46 and Lin_data 32.
     ''' </summary>
-    Public Function Command_READ_VALNOTRA1600F_CONFIG(ByVal dSerial As String, ByRef CAL As VALNOTRA1600F_CONFIG_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_READ_VALNOTRA1600F_CONFIG(ByVal dSerial As String, ByRef CAL As VALNOTRA1600F_CONFIG_BLOCK, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2274,14 +2274,14 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 250, &HE000, RxData, True)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 4 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
 
                         For i As Long = 0 To 39
@@ -2305,14 +2305,14 @@ err_sub:
         ReDim RxData(0)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 134, &HE100, RxData, True)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 4 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
 
                         For i As Long = 0 To 31
@@ -2339,7 +2339,7 @@ err_sub:
     ''' 224..229, total units at 230..235 and the tag at 236..243. The read offsets are these plus
     ''' 3.
     ''' </summary>
-    Public Function Command_WRITE_VALNOTRA1600F_CONFIG(ByVal dSerial As String, ByVal CAL As VALNOTRA1600F_CONFIG_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_WRITE_VALNOTRA1600F_CONFIG(ByVal dSerial As String, ByVal CAL As VALNOTRA1600F_CONFIG_BLOCK, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2360,15 +2360,15 @@ err_sub:
         LoadString2ByteArray(CAL.tag_number, 8, 236, ByteArray)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.WRITE_DATA, 244, &HE000, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
 
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_IO_ERROR ' write flag failed
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_IO_ERROR ' write flag failed
                     End If
                 End If
             End If
@@ -2383,15 +2383,15 @@ err_sub:
         Next i
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.WRITE_DATA, 127, &HE100, ByteArray, False)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
 
-                    If ftStatus = stuff.FT_ERRORS.FT_OK Then
-                        If ByteArray(2) <> 1 Then ftStatus = stuff.FT_ERRORS.FT_IO_ERROR ' write flag failed
+                    If ftStatus = Globals.FT_ERRORS.FT_OK Then
+                        If ByteArray(2) <> 1 Then ftStatus = Globals.FT_ERRORS.FT_IO_ERROR ' write flag failed
                     End If
                 End If
             End If
@@ -2409,7 +2409,7 @@ err_sub:
     ''' <summary>
     ''' Same layout as Command_READ_CHANNEL_CAL, read from block &amp;HE200.
     ''' </summary>
-    Public Function Command_READ_CHANNEL_CAL_VALNOTRA1600F(ByVal dSerial As String, ByRef CAL As CAL_BLOCK, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_READ_CHANNEL_CAL_VALNOTRA1600F(ByVal dSerial As String, ByRef CAL As CAL_BLOCK, ByVal device_address As Byte) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
 
@@ -2417,14 +2417,14 @@ err_sub:
         ReDim RxData(0)
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 63, &HE200, RxData, True)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 4 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.IN_CAL_DATA(0) = TransferByteArray2Float(3, RxData)
                         CAL.IN_CAL_DATA(1) = TransferByteArray2Float(7, RxData)
@@ -2462,7 +2462,7 @@ err_sub:
     ''' 21..28, max_temp at 29, min_temp at 33 and a four-character software_version at 37..40.
     ''' max_freq needs 2 entries.
     ''' </summary>
-    Public Function Command_READ_VALNOTRA1600F_HISTORY(ByVal dSerial As String, ByRef CAL As VALNOTRA1600F_HISTORY, ByVal device_address As Byte) As stuff.FT_ERRORS
+    Public Function Command_READ_VALNOTRA1600F_HISTORY(ByVal dSerial As String, ByRef CAL As VALNOTRA1600F_HISTORY, ByVal device_address As Byte) As Globals.FT_ERRORS
         If CAL.max_freq Is Nothing Then ReDim CAL.max_freq(1)
 
         On Error GoTo err_sub
@@ -2473,14 +2473,14 @@ err_sub:
         Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
             ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.READ_DATA, 38, &HE400, RxData, True)
 
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
-                If ftStatus = stuff.FT_ERRORS.FT_OK Then
+                If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     If RxData(1) <> 4 Then
-                        ftStatus = stuff.FT_ERRORS.FT_IO_ERROR
+                        ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.seconds = CUInt(TransferByteArray2twoByteInterger(3, RxData))
                         CAL.minutes = CUInt(TransferByteArray2twoByteInterger(5, RxData))

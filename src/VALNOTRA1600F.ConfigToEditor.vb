@@ -14,8 +14,8 @@ Partial Public Class VALNOTRA1600F
 
         ' If a load is already in progress, nothing is shown, the port is closed and False is
         ' returned.
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             ControlActiveAction.SelectedIndex = VALNOTRA1600F_DATA.byte_data(2)
             ' Only the value 1 enables a preset. Any other byte hides it, but the preset value is
             ' still loaded below.
@@ -54,16 +54,16 @@ Partial Public Class VALNOTRA1600F
             Else
                 rstRelay.Checked = True
             End If
-            ' stuff.loading is cleared around the input type and CountActions assignments. Any
+            ' Globals.loading is cleared around the input type and CountActions assignments. Any
             ' handler that checks the flag will act on these two changes.
-            stuff.loading = False
+            Globals.loading = False
             If VALNOTRA1600F_DATA.byte_data(0) = 0 Then
                 cboSelectInputType.SelectedIndex = 0
             Else
                 cboSelectInputType.SelectedIndex = 1
             End If
             CountActions.SelectedIndex = VALNOTRA1600F_DATA.byte_data(4)
-            stuff.loading = True
+            Globals.loading = True
             ' byte_data(34) is the analog output source. Sources 0, 2 and 4 are rate values and
             ' use rate_units; every other source uses total_units and a fixed range of
             ' -1000000..1000000.
@@ -193,7 +193,7 @@ Partial Public Class VALNOTRA1600F
                 lblRelayUnits2.Text = VALNOTRA1600F_DATA.total_units
             End If
 
-            stuff.loading = True
+            Globals.loading = True
             SignalType_A.SelectedIndex = VALNOTRA1600F_DATA.byte_data(7)
             Excitation_A.SelectedIndex = VALNOTRA1600F_DATA.byte_data(8)
             If VALNOTRA1600F_DATA.byte_data(9) = 0 Then
@@ -389,9 +389,9 @@ Partial Public Class VALNOTRA1600F
             ProcessOutLow.Value = Format(VALNOTRA1600F_DATA.float_data(38), "###0.000")
             ProcessOutHigh.Value = Format(VALNOTRA1600F_DATA.float_data(39), "###0.000")
             Set_Update()
-            ' stuff.loading is cleared while the output type radio buttons are set, so their
+            ' Globals.loading is cleared while the output type radio buttons are set, so their
             ' handlers are not suppressed by the flag.
-            stuff.loading = False
+            Globals.loading = False
             ' 0 is mA and 1 is volts. Any other value is bipolar volts. outputUnits keeps its
             ' leading space for display after a number.
             If VALNOTRA1600F_DATA.byte_data(32) = 0 Then
@@ -412,7 +412,7 @@ Partial Public Class VALNOTRA1600F
                     outputUnits = " V"
                 End If
             End If
-            stuff.loading = True
+            Globals.loading = True
             SignalOutLow.Value = Format(VALNOTRA1600F_DATA.float_data(40), "###0.000")
             SignalOutHigh.Value = Format(VALNOTRA1600F_DATA.float_data(41), "###0.000")
             OutputSource.SelectedIndex = VALNOTRA1600F_DATA.byte_data(34)
@@ -450,25 +450,25 @@ Partial Public Class VALNOTRA1600F
                 LabelPulse.Visible = False
                 PulseDuration.Visible = False
             End If
-            stuff.loading = False
+            Globals.loading = False
         Else
             USB_FTDI.Close_Port()
-            stuff.loading = False
+            Globals.loading = False
             Return False
         End If
         ' The grid is redrawn only after a complete, error-free load.
         Draw_X_Y_Grid1()
         write_VALNOTRA1600F_config_to_editor = False
-        stuff.loading = False
+        Globals.loading = False
         Exit Function
-' The error path also closes the port and clears stuff.loading, so a failed read does not block
+' The error path also closes the port and clears Globals.loading, so a failed read does not block
 ' the next load.
 L0:
 
         MessageBox.Show("Error  reading config")
         USB_FTDI.Close_Port()
         write_VALNOTRA1600F_config_to_editor = True
-        stuff.loading = False
+        Globals.loading = False
     End Function
 #End Region
 End Class

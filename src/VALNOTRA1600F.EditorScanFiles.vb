@@ -6,7 +6,7 @@ Partial Public Class VALNOTRA1600F
 
     ''' <summary>
     ''' Copies every editor control into VALNOTRA1600F_DATA. Returns False on success and True on
-    ''' failure, so a caller testing for True is testing for an error. stuff.loading stays True
+    ''' failure, so a caller testing for True is testing for an error. Globals.loading stays True
     ''' throughout, so handlers that check it neither write back nor call Set_Update while the
     ''' controls are read.
     ''' </summary>
@@ -14,7 +14,7 @@ Partial Public Class VALNOTRA1600F
 
         On Error GoTo L0
 
-        stuff.loading = True
+        Globals.loading = True
 
 
         If SetPresetA.Checked = True Then
@@ -31,7 +31,7 @@ Partial Public Class VALNOTRA1600F
 
         VALNOTRA1600F_DATA.float_data(4) = PresetA.Value()
         VALNOTRA1600F_DATA.float_data(20) = PresetB.Value()
-        stuff.loading = True
+        Globals.loading = True
 
         VALNOTRA1600F_DATA.byte_data(1) = 1
         VALNOTRA1600F_DATA.byte_data(2) = ControlActiveAction.SelectedIndex
@@ -179,7 +179,7 @@ Partial Public Class VALNOTRA1600F
         Next
         write_editor_into_VALNOTRA1600F_DATA = False
 
-        stuff.loading = False
+        Globals.loading = False
         Exit Function
 ' Any runtime error above lands here. loading is cleared on this path too, so the editor handlers
 ' do not stay muted.
@@ -187,7 +187,7 @@ L0:
         MessageBox.Show("Error  writing editor into config")
         Close_Port()
         write_editor_into_VALNOTRA1600F_DATA = True
-        stuff.loading = False
+        Globals.loading = False
     End Function
     Private Sub ToolStripButton1WorkingLoad_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
 
@@ -206,7 +206,7 @@ L0:
     ''' </summary>
     Private Sub Timerscan_Tick(sender As System.Object, e As System.EventArgs) Handles Timerscan.Tick
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -215,7 +215,7 @@ L0:
         On Error GoTo L0
 
         ftStatus = Command_READ_CHANNEL_PROCESS(dserial, MY_PROCESS_DATA, 1)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
 
         Else
 
@@ -321,7 +321,7 @@ L0:
     ''' </summary>
     Private Sub start_scan()
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -335,7 +335,7 @@ L0:
         End If
 
         ftStatus = Command_READ_CHANNEL_PROCESS(dserial, MY_PROCESS_DATA, 1)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
 
         Else
 
@@ -415,7 +415,7 @@ L0:
     Private Sub SignalOutLow_ValueChanged(sender As Object, e As EventArgs)
         ' Skipped while a profile is being loaded into the controls, so loading neither writes
         ' back nor triggers Set_Update.
-        If (Not stuff.loading) Then
+        If (Not Globals.loading) Then
             VALNOTRA1600F_DATA.float_data(40) = SignalOutLow.Value
 
             Set_Update()
@@ -423,7 +423,7 @@ L0:
     End Sub
 
     Private Sub SignalOutHigh_ValueChanged(sender As Object, e As EventArgs)
-        If (Not stuff.loading) Then
+        If (Not Globals.loading) Then
 
             VALNOTRA1600F_DATA.float_data(41) = SignalOutHigh.Value
 
@@ -515,7 +515,7 @@ L0:
     ''' Only user edits show the warning; changes made while loading are ignored.
     ''' </summary>
     Private Sub ProcessOutHigh_ValueChanged(sender As Object, e As EventArgs)
-        If (Not stuff.loading) Then
+        If (Not Globals.loading) Then
             Set_Update()
             ToolStripWarning.Visible = True
 
@@ -526,7 +526,7 @@ L0:
         Set_Update()
     End Sub
     Private Sub ProcessOutLow_ValueChanged(sender As Object, e As EventArgs)
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             Set_Update()
             ToolStripWarning.Visible = True
 
@@ -539,7 +539,7 @@ L0:
     ''' The new divisor reaches VALNOTRA1600F_DATA only at the next write_editor_into_VALNOTRA1600F_DATA call.
     ''' </summary>
     Private Sub Divisor_A_ValueChanged(sender As Object, e As EventArgs)
-        If Not stuff.loading Then ToolStripWarning.Visible = True
+        If Not Globals.loading Then ToolStripWarning.Visible = True
 
     End Sub
 

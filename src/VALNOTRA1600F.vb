@@ -178,7 +178,7 @@ Partial Public Class VALNOTRA1600F
     ''' Starts as False until code sets it.
     ''' </summary>
     Private connection As Boolean
-    Private ret As stuff.FT_ERRORS
+    Private ret As Globals.FT_ERRORS
     ''' <summary>
     ''' String fields start as Nothing, not as a zero-length string. Calling an instance member such
     ''' as Length before the first assignment throws NullReferenceException.

@@ -65,9 +65,9 @@ Partial Public Class VALNOTRA1600F_BASIC
 
 
         ScanRate.Value = 1
-        If stuff.HELP_ON Then Help.Visible = True Else Help.Visible = False
+        If Globals.HELP_ON Then Help.Visible = True Else Help.Visible = False
 
-        stuff.loading = True
+        Globals.loading = True
 
         Cursor = Cursors.Default
         ToolStripWarning.Visible = False
@@ -109,10 +109,10 @@ Partial Public Class VALNOTRA1600F_BASIC
         ' runs.
         input_units = "Hz"
         ' Rate units are cleared before Set_Update so nothing left from another mode carries over.
-        stuff.VALNOTRA1600F_DATA.rate_units = ""
+        Globals.VALNOTRA1600F_DATA.rate_units = ""
         Set_Update()
 
-        stuff.loading = False
+        Globals.loading = False
 
         DefaultToEditor()
 

@@ -149,7 +149,7 @@ Partial Public Class VALNOTRA1600F_BASIC
     ''' start as Nothing until something assigns them.
     ''' </summary>
     Dim connection As Boolean
-    Dim ret As stuff.FT_ERRORS
+    Dim ret As Globals.FT_ERRORS
     ''' <summary>
     ''' SingleAction holds the first five entries of DualAction in the same order and only leaves
     ''' out "Pulse (Total B signal)". A list index therefore names the same action in either list.

@@ -1,5 +1,5 @@
 Imports System.Threading
-Imports stuff
+Imports Globals
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class VALNOTRA1600F_COUNTER

@@ -33,7 +33,7 @@ Partial Public Class VALNOTRA1600T
     Private Sub VALNOTRA1600T_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim oTooltip As ToolTip
 
-        If stuff.HELP_ON = True Then
+        If Globals.HELP_ON = True Then
             Help.Visible = True
         Else
             Help.Visible = False

@@ -20,7 +20,7 @@ Partial Public Class VALNOTRA1600VI
 
         ' The entered value is sent as a Single. A result other than FT_OK is only reported, and
         ' the steps below still run.
-        If USB_FTDI.Command_WRITE_ADDRESS_OUTPUT_CAL(stuff.dserial, CSng(txtCalSample_1.Text), 46, 1) <> stuff.FT_ERRORS.FT_OK Then
+        If USB_FTDI.Command_WRITE_ADDRESS_OUTPUT_CAL(Globals.dserial, CSng(txtCalSample_1.Text), 46, 1) <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("cal 10.0 V did not work")
         End If
 

@@ -1,7 +1,7 @@
 Imports System.Threading
 ''' <summary>
-''' Editor form for the single-model transmitter. It works on the shared stuff.VALNOTRA16x0_CONFIG and
-''' stuff.VALNOTRA1700_PROCESS, and every device call goes to the serial held in stuff.dserial.
+''' Editor form for the single-model transmitter. It works on the shared Globals.VALNOTRA16x0_CONFIG and
+''' Globals.VALNOTRA1700_PROCESS, and every device call goes to the serial held in Globals.dserial.
 ''' </summary>
 Public Class VALNOTRA1603I
     Public PresentTab As Byte
@@ -47,7 +47,7 @@ Public Class VALNOTRA1603I
     End Sub
     Private Sub VALNOTRA1603I_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If stuff.HELP_ON = True Then
+        If Globals.HELP_ON = True Then
             help.Visible = True
         Else
             help.Visible = False
@@ -75,9 +75,9 @@ Public Class VALNOTRA1603I
         toolTip1.SetToolTip(ErrorSignal, "Select either upscale or downscale error signal on sensor failure")
 
         Warning.Visible = True
-        ' stuff.loading brackets the control setup below so code that reads that flag can tell
+        ' Globals.loading brackets the control setup below so code that reads that flag can tell
         ' setup from user edits.
-        stuff.loading = True
+        Globals.loading = True
         Timerscan.Enabled = False
         Cursor = Cursors.Default
         Timer1.Enabled = True
@@ -90,7 +90,7 @@ Public Class VALNOTRA1603I
         READPROCESS.Enabled = False
         READPROCESS.Visible = False
         Panel3.Visible = False
-        stuff.loading = False
+        Globals.loading = False
 
         ' Runs last so the editor always opens on the built-in defaults, not on whatever the
         ' shared config held before.
@@ -104,31 +104,31 @@ Public Class VALNOTRA1603I
     ''' to the device here.
     ''' </summary>
     Public Sub DefaultToEditor()
-        stuff.VALNOTRA16x0_CONFIG.tc_code = 0
-        stuff.VALNOTRA16x0_CONFIG.up_scale = 1
-        stuff.VALNOTRA16x0_CONFIG.units = 3
+        Globals.VALNOTRA16x0_CONFIG.tc_code = 0
+        Globals.VALNOTRA16x0_CONFIG.up_scale = 1
+        Globals.VALNOTRA16x0_CONFIG.units = 3
         ' 33 is the same model number checked after a device read and forced by editorToconfig.
         ' All three must agree.
-        stuff.VALNOTRA16x0_CONFIG.model_type = 33
-        stuff.VALNOTRA16x0_CONFIG.vout_range = 0
-        stuff.VALNOTRA16x0_CONFIG.action_A = 1
-        stuff.VALNOTRA16x0_CONFIG.action_B = 1
-        stuff.VALNOTRA16x0_CONFIG.spare = 0
-        stuff.VALNOTRA16x0_CONFIG.low_range = 4
-        stuff.VALNOTRA16x0_CONFIG.high_range = 20
-        stuff.VALNOTRA16x0_CONFIG.low_trim = 0
-        stuff.VALNOTRA16x0_CONFIG.high_trim = 0
-        stuff.VALNOTRA16x0_CONFIG.setpoint_A = 12
-        stuff.VALNOTRA16x0_CONFIG.hyst_A = 0.1
-        stuff.VALNOTRA16x0_CONFIG.setpoint_B = 12
-        stuff.VALNOTRA16x0_CONFIG.hyst_B = 0.1
+        Globals.VALNOTRA16x0_CONFIG.model_type = 33
+        Globals.VALNOTRA16x0_CONFIG.vout_range = 0
+        Globals.VALNOTRA16x0_CONFIG.action_A = 1
+        Globals.VALNOTRA16x0_CONFIG.action_B = 1
+        Globals.VALNOTRA16x0_CONFIG.spare = 0
+        Globals.VALNOTRA16x0_CONFIG.low_range = 4
+        Globals.VALNOTRA16x0_CONFIG.high_range = 20
+        Globals.VALNOTRA16x0_CONFIG.low_trim = 0
+        Globals.VALNOTRA16x0_CONFIG.high_trim = 0
+        Globals.VALNOTRA16x0_CONFIG.setpoint_A = 12
+        Globals.VALNOTRA16x0_CONFIG.hyst_A = 0.1
+        Globals.VALNOTRA16x0_CONFIG.setpoint_B = 12
+        Globals.VALNOTRA16x0_CONFIG.hyst_B = 0.1
         config_to_editor()
     End Sub
 
 
     Private Sub ProcessToEditor()
-        ElectricalSiganl.Text = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.000")
-        ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.000")
+        ElectricalSiganl.Text = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.000")
+        ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.000")
 
     End Sub
 
@@ -138,8 +138,8 @@ Public Class VALNOTRA1603I
         Timer1.Enabled = False
         ' "USBCON" is tried first and "USBCON_KOS" only if it fails. The serial that answers is
         ' stored for every later command.
-        If USB_FTDI.IsDeviceConnected("USBCON") = stuff.FT_ERRORS.FT_OK Then
-            stuff.dserial = "USBCON"
+        If USB_FTDI.IsDeviceConnected("USBCON") = Globals.FT_ERRORS.FT_OK Then
+            Globals.dserial = "USBCON"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
             ToolStripButtonRead.Enabled = True
@@ -160,8 +160,8 @@ Public Class VALNOTRA1603I
                 connection = True
             End If
         Else
-            If USB_FTDI.IsDeviceConnected("USBCON_KOS") = stuff.FT_ERRORS.FT_OK Then
-                stuff.dserial = "USBCON_KOS"
+            If USB_FTDI.IsDeviceConnected("USBCON_KOS") = Globals.FT_ERRORS.FT_OK Then
+                Globals.dserial = "USBCON_KOS"
                 ToolStripButtonWrite.Enabled = True
                 ToolStripButtonWrite.Visible = True
                 ToolStripButtonRead.Enabled = True
@@ -178,7 +178,7 @@ Public Class VALNOTRA1603I
                     connection = True
                 End If
             Else
-                stuff.dserial = "NO_DEVICE"
+                Globals.dserial = "NO_DEVICE"
                 ToolStripButtonWrite.Enabled = False
                 ToolStripButtonWrite.Visible = True
                 ToolStripButtonRead.Enabled = False
@@ -207,9 +207,9 @@ Public Class VALNOTRA1603I
         ' Timer1 is stopped around every device exchange because its tick closes the port when the
         ' probe fails.
         Timer1.Enabled = False
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG(stuff.dserial, stuff.VALNOTRA16x0_CONFIG)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG(Globals.dserial, Globals.VALNOTRA16x0_CONFIG)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
@@ -217,10 +217,10 @@ Public Class VALNOTRA1603I
         End If
         ' Only a reply reporting model_type 33 is copied into the editor. Any other model is
         ' rejected, although the shared config already holds the device's values.
-        If stuff.VALNOTRA16x0_CONFIG.model_type = 33 Then
-            stuff.loading = True
+        If Globals.VALNOTRA16x0_CONFIG.model_type = 33 Then
+            Globals.loading = True
             config_to_editor()
-            stuff.loading = False
+            Globals.loading = False
         Else
             MsgBox("Wrong device connected")
             Timer1.Enabled = True
@@ -271,13 +271,13 @@ DError:
         ToolStripButtonRead_Click(1, Nothing)
 
         Me.Cursor = Cursors.WaitCursor
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_LOOP.Command_READ_PROCESS(stuff.dserial, stuff.VALNOTRA1700_PROCESS)
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_LOOP.Command_READ_PROCESS(Globals.dserial, Globals.VALNOTRA1700_PROCESS)
 
-        If ftStatus = stuff.FT_ERRORS.FT_OK Then
-            ElectricalSiganl.Text = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.000")
-            ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.000")
-            mAOUT.Text = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000")
+        If ftStatus = Globals.FT_ERRORS.FT_OK Then
+            ElectricalSiganl.Text = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.000")
+            ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.000")
+            mAOUT.Text = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000")
         End If
         Me.Cursor = Cursors.Default
         Timer1.Enabled = True
@@ -297,9 +297,9 @@ DError:
     ''' </summary>
     Private Function read_device_into_TX_CONFIG() As Boolean
         On Error GoTo DError
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_FTDI.Command_READ_CONFIG(stuff.dserial, stuff.TX_CONFIG, 1)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_FTDI.Command_READ_CONFIG(Globals.dserial, Globals.TX_CONFIG, 1)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             On Error GoTo DError
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
             read_device_into_TX_CONFIG = False
@@ -323,9 +323,9 @@ DError:
 
 
         On Error GoTo DError
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(stuff.dserial, stuff.VALNOTRA16x0_CONFIG)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(Globals.dserial, Globals.VALNOTRA16x0_CONFIG)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             On Error GoTo DError
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)
             config_to_device = True
@@ -351,11 +351,11 @@ DError:
         InputSetup()
         ' Formatting rounds before the value goes back to Decimal. For example, high_range 12.345
         ' shows as 12.35, and low_range 4.006 shows as 4.01.
-        LowRange.Value = Format(stuff.VALNOTRA16x0_CONFIG.low_range, "###0.00")
-        HighRange.Value = Format(stuff.VALNOTRA16x0_CONFIG.high_range, "###0.00")
+        LowRange.Value = Format(Globals.VALNOTRA16x0_CONFIG.low_range, "###0.00")
+        HighRange.Value = Format(Globals.VALNOTRA16x0_CONFIG.high_range, "###0.00")
 
         ' Index 0 is "DOWN SCALE" and 1 is "UP SCALE", so up_scale must be 0 or 1.
-        ErrorSignal.SelectedIndex = stuff.VALNOTRA16x0_CONFIG.up_scale
+        ErrorSignal.SelectedIndex = Globals.VALNOTRA16x0_CONFIG.up_scale
         Warning.Visible = True
 
         Exit Function
@@ -372,11 +372,11 @@ DError:
     Function editorToconfig() As Boolean
         editorToconfig = False
 
-        stuff.VALNOTRA16x0_CONFIG.units = 3
-        stuff.VALNOTRA16x0_CONFIG.high_range = HighRange.Value
-        stuff.VALNOTRA16x0_CONFIG.low_range = LowRange.Value
-        stuff.VALNOTRA16x0_CONFIG.up_scale = ErrorSignal.SelectedIndex
-        stuff.VALNOTRA16x0_CONFIG.model_type = 33
+        Globals.VALNOTRA16x0_CONFIG.units = 3
+        Globals.VALNOTRA16x0_CONFIG.high_range = HighRange.Value
+        Globals.VALNOTRA16x0_CONFIG.low_range = LowRange.Value
+        Globals.VALNOTRA16x0_CONFIG.up_scale = ErrorSignal.SelectedIndex
+        Globals.VALNOTRA16x0_CONFIG.model_type = 33
 
     End Function
 
@@ -399,12 +399,12 @@ DError:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo DError
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_LOOP.Command_READ_PROCESS(stuff.dserial, stuff.VALNOTRA1700_PROCESS)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then Exit Sub
-        ElectricalSiganl.Text = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.000")
-        ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.000")
-        mAOUT.Text = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000")
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_LOOP.Command_READ_PROCESS(Globals.dserial, Globals.VALNOTRA1700_PROCESS)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then Exit Sub
+        ElectricalSiganl.Text = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.000")
+        ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.000")
+        mAOUT.Text = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -427,12 +427,12 @@ DError:
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo DError
         ToolStripButtonRead_Click(1, Nothing)
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_LOOP.Command_READ_PROCESS(stuff.dserial, stuff.VALNOTRA1700_PROCESS)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then Exit Sub
-        ElectricalSiganl.Text = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.000")
-        ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.000")
-        mAOUT.Text = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000")
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_LOOP.Command_READ_PROCESS(Globals.dserial, Globals.VALNOTRA1700_PROCESS)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then Exit Sub
+        ElectricalSiganl.Text = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.000")
+        ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.000")
+        mAOUT.Text = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Timerscan.Enabled = True
@@ -556,7 +556,7 @@ DError:
         Else
             Welcome.SaveFileDialog.Title = "Save File"
             Welcome.SaveFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
-            Welcome.SaveFileDialog.FileName = stuff.config_apppath
+            Welcome.SaveFileDialog.FileName = Globals.config_apppath
             Welcome.SaveFileDialog.FilterIndex = 2
             Welcome.SaveFileDialog.RestoreDirectory = True
 
@@ -565,7 +565,7 @@ DError:
 
                 my_filename = Welcome.SaveFileDialog.FileName
                 ' The chosen path is remembered so the next save or load dialog opens on it.
-                stuff.config_apppath = Welcome.SaveFileDialog.FileName
+                Globals.config_apppath = Welcome.SaveFileDialog.FileName
 
 
             Else
@@ -607,72 +607,72 @@ DError:
         FS.WriteStartElement("CONFIG")
 
         FS.WriteStartElement("RANGE")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.tc_code)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.tc_code)
         FS.WriteEndElement() '/RANGE
 
         FS.WriteStartElement("ERROR")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.up_scale)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.up_scale)
         FS.WriteEndElement() '/ERROR
 
 
         FS.WriteStartElement("UNITS")
-        FS.WriteString(stuff.VALNOTRA16x0_CONFIG.units)
+        FS.WriteString(Globals.VALNOTRA16x0_CONFIG.units)
         FS.WriteEndElement() '/ units
 
         FS.WriteStartElement("MODEL")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.model_type)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.model_type)
         FS.WriteEndElement() '/ MODEL
 
 
         FS.WriteStartElement("OUTPUT_RANGE")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.vout_range)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.vout_range)
         FS.WriteEndElement() '/OUTPUT_RANGE
 
 
         FS.WriteStartElement("TRIP_A_ACTION")
-        FS.WriteString(stuff.VALNOTRA16x0_CONFIG.action_A)
+        FS.WriteString(Globals.VALNOTRA16x0_CONFIG.action_A)
         FS.WriteEndElement() '/TRIP_A_ACTION
 
         FS.WriteStartElement("TRIP_B_ACTION")
-        FS.WriteString(stuff.VALNOTRA16x0_CONFIG.action_B)
+        FS.WriteString(Globals.VALNOTRA16x0_CONFIG.action_B)
         FS.WriteEndElement() '/TRIP_B_ACTION
 
         FS.WriteStartElement("SPARE")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.spare)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.spare)
         FS.WriteEndElement() '/SPARE
 
         ' WriteValue writes decimals in invariant XML form, for example "12.5", which is how the
         ' loader parses them.
         FS.WriteStartElement("LOW_RANGE")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.low_range)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.low_range)
         FS.WriteEndElement() '/LOW_RANGE
 
         FS.WriteStartElement("HIGH_RANGE")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.high_range)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.high_range)
         FS.WriteEndElement() '/HIGH_RANGE
 
         FS.WriteStartElement("LOW_TRIM")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.low_trim)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.low_trim)
         FS.WriteEndElement() '/LOW_TRIM
 
         FS.WriteStartElement("HIGH_TRIM")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.high_trim)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.high_trim)
         FS.WriteEndElement() '/HIGH_TRIM
 
         FS.WriteStartElement("TRIP_A_SETPOINT")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.setpoint_A)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.setpoint_A)
         FS.WriteEndElement() '/TRIP_A_SETPOINT
 
         FS.WriteStartElement("TRIP_A_DEADBAND")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.hyst_A)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.hyst_A)
         FS.WriteEndElement() '/TRIP_A_DEADBAND
 
         FS.WriteStartElement("TRIP_B_SETPOINT")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.setpoint_B)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.setpoint_B)
         FS.WriteEndElement() '/TRIP_B_SETPOINT
 
         FS.WriteStartElement("TRIP_B_DEADBAND")
-        FS.WriteValue(stuff.VALNOTRA16x0_CONFIG.hyst_B)
+        FS.WriteValue(Globals.VALNOTRA16x0_CONFIG.hyst_B)
         FS.WriteEndElement() '/TRIP_B_DEADBAND
 
         FS.WriteEndElement() '/CONFIG
@@ -706,14 +706,14 @@ DError:
 
             With Welcome.LoadFileDialog
                 .Title = "Open Existing File"
-                .FileName = stuff.config_apppath
+                .FileName = Globals.config_apppath
                 .Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
                 .FilterIndex = 2
                 .RestoreDirectory = True
 
                 If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     my_filename = .FileName
-                    stuff.config_apppath = .FileName
+                    Globals.config_apppath = .FileName
                 Else
                     Exit Sub
                 End If
@@ -732,24 +732,24 @@ DError:
                 ' Tables(2) must hold TYPE and Tables(3) the CONFIG fields. A TYPE for another
                 ' model leaves the shared config untouched.
                 If myDataSet.Tables(2).Rows(vindex).Item("TYPE") = filename_quick Then
-                    stuff.VALNOTRA16x0_CONFIG.tc_code = myDataSet.Tables(3).Rows(vindex).Item("RANGE")
-                    stuff.VALNOTRA16x0_CONFIG.up_scale = myDataSet.Tables(3).Rows(vindex).Item("ERROR")
-                    stuff.VALNOTRA16x0_CONFIG.units = myDataSet.Tables(3).Rows(vindex).Item("UNITS")
-                    stuff.VALNOTRA16x0_CONFIG.model_type = myDataSet.Tables(3).Rows(vindex).Item("MODEL")
-                    stuff.VALNOTRA16x0_CONFIG.vout_range = myDataSet.Tables(3).Rows(vindex).Item("OUTPUT_RANGE")
-                    stuff.VALNOTRA16x0_CONFIG.action_A = myDataSet.Tables(3).Rows(vindex).Item("TRIP_A_ACTION")
-                    stuff.VALNOTRA16x0_CONFIG.action_B = myDataSet.Tables(3).Rows(vindex).Item("TRIP_B_ACTION")
-                    stuff.VALNOTRA16x0_CONFIG.spare = myDataSet.Tables(3).Rows(vindex).Item("SPARE")
+                    Globals.VALNOTRA16x0_CONFIG.tc_code = myDataSet.Tables(3).Rows(vindex).Item("RANGE")
+                    Globals.VALNOTRA16x0_CONFIG.up_scale = myDataSet.Tables(3).Rows(vindex).Item("ERROR")
+                    Globals.VALNOTRA16x0_CONFIG.units = myDataSet.Tables(3).Rows(vindex).Item("UNITS")
+                    Globals.VALNOTRA16x0_CONFIG.model_type = myDataSet.Tables(3).Rows(vindex).Item("MODEL")
+                    Globals.VALNOTRA16x0_CONFIG.vout_range = myDataSet.Tables(3).Rows(vindex).Item("OUTPUT_RANGE")
+                    Globals.VALNOTRA16x0_CONFIG.action_A = myDataSet.Tables(3).Rows(vindex).Item("TRIP_A_ACTION")
+                    Globals.VALNOTRA16x0_CONFIG.action_B = myDataSet.Tables(3).Rows(vindex).Item("TRIP_B_ACTION")
+                    Globals.VALNOTRA16x0_CONFIG.spare = myDataSet.Tables(3).Rows(vindex).Item("SPARE")
                     ' Parsed with InvariantCulture to match WriteValue's output regardless of the
                     ' PC's decimal separator.
-                    stuff.VALNOTRA16x0_CONFIG.low_range = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("LOW_RANGE"), Globalization.CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA16x0_CONFIG.high_range = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("HIGH_RANGE"), Globalization.CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA16x0_CONFIG.low_trim = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("LOW_TRIM"), Globalization.CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA16x0_CONFIG.high_trim = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("HIGH_TRIM"), Globalization.CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA16x0_CONFIG.setpoint_A = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("TRIP_A_SETPOINT"), Globalization.CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA16x0_CONFIG.hyst_A = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("TRIP_A_DEADBAND"), Globalization.CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA16x0_CONFIG.setpoint_B = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("TRIP_B_SETPOINT"), Globalization.CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA16x0_CONFIG.hyst_B = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("TRIP_B_DEADBAND"), Globalization.CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA16x0_CONFIG.low_range = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("LOW_RANGE"), Globalization.CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA16x0_CONFIG.high_range = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("HIGH_RANGE"), Globalization.CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA16x0_CONFIG.low_trim = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("LOW_TRIM"), Globalization.CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA16x0_CONFIG.high_trim = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("HIGH_TRIM"), Globalization.CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA16x0_CONFIG.setpoint_A = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("TRIP_A_SETPOINT"), Globalization.CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA16x0_CONFIG.hyst_A = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("TRIP_A_DEADBAND"), Globalization.CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA16x0_CONFIG.setpoint_B = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("TRIP_B_SETPOINT"), Globalization.CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA16x0_CONFIG.hyst_B = Convert.ToDecimal(myDataSet.Tables(3).Rows(vindex).Item("TRIP_B_DEADBAND"), Globalization.CultureInfo.InvariantCulture)
                 Else
                     MessageBox.Show("Incorrect  file for this model")
                 End If
@@ -799,11 +799,11 @@ DError:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
         ' The device is told to output its preset 20 mA level. The user then measures the output
         ' and types the reading into txtCalSample.
-        ftStatus = USB_LOOP.Command_PRESET_20mA_COUNT(stuff.dserial)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_PRESET_20mA_COUNT(Globals.dserial)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal 20 mA  did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -833,10 +833,10 @@ DError:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_LOOP.Command_PRESET_4mA_COUNT(stuff.dserial)
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_LOOP.Command_PRESET_4mA_COUNT(Globals.dserial)
 
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal 4mA  did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -861,8 +861,8 @@ DError:
     Private Sub ButtonCal_4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_4mA.Click
         On Error GoTo DError
 
-        Dim ftStatus As stuff.FT_ERRORS
-        Dim cal As stuff.UNIVERSAL_CALIBRATION
+        Dim ftStatus As Globals.FT_ERRORS
+        Dim cal As Globals.UNIVERSAL_CALIBRATION
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -876,8 +876,8 @@ DError:
         End If
         ' The existing calibration is read first so SET_CAL changes only lo_ma and resends the
         ' other points unchanged.
-        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(stuff.dserial, cal)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(Globals.dserial, cal)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -885,14 +885,14 @@ DError:
         End If
         cal.lo_ma = txtCalSample.Text
 
-        ftStatus = USB_LOOP.Command_SET_CAL(stuff.dserial, cal)
+        ftStatus = USB_LOOP.Command_SET_CAL(Globals.dserial, cal)
 
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal did not work ")
         End If
         ' Sent even when SET_CAL failed.
-        ftStatus = USB_LOOP.Command_ENABLE_RETRAN(stuff.dserial)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_ENABLE_RETRAN(Globals.dserial)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Enable re-tran  did not work due to communication error")
         End If
 
@@ -912,8 +912,8 @@ DError:
     Private Sub ButtonCal_20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_20mA.Click
         On Error GoTo DError
 
-        Dim ftStatus As stuff.FT_ERRORS
-        Dim cal As stuff.UNIVERSAL_CALIBRATION
+        Dim ftStatus As Globals.FT_ERRORS
+        Dim cal As Globals.UNIVERSAL_CALIBRATION
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -924,8 +924,8 @@ DError:
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(stuff.dserial, cal)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(Globals.dserial, cal)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -933,12 +933,12 @@ DError:
         End If
 
         cal.hi_mA = txtCalSample.Text
-        ftStatus = USB_LOOP.Command_SET_CAL(stuff.dserial, cal)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_SET_CAL(Globals.dserial, cal)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal did not work ")
         End If
-        ftStatus = USB_LOOP.Command_ENABLE_RETRAN(stuff.dserial)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_ENABLE_RETRAN(Globals.dserial)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Enable re-tran  did not work due to communication error")
         End If
         ButtonCal_4mA.Visible = False
@@ -956,14 +956,14 @@ DError:
 
     Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
         On Error GoTo DError
-        Dim cal As stuff.UNIVERSAL_CALIBRATION
+        Dim cal As Globals.UNIVERSAL_CALIBRATION
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(stuff.dserial, cal)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(Globals.dserial, cal)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Error reading calibration")
         Else
             TxtCalOut4mA.Text = Format(cal.lo_ma, "###0.000")
@@ -1038,9 +1038,9 @@ DError:
         config.setpoint_B = 0
 
         config.tc_code = 9
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(stuff.dserial, config)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(Globals.dserial, config)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to mA input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1051,8 +1051,8 @@ DError:
         ' The pause sits between the config write and the self-cal command. Keep the write, the
         ' pause and the command in this order.
         d2xx.Sleep(10000)
-        ftStatus = USB_LOOP.Command_SELF_CAL_VALNOTRA2XX_0mA(stuff.dserial)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_SELF_CAL_VALNOTRA2XX_0mA(Globals.dserial)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("0mA Cal did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1096,9 +1096,9 @@ DError:
         config.setpoint_B = 0
 
         config.tc_code = 9
-        Dim ftStatus As stuff.FT_ERRORS
-        ftStatus = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(stuff.dserial, config)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        Dim ftStatus As Globals.FT_ERRORS
+        ftStatus = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(Globals.dserial, config)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to mA input, check device is connected", MsgBoxStyle.Exclamation)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1107,8 +1107,8 @@ DError:
 
         End If
         d2xx.Sleep(10000)
-        ftStatus = USB_LOOP.Command_SELF_CAL_VALNOTRA2XX_20mA(stuff.dserial)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_SELF_CAL_VALNOTRA2XX_20mA(Globals.dserial)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("20mA Cal did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1139,19 +1139,19 @@ DError:
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        Dim ftStatus As stuff.FT_ERRORS
-        Dim cal As stuff.UNIVERSAL_CALIBRATION
+        Dim ftStatus As Globals.FT_ERRORS
+        Dim cal As Globals.UNIVERSAL_CALIBRATION
 
-        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(stuff.dserial, cal)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(Globals.dserial, cal)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("correction  did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
         cal.hi_mA += -1 * (Correction.Value / 1000)
-        ftStatus = USB_LOOP.Command_SET_CAL(stuff.dserial, cal)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_SET_CAL(Globals.dserial, cal)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Correction did not work ")
 
             Timer1.Enabled = True
@@ -1174,11 +1174,11 @@ DError:
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        Dim ftStatus As stuff.FT_ERRORS
-        Dim cal As stuff.UNIVERSAL_CALIBRATION
+        Dim ftStatus As Globals.FT_ERRORS
+        Dim cal As Globals.UNIVERSAL_CALIBRATION
 
-        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(stuff.dserial, cal)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_READ_UNIVERSAL_CAL(Globals.dserial, cal)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("correction  did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1186,8 +1186,8 @@ DError:
         End If
         ' Same rule for the 4 mA point: a Correction of -30 raises lo_ma by 0.030.
         cal.lo_ma += -1 * (Correction.Value / 1000)
-        ftStatus = USB_LOOP.Command_SET_CAL(stuff.dserial, cal)
-        If ftStatus <> stuff.FT_ERRORS.FT_OK Then
+        ftStatus = USB_LOOP.Command_SET_CAL(Globals.dserial, cal)
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Correction did not work ")
 
             Timer1.Enabled = True

@@ -152,10 +152,10 @@ Public Class VALNOTRA1603P
     ''' timer is off during the tick so a slow check cannot overlap the next tick.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Timer1.Enabled = False
 
-        If USB_FTDI.IsDeviceConnected("USBCON") = stuff.FT_ERRORS.FT_OK Then
+        If USB_FTDI.IsDeviceConnected("USBCON") = Globals.FT_ERRORS.FT_OK Then
             dserial = "USBCON"
 
             ToolStripButtonWrite.Enabled = True
@@ -180,7 +180,7 @@ Public Class VALNOTRA1603P
                 connection = True
             End If
 
-        ElseIf USB_FTDI.IsDeviceConnected("USBCON_KOS") = stuff.FT_ERRORS.FT_OK Then
+        ElseIf USB_FTDI.IsDeviceConnected("USBCON_KOS") = Globals.FT_ERRORS.FT_OK Then
             dserial = "USBCON_KOS"
 
             ToolStripButtonWrite.Enabled = True
@@ -228,7 +228,7 @@ Public Class VALNOTRA1603P
 
     End Sub
     Public Sub ToolStripButtonRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonRead.Click
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
 
         Me.Cursor = Cursors.WaitCursor
         ' Message boxes pump messages, so the poll tick could otherwise run mid-transfer, change
@@ -238,7 +238,7 @@ Public Class VALNOTRA1603P
 
         Dim previous_config As USB_FTDI.CONFIG_DATA = VALNOTRA16x0_CONFIG
         stat = USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG(dserial, VALNOTRA16x0_CONFIG)
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -314,12 +314,12 @@ ERROR_HANDLER:
         ' returns, so the wait cursor is set again here for the process read.
         Me.Cursor = Cursors.WaitCursor
 
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
 
 
         stat = USB_LOOP.Command_READ_PROCESS(dserial, VALNOTRA1700_PROCESS)
 
-        If stat = stuff.FT_ERRORS.FT_OK Then
+        If stat = Globals.FT_ERRORS.FT_OK Then
 
             ElectricalSiganl.Text = Format(VALNOTRA1700_PROCESS.elec_value, "###0.000")
             ProcessData.Text = Format(VALNOTRA1700_PROCESS.process_variable, "###0.000")
@@ -343,11 +343,11 @@ ERROR_HANDLER:
     ''' </summary>
     Private Function read_device_into_TX_CONFIG() As Boolean
 
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         On Error GoTo ERROR_HANDLER
 
         stat = USB_FTDI.Command_READ_CONFIG(dserial, TX_CONFIG, 1)
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             On Error GoTo ERROR_HANDLER
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation, Nothing)
             read_device_into_TX_CONFIG = False
@@ -371,11 +371,11 @@ ERROR_HANDLER:
     ''' failure.
     ''' </summary>
     Private Function config_to_device() As Boolean
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         On Error GoTo ERROR_HANDLER
 
         stat = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(dserial, VALNOTRA16x0_CONFIG)
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             On Error GoTo ERROR_HANDLER
             MsgBox("Error writing config", MsgBoxStyle.Exclamation, Nothing)
             config_to_device = True
@@ -456,14 +456,14 @@ ERROR_HANDLER:
     ''' the form closes.
     ''' </summary>
     Private Sub Timerscan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerscan.Tick
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
         On Error GoTo ERROR_HANDLER
         stat = USB_LOOP.Command_READ_PROCESS(dserial, VALNOTRA1700_PROCESS)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
 
         Else
             ElectricalSiganl.Text = Format(VALNOTRA1700_PROCESS.elec_value, "###0.000")
@@ -490,14 +490,14 @@ ERROR_HANDLER:
     ''' </summary>
     Private Sub start_scan()
 
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo ERROR_HANDLER
         ToolStripButtonRead_Click(1, Nothing)
         stat = USB_LOOP.Command_READ_PROCESS(dserial, VALNOTRA1700_PROCESS)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
 
         Else
             ElectricalSiganl.Text = Format(VALNOTRA1700_PROCESS.elec_value, "###0.000")
@@ -920,14 +920,14 @@ ERROR_HANDLER:
     ''' CAL button.
     ''' </summary>
     Private Sub ButtonPreset_20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset_20mA.Click
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         txtCalSample.Text = ""
         Timer1.Enabled = False
         On Error GoTo ERROR_HANDLER
         Me.Cursor = Cursors.WaitCursor
         stat = USB_LOOP.Command_PRESET_20mA_COUNT(dserial)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal 20 mA  did not work due to communication error")
         End If
         Timer1.Enabled = True
@@ -946,14 +946,14 @@ ERROR_HANDLER:
     End Sub
 
     Private Sub ButtonPreset_4_0mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPreset_4mA.Click
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         txtCalSample.Text = ""
         Timer1.Enabled = False
         On Error GoTo ERROR_HANDLER
         Me.Cursor = Cursors.WaitCursor
         stat = USB_LOOP.Command_PRESET_4mA_COUNT(dserial)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal 4mA  did not work due to communication error")
         End If
         Timer1.Enabled = True
@@ -969,7 +969,7 @@ ERROR_HANDLER:
     End Sub
 
     Private Sub ButtonCal_4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_4mA.Click
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Dim UniversalCal As UNIVERSAL_CALIBRATION
 
         On Error GoTo ERROR_HANDLER
@@ -988,7 +988,7 @@ ERROR_HANDLER:
         ' the other points go back to the device as they were.
         stat = USB_LOOP.Command_READ_UNIVERSAL_CAL(dserial, UniversalCal)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -998,14 +998,14 @@ ERROR_HANDLER:
         UniversalCal.lo_ma = txtCalSample.Text
 
         stat = USB_LOOP.Command_SET_CAL(dserial, UniversalCal)
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal did not work ")
         End If
 
         ' Returns the output to following the input after the preset forced it to a fixed level.
         ' It runs even when SET_CAL failed.
         stat = USB_LOOP.Command_ENABLE_RETRAN(dserial)
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Enable re-tran  did not work due to communication error")
 
         End If
@@ -1028,7 +1028,7 @@ ERROR_HANDLER:
         Resume Next
     End Sub
     Private Sub ButtonCal_20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_20mA.Click
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Dim UniversalCal As UNIVERSAL_CALIBRATION
         On Error GoTo ERROR_HANDLER
         Timer1.Enabled = False
@@ -1043,7 +1043,7 @@ ERROR_HANDLER:
 
         stat = USB_LOOP.Command_READ_UNIVERSAL_CAL(dserial, UniversalCal)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1053,11 +1053,11 @@ ERROR_HANDLER:
 
         UniversalCal.hi_mA = txtCalSample.Text
         stat = USB_LOOP.Command_SET_CAL(dserial, UniversalCal)
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Cal did not work ")
         End If
         stat = USB_LOOP.Command_ENABLE_RETRAN(dserial)
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Enable re-tran  did not work due to communication error")
         End If
 
@@ -1079,7 +1079,7 @@ ERROR_HANDLER:
     End Sub
 
     Private Sub cmdReadCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReadCal.Click
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Dim UniversalCal As UNIVERSAL_CALIBRATION
         On Error GoTo ERROR_HANDLER
 
@@ -1090,7 +1090,7 @@ ERROR_HANDLER:
 
         stat = USB_LOOP.Command_READ_UNIVERSAL_CAL(dserial, UniversalCal)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Error reading calibration")
         Else
             txtCal50R.Text = Format(UniversalCal.lo_rtd, "###0.0")
@@ -1148,7 +1148,7 @@ ERROR_HANDLER:
 
     Private Sub ButtonCal100R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal100R.Click
 
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Dim config As USB_FTDI.CONFIG_DATA = Nothing
 
         On Error GoTo ERROR_HANDLER
@@ -1173,7 +1173,7 @@ ERROR_HANDLER:
         config.low_trim = 0
         config.high_trim = 0
         stat = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(dserial, config)
-        If stat <> stuff.FT_ERRORS.FT_OK Then
+        If stat <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to mV input, check device is connected", MsgBoxStyle.Exclamation, Nothing)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1184,7 +1184,7 @@ ERROR_HANDLER:
         Sleep(10000)
         stat = USB_LOOP.Command_SELF_CAL_VALNOTRA2XX_100R(dserial)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("100R  Cal did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1210,7 +1210,7 @@ ERROR_HANDLER:
 
     Private Sub ButtonCal300R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal300R.Click
 
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Dim config As USB_FTDI.CONFIG_DATA = Nothing
 
         On Error GoTo ERROR_HANDLER
@@ -1232,7 +1232,7 @@ ERROR_HANDLER:
         ' Differs from the 100R routine in tc_code and in setting model_type.
         config.model_type = 16
         stat = USB_LOOP.Command_WRITE_VALNOTRA2XX_CONFIG(dserial, config)
-        If stat <> stuff.FT_ERRORS.FT_OK Then
+        If stat <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("device did not load correctly to Ohms  input, check device is connected", MsgBoxStyle.Exclamation, Nothing)
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1242,7 +1242,7 @@ ERROR_HANDLER:
         Sleep(10000)
         stat = USB_LOOP.Command_SELF_CAL_VALNOTRA2XX_300R(dserial)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("300 R Cal did not work due to communication error")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1264,7 +1264,7 @@ ERROR_HANDLER:
 
     Private Sub cmd20mACorrect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd20mACorrect.Click
 
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Dim UniversalCal As UNIVERSAL_CALIBRATION
 
         On Error GoTo ERROR_HANDLER
@@ -1274,7 +1274,7 @@ ERROR_HANDLER:
 
         stat = USB_LOOP.Command_READ_UNIVERSAL_CAL(dserial, UniversalCal)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("correction  did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1288,7 +1288,7 @@ ERROR_HANDLER:
 
         stat = USB_LOOP.Command_SET_CAL(dserial, UniversalCal)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Correction did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1306,7 +1306,7 @@ ERROR_HANDLER:
     End Sub
 
     Private Sub cmd4mACorrect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd4mACorrect.Click
-        Dim stat As stuff.FT_ERRORS
+        Dim stat As Globals.FT_ERRORS
         Dim UniversalCal As UNIVERSAL_CALIBRATION
 
         On Error GoTo ERROR_HANDLER
@@ -1316,7 +1316,7 @@ ERROR_HANDLER:
 
         stat = USB_LOOP.Command_READ_UNIVERSAL_CAL(dserial, UniversalCal)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("correction  did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
@@ -1328,7 +1328,7 @@ ERROR_HANDLER:
 
         stat = USB_LOOP.Command_SET_CAL(dserial, UniversalCal)
 
-        If Not stat = stuff.FT_ERRORS.FT_OK Then
+        If Not stat = Globals.FT_ERRORS.FT_OK Then
             MsgBox("Correction did not work ")
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default

@@ -674,13 +674,13 @@ L1:
     Else
       Welcome.SaveFileDialog.Title = "Save File"
       Welcome.SaveFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
-      Welcome.SaveFileDialog.FileName = stuff.config_apppath
+      Welcome.SaveFileDialog.FileName = Globals.config_apppath
       Welcome.SaveFileDialog.FilterIndex = 2
       Welcome.SaveFileDialog.RestoreDirectory = True
 
       If Welcome.SaveFileDialog.ShowDialog() = DialogResult.OK Then
         config_apppath = Welcome.SaveFileDialog.FileName
-        stuff.config_apppath = Welcome.SaveFileDialog.FileName
+        Globals.config_apppath = Welcome.SaveFileDialog.FileName
       Else
         MessageBox.Show("File save abandoned")
         Exit Sub
@@ -792,14 +792,14 @@ L1:
 
     Else
       Welcome.LoadFileDialog.Title = "Open Existing File"
-      Welcome.LoadFileDialog.FileName = stuff.config_apppath
+      Welcome.LoadFileDialog.FileName = Globals.config_apppath
       Welcome.LoadFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
       Welcome.LoadFileDialog.FilterIndex = 2
       Welcome.LoadFileDialog.RestoreDirectory = True
 
       If Welcome.LoadFileDialog.ShowDialog() = DialogResult.OK Then
         config_apppath = Welcome.LoadFileDialog.FileName
-        stuff.config_apppath = Welcome.LoadFileDialog.FileName
+        Globals.config_apppath = Welcome.LoadFileDialog.FileName
       Else
         Exit Sub
       End If

@@ -149,42 +149,42 @@ Partial Public Class VALNOTRA1605P
     ''' value must lie within the target control's Minimum and Maximum, or the assignment throws.
     ''' </summary>
     Private Sub SensorOffset_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset_degF.ValueChanged
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             ' An offset is a temperature difference, so the conversion has no 32 shift and
             ' multiplies by 5/9. Example: 18 °F gives 18 * 5 / 9 = 10 °C.
             SensorOffset.Value = SensorOffset_degF.Value * 5 / 9
-            stuff.loading = False
+            Globals.loading = False
             Warning.Visible = True
         End If
     End Sub
 
     Private Sub SensorOffset_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorOffset.ValueChanged
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             ' Inverse of the °F handler: a 10 °C offset becomes 18 °F.
             SensorOffset_degF.Value = SensorOffset.Value * (9 / 5)
-            stuff.loading = False
+            Globals.loading = False
             Warning.Visible = True
         End If
     End Sub
 
     Private Sub LowRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowRange_degF.ValueChanged
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             ' (°F - 32) * 5/9. Example: 212 °F gives 180 * 5 / 9 = 100
             ' °C.
             LowRange.Value = (LowRange_degF.Value - 32.0) * 5 / 9
-            stuff.loading = False
+            Globals.loading = False
             Warning.Visible = True
         End If
     End Sub
 
     Private Sub HighRange_degF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighRange_degF.ValueChanged
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             HighRange.Value = (HighRange_degF.Value - 32.0) * 5 / 9
-            stuff.loading = False
+            Globals.loading = False
             Warning.Visible = True
         End If
     End Sub
@@ -200,7 +200,7 @@ Partial Public Class VALNOTRA1605P
         lin_definition = Nothing
 
         ' Stays True until the table and title are done, so the paired °C/°F handlers do not run.
-        stuff.loading = True
+        Globals.loading = True
         ' Whenever the Sensor is changed, first update the LIN Table
         Economy_DIN_Comms.ecodin_int(1) = cboSensorType.SelectedIndex
 
@@ -233,16 +233,16 @@ Partial Public Class VALNOTRA1605P
         ' Elements 2 and 3 of the loaded profile's input floats are the low and high input limits
         ' shown in the title.
         Call Economy_DIN_Comms.get_ecodin_profile_xml(lin_definition)
-        in_min = stuff.ECODIN_PROFILE_CONFIG.config_input_float(2)
-        in_max = stuff.ECODIN_PROFILE_CONFIG.config_input_float(3)
+        in_min = Globals.ECODIN_PROFILE_CONFIG.config_input_float(2)
+        in_max = Globals.ECODIN_PROFILE_CONFIG.config_input_float(3)
 
         Me.Cursor = Cursors.Default
 
         ' Syncronise the low and high range values for process control and the temperature.
-        min_process = Format(stuff.ECODIN_PROFILE_CONFIG.config_input_float(2), "###0.0")
-        max_process = Format(stuff.ECODIN_PROFILE_CONFIG.config_input_float(3), "###0.0")
-        title.Text = stuff.ECODIN_PROFILE_CONFIG.title & " Range (" & Format(min_process, "###0.0") & " to " & Format(max_process, "###0.0") & ")"
-        stuff.loading = False
+        min_process = Format(Globals.ECODIN_PROFILE_CONFIG.config_input_float(2), "###0.0")
+        max_process = Format(Globals.ECODIN_PROFILE_CONFIG.config_input_float(3), "###0.0")
+        title.Text = Globals.ECODIN_PROFILE_CONFIG.title & " Range (" & Format(min_process, "###0.0") & " to " & Format(max_process, "###0.0") & ")"
+        Globals.loading = False
 
         Me.Cursor = Cursors.Default
 
@@ -275,19 +275,19 @@ Partial Public Class VALNOTRA1605P
     ''' </summary>
     Private Sub PresetSensor_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetSensor.ValueChanged
         Warning.Visible = True
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             ' (°C * 9/5) + 32. Example: 100 °C gives 212 °F.
             Presetsensor_F.Value = (PresetSensor.Value * (9 / 5)) + 32
-            stuff.loading = False
+            Globals.loading = False
         End If
     End Sub
 
     Private Sub Presetsensor_F_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Presetsensor_F.ValueChanged
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             PresetSensor.Value = (Presetsensor_F.Value - 32.0) * 5 / 9
-            stuff.loading = False
+            Globals.loading = False
             Warning.Visible = True
         End If
     End Sub
@@ -309,16 +309,16 @@ Partial Public Class VALNOTRA1605P
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        Dim Result As stuff.FT_ERRORS
+        Dim Result As Globals.FT_ERRORS
         ' Any exception during the read jumps to read_failed, which restores the timer and cursor
         ' and leaves the labels as they were.
         On Error GoTo read_failed
         Me.Cursor = Cursors.WaitCursor
 
         lastReadOk = False
-        Result = Economy_DIN_Comms.Command_READ_ECODIN_PROCESS(stuff.dserial, Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA, 1)
+        Result = Economy_DIN_Comms.Command_READ_ECODIN_PROCESS(Globals.dserial, Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA, 1)
         ' When the read is not FT_OK, the labels and Data_1 to Data_8 keep their previous values.
-        If Result = stuff.FT_ERRORS.FT_OK Then
+        If Result = Globals.FT_ERRORS.FT_OK Then
             lastReadOk = True
             ' PROCESS_DATA layout used here: 0 ADC counts, 1 ohms, 2 °C, 3 percent, 4 mA output, 6
             ' trimmed mA. Element 5 is not shown.

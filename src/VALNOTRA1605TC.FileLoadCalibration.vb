@@ -230,11 +230,11 @@ errorhandler:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        Dim ftStatus As SysaRex.stuff.FT_ERRORS
+        Dim ftStatus As SysaRex.Globals.FT_ERRORS
         ' Fills ECODIN_CAL from the device. The text boxes are updated only when the read returns
         ' FT_OK.
         ftStatus = Command_READ_ECODIN_CAL(dserial, ECODIN_CAL, 1, 58368)
-        If (ftStatus <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("Error reading calibration")
         Else
             ' Input calibration values are shown to one decimal place and output values to three.
@@ -276,11 +276,11 @@ errorhandler:
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        Dim ftStatus As SysaRex.stuff.FT_ERRORS
+        Dim ftStatus As SysaRex.Globals.FT_ERRORS
         ' Point 0 takes the 4 mA reading. ButtonCal19_5mA_1_Click sends the 20 mA reading to point
         ' 4.
         ftStatus = Command_ECODIN_WRITE_ADDRESS_OUTPUT_CAL(dserial, CSng(txtCalSample.Text), 0, 1)
-        If (ftStatus <> SysaRex.stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> SysaRex.Globals.FT_ERRORS.FT_OK) Then
             MsgBox("cal 4.0 mA did not work")
         End If
 
@@ -312,9 +312,9 @@ errorhandler:
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        Dim ftStatus As SysaRex.stuff.FT_ERRORS
+        Dim ftStatus As SysaRex.Globals.FT_ERRORS
         ftStatus = Command_ECODIN_WRITE_ADDRESS_OUTPUT_CAL(dserial, CSng(txtCalSample.Text), 4, 1)
-        If (ftStatus <> SysaRex.stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> SysaRex.Globals.FT_ERRORS.FT_OK) Then
             MsgBox("cal 20.0 mA did not work")
         End If
 
@@ -345,9 +345,9 @@ errorhandler:
 
         ' Raw preset value passed unchanged to the device. The 20 mA button uses its own value.
         preset = &H16F3
-        Dim ftStatus As SysaRex.stuff.FT_ERRORS
+        Dim ftStatus As SysaRex.Globals.FT_ERRORS
         ftStatus = Command_ECODIN_PRESET_ADDRESS_OUTPUT(dserial, preset, 1)
-        If (ftStatus <> SysaRex.stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> SysaRex.Globals.FT_ERRORS.FT_OK) Then
             MsgBox("preset 4.0 mA  did not work due to communication error")
         Else
         End If
@@ -372,9 +372,9 @@ errorhandler:
         Dim preset As Single
 
         preset = &H72BA
-        Dim ftStatus As SysaRex.stuff.FT_ERRORS
+        Dim ftStatus As SysaRex.Globals.FT_ERRORS
         ftStatus = Command_ECODIN_PRESET_ADDRESS_OUTPUT(dserial, preset, 1)
-        If (ftStatus <> SysaRex.stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> SysaRex.Globals.FT_ERRORS.FT_OK) Then
             MsgBox("preset 20.0 mA  did not work due to communication error")
         Else
         End If
@@ -398,10 +398,10 @@ errorhandler:
         Me.Cursor = Cursors.WaitCursor
         ' A 100 ms pause before the self-calibration command, after Timer1 has been stopped.
         Sleep(100)
-        Dim ftStatus As SysaRex.stuff.FT_ERRORS
+        Dim ftStatus As SysaRex.Globals.FT_ERRORS
         ' Point 2 is the 0 mV input calibration. Button1_Click uses point 3 for 50 mV.
         ftStatus = Command_ECODIN_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 2, 1)
-        If (ftStatus <> SysaRex.stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> SysaRex.Globals.FT_ERRORS.FT_OK) Then
             MsgBox(" Cal 0mV did not work due to communication error")
         Else
         End If
@@ -425,10 +425,10 @@ errorhandler:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Sleep(100)
-        Dim ftStatus As SysaRex.stuff.FT_ERRORS
+        Dim ftStatus As SysaRex.Globals.FT_ERRORS
         ' Point 3 is the 50 mV input calibration, followed by the same live-data refresh.
         ftStatus = Command_ECODIN_SELF_CAL_ADDRESS_INPUT_POINT(dserial, 3, 1)
-        If (ftStatus <> SysaRex.stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> SysaRex.Globals.FT_ERRORS.FT_OK) Then
             MsgBox(" Cal 50mV did not work due to communication error")
         Else
         End If

@@ -161,7 +161,7 @@ Partial Public Class VALNOTRA1605TC
             If Welcome.SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 filename = Welcome.SaveFileDialog.FileName
                 ' Remembering the chosen path makes the next dialog open on the same file.
-                stuff.CONFIG_APPPATH = Welcome.SaveFileDialog.FileName
+                Globals.CONFIG_APPPATH = Welcome.SaveFileDialog.FileName
             Else
                 MessageBox.Show("File save abandoned")
                 ' Returning here means no file is opened or touched when the dialog is cancelled.

@@ -3,7 +3,7 @@ Partial Public Class VALNOTRA160V
 
 
     ''' <summary>
-    ''' Copies the device settings in stuff.DATA_VALNOTRA160 into the controls. The range limits for each
+    ''' Copies the device settings in Globals.DATA_VALNOTRA160 into the controls. The range limits for each
     ''' channel are chosen before its values are loaded.
     ''' </summary>
     Public Sub ConfigToEditor()
@@ -13,7 +13,7 @@ Partial Public Class VALNOTRA160V
 
         'CH1
 
-        If stuff.DATA_VALNOTRA160.CH1_Source(0) = 0 Then
+        If Globals.DATA_VALNOTRA160.CH1_Source(0) = 0 Then
 
             ' Limits are set here from the source stored on the device, before the device values
             ' are loaded below. Setting a NumericUpDown Value outside its Minimum..Maximum throws
@@ -49,7 +49,7 @@ Partial Public Class VALNOTRA160V
 
         'LK1
 
-        If stuff.DATA_VALNOTRA160.CH2_Source(0) = 0 Then
+        If Globals.DATA_VALNOTRA160.CH2_Source(0) = 0 Then
 
             ' LK1 uses CH2_Source(0). It is clamped like channel 1, with 0..100 for source 0 and
             ' -30..100 otherwise.
@@ -81,7 +81,7 @@ Partial Public Class VALNOTRA160V
 
         'LK2
 
-        If stuff.DATA_VALNOTRA160.CH2_Source(1) = 0 Then
+        If Globals.DATA_VALNOTRA160.CH2_Source(1) = 0 Then
 
             If LK2LowRange.Value < 0 Then LK2LowRange.Value = 0
             If LK2LowRange.Value > 100 Then LK2LowRange.Value = 100
@@ -111,7 +111,7 @@ Partial Public Class VALNOTRA160V
 
         'LK3
 
-        If stuff.DATA_VALNOTRA160.CH2_Source(2) = 0 Then
+        If Globals.DATA_VALNOTRA160.CH2_Source(2) = 0 Then
 
             If LK3LowRange.Value < 0 Then LK3LowRange.Value = 0
             If LK3LowRange.Value > 100 Then LK3LowRange.Value = 100
@@ -143,7 +143,7 @@ Partial Public Class VALNOTRA160V
 
         'LK4
 
-        If stuff.DATA_VALNOTRA160.CH2_Source(3) = 0 Then
+        If Globals.DATA_VALNOTRA160.CH2_Source(3) = 0 Then
 
             If LK4LowRange.Value < 0 Then LK4LowRange.Value = 0
             If LK4LowRange.Value > 100 Then LK4LowRange.Value = 100
@@ -173,135 +173,135 @@ Partial Public Class VALNOTRA160V
 
         ' The four LK channels map to indexes 0..3 of the CH2 arrays. An index at or beyond a
         ' combo box's item count throws.
-        Lk1Source.SelectedIndex = stuff.DATA_VALNOTRA160.CH2_Source(0)
-        Lk2Source.SelectedIndex = stuff.DATA_VALNOTRA160.CH2_Source(1)
-        Lk3Source.SelectedIndex = stuff.DATA_VALNOTRA160.CH2_Source(2)
-        Lk4Source.SelectedIndex = stuff.DATA_VALNOTRA160.CH2_Source(3)
+        Lk1Source.SelectedIndex = Globals.DATA_VALNOTRA160.CH2_Source(0)
+        Lk2Source.SelectedIndex = Globals.DATA_VALNOTRA160.CH2_Source(1)
+        Lk3Source.SelectedIndex = Globals.DATA_VALNOTRA160.CH2_Source(2)
+        Lk4Source.SelectedIndex = Globals.DATA_VALNOTRA160.CH2_Source(3)
 
         ' Each value is rounded to one decimal by Format and then converted back to Decimal, so
         ' 12.345 shows as 12.3. A device value outside the limits set above throws here.
-        LK1LowRange.Value = Format(stuff.DATA_VALNOTRA160.CH2_low_Range(0), "0.0")
-        LK1HighRange.Value = Format(stuff.DATA_VALNOTRA160.CH2_High_Range(0), "0.0")
+        LK1LowRange.Value = Format(Globals.DATA_VALNOTRA160.CH2_low_Range(0), "0.0")
+        LK1HighRange.Value = Format(Globals.DATA_VALNOTRA160.CH2_High_Range(0), "0.0")
         ' The LK1 low signal is held in the control named SignalLow.
-        SignalLow.Value = Format(stuff.DATA_VALNOTRA160.CH2_low_Signal(0), "0.0")
-        LK1Signalhigh.Value = Format(stuff.DATA_VALNOTRA160.CH2_High_Signal(0), "0.0")
-        LK1ErrorSignal.Value = Format(stuff.DATA_VALNOTRA160.CH2_Error_Signal(0), "0.0")
+        SignalLow.Value = Format(Globals.DATA_VALNOTRA160.CH2_low_Signal(0), "0.0")
+        LK1Signalhigh.Value = Format(Globals.DATA_VALNOTRA160.CH2_High_Signal(0), "0.0")
+        LK1ErrorSignal.Value = Format(Globals.DATA_VALNOTRA160.CH2_Error_Signal(0), "0.0")
 
-        LK2LowRange.Value = Format(stuff.DATA_VALNOTRA160.CH2_low_Range(1), "0.0")
-        LK2HighRange.Value = Format(stuff.DATA_VALNOTRA160.CH2_High_Range(1), "0.0")
-        LK2SignalLow.Value = Format(stuff.DATA_VALNOTRA160.CH2_low_Signal(1), "0.0")
-        LK2Signalhigh.Value = Format(stuff.DATA_VALNOTRA160.CH2_High_Signal(1), "0.0")
-        LK2ErrorSignal.Value = Format(stuff.DATA_VALNOTRA160.CH2_Error_Signal(1), "0.0")
+        LK2LowRange.Value = Format(Globals.DATA_VALNOTRA160.CH2_low_Range(1), "0.0")
+        LK2HighRange.Value = Format(Globals.DATA_VALNOTRA160.CH2_High_Range(1), "0.0")
+        LK2SignalLow.Value = Format(Globals.DATA_VALNOTRA160.CH2_low_Signal(1), "0.0")
+        LK2Signalhigh.Value = Format(Globals.DATA_VALNOTRA160.CH2_High_Signal(1), "0.0")
+        LK2ErrorSignal.Value = Format(Globals.DATA_VALNOTRA160.CH2_Error_Signal(1), "0.0")
 
-        LK3LowRange.Value = Format(stuff.DATA_VALNOTRA160.CH2_low_Range(2), "0.0")
-        LK3HighRange.Value = Format(stuff.DATA_VALNOTRA160.CH2_High_Range(2), "0.0")
-        LK3SignalLow.Value = Format(stuff.DATA_VALNOTRA160.CH2_low_Signal(2), "0.0")
-        LK3Signalhigh.Value = Format(stuff.DATA_VALNOTRA160.CH2_High_Signal(2), "0.0")
-        LK3ErrorSignal.Value = Format(stuff.DATA_VALNOTRA160.CH2_Error_Signal(2), "0.0")
+        LK3LowRange.Value = Format(Globals.DATA_VALNOTRA160.CH2_low_Range(2), "0.0")
+        LK3HighRange.Value = Format(Globals.DATA_VALNOTRA160.CH2_High_Range(2), "0.0")
+        LK3SignalLow.Value = Format(Globals.DATA_VALNOTRA160.CH2_low_Signal(2), "0.0")
+        LK3Signalhigh.Value = Format(Globals.DATA_VALNOTRA160.CH2_High_Signal(2), "0.0")
+        LK3ErrorSignal.Value = Format(Globals.DATA_VALNOTRA160.CH2_Error_Signal(2), "0.0")
 
-        LK4LowRange.Value = Format(stuff.DATA_VALNOTRA160.CH2_low_Range(3), "0.0")
-        LK4HighRange.Value = Format(stuff.DATA_VALNOTRA160.CH2_High_Range(3), "0.0")
-        LK4SignalLow.Value = Format(stuff.DATA_VALNOTRA160.CH2_low_Signal(3), "0.0")
-        LK4Signalhigh.Value = Format(stuff.DATA_VALNOTRA160.CH2_High_Signal(3), "0.0")
-        LK4ErrorSignal.Value = Format(stuff.DATA_VALNOTRA160.CH2_Error_Signal(3), "0.0")
+        LK4LowRange.Value = Format(Globals.DATA_VALNOTRA160.CH2_low_Range(3), "0.0")
+        LK4HighRange.Value = Format(Globals.DATA_VALNOTRA160.CH2_High_Range(3), "0.0")
+        LK4SignalLow.Value = Format(Globals.DATA_VALNOTRA160.CH2_low_Signal(3), "0.0")
+        LK4Signalhigh.Value = Format(Globals.DATA_VALNOTRA160.CH2_High_Signal(3), "0.0")
+        LK4ErrorSignal.Value = Format(Globals.DATA_VALNOTRA160.CH2_Error_Signal(3), "0.0")
 
         '-----------------------------------------------------------------
 
-        CH1OutputSelect.SelectedIndex = stuff.DATA_VALNOTRA160.CH1_Source(0)
+        CH1OutputSelect.SelectedIndex = Globals.DATA_VALNOTRA160.CH1_Source(0)
 
-        Ch1Lowrange.Value = Format(stuff.DATA_VALNOTRA160.CH1_low_Range(0), "0.0")
-        Ch1HighRange.Value = Format(stuff.DATA_VALNOTRA160.CH1_High_Range(0), "0.0")
+        Ch1Lowrange.Value = Format(Globals.DATA_VALNOTRA160.CH1_low_Range(0), "0.0")
+        Ch1HighRange.Value = Format(Globals.DATA_VALNOTRA160.CH1_High_Range(0), "0.0")
         ' Channel 1 signal levels are not read from the device. They are always shown as 0 and 10,
         ' and EditorToConfig always writes 0 and 10 back, so the two methods must change together.
         CH1SignalLow.Value = Format(0, "0.0")
         CH1highSignal.Value = Format(10, "0.0")
-        Ch1ErrorSignal.Value = Format(stuff.DATA_VALNOTRA160.CH1_Error_Signal(0), "0.0")
+        Ch1ErrorSignal.Value = Format(Globals.DATA_VALNOTRA160.CH1_Error_Signal(0), "0.0")
 
         '---------------------------tag number--------------------
 
-        txtTagNumber1.Text = stuff.DATA_VALNOTRA160.Tag
+        txtTagNumber1.Text = Globals.DATA_VALNOTRA160.Tag
 
         ' Only indexes 0 (humidity) and 2 (temperature) of input_config_floats are edited here.
         ' Index 1 is left as it was.
-        HumidityOffset.Value = Format(stuff.DATA_VALNOTRA160.input_config_floats(0), "0.0")
-        TemperatureOffset.Value = Format(stuff.DATA_VALNOTRA160.input_config_floats(2), "0.0")
+        HumidityOffset.Value = Format(Globals.DATA_VALNOTRA160.input_config_floats(0), "0.0")
+        TemperatureOffset.Value = Format(Globals.DATA_VALNOTRA160.input_config_floats(2), "0.0")
 
     End Sub
 
     ''' <summary>
-    ''' Writes the control values back to stuff.DATA_VALNOTRA160. Ranges are not checked again here and
+    ''' Writes the control values back to Globals.DATA_VALNOTRA160. Ranges are not checked again here and
     ''' rely on the Minimum and Maximum set in ConfigToEditor. A range's low value is not checked
     ''' against its high value.
     ''' </summary>
     Public Sub EditorToConfig()
 
         ' If a combo box has no selection, SelectedIndex is -1 and -1 is stored as the source.
-        stuff.DATA_VALNOTRA160.CH2_Source(0) = Lk1Source.SelectedIndex
-        stuff.DATA_VALNOTRA160.CH2_Source(1) = Lk2Source.SelectedIndex
-        stuff.DATA_VALNOTRA160.CH2_Source(2) = Lk3Source.SelectedIndex
-        stuff.DATA_VALNOTRA160.CH2_Source(3) = Lk4Source.SelectedIndex
+        Globals.DATA_VALNOTRA160.CH2_Source(0) = Lk1Source.SelectedIndex
+        Globals.DATA_VALNOTRA160.CH2_Source(1) = Lk2Source.SelectedIndex
+        Globals.DATA_VALNOTRA160.CH2_Source(2) = Lk3Source.SelectedIndex
+        Globals.DATA_VALNOTRA160.CH2_Source(3) = Lk4Source.SelectedIndex
 
         'LK1
-        stuff.DATA_VALNOTRA160.CH2_low_Range(0) = LK1LowRange.Value
-        stuff.DATA_VALNOTRA160.CH2_High_Range(0) = LK1HighRange.Value
+        Globals.DATA_VALNOTRA160.CH2_low_Range(0) = LK1LowRange.Value
+        Globals.DATA_VALNOTRA160.CH2_High_Range(0) = LK1HighRange.Value
         ' SignalLow feeds CH2_low_Signal(0), matching how ConfigToEditor loads it.
-        stuff.DATA_VALNOTRA160.CH2_low_Signal(0) = SignalLow.Value
-        stuff.DATA_VALNOTRA160.CH2_High_Signal(0) = LK1Signalhigh.Value
-        stuff.DATA_VALNOTRA160.CH2_Error_Signal(0) = LK1ErrorSignal.Value
+        Globals.DATA_VALNOTRA160.CH2_low_Signal(0) = SignalLow.Value
+        Globals.DATA_VALNOTRA160.CH2_High_Signal(0) = LK1Signalhigh.Value
+        Globals.DATA_VALNOTRA160.CH2_Error_Signal(0) = LK1ErrorSignal.Value
 
         'LK2
-        stuff.DATA_VALNOTRA160.CH2_low_Range(1) = LK2LowRange.Value
-        stuff.DATA_VALNOTRA160.CH2_High_Range(1) = LK2HighRange.Value
-        stuff.DATA_VALNOTRA160.CH2_low_Signal(1) = LK2SignalLow.Value
-        stuff.DATA_VALNOTRA160.CH2_High_Signal(1) = LK2Signalhigh.Value
-        stuff.DATA_VALNOTRA160.CH2_Error_Signal(1) = LK2ErrorSignal.Value
+        Globals.DATA_VALNOTRA160.CH2_low_Range(1) = LK2LowRange.Value
+        Globals.DATA_VALNOTRA160.CH2_High_Range(1) = LK2HighRange.Value
+        Globals.DATA_VALNOTRA160.CH2_low_Signal(1) = LK2SignalLow.Value
+        Globals.DATA_VALNOTRA160.CH2_High_Signal(1) = LK2Signalhigh.Value
+        Globals.DATA_VALNOTRA160.CH2_Error_Signal(1) = LK2ErrorSignal.Value
 
         'LK3
-        stuff.DATA_VALNOTRA160.CH2_low_Range(2) = LK3LowRange.Value
-        stuff.DATA_VALNOTRA160.CH2_High_Range(2) = LK3HighRange.Value
-        stuff.DATA_VALNOTRA160.CH2_low_Signal(2) = LK3SignalLow.Value
-        stuff.DATA_VALNOTRA160.CH2_High_Signal(2) = LK3Signalhigh.Value
-        stuff.DATA_VALNOTRA160.CH2_Error_Signal(2) = LK3ErrorSignal.Value
+        Globals.DATA_VALNOTRA160.CH2_low_Range(2) = LK3LowRange.Value
+        Globals.DATA_VALNOTRA160.CH2_High_Range(2) = LK3HighRange.Value
+        Globals.DATA_VALNOTRA160.CH2_low_Signal(2) = LK3SignalLow.Value
+        Globals.DATA_VALNOTRA160.CH2_High_Signal(2) = LK3Signalhigh.Value
+        Globals.DATA_VALNOTRA160.CH2_Error_Signal(2) = LK3ErrorSignal.Value
 
         'LK4
-        stuff.DATA_VALNOTRA160.CH2_low_Range(3) = LK4LowRange.Value
-        stuff.DATA_VALNOTRA160.CH2_High_Range(3) = LK4HighRange.Value
-        stuff.DATA_VALNOTRA160.CH2_low_Signal(3) = LK4SignalLow.Value
-        stuff.DATA_VALNOTRA160.CH2_High_Signal(3) = LK4Signalhigh.Value
-        stuff.DATA_VALNOTRA160.CH2_Error_Signal(3) = LK4ErrorSignal.Value
+        Globals.DATA_VALNOTRA160.CH2_low_Range(3) = LK4LowRange.Value
+        Globals.DATA_VALNOTRA160.CH2_High_Range(3) = LK4HighRange.Value
+        Globals.DATA_VALNOTRA160.CH2_low_Signal(3) = LK4SignalLow.Value
+        Globals.DATA_VALNOTRA160.CH2_High_Signal(3) = LK4Signalhigh.Value
+        Globals.DATA_VALNOTRA160.CH2_Error_Signal(3) = LK4ErrorSignal.Value
 
         '------------------------------------------------------------------------------------------------------------------
 
-        stuff.DATA_VALNOTRA160.CH1_Source(0) = CH1OutputSelect.SelectedIndex
+        Globals.DATA_VALNOTRA160.CH1_Source(0) = CH1OutputSelect.SelectedIndex
 
         'Channle1
-        stuff.DATA_VALNOTRA160.CH1_low_Range(0) = Ch1Lowrange.Value
-        stuff.DATA_VALNOTRA160.CH1_High_Range(0) = Ch1HighRange.Value
+        Globals.DATA_VALNOTRA160.CH1_low_Range(0) = Ch1Lowrange.Value
+        Globals.DATA_VALNOTRA160.CH1_High_Range(0) = Ch1HighRange.Value
         ' These are fixed values that match the 0 and 10 shown by ConfigToEditor.
-        stuff.DATA_VALNOTRA160.CH1_low_Signal(0) = 0
-        stuff.DATA_VALNOTRA160.CH1_High_Signal(0) = 10
-        stuff.DATA_VALNOTRA160.CH1_Error_Signal(0) = Ch1ErrorSignal.Value
+        Globals.DATA_VALNOTRA160.CH1_low_Signal(0) = 0
+        Globals.DATA_VALNOTRA160.CH1_High_Signal(0) = 10
+        Globals.DATA_VALNOTRA160.CH1_Error_Signal(0) = Ch1ErrorSignal.Value
 
         '--------------------humidty/temperature-----------------
-        stuff.DATA_VALNOTRA160.input_config_floats(0) = HumidityOffset.Value
+        Globals.DATA_VALNOTRA160.input_config_floats(0) = HumidityOffset.Value
         ' Index 1 of input_config_floats is not written here.
-        stuff.DATA_VALNOTRA160.input_config_floats(2) = TemperatureOffset.Value
+        Globals.DATA_VALNOTRA160.input_config_floats(2) = TemperatureOffset.Value
 
         ' Every write clears all four CH1_signal and CH2_signal entries, whatever the device held.
-        stuff.DATA_VALNOTRA160.CH1_signal(0) = 0
-        stuff.DATA_VALNOTRA160.CH1_signal(1) = 0
-        stuff.DATA_VALNOTRA160.CH1_signal(2) = 0
-        stuff.DATA_VALNOTRA160.CH1_signal(3) = 0
+        Globals.DATA_VALNOTRA160.CH1_signal(0) = 0
+        Globals.DATA_VALNOTRA160.CH1_signal(1) = 0
+        Globals.DATA_VALNOTRA160.CH1_signal(2) = 0
+        Globals.DATA_VALNOTRA160.CH1_signal(3) = 0
 
-        stuff.DATA_VALNOTRA160.CH2_signal(0) = 0
-        stuff.DATA_VALNOTRA160.CH2_signal(1) = 0
-        stuff.DATA_VALNOTRA160.CH2_signal(2) = 0
-        stuff.DATA_VALNOTRA160.CH2_signal(3) = 0
+        Globals.DATA_VALNOTRA160.CH2_signal(0) = 0
+        Globals.DATA_VALNOTRA160.CH2_signal(1) = 0
+        Globals.DATA_VALNOTRA160.CH2_signal(2) = 0
+        Globals.DATA_VALNOTRA160.CH2_signal(3) = 0
 
 
 
         '----------------------------------------Tag number------------
-        stuff.DATA_VALNOTRA160.Tag = txtTagNumber1.Text
+        Globals.DATA_VALNOTRA160.Tag = txtTagNumber1.Text
 
     End Sub
 

@@ -498,12 +498,12 @@ err_:
         ' The fields are fixed byte ranges after the 4-byte lead-in: reference 4 to 13, date 14 to
         ' 23, serial 24 to 33, software number 34 to 39, then one byte each for software and
         ' hardware version.
-        stuff.cal_ref = TransferByteArray2String(4, 13, dataInBuff, False, False)
-        stuff.cal_date = TransferByteArray2String(14, 23, dataInBuff, False, False)
-        stuff.serial_number_str = TransferByteArray2String(24, 33, dataInBuff, False, False)
-        stuff.software_number = TransferByteArray2String(34, 39, dataInBuff, False, False)
-        stuff.Software_version = dataInBuff(40)
-        stuff.hardware_version = dataInBuff(41)
+        Globals.cal_ref = TransferByteArray2String(4, 13, dataInBuff, False, False)
+        Globals.cal_date = TransferByteArray2String(14, 23, dataInBuff, False, False)
+        Globals.serial_number_str = TransferByteArray2String(24, 33, dataInBuff, False, False)
+        Globals.software_number = TransferByteArray2String(34, 39, dataInBuff, False, False)
+        Globals.Software_version = dataInBuff(40)
+        Globals.hardware_version = dataInBuff(41)
         ' If any step fails, the message is shown and the fields not yet reached keep their
         ' earlier values.
         Exit Sub
@@ -519,12 +519,12 @@ err_cal:
             ' Each channel holds 16 four-byte floats after a 4-byte lead-in: CAL_1 reads bytes 4
             ' to 67 and CAL_2 reads bytes 68 to 131, so dataInBuff must hold at least 132 bytes.
             ' Example: CAL_2 entry 3 starts at 64 + 12 + 4 = 80.
-            stuff.CAL_1.CalValue(cursor) = ByteArrays.TransferByteArray2Float((cursor * 4) + 4, dataInBuff)
+            Globals.CAL_1.CalValue(cursor) = ByteArrays.TransferByteArray2Float((cursor * 4) + 4, dataInBuff)
 
         Next
 
         For cursor = 0 To 15
-            stuff.CAL_2.CalValue(cursor) = ByteArrays.TransferByteArray2Float(64 + (cursor * 4) + 4, dataInBuff)
+            Globals.CAL_2.CalValue(cursor) = ByteArrays.TransferByteArray2Float(64 + (cursor * 4) + 4, dataInBuff)
 
         Next
 
@@ -532,7 +532,7 @@ err_cal:
             ' The 128 bytes from offset 4 are kept without the lead-in, so the file written by
             ' SaveCal has CAL_1 at bytes 0 to 63 and CAL_2 at bytes 64 to 127. LoadCal reads the
             ' file back with the same offsets minus 4.
-            stuff.cal_hex_buffer(cursor) = stuff.dataInBuff(cursor + 4)
+            Globals.cal_hex_buffer(cursor) = Globals.dataInBuff(cursor + 4)
         Next
 
         calToEditor()
@@ -694,14 +694,14 @@ err_cal:
         Dim cursor As Integer
         ' ReDim creates 16 entries (0 to 15), matching the 16 floats read at offsets 4, 8 and so
         ' on up to 64. If a conversion fails part way, the later entries stay 0.
-        ReDim stuff.PROCESS_1.processValue(15)
+        ReDim Globals.PROCESS_1.processValue(15)
 
         For cursor = 0 To 15
-            stuff.PROCESS_1.processValue(cursor) = 0.0
+            Globals.PROCESS_1.processValue(cursor) = 0.0
         Next cursor
 
         For cursor = 0 To 15
-            stuff.PROCESS_1.processValue(cursor) = ByteArrays.TransferByteArray2Float((cursor * 4) + 4, dataInBuff)
+            Globals.PROCESS_1.processValue(cursor) = ByteArrays.TransferByteArray2Float((cursor * 4) + 4, dataInBuff)
         Next cursor
 
         Exit Sub
@@ -741,7 +741,7 @@ err_proc:
 
         If Welcome.SaveFileDialog.ShowDialog() = DialogResult.OK Then
             saveFileLocation = Welcome.SaveFileDialog.FileName
-            stuff.config_apppath = Welcome.SaveFileDialog.FileName
+            Globals.config_apppath = Welcome.SaveFileDialog.FileName
 
         Else
             MessageBox.Show("File save abandoned")
@@ -749,12 +749,12 @@ err_proc:
             Exit Sub
         End If
 
-        File.WriteAllBytes(saveFileLocation, stuff.cal_hex_buffer)
+        File.WriteAllBytes(saveFileLocation, Globals.cal_hex_buffer)
         Me.Cursor = Cursors.Default
         Exit Sub
 
 err_:
-        stuff.loading = False
+        Globals.loading = False
         Me.Cursor = Cursors.Default
         ' Resume Next continues at the statement after the one that failed, so a failed
         ' WriteAllBytes ends the method after the message.
@@ -777,7 +777,7 @@ err_:
 
         If Welcome.LoadFileDialog.ShowDialog() = DialogResult.OK Then
             FileLocation = Welcome.LoadFileDialog.FileName
-            stuff.config_apppath = Welcome.LoadFileDialog.FileName
+            Globals.config_apppath = Welcome.LoadFileDialog.FileName
         Else
             ' If the dialog is cancelled, the method returns before any calibration value or
             ' editor field is changed.
@@ -787,15 +787,15 @@ err_:
         Me.Cursor = Cursors.WaitCursor
 
 
-        stuff.cal_hex_buffer = File.ReadAllBytes(FileLocation)
+        Globals.cal_hex_buffer = File.ReadAllBytes(FileLocation)
         For cursor = 0 To 15
             ' The file layout is the calibration block with no 4-byte lead-in. Entry n of CAL_1
             ' starts at n * 4 and entry n of CAL_2 at 64 + n * 4, so a full file is 128 bytes.
-            stuff.CAL_1.CalValue(cursor) = ByteArrays.TransferByteArray2Float(cursor * 4, stuff.cal_hex_buffer)
+            Globals.CAL_1.CalValue(cursor) = ByteArrays.TransferByteArray2Float(cursor * 4, Globals.cal_hex_buffer)
         Next
 
         For cursor = 0 To 15
-            stuff.CAL_2.CalValue(cursor) = ByteArrays.TransferByteArray2Float(64 + (cursor * 4), stuff.cal_hex_buffer)
+            Globals.CAL_2.CalValue(cursor) = ByteArrays.TransferByteArray2Float(64 + (cursor * 4), Globals.cal_hex_buffer)
         Next
         calToEditor()
 

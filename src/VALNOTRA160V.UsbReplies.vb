@@ -8,117 +8,117 @@ Partial Public Class VALNOTRA160V
     Private Sub DefaultToEditor()
         ' Values are stored as formatted strings, with one decimal for ranges and offsets and
         ' three for output signals.
-        stuff.DATA_VALNOTRA160.input_config_floats(0) = Format(0.0, "0.0")     'customer offset
-        stuff.DATA_VALNOTRA160.input_config_floats(1) = Format(1.0, "0.0")     'customer gain
-        stuff.DATA_VALNOTRA160.input_config_floats(2) = Format(0.0, "0.0")     'internal offset
-        stuff.DATA_VALNOTRA160.input_config_floats(3) = Format(1.0, "0.0")     'internal gain
+        Globals.DATA_VALNOTRA160.input_config_floats(0) = Format(0.0, "0.0")     'customer offset
+        Globals.DATA_VALNOTRA160.input_config_floats(1) = Format(1.0, "0.0")     'customer gain
+        Globals.DATA_VALNOTRA160.input_config_floats(2) = Format(0.0, "0.0")     'internal offset
+        Globals.DATA_VALNOTRA160.input_config_floats(3) = Format(1.0, "0.0")     'internal gain
 
-        stuff.DATA_VALNOTRA160.input_config_floats(4) = Format(0.0, "0.0")     'RH offset
-        stuff.DATA_VALNOTRA160.input_config_floats(5) = Format(0.0, "0.0")     'Temperature offset
+        Globals.DATA_VALNOTRA160.input_config_floats(4) = Format(0.0, "0.0")     'RH offset
+        Globals.DATA_VALNOTRA160.input_config_floats(5) = Format(0.0, "0.0")     'Temperature offset
 
-        stuff.DATA_VALNOTRA160.input_config_floats(6) = Format(0.0, "0.0")     'RH1 Range
-        stuff.DATA_VALNOTRA160.input_config_floats(7) = Format(0.0, "0.0")     'RH2 Range
+        Globals.DATA_VALNOTRA160.input_config_floats(6) = Format(0.0, "0.0")     'RH1 Range
+        Globals.DATA_VALNOTRA160.input_config_floats(7) = Format(0.0, "0.0")     'RH2 Range
 
-        stuff.DATA_VALNOTRA160.input_config_floats(8) = Format(0.0, "0.0")     'Temperature 1 Range
-        stuff.DATA_VALNOTRA160.input_config_floats(9) = Format(0.0, "0.0")     'Temperature 2 Range
+        Globals.DATA_VALNOTRA160.input_config_floats(8) = Format(0.0, "0.0")     'Temperature 1 Range
+        Globals.DATA_VALNOTRA160.input_config_floats(9) = Format(0.0, "0.0")     'Temperature 2 Range
 
-        stuff.DATA_VALNOTRA160.input_config_floats(10) = Format(0.0, "0.0")    'ch1_mA 1 Range
-        stuff.DATA_VALNOTRA160.input_config_floats(11) = Format(0.0, "0.0")    'ch1_mA 2 Range
+        Globals.DATA_VALNOTRA160.input_config_floats(10) = Format(0.0, "0.0")    'ch1_mA 1 Range
+        Globals.DATA_VALNOTRA160.input_config_floats(11) = Format(0.0, "0.0")    'ch1_mA 2 Range
 
-        stuff.DATA_VALNOTRA160.input_config_floats(12) = Format(0.0, "0.0")    'ch2_Ma1 Range
-        stuff.DATA_VALNOTRA160.input_config_floats(13) = Format(0.0, "0.0")    'ch2_Ma2 Range
+        Globals.DATA_VALNOTRA160.input_config_floats(12) = Format(0.0, "0.0")    'ch2_Ma1 Range
+        Globals.DATA_VALNOTRA160.input_config_floats(13) = Format(0.0, "0.0")    'ch2_Ma2 Range
 
-        stuff.DATA_VALNOTRA160.input_config_floats(14) = Format(0.0, "0.0")    'spare
-        stuff.DATA_VALNOTRA160.input_config_floats(15) = Format(0.0, "0.0")    'spare
+        Globals.DATA_VALNOTRA160.input_config_floats(14) = Format(0.0, "0.0")    'spare
+        Globals.DATA_VALNOTRA160.input_config_floats(15) = Format(0.0, "0.0")    'spare
 
 
-        stuff.DATA_VALNOTRA160.config_ints(0) = 0 'CH1_output_Signal
-        stuff.DATA_VALNOTRA160.config_ints(1) = 0 'CH2_output_Signal
-        stuff.DATA_VALNOTRA160.config_ints(2) = 1 'Parameter that produces the CH2 signal
-        stuff.DATA_VALNOTRA160.config_ints(3) = 0 'spare
-        stuff.DATA_VALNOTRA160.config_ints(4) = 0 'spare
-        stuff.DATA_VALNOTRA160.config_ints(5) = 0 'spare
-        stuff.DATA_VALNOTRA160.config_ints(6) = 0 'spare
-        stuff.DATA_VALNOTRA160.config_ints(7) = 0 'spare
+        Globals.DATA_VALNOTRA160.config_ints(0) = 0 'CH1_output_Signal
+        Globals.DATA_VALNOTRA160.config_ints(1) = 0 'CH2_output_Signal
+        Globals.DATA_VALNOTRA160.config_ints(2) = 1 'Parameter that produces the CH2 signal
+        Globals.DATA_VALNOTRA160.config_ints(3) = 0 'spare
+        Globals.DATA_VALNOTRA160.config_ints(4) = 0 'spare
+        Globals.DATA_VALNOTRA160.config_ints(5) = 0 'spare
+        Globals.DATA_VALNOTRA160.config_ints(6) = 0 'spare
+        Globals.DATA_VALNOTRA160.config_ints(7) = 0 'spare
 
-        stuff.DATA_VALNOTRA160.modbus_ints(0) = 0 'modbus_address
-        stuff.DATA_VALNOTRA160.modbus_ints(1) = 0 'baudrate
-        stuff.DATA_VALNOTRA160.modbus_ints(2) = 0 'parity
-        stuff.DATA_VALNOTRA160.modbus_ints(3) = 0 'Stop_bits
-        stuff.DATA_VALNOTRA160.modbus_ints(4) = 0 'spare
-        stuff.DATA_VALNOTRA160.modbus_ints(5) = 0 'spare
-        stuff.DATA_VALNOTRA160.modbus_ints(6) = 0 'spare
-        stuff.DATA_VALNOTRA160.modbus_ints(7) = 0 'spare
+        Globals.DATA_VALNOTRA160.modbus_ints(0) = 0 'modbus_address
+        Globals.DATA_VALNOTRA160.modbus_ints(1) = 0 'baudrate
+        Globals.DATA_VALNOTRA160.modbus_ints(2) = 0 'parity
+        Globals.DATA_VALNOTRA160.modbus_ints(3) = 0 'Stop_bits
+        Globals.DATA_VALNOTRA160.modbus_ints(4) = 0 'spare
+        Globals.DATA_VALNOTRA160.modbus_ints(5) = 0 'spare
+        Globals.DATA_VALNOTRA160.modbus_ints(6) = 0 'spare
+        Globals.DATA_VALNOTRA160.modbus_ints(7) = 0 'spare
 
 
         ' Each channel has four preset ranges at indices 0 to 3. CH1 presets take sources 0, 0, 2
         ' and 3, and every CH2 preset takes source 1.
-        stuff.DATA_VALNOTRA160.CH1_Source(0) = 0
-        stuff.DATA_VALNOTRA160.CH1_signal(0) = 0
-        stuff.DATA_VALNOTRA160.CH1_low_Range(0) = Format(0.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH1_High_Range(0) = Format(100.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH1_low_Signal(0) = Format(0.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH1_High_Signal(0) = Format(10.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_Source(0) = 0
+        Globals.DATA_VALNOTRA160.CH1_signal(0) = 0
+        Globals.DATA_VALNOTRA160.CH1_low_Range(0) = Format(0.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH1_High_Range(0) = Format(100.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH1_low_Signal(0) = Format(0.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_High_Signal(0) = Format(10.0, "0.000")
         ' The error level of 10.5 sits 0.5 above the 10.000 high signal, outside the 0 to 10
         ' output span.
-        stuff.DATA_VALNOTRA160.CH1_Error_Signal(0) = Format(10.5, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_Error_Signal(0) = Format(10.5, "0.000")
 
-        stuff.DATA_VALNOTRA160.CH1_Source(1) = 0
-        stuff.DATA_VALNOTRA160.CH1_signal(1) = 0
-        stuff.DATA_VALNOTRA160.CH1_low_Range(1) = Format(10.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH1_High_Range(1) = Format(90.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH1_low_Signal(1) = Format(0.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH1_High_Signal(1) = Format(10.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH1_Error_Signal(1) = Format(10.5, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_Source(1) = 0
+        Globals.DATA_VALNOTRA160.CH1_signal(1) = 0
+        Globals.DATA_VALNOTRA160.CH1_low_Range(1) = Format(10.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH1_High_Range(1) = Format(90.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH1_low_Signal(1) = Format(0.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_High_Signal(1) = Format(10.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_Error_Signal(1) = Format(10.5, "0.000")
 
-        stuff.DATA_VALNOTRA160.CH1_Source(2) = 2
-        stuff.DATA_VALNOTRA160.CH1_signal(2) = 0
-        stuff.DATA_VALNOTRA160.CH1_low_Range(2) = Format(0.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH1_High_Range(2) = Format(50.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH1_low_Signal(2) = Format(0.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH1_High_Signal(2) = Format(10.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH1_Error_Signal(2) = Format(10.5, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_Source(2) = 2
+        Globals.DATA_VALNOTRA160.CH1_signal(2) = 0
+        Globals.DATA_VALNOTRA160.CH1_low_Range(2) = Format(0.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH1_High_Range(2) = Format(50.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH1_low_Signal(2) = Format(0.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_High_Signal(2) = Format(10.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_Error_Signal(2) = Format(10.5, "0.000")
 
-        stuff.DATA_VALNOTRA160.CH1_Source(3) = 3
-        stuff.DATA_VALNOTRA160.CH1_signal(3) = 0
-        stuff.DATA_VALNOTRA160.CH1_low_Range(3) = Format(0.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH1_High_Range(3) = Format(10.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH1_low_Signal(3) = Format(0.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH1_High_Signal(3) = Format(10.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH1_Error_Signal(3) = Format(10.5, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_Source(3) = 3
+        Globals.DATA_VALNOTRA160.CH1_signal(3) = 0
+        Globals.DATA_VALNOTRA160.CH1_low_Range(3) = Format(0.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH1_High_Range(3) = Format(10.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH1_low_Signal(3) = Format(0.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_High_Signal(3) = Format(10.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH1_Error_Signal(3) = Format(10.5, "0.000")
 
-        stuff.DATA_VALNOTRA160.CH2_Source(0) = 1
-        stuff.DATA_VALNOTRA160.CH2_signal(0) = 0
-        stuff.DATA_VALNOTRA160.CH2_low_Range(0) = Format(0.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH2_High_Range(0) = Format(50.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH2_low_Signal(0) = Format(0.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH2_High_Signal(0) = Format(10.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH2_Error_Signal(0) = Format(10.5, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_Source(0) = 1
+        Globals.DATA_VALNOTRA160.CH2_signal(0) = 0
+        Globals.DATA_VALNOTRA160.CH2_low_Range(0) = Format(0.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH2_High_Range(0) = Format(50.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH2_low_Signal(0) = Format(0.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_High_Signal(0) = Format(10.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_Error_Signal(0) = Format(10.5, "0.000")
 
-        stuff.DATA_VALNOTRA160.CH2_Source(1) = 1
-        stuff.DATA_VALNOTRA160.CH2_signal(1) = 0
-        stuff.DATA_VALNOTRA160.CH2_low_Range(1) = Format(-30.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH2_High_Range(1) = Format(70.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH2_low_Signal(1) = Format(0.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH2_High_Signal(1) = Format(10.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH2_Error_Signal(1) = Format(10.5, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_Source(1) = 1
+        Globals.DATA_VALNOTRA160.CH2_signal(1) = 0
+        Globals.DATA_VALNOTRA160.CH2_low_Range(1) = Format(-30.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH2_High_Range(1) = Format(70.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH2_low_Signal(1) = Format(0.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_High_Signal(1) = Format(10.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_Error_Signal(1) = Format(10.5, "0.000")
 
 
-        stuff.DATA_VALNOTRA160.CH2_Source(2) = 1
-        stuff.DATA_VALNOTRA160.CH2_signal(2) = 0
-        stuff.DATA_VALNOTRA160.CH2_low_Range(2) = Format(0.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH2_High_Range(2) = Format(100.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH2_low_Signal(2) = Format(0.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH2_High_Signal(2) = Format(10.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH2_Error_Signal(2) = Format(10.5, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_Source(2) = 1
+        Globals.DATA_VALNOTRA160.CH2_signal(2) = 0
+        Globals.DATA_VALNOTRA160.CH2_low_Range(2) = Format(0.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH2_High_Range(2) = Format(100.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH2_low_Signal(2) = Format(0.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_High_Signal(2) = Format(10.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_Error_Signal(2) = Format(10.5, "0.000")
 
-        stuff.DATA_VALNOTRA160.CH2_Source(3) = 1 'dew pt
-        stuff.DATA_VALNOTRA160.CH2_signal(3) = 0
-        stuff.DATA_VALNOTRA160.CH2_low_Range(3) = Format(-25.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH2_High_Range(3) = Format(75.0, "0.0")
-        stuff.DATA_VALNOTRA160.CH2_low_Signal(3) = Format(0.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH2_High_Signal(3) = Format(10.0, "0.000")
-        stuff.DATA_VALNOTRA160.CH2_Error_Signal(3) = Format(10.5, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_Source(3) = 1 'dew pt
+        Globals.DATA_VALNOTRA160.CH2_signal(3) = 0
+        Globals.DATA_VALNOTRA160.CH2_low_Range(3) = Format(-25.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH2_High_Range(3) = Format(75.0, "0.0")
+        Globals.DATA_VALNOTRA160.CH2_low_Signal(3) = Format(0.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_High_Signal(3) = Format(10.0, "0.000")
+        Globals.DATA_VALNOTRA160.CH2_Error_Signal(3) = Format(10.5, "0.000")
         PanelLink4.BackColor = Color.WhiteSmoke
         PanelLink2.BackColor = Color.WhiteSmoke
         PanelLink3.BackColor = Color.WhiteSmoke
@@ -133,34 +133,34 @@ Partial Public Class VALNOTRA160V
     Private Sub ProcessToEditor()
         ' Each reading goes both to a text box and to a matching Data_nX field with the same
         ' format; indices 4, 6, 7, 9 and 10 are not shown.
-        data_RH.Text = Format((stuff.PROCESS_1.processValue(0)), "0.0") 'RH
-        Data_1X = Format((stuff.PROCESS_1.processValue(0)), "0.0")
-        data_Tamb.Text = Format((stuff.PROCESS_1.processValue(1)), "0.0") 'TEMP
-        Data_2X = Format((stuff.PROCESS_1.processValue(1)), "0.0")
-        data_dew_point.Text = Format((stuff.PROCESS_1.processValue(2)), "0.0") 'DEW
-        Data_3X = Format((stuff.PROCESS_1.processValue(2)), "0.0")
-        data_deltaT.Text = Format((stuff.PROCESS_1.processValue(3)), "0.0") 'DeltaT
-        Data_4X = Format((stuff.PROCESS_1.processValue(3)), "0.0")
-        data_ch1_mA.Text = Format((stuff.PROCESS_1.processValue(5)), "0.000") 'mA
-        Data_5X = Format((stuff.PROCESS_1.processValue(5)), "0.000")
-        data_ch2_mA.Text = Format((stuff.PROCESS_1.processValue(8)), "0.000") 'extra mA
-        Data_6X = Format((stuff.PROCESS_1.processValue(8)), "0.000")
+        data_RH.Text = Format((Globals.PROCESS_1.processValue(0)), "0.0") 'RH
+        Data_1X = Format((Globals.PROCESS_1.processValue(0)), "0.0")
+        data_Tamb.Text = Format((Globals.PROCESS_1.processValue(1)), "0.0") 'TEMP
+        Data_2X = Format((Globals.PROCESS_1.processValue(1)), "0.0")
+        data_dew_point.Text = Format((Globals.PROCESS_1.processValue(2)), "0.0") 'DEW
+        Data_3X = Format((Globals.PROCESS_1.processValue(2)), "0.0")
+        data_deltaT.Text = Format((Globals.PROCESS_1.processValue(3)), "0.0") 'DeltaT
+        Data_4X = Format((Globals.PROCESS_1.processValue(3)), "0.0")
+        data_ch1_mA.Text = Format((Globals.PROCESS_1.processValue(5)), "0.000") 'mA
+        Data_5X = Format((Globals.PROCESS_1.processValue(5)), "0.000")
+        data_ch2_mA.Text = Format((Globals.PROCESS_1.processValue(8)), "0.000") 'extra mA
+        Data_6X = Format((Globals.PROCESS_1.processValue(8)), "0.000")
         ' &H101 is the dual-output version that OnPlugged recognises; any other version leaves all
         ' four panels unhighlighted.
         If version = &H101 Then 'must be a dual version of the sensor
 
             'this only applies to the dual version of the communicator
-            If Convert.ToDouble(stuff.PROCESS_1.processValue(11)) > 2.2 Then 'out of limits
+            If Convert.ToDouble(Globals.PROCESS_1.processValue(11)) > 2.2 Then 'out of limits
                 PanelLink1.BackColor = Color.WhiteSmoke
                 PanelLink2.BackColor = Color.WhiteSmoke
                 PanelLink3.BackColor = Color.WhiteSmoke
                 PanelLink4.BackColor = Color.FromArgb(142, 165, 230)
-            ElseIf Convert.ToDouble(stuff.PROCESS_1.processValue(11)) > 1.9 And Convert.ToDouble(stuff.PROCESS_1.processValue(11)) < 2.1 Then 'out of limits
+            ElseIf Convert.ToDouble(Globals.PROCESS_1.processValue(11)) > 1.9 And Convert.ToDouble(Globals.PROCESS_1.processValue(11)) < 2.1 Then 'out of limits
                 PanelLink1.BackColor = Color.WhiteSmoke
                 PanelLink2.BackColor = Color.WhiteSmoke
                 PanelLink3.BackColor = Color.FromArgb(142, 165, 230)
                 PanelLink4.BackColor = Color.WhiteSmoke
-            ElseIf Convert.ToDouble(stuff.PROCESS_1.processValue(11)) > 0.9 And Convert.ToDouble(stuff.PROCESS_1.processValue(11)) < 1.1 Then 'out of limits
+            ElseIf Convert.ToDouble(Globals.PROCESS_1.processValue(11)) > 0.9 And Convert.ToDouble(Globals.PROCESS_1.processValue(11)) < 1.1 Then 'out of limits
                 PanelLink1.BackColor = Color.WhiteSmoke
                 PanelLink3.BackColor = Color.WhiteSmoke
                 PanelLink2.BackColor = Color.FromArgb(142, 165, 230)

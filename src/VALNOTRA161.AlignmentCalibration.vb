@@ -7,7 +7,7 @@ Partial Public Class VALNOTRA161
         Dim stmessage As String
 
 
-        Dim readBack As stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As Globals.VALNOTRA160_ALIGNMENT_DATA
 
         stmessage = "Are you sure you want to Align High RH offset  at " & Format(RHLowPoint.Value, "###0.0") & " % RH ?"
         ' Resume Next in the problem handler continues at the statement after the one that failed,
@@ -72,7 +72,7 @@ problem:
         Dim stmessage As String
 
 
-        Dim readBack As stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As Globals.VALNOTRA160_ALIGNMENT_DATA
 
         stmessage = "Are you sure you want to Align High RH span at " & Format(RHHighPoint.Value, "###0.0") & " % RH ?"
         On Error GoTo problem
@@ -125,7 +125,7 @@ problem:
         Dim stmessage As String
 
 
-        Dim readBack As stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As Globals.VALNOTRA160_ALIGNMENT_DATA
 
         stmessage = "Are you sure you want to Align temperature offset  at " & Format(TempLowPoint.Value, "###0.0") & " °C ?"
         On Error GoTo problem
@@ -178,7 +178,7 @@ problem:
         Dim stmessage As String
 
 
-        Dim readBack As stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As Globals.VALNOTRA160_ALIGNMENT_DATA
 
         stmessage = "Are you sure you want to Align Temperature spant  at " & Format(TempHighpoint.Value, "###0.0") & " °C ?"
         On Error GoTo problem
@@ -433,7 +433,7 @@ zzzz:
         Dim scanWasOn As Boolean = Timerscan.Enabled
         Timerscan.Enabled = False
 
-        Dim cal As stuff.VALNOTRA160_UNIVERSAL_CALIBRATION
+        Dim cal As Globals.VALNOTRA160_UNIVERSAL_CALIBRATION
         Dim lstatus As FT_ERRORS
 
         lstatus = Command_READ_VALNOTRA160_UNIVERSAL_CAL(dserial, cal)
@@ -469,7 +469,7 @@ ooops:
 
     Private Sub CalCH1_4mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalCH1_4mA.Click
 
-        Dim cal As stuff.VALNOTRA160_UNIVERSAL_CALIBRATION
+        Dim cal As Globals.VALNOTRA160_UNIVERSAL_CALIBRATION
 
         On Error GoTo exitcal
 
@@ -556,7 +556,7 @@ exitcal:
     Private Sub CalCH1_20mA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalCH1_20mA.Click
 
 
-        Dim cal As stuff.VALNOTRA160_UNIVERSAL_CALIBRATION
+        Dim cal As Globals.VALNOTRA160_UNIVERSAL_CALIBRATION
         On Error GoTo exitcal
 
         Timer1.Enabled = False

@@ -5,7 +5,7 @@ Imports System.Globalization
 Imports System.Drawing.Printing
 Imports System.Management
 Imports SysaRex.XML_file_Handler
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 
 Partial Public Class VALNOTRA161

@@ -2,7 +2,7 @@ Option Explicit On
 
 Imports System.Threading
 
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports SysaRex.Customise
 Imports DotNetUpdater
 Imports System.Xml.XPath

@@ -45,7 +45,7 @@ Partial Public Class VALNOTRA1610
 
     Private Sub VALNOTRA1610_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If stuff.HELP_ON = True Then   '+ If to turn off/on help buttons
+        If Globals.HELP_ON = True Then   '+ If to turn off/on help buttons
             Help.Visible = True
         Else
             Help.Visible = False

@@ -2,7 +2,7 @@ Imports System.Math
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports SysaRex.Logging
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 Partial Public Class VALNOTRA1615
     Inherits System.Windows.Forms.Form

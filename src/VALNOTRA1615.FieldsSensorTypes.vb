@@ -57,7 +57,7 @@ Partial Public Class VALNOTRA1615
     Private Sub calculate_lin_profile()
         ' When this byte is 2, the profile is not recalculated and the existing fp and config
         ' values stay as they are.
-        Select Case stuff.HART_PROFILE_CONFIG.config_input_byte(1)
+        Select Case Globals.HART_PROFILE_CONFIG.config_input_byte(1)
             Case 2
                 Exit Sub
 
@@ -73,42 +73,42 @@ Partial Public Class VALNOTRA1615
 
         ' This clears entries 0 to 43, so fp must hold at least 44 values.
         For x As Byte = 0 To 43
-            stuff.HART_PROFILE_CONFIG.fp(x) = 0
+            Globals.HART_PROFILE_CONFIG.fp(x) = 0
         Next x
 
         ' create profile chart
         slope = ((user_out_high - user_out_low) / (user_in_high - user_in_low))
         ' The slope comes from the user ranges. Equal input low and high have left the routine
         ' above. For example, input 0 to 100 mapped to 4 to 20 gives a slope of 0.16.
-        stuff.HART_PROFILE_CONFIG.fp(0) = Format(profile_in_min, "####0.00")                                                                        ' minimum hart sensor value for chart
+        Globals.HART_PROFILE_CONFIG.fp(0) = Format(profile_in_min, "####0.00")                                                                        ' minimum hart sensor value for chart
         ' This extends the user line out to the chart minimum. With the example above, (-100000000
         ' - 0) * 0.16 + 4 = -15999996.
-        stuff.HART_PROFILE_CONFIG.fp(1) = Format(((profile_in_min - user_in_low) * slope) + user_out_low, "####0.00")  ' input value
-        stuff.HART_PROFILE_CONFIG.fp(2) = Format(user_in_low, "####0.00")                                                                            ' start of active region
-        stuff.HART_PROFILE_CONFIG.fp(3) = Format(user_out_low, "####0.00")                                                                           ' start of active region
-        stuff.HART_PROFILE_CONFIG.fp(4) = Format(user_in_high, "####0.00")                                                                           ' end of active region
-        stuff.HART_PROFILE_CONFIG.fp(5) = Format(user_out_high, "####0.00")                                                                         ' end of active region
-        stuff.HART_PROFILE_CONFIG.fp(6) = Format(profile_in_max, "####0.00")                                                                        ' maximum hart sensor value for chart
+        Globals.HART_PROFILE_CONFIG.fp(1) = Format(((profile_in_min - user_in_low) * slope) + user_out_low, "####0.00")  ' input value
+        Globals.HART_PROFILE_CONFIG.fp(2) = Format(user_in_low, "####0.00")                                                                            ' start of active region
+        Globals.HART_PROFILE_CONFIG.fp(3) = Format(user_out_low, "####0.00")                                                                           ' start of active region
+        Globals.HART_PROFILE_CONFIG.fp(4) = Format(user_in_high, "####0.00")                                                                           ' end of active region
+        Globals.HART_PROFILE_CONFIG.fp(5) = Format(user_out_high, "####0.00")                                                                         ' end of active region
+        Globals.HART_PROFILE_CONFIG.fp(6) = Format(profile_in_max, "####0.00")                                                                        ' maximum hart sensor value for chart
         ' With the same example, the chart maximum maps to 100000000 * 0.16 + 4 = 16000004.
-        stuff.HART_PROFILE_CONFIG.fp(7) = Format(((profile_in_max - user_in_low) * slope) + user_out_low, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(7) = Format(((profile_in_max - user_in_low) * slope) + user_out_low, "####0.00")
 
         ' clear unused chart data
         For x As Byte = 8 To 43
-            stuff.HART_PROFILE_CONFIG.fp(x) = 0
+            Globals.HART_PROFILE_CONFIG.fp(x) = 0
         Next x
         get_PV_units()
-        stuff.HART_PROFILE_CONFIG.units = PV_units   ' actual units being displayed on device so that their label can be printed on the excel chart
-        stuff.HART_PROFILE_CONFIG.config_input_float(0) = Format(profile_in_min, "####0.00")
-        stuff.HART_PROFILE_CONFIG.config_input_float(1) = Format(profile_in_max, "####0.00")
+        Globals.HART_PROFILE_CONFIG.units = PV_units   ' actual units being displayed on device so that their label can be printed on the excel chart
+        Globals.HART_PROFILE_CONFIG.config_input_float(0) = Format(profile_in_min, "####0.00")
+        Globals.HART_PROFILE_CONFIG.config_input_float(1) = Format(profile_in_max, "####0.00")
         ' The config outputs at slots 2 and 3 take the scaled values at the two chart ends, not
         ' the user output limits.
-        stuff.HART_PROFILE_CONFIG.config_input_float(2) = stuff.HART_PROFILE_CONFIG.fp(1)
-        stuff.HART_PROFILE_CONFIG.config_input_float(3) = stuff.HART_PROFILE_CONFIG.fp(7)
+        Globals.HART_PROFILE_CONFIG.config_input_float(2) = Globals.HART_PROFILE_CONFIG.fp(1)
+        Globals.HART_PROFILE_CONFIG.config_input_float(3) = Globals.HART_PROFILE_CONFIG.fp(7)
         ' A value of 1 marks the profile as active, and the segment count is fixed at 4 to match
         ' the segments control below.
-        stuff.HART_PROFILE_CONFIG.config_input_byte(0) = 1      ' set the profile flag as true
-        stuff.HART_PROFILE_CONFIG.config_input_byte(2) = 4      ' number of segments set to 4
-        stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex      ' selected units for profile
+        Globals.HART_PROFILE_CONFIG.config_input_byte(0) = 1      ' set the profile flag as true
+        Globals.HART_PROFILE_CONFIG.config_input_byte(2) = 4      ' number of segments set to 4
+        Globals.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex      ' selected units for profile
         get_PV_units()
         lblPVUnits.Text = PV_units
         segments.Value = 4
@@ -122,21 +122,21 @@ Partial Public Class VALNOTRA1615
         ' Every call clears the process data, so reading the units here also discards it.
         clear_process_data()
         Dim unit As Integer = CboPVUnits.SelectedIndex
-        stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
+        Globals.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
         PV_units = Convert_to_PV_units(unit)
     End Sub
 
     Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         ' This handler exits during loading, so only user edits change the stored segment count.
-        stuff.HART_PROFILE_CONFIG.config_input_byte(2) = Convert.ToInt32(segments.Value)
+        Globals.HART_PROFILE_CONFIG.config_input_byte(2) = Convert.ToInt32(segments.Value)
         Draw_X_Y_Grid_1()
         Warning.Visible = True
     End Sub
 
     Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboPVUnits.SelectedIndexChanged
-        If stuff.loading = True Then Exit Sub
-        stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex   ' set the profile unit
+        If Globals.loading = True Then Exit Sub
+        Globals.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex   ' set the profile unit
         ' The unit index is stored before the profile is recalculated, so the new chart and the
         ' device update both use the new unit.
         calculate_lin_profile()
@@ -153,7 +153,7 @@ Partial Public Class VALNOTRA1615
         filename = Nothing
         ' Loading stays True until the end so that change handlers raised while the editor is
         ' refilled exit early. The cancel path resets it too.
-        stuff.loading = True
+        Globals.loading = True
         Me.Cursor = Cursors.WaitCursor
         ' Index 9 asks for a file, and any index not listed, such as -1, falls back to the PT100
         ' table.
@@ -188,7 +188,7 @@ Partial Public Class VALNOTRA1615
             Else
                 MessageBox.Show(" Error loading ")
                 Me.Cursor = Cursors.Default
-                stuff.loading = False
+                Globals.loading = False
                 Exit Sub
             End If
         Else
@@ -199,16 +199,16 @@ Partial Public Class VALNOTRA1615
         If Err.Number <> 0 Then
             MessageBox.Show(" Error loading ")
             Me.Cursor = Cursors.Default
-            stuff.loading = False
+            Globals.loading = False
             Exit Sub
         End If
         ' Slot 4 of the range arrays holds the RTD table, and slot 3 holds the thermocouple table.
-        in_min(4) = stuff.HART_RTD_CONFIG.config_input_float(2)                 ' save min range for RTD
-        in_max(4) = stuff.HART_RTD_CONFIG.config_input_float(3)                ' save maximum range for RTD
+        in_min(4) = Globals.HART_RTD_CONFIG.config_input_float(2)                 ' save min range for RTD
+        in_max(4) = Globals.HART_RTD_CONFIG.config_input_float(3)                ' save maximum range for RTD
         Me.Cursor = Cursors.Default
         ' Format rounds to one decimal before storing, so -200.04 becomes -200.0.
-        min_process(4) = Format(stuff.HART_RTD_CONFIG.config_input_float(2), "###0.0") ' min process value
-        max_process(4) = Format(stuff.HART_RTD_CONFIG.config_input_float(3), "###0.0") ' max process value
+        min_process(4) = Format(Globals.HART_RTD_CONFIG.config_input_float(2), "###0.0") ' min process value
+        max_process(4) = Format(Globals.HART_RTD_CONFIG.config_input_float(3), "###0.0") ' max process value
         updateSensorRange()
         cboRTD.Visible = False                   ' make the management range coll
         ' Loading is True here, so Select_RTD_Type_CheckedChanged exits early and the picker is
@@ -217,7 +217,7 @@ Partial Public Class VALNOTRA1615
         update_for_PV_signal_change()
         config_to_editor()
         update_hart_data()
-        title = stuff.HART_RTD_CONFIG.title
+        title = Globals.HART_RTD_CONFIG.title
         If connection = True Then
 
             ' Timer1 is stopped for the write and is always restarted afterwards, whatever the
@@ -231,18 +231,18 @@ Partial Public Class VALNOTRA1615
             Me.Cursor = Cursors.WaitCursor
             clear_process_data()
             editor_to_config()
-            Dim ftStatus As stuff.FT_ERRORS
-            ftStatus = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(stuff.dserial, stuff.HART_RTD_CONFIG, 1, 21248)
+            Dim ftStatus As Globals.FT_ERRORS
+            ftStatus = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(Globals.dserial, Globals.HART_RTD_CONFIG, 1, 21248)
             ' On failure only a message is shown. The loaded table stays in the editor and in the
             ' config.
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
             Else
                 MessageBox.Show("Operation did not work")
             End If
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
         End If
-        stuff.loading = False
+        Globals.loading = False
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -253,7 +253,7 @@ Partial Public Class VALNOTRA1615
         ' before the steps below, including the device write.
         On Error Resume Next
         filename = Nothing
-        stuff.loading = True
+        Globals.loading = True
         Me.Cursor = Cursors.WaitCursor
         ' Index 13 asks for a file, and any index not listed falls back to the type K table.
         If cboTC.SelectedIndex = 0 Then
@@ -294,7 +294,7 @@ Partial Public Class VALNOTRA1615
             Else
                 MessageBox.Show(" Error loading ")
                 Me.Cursor = Cursors.Default
-                stuff.loading = False
+                Globals.loading = False
                 Exit Sub
             End If
         Else
@@ -305,15 +305,15 @@ Partial Public Class VALNOTRA1615
         If Err.Number <> 0 Then
             MessageBox.Show(" Error loading ")
             Me.Cursor = Cursors.Default
-            stuff.loading = False
+            Globals.loading = False
             Exit Sub
         End If
         ' Slot 3 of the range arrays holds the thermocouple table.
-        in_min(3) = stuff.HART_TC_CONFIG.config_input_float(2)                 ' save min range for TC
-        in_max(3) = stuff.HART_TC_CONFIG.config_input_float(3)                ' save maximum range for TC
+        in_min(3) = Globals.HART_TC_CONFIG.config_input_float(2)                 ' save min range for TC
+        in_max(3) = Globals.HART_TC_CONFIG.config_input_float(3)                ' save maximum range for TC
         Me.Cursor = Cursors.Default
-        min_process(3) = Format(stuff.HART_TC_CONFIG.config_input_float(2), "###0.0") ' min process value
-        max_process(3) = Format(stuff.HART_TC_CONFIG.config_input_float(3), "###0.0") ' max process value
+        min_process(3) = Format(Globals.HART_TC_CONFIG.config_input_float(2), "###0.0") ' min process value
+        max_process(3) = Format(Globals.HART_TC_CONFIG.config_input_float(3), "###0.0") ' max process value
         updateSensorRange()
         cboTC.Visible = False                   ' make the management range coll
         ' Loading is True, so the checkbox handler exits early and the picker is hidden directly
@@ -323,7 +323,7 @@ Partial Public Class VALNOTRA1615
         config_to_editor()
         Me.Cursor = Cursors.Default
         update_hart_data()
-        title = stuff.HART_TC_CONFIG.title
+        title = Globals.HART_TC_CONFIG.title
         If connection = True Then
 
             ' Timer1 is stopped only for the write and is always restarted afterwards.
@@ -333,26 +333,26 @@ Partial Public Class VALNOTRA1615
             Me.Cursor = Cursors.WaitCursor
             clear_process_data()
             editor_to_config()
-            Dim ftStatus As stuff.FT_ERRORS
-            ftStatus = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(stuff.dserial, stuff.HART_TC_CONFIG, 1, 21504)
-            If ftStatus = stuff.FT_ERRORS.FT_OK Then
+            Dim ftStatus As Globals.FT_ERRORS
+            ftStatus = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(Globals.dserial, Globals.HART_TC_CONFIG, 1, 21504)
+            If ftStatus = Globals.FT_ERRORS.FT_OK Then
             Else
                 MessageBox.Show("Operation did not work")
             End If
             Timer1.Enabled = True
             Me.Cursor = Cursors.Default
         End If
-        stuff.loading = False
+        Globals.loading = False
     End Sub
 
     Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegC.Click
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         ' The output range copies the input range unchanged, so the scaling is one to one.
         ProfileOutLo.Value = ProfileInLo.Value
         ProfileOutHi.Value = ProfileInHi.Value
         CboPVUnits.SelectedIndex = 32
         Me.Refresh()
-        stuff.loading = False
+        Globals.loading = False
         ' Assigning a NumericUpDown the value it already holds raises no ValueChanged, so the
         ' handlers are called directly to make sure the recalculation runs.
         ProfileOutLo_ValueChanged(sender, New System.EventArgs)
@@ -362,14 +362,14 @@ Partial Public Class VALNOTRA1615
     End Sub
 
     Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegF.Click
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         ' For example, 0 °C becomes 32 and 100 °C becomes 212. A result outside the control's
         ' Minimum or Maximum throws ArgumentOutOfRangeException.
         ProfileOutLo.Value = (ProfileInLo.Value * 9 / 5) + 32
         ProfileOutHi.Value = (ProfileInHi.Value * 9 / 5) + 32
         CboPVUnits.SelectedIndex = 33
         Me.Refresh()
-        stuff.loading = False
+        Globals.loading = False
         ProfileOutLo_ValueChanged(sender, New System.EventArgs)
         ProfileOutHi_ValueChanged(sender, New System.EventArgs)
         PVLow_ValueChanged(sender, New System.EventArgs)
@@ -377,12 +377,12 @@ Partial Public Class VALNOTRA1615
     End Sub
 
     Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2K.Click
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         ' For example, 0 °C becomes 273.15 and 100 °C becomes 373.15.
         ProfileOutLo.Value = ProfileInLo.Value + 273.15
         ProfileOutHi.Value = ProfileInHi.Value + 273.15
         CboPVUnits.SelectedIndex = 35
-        stuff.loading = False
+        Globals.loading = False
         Me.Refresh()
         ProfileOutLo_ValueChanged(sender, New System.EventArgs)
         ProfileOutHi_ValueChanged(sender, New System.EventArgs)
@@ -391,12 +391,12 @@ Partial Public Class VALNOTRA1615
     End Sub
 
     Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegR.Click
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         ' For example, 0 °C becomes 491.67 and 100 °C becomes 671.67.
         ProfileOutLo.Value = (ProfileInLo.Value + 273.15) * 9 / 5
         ProfileOutHi.Value = (ProfileInHi.Value + 273.15) * 9 / 5
         CboPVUnits.SelectedIndex = 34
-        stuff.loading = False
+        Globals.loading = False
         Me.Refresh()
         ProfileOutLo_ValueChanged(sender, New System.EventArgs)
         ProfileOutHi_ValueChanged(sender, New System.EventArgs)
@@ -406,7 +406,7 @@ Partial Public Class VALNOTRA1615
 
 
     Private Sub CboSelectSensor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboSelectSensor.SelectedIndexChanged
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         ' The profile is switched off before the sensor index changes, so the old scaling is not
         ' kept for the new sensor.
         ScaleOff.Checked = True        '  turn off profile
@@ -422,7 +422,7 @@ Partial Public Class VALNOTRA1615
     End Sub
 
     Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_RTD_Type.CheckedChanged
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         If Select_RTD_Type.Checked = True Then
             cboRTD.Visible = True                   ' make the management range coll
         Else
@@ -431,7 +431,7 @@ Partial Public Class VALNOTRA1615
     End Sub
 
     Private Sub Select_TC_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_TC_Type.CheckedChanged
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         If Select_TC_Type.Checked = True Then
             cboTC.Visible = True                   ' make the management range coll
         Else
@@ -439,25 +439,25 @@ Partial Public Class VALNOTRA1615
         End If
     End Sub
     Private Sub TrimOutLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
     End Sub
 
     Private Sub TrimOutLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         ' Warning is shown while an edit has not yet been passed to update_hart_data, and is
         ' hidden again when the field is left.
         Warning.Visible = True
     End Sub
     Private Sub TrimOutHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         update_hart_data()
         Warning.Visible = False
     End Sub
 
     Private Sub TrimOutHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         Warning.Visible = True
     End Sub
 

@@ -52,7 +52,7 @@ Partial Public Class VALNOTRA1615
         ' If this command fails, the jump to err_proc only restores the timer and cursor, so the
         ' fields keep the values from the previous read.
         fts = Command_READ_HART_CHANNEL_PROCESS(dserial, MY_HART_PROCESS_DATA, 1)
-        If fts <> stuff.FT_ERRORS.FT_OK Then GoTo err_proc
+        If fts <> Globals.FT_ERRORS.FT_OK Then GoTo err_proc
 
         ' A zero in element 16 shows the readings; any other value clears the fields and shows
         ' "Loop Off" in SensorA instead.

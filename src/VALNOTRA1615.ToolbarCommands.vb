@@ -58,17 +58,17 @@ Partial Public Class VALNOTRA1615
              "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml")
         input_xml.get_hart_tc_xml(folderstring)
         ' input 
-        stuff.HART_TC_CONFIG.units = "Deg C"
+        Globals.HART_TC_CONFIG.units = "Deg C"
         ' Units and config_input_byte(0) are set after the file is read, so they override whatever
         ' the file held.
-        stuff.HART_TC_CONFIG.config_input_byte(0) = 1
+        Globals.HART_TC_CONFIG.config_input_byte(0) = 1
 
         ' This must follow get_hart_tc_xml, because slot 3 takes its range from the table just
         ' loaded.
-        in_min(3) = stuff.HART_TC_CONFIG.config_input_float(0)
-        in_max(3) = stuff.HART_TC_CONFIG.config_input_float(1)
-        min_process(3) = stuff.HART_TC_CONFIG.config_input_float(2)
-        max_process(3) = stuff.HART_TC_CONFIG.config_input_float(3)
+        in_min(3) = Globals.HART_TC_CONFIG.config_input_float(0)
+        in_max(3) = Globals.HART_TC_CONFIG.config_input_float(1)
+        min_process(3) = Globals.HART_TC_CONFIG.config_input_float(2)
+        max_process(3) = Globals.HART_TC_CONFIG.config_input_float(3)
 
 
         'set up pt100 
@@ -76,16 +76,16 @@ Partial Public Class VALNOTRA1615
              "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\PT100_3851_C.xml")
         input_xml.get_hart_rtd_xml(folderstring)
         ' input 
-        stuff.HART_RTD_CONFIG.units = "Deg C"
-        stuff.HART_RTD_CONFIG.config_input_byte(0) = 1
+        Globals.HART_RTD_CONFIG.units = "Deg C"
+        Globals.HART_RTD_CONFIG.config_input_byte(0) = 1
 
         ' Slot 4 takes its range from the RTD table, in the same way as slot 3 above.
-        in_min(4) = stuff.HART_RTD_CONFIG.config_input_float(0)
-        in_max(4) = stuff.HART_RTD_CONFIG.config_input_float(1)
-        min_process(4) = stuff.HART_RTD_CONFIG.config_input_float(2)
-        max_process(4) = stuff.HART_RTD_CONFIG.config_input_float(3)
+        in_min(4) = Globals.HART_RTD_CONFIG.config_input_float(0)
+        in_max(4) = Globals.HART_RTD_CONFIG.config_input_float(1)
+        min_process(4) = Globals.HART_RTD_CONFIG.config_input_float(2)
+        max_process(4) = Globals.HART_RTD_CONFIG.config_input_float(3)
 
-        With stuff.HART_PROFILE_CONFIG
+        With Globals.HART_PROFILE_CONFIG
             ' fp(0..3) hold -210 and 0, and fp(4..7) hold 100 and 860. Entries 8 to 43 are zeroed
             ' so no values from a previous setup remain.
             .fp(0) = -210
@@ -265,15 +265,15 @@ Partial Public Class VALNOTRA1615
 
         ' The addresses &H5500, &H5400 and &H5300 must match the ones used in
         ' ToolStripButtonWrite_Click for the same blocks.
-        error_return = Command_HART_SENSOR_DATA(dserial, stuff.HART_PROFILE_CONFIG, 1, &H5500)
+        error_return = Command_HART_SENSOR_DATA(dserial, Globals.HART_PROFILE_CONFIG, 1, &H5500)
         'This reads setup data of the fixed sensor. (Profile sensors)
         If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
 
-        error_return = Command_HART_SENSOR_DATA(dserial, stuff.HART_TC_CONFIG, 1, &H5400)
+        error_return = Command_HART_SENSOR_DATA(dserial, Globals.HART_TC_CONFIG, 1, &H5400)
         'This reads setup data of the 1st thermocouple sensor.
         If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
 
-        error_return = Command_HART_SENSOR_DATA(dserial, stuff.HART_RTD_CONFIG, 1, &H5300)
+        error_return = Command_HART_SENSOR_DATA(dserial, Globals.HART_RTD_CONFIG, 1, &H5300)
         'This reads setup data of the 1st RTD sensor.
         If ftStatus <> FT_ERRORS.FT_OK Then GoTo READ_ERROR
 
@@ -345,14 +345,14 @@ READ_ERROR:
         WRITE_STATUS = Command_SET_HART_DATA(dserial, 1)
         If WRITE_STATUS <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
         ' These are the same block addresses the read uses.
-        WRITE_STATUS = Command_WRITE_HART_SENSOR_DATA(dserial, stuff.HART_PROFILE_CONFIG, 1, &H5500)
+        WRITE_STATUS = Command_WRITE_HART_SENSOR_DATA(dserial, Globals.HART_PROFILE_CONFIG, 1, &H5500)
         If WRITE_STATUS <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
 
 
-        WRITE_STATUS = Command_WRITE_HART_SENSOR_DATA(dserial, stuff.HART_TC_CONFIG, 1, &H5400)
+        WRITE_STATUS = Command_WRITE_HART_SENSOR_DATA(dserial, Globals.HART_TC_CONFIG, 1, &H5400)
         If WRITE_STATUS <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
 
-        WRITE_STATUS = Command_WRITE_HART_SENSOR_DATA(dserial, stuff.HART_RTD_CONFIG, 1, &H5300)
+        WRITE_STATUS = Command_WRITE_HART_SENSOR_DATA(dserial, Globals.HART_RTD_CONFIG, 1, &H5300)
         If WRITE_STATUS <> FT_ERRORS.FT_OK Then GoTo WRITE_ERROR
 
         ' The serial number and final assembly number are written only after all the sensor blocks

@@ -1,4 +1,4 @@
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports System.Threading
 
 

@@ -1,6 +1,6 @@
 Imports System.Math
 Imports System.Xml
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports System.Data.OleDb
 Imports System.Data.Common
 Imports System.ComponentModel

@@ -32,14 +32,14 @@ Partial Public Class VALNOTRA162DP
             'save file dialog
             Welcome.SaveFileDialog.Title = "Save File"
             Welcome.SaveFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
-            Welcome.SaveFileDialog.FileName = stuff.config_apppath
+            Welcome.SaveFileDialog.FileName = Globals.config_apppath
             Welcome.SaveFileDialog.FilterIndex = 2
             Welcome.SaveFileDialog.RestoreDirectory = True
 
             If Welcome.SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                 xmlPath = Welcome.SaveFileDialog.FileName
-                stuff.config_apppath = Welcome.SaveFileDialog.FileName
+                Globals.config_apppath = Welcome.SaveFileDialog.FileName
             Else
                 MessageBox.Show("File save abandoned")
                 Exit Sub
@@ -83,101 +83,101 @@ Partial Public Class VALNOTRA162DP
 
         writer.WriteStartElement("CONFIG")
         writer.WriteStartElement("OUTPUT_1_TYPE")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.ch1_output_range)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.ch1_output_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("OUTPUT_2_TYPE")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.ch2_output_range)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.ch2_output_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("Spare_ID")
-        writer.WriteString(stuff.VALNOTRA160_CONFIG.board_ID)
+        writer.WriteString(Globals.VALNOTRA160_CONFIG.board_ID)
         writer.WriteEndElement()
 
         writer.WriteStartElement("Spare_DATE")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.install_date)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.install_date)
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH1_LOW")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.low_ch1_range)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.low_ch1_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH2_LOW")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.low_ch2_range)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.low_ch2_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH1_HIGH")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.high_ch1_range)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.high_ch1_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("CH2_HIGH")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.high_ch2_range)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.high_ch2_range)
         writer.WriteEndElement()
 
         writer.WriteStartElement("MODEL_CODE")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.model_type)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.model_type)
         writer.WriteEndElement()
 
         writer.WriteStartElement("SPARE_1")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.not_used2)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.not_used2)
         writer.WriteEndElement()
 
         writer.WriteStartElement("UP_SCALE")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.up_scale)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.up_scale)
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_ALIGN_SELECT")
-        writer.WriteValue(stuff.VALNOTRA160_CONFIG.user_alignment_rh)
+        writer.WriteValue(Globals.VALNOTRA160_CONFIG.user_alignment_rh)
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_ALIGN_SELECT")
-        writer.WriteString(stuff.VALNOTRA160_CONFIG.user_alignment_t) 'byte
+        writer.WriteString(Globals.VALNOTRA160_CONFIG.user_alignment_t) 'byte
         writer.WriteEndElement()
 
         writer.WriteStartElement("DISPLAY_UNITS")
-        writer.WriteString(stuff.VALNOTRA160_CONFIG.display_units) 'byte
+        writer.WriteString(Globals.VALNOTRA160_CONFIG.display_units) 'byte
         writer.WriteEndElement()
 
         ' The loader reads these back with Convert.ToDecimal and the invariant culture.
         writer.WriteStartElement("RH_OFFSET_POINT")
-        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_point) 'decimal
+        writer.WriteValue(Globals.VALNOTRA160_ALIGNMENT.rh_alignment_1_point) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_SPAN_POINT")
-        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_point) ' decimal
+        writer.WriteValue(Globals.VALNOTRA160_ALIGNMENT.rh_alignment_2_point) ' decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_OFFSET_CORRECTION")
-        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_correction) 'decimal
+        writer.WriteValue(Globals.VALNOTRA160_ALIGNMENT.rh_alignment_1_correction) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("RH_SPAN_CORRECTION")
-        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_correction) 'decimal
+        writer.WriteValue(Globals.VALNOTRA160_ALIGNMENT.rh_alignment_2_correction) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_OFFSET_POINT")
-        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_point) 'decimal
+        writer.WriteValue(Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_1_point) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_SPAN_POINT")
-        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_point) 'decimal
+        writer.WriteValue(Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_2_point) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_OFFSET_CORRECTION")
-        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction) 'decimal
+        writer.WriteValue(Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction) 'decimal
         writer.WriteEndElement()
 
         writer.WriteStartElement("TEMP_SPAN_CORRECTION")
-        writer.WriteValue(stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction) 'decimal
+        writer.WriteValue(Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction) 'decimal
         writer.WriteEndElement()
 
         'device level
         writer.WriteStartElement("TAG_NUMBER")
-        writer.WriteString(stuff.VALNOTRA160_DEVICE.board_ID)
+        writer.WriteString(Globals.VALNOTRA160_DEVICE.board_ID)
         writer.WriteEndElement()
 
         writer.WriteStartElement("INSTALL_DATE")
-        writer.WriteString(stuff.VALNOTRA160_DEVICE.install_date)
+        writer.WriteString(Globals.VALNOTRA160_DEVICE.install_date)
         writer.WriteEndElement()
 
         writer.WriteEndElement()
@@ -204,7 +204,7 @@ Partial Public Class VALNOTRA162DP
 
 
             Welcome.LoadFileDialog.Title = "Open Existing File"
-            Welcome.LoadFileDialog.FileName = stuff.config_apppath
+            Welcome.LoadFileDialog.FileName = Globals.config_apppath
 
             Welcome.LoadFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
             Welcome.LoadFileDialog.FilterIndex = 2
@@ -217,7 +217,7 @@ Partial Public Class VALNOTRA162DP
 
                 xmlFile = Welcome.LoadFileDialog.FileName
                 ' The chosen path is remembered so the next save or load dialog starts from it.
-                stuff.config_apppath = Welcome.LoadFileDialog.FileName
+                Globals.config_apppath = Welcome.LoadFileDialog.FileName
             Else
                 Exit Sub
             End If
@@ -240,39 +240,39 @@ Partial Public Class VALNOTRA162DP
                 ' On a TYPE mismatch only the message is shown, and every stored setting keeps its
                 ' previous value.
                 If (ds.Tables(2).Rows(j)("TYPE") = filename_quick) Then
-                    stuff.VALNOTRA160_CONFIG.ch1_output_range = ds.Tables(3).Rows(j)("OUTPUT_1_TYPE")
-                    stuff.VALNOTRA160_CONFIG.ch2_output_range = ds.Tables(3).Rows(j)("OUTPUT_2_TYPE")
-                    stuff.VALNOTRA160_CONFIG.board_ID = ds.Tables(3).Rows(j)("Spare_ID")
+                    Globals.VALNOTRA160_CONFIG.ch1_output_range = ds.Tables(3).Rows(j)("OUTPUT_1_TYPE")
+                    Globals.VALNOTRA160_CONFIG.ch2_output_range = ds.Tables(3).Rows(j)("OUTPUT_2_TYPE")
+                    Globals.VALNOTRA160_CONFIG.board_ID = ds.Tables(3).Rows(j)("Spare_ID")
                     ' DataColumnCollection falls back to a case-insensitive name lookup, so
                     ' "Spare_Date" finds the "Spare_DATE" column written by the save.
                     ' "INSTALL_Date" works the same way.
-                    stuff.VALNOTRA160_CONFIG.install_date = ds.Tables(3).Rows(j)("Spare_Date")
+                    Globals.VALNOTRA160_CONFIG.install_date = ds.Tables(3).Rows(j)("Spare_Date")
                     ' Range and alignment values are parsed with the invariant culture, so "12.5"
                     ' reads the same on every locale. The other fields rely on implicit conversion
                     ' to the target type.
-                    stuff.VALNOTRA160_CONFIG.low_ch1_range = Convert.ToDecimal(ds.Tables(3).Rows(j)("CH1_LOW"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_CONFIG.low_ch2_range = Convert.ToDecimal(ds.Tables(3).Rows(j)("CH2_LOW"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_CONFIG.high_ch1_range = Convert.ToDecimal(ds.Tables(3).Rows(j)("CH1_HIGH"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_CONFIG.high_ch2_range = Convert.ToDecimal(ds.Tables(3).Rows(j)("CH2_HIGH"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_CONFIG.model_type = ds.Tables(3).Rows(j)("MODEL_CODE")
-                    stuff.VALNOTRA160_CONFIG.not_used2 = ds.Tables(3).Rows(j)("SPARE_1")
-                    stuff.VALNOTRA160_CONFIG.up_scale = ds.Tables(3).Rows(j)("UP_SCALE")
-                    stuff.VALNOTRA160_CONFIG.user_alignment_rh = ds.Tables(3).Rows(j)("RH_ALIGN_SELECT")
-                    stuff.VALNOTRA160_CONFIG.user_alignment_t = ds.Tables(3).Rows(j)("TEMP_ALIGN_SELECT")
-                    stuff.VALNOTRA160_CONFIG.display_units = ds.Tables(3).Rows(j)("DISPLAY_UNITS")
+                    Globals.VALNOTRA160_CONFIG.low_ch1_range = Convert.ToDecimal(ds.Tables(3).Rows(j)("CH1_LOW"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_CONFIG.low_ch2_range = Convert.ToDecimal(ds.Tables(3).Rows(j)("CH2_LOW"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_CONFIG.high_ch1_range = Convert.ToDecimal(ds.Tables(3).Rows(j)("CH1_HIGH"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_CONFIG.high_ch2_range = Convert.ToDecimal(ds.Tables(3).Rows(j)("CH2_HIGH"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_CONFIG.model_type = ds.Tables(3).Rows(j)("MODEL_CODE")
+                    Globals.VALNOTRA160_CONFIG.not_used2 = ds.Tables(3).Rows(j)("SPARE_1")
+                    Globals.VALNOTRA160_CONFIG.up_scale = ds.Tables(3).Rows(j)("UP_SCALE")
+                    Globals.VALNOTRA160_CONFIG.user_alignment_rh = ds.Tables(3).Rows(j)("RH_ALIGN_SELECT")
+                    Globals.VALNOTRA160_CONFIG.user_alignment_t = ds.Tables(3).Rows(j)("TEMP_ALIGN_SELECT")
+                    Globals.VALNOTRA160_CONFIG.display_units = ds.Tables(3).Rows(j)("DISPLAY_UNITS")
 
-                    stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_point = Convert.ToDecimal(ds.Tables(3).Rows(j)("RH_OFFSET_POINT"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_point = Convert.ToDecimal(ds.Tables(3).Rows(j)("RH_SPAN_POINT"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_correction = Convert.ToDecimal(ds.Tables(3).Rows(j)("RH_OFFSET_CORRECTION"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_correction = Convert.ToDecimal(ds.Tables(3).Rows(j)("RH_SPAN_CORRECTION"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_ALIGNMENT.rh_alignment_1_point = Convert.ToDecimal(ds.Tables(3).Rows(j)("RH_OFFSET_POINT"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_ALIGNMENT.rh_alignment_2_point = Convert.ToDecimal(ds.Tables(3).Rows(j)("RH_SPAN_POINT"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_ALIGNMENT.rh_alignment_1_correction = Convert.ToDecimal(ds.Tables(3).Rows(j)("RH_OFFSET_CORRECTION"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_ALIGNMENT.rh_alignment_2_correction = Convert.ToDecimal(ds.Tables(3).Rows(j)("RH_SPAN_CORRECTION"), CultureInfo.InvariantCulture)
 
-                    stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_point = Convert.ToDecimal(ds.Tables(3).Rows(j)("TEMP_OFFSET_POINT"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_point = Convert.ToDecimal(ds.Tables(3).Rows(j)("TEMP_SPAN_POINT"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction = Convert.ToDecimal(ds.Tables(3).Rows(j)("TEMP_OFFSET_CORRECTION"), CultureInfo.InvariantCulture)
-                    stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction = Convert.ToDecimal(ds.Tables(3).Rows(j)("TEMP_SPAN_CORRECTION"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_1_point = Convert.ToDecimal(ds.Tables(3).Rows(j)("TEMP_OFFSET_POINT"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_2_point = Convert.ToDecimal(ds.Tables(3).Rows(j)("TEMP_SPAN_POINT"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction = Convert.ToDecimal(ds.Tables(3).Rows(j)("TEMP_OFFSET_CORRECTION"), CultureInfo.InvariantCulture)
+                    Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction = Convert.ToDecimal(ds.Tables(3).Rows(j)("TEMP_SPAN_CORRECTION"), CultureInfo.InvariantCulture)
 
-                    stuff.VALNOTRA160_DEVICE.board_ID = ds.Tables(3).Rows(j)("TAG_NUMBER")
-                    stuff.VALNOTRA160_DEVICE.install_date = ds.Tables(3).Rows(j)("INSTALL_Date")
+                    Globals.VALNOTRA160_DEVICE.board_ID = ds.Tables(3).Rows(j)("TAG_NUMBER")
+                    Globals.VALNOTRA160_DEVICE.install_date = ds.Tables(3).Rows(j)("INSTALL_Date")
                 Else
                     MessageBox.Show("Incorrect  file for this model")
                 End If
@@ -319,10 +319,10 @@ Partial Public Class VALNOTRA162DP
     ''' with zero corrections. Nothing is sent to the device here.
     ''' </summary>
     Private Sub ClrRHAlign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClrRHAlign.Click
-        stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_correction = 0
-        stuff.VALNOTRA160_ALIGNMENT.rh_alignment_1_point = 10
-        stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_correction = 0
-        stuff.VALNOTRA160_ALIGNMENT.rh_alignment_2_point = 90
+        Globals.VALNOTRA160_ALIGNMENT.rh_alignment_1_correction = 0
+        Globals.VALNOTRA160_ALIGNMENT.rh_alignment_1_point = 10
+        Globals.VALNOTRA160_ALIGNMENT.rh_alignment_2_correction = 0
+        Globals.VALNOTRA160_ALIGNMENT.rh_alignment_2_point = 90
         RHLowPoint.Value = 10
         RHHighPoint.Value = 90
         RHalignCalLow.Text = 0
@@ -334,10 +334,10 @@ Partial Public Class VALNOTRA162DP
     ''' local data and controls change.
     ''' </summary>
     Private Sub ClrTempAlign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClrTempAlign.Click
-        stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction = 0
-        stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_1_point = 0
-        stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction = 0
-        stuff.VALNOTRA160_ALIGNMENT.temperature_alignment_2_point = 50
+        Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_1_correction = 0
+        Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_1_point = 0
+        Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_2_correction = 0
+        Globals.VALNOTRA160_ALIGNMENT.temperature_alignment_2_point = 50
         TempLowPoint.Value = 0
         TempHighpoint.Value = 50
         TempAlignCalLow.Text = 0
@@ -403,9 +403,9 @@ Partial Public Class VALNOTRA162DP
 
         On Error GoTo error_capture
         Me.Cursor = Cursors.WaitCursor
-        Dim read_ftdi_error As stuff.FT_ERRORS
+        Dim read_ftdi_error As Globals.FT_ERRORS
         ' read_ftdi_error is not checked, so config_to_editor runs whatever the read returned.
-        read_ftdi_error = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, stuff.VALNOTRA160_ALIGNMENT)
+        read_ftdi_error = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, Globals.VALNOTRA160_ALIGNMENT)
         config_to_editor()
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
@@ -461,7 +461,7 @@ error_point:
     ''' back from it.
     ''' </summary>
     Private Sub SetRHUserLow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetRHUserLow.Click
-        Dim readBack As New stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As New Globals.VALNOTRA160_ALIGNMENT_DATA
         Dim msg As String
         Dim answer As MsgBoxResult
         msg = "Are you sure you want to Align High RH offset  at " & Format$(RHLowPoint.Value, "###0.0") & " % RH ?"
@@ -482,19 +482,19 @@ error_point:
         'pauses everything
         Me.Refresh()
 
-        Dim ftdi_error As stuff.FT_ERRORS
+        Dim ftdi_error As Globals.FT_ERRORS
         ' The point is sent as text with one decimal, for example 10 gives "10.0".
         ftdi_error = USB_LOOP.Command_ALIGN_RH_1(dserial, Format$(RHLowPoint.Value, "###0.0"))
-        If (ftdi_error <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftdi_error <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("Alignment did not work")
         End If
 
         ' The alignment is read back even when the align command failed, so the fields show what
-        ' the device actually holds. It is read into readBack, so stuff.VALNOTRA160_ALIGNMENT is not
+        ' the device actually holds. It is read into readBack, so Globals.VALNOTRA160_ALIGNMENT is not
         ' changed here.
         ftdi_error = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
 
-        If (ftdi_error <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftdi_error <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("Error reading alignment data")
         Else
             ' Format$ rounds to one decimal, and the text is converted back to Decimal for Value.
@@ -536,7 +536,7 @@ error_trap:
     ''' RHHighPoint.
     ''' </summary>
     Private Sub SetRHUserhigh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetRHUserhigh.Click
-        Dim readBack As New stuff.VALNOTRA160_ALIGNMENT_DATA
+        Dim readBack As New Globals.VALNOTRA160_ALIGNMENT_DATA
         Dim msg As String
         Dim answer As MsgBoxResult
         msg = "Are you sure you want to Align High RH span at " & Format$(RHHighPoint.Value, "###0.0") & " % RH ?"
@@ -555,17 +555,17 @@ error_trap:
         'pauses everything
         Me.Refresh()
 
-        Dim ftdi_error As stuff.FT_ERRORS
+        Dim ftdi_error As Globals.FT_ERRORS
         ' The point is sent with one decimal, for example 90 gives "90.0".
         ftdi_error = USB_LOOP.Command_ALIGN_RH_2(dserial, Format$(RHHighPoint.Value, "###0.0"))
-        If (ftdi_error <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftdi_error <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("Alignment did not work")
         End If
 
         ' This is read back whatever the align result was, and into readBack only.
         ftdi_error = USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT(dserial, readBack)
 
-        If (ftdi_error <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftdi_error <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("Error reading alignment data")
         Else
             RHLowPoint.Value = Format$(readBack.rh_alignment_1_point, "###0.0")

@@ -11,7 +11,7 @@ Partial Public Class VALNOTRA1633
 
     Private Sub VALNOTRA1633_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If stuff.HELP_ON = True Then
+        If Globals.HELP_ON = True Then
             Me.Help.Visible = True
         Else
             Me.Help.Visible = False
@@ -58,7 +58,7 @@ Partial Public Class VALNOTRA1633
         ScanRate.Value = 1
         ' loading is held True while the controls are set up, so Draw_X_Y_Grid1 does nothing until
         ' it is cleared.
-        stuff.loading = True
+        Globals.loading = True
         Timerscan.Enabled = False
         Me.Cursor = Cursors.Default
         cboRTD.Visible = False
@@ -95,7 +95,7 @@ Partial Public Class VALNOTRA1633
         ButtonScreen.BackColor = Color.LightGray
         ScanRate.Value = 1
         ToolStripButtonScan.Visible = False
-        stuff.loading = False
+        Globals.loading = False
 
         ' The editor shows the PT100 defaults until a configuration is read from a unit. loading
         ' is already False here, so the editor and the grid are filled.
@@ -121,23 +121,23 @@ Partial Public Class VALNOTRA1633
         input_units = "ohms"
         ' The signal limits are taken from the loaded file before the editor recalculates them
         ' from TX_CONFIG.
-        in_min = stuff.TX_CONFIG.config_input_float(0)
-        in_max = stuff.TX_CONFIG.config_input_float(1)
-        stuff.TX_CONFIG.config_output_floats(0) = 50.0 ' Setpoint A
-        stuff.TX_CONFIG.config_output_floats(1) = 0.1 ' Deadband
-        stuff.TX_CONFIG.config_output_floats(2) = 25.0 ' low Band A
-        stuff.TX_CONFIG.config_output_floats(3) = 75.0 ' High band A
+        in_min = Globals.TX_CONFIG.config_input_float(0)
+        in_max = Globals.TX_CONFIG.config_input_float(1)
+        Globals.TX_CONFIG.config_output_floats(0) = 50.0 ' Setpoint A
+        Globals.TX_CONFIG.config_output_floats(1) = 0.1 ' Deadband
+        Globals.TX_CONFIG.config_output_floats(2) = 25.0 ' low Band A
+        Globals.TX_CONFIG.config_output_floats(3) = 75.0 ' High band A
 
-        stuff.TX_CONFIG.config_output_floats(4) = 50.0 ' Setpoint B
-        stuff.TX_CONFIG.config_output_floats(5) = 0.1 ' Deadband
-        stuff.TX_CONFIG.config_output_floats(6) = 25.0 ' low Band B
-        stuff.TX_CONFIG.config_output_floats(7) = 75.0 ' High Band B
+        Globals.TX_CONFIG.config_output_floats(4) = 50.0 ' Setpoint B
+        Globals.TX_CONFIG.config_output_floats(5) = 0.1 ' Deadband
+        Globals.TX_CONFIG.config_output_floats(6) = 25.0 ' low Band B
+        Globals.TX_CONFIG.config_output_floats(7) = 75.0 ' High Band B
 
-        stuff.TX_CONFIG.config_output_int(0) = 0
-        stuff.TX_CONFIG.config_output_int(1) = 0
+        Globals.TX_CONFIG.config_output_int(0) = 0
+        Globals.TX_CONFIG.config_output_int(1) = 0
         ' A filter code of 1 shows as a filter of 0 in the editor.
-        stuff.TX_CONFIG.config_output_int(2) = 1
-        stuff.TX_CONFIG.config_output_int(1) = 0 '  0 fahrenheit
+        Globals.TX_CONFIG.config_output_int(2) = 1
+        Globals.TX_CONFIG.config_output_int(1) = 0 '  0 fahrenheit
         Me.Cursor = Cursors.Default
         write_TX_config_to_editor()
         ' Grid rows are kept in ascending signal order.
@@ -267,7 +267,7 @@ Partial Public Class VALNOTRA1633
         ' A value above 3 in config_input_byte(3) is taken as a unit not set up for process use.
         ' The PT100 defaults are loaded and sent to the unit, and then the editor is filled from
         ' those defaults.
-        If stuff.TX_CONFIG.config_input_byte(3) > 3 Then
+        If Globals.TX_CONFIG.config_input_byte(3) > 3 Then
             MessageBox.Show("Device connected is not configured for process use - default process setting will now be downloaded to device")
             Call DefaultToEditor()
             ToolStripButtonWrite_Click(ToolStripButtonWrite, System.EventArgs.Empty)
@@ -393,7 +393,7 @@ L0:
 #Region "x_y"
     Public Sub Draw_X_Y_Grid1()
         ' The grid is not rebuilt while loading is True.
-        If stuff.loading = True Then Exit Sub
+        If Globals.loading = True Then Exit Sub
         DataGridChannel1.DataSource = X_Y_Table1() 'drawing the table
         DataGridChannel1.Columns.Item(0).Width = 80
         DataGridChannel1.Columns.Item(1).Width = 140
@@ -410,15 +410,15 @@ L0:
         ' ("ohms" or "%"). Both columns are Decimal, so the formatted strings are converted back
         ' to numbers when they are added.
         X_Y_Table.Columns.Add(input_units, GetType(Decimal))
-        X_Y_Table.Columns.Add("(" & stuff.TX_CONFIG.units & ")", GetType(Decimal))
+        X_Y_Table.Columns.Add("(" & Globals.TX_CONFIG.units & ")", GetType(Decimal))
 
         ' The row count comes from config_input_byte(2); 0 gives an empty table. fp holds signal
         ' and process values interleaved, so row 3 reads fp(4) as signal and fp(5) as process.
         l = TX_CONFIG.config_input_byte(2)
         For i = 1 To l
             X_Y_Table.Rows.Add( _
-            Format(stuff.TX_CONFIG.fp(((i - 1) * 2)), "####0.000"), _
-            Format(stuff.TX_CONFIG.fp(1 + ((i - 1) * 2)), "#####0.000") _
+            Format(Globals.TX_CONFIG.fp(((i - 1) * 2)), "####0.000"), _
+            Format(Globals.TX_CONFIG.fp(1 + ((i - 1) * 2)), "#####0.000") _
             )
         Next
 
@@ -599,7 +599,7 @@ L0:
             Warning.Visible = True
 
 
-            txtIn1ProcessUnits.Text = stuff.TX_CONFIG.units
+            txtIn1ProcessUnits.Text = Globals.TX_CONFIG.units
 
             If TX_CONFIG.config_input_byte(0) = 0 Then
 
@@ -656,30 +656,30 @@ L0:
                 End If
 
 
-                in_min = stuff.TX_CONFIG.config_input_float(0)
-                in_max = stuff.TX_CONFIG.config_input_float(1)
+                in_min = Globals.TX_CONFIG.config_input_float(0)
+                in_max = Globals.TX_CONFIG.config_input_float(1)
 
             End If
 
-            txtTagNumber1.Text = stuff.TX_CONFIG.tag_number
+            txtTagNumber1.Text = Globals.TX_CONFIG.tag_number
 
             ' In process mode the range boxes show the signal range from input floats 0 and 1.
             ' Otherwise they show the process range from floats 2 and 3.
             If Mode = "PROCESS" Then
-                txtSignalRangeLow.Text = Format(stuff.TX_CONFIG.config_input_float(0), "#####0.000")
-                txtSignalRangeHigh.Text = Format(stuff.TX_CONFIG.config_input_float(1), "#####0.000")
+                txtSignalRangeLow.Text = Format(Globals.TX_CONFIG.config_input_float(0), "#####0.000")
+                txtSignalRangeHigh.Text = Format(Globals.TX_CONFIG.config_input_float(1), "#####0.000")
 
-                LBLtITLE.Text = stuff.TX_CONFIG.title
-                Segments.Value = CDec(stuff.TX_CONFIG.config_input_byte(2))
+                LBLtITLE.Text = Globals.TX_CONFIG.title
+                Segments.Value = CDec(Globals.TX_CONFIG.config_input_byte(2))
                 ' draw grid
 
                 X_Y_Table1()
                 Draw_X_Y_Grid1()
             Else
 
-                LBLtITLE.Text = stuff.TX_CONFIG.title
-                txtSignalRangeLow.Text = Format(stuff.TX_CONFIG.config_input_float(2), "#####0.000")
-                txtSignalRangeHigh.Text = Format(stuff.TX_CONFIG.config_input_float(3), "#####0.000")
+                LBLtITLE.Text = Globals.TX_CONFIG.title
+                txtSignalRangeLow.Text = Format(Globals.TX_CONFIG.config_input_float(2), "#####0.000")
+                txtSignalRangeHigh.Text = Format(Globals.TX_CONFIG.config_input_float(3), "#####0.000")
 
 
             End If
@@ -691,20 +691,20 @@ L0:
             Else
                 filter.Value = CDec(TX_CONFIG.config_output_int(2) / 4)
             End If
-            txtIn1ProcessUnits.Text = stuff.TX_CONFIG.units
+            txtIn1ProcessUnits.Text = Globals.TX_CONFIG.units
 
-            SetPointA.Text = stuff.TX_CONFIG.config_output_floats(0)
-            DeadBandA.Text = stuff.TX_CONFIG.config_output_floats(1)
-            SetPointB.Text = stuff.TX_CONFIG.config_output_floats(4)
-            DeadBandB.Text = stuff.TX_CONFIG.config_output_floats(5)
-            LowBandA.Text = stuff.TX_CONFIG.config_output_floats(2)
-            HighBandA.Text = stuff.TX_CONFIG.config_output_floats(3)
-            LowBandB.Text = stuff.TX_CONFIG.config_output_floats(6)
-            HighBandB.Text = stuff.TX_CONFIG.config_output_floats(7)
+            SetPointA.Text = Globals.TX_CONFIG.config_output_floats(0)
+            DeadBandA.Text = Globals.TX_CONFIG.config_output_floats(1)
+            SetPointB.Text = Globals.TX_CONFIG.config_output_floats(4)
+            DeadBandB.Text = Globals.TX_CONFIG.config_output_floats(5)
+            LowBandA.Text = Globals.TX_CONFIG.config_output_floats(2)
+            HighBandA.Text = Globals.TX_CONFIG.config_output_floats(3)
+            LowBandB.Text = Globals.TX_CONFIG.config_output_floats(6)
+            HighBandB.Text = Globals.TX_CONFIG.config_output_floats(7)
             ' The relay action codes are used directly as list indexes. A code with no matching
             ' entry raises an error and ends at L0.
-            cboTripActionA.SelectedIndex = stuff.TX_CONFIG.config_output_int(0)
-            cboTripActionB.SelectedIndex = stuff.TX_CONFIG.config_output_int(1)
+            cboTripActionA.SelectedIndex = Globals.TX_CONFIG.config_output_int(0)
+            cboTripActionB.SelectedIndex = Globals.TX_CONFIG.config_output_int(1)
 
         Else
             Call Close_Port()

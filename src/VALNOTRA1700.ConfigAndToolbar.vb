@@ -30,7 +30,7 @@ Partial Public Class VALNOTRA1700
         Dim myTip As ToolTip = New ToolTip()
 
         ' set help or not - as defined in device file 
-        If (stuff.HELP_ON) Then ToolStripButtonHelp.Visible = True Else ToolStripButtonHelp.Visible = False
+        If (Globals.HELP_ON) Then ToolStripButtonHelp.Visible = True Else ToolStripButtonHelp.Visible = False
         ' Calibration is shown only when CALIBRATION_ON is set. The calibration panel always
         ' starts hidden.
         If (Not CALIBRATION_ON) Then Calibration.Visible = False Else Calibration.Visible = True
@@ -555,7 +555,7 @@ Partial Public Class VALNOTRA1700
         ' Shows values from PROCESS_1: element 1 in the reading field and element 4 in the output
         ' field.
         elec_value.Text = Format(PROCESS_1.processValue(1), "0.000") ' mV (voltage)
-        OutputSignal.Text = Format(stuff.PROCESS_1.processValue(4), "0.000") ' mA
+        OutputSignal.Text = Format(Globals.PROCESS_1.processValue(4), "0.000") ' mA
     End Sub
 
     ''' <summary>

@@ -5,21 +5,21 @@ Partial Public Class VALNOTRA1720A
 
     ''' <summary>
     ''' Copies the stored configuration into the editor controls. Channel 1 reads DATA_1, and any
-    ''' other value reads DATA_2. Nothing is loaded while stuff.loading is already True.
+    ''' other value reads DATA_2. Nothing is loaded while Globals.loading is already True.
     ''' </summary>
     Sub ConfigToEditor(ByVal channel As Byte)
 
         ' Any failing statement jumps to DidntWork, which shows the warning and resumes at the
         ' next statement, so one bad stored value does not stop the rest loading. A SelectedIndex
         ' outside -1 to Count-1, or a NumericUpDown value outside its Minimum to Maximum, raises
-        ' such an error. After the first error, stuff.loading stays False for the rest of the
+        ' such an error. After the first error, Globals.loading stays False for the rest of the
         ' call.
         On Error GoTo DidntWork
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
 
             If channel = 1 Then 'set editor 1 with values from DATA_1
-                stuff.loading = True
+                Globals.loading = True
 
                 txtTagNumber1.Text = DATA_1.tag_number
                 txtIn1ProcessUnits.Text = DATA_1.unitsString
@@ -48,7 +48,7 @@ Partial Public Class VALNOTRA1720A
                     ' The sensor-type radio buttons are set with loading False, and every other
                     ' control here is set with it True. loading must be True again before the
                     ' output section.
-                    stuff.loading = False
+                    Globals.loading = False
                     ' expantionInt(0) is 0 for RTD and 2 for slidewire; any other value selects
                     ' thermocouple. In preset mode every sensor selector stays hidden whichever
                     ' button is checked.
@@ -79,7 +79,7 @@ Partial Public Class VALNOTRA1720A
                             lblslidewire_1.Visible = False
                         End If
                     End If
-                    stuff.loading = True
+                    Globals.loading = True
                 Else 'not in preset mode
                     PresetCH1Input.Checked = False
                     lbl_Setpoint_preset_info_1.Text = "Setpoint SP1"
@@ -93,7 +93,7 @@ Partial Public Class VALNOTRA1720A
                     lblsensorfail_1.Visible = True
                     CboRtdSelect_1.SelectedIndex = DATA_1.expantionInt(1)
                     cboTcSelect_1.SelectedIndex = DATA_1.expantionInt(2)
-                    stuff.loading = False
+                    Globals.loading = False
                     ' Outside preset mode only the selector for the checked sensor type is shown.
                     If DATA_1.expantionInt(0) = 0 Then
                         RadButtIn1TC.Checked = False
@@ -122,7 +122,7 @@ Partial Public Class VALNOTRA1720A
                             lblslidewire_1.Visible = False
                         End If
                     End If
-                    stuff.loading = True
+                    Globals.loading = True
                 End If
 
                 ' outAnaInt(3) = 1 selects the fixed preset output. Only FixedOutputSignal_1 is
@@ -171,7 +171,7 @@ Partial Public Class VALNOTRA1720A
                 End If
 
 
-                stuff.loading = True
+                Globals.loading = True
                 ' outAnaInt(0) = 0 means mA, and any other value is treated as volts.
                 If DATA_1.outAnaInt(0) = 0 Then 'if ch1 mA
                     RadButtOut1mA.Checked = True
@@ -246,7 +246,7 @@ Partial Public Class VALNOTRA1720A
 
                 configure_for_input_type(1)
             Else
-                stuff.loading = True
+                Globals.loading = True
                 'set editor 2 with values from DATA_2
                 txtIn2Processunits.Text = DATA_2.unitsString
                 txtTagNumber2.Text = DATA_2.tag_number
@@ -266,7 +266,7 @@ Partial Public Class VALNOTRA1720A
                     lblCH2outputRange.Visible = False
                     lblslidewire_2.Visible = False
                     SlideWireValue_2.Visible = False
-                    stuff.loading = False
+                    Globals.loading = False
                     cboRtdSelect_2.SelectedIndex = DATA_2.expantionInt(1)
                     cboTCSelect_2.SelectedIndex = DATA_2.expantionInt(2)
                     If DATA_2.expantionInt(0) = 0 Then
@@ -296,7 +296,7 @@ Partial Public Class VALNOTRA1720A
                             lblslidewire_2.Visible = False
                         End If
                     End If
-                    stuff.loading = True
+                    Globals.loading = True
                 Else 'setpoint
                     lbl_Setpoint_preset_info_2.Text = "Setpoint SP2"
                     PresetCH2Input.Checked = False
@@ -308,7 +308,7 @@ Partial Public Class VALNOTRA1720A
                     lblsensorfail_2.Visible = True
                     SensorOffsetCH2degC.Visible = True
                     lblCH2outputRange.Visible = True
-                    stuff.loading = False
+                    Globals.loading = False
                     cboRtdSelect_2.SelectedIndex = DATA_2.expantionInt(1)
                     cboTCSelect_2.SelectedIndex = DATA_2.expantionInt(2)
 
@@ -340,7 +340,7 @@ Partial Public Class VALNOTRA1720A
                             lblslidewire_2.Visible = False
                         End If
                     End If
-                    stuff.loading = True
+                    Globals.loading = True
                 End If
             End If
 
@@ -388,8 +388,8 @@ Partial Public Class VALNOTRA1720A
                 cboProfileBSource.Visible = True
             End If
 
-            stuff.loading = False
-            stuff.loading = True
+            Globals.loading = False
+            Globals.loading = True
             If DATA_2.outAnaInt(0) = 0 Then 'if ch2 mA
                 RadButtOut2mA.Checked = True
                 RadButtOut2Volts.Checked = False
@@ -457,14 +457,14 @@ Partial Public Class VALNOTRA1720A
         End If
         ' This runs even when the body was skipped, so a call made while loading was True still
         ' clears the flag and redraws both grids.
-        stuff.loading = False
+        Globals.loading = False
         Draw_X_Y_Grid1()
         Draw_X_Y_Grid2()
         Exit Sub
 ' loading is cleared before resuming, so statements after a failure run with the flag False.
 DidntWork:
 
-        stuff.loading = False
+        Globals.loading = False
         ToolStripWarning.Visible = True
 
         Resume Next
@@ -473,7 +473,7 @@ DidntWork:
 
     ''' <summary>
     ''' Copies the editor controls back into DATA_1 or DATA_2. Nothing is written while
-    ''' stuff.loading is True, so controls being filled by ConfigToEditor are not read back
+    ''' Globals.loading is True, so controls being filled by ConfigToEditor are not read back
     ''' mid-load.
     ''' </summary>
     Sub EditorToConfig(ByVal channel As Byte)
@@ -481,7 +481,7 @@ DidntWork:
         ' This runs before the loading check, so every call sets it, including a skipped call or a
         ' call for channel 2.
         DATA_1.inputInt(0) = 1
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             If channel = 1 Then
                 DATA_1.inputString = "VALNOTRA1720"
@@ -630,7 +630,7 @@ DidntWork:
         Exit Sub
 DidntWork:
 
-        stuff.loading = False
+        Globals.loading = False
         ToolStripWarning.Visible = True
 
         Resume Next

@@ -11,29 +11,29 @@ Partial Public Class VALNOTRA1750_M
         Dim dmm As Decimal
 
         ' Nothing is loaded while another load is in progress.
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             ' The resolution is loaded for either channel from DATA_1.
-            CboResolution.SelectedIndex = stuff.DATA_1.expantionInt(1)
+            CboResolution.SelectedIndex = Globals.DATA_1.expantionInt(1)
 
             ' Both inputs' ranges are needed for either channel, because most output sources
             ' combine input 1 and input 2. The ranges are looked up by the segment count in
             ' inputInt(2).
-            ProcessLowRange1 = stuff.VALNOTRA1750_min_process_1(stuff.DATA_1.inputInt(2))
-            ProcessHighRange1 = stuff.VALNOTRA1750_max_process_1(stuff.DATA_1.inputInt(2))
-            ProcessLowRange2 = stuff.VALNOTRA1750_min_process_2(stuff.DATA_2.inputInt(2))
-            ProcessHighRange2 = stuff.VALNOTRA1750_max_process_2(stuff.DATA_2.inputInt(2))
+            ProcessLowRange1 = Globals.VALNOTRA1750_min_process_1(Globals.DATA_1.inputInt(2))
+            ProcessHighRange1 = Globals.VALNOTRA1750_max_process_1(Globals.DATA_1.inputInt(2))
+            ProcessLowRange2 = Globals.VALNOTRA1750_min_process_2(Globals.DATA_2.inputInt(2))
+            ProcessHighRange2 = Globals.VALNOTRA1750_max_process_2(Globals.DATA_2.inputInt(2))
 
             If channel = 1 Then
 
-                txtTagNumber1.Text = stuff.DATA_1.tag_number
+                txtTagNumber1.Text = Globals.DATA_1.tag_number
 
                 ' While loading is True, any nested call to ConfigToEditor does nothing, because
                 ' of the check at the top.
-                stuff.loading = True
+                Globals.loading = True
 
                 ' Input code 4 means mA; any other code is treated as Volts.
-                If stuff.DATA_1.inputInt(3) = 4 Then
+                If Globals.DATA_1.inputInt(3) = 4 Then
                     RadButtIn1mA.Checked = True
                     RadButtIn1Volts.Checked = False
                     input_units1 = "mA"
@@ -46,16 +46,16 @@ Partial Public Class VALNOTRA1750_M
                 End If
 
                 ' Any nonzero code checks the preset box.
-                If stuff.DATA_1.outAnaInt(3) = 0 Then
+                If Globals.DATA_1.outAnaInt(3) = 0 Then
                     SetInPresetCh1.Checked = False
                 Else
                     SetInPresetCh1.Checked = True
                 End If
 
-                PresetInCh1.Value = stuff.DATA_1.mathValue(0)
+                PresetInCh1.Value = Globals.DATA_1.mathValue(0)
 
                 ' Output code 0 means mA. Load compensation is shown only for a Volts output.
-                If stuff.DATA_1.outAnaInt(0) = 0 Then
+                If Globals.DATA_1.outAnaInt(0) = 0 Then
                     RadButtOut1mA.Checked = True
                     RadButtOut1Volts.Checked = False
                     lblLoadCompCH1.Visible = False
@@ -67,20 +67,20 @@ Partial Public Class VALNOTRA1750_M
                     ValueLoadComCH1.Visible = True
                 End If
 
-                DampingRise1.Value = stuff.DATA_1.outAnaInt(4)
-                DampingFall1.Value = stuff.DATA_1.outAnaInt(5)
+                DampingRise1.Value = Globals.DATA_1.outAnaInt(4)
+                DampingFall1.Value = Globals.DATA_1.outAnaInt(5)
 
                 ' The same inputInt(2) value picks the process range above and fills the segment
                 ' count.
-                Segments1.Value = stuff.DATA_1.inputInt(2)
-                txtIn1ProcessUnits.Text = stuff.DATA_1.unitsString
-                lblOut1ProcessUnits.Text = stuff.DATA_1.unitsString
+                Segments1.Value = Globals.DATA_1.inputInt(2)
+                txtIn1ProcessUnits.Text = Globals.DATA_1.unitsString
+                lblOut1ProcessUnits.Text = Globals.DATA_1.unitsString
                 ' The source code is also used as the combo index, so it must be a valid item
                 ' index.
-                cboOut1Source.SelectedIndex = stuff.DATA_1.outAnaInt(1)
+                cboOut1Source.SelectedIndex = Globals.DATA_1.outAnaInt(1)
 
                 ' Source codes 12 and above hide the process range and high value controls.
-                If stuff.DATA_1.outAnaInt(1) < 12 Then
+                If Globals.DATA_1.outAnaInt(1) < 12 Then
                     lblOut1ProcessUnits.Visible = True
                     lblprocessoutUnitsCH1.Visible = True
                     lblprocessoutToCh1.Visible = True
@@ -101,25 +101,25 @@ Partial Public Class VALNOTRA1750_M
                 ' Source codes 0 to 11 each pick a math function of the two inputs. Codes 12 and
                 ' above set no bounds here, so the clamping below uses whatever bounds the
                 ' controls already hold.
-                If stuff.DATA_1.outAnaInt(1) = 0 Then
+                If Globals.DATA_1.outAnaInt(1) = 0 Then
                     ProcessOut1low.Minimum = ProcessLowRange1
                     ProcessOut1low.Maximum = ProcessHighRange1
 
                     ProcessOut1high.Minimum = ProcessLowRange1
                     ProcessOut1high.Maximum = ProcessHighRange1
-                ElseIf stuff.DATA_1.outAnaInt(1) = 1 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 1 Then
                     ProcessOut1low.Minimum = ProcessLowRange2
                     ProcessOut1low.Maximum = ProcessHighRange2
 
                     ProcessOut1high.Minimum = ProcessLowRange2
                     ProcessOut1high.Maximum = ProcessHighRange2
-                ElseIf stuff.DATA_1.outAnaInt(1) = 2 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 2 Then
                     ProcessOut1low.Minimum = ProcessLowRange1 + ProcessLowRange2
                     ProcessOut1low.Maximum = ProcessHighRange1 + ProcessHighRange2
 
                     ProcessOut1high.Minimum = ProcessLowRange1 + ProcessLowRange2
                     ProcessOut1high.Maximum = ProcessHighRange1 + ProcessHighRange2
-                ElseIf stuff.DATA_1.outAnaInt(1) = 3 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 3 Then
                     ' The smallest difference is low1 - high2 and the largest is high1 - low2. For
                     ' example, 0..100 minus 20..50 gives -50..80.
                     ProcessOut1low.Minimum = ProcessLowRange1 - ProcessHighRange2
@@ -127,7 +127,7 @@ Partial Public Class VALNOTRA1750_M
 
                     ProcessOut1high.Minimum = ProcessLowRange1 - ProcessHighRange2
                     ProcessOut1high.Maximum = ProcessHighRange1 - ProcessLowRange2
-                ElseIf stuff.DATA_1.outAnaInt(1) = 4 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 4 Then
                     ' The minimum is clamped at 0, and the maximum takes the absolute value of
                     ' high1 - low2. For example, with input 1 at 0..100 and input 2 at 20..50, the
                     ' minimum is 0 - 50 = -50, which becomes 0, and the maximum is 100 - 20 = 80.
@@ -148,7 +148,7 @@ Partial Public Class VALNOTRA1750_M
 
                     ProcessOut1low.Maximum = dmm
                     ProcessOut1high.Maximum = dmm
-                ElseIf stuff.DATA_1.outAnaInt(1) = 5 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 5 Then
 
                     ' This is the envelope of both input ranges. For example, 0..100 and -20..50
                     ' give -20..100.
@@ -168,7 +168,7 @@ Partial Public Class VALNOTRA1750_M
                         ProcessOut1high.Maximum = ProcessHighRange2
                     End If
 
-                ElseIf stuff.DATA_1.outAnaInt(1) = 6 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 6 Then
 
                     ' Both branches give the same envelope as source code 5: the lower of the two
                     ' lows and the higher of the two highs.
@@ -187,7 +187,7 @@ Partial Public Class VALNOTRA1750_M
                         ProcessOut1low.Maximum = ProcessHighRange2
                         ProcessOut1high.Maximum = ProcessHighRange2
                     End If
-                ElseIf stuff.DATA_1.outAnaInt(1) = 7 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 7 Then
                     ' A product of two ranges is bounded by its four corner products. For example,
                     ' -10..10 times 0..5 gives 0, -50, 0 and 50, so the range is -50..50.
                     ' min_maths and max_maths are read after sort_limits().
@@ -200,14 +200,14 @@ Partial Public Class VALNOTRA1750_M
                     ProcessOut1low.Maximum = max_maths
                     ProcessOut1high.Minimum = min_maths
                     ProcessOut1high.Maximum = max_maths
-                ElseIf stuff.DATA_1.outAnaInt(1) = 8 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 8 Then
                     ' This code is not derived from the inputs; it uses a fixed span of
                     ' -10,000,000 to 10,000,000.
                     ProcessOut1low.Minimum = -10000000
                     ProcessOut1low.Maximum = 10000000
                     ProcessOut1high.Minimum = -10000000
                     ProcessOut1high.Maximum = 10000000
-                ElseIf stuff.DATA_1.outAnaInt(1) = 9 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 9 Then
                     ' Zero is included as a corner, so the minimum is never above 0. For example,
                     ' with input 1 at -5..10 the corners are 25, 0, 0 and 100, which gives 0..100.
                     ' A range of 2..10 also gives 0..100, not 4..100.
@@ -220,7 +220,7 @@ Partial Public Class VALNOTRA1750_M
                     ProcessOut1low.Maximum = max_maths
                     ProcessOut1high.Minimum = min_maths
                     ProcessOut1high.Maximum = max_maths
-                ElseIf stuff.DATA_1.outAnaInt(1) = 10 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 10 Then
                     ' This is the same corner rule applied to input 2 alone, with zero included as
                     ' a corner.
                     Limit(0) = ProcessLowRange2 * ProcessLowRange2
@@ -232,7 +232,7 @@ Partial Public Class VALNOTRA1750_M
                     ProcessOut1low.Maximum = max_maths
                     ProcessOut1high.Minimum = min_maths
                     ProcessOut1high.Maximum = max_maths
-                ElseIf stuff.DATA_1.outAnaInt(1) = 11 Then
+                ElseIf Globals.DATA_1.outAnaInt(1) = 11 Then
                     ' These are the averages of the bounds. For example, 0..100 and 20..50 give
                     ' 10..75.
                     ProcessOut1low.Minimum = (ProcessLowRange1 + ProcessLowRange2) / 2
@@ -249,62 +249,62 @@ Partial Public Class VALNOTRA1750_M
                 ProcessOut1high.Minimum = Math.Round(ProcessOut1high.Minimum, 3)
                 ProcessOut1high.Maximum = Math.Round(ProcessOut1high.Maximum, 3)
 
-                stuff.DATA_1.outAnaValue(0) = Math.Round(stuff.DATA_1.outAnaValue(0), 3)
-                stuff.DATA_1.outAnaValue(1) = Math.Round(stuff.DATA_1.outAnaValue(1), 3)
+                Globals.DATA_1.outAnaValue(0) = Math.Round(Globals.DATA_1.outAnaValue(0), 3)
+                Globals.DATA_1.outAnaValue(1) = Math.Round(Globals.DATA_1.outAnaValue(1), 3)
 
                 ' A stored value above the maximum is reset to the midpoint of the range, not to
                 ' the maximum. For example, with a range of 0..100, a stored 150 becomes 50. A
                 ' value below the minimum is raised to the minimum.
-                If stuff.DATA_1.outAnaValue(0) > ProcessOut1low.Maximum Then
-                    stuff.DATA_1.outAnaValue(0) = ((ProcessOut1low.Maximum - ProcessOut1low.Minimum) / 2) + ProcessOut1low.Minimum
+                If Globals.DATA_1.outAnaValue(0) > ProcessOut1low.Maximum Then
+                    Globals.DATA_1.outAnaValue(0) = ((ProcessOut1low.Maximum - ProcessOut1low.Minimum) / 2) + ProcessOut1low.Minimum
                 End If
-                If stuff.DATA_1.outAnaValue(0) < ProcessOut1low.Minimum Then
-                    stuff.DATA_1.outAnaValue(0) = ProcessOut1low.Minimum
+                If Globals.DATA_1.outAnaValue(0) < ProcessOut1low.Minimum Then
+                    Globals.DATA_1.outAnaValue(0) = ProcessOut1low.Minimum
                 End If
 
                 ' Both controls get identical bounds in every branch above, so the low control's
                 ' midpoint equals the high control's midpoint.
-                If stuff.DATA_1.outAnaValue(1) > ProcessOut1high.Maximum Then
-                    stuff.DATA_1.outAnaValue(1) = ((ProcessOut1low.Maximum - ProcessOut1low.Minimum) / 2) + ProcessOut1low.Minimum
+                If Globals.DATA_1.outAnaValue(1) > ProcessOut1high.Maximum Then
+                    Globals.DATA_1.outAnaValue(1) = ((ProcessOut1low.Maximum - ProcessOut1low.Minimum) / 2) + ProcessOut1low.Minimum
                 End If
-                If stuff.DATA_1.outAnaValue(1) < ProcessOut1high.Minimum Then
-                    stuff.DATA_1.outAnaValue(1) = ProcessOut1high.Minimum
+                If Globals.DATA_1.outAnaValue(1) < ProcessOut1high.Minimum Then
+                    Globals.DATA_1.outAnaValue(1) = ProcessOut1high.Minimum
                 End If
 
                 ' loading is cleared before the Value writes below, so those writes are not made
                 ' under the guard.
-                stuff.loading = False
+                Globals.loading = False
 
                 ' The Value writes come only after the stored values are clamped to the rounded
                 ' bounds, because NumericUpDown throws ArgumentOutOfRangeException when Value is
                 ' set outside Minimum..Maximum.
-                ProcessOut1low.Value = stuff.DATA_1.outAnaValue(0)
-                ProcessOut1high.Value = stuff.DATA_1.outAnaValue(1)
+                ProcessOut1low.Value = Globals.DATA_1.outAnaValue(0)
+                ProcessOut1high.Value = Globals.DATA_1.outAnaValue(1)
 
-                If stuff.DATA_1.outAnaValue(6) > ValueLoadComCH1.Maximum Then
-                    stuff.DATA_1.outAnaValue(6) = ValueLoadComCH1.Maximum
+                If Globals.DATA_1.outAnaValue(6) > ValueLoadComCH1.Maximum Then
+                    Globals.DATA_1.outAnaValue(6) = ValueLoadComCH1.Maximum
                 End If
 
-                ValueLoadComCH1.Value = stuff.DATA_1.outAnaValue(6)
+                ValueLoadComCH1.Value = Globals.DATA_1.outAnaValue(6)
 
                 ' Only the upper bound of the high value is enforced before it is written.
-                If stuff.DATA_1.outAnaValue(5) > UpDownOut1High.Maximum Then
-                    stuff.DATA_1.outAnaValue(5) = UpDownOut1High.Maximum
+                If Globals.DATA_1.outAnaValue(5) > UpDownOut1High.Maximum Then
+                    Globals.DATA_1.outAnaValue(5) = UpDownOut1High.Maximum
                 End If
 
-                upDownOut1Low.Value = stuff.DATA_1.outAnaValue(4)
-                UpDownOut1High.Value = stuff.DATA_1.outAnaValue(5)
+                upDownOut1Low.Value = Globals.DATA_1.outAnaValue(4)
+                UpDownOut1High.Value = Globals.DATA_1.outAnaValue(5)
 
                 ' The grid is redrawn after its values are in place.
                 Draw_X_Y_Grid1()
 
             ElseIf channel = 2 Then
 
-                txtTagNumber2.Text = stuff.DATA_2.tag_number
+                txtTagNumber2.Text = Globals.DATA_2.tag_number
 
-                stuff.loading = True
+                Globals.loading = True
 
-                If stuff.DATA_2.inputInt(3) = 4 Then
+                If Globals.DATA_2.inputInt(3) = 4 Then
                     RadButtIn2mA.Checked = True
                     RadButtIn2Volts.Checked = False
                     input_units2 = "mA"
@@ -316,7 +316,7 @@ Partial Public Class VALNOTRA1750_M
                     lblCh2DampingDescription.Text = "Damping Seconds/Volt"
                 End If
 
-                If stuff.DATA_2.outAnaInt(0) = 0 Then
+                If Globals.DATA_2.outAnaInt(0) = 0 Then
                     RadButtOut2mA.Checked = True
                     RadButtOut2Volts.Checked = False
                     lblLoadCompCH2.Visible = False
@@ -328,23 +328,23 @@ Partial Public Class VALNOTRA1750_M
                     ValueLoadComCH2.Visible = True
                 End If
 
-                If stuff.DATA_2.outAnaInt(3) = 0 Then
+                If Globals.DATA_2.outAnaInt(3) = 0 Then
                     SetInPresetCh2.Checked = False
                 Else
                     SetInPresetCh2.Checked = True
                 End If
 
-                PresetInCh2.Value = stuff.DATA_2.mathValue(0)
+                PresetInCh2.Value = Globals.DATA_2.mathValue(0)
 
-                DampingRise2.Value = stuff.DATA_2.outAnaInt(4)
-                DampingFall2.Value = stuff.DATA_2.outAnaInt(5)
+                DampingRise2.Value = Globals.DATA_2.outAnaInt(4)
+                DampingFall2.Value = Globals.DATA_2.outAnaInt(5)
 
-                segments2.Value = stuff.DATA_2.inputInt(2)
-                txtIn2Processunits.Text = stuff.DATA_2.unitsString
-                lblOut2ProcessUnits.Text = stuff.DATA_2.unitsString
-                cboOut2Source.SelectedIndex = stuff.DATA_2.outAnaInt(1)
+                segments2.Value = Globals.DATA_2.inputInt(2)
+                txtIn2Processunits.Text = Globals.DATA_2.unitsString
+                lblOut2ProcessUnits.Text = Globals.DATA_2.unitsString
+                cboOut2Source.SelectedIndex = Globals.DATA_2.outAnaInt(1)
 
-                If stuff.DATA_2.outAnaInt(1) < 12 Then
+                If Globals.DATA_2.outAnaInt(1) < 12 Then
                     lblOut2ProcessUnits.Visible = True
                     lblprocessoutUnitsCH2.Visible = True
                     lblprocessoutToCh2.Visible = True
@@ -362,31 +362,31 @@ Partial Public Class VALNOTRA1750_M
                     Label30.Visible = False
                 End If
 
-                If stuff.DATA_2.outAnaInt(1) = 0 Then
+                If Globals.DATA_2.outAnaInt(1) = 0 Then
                     ProcessOut2Low.Minimum = ProcessLowRange1
                     ProcessOut2Low.Maximum = ProcessHighRange1
 
                     ProcessOut2High.Minimum = ProcessLowRange1
                     ProcessOut2High.Maximum = ProcessHighRange1
-                ElseIf stuff.DATA_2.outAnaInt(1) = 1 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 1 Then
                     ProcessOut2Low.Minimum = ProcessLowRange2
                     ProcessOut2Low.Maximum = ProcessHighRange2
 
                     ProcessOut2High.Minimum = ProcessLowRange2
                     ProcessOut2High.Maximum = ProcessHighRange2
-                ElseIf stuff.DATA_2.outAnaInt(1) = 2 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 2 Then
                     ProcessOut2Low.Minimum = ProcessLowRange1 + ProcessLowRange2
                     ProcessOut2Low.Maximum = ProcessHighRange1 + ProcessHighRange2
 
                     ProcessOut2High.Minimum = ProcessLowRange1 + ProcessLowRange2
                     ProcessOut2High.Maximum = ProcessHighRange1 + ProcessHighRange2
-                ElseIf stuff.DATA_2.outAnaInt(1) = 3 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 3 Then
                     ProcessOut2Low.Minimum = ProcessLowRange1 - ProcessHighRange2
                     ProcessOut2Low.Maximum = ProcessHighRange1 - ProcessLowRange2
 
                     ProcessOut2High.Minimum = ProcessLowRange1 - ProcessHighRange2
                     ProcessOut2High.Maximum = ProcessHighRange1 - ProcessLowRange2
-                ElseIf stuff.DATA_2.outAnaInt(1) = 4 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 4 Then
 
                     dmm = ProcessLowRange1 - ProcessHighRange2
 
@@ -405,7 +405,7 @@ Partial Public Class VALNOTRA1750_M
 
                     ProcessOut2Low.Maximum = dmm
                     ProcessOut2High.Maximum = dmm
-                ElseIf stuff.DATA_2.outAnaInt(1) = 5 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 5 Then
                     If ProcessLowRange1 < ProcessLowRange2 Then
                         ProcessOut2Low.Minimum = ProcessLowRange1
                         ProcessOut2High.Minimum = ProcessLowRange1
@@ -420,7 +420,7 @@ Partial Public Class VALNOTRA1750_M
                         ProcessOut2Low.Maximum = ProcessHighRange2
                         ProcessOut2High.Maximum = ProcessHighRange2
                     End If
-                ElseIf stuff.DATA_2.outAnaInt(1) = 6 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 6 Then
                     If ProcessLowRange1 < ProcessLowRange2 Then
                         ProcessOut2Low.Minimum = ProcessLowRange1
                         ProcessOut2High.Minimum = ProcessLowRange1
@@ -435,7 +435,7 @@ Partial Public Class VALNOTRA1750_M
                         ProcessOut2Low.Maximum = ProcessHighRange2
                         ProcessOut2High.Maximum = ProcessHighRange2
                     End If
-                ElseIf stuff.DATA_2.outAnaInt(1) = 7 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 7 Then
                     Limit(0) = ProcessLowRange1 * ProcessLowRange2
                     Limit(1) = ProcessLowRange1 * ProcessHighRange2
                     Limit(2) = ProcessHighRange1 * ProcessLowRange2
@@ -445,12 +445,12 @@ Partial Public Class VALNOTRA1750_M
                     ProcessOut2Low.Maximum = max_maths
                     ProcessOut2High.Minimum = min_maths
                     ProcessOut2High.Maximum = max_maths
-                ElseIf stuff.DATA_2.outAnaInt(1) = 8 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 8 Then
                     ProcessOut2Low.Minimum = -10000000
                     ProcessOut2Low.Maximum = 10000000
                     ProcessOut2High.Minimum = -10000000
                     ProcessOut2High.Maximum = 10000000
-                ElseIf stuff.DATA_2.outAnaInt(1) = 9 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 9 Then
                     Limit(0) = ProcessLowRange1 * ProcessLowRange1
                     Limit(1) = ProcessLowRange1 * 0
                     Limit(2) = ProcessHighRange1 * 0.0
@@ -460,7 +460,7 @@ Partial Public Class VALNOTRA1750_M
                     ProcessOut2Low.Maximum = max_maths
                     ProcessOut2High.Minimum = min_maths
                     ProcessOut2High.Maximum = max_maths
-                ElseIf stuff.DATA_2.outAnaInt(1) = 10 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 10 Then
                     Limit(0) = ProcessLowRange2 * ProcessLowRange2
                     Limit(1) = ProcessLowRange2 * 0
                     Limit(2) = ProcessHighRange2 * 0.0
@@ -470,7 +470,7 @@ Partial Public Class VALNOTRA1750_M
                     ProcessOut2Low.Maximum = max_maths
                     ProcessOut2High.Minimum = min_maths
                     ProcessOut2High.Maximum = max_maths
-                ElseIf stuff.DATA_2.outAnaInt(1) = 11 Then
+                ElseIf Globals.DATA_2.outAnaInt(1) = 11 Then
                     ProcessOut2Low.Minimum = (ProcessLowRange1 + ProcessLowRange2) / 2
                     ProcessOut2Low.Maximum = (ProcessHighRange1 + ProcessHighRange2) / 2
                     ProcessOut2High.Minimum = (ProcessLowRange1 + ProcessLowRange2) / 2
@@ -482,47 +482,47 @@ Partial Public Class VALNOTRA1750_M
                 ProcessOut2High.Minimum = Math.Round(ProcessOut2High.Minimum, 3)
                 ProcessOut2High.Maximum = Math.Round(ProcessOut2High.Maximum, 3)
 
-                stuff.DATA_2.outAnaValue(0) = Math.Round(stuff.DATA_2.outAnaValue(0), 3)
-                stuff.DATA_2.outAnaValue(1) = Math.Round(stuff.DATA_2.outAnaValue(1), 3)
+                Globals.DATA_2.outAnaValue(0) = Math.Round(Globals.DATA_2.outAnaValue(0), 3)
+                Globals.DATA_2.outAnaValue(1) = Math.Round(Globals.DATA_2.outAnaValue(1), 3)
 
-                If stuff.DATA_2.outAnaValue(0) > ProcessOut2Low.Maximum Then
-                    stuff.DATA_2.outAnaValue(0) = ((ProcessOut2Low.Maximum - ProcessOut2Low.Minimum) / 2) + ProcessOut2Low.Minimum
+                If Globals.DATA_2.outAnaValue(0) > ProcessOut2Low.Maximum Then
+                    Globals.DATA_2.outAnaValue(0) = ((ProcessOut2Low.Maximum - ProcessOut2Low.Minimum) / 2) + ProcessOut2Low.Minimum
                 End If
-                If stuff.DATA_2.outAnaValue(0) < ProcessOut2Low.Minimum Then
-                    stuff.DATA_2.outAnaValue(0) = ProcessOut2Low.Minimum
+                If Globals.DATA_2.outAnaValue(0) < ProcessOut2Low.Minimum Then
+                    Globals.DATA_2.outAnaValue(0) = ProcessOut2Low.Minimum
                 End If
 
-                If stuff.DATA_2.outAnaValue(1) > ProcessOut2High.Maximum Then
-                    stuff.DATA_2.outAnaValue(1) = ((ProcessOut2Low.Maximum - ProcessOut2Low.Minimum) / 2) + ProcessOut2Low.Minimum
+                If Globals.DATA_2.outAnaValue(1) > ProcessOut2High.Maximum Then
+                    Globals.DATA_2.outAnaValue(1) = ((ProcessOut2Low.Maximum - ProcessOut2Low.Minimum) / 2) + ProcessOut2Low.Minimum
                 End If
-                If stuff.DATA_2.outAnaValue(1) < ProcessOut2High.Minimum Then
-                    stuff.DATA_2.outAnaValue(1) = ProcessOut2High.Minimum
+                If Globals.DATA_2.outAnaValue(1) < ProcessOut2High.Minimum Then
+                    Globals.DATA_2.outAnaValue(1) = ProcessOut2High.Minimum
                 End If
 
             ' This tail runs only for channel 2, after its bounds are set and its stored values
             ' are clamped, and writes channel 2's process, load compensation and high value
             ' controls and redraws its grid.
-            stuff.loading = False
+            Globals.loading = False
 
-            ProcessOut2Low.Value = stuff.DATA_2.outAnaValue(0)
-            ProcessOut2High.Value = stuff.DATA_2.outAnaValue(1)
+            ProcessOut2Low.Value = Globals.DATA_2.outAnaValue(0)
+            ProcessOut2High.Value = Globals.DATA_2.outAnaValue(1)
 
 
             ' The load compensation value is capped at the control's maximum before it is written.
-            If stuff.DATA_2.outAnaValue(6) > ValueLoadComCH2.Maximum Then
+            If Globals.DATA_2.outAnaValue(6) > ValueLoadComCH2.Maximum Then
 
-                stuff.DATA_2.outAnaValue(6) = ValueLoadComCH2.Maximum
+                Globals.DATA_2.outAnaValue(6) = ValueLoadComCH2.Maximum
 
             End If
 
-            ValueLoadComCH2.Value = stuff.DATA_2.outAnaValue(6)
+            ValueLoadComCH2.Value = Globals.DATA_2.outAnaValue(6)
 
-            If stuff.DATA_2.outAnaValue(5) > UpDownOut2High.Maximum Then
-                stuff.DATA_2.outAnaValue(5) = UpDownOut2High.Maximum
+            If Globals.DATA_2.outAnaValue(5) > UpDownOut2High.Maximum Then
+                Globals.DATA_2.outAnaValue(5) = UpDownOut2High.Maximum
             End If
 
-            UpDownOut2Low.Value = stuff.DATA_2.outAnaValue(4)
-            UpDownOut2High.Value = stuff.DATA_2.outAnaValue(5)
+            UpDownOut2Low.Value = Globals.DATA_2.outAnaValue(4)
+            UpDownOut2High.Value = Globals.DATA_2.outAnaValue(5)
 
             Draw_X_Y_Grid2()
 

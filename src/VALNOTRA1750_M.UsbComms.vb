@@ -8,39 +8,39 @@ Partial Public Class VALNOTRA1750_M
         Dim X, Y As Decimal
         Dim I As Byte
         Dim I2, i3, i4, i5, i6 As Integer
-        stuff.DATA_1.inputInt(0) = 0
+        Globals.DATA_1.inputInt(0) = 0
 
         ' While loading is True the editor is being filled from the configuration, and copying
         ' back would store half-set values.
         If Not loading Then
             ' This overwrites the speed link bit that DefaultToEditor sets in expantionInt(1) with
             ' the resolution index.
-            stuff.DATA_1.expantionInt(1) = CboResolution.SelectedIndex
+            Globals.DATA_1.expantionInt(1) = CboResolution.SelectedIndex
             If channel = 1 Then
 
-                stuff.DATA_1.inputString = "VALNOTRA1750"
-                stuff.DATA_1.tag_number = txtTagNumber1.Text
+                Globals.DATA_1.inputString = "VALNOTRA1750"
+                Globals.DATA_1.tag_number = txtTagNumber1.Text
                 ' Channel one 
                 If RadButtIn1mA.Checked = True Then
                     ' 4 is stored for mA input and 5 otherwise.
-                    stuff.DATA_1.inputInt(3) = 4
+                    Globals.DATA_1.inputInt(3) = 4
                 Else
-                    stuff.DATA_1.inputInt(3) = 5
+                    Globals.DATA_1.inputInt(3) = 5
                 End If
                 If SetInPresetCh1.Checked = False Then
-                    stuff.DATA_1.outAnaInt(3) = 0
+                    Globals.DATA_1.outAnaInt(3) = 0
                 Else
-                    stuff.DATA_1.outAnaInt(3) = 1
+                    Globals.DATA_1.outAnaInt(3) = 1
                 End If
 
-                stuff.DATA_1.mathValue(0) = PresetInCh1.Value
-                stuff.DATA_1.outAnaInt(4) = System.Convert.ToInt32(DampingRise1.Value)
-                stuff.DATA_1.outAnaInt(5) = System.Convert.ToInt32(DampingFall1.Value)
+                Globals.DATA_1.mathValue(0) = PresetInCh1.Value
+                Globals.DATA_1.outAnaInt(4) = System.Convert.ToInt32(DampingRise1.Value)
+                Globals.DATA_1.outAnaInt(5) = System.Convert.ToInt32(DampingFall1.Value)
 
-                stuff.DATA_1.inputInt(1) = 0
-                stuff.DATA_1.inputInt(2) = System.Convert.ToInt32(Segments1.Value)
-                stuff.DATA_1.unitsString = txtIn1ProcessUnits.Text
-                stuff.DATA_1.outAnaInt(1) = cboOut1Source.SelectedIndex
+                Globals.DATA_1.inputInt(1) = 0
+                Globals.DATA_1.inputInt(2) = System.Convert.ToInt32(Segments1.Value)
+                Globals.DATA_1.unitsString = txtIn1ProcessUnits.Text
+                Globals.DATA_1.outAnaInt(1) = cboOut1Source.SelectedIndex
                 ' An equal low and high would give a zero span, so both ends are reset to the
                 ' control limits before being copied. Refresh shows the new values before they are
                 ' written.
@@ -52,69 +52,69 @@ Partial Public Class VALNOTRA1750_M
                     ProcessOut1low.Value = ProcessOut1low.Minimum
                     Refresh()
                 End If
-                stuff.DATA_1.outAnaValue(0) = ProcessOut1low.Value
-                stuff.DATA_1.outAnaValue(1) = ProcessOut1high.Value
-                stuff.DATA_1.outAnaValue(2) = Nothing
-                stuff.DATA_1.outAnaValue(3) = Nothing
+                Globals.DATA_1.outAnaValue(0) = ProcessOut1low.Value
+                Globals.DATA_1.outAnaValue(1) = ProcessOut1high.Value
+                Globals.DATA_1.outAnaValue(2) = Nothing
+                Globals.DATA_1.outAnaValue(3) = Nothing
                 ' ProcessToEditor reads outAnaInt(0) = 0 as mA, clamping at 21.5, and any other
                 ' value as volts, clamping at 10.5.
                 If RadButtOut1mA.Checked = True Then
-                    stuff.DATA_1.outAnaInt(0) = 0
+                    Globals.DATA_1.outAnaInt(0) = 0
                 Else
-                    stuff.DATA_1.outAnaInt(0) = 1
+                    Globals.DATA_1.outAnaInt(0) = 1
                 End If
-                stuff.DATA_1.outAnaValue(4) = upDownOut1Low.Value
-                stuff.DATA_1.outAnaValue(5) = UpDownOut1High.Value
+                Globals.DATA_1.outAnaValue(4) = upDownOut1Low.Value
+                Globals.DATA_1.outAnaValue(5) = UpDownOut1High.Value
 
                 ' Clear all 48 entries first so that points from an earlier, longer table do not
                 ' survive when the segment count drops.
                 For I2 = 0 To 47
-                    stuff.DATA_1.inputLin(I2) = 0
+                    Globals.DATA_1.inputLin(I2) = 0
                 Next
                 I = 0
                 ' Each grid row becomes one X,Y pair: row n goes to inputLin(2n) and
                 ' inputLin(2n+1), so 3 segments fill entries 0-5. The grid must hold at least
                 ' inputInt(2) rows or Rows(i3) throws.
-                For i3 = 0 To stuff.DATA_1.inputInt(2) - 1
+                For i3 = 0 To Globals.DATA_1.inputInt(2) - 1
                     X = DataGridChannel1.Rows(i3).Cells(0).Value
                     Y = DataGridChannel1.Rows(i3).Cells(1).Value
-                    stuff.DATA_1.inputLin(I) = X
-                    stuff.DATA_1.inputLin(I + 1) = Y
+                    Globals.DATA_1.inputLin(I) = X
+                    Globals.DATA_1.inputLin(I + 1) = Y
                     I = I + 2
                 Next 'i3
 
                 'remember the change
-                ProcessLowRange1 = stuff.VALNOTRA1750_min_process_1(stuff.DATA_1.inputInt(2))
-                ProcessHighRange1 = VALNOTRA1750_max_process_1(stuff.DATA_1.inputInt(2))
+                ProcessLowRange1 = Globals.VALNOTRA1750_min_process_1(Globals.DATA_1.inputInt(2))
+                ProcessHighRange1 = VALNOTRA1750_max_process_1(Globals.DATA_1.inputInt(2))
 
-                stuff.DATA_1.inputValue(2) = ProcessLowRange1
-                stuff.DATA_1.inputValue(3) = ProcessHighRange1
-                stuff.DATA_1.inputInt(0) = 0
-                stuff.DATA_1.outAnaValue(6) = ValueLoadComCH1.Value
+                Globals.DATA_1.inputValue(2) = ProcessLowRange1
+                Globals.DATA_1.inputValue(3) = ProcessHighRange1
+                Globals.DATA_1.inputInt(0) = 0
+                Globals.DATA_1.outAnaValue(6) = ValueLoadComCH1.Value
 
             ElseIf channel = 2 Then
 
-                stuff.DATA_2.inputString = "VALNOTRA1750"
-                stuff.DATA_2.tag_number = txtTagNumber2.Text
+                Globals.DATA_2.inputString = "VALNOTRA1750"
+                Globals.DATA_2.tag_number = txtTagNumber2.Text
                 'Channel two
                 If RadButtIn2mA.Checked = True Then
-                    stuff.DATA_2.inputInt(3) = 4
+                    Globals.DATA_2.inputInt(3) = 4
                 Else
-                    stuff.DATA_2.inputInt(3) = 5
+                    Globals.DATA_2.inputInt(3) = 5
                 End If
                 If SetInPresetCh2.Checked = False Then
-                    stuff.DATA_2.outAnaInt(3) = 0
+                    Globals.DATA_2.outAnaInt(3) = 0
                 Else
-                    stuff.DATA_2.outAnaInt(3) = 1
+                    Globals.DATA_2.outAnaInt(3) = 1
                 End If
 
-                stuff.DATA_2.mathValue(0) = PresetInCh2.Value
-                stuff.DATA_2.outAnaInt(4) = System.Convert.ToInt32(DampingRise2.Value)
-                stuff.DATA_2.outAnaInt(5) = System.Convert.ToInt32(DampingFall2.Value)
-                stuff.DATA_2.inputInt(1) = 0
-                stuff.DATA_2.inputInt(2) = System.Convert.ToInt32(segments2.Value)
-                stuff.DATA_2.unitsString = txtIn2Processunits.Text
-                stuff.DATA_2.outAnaInt(1) = cboOut2Source.SelectedIndex
+                Globals.DATA_2.mathValue(0) = PresetInCh2.Value
+                Globals.DATA_2.outAnaInt(4) = System.Convert.ToInt32(DampingRise2.Value)
+                Globals.DATA_2.outAnaInt(5) = System.Convert.ToInt32(DampingFall2.Value)
+                Globals.DATA_2.inputInt(1) = 0
+                Globals.DATA_2.inputInt(2) = System.Convert.ToInt32(segments2.Value)
+                Globals.DATA_2.unitsString = txtIn2Processunits.Text
+                Globals.DATA_2.outAnaInt(1) = cboOut2Source.SelectedIndex
                 If ProcessOut2Low.Value = ProcessOut2High.Value Then
                     MessageBox.Show("Channel 2 output high/low range set to the same value, full range set")
 
@@ -123,39 +123,39 @@ Partial Public Class VALNOTRA1750_M
                     ProcessOut2Low.Value = ProcessOut2Low.Minimum
                     Refresh()
                 End If
-                stuff.DATA_2.outAnaValue(0) = ProcessOut2Low.Value
-                stuff.DATA_2.outAnaValue(1) = ProcessOut2High.Value
-                stuff.DATA_2.outAnaValue(2) = Nothing
-                stuff.DATA_2.outAnaValue(3) = Nothing
+                Globals.DATA_2.outAnaValue(0) = ProcessOut2Low.Value
+                Globals.DATA_2.outAnaValue(1) = ProcessOut2High.Value
+                Globals.DATA_2.outAnaValue(2) = Nothing
+                Globals.DATA_2.outAnaValue(3) = Nothing
                 If RadButtOut2mA.Checked = True Then
-                    stuff.DATA_2.outAnaInt(0) = 0
+                    Globals.DATA_2.outAnaInt(0) = 0
                 Else
-                    stuff.DATA_2.outAnaInt(0) = 1
+                    Globals.DATA_2.outAnaInt(0) = 1
                 End If
-                stuff.DATA_2.outAnaValue(4) = UpDownOut2Low.Value
-                stuff.DATA_2.outAnaValue(5) = UpDownOut2High.Value
+                Globals.DATA_2.outAnaValue(4) = UpDownOut2Low.Value
+                Globals.DATA_2.outAnaValue(5) = UpDownOut2High.Value
                 For i4 = 0 To 21
-                    stuff.DATA_2.inputLin(i4) = 0
+                    Globals.DATA_2.inputLin(i4) = 0
                 Next
                 For i5 = 0 To 47
-                    stuff.DATA_2.inputLin(i5) = 0
+                    Globals.DATA_2.inputLin(i5) = 0
                 Next
                 I = 0
-                For i6 = 0 To stuff.DATA_2.inputInt(2) - 1
+                For i6 = 0 To Globals.DATA_2.inputInt(2) - 1
                     X = DataGridChannel2.Rows(i6).Cells(0).Value
                     Y = DataGridChannel2.Rows(i6).Cells(1).Value
-                    stuff.DATA_2.inputLin(I) = X
-                    stuff.DATA_2.inputLin(I + 1) = Y
+                    Globals.DATA_2.inputLin(I) = X
+                    Globals.DATA_2.inputLin(I + 1) = Y
                     I = I + 2
                 Next
 
                 'remember the change
-                ProcessLowRange2 = stuff.VALNOTRA1750_min_process_2(stuff.DATA_2.inputInt(2))
-                ProcessHighRange2 = VALNOTRA1750_max_process_2(stuff.DATA_2.inputInt(2))
-                stuff.DATA_2.inputValue(2) = ProcessLowRange2
-                stuff.DATA_2.inputValue(3) = ProcessHighRange2
-                stuff.DATA_2.outAnaValue(6) = ValueLoadComCH2.Value
-                stuff.DATA_2.inputInt(0) = 0
+                ProcessLowRange2 = Globals.VALNOTRA1750_min_process_2(Globals.DATA_2.inputInt(2))
+                ProcessHighRange2 = VALNOTRA1750_max_process_2(Globals.DATA_2.inputInt(2))
+                Globals.DATA_2.inputValue(2) = ProcessLowRange2
+                Globals.DATA_2.inputValue(3) = ProcessHighRange2
+                Globals.DATA_2.outAnaValue(6) = ValueLoadComCH2.Value
+                Globals.DATA_2.inputInt(0) = 0
             Else
 
             End If
@@ -166,202 +166,202 @@ Partial Public Class VALNOTRA1750_M
         'set loading flag
         loading = True
 
-        stuff.DATA_1.expantionInt(1) = 0
+        Globals.DATA_1.expantionInt(1) = 0
         ' Default table is three points, (-55,-55), (0,0) and (55,55), matching inputInt(2) = 3
         ' and the -55 to 55 input range.
-        stuff.DATA_1.inputLin(0) = -55
-        stuff.DATA_1.inputLin(1) = -55
-        stuff.DATA_1.inputLin(2) = 0
-        stuff.DATA_1.inputLin(3) = 0
-        stuff.DATA_1.inputLin(4) = 55
-        stuff.DATA_1.inputLin(5) = 55
-        stuff.DATA_1.inputLin(6) = 0
-        stuff.DATA_1.inputLin(7) = 0
+        Globals.DATA_1.inputLin(0) = -55
+        Globals.DATA_1.inputLin(1) = -55
+        Globals.DATA_1.inputLin(2) = 0
+        Globals.DATA_1.inputLin(3) = 0
+        Globals.DATA_1.inputLin(4) = 55
+        Globals.DATA_1.inputLin(5) = 55
+        Globals.DATA_1.inputLin(6) = 0
+        Globals.DATA_1.inputLin(7) = 0
         ' Entries 44 to 47 are not reset here; EditorToConfig clears all 48 when it next writes
         ' the table.
         For I = 8 To 43
-            stuff.DATA_1.inputLin(I) = 0
+            Globals.DATA_1.inputLin(I) = 0
         Next
-        stuff.DATA_1.inputString = "VALNOTRA1750 "
-        stuff.DATA_1.tag_number = "Channel 1"
-        stuff.DATA_1.unitsString = "PV"
+        Globals.DATA_1.inputString = "VALNOTRA1750 "
+        Globals.DATA_1.tag_number = "Channel 1"
+        Globals.DATA_1.unitsString = "PV"
 
-        stuff.DATA_1.inputValue(0) = -55
-        stuff.DATA_1.inputValue(1) = 55
-        stuff.DATA_1.inputValue(2) = -55
-        stuff.DATA_1.inputValue(3) = 55
-        stuff.DATA_1.inputInt(0) = 1
-        stuff.DATA_1.inputInt(1) = 1
-        stuff.DATA_1.inputInt(2) = 3
-        stuff.DATA_1.inputInt(3) = 4
-        stuff.DATA_1.outAnaValue(0) = 4
-        stuff.DATA_1.outAnaValue(1) = 20
-        stuff.DATA_1.outAnaValue(2) = Nothing
-        stuff.DATA_1.outAnaValue(3) = Nothing
-        stuff.DATA_1.outAnaValue(4) = 4
-        stuff.DATA_1.outAnaValue(5) = 20
-        stuff.DATA_1.outAnaValue(6) = 100000
-        stuff.DATA_1.outAnaValue(7) = Nothing
-        stuff.DATA_1.outAnaInt(0) = 0
-        stuff.DATA_1.outAnaInt(1) = 0
-        stuff.DATA_1.outAnaInt(2) = 1
-        stuff.DATA_1.outAnaInt(3) = 0
-        stuff.DATA_1.outAnaInt(4) = 0
-        stuff.DATA_1.outAnaInt(5) = 0
-        stuff.DATA_1.outAnaInt(6) = 0
-        stuff.DATA_1.outAnaInt(7) = 0
+        Globals.DATA_1.inputValue(0) = -55
+        Globals.DATA_1.inputValue(1) = 55
+        Globals.DATA_1.inputValue(2) = -55
+        Globals.DATA_1.inputValue(3) = 55
+        Globals.DATA_1.inputInt(0) = 1
+        Globals.DATA_1.inputInt(1) = 1
+        Globals.DATA_1.inputInt(2) = 3
+        Globals.DATA_1.inputInt(3) = 4
+        Globals.DATA_1.outAnaValue(0) = 4
+        Globals.DATA_1.outAnaValue(1) = 20
+        Globals.DATA_1.outAnaValue(2) = Nothing
+        Globals.DATA_1.outAnaValue(3) = Nothing
+        Globals.DATA_1.outAnaValue(4) = 4
+        Globals.DATA_1.outAnaValue(5) = 20
+        Globals.DATA_1.outAnaValue(6) = 100000
+        Globals.DATA_1.outAnaValue(7) = Nothing
+        Globals.DATA_1.outAnaInt(0) = 0
+        Globals.DATA_1.outAnaInt(1) = 0
+        Globals.DATA_1.outAnaInt(2) = 1
+        Globals.DATA_1.outAnaInt(3) = 0
+        Globals.DATA_1.outAnaInt(4) = 0
+        Globals.DATA_1.outAnaInt(5) = 0
+        Globals.DATA_1.outAnaInt(6) = 0
+        Globals.DATA_1.outAnaInt(7) = 0
         ' trip
         For I = 0 To 7
-            stuff.DATA_1.outTripValue(I) = Nothing
+            Globals.DATA_1.outTripValue(I) = Nothing
         Next I
         For I = 0 To 7
-            stuff.DATA_1.outTripInt(I) = 0
+            Globals.DATA_1.outTripInt(I) = 0
         Next I
         ' math
         For I = 0 To 7
-            stuff.DATA_1.mathValue(I) = 0
+            Globals.DATA_1.mathValue(I) = 0
         Next I
         ' math + expan
         For I = 0 To 7
-            stuff.DATA_1.expansionValue(I) = Nothing
+            Globals.DATA_1.expansionValue(I) = Nothing
         Next I
         For I = 0 To 7
-            stuff.DATA_1.expantionInt(I) = 0
+            Globals.DATA_1.expantionInt(I) = 0
         Next I
         '5 set the speed link bit
-        stuff.DATA_1.expantionInt(1) = 1
+        Globals.DATA_1.expantionInt(1) = 1
         '7 that means uSB is active, else it is not
-        stuff.DATA_1.commsInt(7) = 1
+        Globals.DATA_1.commsInt(7) = 1
         ' now channel 2
-        stuff.DATA_2.inputLin(0) = -55
-        stuff.DATA_2.inputLin(1) = -55
-        stuff.DATA_2.inputLin(2) = 0
-        stuff.DATA_2.inputLin(3) = 0
-        stuff.DATA_2.inputLin(4) = 55
-        stuff.DATA_2.inputLin(5) = 55
-        stuff.DATA_2.inputLin(6) = 0
-        stuff.DATA_2.inputLin(7) = 0
+        Globals.DATA_2.inputLin(0) = -55
+        Globals.DATA_2.inputLin(1) = -55
+        Globals.DATA_2.inputLin(2) = 0
+        Globals.DATA_2.inputLin(3) = 0
+        Globals.DATA_2.inputLin(4) = 55
+        Globals.DATA_2.inputLin(5) = 55
+        Globals.DATA_2.inputLin(6) = 0
+        Globals.DATA_2.inputLin(7) = 0
         For I = 8 To 43
-            stuff.DATA_2.inputLin(I) = 0
+            Globals.DATA_2.inputLin(I) = 0
         Next
-        stuff.DATA_2.inputString = " VALNOTRA1750"
-        stuff.DATA_2.tag_number = "Channel 2"
-        stuff.DATA_2.unitsString = "PV"
-        stuff.DATA_2.inputValue(0) = -55
-        stuff.DATA_2.inputValue(1) = 55
-        stuff.DATA_2.inputValue(2) = -55
-        stuff.DATA_2.inputValue(3) = 55
-        stuff.DATA_2.inputInt(0) = 0
-        stuff.DATA_2.inputInt(1) = 1
-        stuff.DATA_2.inputInt(2) = 3
-        stuff.DATA_2.inputInt(3) = 4
-        stuff.DATA_2.outAnaValue(0) = 4
-        stuff.DATA_2.outAnaValue(1) = 20
-        stuff.DATA_2.outAnaValue(2) = Nothing
-        stuff.DATA_2.outAnaValue(3) = Nothing
-        stuff.DATA_2.outAnaValue(4) = 4
-        stuff.DATA_2.outAnaValue(5) = 20
-        stuff.DATA_2.outAnaValue(6) = 100000
-        stuff.DATA_2.outAnaValue(7) = Nothing
-        stuff.DATA_2.outAnaInt(0) = 0
+        Globals.DATA_2.inputString = " VALNOTRA1750"
+        Globals.DATA_2.tag_number = "Channel 2"
+        Globals.DATA_2.unitsString = "PV"
+        Globals.DATA_2.inputValue(0) = -55
+        Globals.DATA_2.inputValue(1) = 55
+        Globals.DATA_2.inputValue(2) = -55
+        Globals.DATA_2.inputValue(3) = 55
+        Globals.DATA_2.inputInt(0) = 0
+        Globals.DATA_2.inputInt(1) = 1
+        Globals.DATA_2.inputInt(2) = 3
+        Globals.DATA_2.inputInt(3) = 4
+        Globals.DATA_2.outAnaValue(0) = 4
+        Globals.DATA_2.outAnaValue(1) = 20
+        Globals.DATA_2.outAnaValue(2) = Nothing
+        Globals.DATA_2.outAnaValue(3) = Nothing
+        Globals.DATA_2.outAnaValue(4) = 4
+        Globals.DATA_2.outAnaValue(5) = 20
+        Globals.DATA_2.outAnaValue(6) = 100000
+        Globals.DATA_2.outAnaValue(7) = Nothing
+        Globals.DATA_2.outAnaInt(0) = 0
         ' Channel 2 defaults to output source index 1, channel 1 to index 0.
-        stuff.DATA_2.outAnaInt(1) = 1
-        stuff.DATA_2.outAnaInt(2) = 1
-        stuff.DATA_2.outAnaInt(3) = 0
-        stuff.DATA_2.outAnaInt(4) = 0
-        stuff.DATA_2.outAnaInt(5) = 0
-        stuff.DATA_2.outAnaInt(6) = 0
-        stuff.DATA_2.outAnaInt(7) = 0
+        Globals.DATA_2.outAnaInt(1) = 1
+        Globals.DATA_2.outAnaInt(2) = 1
+        Globals.DATA_2.outAnaInt(3) = 0
+        Globals.DATA_2.outAnaInt(4) = 0
+        Globals.DATA_2.outAnaInt(5) = 0
+        Globals.DATA_2.outAnaInt(6) = 0
+        Globals.DATA_2.outAnaInt(7) = 0
         ' trip
         For I = 0 To 7
-            stuff.DATA_2.outTripValue(I) = Nothing
+            Globals.DATA_2.outTripValue(I) = Nothing
         Next I
         For I = 0 To 7
-            stuff.DATA_2.outTripInt(I) = 0
+            Globals.DATA_2.outTripInt(I) = 0
         Next I
         ' math
         For I = 0 To 7
-            stuff.DATA_2.mathValue(I) = 0
+            Globals.DATA_2.mathValue(I) = 0
         Next I
         ' math + expan
         For I = 0 To 7
-            stuff.DATA_2.expansionValue(I) = Nothing
+            Globals.DATA_2.expansionValue(I) = Nothing
         Next I
         For I = 0 To 7
-            stuff.DATA_2.expantionInt(I) = 0
+            Globals.DATA_2.expantionInt(I) = 0
         Next I
         ' Cleared before ConfigToEditor so that any grid redraw reached from there is not skipped.
         loading = False
         input_units1 = "mA"
         input_units2 = "mA"
-        ProcessLowRange1 = stuff.VALNOTRA1750_min_process_1(stuff.DATA_1.inputInt(2))
-        ProcessHighRange1 = stuff.VALNOTRA1750_max_process_1(stuff.DATA_1.inputInt(2))
-        ProcessLowRange2 = stuff.VALNOTRA1750_min_process_2(stuff.DATA_2.inputInt(2))
-        ProcessHighRange2 = stuff.VALNOTRA1750_max_process_2(stuff.DATA_2.inputInt(2))
+        ProcessLowRange1 = Globals.VALNOTRA1750_min_process_1(Globals.DATA_1.inputInt(2))
+        ProcessHighRange1 = Globals.VALNOTRA1750_max_process_1(Globals.DATA_1.inputInt(2))
+        ProcessLowRange2 = Globals.VALNOTRA1750_min_process_2(Globals.DATA_2.inputInt(2))
+        ProcessHighRange2 = Globals.VALNOTRA1750_max_process_2(Globals.DATA_2.inputInt(2))
 
         ConfigToEditor(1)
         ConfigToEditor(2)
     End Sub
 
     Private Sub cboOut2Source_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOut2Source.SelectedIndexChanged
-        stuff.DATA_2.outAnaInt(1) = cboOut2Source.SelectedIndex
+        Globals.DATA_2.outAnaInt(1) = cboOut2Source.SelectedIndex
         ConfigToEditor(2)
         ToolStripWarning.Visible = True
     End Sub
     Private Sub ProcessToEditor()
         ' With processValue(8) at 0 only this label changes; every other channel 1 and channel 2
         ' value keeps its last text.
-        If stuff.PROCESS_1.processValue(8) = 0 Then
+        If Globals.PROCESS_1.processValue(8) = 0 Then
             lblIn1Signal.Text = "Power Off"
         Else
-            lblIn1Signal.Text = Format(stuff.PROCESS_1.processValue(1), "0.000")
-            Data_1X = Format(stuff.PROCESS_1.processValue(1), "0.000")
+            lblIn1Signal.Text = Format(Globals.PROCESS_1.processValue(1), "0.000")
+            Data_1X = Format(Globals.PROCESS_1.processValue(1), "0.000")
 
-            lblconditionedInSignal1.Text = Format(stuff.PROCESS_1.processValue(2), "0.000")
-            Data_2X = Format(stuff.PROCESS_1.processValue(2), "0.000")
+            lblconditionedInSignal1.Text = Format(Globals.PROCESS_1.processValue(2), "0.000")
+            Data_2X = Format(Globals.PROCESS_1.processValue(2), "0.000")
 
-            lblCh1Proces.Text = Format(stuff.PROCESS_1.processValue(3), "0.00")
-            Data_3X = Format(stuff.PROCESS_1.processValue(3), "0.00")
-            lblCh1ProcessOut.Text = Format(stuff.PROCESS_1.processValue(9), "0.00")
-            Data_4X = Format(stuff.PROCESS_1.processValue(9), "0.00")
+            lblCh1Proces.Text = Format(Globals.PROCESS_1.processValue(3), "0.00")
+            Data_3X = Format(Globals.PROCESS_1.processValue(3), "0.00")
+            lblCh1ProcessOut.Text = Format(Globals.PROCESS_1.processValue(9), "0.00")
+            Data_4X = Format(Globals.PROCESS_1.processValue(9), "0.00")
 
-            If stuff.DATA_1.outAnaInt(0) = 0 Then
-                If (stuff.PROCESS_1.processValue(5)) > 21.5 Then
+            If Globals.DATA_1.outAnaInt(0) = 0 Then
+                If (Globals.PROCESS_1.processValue(5)) > 21.5 Then
                     ' The clamp writes back into processValue(5), so Data_5X below also gets the
                     ' clamped value.
-                    stuff.PROCESS_1.processValue(5) = 21.5
+                    Globals.PROCESS_1.processValue(5) = 21.5
                 End If
-                lblOut1Signal.Text = Format(stuff.PROCESS_1.processValue(5), "0.000") & " mA"
+                lblOut1Signal.Text = Format(Globals.PROCESS_1.processValue(5), "0.000") & " mA"
             Else
-                If (stuff.PROCESS_1.processValue(5)) > 10.5 Then
-                    stuff.PROCESS_1.processValue(5) = 10.5
+                If (Globals.PROCESS_1.processValue(5)) > 10.5 Then
+                    Globals.PROCESS_1.processValue(5) = 10.5
                 End If
-                lblOut1Signal.Text = Format(stuff.PROCESS_1.processValue(5), "0.000") & " V"
+                lblOut1Signal.Text = Format(Globals.PROCESS_1.processValue(5), "0.000") & " V"
             End If
-            Data_5X = Format(stuff.PROCESS_1.processValue(5), "0.0")
-            lblCh1PerOut.Text = Format(stuff.PROCESS_1.processValue(4), "0.0")
+            Data_5X = Format(Globals.PROCESS_1.processValue(5), "0.0")
+            lblCh1PerOut.Text = Format(Globals.PROCESS_1.processValue(4), "0.0")
 
-            lblIn2Signal.Text = Format(stuff.PROCESS_2.processValue(1), "0.000")
-            Data_6X = Format(stuff.PROCESS_2.processValue(1), "0.000")
-            lblconditionedInSignal2.Text = Format(stuff.PROCESS_2.processValue(2), "0.000")
-            Data_7X = Format(stuff.PROCESS_2.processValue(2), "0.000")
-            lblCh2Process.Text = Format(stuff.PROCESS_2.processValue(3), "0.000")
-            Data_8X = Format(stuff.PROCESS_2.processValue(3), "0.000")
-            lblCh2PerOut.Text = Format(stuff.PROCESS_2.processValue(4), "0.0")
-            lblCh2ProcessOut.Text = Format(stuff.PROCESS_2.processValue(9), "0.000")
-            Data_9X = Format(stuff.PROCESS_2.processValue(9), "0.000")
-            If stuff.DATA_2.outAnaInt(0) = 0 Then
-                If (stuff.PROCESS_2.processValue(5)) > 21.5 Then
-                    stuff.PROCESS_2.processValue(5) = 21.5
+            lblIn2Signal.Text = Format(Globals.PROCESS_2.processValue(1), "0.000")
+            Data_6X = Format(Globals.PROCESS_2.processValue(1), "0.000")
+            lblconditionedInSignal2.Text = Format(Globals.PROCESS_2.processValue(2), "0.000")
+            Data_7X = Format(Globals.PROCESS_2.processValue(2), "0.000")
+            lblCh2Process.Text = Format(Globals.PROCESS_2.processValue(3), "0.000")
+            Data_8X = Format(Globals.PROCESS_2.processValue(3), "0.000")
+            lblCh2PerOut.Text = Format(Globals.PROCESS_2.processValue(4), "0.0")
+            lblCh2ProcessOut.Text = Format(Globals.PROCESS_2.processValue(9), "0.000")
+            Data_9X = Format(Globals.PROCESS_2.processValue(9), "0.000")
+            If Globals.DATA_2.outAnaInt(0) = 0 Then
+                If (Globals.PROCESS_2.processValue(5)) > 21.5 Then
+                    Globals.PROCESS_2.processValue(5) = 21.5
                 End If
-                lblOut2Signal.Text = Format(stuff.PROCESS_2.processValue(5), "0.000") & " mA"
+                lblOut2Signal.Text = Format(Globals.PROCESS_2.processValue(5), "0.000") & " mA"
             Else
-                If (stuff.PROCESS_2.processValue(5)) > 10.5 Then
-                    stuff.PROCESS_2.processValue(5) = 10.5
+                If (Globals.PROCESS_2.processValue(5)) > 10.5 Then
+                    Globals.PROCESS_2.processValue(5) = 10.5
                 End If
-                lblOut2Signal.Text = Format(stuff.PROCESS_2.processValue(5), "0.000") & " V"
+                lblOut2Signal.Text = Format(Globals.PROCESS_2.processValue(5), "0.000") & " V"
             End If
-            Data_10X = Format(stuff.PROCESS_2.processValue(5), "0.000")
+            Data_10X = Format(Globals.PROCESS_2.processValue(5), "0.000")
         End If
     End Sub
 #Region "usb stuff"
@@ -391,7 +391,7 @@ Partial Public Class VALNOTRA1750_M
             If USB_Busy = False Then
                 USB_Busy = True
                 initiliseUsbTimeout()
-                stuff.BLOCK_ADDRESS = 1
+                Globals.BLOCK_ADDRESS = 1
                 ReadComms.read_data(1, 0, 1, 2, 0, VendorID, ProductID)
             Else
                 USB_Busy = False
@@ -412,46 +412,46 @@ Partial Public Class VALNOTRA1750_M
 
         'the data hasnt yet been processed 
 
-        If stuff.dataReceived < 558 And stuff.messageToRead = False Then
+        If Globals.dataReceived < 558 And Globals.messageToRead = False Then
 
-            HIDDLLInterface.hidRead(pHandle, stuff.BufferIn(0))
+            HIDDLLInterface.hidRead(pHandle, Globals.BufferIn(0))
 
             ' Bytes 0 and 1 of each report are skipped; only 62 payload bytes per report are
             ' appended.
             For i = 2 To 63
-                stuff.dataInBuff(stuff.dataReceived) = stuff.BufferIn(i)
-                stuff.dataReceived = stuff.dataReceived + 1
+                Globals.dataInBuff(Globals.dataReceived) = Globals.BufferIn(i)
+                Globals.dataReceived = Globals.dataReceived + 1
             Next
         Else
             Exit Sub
         End If
         ' had all the data been received 
-        If stuff.dataReceived = 558 Then
+        If Globals.dataReceived = 558 Then
             ' The reply carries three checks: bytes 0-199, 200-399 and 400-549, each stored high
             ' byte first at 551-552, 553-554 and 555-556.
-            calcCRC = crc.Generate_CRC(stuff.dataInBuff, 0, 199)
-            rx_CRC = stuff.dataInBuff(551) * 256 + stuff.dataInBuff(552)
+            calcCRC = crc.Generate_CRC(Globals.dataInBuff, 0, 199)
+            rx_CRC = Globals.dataInBuff(551) * 256 + Globals.dataInBuff(552)
             If calcCRC = rx_CRC Then
             Else
                 ' On a mismatch DecodeReply is not called and messageToRead stays False;
                 ' dataReceived stays at 558 and is not reset here.
                 Exit Sub
             End If
-            calcCRC = crc.Generate_CRC(stuff.dataInBuff, 200, 399)
-            rx_CRC = stuff.dataInBuff(553) * 256 + stuff.dataInBuff(554)
+            calcCRC = crc.Generate_CRC(Globals.dataInBuff, 200, 399)
+            rx_CRC = Globals.dataInBuff(553) * 256 + Globals.dataInBuff(554)
             If calcCRC = rx_CRC Then
             Else
                 Exit Sub
             End If
-            calcCRC = crc.Generate_CRC(stuff.dataInBuff, 400, 549)
-            rx_CRC = stuff.dataInBuff(555) * 256 + stuff.dataInBuff(556)
+            calcCRC = crc.Generate_CRC(Globals.dataInBuff, 400, 549)
+            rx_CRC = Globals.dataInBuff(555) * 256 + Globals.dataInBuff(556)
             If calcCRC = rx_CRC Then
             Else
                 Exit Sub
             End If
             ' Set before DecodeReply so that reports arriving while it runs are ignored by the
             ' check above.
-            stuff.messageToRead = True
+            Globals.messageToRead = True
 
             DecodeReply()
         End If
@@ -521,7 +521,7 @@ err_:
         lblconditionedInSignal2.Text = " "
         ' Block address 1 selects the configuration read; the live value read uses block 0 with 48
         ' as its last argument.
-        stuff.BLOCK_ADDRESS = 1
+        Globals.BLOCK_ADDRESS = 1
         ReadComms.read_data(1, 0, 1, 2, 0, VendorID, ProductID)
         Me.Cursor = Cursors.Default
         ToolStripWarning.Visible = False
@@ -536,7 +536,7 @@ err_:
         USB_Timeout()
         USB_Busy = True
         initiliseUsbTimeout()
-        stuff.BLOCK_ADDRESS = 1
+        Globals.BLOCK_ADDRESS = 1
         ' Both channels are copied into DATA_1 and DATA_2 before write_config sends them.
         EditorToConfig(1)
         EditorToConfig(2)
@@ -569,7 +569,7 @@ err_:
         lblCh2ProcessOut.Text = ""
         ' Block 0 with a count of 48 requests the live process values rather than the
         ' configuration.
-        stuff.BLOCK_ADDRESS = 0
+        Globals.BLOCK_ADDRESS = 0
         ReadComms.read_data(1, 0, 0, 0, 48, VendorID, ProductID)
         Me.Cursor = Cursors.Default
     End Sub
@@ -602,27 +602,27 @@ err_:
     ''' configuration.
     ''' </summary>
     Sub DecodeReply()
-        Dim opcode1 As Byte = stuff.dataInBuff(0)
-        Dim databyte As Byte = stuff.dataInBuff(1)
+        Dim opcode1 As Byte = Globals.dataInBuff(0)
+        Dim databyte As Byte = Globals.dataInBuff(1)
         If opcode1 = 0 Then
             If databyte = &H68 Then
-                If stuff.BLOCK_ADDRESS = 0 Then
+                If Globals.BLOCK_ADDRESS = 0 Then
                     ReadComms.DataInBuffer_To_Process_Array(1)
                     ReadComms.read_data(2, 0, 0, 0, 48, VendorID, ProductID)
-                ElseIf stuff.BLOCK_ADDRESS = 1 Then
+                ElseIf Globals.BLOCK_ADDRESS = 1 Then
                     ReadComms.DataInBuffer_To_Data_Array(1)
                     ReadComms.read_data(2, 0, 1, 2, 0, VendorID, ProductID)
                 End If
             ElseIf databyte = &HFA Then
                 ' Channel 1 written: send channel 2.
-                If stuff.BLOCK_ADDRESS = 1 And stuff.dataInBuff(2) = 1 Then WriteComms.write_config(2, VendorID, ProductID)
+                If Globals.BLOCK_ADDRESS = 1 And Globals.dataInBuff(2) = 1 Then WriteComms.write_config(2, VendorID, ProductID)
             End If
         ElseIf opcode1 = 1 Then
             If databyte = &H68 Then
-                If stuff.BLOCK_ADDRESS = 0 Then
+                If Globals.BLOCK_ADDRESS = 0 Then
                     ReadComms.DataInBuffer_To_Process_Array(2)
                     ProcessToEditor()
-                ElseIf stuff.BLOCK_ADDRESS = 1 Then
+                ElseIf Globals.BLOCK_ADDRESS = 1 Then
                     ReadComms.DataInBuffer_To_Data_Array(2)
                     ConfigToEditor(1)
                     ConfigToEditor(2)

@@ -7,14 +7,14 @@ Partial Public Class VALNOTRA206CW
         ' tick; every path restarts it at the end.
         Timer1.Enabled = False
 
-        Dim mydevicestate As stuff.FT_ERRORS
+        Dim mydevicestate As Globals.FT_ERRORS
         ' Tries the "USBCON" serial first, then "USBCON_KOS"; the one found goes into
-        ' stuff.dserial, which every later device call uses.
+        ' Globals.dserial, which every later device call uses.
         mydevicestate = USB_FTDI.IsDeviceConnected("USBCON")
 
-        If mydevicestate = stuff.FT_ERRORS.FT_OK Then
+        If mydevicestate = Globals.FT_ERRORS.FT_OK Then
 
-            stuff.dserial = "USBCON"
+            Globals.dserial = "USBCON"
 
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
@@ -42,9 +42,9 @@ Partial Public Class VALNOTRA206CW
 
             mydevicestate = USB_FTDI.IsDeviceConnected("USBCON_KOS")
 
-            If mydevicestate = stuff.FT_ERRORS.FT_OK Then
+            If mydevicestate = Globals.FT_ERRORS.FT_OK Then
 
-                stuff.dserial = "USBCON_KOS"
+                Globals.dserial = "USBCON_KOS"
 
                 ToolStripButtonWrite.Enabled = True
                 ToolStripButtonWrite.Visible = True
@@ -70,7 +70,7 @@ Partial Public Class VALNOTRA206CW
 
                 ' With no device, dserial holds "NO_DEVICE", connection is reset so the next
                 ' attach prompts again, and the port is closed.
-                stuff.dserial = "NO_DEVICE"
+                Globals.dserial = "NO_DEVICE"
                 connection = False
                 Warning.Visible = True
                 Warning.Text = "NO CONFIGURATOR"
@@ -693,7 +693,7 @@ err_trap:
 
         Dim proc As FT_ERRORS
 
-        proc = USB_LOOP.Command_READ_TTx200_PROCESS(stuff.dserial, stuff.MY_PROCESS_DATA)
+        proc = USB_LOOP.Command_READ_TTx200_PROCESS(Globals.dserial, Globals.MY_PROCESS_DATA)
         ' Unlike the Read Process button, this shows the ohm sign for resistance input.
         If TX_CONFIG.config_input_byte(3) = 0 Then
             input_units = " Ω"

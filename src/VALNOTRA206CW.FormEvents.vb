@@ -40,9 +40,9 @@ Partial Public Class VALNOTRA206CW
     Private Sub VALNOTRA206CW_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'set caption on form
-        Me.Text = stuff.SELECTED_MODEL + " " + stuff.SELECTED_MODEL_DESCRIPTION
+        Me.Text = Globals.SELECTED_MODEL + " " + Globals.SELECTED_MODEL_DESCRIPTION
         ' The help button follows the global help setting each time the form loads.
-        If stuff.HELP_ON = True Then
+        If Globals.HELP_ON = True Then
             Help.Visible = True ' set help button to visible
         Else : Help.Visible = False
         End If
@@ -68,7 +68,7 @@ Partial Public Class VALNOTRA206CW
 
         toolTip1.SetToolTip(Me.ButtonScreen, "Start recording - Begin recording data.")
         toolTip1.SetToolTip(Me.ButtonHalt, "Stop recording - Stop recording data.")
-        stuff.loading = True
+        Globals.loading = True
         Me.Cursor = Cursors.Default
         toolTip1.SetToolTip(Me.ScanRate, "Select or enter desired record update period in minutes")
         ScanRate.Value = 1
@@ -107,7 +107,7 @@ Partial Public Class VALNOTRA206CW
         lblMonitor.ForeColor = Color.Red
         ' Loading is cleared before DefaultToEditor, so that call always writes the default
         ' configuration and refreshes the editor from it.
-        stuff.loading = False
+        Globals.loading = False
         DefaultToEditor() 'set up defaults
         Draw_X_Y_Grid1()
 
@@ -133,47 +133,47 @@ Partial Public Class VALNOTRA206CW
         UpDownOutHigh.Maximum = max_process
 
         ' The output scale is reset to 0..100 every time, whether or not loading is set.
-        stuff.TX_CONFIG.config_output_floats(0) = 0
-        stuff.TX_CONFIG.config_output_floats(1) = 100
-        stuff.TX_CONFIG.config_output_int(0) = 0
+        Globals.TX_CONFIG.config_output_floats(0) = 0
+        Globals.TX_CONFIG.config_output_floats(1) = 100
+        Globals.TX_CONFIG.config_output_int(0) = 0
 
 
         ' While loading is True the stored configuration is left untouched; only the output scale
         ' and the control limits above are reset.
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
-            stuff.TX_CONFIG.config_input_byte(0) = 0
-            stuff.TX_CONFIG.config_input_byte(3) = 1 ' 1 = 0.1 .. 4 = 0.0001 resistance display resolution
+            Globals.TX_CONFIG.config_input_byte(0) = 0
+            Globals.TX_CONFIG.config_input_byte(3) = 1 ' 1 = 0.1 .. 4 = 0.0001 resistance display resolution
             ' The input range runs 0.5 beyond each end of 0..100%, giving -0.5..100.5.
-            stuff.TX_CONFIG.config_input_float(0) = -0.5D
-            stuff.TX_CONFIG.config_input_float(1) = 100.5D
-            stuff.TX_CONFIG.config_input_float(2) = -0.5D
-            stuff.TX_CONFIG.config_input_float(3) = 100.5D
+            Globals.TX_CONFIG.config_input_float(0) = -0.5D
+            Globals.TX_CONFIG.config_input_float(1) = 100.5D
+            Globals.TX_CONFIG.config_input_float(2) = -0.5D
+            Globals.TX_CONFIG.config_input_float(3) = 100.5D
 
-            stuff.TX_CONFIG.title = "Slide Wire"
-            stuff.TX_CONFIG.units = "%"
+            Globals.TX_CONFIG.title = "Slide Wire"
+            Globals.TX_CONFIG.units = "%"
             in_min = -0.5D
             in_max = 100.5D
 
-            stuff.TX_CONFIG.config_input_byte(2) = 4
+            Globals.TX_CONFIG.config_input_byte(2) = 4
             Segments.Value = 4
             ' The linearisation table holds (signal, process) pairs. The defaults are four points
             ' on a straight line: (-0.5,-0.5), (0,0), (100,100) and (100.5,100.5).
-            stuff.TX_CONFIG.fp(0) = -0.5D
-            stuff.TX_CONFIG.fp(1) = -0.5D
-            stuff.TX_CONFIG.fp(2) = 0
-            stuff.TX_CONFIG.fp(3) = 0
-            stuff.TX_CONFIG.fp(4) = 100
-            stuff.TX_CONFIG.fp(5) = 100
-            stuff.TX_CONFIG.fp(6) = 100.5D
-            stuff.TX_CONFIG.fp(7) = 100.5D
+            Globals.TX_CONFIG.fp(0) = -0.5D
+            Globals.TX_CONFIG.fp(1) = -0.5D
+            Globals.TX_CONFIG.fp(2) = 0
+            Globals.TX_CONFIG.fp(3) = 0
+            Globals.TX_CONFIG.fp(4) = 100
+            Globals.TX_CONFIG.fp(5) = 100
+            Globals.TX_CONFIG.fp(6) = 100.5D
+            Globals.TX_CONFIG.fp(7) = 100.5D
             ' fp(0..43) is 44 values, or 22 pairs, which matches the 22 segments in the grid
             ' tooltip; the unused pairs are zeroed.
             For i = 8 To 43
-                stuff.TX_CONFIG.fp(i) = 0
+                Globals.TX_CONFIG.fp(i) = 0
             Next
         End If
-        If stuff.loading = False Then write_TX_config_to_editor()
+        If Globals.loading = False Then write_TX_config_to_editor()
         'SET UP DATA GRID AND PLOT
         DataGridChannel1.Sort(DataGridChannel1.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         Me.Cursor = Cursors.Default
@@ -184,10 +184,10 @@ Partial Public Class VALNOTRA206CW
 
         ' Only processValue(1) to (4) are shown, each to three decimals; for example 12.3456 shows
         ' as "12.346".
-        lblIn1Signal.Text = Format(stuff.PROCESS_1.processValue(1), "0.000")
-        lblCh1Proces.Text = Format(stuff.PROCESS_1.processValue(2), "0.000")
-        lblCh1PerOut.Text = Format(stuff.PROCESS_1.processValue(3), "0.000")
-        lblOut1Signal.Text = Format(stuff.PROCESS_1.processValue(4), "0.000")
+        lblIn1Signal.Text = Format(Globals.PROCESS_1.processValue(1), "0.000")
+        lblCh1Proces.Text = Format(Globals.PROCESS_1.processValue(2), "0.000")
+        lblCh1PerOut.Text = Format(Globals.PROCESS_1.processValue(3), "0.000")
+        lblOut1Signal.Text = Format(Globals.PROCESS_1.processValue(4), "0.000")
 
     End Sub
 

@@ -9,12 +9,12 @@ Partial Public Class VALNOTRA206TC
         ' path below turns it back on.
         Cursor = Cursors.WaitCursor
         Timer1.Enabled = False
-        Dim result As stuff.FT_ERRORS
+        Dim result As Globals.FT_ERRORS
         ' The read overwrites CON completely once the model matches, so any unsaved edits held in
         ' CON are lost.
         Dim dev_config As USB_FTDI.CONFIG_DATA = New USB_FTDI.CONFIG_DATA()
-        result = Command_READ_VALNOTRA2XX_CONFIG(stuff.dserial, dev_config)
-        If result <> stuff.FT_ERRORS.FT_OK Then
+        result = Command_READ_VALNOTRA2XX_CONFIG(Globals.dserial, dev_config)
+        If result <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
@@ -31,11 +31,11 @@ Partial Public Class VALNOTRA206TC
             Exit Sub
         Else
             CON = dev_config
-            ' stuff.loading is held True only while config_to_editor fills the controls from CON,
+            ' Globals.loading is held True only while config_to_editor fills the controls from CON,
             ' and is cleared straight after.
-            stuff.loading = True
+            Globals.loading = True
             config_to_editor()
-            stuff.loading = False
+            Globals.loading = False
             Warning.Visible = False
         End If
         Timer1.Enabled = True
@@ -52,13 +52,13 @@ Partial Public Class VALNOTRA206TC
         ' Live readings are cleared so values from the old configuration are not left on screen
         ' beside the new one.
         clear_process_data()
-        Dim result As stuff.FT_ERRORS
+        Dim result As Globals.FT_ERRORS
         Dim result_1 As Boolean
         ' The device is read before writing for two reasons: to check the model, and to fill the
         ' CON fields that editorToconfig does not set (action_A, action_B, low_trim, high_trim,
         ' hyst_B), which go back to the device unchanged.
-        result = Command_READ_VALNOTRA2XX_CONFIG(stuff.dserial, CON)
-        If result <> stuff.FT_ERRORS.FT_OK Then
+        result = Command_READ_VALNOTRA2XX_CONFIG(Globals.dserial, CON)
+        If result <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
@@ -109,37 +109,37 @@ L1:
         ' wait cursor is set again.
         ToolStripButtonRead_Click(1, Nothing)
         Cursor = Cursors.WaitCursor
-        Dim result As stuff.FT_ERRORS
-        result = Command_READ_PROCESS(stuff.dserial, VALNOTRA1700_PROCESS)
+        Dim result As Globals.FT_ERRORS
+        result = Command_READ_PROCESS(Globals.dserial, VALNOTRA1700_PROCESS)
         If result = FT_ERRORS.FT_OK Then
 
-            ElectricalSiganl.Text = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.00") & " mV "
-            Data_1 = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.00")
+            ElectricalSiganl.Text = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.00") & " mV "
+            Data_1 = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.00")
 
             ' When tc_code is 7 the process variable is shown in mV with two decimals, and the
             ' units setting is ignored.
             If CON.tc_code = 7 Then
-                ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.00") & " mV "
+                ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.00") & " mV "
             Else
 
                 If CON.units > 0 Then
-                    ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °F"
+                    ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °F"
                 Else
-                    ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °C"
+                    ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °C"
                 End If
 
             End If
-            Data_2 = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.0")
+            Data_2 = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.0")
 
-            mAOUT.Text = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000") & " mA "
-            Data_3 = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000")
+            mAOUT.Text = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000") & " mA "
+            Data_3 = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000")
             If CON.units > 0 Then
-                ColdJunction.Text = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °F"
+                ColdJunction.Text = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °F"
             Else
-                ColdJunction.Text = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °C"
+                ColdJunction.Text = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °C"
             End If
 
-            Data_4 = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0")
+            Data_4 = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0")
             ' This model logs only four values, so columns 5 to 8 are sent blank.
             Data_5 = ""
             Data_6 = ""
@@ -165,8 +165,8 @@ L0:     Timer1.Enabled = True
     Private Function read_device_into_TX_CONFIG() As Boolean
 
         On Error GoTo L0
-        Dim e As stuff.FT_ERRORS
-        e = Command_READ_CONFIG(stuff.dserial, stuff.TX_CONFIG, 1)
+        Dim e As Globals.FT_ERRORS
+        e = Command_READ_CONFIG(Globals.dserial, Globals.TX_CONFIG, 1)
         If e <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error reading Config", vbExclamation)
@@ -187,8 +187,8 @@ L0:     System.Windows.Forms.MessageBox.Show("Error  reading device")
     Private Function config_to_device() As Boolean
 
         On Error GoTo L0
-        Dim e As stuff.FT_ERRORS
-        e = Command_WRITE_VALNOTRA2XX_CONFIG(stuff.dserial, CON)
+        Dim e As Globals.FT_ERRORS
+        e = Command_WRITE_VALNOTRA2XX_CONFIG(Globals.dserial, CON)
         If e <> FT_ERRORS.FT_OK Then
             On Error GoTo L0
             MsgBox("Error writing config", vbExclamation)
@@ -314,37 +314,37 @@ L0:     System.Windows.Forms.MessageBox.Show("Error  reading config")
 
         On Error GoTo L0
 
-        Dim result As stuff.FT_ERRORS
-        result = Command_READ_PROCESS(stuff.dserial, VALNOTRA1700_PROCESS)
+        Dim result As Globals.FT_ERRORS
+        result = Command_READ_PROCESS(Globals.dserial, VALNOTRA1700_PROCESS)
         If result = FT_ERRORS.FT_OK Then
 
-            ElectricalSiganl.Text = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.00") & " mV "
-            Data_1 = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.00")
+            ElectricalSiganl.Text = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.00") & " mV "
+            Data_1 = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.00")
 
             If CON.tc_code = 7 Then
-                ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.00") & " mV "
+                ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.00") & " mV "
             Else
 
                 If CON.units > 0 Then
-                    ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °F"
+                    ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °F"
                 Else
-                    ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °C"
+                    ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °C"
                 End If
 
             End If
 
-            Data_2 = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.0")
+            Data_2 = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.0")
 
-            mAOUT.Text = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000") & " mA "
-            Data_3 = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000")
+            mAOUT.Text = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000") & " mA "
+            Data_3 = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000")
 
             If CON.units > 0 Then
-                ColdJunction.Text = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °F"
+                ColdJunction.Text = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °F"
             Else
-                ColdJunction.Text = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °C"
+                ColdJunction.Text = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °C"
             End If
 
-            Data_4 = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0")
+            Data_4 = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0")
 
             Data_5 = ""
             Data_6 = ""
@@ -393,37 +393,37 @@ L0:     Timer1.Enabled = True
         ToolStripButtonScan.ForeColor = Color.Green
         ' The configuration is read so units and tc_code are current before the first logged row.
         ToolStripButtonRead_Click(1, Nothing)
-        Dim result As stuff.FT_ERRORS
-        result = Command_READ_PROCESS(stuff.dserial, VALNOTRA1700_PROCESS)
+        Dim result As Globals.FT_ERRORS
+        result = Command_READ_PROCESS(Globals.dserial, VALNOTRA1700_PROCESS)
         If result = FT_ERRORS.FT_OK Then
 
-            ElectricalSiganl.Text = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.00") & " mV "
-            Data_1 = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.00")
+            ElectricalSiganl.Text = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.00") & " mV "
+            Data_1 = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.00")
 
             If CON.tc_code = 7 Then
-                ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.00") & " mV "
+                ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.00") & " mV "
             Else
 
                 If CON.units > 0 Then
-                    ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °F"
+                    ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °F"
                 Else
-                    ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °C"
+                    ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "0.0") & " °C"
                 End If
 
             End If
 
-            Data_2 = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.0")
+            Data_2 = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.0")
 
-            mAOUT.Text = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000") & " mA "
-            Data_3 = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000")
+            mAOUT.Text = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000") & " mA "
+            Data_3 = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000")
 
             If CON.units > 0 Then
-                ColdJunction.Text = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °F"
+                ColdJunction.Text = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °F"
             Else
-                ColdJunction.Text = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °C"
+                ColdJunction.Text = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0") & " °C"
             End If
 
-            Data_4 = Format(stuff.VALNOTRA1700_PROCESS.cj_temp, "0.0")
+            Data_4 = Format(Globals.VALNOTRA1700_PROCESS.cj_temp, "0.0")
 
             Data_5 = ""
             Data_6 = ""

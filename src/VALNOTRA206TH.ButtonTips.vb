@@ -44,7 +44,7 @@ Partial Public Class VALNOTRA206TH
         txtTagNumber1.Focus()
         ' Must run before the save so the file holds the current edits.
         write_editor_into_TX_config()
-        XML_file_Handler.Save_VALNOTRA16xx_Xml(False, stuff.SELECTED_MODEL)
+        XML_file_Handler.Save_VALNOTRA16xx_Xml(False, Globals.SELECTED_MODEL)
         Me.Cursor = Cursors.Default()
         Timer1.Enabled = True
 
@@ -52,7 +52,7 @@ Partial Public Class VALNOTRA206TH
 
     Private Sub ToolStripButtonFileLoad_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
         Me.Cursor = Cursors.WaitCursor()
-        XML_file_Handler.get_VALNOTRA16xx_xml(False, stuff.SELECTED_MODEL)
+        XML_file_Handler.get_VALNOTRA16xx_xml(False, Globals.SELECTED_MODEL)
         ' The file is read first; the editor is then filled from the loaded configuration.
         write_TX_config_to_editor()
         Me.Cursor = Cursors.Default()

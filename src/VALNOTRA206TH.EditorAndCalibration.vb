@@ -12,7 +12,7 @@ Partial Public Class VALNOTRA206TH
     ''' path and the error path.
     ''' </summary>
     Private Sub cmdCal20mA_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCal20mA.Click
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
 
         ' Timer1 is held off while the device command runs. Every exit path, including ErrorLabel,
         ' turns it back on and restores the cursor.
@@ -24,13 +24,13 @@ Partial Public Class VALNOTRA206TH
         ToolStripButton1_Click(1, Nothing)
         ftStatus = Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
-        If (ftStatus = stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus = Globals.FT_ERRORS.FT_OK) Then
 
             ' The bounds are strict, so a reading exactly at Minimum or Maximum is refused. The
             ' check must stay because assigning a NumericUpDown Value outside its range throws
             ' ArgumentOutOfRangeException.
-            If (stuff.MY_PROCESS_DATA.PROCESS_DATA(2) < UpDownOutHigh.Maximum And stuff.MY_PROCESS_DATA.PROCESS_DATA(2) > UpDownOutHigh.Minimum) Then
-                UpDownOutHigh.Value = stuff.MY_PROCESS_DATA.PROCESS_DATA(2)
+            If (Globals.MY_PROCESS_DATA.PROCESS_DATA(2) < UpDownOutHigh.Maximum And Globals.MY_PROCESS_DATA.PROCESS_DATA(2) > UpDownOutHigh.Minimum) Then
+                UpDownOutHigh.Value = Globals.MY_PROCESS_DATA.PROCESS_DATA(2)
             Else
                 MessageBox.Show("value outside process range!")
             End If
@@ -349,14 +349,14 @@ ErrorLabel:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
         Dim lValue As Single
 
         ' This is the raw preset value sent to the device for the 4.5 mA point.
         lValue = 5875
 
         ftStatus = USB_LOOP.Command_PRESET_OUTPUT(dserial, lValue)
-        If (ftStatus <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("preset 4.5mA  did not work due to communication error")
         Else
             ' The matching Cal button is shown only after the preset succeeds, so a measured value
@@ -382,11 +382,11 @@ errorlabel:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
         Dim lValue As Single
         lValue = 29370
         ftStatus = USB_LOOP.Command_PRESET_OUTPUT(dserial, lValue)
-        If (ftStatus <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("preset 19.5mA  did not work due to communication error")
         Else
             ButtonCal19_5mA_1.Visible = 1
@@ -406,7 +406,7 @@ errorlabel:
 
         On Error GoTo errorlabel
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
@@ -420,8 +420,8 @@ errorlabel:
             Exit Sub
         End If
         ' The measured value is sent as a Single.
-        ftStatus = USB_LOOP.Command_WRITE_TTx200_4_5MA_CAL(stuff.dserial, CSng(txtCalSample_1.Text))
-        If (ftStatus <> stuff.FT_ERRORS.FT_OK) Then
+        ftStatus = USB_LOOP.Command_WRITE_TTx200_4_5MA_CAL(Globals.dserial, CSng(txtCalSample_1.Text))
+        If (ftStatus <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("cal 4.5 mA did not work")
         End If
         ' Both Cal buttons are hidden whatever the result, so another attempt needs a new preset.
@@ -440,7 +440,7 @@ errorlabel:
     End Sub
 
     Private Sub cmdReadCal_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdReadCal.Click
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
 
         On Error GoTo errorlabel
 
@@ -449,7 +449,7 @@ errorlabel:
 
         ' The read fills CALIB. The input and output values are then shown to three decimals.
         ftStatus = USB_LOOP.Command_READ_TTx200_CAL(dserial, CALIB)
-        If (ftStatus <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("Error reading calibration")
         Else
             textCal50R.Text = Format(CALIB.IN_CAL_DATA(0), "###0.000")
@@ -473,7 +473,7 @@ errorlabel:
     Private Sub ButtonCal19_5mA_1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCal19_5mA_1.Click
         On Error GoTo errorlabel
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
@@ -487,7 +487,7 @@ errorlabel:
         End If
 
         ftStatus = USB_LOOP.Command_WRITE_TTx200_19_5MA_CAL(dserial, CSng(txtCalSample_1.Text))
-        If (ftStatus <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox("cal 19.5mA did not work")
         End If
         ButtonCal4_5mA_1.Visible = 0
@@ -508,7 +508,7 @@ errorlabel:
 
         On Error GoTo errorlabel
 
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -519,7 +519,7 @@ errorlabel:
         ' Point 0 is the one the messages call 50R.
         ftStatus = USB_LOOP.Command_SELF_CAL_INPUT_POINT(dserial, 0)
 
-        If (ftStatus <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox(" Cal 50R did not work due to communication error")
         End If
         Timer1.Enabled = True
@@ -536,14 +536,14 @@ errorlabel:
 
     Private Sub ButtonCal500R_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCalopen_circuit.Click
         On Error GoTo errorlabel
-        Dim ftStatus As stuff.FT_ERRORS
+        Dim ftStatus As Globals.FT_ERRORS
 
         Timer1.Enabled = 0
         Me.Cursor = Cursors.WaitCursor
         Sleep(100)
         ' Point 1 is the one the messages call 500R.
         ftStatus = USB_LOOP.Command_SELF_CAL_INPUT_POINT(dserial, 1)
-        If (ftStatus <> stuff.FT_ERRORS.FT_OK) Then
+        If (ftStatus <> Globals.FT_ERRORS.FT_OK) Then
             MsgBox(" Cal 500R did not work due to communication error")
         End If
         Timer1.Enabled = 1

@@ -22,13 +22,13 @@ Partial Public Class VALNOTRA210
     Timer1.Enabled = False
     Me.Cursor = Cursors.WaitCursor
     DataGrid.Visible = False
-    Dim ft_ret_state As stuff.FT_ERRORS
+    Dim ft_ret_state As Globals.FT_ERRORS
     Dim ft_buf_pointer As Integer
     Dim i, j, z, k As Integer
-    ft_ret_state = hart_device_block_comms.Command_READ_LOG_DATA(stuff.dserial, 1)
+    ft_ret_state = hart_device_block_comms.Command_READ_LOG_DATA(Globals.dserial, 1)
     ' This runs whatever the log read returned, before that result is checked.
     ToolStripButtonRead_Click(1, Nothing)
-    If ft_ret_state <> stuff.FT_ERRORS.FT_OK Then
+    If ft_ret_state <> Globals.FT_ERRORS.FT_OK Then
       MsgBox("Error reading calibration")
       Timer1.Enabled = True
       Me.Cursor = Cursors.Default
@@ -97,11 +97,11 @@ Error1:
           Case Else
             new_log_period = 60 * 60
         End Select
-        Dim ft_ret_state As stuff.FT_ERRORS
+        Dim ft_ret_state As Globals.FT_ERRORS
         ' Any answer other than No reaches this command. The timer is re-enabled on both result
         ' paths.
-        ft_ret_state = hart_device_block_comms.Command_HART_UPDATE_LOG_RATE(stuff.dserial, new_log_period, 1)
-        If ft_ret_state <> stuff.FT_ERRORS.FT_OK Then
+        ft_ret_state = hart_device_block_comms.Command_HART_UPDATE_LOG_RATE(Globals.dserial, new_log_period, 1)
+        If ft_ret_state <> Globals.FT_ERRORS.FT_OK Then
           MsgBox("Read logged data did not work")
           Timer1.Enabled = True
         Else
@@ -208,9 +208,9 @@ Error1:
     ' Write block3 from our arrays
 
     editor_to_config()
-    Dim ft_ret_state As stuff.FT_ERRORS
-    ft_ret_state = hart_device_block_comms.Command_HART_RESET_OP_DATA(stuff.dserial, 1)
-    If ft_ret_state <> stuff.FT_ERRORS.FT_OK Then
+    Dim ft_ret_state As Globals.FT_ERRORS
+    ft_ret_state = hart_device_block_comms.Command_HART_RESET_OP_DATA(Globals.dserial, 1)
+    If ft_ret_state <> Globals.FT_ERRORS.FT_OK Then
       MsgBox("Reset operation data did not work due to communication error")
     End If
 
@@ -246,9 +246,9 @@ Error1:
     ' Write block3 from our arrays
 
     editor_to_config()
-    Dim ft_ret_state As stuff.FT_ERRORS
-    ft_ret_state = hart_device_block_comms.Command_HART_RESET_CAL_DATE(stuff.dserial, 1)
-    If ft_ret_state <> stuff.FT_ERRORS.FT_OK Then
+    Dim ft_ret_state As Globals.FT_ERRORS
+    ft_ret_state = hart_device_block_comms.Command_HART_RESET_CAL_DATE(Globals.dserial, 1)
+    If ft_ret_state <> Globals.FT_ERRORS.FT_OK Then
       MsgBox("Reset calibration date did not work due to communication error")
     End If
     ButtonReadHistory_Click(1, Nothing)
@@ -416,9 +416,9 @@ move_on:
     Timer1.Enabled = False
     Me.Cursor = Cursors.WaitCursor
     Sleep(100)
-    Dim ft_ret_state As stuff.FT_ERRORS
-    ft_ret_state = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(stuff.dserial, 6, 1)
-    If ft_ret_state <> stuff.FT_ERRORS.FT_OK Then
+    Dim ft_ret_state As Globals.FT_ERRORS
+    ft_ret_state = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(Globals.dserial, 6, 1)
+    If ft_ret_state <> Globals.FT_ERRORS.FT_OK Then
       MsgBox(" Cal 1000mV did not work due to communication error")
       ' On failure the button stays visible so the step can be retried. After success it is
       ' hidden.

@@ -45,8 +45,8 @@ Partial Public Class VALNOTRA210
             Welcome.SaveFileDialog.InitialDirectory = report_folder
             If Welcome.SaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 my_filename = Welcome.SaveFileDialog.FileName
-                ' The chosen path is also kept in stuff.config_apppath.
-                stuff.config_apppath = Welcome.SaveFileDialog.FileName
+                ' The chosen path is also kept in Globals.config_apppath.
+                Globals.config_apppath = Welcome.SaveFileDialog.FileName
 
             Else
                 MessageBox.Show("File save abandoned")
@@ -73,7 +73,7 @@ Partial Public Class VALNOTRA210
             sws.WriteLine(";;")
             sws.WriteLine("Device INFORMATION;;")
             sws.WriteLine(";;")
-            sws.WriteLine(";Tag No ;" & stuff.message_data.tag)
+            sws.WriteLine(";Tag No ;" & Globals.message_data.tag)
             sws.WriteLine(";;")
             sws.WriteLine("SENSOR;;")
             sws.WriteLine(";;")
@@ -329,7 +329,7 @@ Partial Public Class VALNOTRA210
     ''' back to the device.
     ''' </summary>
     Private Sub update_device()
-        Dim myReply As stuff.FT_ERRORS
+        Dim myReply As Globals.FT_ERRORS
 
         ' There has been a change in the selelction of one of the radio buttons
         ' re-write the data back to the device

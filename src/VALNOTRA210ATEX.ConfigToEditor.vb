@@ -5,7 +5,7 @@ Partial Public Class VALNOTRA210ATEX
 
     ''' <summary>
     ''' Reloads every editor control from the values already held in hart_device_block_comms and
-    ''' stuff. Nothing is read from the device here.
+    ''' Globals. Nothing is read from the device here.
     ''' </summary>
     Private Sub config_to_editor()
         Dim default_baud_user As UInt32 = &H6DDD000
@@ -72,7 +72,7 @@ Partial Public Class VALNOTRA210ATEX
 
         ' Byte 1 chooses the PV source: 0 is thermocouple, 1 is 4 to 20 mA, and any other value is
         ' taken as the profile table.
-        If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 0 Then 'PV primary signal TC 
+        If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 0 Then 'PV primary signal TC 
 
 
 
@@ -96,7 +96,7 @@ Partial Public Class VALNOTRA210ATEX
             loading = False
 
 
-        ElseIf stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then 'PV primary signal 4 to 20 mA
+        ElseIf Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then 'PV primary signal 4 to 20 mA
 
 
             update_for_PV_signal_load()
@@ -237,7 +237,7 @@ Partial Public Class VALNOTRA210ATEX
 
 
         ' The NE43 option is offered only when the device software revision is 3 or higher.
-        If stuff.hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel >= 3 Then
+        If Globals.hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel >= 3 Then
             CheckBoxNamur43.Visible = True
         Else
             CheckBoxNamur43.Visible = False
@@ -252,7 +252,7 @@ Partial Public Class VALNOTRA210ATEX
 
 
 
-        segments.Value = stuff.HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS)
+        segments.Value = Globals.HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS)
         ' loading must be False before Draw_X_Y_Grid_1, which does nothing while loading is True.
         loading = False
 
@@ -356,7 +356,7 @@ Partial Public Class VALNOTRA210ATEX
 
 
         ' Input type 0 means ohms. Any other value means mV.
-        If stuff.TX_CONFIG.config_input_byte(GLOBAL_CONFIG.E_TV_INPUT_TYPE) = 0 Then
+        If Globals.TX_CONFIG.config_input_byte(GLOBAL_CONFIG.E_TV_INPUT_TYPE) = 0 Then
             Me.TV_units = "ohms"
         Else
             Me.TV_units = "mV"
@@ -469,16 +469,16 @@ Partial Public Class VALNOTRA210ATEX
 
         X_Y_Profile_table.Columns.Add("(PV) " & PV_units, GetType(System.Decimal))
 
-        'update from the stuff.HART_PROFILE_CONFIG.config_input_byte
-        segments = stuff.HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS)
+        'update from the Globals.HART_PROFILE_CONFIG.config_input_byte
+        segments = Globals.HART_PROFILE_CONFIG.config_input_byte(HART_PROFILE.E_PROFILE_SEGMENTS)
 
         For point = 1 To segments
 
             ' Format gives strings of one decimal for the input and two for the PV. The Decimal
             ' columns convert them back, so the grid shows the rounded values.
             X_Y_Profile_table.Rows.Add _
-                (Format(stuff.HART_PROFILE_CONFIG.fp((point - 1) * 2), "#0.0"), _
-                 Format(stuff.HART_PROFILE_CONFIG.fp(((point - 1) * 2) + 1), "######0.00"))
+                (Format(Globals.HART_PROFILE_CONFIG.fp((point - 1) * 2), "#0.0"), _
+                 Format(Globals.HART_PROFILE_CONFIG.fp(((point - 1) * 2) + 1), "######0.00"))
 
         Next
 

@@ -3,8 +3,8 @@ Option Infer On
 Imports System.Threading.Thread
 Imports System.Threading
 Imports System.Drawing.Drawing2D
-Imports SysaRex.stuff
-Imports SysaRex.stuff.Functions
+Imports SysaRex.Globals
+Imports SysaRex.Globals.Functions
 Imports System.Reflection
 Imports System.IO
 Imports DotNetUpdater

@@ -433,8 +433,8 @@ Partial Public Class VALNOTRA210ATEX
 
             clear_process_data()
             editor_to_config()
-            Dim retval As stuff.FT_ERRORS = hart_device_block_comms.Command_SET_HART_DATA(stuff.dserial, 1)
-            If retval = stuff.FT_ERRORS.FT_OK Then
+            Dim retval As Globals.FT_ERRORS = hart_device_block_comms.Command_SET_HART_DATA(Globals.dserial, 1)
+            If retval = Globals.FT_ERRORS.FT_OK Then
             Else
                 MessageBox.Show("Operation did not work")
             End If
@@ -455,8 +455,8 @@ Partial Public Class VALNOTRA210ATEX
             editor_to_config()
             ' Same sequence as update_hart_data, but it uses the sensor write command with
             ' HART_PROFILE_CONFIG.
-            Dim retval As stuff.FT_ERRORS = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(stuff.dserial, stuff.HART_PROFILE_CONFIG, 1, (&H5500))
-            If retval = stuff.FT_ERRORS.FT_OK Then
+            Dim retval As Globals.FT_ERRORS = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(Globals.dserial, Globals.HART_PROFILE_CONFIG, 1, (&H5500))
+            If retval = Globals.FT_ERRORS.FT_OK Then
             Else
                 MessageBox.Show("Operation did not work")
             End If
@@ -495,9 +495,9 @@ Partial Public Class VALNOTRA210ATEX
 
         ' Timer1 and the wait cursor are set before the read. The early exit below restores both,
         ' and it also stops ReadRefreshTimer before CheckTimerState runs.
-        Dim retval As stuff.FT_ERRORS = hart_device_block_comms.Command_READ_HART_HISTORY(stuff.dserial, 1)
+        Dim retval As Globals.FT_ERRORS = hart_device_block_comms.Command_READ_HART_HISTORY(Globals.dserial, 1)
 
-        If retval <> stuff.FT_ERRORS.FT_OK Then
+        If retval <> Globals.FT_ERRORS.FT_OK Then
             ReadRefreshTimer.Enabled = False
             CheckTimerState()
             MsgBox("Error reading History")

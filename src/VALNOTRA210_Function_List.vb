@@ -50,7 +50,7 @@ Partial Public Class VALNOTRA210
         Dim sensor_type As Byte
         ' When config_input_byte(1) is 2, the existing table is kept and nothing on the form is
         ' updated.
-        If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 2 Then Exit Sub 'if mode selected is linearization "user" then exit
+        If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 2 Then Exit Sub 'if mode selected is linearization "user" then exit
         sensor_type = hart_device_block_comms.hart_int(5)
         'get User tables and scaling
         user_in_low = ProfileInLo.Value
@@ -66,7 +66,7 @@ Partial Public Class VALNOTRA210
         ' All 44 entries, fp(0) through fp(43), are zeroed so that no points from a previous table
         ' survive.
         While k <= 43
-            stuff.HART_PROFILE_CONFIG.fp(k) = 0
+            Globals.HART_PROFILE_CONFIG.fp(k) = 0
             k += 1
         End While
 
@@ -75,45 +75,45 @@ Partial Public Class VALNOTRA210
         slope = (user_out_high - user_out_low) / (user_in_high - user_in_low)
 
         ' calculate scaled end points
-        stuff.HART_PROFILE_CONFIG.fp(0) = Format$(profile_in_min, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(0) = Format$(profile_in_min, "####0.00")
         ' This extends the user line out to the wide lower input limit. With slope 1.8, input low
         ' 0 and output low 32, the limit -100000000 maps to -179999968.
-        stuff.HART_PROFILE_CONFIG.fp(1) = Format$((profile_in_min - user_in_low) * slope + user_out_low, "####0.00")
-        stuff.HART_PROFILE_CONFIG.fp(2) = Format$(user_in_low, "####0.00")
-        stuff.HART_PROFILE_CONFIG.fp(3) = Format$(user_out_low, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(1) = Format$((profile_in_min - user_in_low) * slope + user_out_low, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(2) = Format$(user_in_low, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(3) = Format$(user_out_low, "####0.00")
 
-        stuff.HART_PROFILE_CONFIG.fp(4) = Format$(user_in_high, "####0.00")
-        stuff.HART_PROFILE_CONFIG.fp(5) = Format$(user_out_high, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(4) = Format$(user_in_high, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(5) = Format$(user_out_high, "####0.00")
 
-        stuff.HART_PROFILE_CONFIG.fp(6) = Format$(profile_in_max, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(6) = Format$(profile_in_max, "####0.00")
         ' The same extrapolation is done at the upper limit. With the example above, 100000000
         ' maps to 180000032.
-        stuff.HART_PROFILE_CONFIG.fp(7) = Format$((profile_in_max - user_in_low) * slope + user_out_low, "####0.00")
+        Globals.HART_PROFILE_CONFIG.fp(7) = Format$((profile_in_max - user_in_low) * slope + user_out_low, "####0.00")
 
         ' Only the first four pairs carry data. Everything after fp(7) stays zero, which matches
         ' the segment count of 4 set below.
         k = 8
         While k <= 43
-            stuff.HART_PROFILE_CONFIG.fp(k) = 0
+            Globals.HART_PROFILE_CONFIG.fp(k) = 0
             k += 1
         End While
 
         get_PV_units()
-        stuff.HART_PROFILE_CONFIG.units = PV_units
+        Globals.HART_PROFILE_CONFIG.units = PV_units
 
-        stuff.HART_PROFILE_CONFIG.config_input_float(0) = Format$(profile_in_min, "####0.00")
-        stuff.HART_PROFILE_CONFIG.config_input_float(1) = Format$(profile_in_max, "####0.00")
+        Globals.HART_PROFILE_CONFIG.config_input_float(0) = Format$(profile_in_min, "####0.00")
+        Globals.HART_PROFILE_CONFIG.config_input_float(1) = Format$(profile_in_max, "####0.00")
         'set process variable span to be displayed
-        stuff.HART_PROFILE_CONFIG.config_input_float(2) = stuff.HART_PROFILE_CONFIG.fp(1)
-        stuff.HART_PROFILE_CONFIG.config_input_float(3) = stuff.HART_PROFILE_CONFIG.fp(7)
+        Globals.HART_PROFILE_CONFIG.config_input_float(2) = Globals.HART_PROFILE_CONFIG.fp(1)
+        Globals.HART_PROFILE_CONFIG.config_input_float(3) = Globals.HART_PROFILE_CONFIG.fp(7)
 
-        stuff.HART_PROFILE_CONFIG.config_input_byte(0) = 1 'user lin
+        Globals.HART_PROFILE_CONFIG.config_input_byte(0) = 1 'user lin
         ' This count must agree with the four pairs written above. segments.Value is set to the
         ' same count further down.
-        stuff.HART_PROFILE_CONFIG.config_input_byte(2) = 4 '#of segments 
+        Globals.HART_PROFILE_CONFIG.config_input_byte(2) = 4 '#of segments 
         ' The unit code sent is the combo box index itself, so reordering the CboPVUnits items
         ' changes the code written.
-        stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex 'unit code
+        Globals.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex 'unit code
 
         '9/1/8
         get_PV_units()
@@ -132,7 +132,7 @@ Partial Public Class VALNOTRA210
     Private Sub get_PV_units()
         clear_process_data()
         Dim selected_unit As Integer = CboPVUnits.SelectedIndex
-        stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
+        Globals.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
         PV_units = Convert_to_PV_units(selected_unit)
     End Sub
 
@@ -141,8 +141,8 @@ Partial Public Class VALNOTRA210
     ''' to the device here.
     ''' </summary>
     Private Sub segments_ValueChanged(sender As Object, e As EventArgs) Handles segments.ValueChanged
-        If stuff.loading = False Then
-            stuff.HART_PROFILE_CONFIG.config_input_byte(2) = segments.Value
+        If Globals.loading = False Then
+            Globals.HART_PROFILE_CONFIG.config_input_byte(2) = segments.Value
             Draw_X_Y_Grid_1()
             Warning.Visible = True
         End If
@@ -153,8 +153,8 @@ Partial Public Class VALNOTRA210
     ''' change.
     ''' </summary>
     Private Sub CboPVUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboPVUnits.SelectedIndexChanged
-        If stuff.loading Then Exit Sub
-        stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
+        If Globals.loading Then Exit Sub
+        Globals.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
         calculate_lin_profile()
         update_device()
     End Sub
@@ -171,8 +171,8 @@ Partial Public Class VALNOTRA210
         On Error Resume Next
         RTDfilepath = Nothing
         ' This is set before the combo and check box are changed below, so handlers that test
-        ' stuff.loading return early instead of recalculating or writing again.
-        stuff.loading = True
+        ' Globals.loading return early instead of recalculating or writing again.
+        Globals.loading = True
         Me.Cursor = Cursors.WaitCursor
         If cboRTD.SelectedIndex = 0 Then
             RTDfilepath = sf.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\PT100_3851_C.xml"
@@ -204,7 +204,7 @@ Partial Public Class VALNOTRA210
                 RTDfilepath = Welcome.LoadFileDialog.FileName
             Else
                 MessageBox.Show(" Error loading ")
-                stuff.loading = False
+                Globals.loading = False
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -219,29 +219,29 @@ Partial Public Class VALNOTRA210
         If Err.Number <> 0 Then
             MessageBox.Show(" Error loading ")
             Me.Cursor = Cursors.Default
-            stuff.loading = False
+            Globals.loading = False
             Exit Sub
         End If
         ' Slot 4 of in_min, in_max, min_process and max_process holds the resistance sensor range.
         ' Slot 3 holds the thermocouple range.
-        in_min(4) = stuff.HART_RTD_CONFIG.config_input_float(2)
-        in_max(4) = stuff.HART_RTD_CONFIG.config_input_float(3)
+        in_min(4) = Globals.HART_RTD_CONFIG.config_input_float(2)
+        in_max(4) = Globals.HART_RTD_CONFIG.config_input_float(3)
 
         Me.Cursor = Cursors.Default
 
         ' The range is kept for display, rounded to one decimal place by "###0.0".
-        min_process(4) = Format$(stuff.HART_RTD_CONFIG.config_input_float(2), "###0.0")
-        max_process(4) = Format$(stuff.HART_RTD_CONFIG.config_input_float(3), "###0.0")
+        min_process(4) = Format$(Globals.HART_RTD_CONFIG.config_input_float(2), "###0.0")
+        max_process(4) = Format$(Globals.HART_RTD_CONFIG.config_input_float(3), "###0.0")
         updateSensorRange()
         ' The combo is hidden directly because the check box handler returns early while
-        ' stuff.loading is True.
+        ' Globals.loading is True.
         cboRTD.Visible = False
         Select_RTD_Type.Checked = False 'Hide combobox
         update_for_PV_signal_change()
         config_to_editor()
         update_hart_data()
 
-        title = stuff.HART_RTD_CONFIG.title 'store the title of the xml file to make sure it is kept even after the envelope curve is altered
+        title = Globals.HART_RTD_CONFIG.title 'store the title of the xml file to make sure it is kept even after the envelope curve is altered
         If connection Then
             ' Timer1 stays off for the write and is turned back on afterwards, whether or not the
             ' write succeeded.
@@ -253,15 +253,15 @@ Partial Public Class VALNOTRA210
             editor_to_config()
             ' editor_to_config runs just before this call, so the write carries any edits made on
             ' screen.
-            Dim fStatus As stuff.FT_ERRORS = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(stuff.dserial, stuff.HART_RTD_CONFIG, 1, 21248)
-            If (fStatus = stuff.FT_ERRORS.FT_OK) Then
+            Dim fStatus As Globals.FT_ERRORS = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(Globals.dserial, Globals.HART_RTD_CONFIG, 1, 21248)
+            If (fStatus = Globals.FT_ERRORS.FT_OK) Then
             Else
                 MessageBox.Show("Operation did not work")
             End If
             Timer1.Enabled = True ' start read again
             Me.Cursor = Cursors.Default
         End If
-        stuff.loading = False
+        Globals.loading = False
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -270,7 +270,7 @@ Partial Public Class VALNOTRA210
         Dim sf As New specialfolder
         On Error Resume Next
         TCfilepath = Nothing
-        stuff.loading = True 'avoid caling lin again
+        Globals.loading = True 'avoid caling lin again
         Me.Cursor = Cursors.WaitCursor
 
         If cboTC.SelectedIndex = 0 Then
@@ -310,7 +310,7 @@ Partial Public Class VALNOTRA210
                 TCfilepath = Welcome.LoadFileDialog.FileName
             Else
                 MessageBox.Show(" Error loading ")
-                stuff.loading = False
+                Globals.loading = False
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -324,18 +324,18 @@ Partial Public Class VALNOTRA210
         If Err.Number <> 0 Then
             MessageBox.Show(" Error loading ")
             Me.Cursor = Cursors.Default
-            stuff.loading = False
+            Globals.loading = False
             Exit Sub
         End If
-        in_min(3) = stuff.HART_TC_CONFIG.config_input_float(2)
-        in_max(3) = stuff.HART_TC_CONFIG.config_input_float(3)
+        in_min(3) = Globals.HART_TC_CONFIG.config_input_float(2)
+        in_max(3) = Globals.HART_TC_CONFIG.config_input_float(3)
         Me.Cursor = Cursors.Default
 
-        min_process(3) = Format$(stuff.HART_TC_CONFIG.config_input_float(2), "###0.0")
-        max_process(3) = Format$(stuff.HART_TC_CONFIG.config_input_float(3), "###0.0")
+        min_process(3) = Format$(Globals.HART_TC_CONFIG.config_input_float(2), "###0.0")
+        max_process(3) = Format$(Globals.HART_TC_CONFIG.config_input_float(3), "###0.0")
         updateSensorRange() 'in case its the current one
         ' The combo is hidden directly here too, since Select_TC_Type_CheckedChanged returns early
-        ' while stuff.loading is True.
+        ' while Globals.loading is True.
         cboTC.Visible = False
         Select_TC_Type.Checked = False 'Hide combobox
         update_for_PV_signal_change()
@@ -343,7 +343,7 @@ Partial Public Class VALNOTRA210
         Me.Cursor = Cursors.Default
         update_hart_data()
 
-        title = stuff.HART_TC_CONFIG.title 'store the title of the xml file to make sure it is kept even after the envelope curve is altered
+        title = Globals.HART_TC_CONFIG.title 'store the title of the xml file to make sure it is kept even after the envelope curve is altered
         If connection Then
             Timer1.Enabled = False ' disable the read process once change flag is set
             TextboxTag.Focus()
@@ -353,15 +353,15 @@ Partial Public Class VALNOTRA210
             Me.Cursor = Cursors.WaitCursor
             clear_process_data()
             editor_to_config()
-            Dim fStatus As stuff.FT_ERRORS = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(stuff.dserial, stuff.HART_TC_CONFIG, 1, 21504)
-            If (fStatus = stuff.FT_ERRORS.FT_OK) Then
+            Dim fStatus As Globals.FT_ERRORS = hart_device_block_comms.Command_WRITE_HART_SENSOR_DATA(Globals.dserial, Globals.HART_TC_CONFIG, 1, 21504)
+            If (fStatus = Globals.FT_ERRORS.FT_OK) Then
             Else
                 MessageBox.Show("Operation did not work")
             End If
             Timer1.Enabled = True ' start read again
             Me.Cursor = Cursors.Default
         End If
-        stuff.loading = False
+        Globals.loading = False
 
 
     End Sub
@@ -373,13 +373,13 @@ Partial Public Class VALNOTRA210
     ''' Celsius as measured.
     ''' </summary>
     Private Sub DegC2DegC_Click(sender As Object, e As EventArgs) Handles DegC2DegC.Click
-        If stuff.loading Then Exit Sub
+        If Globals.loading Then Exit Sub
         ProfileOutLo.Value = ProfileInLo.Value
         ProfileOutHi.Value = ProfileInHi.Value
         CboPVUnits.SelectedIndex = 32
         lblPVUnits.Text = PV_units
         Me.Refresh()
-        stuff.loading = False
+        Globals.loading = False
         ProfileOutLo_ValueChanged(sender, New EventArgs())
         ProfileOutHi_ValueChanged(sender, New EventArgs())
         Me.PVLow_ValueChanged(sender, New EventArgs())
@@ -392,14 +392,14 @@ Partial Public Class VALNOTRA210
     ''' cover the converted input range.
     ''' </summary>
     Private Sub DegC2DegF_Click(sender As Object, e As EventArgs) Handles DegC2DegF.Click
-        If stuff.loading Then Exit Sub
+        If Globals.loading Then Exit Sub
         ' Fahrenheit is C × 9/5 + 32, so 0 to 100 °C becomes 32 to 212.
         ProfileOutLo.Value = ProfileInLo.Value * 9 / 5 + 32
         ProfileOutHi.Value = ProfileInHi.Value * 9 / 5 + 32
         CboPVUnits.SelectedIndex = 33
         lblPVUnits.Text = PV_units
         Me.Refresh()
-        stuff.loading = False
+        Globals.loading = False
         ' The ValueChanged handlers are called directly once both output values and the units
         ' index are set, so they see the finished range.
         ProfileOutLo_ValueChanged(sender, New EventArgs())
@@ -409,13 +409,13 @@ Partial Public Class VALNOTRA210
     End Sub
 
     Private Sub DegC2K_Click(sender As Object, e As EventArgs) Handles DegC2K.Click
-        If stuff.loading Then Exit Sub
+        If Globals.loading Then Exit Sub
         ' Kelvin is C + 273.15, so 0 to 100 °C becomes 273.15 to 373.15.
         ProfileOutLo.Value = ProfileInLo.Value + 273.15
         ProfileOutHi.Value = ProfileInHi.Value + 273.15
         CboPVUnits.SelectedIndex = 35
         lblPVUnits.Text = PV_units
-        stuff.loading = False
+        Globals.loading = False
         Me.Refresh()
         ProfileOutLo_ValueChanged(sender, New EventArgs())
         ProfileOutHi_ValueChanged(sender, New EventArgs())
@@ -424,13 +424,13 @@ Partial Public Class VALNOTRA210
     End Sub
 
     Private Sub DegC2DegR_Click(sender As Object, e As EventArgs) Handles DegC2DegR.Click
-        If stuff.loading Then Exit Sub
+        If Globals.loading Then Exit Sub
         ' Rankine is (C + 273.15) × 9/5, so 0 °C becomes 491.67 and 100 °C becomes 671.67.
         ProfileOutLo.Value = (ProfileInLo.Value + 273.15) * 9 / 5
         ProfileOutHi.Value = (ProfileInHi.Value + 273.15) * 9 / 5
         CboPVUnits.SelectedIndex = 34
         lblPVUnits.Text = PV_units
-        stuff.loading = False
+        Globals.loading = False
         Me.Refresh()
         ProfileOutLo_ValueChanged(sender, New EventArgs())
         ProfileOutHi_ValueChanged(sender, New EventArgs())
@@ -446,7 +446,7 @@ Partial Public Class VALNOTRA210
     ''' connected, it also writes to the device at once.
     ''' </summary>
     Private Sub CboSelectSensor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSelectSensor.SelectedIndexChanged
-        If Not stuff.loading Then
+        If Not Globals.loading Then
             ScaleOff.Checked = True
             hart_device_block_comms.hart_int(5) = CboSelectSensor.SelectedIndex
             update_for_PV_signal_change()
@@ -462,7 +462,7 @@ Partial Public Class VALNOTRA210
     End Sub
 
     Private Sub Select_RTD_Type_CheckedChanged(sender As Object, e As EventArgs) Handles Select_RTD_Type.CheckedChanged
-        If stuff.loading Then Exit Sub
+        If Globals.loading Then Exit Sub
         If Select_RTD_Type.Checked Then
             cboRTD.Visible = True
         Else
@@ -472,7 +472,7 @@ Partial Public Class VALNOTRA210
     End Sub
 
     Private Sub Select_TC_Type_CheckedChanged(sender As Object, e As EventArgs) Handles Select_TC_Type.CheckedChanged
-        If stuff.loading Then Exit Sub
+        If Globals.loading Then Exit Sub
         If Select_TC_Type.Checked Then
             cboTC.Visible = True
         Else
@@ -486,7 +486,7 @@ Partial Public Class VALNOTRA210
     ''' </summary>
     Private Sub TrimOutLow_Leave(sender As Object, e As EventArgs)
         'used to be valuechanged - now Leave 9/1/8
-        If Not stuff.loading Then
+        If Not Globals.loading Then
             update_hart_data()
             Warning.Visible = False
         End If
@@ -494,11 +494,11 @@ Partial Public Class VALNOTRA210
     End Sub
 
     Private Sub TrimOutLow_ValueChanged(sender As Object, e As EventArgs)
-        If Not stuff.loading Then Warning.Visible = True
+        If Not Globals.loading Then Warning.Visible = True
     End Sub
 
     Private Sub TrimOutHigh_Leave(sender As Object, e As EventArgs)
-        If Not stuff.loading Then
+        If Not Globals.loading Then
             update_hart_data()
             Warning.Visible = False
         End If
@@ -506,7 +506,7 @@ Partial Public Class VALNOTRA210
     End Sub
 
     Private Sub TrimOutHigh_ValueChanged(sender As Object, e As EventArgs)
-        If Not stuff.loading Then Warning.Visible = True
+        If Not Globals.loading Then Warning.Visible = True
     End Sub
 #End Region
 

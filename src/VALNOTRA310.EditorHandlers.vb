@@ -591,7 +591,7 @@ Partial Public Class VALNOTRA310
     Private Sub CheckBoxNamur43_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxNamur43.CheckedChanged
         ' This skips changes that happen while the form is loading, so setting the box during load
         ' does not alter hart_int(10).
-        If stuff.loading = True Then
+        If Globals.loading = True Then
             Exit Sub
         End If
 
@@ -662,7 +662,7 @@ Partial Public Class VALNOTRA310
 skip:
         ' On an error, loading is cleared, the user is told, and the routine ends without writing
         ' the file.
-        stuff.loading = False
+        Globals.loading = False
         Cursor = Cursors.Default
         MessageBox.Show("Save did not work: " & Err.Description)
         Exit Sub

@@ -372,68 +372,68 @@ Partial Public Class VALNOTRA310
         ' <CommonAppData>\<Supplier_Name>\USB Speed Link
         ' Data\USB_Link\Lin\Master_Lin\Type_K_C.xml.
         sensor = Folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\Type_K_C.xml"
-        get_hart_tc_xml(sensor)    'using  the   built in stuff.HART_TC_CONFIG
+        get_hart_tc_xml(sensor)    'using  the   built in Globals.HART_TC_CONFIG
 
         ' These are set after the file load, so they hold no matter what the Type K file contains.
-        stuff.HART_TC_CONFIG.units = "Deg C"
-        stuff.HART_TC_CONFIG.config_input_byte(0) = 1               'active  type    0 = NONE  1 = active = 2 placive
+        Globals.HART_TC_CONFIG.units = "Deg C"
+        Globals.HART_TC_CONFIG.config_input_byte(0) = 1               'active  type    0 = NONE  1 = active = 2 placive
 
         ' config_input_float slots are read as input min, input max, process min and process max,
         ' in that order, for both sensor slots 3 and 4.
-        in_min(3) = (stuff.HART_TC_CONFIG.config_input_float(0))
-        in_max(3) = (stuff.HART_TC_CONFIG.config_input_float(1))
+        in_min(3) = (Globals.HART_TC_CONFIG.config_input_float(0))
+        in_max(3) = (Globals.HART_TC_CONFIG.config_input_float(1))
 
-        min_process(3) = (stuff.HART_TC_CONFIG.config_input_float(2))
-        max_process(3) = (stuff.HART_TC_CONFIG.config_input_float(3))
+        min_process(3) = (Globals.HART_TC_CONFIG.config_input_float(2))
+        max_process(3) = (Globals.HART_TC_CONFIG.config_input_float(3))
 
 
         '********************RTD*******************************************************************************
 
         sensor = Folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\PT100_3851_C.xml"
-        get_hart_rtd_xml(sensor)           'using  the   built in stuff.HART_RTD_CONFIG
+        get_hart_rtd_xml(sensor)           'using  the   built in Globals.HART_RTD_CONFIG
 
         ' These are set after the RTD file load for the same reason as the thermocouple block.
-        stuff.HART_RTD_CONFIG.units = "Deg C"
-        stuff.HART_RTD_CONFIG.config_input_byte(0) = 1               'active  type    0 = NONE  1 = active = 2 placive
+        Globals.HART_RTD_CONFIG.units = "Deg C"
+        Globals.HART_RTD_CONFIG.config_input_byte(0) = 1               'active  type    0 = NONE  1 = active = 2 placive
 
-        in_min(4) = stuff.HART_RTD_CONFIG.config_input_float(0)
-        in_max(4) = stuff.HART_RTD_CONFIG.config_input_float(1)
+        in_min(4) = Globals.HART_RTD_CONFIG.config_input_float(0)
+        in_max(4) = Globals.HART_RTD_CONFIG.config_input_float(1)
 
-        min_process(4) = stuff.HART_RTD_CONFIG.config_input_float(2)
-        max_process(4) = stuff.HART_RTD_CONFIG.config_input_float(3)
+        min_process(4) = Globals.HART_RTD_CONFIG.config_input_float(2)
+        max_process(4) = Globals.HART_RTD_CONFIG.config_input_float(3)
 
 
         '**** Profile data** ************************************************'
 
-        stuff.HART_PROFILE_CONFIG.fp(0) = -210.0
-        stuff.HART_PROFILE_CONFIG.fp(1) = -210.0
+        Globals.HART_PROFILE_CONFIG.fp(0) = -210.0
+        Globals.HART_PROFILE_CONFIG.fp(1) = -210.0
 
 
-        stuff.HART_PROFILE_CONFIG.fp(2) = 0.0
-        stuff.HART_PROFILE_CONFIG.fp(3) = 0.0
+        Globals.HART_PROFILE_CONFIG.fp(2) = 0.0
+        Globals.HART_PROFILE_CONFIG.fp(3) = 0.0
 
-        stuff.HART_PROFILE_CONFIG.fp(4) = 100.0
-        stuff.HART_PROFILE_CONFIG.fp(5) = 100.0
-        stuff.HART_PROFILE_CONFIG.fp(6) = 860.0
-        stuff.HART_PROFILE_CONFIG.fp(7) = 860.0
+        Globals.HART_PROFILE_CONFIG.fp(4) = 100.0
+        Globals.HART_PROFILE_CONFIG.fp(5) = 100.0
+        Globals.HART_PROFILE_CONFIG.fp(6) = 860.0
+        Globals.HART_PROFILE_CONFIG.fp(7) = 860.0
 
         ' fp must hold at least 44 entries. Entries 0 to 7 carry the four default pairs, and the
         ' remaining 36 are zeroed so no earlier profile data is left behind.
         For sens_count As Integer = 8 To 43
-            stuff.HART_PROFILE_CONFIG.fp(sens_count) = 0
+            Globals.HART_PROFILE_CONFIG.fp(sens_count) = 0
         Next
 
-        stuff.HART_PROFILE_CONFIG.units = "Deg C"
+        Globals.HART_PROFILE_CONFIG.units = "Deg C"
         ' The profile range is -210 to 860 for both input and output, the same ends as the first
         ' and last profile points.
-        stuff.HART_PROFILE_CONFIG.config_input_float(0) = -210
-        stuff.HART_PROFILE_CONFIG.config_input_float(1) = 860
-        stuff.HART_PROFILE_CONFIG.config_input_float(2) = -210
-        stuff.HART_PROFILE_CONFIG.config_input_float(3) = 860
-        stuff.HART_PROFILE_CONFIG.config_input_byte(0) = 1 'enabled
-        stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 0 'default
-        stuff.HART_PROFILE_CONFIG.config_input_byte(2) = 4 '(+) 4 segments
-        stuff.HART_PROFILE_CONFIG.config_input_byte(3) = 0 '()default
+        Globals.HART_PROFILE_CONFIG.config_input_float(0) = -210
+        Globals.HART_PROFILE_CONFIG.config_input_float(1) = 860
+        Globals.HART_PROFILE_CONFIG.config_input_float(2) = -210
+        Globals.HART_PROFILE_CONFIG.config_input_float(3) = 860
+        Globals.HART_PROFILE_CONFIG.config_input_byte(0) = 1 'enabled
+        Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 0 'default
+        Globals.HART_PROFILE_CONFIG.config_input_byte(2) = 4 '(+) 4 segments
+        Globals.HART_PROFILE_CONFIG.config_input_byte(3) = 0 '()default
         '******************************************************************
 
         'bias

@@ -18,7 +18,7 @@ Partial Public Class VALNOTRA310
         Dim defined_range_max As Decimal
         Dim defined_range_min As Decimal
 
-        ' gridLoad stays True until after calculate_lin_profile. stuff.loading is cleared earlier,
+        ' gridLoad stays True until after calculate_lin_profile. Globals.loading is cleared earlier,
         ' before the range text and profile are rebuilt. Neither flag is reset by a Try/Finally,
         ' so an exception part way through leaves both set.
         gridLoad = True
@@ -43,7 +43,7 @@ Partial Public Class VALNOTRA310
 
         ' Set before any branch changes the profile boxes. It is cleared again only once every
         ' branch has finished assigning values.
-        stuff.loading = True
+        Globals.loading = True
 
         ' Hidden for every type here and shown again only by the slide wire branch. Any other type
         ' leaves it hidden.
@@ -276,7 +276,7 @@ Partial Public Class VALNOTRA310
 
             ' The temperature wizard can appear only for the TC and RTD branches, and only when
             ' config_input_byte(1) is 1. Every other branch hides it unconditionally.
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -286,7 +286,7 @@ Partial Public Class VALNOTRA310
 
             ' The TC branches take the title from the TC config and the RTD branches from the RTD
             ' config. The ohms, slide wire and mV branches use fixed text.
-            title = stuff.HART_TC_CONFIG.title
+            title = Globals.HART_TC_CONFIG.title
             'configure the drop down lists 
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
@@ -338,7 +338,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -346,7 +346,7 @@ Partial Public Class VALNOTRA310
                 LblTempWizard.Visible = False
             End If
 
-            title = stuff.HART_RTD_CONFIG.title
+            title = Globals.HART_RTD_CONFIG.title
             'configure the drop down lists 
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
@@ -662,7 +662,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -675,7 +675,7 @@ Partial Public Class VALNOTRA310
             'sensor A 
             SensorB.Visible = True
             lblSensorB.Visible = True
-            title = stuff.HART_TC_CONFIG.title
+            title = Globals.HART_TC_CONFIG.title
             SensorAFailLabel.Visible = True
             SensorA_Fail.Visible = True
             get_PV_units()
@@ -719,7 +719,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -729,7 +729,7 @@ Partial Public Class VALNOTRA310
             End If
 
 
-            title = stuff.HART_TC_CONFIG.title
+            title = Globals.HART_TC_CONFIG.title
 
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
@@ -784,7 +784,7 @@ Partial Public Class VALNOTRA310
             ProfileOutHi.BackColor = Color.LightGray
 
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -792,7 +792,7 @@ Partial Public Class VALNOTRA310
                 LblTempWizard.Visible = False
             End If
 
-            title = stuff.HART_TC_CONFIG.title
+            title = Globals.HART_TC_CONFIG.title
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
 
@@ -845,7 +845,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -853,7 +853,7 @@ Partial Public Class VALNOTRA310
                 LblTempWizard.Visible = False
             End If
 
-            title = stuff.HART_TC_CONFIG.title
+            title = Globals.HART_TC_CONFIG.title
 
             'configure the drop down lists 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
@@ -904,7 +904,7 @@ Partial Public Class VALNOTRA310
             ProfileOutHi.BackColor = Color.LightGray
 
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -912,7 +912,7 @@ Partial Public Class VALNOTRA310
                 LblTempWizard.Visible = False
             End If
 
-            title = stuff.HART_TC_CONFIG.title
+            title = Globals.HART_TC_CONFIG.title
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
 
@@ -965,7 +965,7 @@ Partial Public Class VALNOTRA310
             ProfileOutHi.BackColor = Color.LightGray
 
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -973,7 +973,7 @@ Partial Public Class VALNOTRA310
                 LblTempWizard.Visible = False
             End If
 
-            title = stuff.HART_TC_CONFIG.title
+            title = Globals.HART_TC_CONFIG.title
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
 
@@ -1026,7 +1026,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -1042,7 +1042,7 @@ Partial Public Class VALNOTRA310
             'sensor A Drop down list
             SensorB.Visible = True
             lblSensorB.Visible = True
-            title = stuff.HART_RTD_CONFIG.title
+            title = Globals.HART_RTD_CONFIG.title
             SensorAFailLabel.Visible = True
             SensorA_Fail.Visible = True
             get_PV_units()
@@ -1085,7 +1085,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -1101,7 +1101,7 @@ Partial Public Class VALNOTRA310
             'sensor A Drop down list
             SensorB.Visible = True
             lblSensorB.Visible = True
-            title = stuff.HART_RTD_CONFIG.title
+            title = Globals.HART_RTD_CONFIG.title
             SensorAFailLabel.Visible = True
             SensorA_Fail.Visible = True
             get_PV_units()
@@ -1146,7 +1146,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -1155,7 +1155,7 @@ Partial Public Class VALNOTRA310
             End If
 
 
-            title = stuff.HART_RTD_CONFIG.title
+            title = Globals.HART_RTD_CONFIG.title
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
 
@@ -1209,7 +1209,7 @@ Partial Public Class VALNOTRA310
             ProfileOutHi.BackColor = Color.LightGray
 
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -1217,7 +1217,7 @@ Partial Public Class VALNOTRA310
                 LblTempWizard.Visible = False
             End If
 
-            title = stuff.HART_RTD_CONFIG.title
+            title = Globals.HART_RTD_CONFIG.title
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
 
@@ -1268,7 +1268,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -1276,7 +1276,7 @@ Partial Public Class VALNOTRA310
                 LblTempWizard.Visible = False
             End If
 
-            title = stuff.HART_RTD_CONFIG.title
+            title = Globals.HART_RTD_CONFIG.title
             CboPVUnits.SelectedIndex = 32 '"Deg C"
 
             'configure the drop down lists 
@@ -1328,7 +1328,7 @@ Partial Public Class VALNOTRA310
             ProfileOutLo.BackColor = Color.LightGray
             ProfileOutHi.BackColor = Color.LightGray
 
-            If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                 PanelTempWizard.Visible = True
                 LblTempWizard.Visible = True
             Else
@@ -1336,7 +1336,7 @@ Partial Public Class VALNOTRA310
                 LblTempWizard.Visible = False
             End If
 
-            title = stuff.HART_RTD_CONFIG.title
+            title = Globals.HART_RTD_CONFIG.title
 
             CboPVUnits.SelectedIndex = 32 '"Deg C"
 
@@ -1361,7 +1361,7 @@ Partial Public Class VALNOTRA310
 
         ' loading is cleared here, before the sensor range list and the profile calculation run,
         ' while gridLoad is still True.
-        stuff.loading = False
+        Globals.loading = False
 
         lblSensor_Range.Items.Clear()
 

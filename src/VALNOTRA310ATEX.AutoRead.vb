@@ -207,7 +207,7 @@ Partial Public Class VALNOTRA310ATEX
         ' The identity code must be stored in out_cal(4) before the write, so that the written
         ' calibration data includes it.
         hart_device_block_comms.HART_CAL.out_cal(4) = 1
-        hart_device_block_comms.Command_WRITE_HART_CAL_DATA(stuff.dserial, 1, 6272)
+        hart_device_block_comms.Command_WRITE_HART_CAL_DATA(Globals.dserial, 1, 6272)
         Cursor = Cursors.Default
     End Sub
     Private Sub RadVALNOTRA310X_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadVALNOTRA310X.Click
@@ -219,14 +219,14 @@ Partial Public Class VALNOTRA310ATEX
         Cursor = Cursors.WaitCursor
         ' This is the same sequence as RadVALNOTRA210X_Click, with identity code 2.
         hart_device_block_comms.HART_CAL.out_cal(4) = 2
-        hart_device_block_comms.Command_WRITE_HART_CAL_DATA(stuff.dserial, 1, 6272)
+        hart_device_block_comms.Command_WRITE_HART_CAL_DATA(Globals.dserial, 1, 6272)
         Cursor = Cursors.Default
     End Sub
 
     Private Sub CheckBoxNamur43_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxNamur43.CheckedChanged
         ' This skips changes that happen while the form is loading, so setting the box during load
         ' does not alter hart_int(10).
-        If stuff.loading = True Then
+        If Globals.loading = True Then
             Exit Sub
         End If
 

@@ -195,7 +195,7 @@ skip:
 skip:
         ' On an error, loading is cleared, the user is told, and the routine ends without writing
         ' the file.
-        stuff.loading = False
+        Globals.loading = False
         Cursor = Cursors.Default
         MessageBox.Show("Save did not work: " & Err.Description)
     End Sub

@@ -592,8 +592,8 @@ handler:
         ' records follow the old contents.
         Using writer As New IO.StreamWriter(my_filename, True)
             ' Each header line is padded with semicolons to the five columns of the record lines.
-            writer.WriteLine(";Transducer S/No ;" + Format(stuff.Serial_Number, "00000000#") + ";;;")
-            writer.WriteLine(";Tag No ;" + stuff.message_data.long_tag + ";;;")
+            writer.WriteLine(";Transducer S/No ;" + Format(Globals.Serial_Number, "00000000#") + ";;;")
+            writer.WriteLine(";Tag No ;" + Globals.message_data.long_tag + ";;;")
             writer.WriteLine(";Log Read Date ;" + System.DateTime.Now.ToString("ddd d MMM  yyyy HH:mm") + ";;;")
             writer.WriteLine(";Log Period (Seconds) ;" + Format(hart_device_block_comms.log_period, "0#") + ";;;")
             writer.WriteLine(";;;;;")

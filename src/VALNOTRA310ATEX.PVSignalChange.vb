@@ -12,7 +12,7 @@ Partial Public Class VALNOTRA310ATEX
     ''' <summary>
     ''' Rebuilds the profile and sensor controls for the signal type in
     ''' hart_device_block_comms.hart_int(5). gridLoad stays True until the last line and
-    ''' stuff.loading stays True until the range text is built, so the limits, values and unit
+    ''' Globals.loading stays True until the range text is built, so the limits, values and unit
     ''' choices below are all in place before calculate_lin_profile runs.
     ''' </summary>
     Private Sub update_for_PV_signal_change()
@@ -44,7 +44,7 @@ Partial Public Class VALNOTRA310ATEX
         PVHigh.Value = 100
         ' Held True for the whole Select Case, including the SelectedIndex changes. It is cleared
         ' before the range text is built and before calculate_lin_profile runs.
-        stuff.loading = True
+        Globals.loading = True
         ' Hidden by default. Only Case 1, the slide wire type, shows it again.
         lblSlidewireWarning.Visible = False
         ' These hold the range shown in the sensor range text. Single-input branches take them
@@ -107,7 +107,7 @@ Partial Public Class VALNOTRA310ATEX
                 ' SelectedIndex is a position in CboPVUnits' item list, so the items must stay in
                 ' the order this method expects. An index past the last item throws
                 ' ArgumentOutOfRangeException. Setting it raises SelectedIndexChanged while
-                ' stuff.loading is still True.
+                ' Globals.loading is still True.
                 CboPVUnits.SelectedIndex = 37
                 ' Sensor B controls are hidden for types 0 to 4 and Case Else and shown for 5 to
                 ' 20. The sensor A fail indicator is shown for every type.
@@ -245,7 +245,7 @@ Partial Public Class VALNOTRA310ATEX
                 ' The temperature wizard shows only when config_input_byte(1) is 1. Only the
                 ' temperature branches test this; types 0, 1, 2, 5 and 6 hide the wizard whatever
                 ' the byte holds.
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
@@ -255,7 +255,7 @@ Partial Public Class VALNOTRA310ATEX
                 ' For TC and RTD types the title comes from the stored configuration, not a fixed
                 ' literal. It matches the "Ohms " test below only if that stored title equals it
                 ' exactly.
-                title = stuff.HART_TC_CONFIG.title
+                title = Globals.HART_TC_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
                 Panel_sensor_b.Visible = False
                 SensorB.Visible = False
@@ -297,7 +297,7 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutHi.Increment = 0
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
@@ -306,7 +306,7 @@ Partial Public Class VALNOTRA310ATEX
                 End If
                 ' RTD types take their title from HART_RTD_CONFIG, and thermocouple types take
                 ' theirs from HART_TC_CONFIG.
-                title = stuff.HART_RTD_CONFIG.title
+                title = Globals.HART_RTD_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
                 Panel_sensor_b.Visible = False
                 SensorB.Visible = False
@@ -569,7 +569,7 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
@@ -581,7 +581,7 @@ Partial Public Class VALNOTRA310ATEX
                 SensorB.Visible = True
                 lblSensorB.Visible = True
 
-                title = stuff.HART_TC_CONFIG.title
+                title = Globals.HART_TC_CONFIG.title
                 SensorAFailLabel.Visible = True
                 SensorA_Fail.Visible = True
                 get_PV_units()
@@ -619,14 +619,14 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutHi.Increment = 0
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
                     PanelTempWizard.Visible = False
                     LblTempWizard.Visible = False
                 End If
-                title = stuff.HART_TC_CONFIG.title
+                title = Globals.HART_TC_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
                 Panel_sensor_b.Visible = True
                 SensorB.Visible = True
@@ -670,7 +670,7 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
@@ -678,7 +678,7 @@ Partial Public Class VALNOTRA310ATEX
                     LblTempWizard.Visible = False
                 End If
 
-                title = stuff.HART_TC_CONFIG.title
+                title = Globals.HART_TC_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
 
                 Panel_sensor_b.Visible = True
@@ -723,7 +723,7 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
@@ -731,7 +731,7 @@ Partial Public Class VALNOTRA310ATEX
                     LblTempWizard.Visible = False
                 End If
 
-                title = stuff.HART_TC_CONFIG.title
+                title = Globals.HART_TC_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
 
                 Panel_sensor_b.Visible = True
@@ -778,7 +778,7 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
@@ -786,7 +786,7 @@ Partial Public Class VALNOTRA310ATEX
                     LblTempWizard.Visible = False
                 End If
 
-                title = stuff.HART_TC_CONFIG.title
+                title = Globals.HART_TC_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
 
                 Panel_sensor_b.Visible = True
@@ -830,14 +830,14 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
                     PanelTempWizard.Visible = False
                     LblTempWizard.Visible = False
                 End If
-                title = stuff.HART_TC_CONFIG.title
+                title = Globals.HART_TC_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
                 Panel_sensor_b.Visible = True
                 SensorB.Visible = True
@@ -878,7 +878,7 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutHi.Increment = 0
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
@@ -890,7 +890,7 @@ Partial Public Class VALNOTRA310ATEX
                 SensorB.Visible = True
                 lblSensorB.Visible = True
 
-                title = stuff.HART_RTD_CONFIG.title
+                title = Globals.HART_RTD_CONFIG.title
                 SensorAFailLabel.Visible = True
                 SensorA_Fail.Visible = True
                 get_PV_units()
@@ -930,7 +930,7 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
@@ -942,7 +942,7 @@ Partial Public Class VALNOTRA310ATEX
                 Panel_sensor_b.Visible = True
                 SensorB.Visible = True
                 lblSensorB.Visible = True
-                title = stuff.HART_RTD_CONFIG.title
+                title = Globals.HART_RTD_CONFIG.title
                 SensorAFailLabel.Visible = True
                 SensorA_Fail.Visible = True
                 get_PV_units()
@@ -981,14 +981,14 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
                     PanelTempWizard.Visible = False
                     LblTempWizard.Visible = False
                 End If
-                title = stuff.HART_RTD_CONFIG.title
+                title = Globals.HART_RTD_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
                 Panel_sensor_b.Visible = True
                 SensorB.Visible = True
@@ -1031,14 +1031,14 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
                     PanelTempWizard.Visible = False
                     LblTempWizard.Visible = False
                 End If
-                title = stuff.HART_RTD_CONFIG.title
+                title = Globals.HART_RTD_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
                 Panel_sensor_b.Visible = True
                 SensorB.Visible = True
@@ -1079,14 +1079,14 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutHi.Increment = 0
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
                     PanelTempWizard.Visible = False
                     LblTempWizard.Visible = False
                 End If
-                title = stuff.HART_RTD_CONFIG.title
+                title = Globals.HART_RTD_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
                 Panel_sensor_b.Visible = True
                 SensorB.Visible = True
@@ -1131,14 +1131,14 @@ Partial Public Class VALNOTRA310ATEX
                 ProfileOutLo.BackColor = System.Drawing.Color.LightGray
                 ProfileOutHi.BackColor = System.Drawing.Color.LightGray
 
-                If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
+                If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then ' This will require a pv value as degC or degf 
                     PanelTempWizard.Visible = True
                     LblTempWizard.Visible = True
                 Else
                     PanelTempWizard.Visible = False
                     LblTempWizard.Visible = False
                 End If
-                title = stuff.HART_RTD_CONFIG.title
+                title = Globals.HART_RTD_CONFIG.title
                 CboPVUnits.SelectedIndex = 32
                 Panel_sensor_b.Visible = False
                 SensorB.Visible = False
@@ -1159,7 +1159,7 @@ Partial Public Class VALNOTRA310ATEX
         ProfileOutHi.Maximum = 1000000000
         ProfileOutHi.Minimum = -1000000000
 
-        stuff.loading = False
+        Globals.loading = False
         lblSensor_Range.Items.Clear()
         ' Only Case 0 assigns this exact literal, trailing space included, so lblOhmsNote is
         ' normally shown only for the ohms type. Both branches add the same range line to
@@ -1188,7 +1188,7 @@ Partial Public Class VALNOTRA310ATEX
         ' the chosen branch.
         lblPVUnits.Text = PV_units
 
-        ' Runs with gridLoad still True and stuff.loading already False, after every limit, value,
+        ' Runs with gridLoad still True and Globals.loading already False, after every limit, value,
         ' unit and title above is in place.
         calculate_lin_profile()
 

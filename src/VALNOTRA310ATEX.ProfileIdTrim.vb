@@ -2,7 +2,7 @@ Imports System.Xml.XPath
 Imports System.Text
 Imports System.Drawing.Printing
 Imports SysaRex.hart_device_block_comms
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports msxml2
 Imports System.Windows.Forms.DataVisualization.Charting
 Imports left_scope

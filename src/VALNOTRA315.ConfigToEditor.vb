@@ -25,19 +25,19 @@ Partial Public Class VALNOTRA315
         Timer1.Enabled = False
 
         ' TrimEnd strips trailing padding. A field that is Nothing throws NullReferenceException.
-        TextboxTag.Text = stuff.message_data.tag.TrimEnd
-        TextBoxMessage.Text = stuff.message_data.message.TrimEnd
-        TextBoxLongTag.Text = stuff.message_data.long_tag.TrimEnd
-        TextboxDescription.Text = stuff.message_data.description.TrimEnd
-        TagDateDay.Value = stuff.message_data.tag_date.day
-        TagDatemonth.Value = stuff.message_data.tag_date.month
+        TextboxTag.Text = Globals.message_data.tag.TrimEnd
+        TextBoxMessage.Text = Globals.message_data.message.TrimEnd
+        TextBoxLongTag.Text = Globals.message_data.long_tag.TrimEnd
+        TextboxDescription.Text = Globals.message_data.description.TrimEnd
+        TagDateDay.Value = Globals.message_data.tag_date.day
+        TagDatemonth.Value = Globals.message_data.tag_date.month
         ' The year is stored as an offset from the control's Minimum. For example, with a Minimum
         ' of 1900 a stored 24 shows 1924. reset_form sets Minimum, which matches a stored 0.
-        TagDateyear.Value = TagDateyear.Minimum + stuff.message_data.tag_date.year
+        TagDateyear.Value = TagDateyear.Minimum + Globals.message_data.tag_date.year
 
         ' Each device id byte is padded to two hex digits. For example,
         ' DeviceId(0) = 5 adds "05". The padded per-byte labels below are read from
-        ' stuff.hpsNetmanInfo instead.
+        ' Globals.hpsNetmanInfo instead.
         lblUnqID.Text = Hex(hart_device_block_comms.currentLongAddress.ExpandedDeviceType) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(0)).PadLeft(2, "0"c) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(1)).PadLeft(2, "0"c) & Hex(hart_device_block_comms.currentLongAddress.DeviceId(2)).PadLeft(2, "0"c)
 
         ' Keeps the low byte. For example, &H1234 gives "34".
@@ -48,23 +48,23 @@ Partial Public Class VALNOTRA315
         lblManfID.Text = Hex((hart_device_block_comms.currentLongAddress.ExpandedDeviceType And &HFF00&) / 256.0)
 
         ' Pads to two hex digits, so &H0A shows as "0A".
-        If stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(0) < &H10 Then
-            lblID_0.Text = "0" & Hex(stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(0))
+        If Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(0) < &H10 Then
+            lblID_0.Text = "0" & Hex(Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(0))
         Else
-            lblID_0.Text = Hex(stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(0))
+            lblID_0.Text = Hex(Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(0))
 
         End If
 
-        If stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(1) < &H10 Then
-            lblID_1.Text = "0" & Hex(stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(1))
+        If Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(1) < &H10 Then
+            lblID_1.Text = "0" & Hex(Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(1))
         Else
-            lblID_1.Text = Hex(stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(1))
+            lblID_1.Text = Hex(Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(1))
         End If
 
-        If stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(2) < &H10 Then
-            lblID_2.Text = "0" & Hex(stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(2))
+        If Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(2) < &H10 Then
+            lblID_2.Text = "0" & Hex(Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(2))
         Else
-            lblID_2.Text = Hex(stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(2))
+            lblID_2.Text = Hex(Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(2))
         End If
 
 
@@ -73,17 +73,17 @@ Partial Public Class VALNOTRA315
 
         lblMaxVar.Text = hart_device_block_comms.Number_of_device_variables
         lblConfigChange.Text = hart_device_block_comms.configurationChangedCounter
-        NoPreAmblesRequest.Text = stuff.hpsSlaveInfo.NumOfRequestPreambles
-        NoPreAmblesResponce.Text = stuff.hpsNetmanInfo.NumOfResponsePreambles
-        lblHartVersion.Text = stuff.hpsSlaveInfo.RevisionInfo.UniversalCommandDocument.ToString
-        lblDevRev.Text = stuff.hpsSlaveInfo.RevisionInfo.TransmitterSpecificDocument.ToString
-        lblSoftWareRev.Text = stuff.hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel.ToString
-        lblHardwareRev.Text = stuff.hpsSlaveInfo.RevisionInfo.HardwareRevisionLevel.ToString
+        NoPreAmblesRequest.Text = Globals.hpsSlaveInfo.NumOfRequestPreambles
+        NoPreAmblesResponce.Text = Globals.hpsNetmanInfo.NumOfResponsePreambles
+        lblHartVersion.Text = Globals.hpsSlaveInfo.RevisionInfo.UniversalCommandDocument.ToString
+        lblDevRev.Text = Globals.hpsSlaveInfo.RevisionInfo.TransmitterSpecificDocument.ToString
+        lblSoftWareRev.Text = Globals.hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel.ToString
+        lblHardwareRev.Text = Globals.hpsSlaveInfo.RevisionInfo.HardwareRevisionLevel.ToString
         lblextDevStatus.Text = hart_device_block_comms.extended_device_status
-        lblExtdManID.Text = Hex((stuff.hpsSlaveInfo.ManufacturerId And &HFF00&) / 256.0)
-        lblExtdDistrID.Text = Hex((stuff.hpsSlaveInfo.DistributerId And &HFF00&) / 256.0)
-        lblDeviceProfile.Text = stuff.hpsSlaveInfo.DeviceProfile
-        FinalAssyNumber.Value = stuff.hpsSlaveInfo.AssemblyNumber
+        lblExtdManID.Text = Hex((Globals.hpsSlaveInfo.ManufacturerId And &HFF00&) / 256.0)
+        lblExtdDistrID.Text = Hex((Globals.hpsSlaveInfo.DistributerId And &HFF00&) / 256.0)
+        lblDeviceProfile.Text = Globals.hpsSlaveInfo.DeviceProfile
+        FinalAssyNumber.Value = Globals.hpsSlaveInfo.AssemblyNumber
         ' The mask clears bit 8 of the poll address and keeps the rest. For example, &H0105 And
         ' &HFEFF gives &H0005.
         cboPollingAddress.Value = hart_device_block_comms.poll_address And &HFEFF
@@ -102,7 +102,7 @@ Partial Public Class VALNOTRA315
         End If
 
         ' While loading is True, the change handlers do not raise the unsaved-edit Warning.
-        stuff.loading = True
+        Globals.loading = True
         filter.Value = hart_device_block_comms.hart_float(0)
         Setpoint.Value = hart_device_block_comms.hart_float(1)
         SensorOffset.Value = hart_device_block_comms.hart_float(2)
@@ -130,7 +130,7 @@ Partial Public Class VALNOTRA315
 
         ' config_input_byte(1) = 0 turns scaling off, 1 turns plain scaling on, and any other
         ' value selects the segment profile with its grid.
-        If stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 0 Then
+        If Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 0 Then
             update_for_PV_signal_load()
             PanelScaling.Visible = False
             PanelSegments.Visible = False
@@ -139,14 +139,14 @@ Partial Public Class VALNOTRA315
             Lbl_Profile_out_Range.Visible = True
             CboPVUnits.Visible = False
             lblInfoProcessUnits.Visible = False
-            stuff.loading = True
+            Globals.loading = True
             ScaleOff.Checked = True
             ScaleOn.Checked = False
             ScalieProfileOn.Checked = False
 
 
-            stuff.loading = False
-        ElseIf stuff.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
+            Globals.loading = False
+        ElseIf Globals.HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then
             update_for_PV_signal_load()
             PanelScaling.Visible = True
             PanelSegments.Visible = False
@@ -155,11 +155,11 @@ Partial Public Class VALNOTRA315
             Lbl_Profile_out_Range.Visible = False
             CboPVUnits.Visible = True
             lblInfoProcessUnits.Visible = True
-            stuff.loading = True
+            Globals.loading = True
             ScaleOff.Checked = False
             ScaleOn.Checked = True
             ScalieProfileOn.Checked = False
-            stuff.loading = False
+            Globals.loading = False
         Else
             update_for_PV_signal_load()
             PanelScaling.Visible = False
@@ -169,11 +169,11 @@ Partial Public Class VALNOTRA315
             Lbl_Profile_out_Range.Visible = False
             CboPVUnits.Visible = True
             lblInfoProcessUnits.Visible = True
-            stuff.loading = True
+            Globals.loading = True
             ScaleOff.Checked = False
             ScaleOn.Checked = False
             ScalieProfileOn.Checked = True
-            stuff.loading = False
+            Globals.loading = False
         End If
 
         ' hart_int(1) = 2 selects 2-wire, 1 selects 4-wire, and any other value selects 3-wire.
@@ -200,7 +200,7 @@ Partial Public Class VALNOTRA315
 
         ' loading is set again here, but the loop-label branches below clear it. The CJ,
         ' preset-output and Namur controls are therefore set with loading False.
-        stuff.loading = True
+        Globals.loading = True
         ' A non-zero hart_int(2) means a preset input. The sensor panels are hidden and the sensor
         ' labels are drawn in light blue.
         If hart_device_block_comms.hart_int(2) = 0 Then
@@ -225,14 +225,14 @@ Partial Public Class VALNOTRA315
 
 
         If (hart_device_block_comms.deviceMask And &H4) <> 0 Then
-            stuff.loading = True
+            Globals.loading = True
             lblLoopEnabled.Text = "Poll Address = 0, Loop Active"
-            stuff.loading = False
+            Globals.loading = False
             Panel_Loop_output.Visible = True
         Else
-            stuff.loading = True
+            Globals.loading = True
             lblLoopEnabled.Text = "Poll Address > 0, Loop off"
-            stuff.loading = False
+            Globals.loading = False
             Panel_Loop_output.Visible = False
         End If
 
@@ -265,7 +265,7 @@ Partial Public Class VALNOTRA315
         End If
         ' The Namur box is only shown from software revision 3 onward. Its checked state is loaded
         ' either way.
-        If stuff.hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel >= 3 Then
+        If Globals.hpsSlaveInfo.RevisionInfo.SoftwareRevisionLevel >= 3 Then
             CheckBoxNamur43.Visible = True
         Else
             CheckBoxNamur43.Visible = False
@@ -273,10 +273,10 @@ Partial Public Class VALNOTRA315
 
 
 
-        stuff.loading = True
+        Globals.loading = True
         ' Assigning an index outside the combo's item range throws ArgumentOutOfRangeException.
         CboSelectSensor.SelectedIndex = hart_device_block_comms.hart_int(5)
-        stuff.loading = False
+        Globals.loading = False
         If hart_device_block_comms.hart_int(15) = 1 Then
             WriteProtect.Checked = True
             WriteProtect.ForeColor = Color.Red
@@ -311,7 +311,7 @@ Partial Public Class VALNOTRA315
         CfgChangeCount.Text = hart_device_block_comms.configurationChangedCounter
 
         ' A flag counts as on only when all of its bits are set in FieldDeviceStatus.
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And hart_device_block_comms.FIELD_DEVICE_STATUS.NonPVOutOfLimit) = hart_device_block_comms.FIELD_DEVICE_STATUS.NonPVOutOfLimit Then
+        If (Globals.hpsSlaveInfo.FieldDeviceStatus And hart_device_block_comms.FIELD_DEVICE_STATUS.NonPVOutOfLimit) = hart_device_block_comms.FIELD_DEVICE_STATUS.NonPVOutOfLimit Then
             DevStaBit0PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(DevStaBit0PicBox, "ON")
 
@@ -320,7 +320,7 @@ Partial Public Class VALNOTRA315
             toolTip1.SetToolTip(DevStaBit0PicBox, "OFF")
         End If
 
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And hart_device_block_comms.FIELD_DEVICE_STATUS.LoopCurrentSaturated) = hart_device_block_comms.FIELD_DEVICE_STATUS.LoopCurrentSaturated Then
+        If (Globals.hpsSlaveInfo.FieldDeviceStatus And hart_device_block_comms.FIELD_DEVICE_STATUS.LoopCurrentSaturated) = hart_device_block_comms.FIELD_DEVICE_STATUS.LoopCurrentSaturated Then
             DevStaBit1PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(DevStaBit1PicBox, "ON")
         Else
@@ -328,14 +328,14 @@ Partial Public Class VALNOTRA315
             toolTip1.SetToolTip(DevStaBit1PicBox, "OFF")
         End If
 
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And hart_device_block_comms.FIELD_DEVICE_STATUS.MoreStatusAvailable) = hart_device_block_comms.FIELD_DEVICE_STATUS.MoreStatusAvailable Then
+        If (Globals.hpsSlaveInfo.FieldDeviceStatus And hart_device_block_comms.FIELD_DEVICE_STATUS.MoreStatusAvailable) = hart_device_block_comms.FIELD_DEVICE_STATUS.MoreStatusAvailable Then
             DevStaBit2PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(DevStaBit2PicBox, "ON")
         Else
             DevStaBit2PicBox.Image = My.Resources.Resources.stateoff
             toolTip1.SetToolTip(DevStaBit2PicBox, "OFF")
         End If
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And &H8) = &H8 Then
+        If (Globals.hpsSlaveInfo.FieldDeviceStatus And &H8) = &H8 Then
             DevStaBit3PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(DevStaBit3PicBox, "ON")
 
@@ -343,7 +343,7 @@ Partial Public Class VALNOTRA315
             DevStaBit3PicBox.Image = My.Resources.Resources.stateoff
             toolTip1.SetToolTip(DevStaBit3PicBox, "OFF")
         End If
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And &H10) = &H10 Then
+        If (Globals.hpsSlaveInfo.FieldDeviceStatus And &H10) = &H10 Then
             DevStaBit4PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(DevStaBit4PicBox, "ON")
         Else
@@ -351,7 +351,7 @@ Partial Public Class VALNOTRA315
             toolTip1.SetToolTip(DevStaBit4PicBox, "OFF")
         End If
 
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And &H20) = &H20 Then
+        If (Globals.hpsSlaveInfo.FieldDeviceStatus And &H20) = &H20 Then
             DevStaBit5PicBox.Image = My.Resources.Resources.stateon
             toolTip1.SetToolTip(DevStaBit5PicBox, "ON")
 
@@ -360,7 +360,7 @@ Partial Public Class VALNOTRA315
             toolTip1.SetToolTip(DevStaBit5PicBox, "OFF")
 
         End If
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And &H40) = &H40 Then
+        If (Globals.hpsSlaveInfo.FieldDeviceStatus And &H40) = &H40 Then
 
             DevStaBit6PicBox.Image = My.Resources.Resources.stateon
 
@@ -370,7 +370,7 @@ Partial Public Class VALNOTRA315
             toolTip1.SetToolTip(DevStaBit6PicBox, "OFF")
         End If
 
-        If (stuff.hpsSlaveInfo.FieldDeviceStatus And &H80) = &H80 Then
+        If (Globals.hpsSlaveInfo.FieldDeviceStatus And &H80) = &H80 Then
             DevStaBit7PicBox.Image = My.Resources.Resources.stateon
 
             toolTip1.SetToolTip(DevStaBit7PicBox, "ON")
@@ -434,11 +434,11 @@ Partial Public Class VALNOTRA315
         End If
 
         ' The same byte sets the row count of X_Y_Table.
-        segments.Value = stuff.HART_PROFILE_CONFIG.config_input_byte(2)
+        segments.Value = Globals.HART_PROFILE_CONFIG.config_input_byte(2)
 
         ' Draw_X_Y_Grid_1 does nothing while loading is True, so loading has to be cleared before
         ' the call.
-        stuff.loading = False
+        Globals.loading = False
         Draw_X_Y_Grid_1()
         Timer1.Enabled = True
 
@@ -482,58 +482,58 @@ Partial Public Class VALNOTRA315
     ''' Field handlers flag an unsaved edit only for user changes, not while the form is loading.
     ''' </summary>
     Private Sub TextboxTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxTag.TextChanged
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub cboPollingAddress_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub TextboxDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxDescription.TextChanged
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub TagDateDay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateDay.ValueChanged
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub TagDatemonth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDatemonth.ValueChanged
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub TagDateyear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateyear.ValueChanged
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub TextBoxLongTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxLongTag.TextChanged
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub FinalAssyNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinalAssyNumber.ValueChanged
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub TextBoxMessage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxMessage.TextChanged
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     ''' <summary>
     ''' loading is raised while the Warning is shown, so handlers triggered by that change see a
     ''' load in progress.
     ''' </summary>
     Private Sub CurrentDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             Warning.Visible = True
-            stuff.loading = False
+            Globals.loading = False
         End If
     End Sub
     Private Sub CurrentTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = False Then
-            stuff.loading = True
+        If Globals.loading = False Then
+            Globals.loading = True
             Warning.Visible = True
-            stuff.loading = False
+            Globals.loading = False
         End If
     End Sub
     Private Sub LastSetDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub LastSetTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
     Private Sub TimePicker_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = False Then Warning.Visible = True
+        If Globals.loading = False Then Warning.Visible = True
     End Sub
 
     ''' <summary>
@@ -541,7 +541,7 @@ Partial Public Class VALNOTRA315
     ''' </summary>
     Private Sub updateSensorRange()
 
-        If stuff.TX_CONFIG.config_input_byte(3) = 0 Then
+        If Globals.TX_CONFIG.config_input_byte(3) = 0 Then
             TV_units = "ohms"
         Else
             TV_units = "mV"
@@ -552,14 +552,14 @@ Partial Public Class VALNOTRA315
     End Sub
     Private Sub units_c_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             updateSensorRange()
             Warning.Visible = True
         End If
     End Sub
     Private Sub units_f_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             updateSensorRange()
             Warning.Visible = True
@@ -567,14 +567,14 @@ Partial Public Class VALNOTRA315
     End Sub
     Private Sub units_k_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             updateSensorRange()
             Warning.Visible = True
         End If
     End Sub
     Private Sub units_r_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             updateSensorRange()
             Warning.Visible = True
         End If
@@ -583,7 +583,7 @@ Partial Public Class VALNOTRA315
     ''' Only toggles whether the preset value box is visible. It does not raise the Warning.
     ''' </summary>
     Private Sub PresetOutputcheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             If PresetOutputcheckBox.Checked = True Then
 
                 PresetOutputValue.Visible = True
@@ -601,7 +601,7 @@ Partial Public Class VALNOTRA315
     Public Sub Draw_X_Y_Grid_1()
 
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             Dim oldHeaderFont As Font = DataGridChannel.ColumnHeadersDefaultCellStyle.Font
             DataGridChannel.ColumnHeadersDefaultCellStyle.Font = New Font(PanelProfile.Font, FontStyle.Regular)
@@ -644,10 +644,10 @@ Partial Public Class VALNOTRA315
         myTable.Columns.Add("(PV) " & PV_units, GetType(System.Decimal))
 
         ' A count of 0 gives an empty table, because For 1 To 0 never runs.
-        For i = 1 To stuff.HART_PROFILE_CONFIG.config_input_byte(2)
+        For i = 1 To Globals.HART_PROFILE_CONFIG.config_input_byte(2)
 
             ' Create a new row and add data to the row.
-            myTable.Rows.Add(Format(stuff.HART_PROFILE_CONFIG.fp((i - 1) * 2), "#0.0"), Format(stuff.HART_PROFILE_CONFIG.fp((i - 1) * 2 + 1), "######0.00"))
+            myTable.Rows.Add(Format(Globals.HART_PROFILE_CONFIG.fp((i - 1) * 2), "#0.0"), Format(Globals.HART_PROFILE_CONFIG.fp((i - 1) * 2 + 1), "######0.00"))
 
         Next
 

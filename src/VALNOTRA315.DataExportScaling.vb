@@ -223,7 +223,7 @@ Partial Public Class VALNOTRA315
 
     Private Sub ScaleOff_CheckedChanged(sender As Object, e As EventArgs) Handles ScaleOff.CheckedChanged
         Dim msg As String
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             ' The prompt appears only when leaving profile mode, because only that mode holds
             ' segment data.
             If process_mode = 2 Then
@@ -231,9 +231,9 @@ Partial Public Class VALNOTRA315
                 If msg = vbNo Then
                     ' loading is raised while the profile button is checked again, so no handler
                     ' reacts to that change and nothing is written to the device.
-                    stuff.loading = True
+                    Globals.loading = True
                     ScalieProfileOn.Checked = True
-                    stuff.loading = False
+                    Globals.loading = False
                     Exit Sub
                 End If
             End If
@@ -265,14 +265,14 @@ Partial Public Class VALNOTRA315
 
     Private Sub ScaleOn_CheckedChanged(sender As Object, e As EventArgs) Handles ScaleOn.CheckedChanged
         Dim msg As String
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             If process_mode = 2 Then
                 msg = MsgBox("Profile setup will be lost if you continue, Continue ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "?")
                 If msg = vbNo Then
 
-                    stuff.loading = True
+                    Globals.loading = True
                     ScalieProfileOn.Checked = True
-                    stuff.loading = False
+                    Globals.loading = False
                     Exit Sub
                 End If
             End If
@@ -308,7 +308,7 @@ Partial Public Class VALNOTRA315
     End Sub
 
     Private Sub ScalieProfileOn_CheckedChanged(sender As Object, e As EventArgs) Handles ScalieProfileOn.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             If ScalieProfileOn.Checked = True Then
                 process_mode = 2
                 HART_PROFILE_CONFIG.config_input_byte(1) = 2

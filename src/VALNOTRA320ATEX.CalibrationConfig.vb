@@ -10,10 +10,10 @@ Partial Public Class VALNOTRA320ATEX
         Timer1.Enabled = False
         Cursor = Cursors.WaitCursor
 
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
-        m_hart_stat = hart_device_block_comms.Command_READ_HART_CAL(stuff.dserial, stuff.CALIB, 1)
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        m_hart_stat = hart_device_block_comms.Command_READ_HART_CAL(Globals.dserial, Globals.CALIB, 1)
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("Error reading calibration")
         Else
 
@@ -163,13 +163,13 @@ err_handler:
         Cursor = Cursors.WaitCursor
 
         d2xx.Sleep(100)
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
         ' Point 0 is the 50R input calibration point; the other buttons use 1 to 5 in the same
         ' scheme.
-        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(stuff.dserial, 0, 1)
+        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(Globals.dserial, 0, 1)
 
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
             MsgBox(" Cal 50R did not work due to communication error")
             ' The button stays visible after a failed command so the point can be retried; it is
             ' hidden once that point succeeds.
@@ -199,10 +199,10 @@ err_handler:
         Cursor = Cursors.WaitCursor
 
         d2xx.Sleep(100)
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
-        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(stuff.dserial, 1, 1)
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(Globals.dserial, 1, 1)
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
 
             MsgBox(" Cal 500R did not work due to communication error")
             ButtonCal500R.Visible = True
@@ -230,10 +230,10 @@ err_handler:
         Cursor = Cursors.WaitCursor
 
         d2xx.Sleep(100)
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
-        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(stuff.dserial, 2, 1)
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(Globals.dserial, 2, 1)
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
 
             MsgBox(" Cal 2000R did not work due to communication error")
             ButtonCal2000R.Visible = True
@@ -259,10 +259,10 @@ err_handler:
         Cursor = Cursors.WaitCursor
 
         d2xx.Sleep(100)
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
-        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(stuff.dserial, 3, 1)
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(Globals.dserial, 3, 1)
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
 
             MsgBox(" Cal 10000R did not work due to communication error")
             ButtonCal10000R.Visible = True
@@ -288,10 +288,10 @@ err_handler:
         Cursor = Cursors.WaitCursor
 
         d2xx.Sleep(100)
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
-        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(stuff.dserial, 4, 1)
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(Globals.dserial, 4, 1)
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
 
             MsgBox(" Cal 0mV did not work due to communication error")
             ButtonCal0mV.Visible = True
@@ -317,10 +317,10 @@ err_handler:
         Cursor = Cursors.WaitCursor
 
         d2xx.Sleep(100)
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
-        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(stuff.dserial, 5, 1)
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        m_hart_stat = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(Globals.dserial, 5, 1)
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
 
             MsgBox(" Cal 200mV did not work due to communication error")
             ButtonCal200mV.Visible = True
@@ -359,11 +359,11 @@ err_handler:
             Exit Sub
         End If
 
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
         ' Output calibration index 0 is the 4 mA point; the 20 mA routine uses index 4.
-        m_hart_stat = hart_device_block_comms.Command_HART_WRITE_ADDRESS_OUTPUT_CAL(stuff.dserial, txtCalSample_1.Text, 0, 1)
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        m_hart_stat = hart_device_block_comms.Command_HART_WRITE_ADDRESS_OUTPUT_CAL(Globals.dserial, txtCalSample_1.Text, 0, 1)
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
 
             MsgBox("cal 4.0 mA did not work")
 
@@ -397,10 +397,10 @@ err_handler:
             Exit Sub
         End If
 
-        Dim m_hart_stat As stuff.FT_ERRORS
+        Dim m_hart_stat As Globals.FT_ERRORS
 
-        m_hart_stat = hart_device_block_comms.Command_HART_WRITE_ADDRESS_OUTPUT_CAL(stuff.dserial, txtCalSample_1.Text, 4, 1)
-        If m_hart_stat <> stuff.FT_ERRORS.FT_OK Then
+        m_hart_stat = hart_device_block_comms.Command_HART_WRITE_ADDRESS_OUTPUT_CAL(Globals.dserial, txtCalSample_1.Text, 4, 1)
+        If m_hart_stat <> Globals.FT_ERRORS.FT_OK Then
 
             MsgBox("cal 20.0 mA did not work")
 

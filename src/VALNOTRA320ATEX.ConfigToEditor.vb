@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports SysaRex.hart_device_block_comms
 Imports SysaRex.hart_display_comms
 
@@ -27,22 +27,22 @@ Partial Public Class VALNOTRA320ATEX
 
 		' TrimEnd writes back into the shared config, so the padding is removed for every later
 		' user, not only this form. A Nothing string throws NullReferenceException.
-		stuff.HART_RTD_CONFIG.title = stuff.HART_RTD_CONFIG.title.TrimEnd()
-		stuff.HART_TC_CONFIG.title = stuff.HART_TC_CONFIG.title.TrimEnd()
-		stuff.HART_RTD_CONFIG.units = stuff.HART_RTD_CONFIG.units.TrimEnd()
-		stuff.HART_TC_CONFIG.units = stuff.HART_TC_CONFIG.units.TrimEnd()
+		Globals.HART_RTD_CONFIG.title = Globals.HART_RTD_CONFIG.title.TrimEnd()
+		Globals.HART_TC_CONFIG.title = Globals.HART_TC_CONFIG.title.TrimEnd()
+		Globals.HART_RTD_CONFIG.units = Globals.HART_RTD_CONFIG.units.TrimEnd()
+		Globals.HART_TC_CONFIG.units = Globals.HART_TC_CONFIG.units.TrimEnd()
 
 		' Trailing padding is removed for display only; the stored message_data fields keep it.
-		TextboxTag.Text = stuff.message_data.tag.TrimEnd()
-		TextBoxMessage.Text = stuff.message_data.message.TrimEnd()
-		TextBoxLongTag.Text = stuff.message_data.long_tag.TrimEnd()
-		TextboxDescription.Text = stuff.message_data.description.TrimEnd()
+		TextboxTag.Text = Globals.message_data.tag.TrimEnd()
+		TextBoxMessage.Text = Globals.message_data.message.TrimEnd()
+		TextBoxLongTag.Text = Globals.message_data.long_tag.TrimEnd()
+		TextboxDescription.Text = Globals.message_data.description.TrimEnd()
 		'-------------------------------------------------------
-		TagDateDay.Value = stuff.message_data.tag_date.day
-		TagDatemonth.Value = stuff.message_data.tag_date.month
+		TagDateDay.Value = Globals.message_data.tag_date.day
+		TagDatemonth.Value = Globals.message_data.tag_date.month
 		' The year is stored as an offset from the control's Minimum. With Minimum 1900, a stored
 		' 5 shows 1905.
-		TagDateyear.Value = CDec(stuff.message_data.tag_date.year) + TagDateyear.Minimum
+		TagDateyear.Value = CDec(Globals.message_data.tag_date.year) + TagDateyear.Minimum
 
         ' Hex does not pad, so a byte below 16 adds only one digit. DeviceId bytes 1, 2, 3 give
         ' "123" after the type digits.
@@ -111,7 +111,7 @@ Partial Public Class VALNOTRA320ATEX
             Panel_Loop_output.Visible = False
         End If
         'sensor configuration variables
-        stuff.loading = True
+        Globals.loading = True
 
         ' loading is raised first so that ValueChanged handlers fired by these assignments do not
         ' show Warning. A value outside a control's Minimum to Maximum range throws
@@ -148,16 +148,16 @@ Partial Public Class VALNOTRA320ATEX
             DataGridChannel.Visible = False
             LblInfoProcessRange.Visible = True
             Lbl_Profile_out_Range.Visible = True
-            stuff.loading = True
+            Globals.loading = True
             CboPVUnits.Visible = False
-            stuff.loading = False
+            Globals.loading = False
             lblInfoProcessUnits.Visible = False
 
-            stuff.loading = True
+            Globals.loading = True
             ScaleOff.Checked = True
             ScaleOn.Checked = False
             ScalieProfileOn.Checked = False
-            stuff.loading = False
+            Globals.loading = False
         ElseIf HART_PROFILE_CONFIG.config_input_byte(1) = 1 Then  'Scaling used
             'display Scaling panel
             update_for_PV_signal_load()
@@ -166,16 +166,16 @@ Partial Public Class VALNOTRA320ATEX
             DataGridChannel.Visible = False
             LblInfoProcessRange.Visible = False
             Lbl_Profile_out_Range.Visible = False
-            stuff.loading = True
+            Globals.loading = True
             CboPVUnits.Visible = True
-            stuff.loading = False
+            Globals.loading = False
             lblInfoProcessUnits.Visible = True
 
-            stuff.loading = True
+            Globals.loading = True
             ScaleOff.Checked = False
             ScaleOn.Checked = True
             ScalieProfileOn.Checked = False
-            stuff.loading = False
+            Globals.loading = False
         Else
             'display Segments
             update_for_PV_signal_load()
@@ -184,18 +184,18 @@ Partial Public Class VALNOTRA320ATEX
             DataGridChannel.Visible = True
             LblInfoProcessRange.Visible = False
             Lbl_Profile_out_Range.Visible = False
-            stuff.loading = True
+            Globals.loading = True
             CboPVUnits.Visible = True
-            stuff.loading = False
+            Globals.loading = False
             lblInfoProcessUnits.Visible = True
-            stuff.loading = True
+            Globals.loading = True
             ScaleOff.Checked = False
             ScaleOn.Checked = False
             ScalieProfileOn.Checked = True
-            stuff.loading = False
+            Globals.loading = False
         End If
 
-        stuff.loading = True
+        Globals.loading = True
         ' A value of 2 selects 2-wire, 1 selects 4-wire, and any other value selects 3-wire.
         If hart_int(1) = 2 Then
             RadioButton3Wire.Checked = False
@@ -212,7 +212,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
 
 
-        stuff.loading = True
+        Globals.loading = True
         ' Zero shows the sensor settings. Any nonzero value means a preset input, which hides them
         ' and greys the sensor labels.
         If hart_int(2) = 0 Then
@@ -237,14 +237,14 @@ Partial Public Class VALNOTRA320ATEX
         ' This reads the deviceMask bit that was set from the poll address above, so it must stay
         ' after that block.
         If (deviceMask And &H4) <> 0 Then
-            stuff.loading = True
+            Globals.loading = True
             lblLoopEnabled.Text = "Poll Address = 0, Loop Active"
-            stuff.loading = False
+            Globals.loading = False
             Panel_Loop_output.Visible = True
         Else
-            stuff.loading = True
+            Globals.loading = True
             lblLoopEnabled.Text = "Poll Address > 0, Loop off"
-            stuff.loading = False
+            Globals.loading = False
             Panel_Loop_output.Visible = False
         End If
 
@@ -269,11 +269,11 @@ Partial Public Class VALNOTRA320ATEX
             PresetOutputValue.Visible = False
         End If
 
-        stuff.loading = True
+        Globals.loading = True
         ' A hart_int(5) outside the item range throws ArgumentOutOfRangeException. The same
         ' applies to the other SelectedIndex assignments below.
         CboSelectSensor.SelectedIndex = hart_int(5)
-        stuff.loading = False
+        Globals.loading = False
 
         If hart_int(15) = 1 Then
             WriteProtect.Checked = True
@@ -471,7 +471,7 @@ Partial Public Class VALNOTRA320ATEX
         TextBoxmessage4.Text = VALNOTRA320_display.display_message(4)
         TextBoxmessage5.Text = VALNOTRA320_display.display_message(5)
 
-        stuff.loading = False
+        Globals.loading = False
          ' Input Ranged DEFAULT numbers
         InputRangedValuesFromSensor() ' due to pv and sensor changes
         '--------------------------------------------------------------------------
@@ -535,88 +535,88 @@ Partial Public Class VALNOTRA320ATEX
 	Private Sub TextboxTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxTag.TextChanged
 		' loading is set during programmatic fills, so only user edits reach this point and show
 		' the unsaved Warning.
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 
 	Private Sub cboPollingAddress_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 	Private Sub TextboxDescription_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxDescription.TextChanged
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 	Private Sub TagDateDay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateDay.ValueChanged
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 	Private Sub TagDatemonth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDatemonth.ValueChanged
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 	Private Sub TagDateyear_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagDateyear.ValueChanged
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 	Private Sub TextBoxLongTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxLongTag.TextChanged
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 
 	Private Sub FinalAssyNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinalAssyNumber.ValueChanged
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 	Private Sub TextBoxMessage_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxMessage.TextChanged
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 
 	Private Sub CurrentDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			' loading is held True while Warning is shown, so handlers triggered by that change
 			' see a non-user update. It always ends False.
-			stuff.loading = True
+			Globals.loading = True
 			Warning.Visible = True
-			stuff.loading = False
+			Globals.loading = False
 		End If
 	End Sub
 
 	Private Sub CurrentTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-		If stuff.loading = False Then
-			stuff.loading = True
+		If Globals.loading = False Then
+			Globals.loading = True
 			Warning.Visible = True
-			stuff.loading = False
+			Globals.loading = False
 
 		End If
 	End Sub
 
 	Private Sub LastSetDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 
 	Private Sub LastSetTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
 
 	Private Sub TimePicker_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			Warning.Visible = True
 		End If
 	End Sub
@@ -639,7 +639,7 @@ Partial Public Class VALNOTRA320ATEX
 	End Sub
 
 	Private Sub units_c_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			' The units label is refreshed before the edit is flagged as unsaved.
 			updateSensorRange()
 			Warning.Visible = True
@@ -647,21 +647,21 @@ Partial Public Class VALNOTRA320ATEX
 	End Sub
 
 	Private Sub units_f_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			updateSensorRange()
 			Warning.Visible = True
 		End If
 	End Sub
 
 	Private Sub units_k_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			updateSensorRange()
 			Warning.Visible = True
 		End If
 	End Sub
 
 	Private Sub units_r_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		If stuff.loading = False Then
+		If Globals.loading = False Then
 			updateSensorRange()
 			Warning.Visible = True
 		End If
@@ -676,7 +676,7 @@ Partial Public Class VALNOTRA320ATEX
 
 		' During loading, config_to_editor sets the preset visibility itself, so this handler must
 		' not toggle it.
-		If stuff.loading Then
+		If Globals.loading Then
 			Return
 		End If
 

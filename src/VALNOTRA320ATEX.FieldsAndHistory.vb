@@ -1,4 +1,4 @@
-Imports stuff
+Imports Globals
 Imports hart_device_block_comms
 
 

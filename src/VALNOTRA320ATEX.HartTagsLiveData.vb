@@ -41,7 +41,7 @@ Partial Public Class VALNOTRA320ATEX
     ''' as 261). Both branches also show the unsaved-edit warning.
     ''' </summary>
     Private Sub cboPollingAddress_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPollingAddress.ValueChanged
-        If (Not stuff.loading) Then
+        If (Not Globals.loading) Then
             Warning.Visible = True
             If cboPollingAddress.Value = 0 Then
 
@@ -163,7 +163,7 @@ Partial Public Class VALNOTRA320ATEX
         On Error GoTo myerror
         ' Editor values go into the config before the reset command is sent.
         editor_to_config()
-        If hart_device_block_comms.Command_HART_RESET_OP_DATA(stuff.dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset operation data did not work due to communication error")
+        If hart_device_block_comms.Command_HART_RESET_OP_DATA(Globals.dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset operation data did not work due to communication error")
         Timer1.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -193,7 +193,7 @@ myerror:
         ' reset command, so both see the new values.
         editor_to_config()
         'Save Cal data to history
-        If hart_device_block_comms.Command_HART_RESET_CAL_DATE(stuff.dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset calibration date did not work due to communication error")
+        If hart_device_block_comms.Command_HART_RESET_CAL_DATE(Globals.dserial, 1) <> FT_ERRORS.FT_OK Then MsgBox("Reset calibration date did not work due to communication error")
         ' History is read again so the new calibration entry shows at once.
         ButtonReadHistory_Click(1, Nothing)
 
@@ -214,7 +214,7 @@ myerror:
 
         ' There is a short pause before the self-calibration command is sent.
         Sleep(100)
-        Dim rc As FT_ERRORS = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(stuff.dserial, 6, 1)
+        Dim rc As FT_ERRORS = hart_device_block_comms.Command_HART_SELF_CAL_ADDRESS_INPUT_POINT(Globals.dserial, 6, 1)
         If (rc <> FT_ERRORS.FT_OK) Then
             MsgBox(" Cal 1000mV did not work due to communication error")
             ButtonCal1000mV.Visible = True
@@ -294,7 +294,7 @@ myerror:
         ButtonReadHistory_Click(1, Nothing)
         ' A failed read goes to myerror, which only restarts the timer and restores the cursor.
         ' The fields keep their old values.
-        Dim rc As FT_ERRORS = Command_READ_HART_CHANNEL_PROCESS(stuff.dserial, MY_HART_PROCESS_DATA, 1)
+        Dim rc As FT_ERRORS = Command_READ_HART_CHANNEL_PROCESS(Globals.dserial, MY_HART_PROCESS_DATA, 1)
         If (rc <> FT_ERRORS.FT_OK) Then
             GoTo myerror
         End If

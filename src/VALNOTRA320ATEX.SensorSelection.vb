@@ -40,23 +40,23 @@ Partial Public Class VALNOTRA320ATEX
         Dim x_temp As Integer
         x_temp = CboPVUnits.SelectedIndex
 
-        stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
+        Globals.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
 
         PV_units = Convert_to_PV_units(x_temp)
 
     End Sub
     Private Sub segments_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles segments.ValueChanged
-        If stuff.loading = False Then
-            stuff.HART_PROFILE_CONFIG.config_input_byte(2) = segments.Value
+        If Globals.loading = False Then
+            Globals.HART_PROFILE_CONFIG.config_input_byte(2) = segments.Value
             Draw_X_Y_Grid_1()
             Warning.Visible = True
         End If
     End Sub
 
     Private Sub CboPVUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboPVUnits.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
-            stuff.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
+            Globals.HART_PROFILE_CONFIG.config_input_byte(3) = CboPVUnits.SelectedIndex
             set_lin_profile()
             config_to_editor()
         End If
@@ -66,7 +66,7 @@ Partial Public Class VALNOTRA320ATEX
         Dim hart_Sensor_type As String
         On Error Resume Next
         hart_Sensor_type = Nothing
-        stuff.loading = True
+        Globals.loading = True
         Me.Cursor = Cursors.WaitCursor
         If cboRTD.SelectedIndex = 0 Then
             hart_Sensor_type = specialfolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\Lin\Master_Lin\" & "PT100_3851_C.xml"
@@ -100,7 +100,7 @@ Partial Public Class VALNOTRA320ATEX
                 Else
                     MessageBox.Show(" Error loading ")
                     Me.Cursor = Cursors.Default
-                    stuff.loading = False
+                    Globals.loading = False
                     Exit Sub
                 End If
 
@@ -113,16 +113,16 @@ Partial Public Class VALNOTRA320ATEX
         If Err.Number <> 0 Then
             MessageBox.Show(" Error loading ")
             Me.Cursor = Cursors.Default
-            stuff.loading = False
+            Globals.loading = False
             Exit Sub
         End If
-        in_min(4) = stuff.HART_RTD_CONFIG.config_input_float(2)
-        in_max(4) = stuff.HART_RTD_CONFIG.config_input_float(3)
+        in_min(4) = Globals.HART_RTD_CONFIG.config_input_float(2)
+        in_max(4) = Globals.HART_RTD_CONFIG.config_input_float(3)
 
         Me.Cursor = Cursors.Default
 
-        min_process(4) = Format(stuff.HART_RTD_CONFIG.config_input_float(2), "###0.000")
-        max_process(4) = Format(stuff.HART_RTD_CONFIG.config_input_float(3), "###0.000")
+        min_process(4) = Format(Globals.HART_RTD_CONFIG.config_input_float(2), "###0.000")
+        max_process(4) = Format(Globals.HART_RTD_CONFIG.config_input_float(3), "###0.000")
         updateSensorRange()
 
         cboRTD.Visible = False
@@ -134,7 +134,7 @@ Partial Public Class VALNOTRA320ATEX
         config_to_editor()
         update_hart_data()
 
-        title = stuff.HART_RTD_CONFIG.title
+        title = Globals.HART_RTD_CONFIG.title
 
         If connection = True Then
 
@@ -148,7 +148,7 @@ Partial Public Class VALNOTRA320ATEX
 
             editor_to_config()
 
-            Dim x As stuff.FT_ERRORS
+            Dim x As Globals.FT_ERRORS
             x = Command_WRITE_HART_SENSOR_DATA(dserial, HART_RTD_CONFIG, 1, 21248)
             If x = FT_ERRORS.FT_OK Then
             Else
@@ -162,7 +162,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
 
 
-        stuff.loading = False
+        Globals.loading = False
 
         Me.Cursor = Cursors.Default
         scale_range()
@@ -177,7 +177,7 @@ Partial Public Class VALNOTRA320ATEX
         Dim hart_Sensor_type As String
         On Error Resume Next
         hart_Sensor_type = Nothing
-        stuff.loading = True
+        Globals.loading = True
 
         Me.Cursor = Cursors.WaitCursor
         If cboTC.SelectedIndex = 0 Then
@@ -223,7 +223,7 @@ Partial Public Class VALNOTRA320ATEX
                 Else
                     MessageBox.Show(" Error loading ")
                     Me.Cursor = Cursors.Default
-                    stuff.loading = False
+                    Globals.loading = False
                     Exit Sub
                 End If
             End With
@@ -236,18 +236,18 @@ Partial Public Class VALNOTRA320ATEX
         If Err.Number <> 0 Then
             MessageBox.Show(" Error loading ")
             Me.Cursor = Cursors.Default
-            stuff.loading = False
+            Globals.loading = False
             Exit Sub
         End If
-        in_min(3) = stuff.HART_TC_CONFIG.config_input_float(2)
-        in_max(3) = stuff.HART_TC_CONFIG.config_input_float(3)
+        in_min(3) = Globals.HART_TC_CONFIG.config_input_float(2)
+        in_max(3) = Globals.HART_TC_CONFIG.config_input_float(3)
 
 
         Me.Cursor = Cursors.Default
 
 
-        min_process(3) = Format(stuff.HART_TC_CONFIG.config_input_float(2), "###0.000")
-        max_process(3) = Format(stuff.HART_TC_CONFIG.config_input_float(3), "###0.000")
+        min_process(3) = Format(Globals.HART_TC_CONFIG.config_input_float(2), "###0.000")
+        max_process(3) = Format(Globals.HART_TC_CONFIG.config_input_float(3), "###0.000")
 
         updateSensorRange()
 
@@ -262,7 +262,7 @@ Partial Public Class VALNOTRA320ATEX
         Me.Cursor = Cursors.Default
         update_hart_data()
 
-        title = stuff.HART_TC_CONFIG.title
+        title = Globals.HART_TC_CONFIG.title
 
         If connection = True Then
 
@@ -273,7 +273,7 @@ Partial Public Class VALNOTRA320ATEX
             ' formats data ready for download into slave
             clear_process_data()
             editor_to_config()
-            Dim x As stuff.FT_ERRORS
+            Dim x As Globals.FT_ERRORS
             x = Command_WRITE_HART_SENSOR_DATA(dserial, HART_TC_CONFIG, 1, 21504)
             If x = FT_ERRORS.FT_OK Then
             Else
@@ -284,7 +284,7 @@ Partial Public Class VALNOTRA320ATEX
             Me.Cursor = Cursors.Default
         End If
 
-        stuff.loading = False
+        Globals.loading = False
         scale_range()
         InputRangedValuesFromSensor()
 
@@ -295,16 +295,16 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub DegC2DegC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegC.Click
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
 
             ProfileOutLo.Value = ProfileInLo.Value
             ProfileOutHi.Value = ProfileInHi.Value
 
-            stuff.loading = True
+            Globals.loading = True
             CboPVUnits.SelectedIndex = 32
             Me.Refresh()
-            stuff.loading = False
+            Globals.loading = False
 
             set_lin_profile()
             InputRangedValuesFromSensor()
@@ -314,7 +314,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
     Private Sub DegC2DegF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegF.Click
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             ProfileInLo.Value = 0
             ProfileOutLo.Value = ((ProfileInLo.Value * 9) / 5) + 32
@@ -322,10 +322,10 @@ Partial Public Class VALNOTRA320ATEX
             ProfileOutHi.Value = ((ProfileInHi.Value * 9) / 5) + 32
             HART_PROFILE_CONFIG.fp(47) = ((ProfileInHi.Value * 9) / 5) + 32
 
-            stuff.loading = True
+            Globals.loading = True
             CboPVUnits.SelectedIndex = 33
             Me.Refresh()
-            stuff.loading = False
+            Globals.loading = False
 
 
             set_lin_profile()
@@ -335,15 +335,15 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
     Private Sub DegC2K_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2K.Click
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             ProfileOutLo.Value = CDbl(ProfileInLo.Value) + 273.15
             HART_PROFILE_CONFIG.fp(46) = CDbl(ProfileInLo.Value) + 273.15
             ProfileOutHi.Value = CDbl(ProfileInHi.Value) + 273.15
             HART_PROFILE_CONFIG.fp(47) = CDbl(ProfileInHi.Value) + 273.15
-            stuff.loading = True
+            Globals.loading = True
             CboPVUnits.SelectedIndex = 35
-            stuff.loading = False
+            Globals.loading = False
             Me.Refresh()
 
             set_lin_profile()
@@ -353,15 +353,15 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
     Private Sub DegC2DegR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DegC2DegR.Click
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             ProfileOutLo.Value = ((CDbl(ProfileInLo.Value) + 273.15) * 9) / 5
             HART_PROFILE_CONFIG.fp(46) = ((CDbl(ProfileInLo.Value) + 273.15) * 9) / 5
             ProfileOutHi.Value = ((CDbl(ProfileInHi.Value) + 273.15) * 9) / 5
             HART_PROFILE_CONFIG.fp(47) = ((CDbl(ProfileInHi.Value) + 273.15) * 9) / 5
-            stuff.loading = True
+            Globals.loading = True
             CboPVUnits.SelectedIndex = 34
-            stuff.loading = False
+            Globals.loading = False
             Me.Refresh()
 
             set_lin_profile()
@@ -372,7 +372,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub CboSelectSensor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboSelectSensor.SelectedIndexChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             ScaleOff.Checked = True
             hart_device_block_comms.hart_int(5) = CboSelectSensor.SelectedIndex
             update_for_PV_signal_change()
@@ -386,7 +386,7 @@ Partial Public Class VALNOTRA320ATEX
 
 
     Private Sub Select_RTD_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_RTD_Type.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             If Select_RTD_Type.Checked = True Then
                 cboRTD.Visible = True
             Else
@@ -396,7 +396,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub Select_TC_Type_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_TC_Type.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             If Select_TC_Type.Checked = True Then
                 cboTC.Visible = True
             Else
@@ -406,21 +406,21 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub TrimOutLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimOutLow.Leave
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
 
     End Sub
     Private Sub TrimOutLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimOutLow.ValueChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             Warning.Visible = True
 
         End If
     End Sub
 
     Private Sub TrimOutHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimOutHigh.Leave
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             update_hart_data()
 
             Warning.Visible = False
@@ -428,7 +428,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub TrimOutHigh_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimOutHigh.ValueChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
 
             Warning.Visible = True
@@ -454,7 +454,7 @@ Partial Public Class VALNOTRA320ATEX
 
     Private Sub PresetInput_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetInput.CheckedChanged
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
 
             If PresetInput.Checked = True Then
@@ -483,7 +483,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub RadioButtonCJAuto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonCJAuto.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             If RadioButtonCJAuto.Checked = True Then
                 FixedCJ_value.Visible = False
@@ -496,7 +496,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub RadioButtonCJFixed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonCJFixed.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             If RadioButtonCJFixed.Checked = True Then
                 FixedCJ_value.Visible = True
@@ -509,7 +509,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub PresetOutputcheckBox_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputcheckBox.CheckedChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
 
             If PresetOutputcheckBox.Checked = True Then
@@ -530,13 +530,13 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub PresetOutputValue_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputValue.Leave
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
     Private Sub PresetOutputValue_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PresetOutputValue.ValueChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             Warning.Visible = True
 
         End If
@@ -544,7 +544,7 @@ Partial Public Class VALNOTRA320ATEX
 
     Private Sub ErrorOutSignal_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             update_hart_data()
             Warning.Visible = False
@@ -552,7 +552,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub ErrorOutSignal_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
 
             Warning.Visible = True
@@ -562,31 +562,31 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub MinLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinLoopCurrent.Leave
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             update_hart_data()
             Warning.Visible = False
         End If
     End Sub
     Private Sub MinLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinLoopCurrent.ValueChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
     Private Sub MaxLoopCurrent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxLoopCurrent.Leave
 
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             Warning.Visible = False
         End If
     End Sub
     Private Sub MaxLoopCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxLoopCurrent.ValueChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             Warning.Visible = True
         End If
     End Sub
 
     Private Sub PVLow_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVLow.Leave
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             hart_device_block_comms.hart_float(10) = PVLow.Value
             load_display_message_floats()
             Warning.Visible = False
@@ -594,7 +594,7 @@ Partial Public Class VALNOTRA320ATEX
         End If
     End Sub
     Private Sub PVLow_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVLow.ValueChanged
-        If stuff.loading = False Then
+        If Globals.loading = False Then
 
             hart_device_block_comms.hart_float(10) = PVLow.Value
             load_display_message_floats()
@@ -613,7 +613,7 @@ Partial Public Class VALNOTRA320ATEX
     End Sub
 
     Private Sub PVHigh_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PVHigh.Leave
-        If stuff.loading = False Then
+        If Globals.loading = False Then
             hart_device_block_comms.hart_float(11) = PVHigh.Value
             load_display_message_floats()
             Warning.Visible = False

@@ -1,5 +1,5 @@
 Imports System.IO
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 Imports System.Text
 Imports System.Xml
 Imports System.Data.SqlClient

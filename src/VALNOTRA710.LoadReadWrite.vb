@@ -30,7 +30,7 @@ Partial Public Class VALNOTRA710
 
     Private Sub VALNOTRA710_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
-        If stuff.HELP_ON = True Then Help.Visible = True Else Help.Visible = False
+        If Globals.HELP_ON = True Then Help.Visible = True Else Help.Visible = False
         If Customise.CALIBRATION_ON = False Then Calibration.Visible = False Else Calibration.Visible = True
 
 
@@ -47,9 +47,9 @@ Partial Public Class VALNOTRA710
         toolTips.SetToolTip(cboUserTrim, "Set front panel user trim buttons on or off")
         toolTips.SetToolTip(ButtonScreen, "Start recording - Begin recording data.")
         toolTips.SetToolTip(ButtonHalt, "Stop recording - Stop recording data.")
-        ' stuff.loading stays True while the combo boxes are set to their first entries, and is
+        ' Globals.loading stays True while the combo boxes are set to their first entries, and is
         ' cleared before the defaults are loaded.
-        stuff.loading = True
+        Globals.loading = True
         Timerscan.Enabled = False
         Cursor = Cursors.Default
         ' Timer1 polls for the device. Read and Write stay disabled until a tick finds one.
@@ -81,7 +81,7 @@ Partial Public Class VALNOTRA710
         cboUnitsEdit.SelectedIndex = 0
         cboTypeEdit.SelectedIndex = 0
 
-        stuff.loading = False
+        Globals.loading = False
         DefaultToEditor()
     End Sub
     ''' <summary>
@@ -90,23 +90,23 @@ Partial Public Class VALNOTRA710
     ''' </summary>
     Public Sub DefaultToEditor()
 
-        stuff.VALNOTRA16x0_CONFIG.tc_code = 8
-        stuff.VALNOTRA16x0_CONFIG.up_scale = 1
-        stuff.VALNOTRA16x0_CONFIG.units = 0
-        stuff.VALNOTRA16x0_CONFIG.model_type = 0
-        stuff.VALNOTRA16x0_CONFIG.vout_range = 0
+        Globals.VALNOTRA16x0_CONFIG.tc_code = 8
+        Globals.VALNOTRA16x0_CONFIG.up_scale = 1
+        Globals.VALNOTRA16x0_CONFIG.units = 0
+        Globals.VALNOTRA16x0_CONFIG.model_type = 0
+        Globals.VALNOTRA16x0_CONFIG.vout_range = 0
 
-        stuff.VALNOTRA16x0_CONFIG.action_A = 1
-        stuff.VALNOTRA16x0_CONFIG.action_B = 1
-        stuff.VALNOTRA16x0_CONFIG.spare = 0
-        stuff.VALNOTRA16x0_CONFIG.low_range = 0
-        stuff.VALNOTRA16x0_CONFIG.high_range = 100
-        stuff.VALNOTRA16x0_CONFIG.low_trim = 0
-        stuff.VALNOTRA16x0_CONFIG.high_trim = 0
-        stuff.VALNOTRA16x0_CONFIG.setpoint_A = 100
-        stuff.VALNOTRA16x0_CONFIG.hyst_A = 0.1
-        stuff.VALNOTRA16x0_CONFIG.setpoint_B = 100
-        stuff.VALNOTRA16x0_CONFIG.hyst_B = 0.1
+        Globals.VALNOTRA16x0_CONFIG.action_A = 1
+        Globals.VALNOTRA16x0_CONFIG.action_B = 1
+        Globals.VALNOTRA16x0_CONFIG.spare = 0
+        Globals.VALNOTRA16x0_CONFIG.low_range = 0
+        Globals.VALNOTRA16x0_CONFIG.high_range = 100
+        Globals.VALNOTRA16x0_CONFIG.low_trim = 0
+        Globals.VALNOTRA16x0_CONFIG.high_trim = 0
+        Globals.VALNOTRA16x0_CONFIG.setpoint_A = 100
+        Globals.VALNOTRA16x0_CONFIG.hyst_A = 0.1
+        Globals.VALNOTRA16x0_CONFIG.setpoint_B = 100
+        Globals.VALNOTRA16x0_CONFIG.hyst_B = 0.1
         display_temperature = True
 
         config_to_editor()
@@ -114,14 +114,14 @@ Partial Public Class VALNOTRA710
     Private Sub ProcessToEditor()
         ' "###0.000" always gives three decimals, e.g. 12.3456 shows as "12.346" and 0.5 as
         ' "0.500".
-        ElectricalSiganl.Text = Format(stuff.VALNOTRA1700_PROCESS.elec_value, "###0.000")
-        ProcessData.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.000")
-        mAOUT.Text = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000")
+        ElectricalSiganl.Text = Format(Globals.VALNOTRA1700_PROCESS.elec_value, "###0.000")
+        ProcessData.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.000")
+        mAOUT.Text = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000")
         ' display_temperature picks the process value to one decimal, e.g. 21.46 shows as "21.5".
         ' Otherwise the output current is shown to three decimals.
         If display_temperature = True Then
-            DisplayReading.Text = Format(stuff.VALNOTRA1700_PROCESS.process_variable, "###0.0")
-        Else : DisplayReading.Text = Format(stuff.VALNOTRA1700_PROCESS.ma_out, "###0.000")
+            DisplayReading.Text = Format(Globals.VALNOTRA1700_PROCESS.process_variable, "###0.0")
+        Else : DisplayReading.Text = Format(Globals.VALNOTRA1700_PROCESS.ma_out, "###0.000")
         End If
     End Sub
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
@@ -130,7 +130,7 @@ Partial Public Class VALNOTRA710
         Timer1.Enabled = False
         ' The VALNOTRA710 serial is tried first and DISP_TX only if that fails. dserial records which
         ' one answered, and the Read button later uses it.
-        If USB_FTDI.IsDeviceConnected("VALNOTRA710") = stuff.FT_ERRORS.FT_OK Then
+        If USB_FTDI.IsDeviceConnected("VALNOTRA710") = Globals.FT_ERRORS.FT_OK Then
 
             dserial = "VALNOTRA710"
             ToolStripButtonWrite.Enabled = True
@@ -160,7 +160,7 @@ Partial Public Class VALNOTRA710
             End If
 
         Else
-            If USB_FTDI.IsDeviceConnected("DISP_TX") = stuff.FT_ERRORS.FT_OK Then
+            If USB_FTDI.IsDeviceConnected("DISP_TX") = Globals.FT_ERRORS.FT_OK Then
                 dserial = "DISP_TX"
                 ToolStripWarning.Visible = True
                 ToolStripButtonWrite.Enabled = True
@@ -223,20 +223,20 @@ Partial Public Class VALNOTRA710
         ' paths.
         Timer1.Enabled = False
 
-        Dim readStatus As stuff.FT_ERRORS
-        readStatus = USB_FTDI.Command_READ_VALNOTRA16X0_CONFIG(dserial, stuff.VALNOTRA16x0_CONFIG)
+        Dim readStatus As Globals.FT_ERRORS
+        readStatus = USB_FTDI.Command_READ_VALNOTRA16X0_CONFIG(dserial, Globals.VALNOTRA16x0_CONFIG)
 
-        If readStatus <> stuff.FT_ERRORS.FT_OK Then
+        If readStatus <> Globals.FT_ERRORS.FT_OK Then
             MsgBox("UpLoad did not work, check device is connected")
             Timer1.Enabled = True
             Cursor = Cursors.Default
             Exit Sub
         End If
-        ' stuff.loading is True only while the read configuration is copied into the editor
+        ' Globals.loading is True only while the read configuration is copied into the editor
         ' controls.
-        stuff.loading = True
+        Globals.loading = True
         config_to_editor()
-        stuff.loading = False
+        Globals.loading = False
 
         Timer1.Enabled = True
         Cursor = Cursors.Default

@@ -32,15 +32,15 @@ Partial Public Class Welcome
     ''' </summary>
     Private Sub SizeSharedBuffers()
         ' The shared transmitter configuration that the screens edit, sized as USB_FTDI.CONFIG_BLOCK asks of its user.
-        With stuff.TX_CONFIG
+        With Globals.TX_CONFIG
             ReDim .fp(47), .config_input_float(3), .config_input_byte(3), .config_output_floats(7), .config_output_int(3)
         End With
         ' The two channel configurations of the HID screens, sized as ReadComms fills them.
-        With stuff.DATA_1
+        With Globals.DATA_1
             ReDim .inputLin(47), .inputValue(3), .inputInt(3), .outAnaValue(7), .outAnaInt(7), .outTripValue(7), .outTripInt(7),
                   .mathValue(7), .commsInt(7), .expansionValue(7), .expantionInt(7)
         End With
-        With stuff.DATA_2
+        With Globals.DATA_2
             ReDim .inputLin(47), .inputValue(3), .inputInt(3), .outAnaValue(7), .outAnaInt(7), .outTripValue(7), .outTripInt(7),
                   .mathValue(7), .commsInt(7), .expansionValue(7), .expantionInt(7)
         End With
@@ -52,23 +52,23 @@ Partial Public Class Welcome
         With Smart_Display_comms.DM600_CAL
             ReDim .in_cal(7), .out_cal(7), .First_Line_CalBox(23), .Final_Line_CalBox(23)
         End With
-        With stuff.ECODIN_PROFILE_CONFIG
+        With Globals.ECODIN_PROFILE_CONFIG
             ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
         End With
-        With stuff.CALIB
+        With Globals.CALIB
             ReDim .IN_CAL_DATA(7), .OUT_CAL_DATA(7)
         End With
-        With stuff.VALNOTRA1600F_DATA
+        With Globals.VALNOTRA1600F_DATA
             ReDim .byte_data(39), .float_data(45), .Lin_data(31)
         End With
         ' The HART transmitters' sensor tables, calibration, process block, IDs and VALNOTRA320 display block, as their comms fill them.
-        With stuff.HART_TC_CONFIG
+        With Globals.HART_TC_CONFIG
             ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
         End With
-        With stuff.HART_RTD_CONFIG
+        With Globals.HART_RTD_CONFIG
             ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
         End With
-        With stuff.HART_PROFILE_CONFIG
+        With Globals.HART_PROFILE_CONFIG
             ReDim .fp(47), .config_input_float(3), .config_input_byte(3)
         End With
         With hart_device_block_comms.HART_CAL
@@ -77,9 +77,9 @@ Partial Public Class Welcome
         With hart_display_comms.VALNOTRA320_display
             ReDim .display_message_float(7), .display_message(6), .display_messageA_on(7), .display_messageB_on(7)
         End With
-        ReDim hart_device_block_comms.MY_HART_PROCESS_DATA.HART_PROCESS_DATA(19), stuff.cal_hex_buffer(127)
-        ReDim hart_device_block_comms.currentLongAddress.DeviceId(2), stuff.hpsNetmanInfo.LongSlaveAddress.DeviceId(2)
-        With stuff.DATA_VALNOTRA160
+        ReDim hart_device_block_comms.MY_HART_PROCESS_DATA.HART_PROCESS_DATA(19), Globals.cal_hex_buffer(127)
+        ReDim hart_device_block_comms.currentLongAddress.DeviceId(2), Globals.hpsNetmanInfo.LongSlaveAddress.DeviceId(2)
+        With Globals.DATA_VALNOTRA160
             ReDim .input_config_floats(15), .config_ints(7), .modbus_ints(7), .serial_number(9),
                   .CH1_low_Range(3), .CH1_High_Range(3), .CH1_low_Signal(3), .CH1_High_Signal(3), .CH1_Error_Signal(3), .CH1_Source(3), .CH1_signal(3),
                   .CH2_low_Range(3), .CH2_High_Range(3), .CH2_low_Signal(3), .CH2_High_Signal(3), .CH2_Error_Signal(3), .CH2_Source(3), .CH2_signal(3)
@@ -110,7 +110,7 @@ Partial Public Class Welcome
 #Region "Check Connection and Check for available V No"
     Private Sub checkforupdate()
 
-        If stuff.CheckForInternetConnection = True Then
+        If Globals.CheckForInternetConnection = True Then
             updater.checkinternetconn()
             updater.checkupdate("http://updates.example/files/Products/399.txt", Customise.Supplier_version)
 

@@ -1,4 +1,4 @@
-Imports SysaRex.stuff
+Imports SysaRex.Globals
 
 
 ''' <summary>
@@ -265,7 +265,7 @@ catch_error:
             alpha_data = alpha_data & Right("00" & Hex(Asc(Chr(cmd_data(ctr)))), 2)
         Next
         ' The first 48 hex characters are reply bytes 3 to 26.
-        message_data.message = stuff.Packed_To_UnPackedAscii(Mid(alpha_data, 1, 48))
+        message_data.message = Globals.Packed_To_UnPackedAscii(Mid(alpha_data, 1, 48))
         ' Reply bytes 27 to 58 are copied as raw characters, so any nulls in the long tag are kept
         ' in the string.
         For ctr = 27 To 58
@@ -273,8 +273,8 @@ catch_error:
         Next
         ' Hex positions 113 and 125 are reply bytes 59 to 64 for the tag and 65 to 76 for the
         ' description.
-        message_data.tag = stuff.Packed_To_UnPackedAscii(Mid(alpha_data, 113, 12))
-        message_data.description = stuff.Packed_To_UnPackedAscii(Mid(alpha_data, 125, 24))
+        message_data.tag = Globals.Packed_To_UnPackedAscii(Mid(alpha_data, 113, 12))
+        message_data.description = Globals.Packed_To_UnPackedAscii(Mid(alpha_data, 125, 24))
         message_data.tag_date.day = cmd_data(77)
         message_data.tag_date.month = cmd_data(78)
         message_data.tag_date.year = cmd_data(79)
@@ -298,7 +298,7 @@ catch_error:
         Dim cmd_data(0) As Byte, ctr As Long, alpha_data As String
         On Error GoTo catch_error
         ReDim cmd_data(200)
-        alpha_data = Stuff.Unpacked_To_PackedASCII(stuff.message_data.message)
+        alpha_data = Globals.Unpacked_To_PackedASCII(Globals.message_data.message)
         ' This loop runs once per hex character rather than once per byte, so after writing the
         ' packed bytes it writes zeros over a span of the same length that follows them. For
         ' example, 48 hex characters fill bytes 0 to 23 and then zero bytes 24 to 47. Every later
@@ -307,22 +307,22 @@ catch_error:
             cmd_data(ctr) = Val("&H" & Mid(alpha_data, ctr * 2 + 1, 2))
         Next
         ' 32 bytes at offset 24, which is reply bytes 27 to 58 on read.
-        LoadString2ByteArray(stuff.message_data.long_tag, 32, 24, cmd_data)
-        alpha_data = Stuff.Unpacked_To_PackedASCII(stuff.message_data.tag)
+        LoadString2ByteArray(Globals.message_data.long_tag, 32, 24, cmd_data)
+        alpha_data = Globals.Unpacked_To_PackedASCII(Globals.message_data.tag)
         ' The same zero span applies here. The tag's trailing zeros land on the description area
         ' from byte 62, so the description loop must run after this one.
         For ctr = 0 To Len(alpha_data) - 1
             cmd_data(ctr + 56) = Val("&H" & Mid(alpha_data, ctr * 2 + 1, 2))
         Next
-        alpha_data = Stuff.Unpacked_To_PackedASCII(stuff.message_data.description)
+        alpha_data = Globals.Unpacked_To_PackedASCII(Globals.message_data.description)
         ' The zero span after the description reaches into bytes 74 and up. The date, poll
         ' address, mask and flag bytes below must be written after this loop or they are lost.
         For ctr = 0 To Len(alpha_data) - 1
             cmd_data(ctr + 62) = Val("&H" & Mid(alpha_data, ctr * 2 + 1, 2))
         Next
-        cmd_data(74) = stuff.message_data.tag_date.day
-        cmd_data(75) = stuff.message_data.tag_date.month
-        cmd_data(76) = stuff.message_data.tag_date.year
+        cmd_data(74) = Globals.message_data.tag_date.day
+        cmd_data(75) = Globals.message_data.tag_date.month
+        cmd_data(76) = Globals.message_data.tag_date.year
         cmd_data(77) = 0
         TransfertwoByteInterger2ByteArray(poll_address, 78, cmd_data)
         TransfertwoByteInterger2ByteArray(deviceMask, 80, cmd_data)
@@ -720,7 +720,7 @@ catch_error:
         ' The first three reply bytes form a big-endian 24-bit number through the hex string. For
         ' example, bytes 01 E2 40 give &H01E240, which is 123456.
         hpsSlaveInfo.AssemblyNumber = "&H" & Mid(alpha_data, 1, 6)
-        hpsSlaveInfo.DeviceTag = stuff.Packed_To_UnPackedAscii(Mid(alpha_data, 7, 10))
+        hpsSlaveInfo.DeviceTag = Globals.Packed_To_UnPackedAscii(Mid(alpha_data, 7, 10))
         hpsSlaveInfo.FlagAssignments = cmd_data(11)
         hpsSlaveInfo.RevisionInfo.UniversalCommandDocument = cmd_data(13)
         hpsSlaveInfo.RevisionInfo.TransmitterSpecificDocument = cmd_data(14)

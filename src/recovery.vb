@@ -201,13 +201,13 @@ problem:
         Timer1.Enabled = True
     End Sub
     ''' <summary>
-    ''' Failures are reported the same way as in config_to_device, for the TX_CONFIG held in stuff.
+    ''' Failures are reported the same way as in config_to_device, for the TX_CONFIG held in Globals.
     ''' </summary>
     Private Function write_TX_config_to_device() As Boolean
 
         On Error GoTo problem
         Dim retcode As FT_ERRORS
-        retcode = Command_SET_TTx200_CONFIG(stuff.dserial, stuff.TX_CONFIG)
+        retcode = Command_SET_TTx200_CONFIG(Globals.dserial, Globals.TX_CONFIG)
         If retcode <> FT_ERRORS.FT_OK Then
             On Error GoTo problem
             MsgBox("Error writing config", MsgBoxStyle.Exclamation)

@@ -9,7 +9,7 @@ Namespace DotNetUpdater
 
         ''' <summary>True when the update server's host answers.</summary>
         Public Function checkinternetconn() As Boolean
-            Return stuff.CheckForInternetConnection()
+            Return Globals.CheckForInternetConnection()
         End Function
 
         ''' <summary>Reads the latest version ("d.d.d.d") from url; True when it is newer than version.</summary>

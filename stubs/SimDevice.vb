@@ -13,7 +13,7 @@ Partial Public Module SimDevice
     Public CorruptNextReply As Boolean
     Public ReadOnly Memory(65535) As Byte
     Private ReadOnly loopStore As New Dictionary(Of Integer, Byte())
-    ''' <summary>Loop write command -> the read command that answers it (stuff.VALNOTRA_COMMANDS).</summary>
+    ''' <summary>Loop write command -> the read command that answers it (Globals.VALNOTRA_COMMANDS).</summary>
     Private ReadOnly loopWrites As New Dictionary(Of Integer, Integer) From {
         {&H11, 1}, {&H10, 0}, {&H7B, &H81}, {&H6A, &H60}, {&H6B, &H61}, {&H6C, &H62}, {&H6D, &H64},
         {161, 169}, {162, 170}, {&HA0, &HA8}}

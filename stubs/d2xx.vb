@@ -10,7 +10,7 @@ Public Module d2xx
     Public Const FT_IO_ERROR As Integer = 4
     Public Const FT_INVALID_PARAMETER As Integer = 6
     Public Const FT_FAILED_TO_WRITE_DEVICE As Integer = 10
-    ''' <summary>The project's own value (stuff.FT_ERRORS.FT_TIMEOUT), not a driver one.</summary>
+    ''' <summary>The project's own value (Globals.FT_ERRORS.FT_TIMEOUT), not a driver one.</summary>
     Public Const FT_TIMEOUT As Integer = 19
     Public Const FT_OPEN_BY_DESCRIPTION As Integer = 2
     Public Const FT_FLOW_NONE As Integer = 0

@@ -12,8 +12,8 @@ Public Class CommsTests
         SimDevice.Attach("PRESS_IND1")
         Assert.Equal("PRESS_IND1", USB_FTDI.Get_Connected_Device())
         SimDevice.Attach(Nothing)
-        Assert.Equal(CStr(stuff.FT_ERRORS.FT_DEVICE_NOT_FOUND), USB_FTDI.Get_Connected_Device())
-        Assert.NotEqual(stuff.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_CHANNEL_PROCESS("DIN_UNI", New USB_FTDI.PROCESS_BLOCK, 1))
+        Assert.Equal(CStr(Globals.FT_ERRORS.FT_DEVICE_NOT_FOUND), USB_FTDI.Get_Connected_Device())
+        Assert.NotEqual(Globals.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_CHANNEL_PROCESS("DIN_UNI", New USB_FTDI.PROCESS_BLOCK, 1))
     End Sub
 
     <Fact>
@@ -21,13 +21,13 @@ Public Class CommsTests
         SimDevice.Attach("DIN_UNI")
         Dim c = Cfg(), r = Cfg(), p As USB_FTDI.PROCESS_BLOCK
         c.fp(5) = 12.5D : c.config_output_int(2) = 3 : c.title = "TITLE" : c.tag_number = "TAG-7"
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_FTDI.Command_WRITE_CONFIG("DIN_UNI", c, 1))
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_CONFIG("DIN_UNI", r, 1))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_FTDI.Command_WRITE_CONFIG("DIN_UNI", c, 1))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_CONFIG("DIN_UNI", r, 1))
         Assert.Equal(12.5, CDbl(r.fp(5)), 5) : Assert.Equal(3, r.config_output_int(2)) : Assert.StartsWith("TAG-7", r.tag_number)
         ReDim p.PROCESS_DATA(9)
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_CHANNEL_PROCESS("DIN_UNI", p, 1))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_CHANNEL_PROCESS("DIN_UNI", p, 1))
         Assert.InRange(p.PROCESS_DATA(1), 19D, 21D)
-        Assert.Equal(stuff.FT_ERRORS.FT_DEVICE_NOT_OPENED, USB_FTDI.IsDeviceConnected("DIN_FRQ"))
+        Assert.Equal(Globals.FT_ERRORS.FT_DEVICE_NOT_OPENED, USB_FTDI.IsDeviceConnected("DIN_FRQ"))
     End Sub
 
     <Fact>
@@ -40,13 +40,13 @@ Public Class CommsTests
                   .relay_message_on_A(1), .relay_message_on_B(1), .transducer_range(7)
             .fp(7) = 2.25D : .floats(3) = -4.5D : .units = "BAR"
         End With
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, Smart_Display_comms.Command_WRITE_SMART_DISPLAY_CONFIG("PRESS_IND1", 0))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, Smart_Display_comms.Command_WRITE_SMART_DISPLAY_CONFIG("PRESS_IND1", 0))
         Smart_Display_comms.DM600_config.fp(7) = 0 : Smart_Display_comms.DM600_config.floats(3) = 0
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, Smart_Display_comms.Command_READ_SMART_DISPLAY_CONFIG("PRESS_IND1", 0))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, Smart_Display_comms.Command_READ_SMART_DISPLAY_CONFIG("PRESS_IND1", 0))
         Assert.Equal(2.25, CDbl(Smart_Display_comms.DM600_config.fp(7)), 5)
         Assert.Equal(-4.5, CDbl(Smart_Display_comms.DM600_config.floats(3)), 5)
         ReDim Smart_Display_comms.DM600_PROCESS_DATA.DATA(19)
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, Smart_Display_comms.Command_READ_SMART_DISPLAY_PROCESS("PRESS_IND1", 0))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, Smart_Display_comms.Command_READ_SMART_DISPLAY_PROCESS("PRESS_IND1", 0))
         Assert.InRange(Smart_Display_comms.DM600_PROCESS_DATA.DATA(0), 9D, 11D)
     End Sub
 
@@ -57,10 +57,10 @@ Public Class CommsTests
         ReDim c.fp(47), c.config_input_float(3), c.config_input_byte(3), r.fp(47), r.config_input_float(3), r.config_input_byte(3)
         ReDim Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA.PROCESS_DATA(10)
         c.config_input_float(2) = 7.75D : c.units = "mA"
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, Economy_DIN_Comms.Command_WRITE_ECODIN_SENSOR_DATA("VALNOTRA1400VI", c, 1, &HE000))
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, Economy_DIN_Comms.Command_READ_ECODIN_SENSOR_DATA("VALNOTRA1400VI", r, 1, &HE000))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, Economy_DIN_Comms.Command_WRITE_ECODIN_SENSOR_DATA("VALNOTRA1400VI", c, 1, &HE000))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, Economy_DIN_Comms.Command_READ_ECODIN_SENSOR_DATA("VALNOTRA1400VI", r, 1, &HE000))
         Assert.Equal(7.75, CDbl(r.config_input_float(2)), 5)
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, Economy_DIN_Comms.Command_READ_ECODIN_PROCESS("VALNOTRA1400VI", Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA, 1))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, Economy_DIN_Comms.Command_READ_ECODIN_PROCESS("VALNOTRA1400VI", Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA, 1))
         Assert.InRange(Economy_DIN_Comms.MY_ECODIN_PROCESS_DATA.PROCESS_DATA(2), 29D, 31D)
     End Sub
 
@@ -80,17 +80,17 @@ Public Class CommsTests
     <Fact>
     Public Sub Loop_cable_model_config_round_trip_process_and_bad_crc()
         SimDevice.Attach("USBCON:19")
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_MODEL("USBCON", 19, 0))
-        Assert.NotEqual(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_MODEL("USBCON", 24, 0))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_MODEL("USBCON", 19, 0))
+        Assert.NotEqual(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_MODEL("USBCON", 24, 0))
         Dim c = Cfg(), r As USB_FTDI.CONFIG_BLOCK, p As USB_FTDI.PROCESS_BLOCK
         c.fp(40) = 100.5D : c.config_input_byte(1) = -2 : c.config_output_int(0) = 7 : c.units = "DEGC"
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_SET_TTx200_CONFIG("USBCON", c))
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", r))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_SET_TTx200_CONFIG("USBCON", c))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", r))
         Assert.Equal(100.5, CDbl(r.fp(40)), 5) : Assert.Equal(-2, r.config_input_byte(1)) : Assert.Equal(7, r.config_output_int(0)) : Assert.Equal("DEGC", r.units)
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
         Assert.InRange(p.PROCESS_DATA(2), 19D, 21D)
         SimDevice.CorruptNextReply = True
-        Assert.Equal(stuff.FT_ERRORS.FT_RECEIVED_BAD_CRC, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
+        Assert.Equal(Globals.FT_ERRORS.FT_RECEIVED_BAD_CRC, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
     End Sub
 
     <Fact>
@@ -98,8 +98,8 @@ Public Class CommsTests
         SimDevice.Attach("VALNOTRA1610")
         Dim c, r As USB_FTDI.CONFIG_DATA
         c.units = 2 : c.high_range = 250D : c.hyst_B = 0.5D
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_FTDI.Command_WRITE_VALNOTRA16X0_CONFIG("VALNOTRA1610", c))
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_VALNOTRA16X0_CONFIG("VALNOTRA1610", r))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_FTDI.Command_WRITE_VALNOTRA16X0_CONFIG("VALNOTRA1610", c))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_VALNOTRA16X0_CONFIG("VALNOTRA1610", r))
         Assert.Equal(2, r.units) : Assert.Equal(250, CDbl(r.high_range), 5) : Assert.Equal(0.5, CDbl(r.hyst_B), 5)
     End Sub
 
@@ -108,9 +108,9 @@ Public Class CommsTests
         SimDevice.Attach("HART_HEAD")
         ReDim hart_device_block_comms.hart_float(15), hart_device_block_comms.hart_int(15)
         hart_device_block_comms.hart_float(6) = 3.8D : hart_device_block_comms.hart_int(5) = 4
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, hart_device_block_comms.Command_SET_HART_DATA("HART_HEAD", 1))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, hart_device_block_comms.Command_SET_HART_DATA("HART_HEAD", 1))
         ReDim hart_device_block_comms.hart_float(15), hart_device_block_comms.hart_int(15)
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, hart_device_block_comms.Command_READ_HART_DATA("HART_HEAD", 1))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, hart_device_block_comms.Command_READ_HART_DATA("HART_HEAD", 1))
         Assert.Equal(3.8, CDbl(hart_device_block_comms.hart_float(6)), 3) : Assert.Equal(4, hart_device_block_comms.hart_int(5))
     End Sub
 
@@ -118,7 +118,7 @@ Public Class CommsTests
     Public Sub Modbus_reads_the_registers()
         SimDevice.Attach("MODCON")
         SimDevice.Memory(2 * 12) = 1 : SimDevice.Memory(2 * 12 + 1) = 44
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, modbus.Command_READ_VALNOTRA2000_CONFIG("MODCON", 1))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, modbus.Command_READ_VALNOTRA2000_CONFIG("MODCON", 1))
         Assert.Equal(300, modbus.my_register(13))
     End Sub
 
@@ -126,7 +126,7 @@ Public Class CommsTests
     Public Sub Hid_screen_writes_and_reads_back_its_configuration()
         HIDDLLInterface.Attach("HID:0866")
         StartTests.Start()
-        stuff.loading = True
+        Globals.loading = True
         Dim screen As New VALNOTRA1750()
         Dim closer As Timer = StartTests.DialogCloser()
         Try

@@ -49,7 +49,7 @@ Partial Public Class DinTests
     Private Shared Function Held(ByVal device As String, ByVal where As String) As Double
         If where.StartsWith("&H") Then Return BitConverter.ToSingle(SimDevice.Memory, CInt(where))
         Dim c As USB_FTDI.CONFIG_DATA
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_VALNOTRA16X0_CONFIG(device.Split(":"c)(0), c))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_FTDI.Command_READ_VALNOTRA16X0_CONFIG(device.Split(":"c)(0), c))
         Return CDbl(GetType(USB_FTDI.CONFIG_DATA).GetField(where).GetValue(c))
     End Function
 
@@ -476,7 +476,7 @@ Partial Public Class DinTests
     <InlineData("VALNOTRA1630", "VALNOTRA1630", "TXDIN1630")>
     <InlineData("VALNOTRA1630", "VALNOTRA1630", "KOS1630")>
     Public Sub Screen_finds_each_unit_quick_connect_routes_to_it(ByVal menu As String, ByVal screen As String, ByVal device As String)
-        OnDin(menu, screen, device, Sub(f) Assert.Equal(device, stuff.dserial))
+        OnDin(menu, screen, device, Sub(f) Assert.Equal(device, Globals.dserial))
     End Sub
 
     ''' <summary>A high range with two decimals written to the unit is read back with both decimals.</summary>

@@ -46,7 +46,7 @@ Public Class HartTests
 
     ''' <summary>The device's tag (packed ASCII at &amp;H5738).</summary>
     Private Shared Function HeldTag() As String
-        Return stuff.Packed_To_UnPackedAscii(BitConverter.ToString(SimDevice.Memory, &H5738, 6).Replace("-", "")).Trim()
+        Return Globals.Packed_To_UnPackedAscii(BitConverter.ToString(SimDevice.Memory, &H5738, 6).Replace("-", "")).Trim()
     End Function
 
     ''' <summary>Opens screen through its Welcome menu item with device attached and runs act once the screen has

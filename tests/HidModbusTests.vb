@@ -339,7 +339,7 @@ Public Class HidModbusTests
                    Assert.Equal(1, form.ComboBoxInputUnits.SelectedIndex)
                    Assert.Equal("DIN-1700-X", form.TextBoxTag.Text.Trim())
                    Assert.Equal(125D, form.NumUpDownSetpoint1.Value)
-                   Assert.Equal(device, stuff.dserial)
+                   Assert.Equal(device, Globals.dserial)
                    Assert.DoesNotContain(StartTests.Closed, Function(c) c.Contains("did not work"))
                End Sub, device)
     End Sub
@@ -522,11 +522,11 @@ Public Class HidModbusTests
     Public Sub VALNOTRA1720T_writes_channel_2_with_trim_12_and_the_trip_test_off()
         OnHidScreen("VALNOTRA1720T", Sub(form)
                                          Answered(form, "ButtonWrite")
-                                         stuff.DATA_2.outAnaInt(2) = 9
+                                         Globals.DATA_2.outAnaInt(2) = 9
                                          Click(form, "ButtonRead")
-                                         Assert.True(StartTests.Pump(Function() stuff.DATA_2.outAnaInt(2) <> 9))
-                                         Assert.Equal(0, CInt(stuff.DATA_2.outAnaInt(2)))
-                                         Assert.Equal(12.0, CDbl(stuff.DATA_2.outAnaValue(3)))
+                                         Assert.True(StartTests.Pump(Function() Globals.DATA_2.outAnaInt(2) <> 9))
+                                         Assert.Equal(0, CInt(Globals.DATA_2.outAnaInt(2)))
+                                         Assert.Equal(12.0, CDbl(Globals.DATA_2.outAnaValue(3)))
                                      End Sub)
     End Sub
 

@@ -60,15 +60,15 @@ Public Class LoopTests
         Dim code As Integer = CInt(device.Split(":"c)(1))
         If {19, 24, 190, 230}.Contains(code) Then
             Dim c As USB_FTDI.CONFIG_BLOCK
-            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
+            Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
             Return If(control = "UpDownOutHigh", Plain(CStr(c.config_output_floats(1))), c.tag_number.Trim())
         ElseIf code >= 161 AndAlso code <= 164 Then
-            Dim c As stuff.VALNOTRA160_CONFIG_DATA
-            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_CONFIG("USBCON", c))
+            Dim c As Globals.VALNOTRA160_CONFIG_DATA
+            Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_CONFIG("USBCON", c))
             Return Plain(CStr(c.high_ch1_range))
         End If
         Dim d As USB_FTDI.CONFIG_DATA
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG("USBCON", d))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG("USBCON", d))
         Return Plain(CStr(d.high_range))
     End Function
 
@@ -250,7 +250,7 @@ Public Class LoopTests
         Dim file As String = Nothing
         OnLoop(menu, screen, device,
                Sub(f)
-                   file = Logger.LogFilePath(If(model = "", stuff.SELECTED_MODEL, CStr(GetType(Customise).GetField(model).GetValue(Nothing))), Customise.Supplier_Name)
+                   file = Logger.LogFilePath(If(model = "", Globals.SELECTED_MODEL, CStr(GetType(Customise).GetField(model).GetValue(Nothing))), Customise.Supplier_Name)
                    IO.File.Delete(file)
                    Click(f, "ToolStripButtonScan")
                    Click(f, "ButtonScreen")
@@ -321,15 +321,15 @@ Public Class LoopTests
         Dim code As Integer = CInt(device.Split(":"c)(1))
         If {19, 24, 190, 230}.Contains(code) Then
             Dim p As USB_FTDI.PROCESS_BLOCK
-            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
+            Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_PROCESS("USBCON", p))
             Return p.PROCESS_DATA(If(output, 4, 1))
         ElseIf code >= 161 AndAlso code <= 164 Then
-            Dim h As stuff.READ_VALNOTRA160_PROCESS
-            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_PROCESS("USBCON", h))
+            Dim h As Globals.READ_VALNOTRA160_PROCESS
+            Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_PROCESS("USBCON", h))
             Return If(output, h.ch1_mA_out, h.PT100_Ohms)
         End If
         Dim d As USB_FTDI.READ_PROCESS
-        Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_PROCESS("USBCON", d))
+        Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_PROCESS("USBCON", d))
         Return If(output, d.ma_out, d.elec_value)
     End Function
 
@@ -410,8 +410,8 @@ Public Class LoopTests
                    Assert.True(StartTests.Pump(Function() Member(Of Button)(f, "SetTempUserHigh").Visible))
                    Member(Of NumericUpDown)(f, "TempHighpoint").Value = 40
                    Click(f, "SetTempUserHigh")
-                   Dim a As stuff.VALNOTRA160_ALIGNMENT_DATA
-                   Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT("USBCON", a))
+                   Dim a As Globals.VALNOTRA160_ALIGNMENT_DATA
+                   Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA160_ALIGNMENT("USBCON", a))
                    Assert.Equal(40D, a.temperature_alignment_2_point)
                    Assert.Equal(Format(a.temperature_alignment_2_correction, "0.0"), Format(Val(Member(Of Label)(f, "TempAlignCalHigh").Text), "0.0"))
                End Sub)
@@ -431,7 +431,7 @@ Public Class LoopTests
                    list.SelectedIndex = If(index = 0, 1, 0)
                    list.SelectedIndex = index
                    Click(f, "ToolStripButtonWrite")
-                   Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
+                   Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
                End Sub)
         Assert.StartsWith(lin.Descendants("DESCRIPTION").First().Element("NAME").Value, c.title)
         Assert.Equal(Val(lin.Descendants("PROCESS").First().Element("LOW_LIMIT").Value), CDbl(c.config_input_float(2)), 2)
@@ -477,7 +477,7 @@ Public Class LoopTests
         Dim onScreen = GetType(StartTests).GetMethod("OnScreen").MakeGenericMethod(GetType(Welcome).Assembly.GetType("SysaRex." & screen))
         Dim found As Action(Of Form) = Sub(f)
                                            Assert.True(StartTests.Pump(Function() Member(Of ToolStripButton)(f, "ToolStripButtonRead").Enabled), "loop cable not found")
-                                           Assert.Equal("USBCON", stuff.dserial)
+                                           Assert.Equal("USBCON", Globals.dserial)
                                        End Sub
         SimDevice.Attach(device)
         Try
@@ -507,7 +507,7 @@ Public Class LoopTests
                    Member(Of NumericUpDown)(f, "filter").Value = 2.5D
                    Member(Of NumericUpDown)(f, "updownhigh_degF").Value = 212
                    Click(f, "ToolStripButtonWrite")
-                   Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
+                   Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
                End Sub)
         Assert.Equal(10, c.config_output_int(2))
         Assert.Equal(100, CDbl(c.config_output_floats(1)), 1)
@@ -522,7 +522,7 @@ Public Class LoopTests
                    Member(Of ComboBox)(f, "cboUnitsEdit").SelectedIndex = 1
                    Assert.Equal(1562D, Member(Of NumericUpDown)(f, "HighRange").Maximum)
                    Click(f, "ToolStripButtonWrite")
-                   Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG("USBCON", d))
+                   Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_VALNOTRA2XX_CONFIG("USBCON", d))
                End Sub)
         Assert.Equal(1, CInt(d.units))
         Assert.Equal(1562, CDbl(d.high_range), 1)
@@ -665,7 +665,7 @@ Public Class LoopTests
         OnLoop(menu, screen, device,
                Sub(f)
                    Click(f, "ToolStripButtonWrite")
-                   Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
+                   Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", c))
                End Sub)
         Dim values = Enumerable.Range(0, c.config_input_byte(2)).Select(Function(k) CDbl(c.fp(2 * k + 1))).ToList()
         Assert.True(CDbl(c.config_input_float(2)) < values.Min(), "low limit " & c.config_input_float(2))

@@ -19,7 +19,7 @@ Public Class ScreenTests
         AddHandler Application.ThreadException, onError
         Dim closer As Timer = StartTests.DialogCloser()
         StartTests.Start()
-        stuff.loading = True
+        Globals.loading = True
         Try
             screen = Activator.CreateInstance(GetType(Welcome).Assembly.GetType("SysaRex." & name))
             screen.Show()

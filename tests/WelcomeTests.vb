@@ -199,7 +199,7 @@ Public Class WelcomeTests
                     Assert.True(StartTests.Pump(Function() s.LblConfigurator.Text = "Configurator connected to USB"))
                     s.TTR200_Default.PerformClick()
                 End Sub)
-            Assert.Equal(stuff.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", r))
+            Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", r))
         Finally
             Detach()
         End Try

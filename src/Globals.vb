@@ -1,8 +1,8 @@
 Imports System.Net
 
-Module stuff
+Module Globals
 
-    Public CAL_VALNOTRA1700 As stuff.VALNOTRA1700_CALIBRATION
+    Public CAL_VALNOTRA1700 As Globals.VALNOTRA1700_CALIBRATION
     ''' <summary>USB_FTDI.CAL_BLOCK This is the calibration data for all devices that comunicate using the logic timing protocol. DM4000 EconoDIN, RPS2100, VALNOTRA160</summary>
     Public CALIB As USB_FTDI.CAL_BLOCK
 
