@@ -59,7 +59,7 @@ Partial Public Class DM645LP
                     ' of it only through that flag.
                     serialPort1.Write(packet, 0, packet_length + 3)
                 Catch ex As Exception
-                    Module1.gui_connect_flag = False
+                    NfcLink.gui_connect_flag = False
                 End Try
             End If
             transmitMutex.ReleaseMutex()
@@ -78,23 +78,23 @@ Partial Public Class DM645LP
             count = serialDataQueue.Count
             While count <> 0
                 count = count - 1
-                Module1.incomingByte(Module1.bytesReceived) = CByte(serialDataQueue.Dequeue())
-                If Module1.incomingByte(0) = 254 Then Module1.bytesReceived = Module1.bytesReceived + 1
+                NfcLink.incomingByte(NfcLink.bytesReceived) = CByte(serialDataQueue.Dequeue())
+                If NfcLink.incomingByte(0) = 254 Then NfcLink.bytesReceived = NfcLink.bytesReceived + 1
                 ' The length byte is only known once three bytes are in, so completion is tested
                 ' from then on.
-                If Module1.bytesReceived = 3 Then Module1.serialPacketLength = Module1.incomingByte(2)
-                If Module1.bytesReceived > 2 Then
+                If NfcLink.bytesReceived = 3 Then NfcLink.serialPacketLength = NfcLink.incomingByte(2)
+                If NfcLink.bytesReceived > 2 Then
                     ' A frame is complete at length + 3 bytes. A length of 5 dispatches after the
                     ' 8th byte, with the payload at indexes 3 to 7.
-                    If Module1.bytesReceived = Module1.serialPacketLength + 3 Then
-                        Module1.serialPacketLength = Module1.bytesReceived
-                        processCommand(CType(Module1.incomingByte(1), eNFCControllerCommands), 3, Module1.incomingByte, CByte(Module1.serialPacketLength - 3))
-                        Module1.bytesReceived = 0
+                    If NfcLink.bytesReceived = NfcLink.serialPacketLength + 3 Then
+                        NfcLink.serialPacketLength = NfcLink.bytesReceived
+                        processCommand(CType(NfcLink.incomingByte(1), eNFCControllerCommands), 3, NfcLink.incomingByte, CByte(NfcLink.serialPacketLength - 3))
+                        NfcLink.bytesReceived = 0
                     End If
                 End If
                 ' 258 is one past the largest possible frame (3 + 255), so the counter resets
                 ' instead of running past that size.
-                If Module1.bytesReceived = 258 Then Module1.bytesReceived = 0
+                If NfcLink.bytesReceived = 258 Then NfcLink.bytesReceived = 0
             End While
         End SyncLock
     End Sub
@@ -128,113 +128,113 @@ Partial Public Class DM645LP
     ''' the last float starts at 232.
     ''' </summary>
     Private Sub update_data()
-        Module1.DeviceData.ID = ByteArrays.TransferByteArray2twoByteInterger(0, data_buffer)
+        NfcLink.DeviceData.ID = ByteArrays.TransferByteArray2twoByteInterger(0, data_buffer)
         Dim i As Integer
         Dim text_bytes(23) As Byte
         For i = 0 To 23
             text_bytes(i) = data_buffer(i + 2)
         Next
         ' Encoding.Default is the machine's ANSI code page, and padding bytes stay in the string.
-        Module1.DeviceData.Tag_No = Encoding.Default.GetString(text_bytes)
+        NfcLink.DeviceData.Tag_No = Encoding.Default.GetString(text_bytes)
         For i = 0 To 23
             text_bytes(i) = data_buffer(i + 26)
         Next
-        Module1.DeviceData.web_address = Encoding.Default.GetString(text_bytes)
-        Module1.DeviceData.password_byte_0 = data_buffer(50)
-        Module1.DeviceData.password_byte_1 = data_buffer(51)
-        Module1.DeviceData.password_byte_2 = data_buffer(52)
-        Module1.DeviceData.password_byte_3 = data_buffer(53)
-        Module1.DeviceData.model = data_buffer(54)
-        Module1.DeviceData.var = data_buffer(55)
-        Module1.DeviceData.sensor = data_buffer(56)
-        Module1.DeviceData.config_byte_3 = data_buffer(57)
-        Module1.DeviceData.config_byte_4 = data_buffer(58)
-        Module1.DeviceData.config_byte_5 = data_buffer(59)
-        Module1.DeviceData.config_byte_6 = data_buffer(60)
-        Module1.DeviceData.config_byte_7 = data_buffer(61)
-        Module1.DeviceData.config_byte_8 = data_buffer(62)
-        Module1.DeviceData.config_byte_9 = data_buffer(63)
-        Module1.DeviceData.config_byte_10 = data_buffer(64)
-        Module1.DeviceData.config_byte_11 = data_buffer(65)
-        Module1.DeviceData.config_byte_12 = data_buffer(66)
-        Module1.DeviceData.config_byte_13 = data_buffer(67)
-        Module1.DeviceData.config_byte_14 = data_buffer(68)
-        Module1.DeviceData.config_byte_15 = data_buffer(69)
-        Module1.DeviceData.config_int_0 = ByteArrays.TransferByteArray2twoByteInterger(70, data_buffer)
-        Module1.DeviceData.config_int_1 = ByteArrays.TransferByteArray2twoByteInterger(72, data_buffer)
-        Module1.DeviceData.config_int_2 = ByteArrays.TransferByteArray2twoByteInterger(74, data_buffer)
-        Module1.DeviceData.config_int_3 = ByteArrays.TransferByteArray2twoByteInterger(76, data_buffer)
-        Module1.DeviceData.config_int_4 = ByteArrays.TransferByteArray2twoByteInterger(78, data_buffer)
-        Module1.DeviceData.config_int_5 = ByteArrays.TransferByteArray2twoByteInterger(80, data_buffer)
-        Module1.DeviceData.config_int_6 = ByteArrays.TransferByteArray2twoByteInterger(82, data_buffer)
-        Module1.DeviceData.config_int_7 = ByteArrays.TransferByteArray2twoByteInterger(84, data_buffer)
+        NfcLink.DeviceData.web_address = Encoding.Default.GetString(text_bytes)
+        NfcLink.DeviceData.password_byte_0 = data_buffer(50)
+        NfcLink.DeviceData.password_byte_1 = data_buffer(51)
+        NfcLink.DeviceData.password_byte_2 = data_buffer(52)
+        NfcLink.DeviceData.password_byte_3 = data_buffer(53)
+        NfcLink.DeviceData.model = data_buffer(54)
+        NfcLink.DeviceData.var = data_buffer(55)
+        NfcLink.DeviceData.sensor = data_buffer(56)
+        NfcLink.DeviceData.config_byte_3 = data_buffer(57)
+        NfcLink.DeviceData.config_byte_4 = data_buffer(58)
+        NfcLink.DeviceData.config_byte_5 = data_buffer(59)
+        NfcLink.DeviceData.config_byte_6 = data_buffer(60)
+        NfcLink.DeviceData.config_byte_7 = data_buffer(61)
+        NfcLink.DeviceData.config_byte_8 = data_buffer(62)
+        NfcLink.DeviceData.config_byte_9 = data_buffer(63)
+        NfcLink.DeviceData.config_byte_10 = data_buffer(64)
+        NfcLink.DeviceData.config_byte_11 = data_buffer(65)
+        NfcLink.DeviceData.config_byte_12 = data_buffer(66)
+        NfcLink.DeviceData.config_byte_13 = data_buffer(67)
+        NfcLink.DeviceData.config_byte_14 = data_buffer(68)
+        NfcLink.DeviceData.config_byte_15 = data_buffer(69)
+        NfcLink.DeviceData.config_int_0 = ByteArrays.TransferByteArray2twoByteInterger(70, data_buffer)
+        NfcLink.DeviceData.config_int_1 = ByteArrays.TransferByteArray2twoByteInterger(72, data_buffer)
+        NfcLink.DeviceData.config_int_2 = ByteArrays.TransferByteArray2twoByteInterger(74, data_buffer)
+        NfcLink.DeviceData.config_int_3 = ByteArrays.TransferByteArray2twoByteInterger(76, data_buffer)
+        NfcLink.DeviceData.config_int_4 = ByteArrays.TransferByteArray2twoByteInterger(78, data_buffer)
+        NfcLink.DeviceData.config_int_5 = ByteArrays.TransferByteArray2twoByteInterger(80, data_buffer)
+        NfcLink.DeviceData.config_int_6 = ByteArrays.TransferByteArray2twoByteInterger(82, data_buffer)
+        NfcLink.DeviceData.config_int_7 = ByteArrays.TransferByteArray2twoByteInterger(84, data_buffer)
         ' BitConverter uses the machine's byte order, so these offsets assume the tag stores
         ' floats in that same order.
-        Module1.DeviceData.config_float_0 = CDec(BitConverter.ToSingle(data_buffer, 86))
-        Module1.DeviceData.config_float_1 = CDec(BitConverter.ToSingle(data_buffer, 90))
-        Module1.DeviceData.config_float_2 = CDec(BitConverter.ToSingle(data_buffer, 94))
-        Module1.DeviceData.config_float_3 = CDec(BitConverter.ToSingle(data_buffer, 98))
-        Module1.DeviceData.config_float_4 = CDec(BitConverter.ToSingle(data_buffer, 102))
-        Module1.DeviceData.config_float_5 = CDec(BitConverter.ToSingle(data_buffer, 106))
-        Module1.DeviceData.config_float_6 = CDec(BitConverter.ToSingle(data_buffer, 110))
-        Module1.DeviceData.config_float_7 = CDec(BitConverter.ToSingle(data_buffer, 114))
-        Module1.DeviceData.config_float_8 = CDec(BitConverter.ToSingle(data_buffer, 118))
-        Module1.DeviceData.config_float_9 = CDec(BitConverter.ToSingle(data_buffer, 122))
-        Module1.DeviceData.config_float_10 = CDec(BitConverter.ToSingle(data_buffer, 126))
-        Module1.DeviceData.config_float_11 = CDec(BitConverter.ToSingle(data_buffer, 130))
-        Module1.DeviceData.config_float_12 = CDec(BitConverter.ToSingle(data_buffer, 134))
-        Module1.DeviceData.config_float_13 = CDec(BitConverter.ToSingle(data_buffer, 138))
+        NfcLink.DeviceData.config_float_0 = CDec(BitConverter.ToSingle(data_buffer, 86))
+        NfcLink.DeviceData.config_float_1 = CDec(BitConverter.ToSingle(data_buffer, 90))
+        NfcLink.DeviceData.config_float_2 = CDec(BitConverter.ToSingle(data_buffer, 94))
+        NfcLink.DeviceData.config_float_3 = CDec(BitConverter.ToSingle(data_buffer, 98))
+        NfcLink.DeviceData.config_float_4 = CDec(BitConverter.ToSingle(data_buffer, 102))
+        NfcLink.DeviceData.config_float_5 = CDec(BitConverter.ToSingle(data_buffer, 106))
+        NfcLink.DeviceData.config_float_6 = CDec(BitConverter.ToSingle(data_buffer, 110))
+        NfcLink.DeviceData.config_float_7 = CDec(BitConverter.ToSingle(data_buffer, 114))
+        NfcLink.DeviceData.config_float_8 = CDec(BitConverter.ToSingle(data_buffer, 118))
+        NfcLink.DeviceData.config_float_9 = CDec(BitConverter.ToSingle(data_buffer, 122))
+        NfcLink.DeviceData.config_float_10 = CDec(BitConverter.ToSingle(data_buffer, 126))
+        NfcLink.DeviceData.config_float_11 = CDec(BitConverter.ToSingle(data_buffer, 130))
+        NfcLink.DeviceData.config_float_12 = CDec(BitConverter.ToSingle(data_buffer, 134))
+        NfcLink.DeviceData.config_float_13 = CDec(BitConverter.ToSingle(data_buffer, 138))
         Dim string_bytes(5) As Byte
         For i = 0 To 5
             string_bytes(i) = data_buffer(i + 142)
         Next
-        Module1.DeviceData.config_string_1 = Encoding.Default.GetString(string_bytes)
+        NfcLink.DeviceData.config_string_1 = Encoding.Default.GetString(string_bytes)
         For i = 0 To 5
             string_bytes(i) = data_buffer(i + 148)
         Next
-        Module1.DeviceData.config_string_2 = Encoding.Default.GetString(string_bytes)
-        Module1.DeviceData.sync_time.day = data_buffer(154)
-        Module1.DeviceData.sync_time.month = data_buffer(155)
-        Module1.DeviceData.sync_time.year = data_buffer(156)
-        Module1.DeviceData.sync_time.hours = data_buffer(157)
-        Module1.DeviceData.sync_time.minutes = data_buffer(158)
-        Module1.DeviceData.sync_time.seconds = data_buffer(159)
-        Module1.DeviceData.min_log_time.day = data_buffer(160)
-        Module1.DeviceData.min_log_time.month = data_buffer(161)
-        Module1.DeviceData.min_log_time.year = data_buffer(162)
-        Module1.DeviceData.min_log_time.hours = data_buffer(163)
-        Module1.DeviceData.min_log_time.minutes = data_buffer(164)
-        Module1.DeviceData.min_log_time.seconds = data_buffer(165)
-        Module1.DeviceData.max_log_time.day = data_buffer(166)
-        Module1.DeviceData.max_log_time.month = data_buffer(167)
-        Module1.DeviceData.max_log_time.year = data_buffer(168)
-        Module1.DeviceData.max_log_time.hours = data_buffer(169)
-        Module1.DeviceData.max_log_time.minutes = data_buffer(170)
-        Module1.DeviceData.max_log_time.seconds = data_buffer(171)
-        Module1.DeviceData.cal_float_0 = CDec(BitConverter.ToSingle(data_buffer, 172))
-        Module1.DeviceData.cal_float_1 = CDec(BitConverter.ToSingle(data_buffer, 176))
-        Module1.DeviceData.cal_float_2 = CDec(BitConverter.ToSingle(data_buffer, 180))
-        Module1.DeviceData.cal_float_3 = CDec(BitConverter.ToSingle(data_buffer, 184))
-        Module1.DeviceData.cal_float_4 = CDec(BitConverter.ToSingle(data_buffer, 188))
-        Module1.DeviceData.cal_float_5 = CDec(BitConverter.ToSingle(data_buffer, 192))
-        Module1.DeviceData.cal_float_6 = CDec(BitConverter.ToSingle(data_buffer, 196))
-        Module1.DeviceData.cal_float_7 = CDec(BitConverter.ToSingle(data_buffer, 200))
-        Module1.DeviceData.process_float_0 = CDec(BitConverter.ToSingle(data_buffer, 204))
-        Module1.DeviceData.process_float_1 = CDec(BitConverter.ToSingle(data_buffer, 208))
-        Module1.DeviceData.process_float_2 = CDec(BitConverter.ToSingle(data_buffer, 212))
-        Module1.DeviceData.process_float_3 = CDec(BitConverter.ToSingle(data_buffer, 216))
-        Module1.DeviceData.process_float_4 = CDec(BitConverter.ToSingle(data_buffer, 220))
-        Module1.DeviceData.process_float_5 = CDec(BitConverter.ToSingle(data_buffer, 224))
-        Module1.DeviceData.process_float_6 = CDec(BitConverter.ToSingle(data_buffer, 228))
-        Module1.DeviceData.process_float_7 = CDec(BitConverter.ToSingle(data_buffer, 232))
+        NfcLink.DeviceData.config_string_2 = Encoding.Default.GetString(string_bytes)
+        NfcLink.DeviceData.sync_time.day = data_buffer(154)
+        NfcLink.DeviceData.sync_time.month = data_buffer(155)
+        NfcLink.DeviceData.sync_time.year = data_buffer(156)
+        NfcLink.DeviceData.sync_time.hours = data_buffer(157)
+        NfcLink.DeviceData.sync_time.minutes = data_buffer(158)
+        NfcLink.DeviceData.sync_time.seconds = data_buffer(159)
+        NfcLink.DeviceData.min_log_time.day = data_buffer(160)
+        NfcLink.DeviceData.min_log_time.month = data_buffer(161)
+        NfcLink.DeviceData.min_log_time.year = data_buffer(162)
+        NfcLink.DeviceData.min_log_time.hours = data_buffer(163)
+        NfcLink.DeviceData.min_log_time.minutes = data_buffer(164)
+        NfcLink.DeviceData.min_log_time.seconds = data_buffer(165)
+        NfcLink.DeviceData.max_log_time.day = data_buffer(166)
+        NfcLink.DeviceData.max_log_time.month = data_buffer(167)
+        NfcLink.DeviceData.max_log_time.year = data_buffer(168)
+        NfcLink.DeviceData.max_log_time.hours = data_buffer(169)
+        NfcLink.DeviceData.max_log_time.minutes = data_buffer(170)
+        NfcLink.DeviceData.max_log_time.seconds = data_buffer(171)
+        NfcLink.DeviceData.cal_float_0 = CDec(BitConverter.ToSingle(data_buffer, 172))
+        NfcLink.DeviceData.cal_float_1 = CDec(BitConverter.ToSingle(data_buffer, 176))
+        NfcLink.DeviceData.cal_float_2 = CDec(BitConverter.ToSingle(data_buffer, 180))
+        NfcLink.DeviceData.cal_float_3 = CDec(BitConverter.ToSingle(data_buffer, 184))
+        NfcLink.DeviceData.cal_float_4 = CDec(BitConverter.ToSingle(data_buffer, 188))
+        NfcLink.DeviceData.cal_float_5 = CDec(BitConverter.ToSingle(data_buffer, 192))
+        NfcLink.DeviceData.cal_float_6 = CDec(BitConverter.ToSingle(data_buffer, 196))
+        NfcLink.DeviceData.cal_float_7 = CDec(BitConverter.ToSingle(data_buffer, 200))
+        NfcLink.DeviceData.process_float_0 = CDec(BitConverter.ToSingle(data_buffer, 204))
+        NfcLink.DeviceData.process_float_1 = CDec(BitConverter.ToSingle(data_buffer, 208))
+        NfcLink.DeviceData.process_float_2 = CDec(BitConverter.ToSingle(data_buffer, 212))
+        NfcLink.DeviceData.process_float_3 = CDec(BitConverter.ToSingle(data_buffer, 216))
+        NfcLink.DeviceData.process_float_4 = CDec(BitConverter.ToSingle(data_buffer, 220))
+        NfcLink.DeviceData.process_float_5 = CDec(BitConverter.ToSingle(data_buffer, 224))
+        NfcLink.DeviceData.process_float_6 = CDec(BitConverter.ToSingle(data_buffer, 228))
+        NfcLink.DeviceData.process_float_7 = CDec(BitConverter.ToSingle(data_buffer, 232))
     End Sub
 
     Private Sub update_form_data()
         ' "#000.000" pads to three integer digits and three decimals, so 4.2 shows as "004.200".
-        Cal_float_0.Text = Format(Module1.DeviceData.cal_float_0, "#000.000")
-        Cal_float_1.Text = Format(Module1.DeviceData.cal_float_1, "#000.000")
-        mA_reading.Text = Format(Module1.DeviceData.process_float_0, "#000.000")
-        Display_PV.Text = Format(Module1.DeviceData.process_float_1, "#000.000")
+        Cal_float_0.Text = Format(NfcLink.DeviceData.cal_float_0, "#000.000")
+        Cal_float_1.Text = Format(NfcLink.DeviceData.cal_float_1, "#000.000")
+        mA_reading.Text = Format(NfcLink.DeviceData.process_float_0, "#000.000")
+        Display_PV.Text = Format(NfcLink.DeviceData.process_float_1, "#000.000")
     End Sub
 
     Public Sub clr_form_data()
@@ -249,9 +249,9 @@ Partial Public Class DM645LP
     ''' after one tick.
     ''' </summary>
     Public Sub NFC_elapse_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles NFC_elapse.Tick
-        Module1.data_block = 1
-        Module1.data_offset = 0
-        Module1.new_tag = 0
+        NfcLink.data_block = 1
+        NfcLink.data_offset = 0
+        NfcLink.new_tag = 0
         NFC_elapse.Enabled = False
     End Sub
 
@@ -262,7 +262,7 @@ Partial Public Class DM645LP
         Dim i As Integer
         For i = 0 To 249
             data_buffer(i) = 0
-            Module1.TAG_DATA_READ = 0
+            NfcLink.TAG_DATA_READ = 0
         Next
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class DM645LP
                 Dim version As String = New String(version_chars)
                 ToolStripStatusSoftwareVersion.Text = version
                 ToolStripStatusSoftwareVersion.BackColor = Color.LightGreen
-                Module1.fw_version_flag = True
+                NfcLink.fw_version_flag = True
             Case eNFCControllerCommands.NFC_CONFIGURATION
                 Exit Sub
             Case eNFCControllerCommands.NFC_MODE_LOST
@@ -313,38 +313,38 @@ Partial Public Class DM645LP
                 If (pui8Data(3) And 16) > 0 Then
                     ' On the first chunk, the record length comes from payload byte 2 and data
                     ' starts at offset 11 of the frame.
-                    If Module1.new_tag = 0 Then
+                    If NfcLink.new_tag = 0 Then
                         data_buffer = New Byte(250) {}
-                        Module1.ui8RecordLength = pui8Data(5)
-                        Module1.new_tag = 1
-                        Module1.t = 11
+                        NfcLink.ui8RecordLength = pui8Data(5)
+                        NfcLink.new_tag = 1
+                        NfcLink.t = 11
                         clean_data_buffer()
-                        Module1.TAG_DATA_READ = 0
+                        NfcLink.TAG_DATA_READ = 0
                     End If
                     ' Records longer than 242 are dropped and reassembly restarts.
-                    If Module1.ui8RecordLength <= 242 Then
+                    If NfcLink.ui8RecordLength <= 242 Then
                         ' Copies RecordLength - 5 bytes. A record length of 242 fills indexes 0 to
                         ' 236, which covers every offset update_data reads.
-                        For i = 0 To Module1.ui8RecordLength - 6
-                            data_buffer(i) = pui8Data(i + Module1.t)
+                        For i = 0 To NfcLink.ui8RecordLength - 6
+                            data_buffer(i) = pui8Data(i + NfcLink.t)
                         Next
-                        Module1.t = 0
+                        NfcLink.t = 0
                         update_data()
                         ' Only model 50 is treated as this form's device. Reassembly restarts
                         ' after the If whatever the model is.
-                        If Module1.DeviceData.model = 50 Then
+                        If NfcLink.DeviceData.model = 50 Then
                             update_form_data()
                             write_config_to_read_editor()
                             open_form()
                             ' TAG_DATA_READ goes to 1 only after a full record has been unpacked and
                             ' shown.
-                            Module1.TAG_DATA_READ = 1
+                            NfcLink.TAG_DATA_READ = 1
                         Else
                             MessageBox.Show("Wrong device - please close this form  and select applicable form for your device")
                         End If
-                        Module1.new_tag = 0
+                        NfcLink.new_tag = 0
                     Else
-                        Module1.new_tag = 0
+                        NfcLink.new_tag = 0
                     End If
                 End If
             Case eNFCControllerCommands.RW_STATUS_DATA

@@ -1,6 +1,6 @@
 Imports System.IO
 Imports System.Management 'used fot getting avaialble com ports
-Imports SysaRex.Module1
+Imports SysaRex.NfcLink
 Imports System.Drawing
 Imports System.Windows.Forms
 Imports System.IO.Ports

@@ -92,7 +92,7 @@ Partial Public Class DisplayTests
                 screen.CBOSelectUnits.SelectedIndex = 3
                 Assert.False(screen.PanelFixedUnits.Visible Or screen.PanelStringUnits.Visible Or screen.PanelCustomUnits.Visible)
                 screen.TextBoxCustomUnits.Text = "kg/m^3"
-                Assert.Equal("kg m 3", Module1.DeviceData.config_string_2)
+                Assert.Equal("kg m 3", NfcLink.DeviceData.config_string_2)
             End Sub)
     End Sub
 
@@ -236,10 +236,10 @@ Partial Public Class DisplayTests
     Public Sub DM645_half_done_tag_read_is_rearmed()
         OnNfc(Of DM645TM)("DM645TM",
             Sub(screen, tag)
-                Module1.new_tag = 1
-                Assert.True(StartTests.Pump(Function() Module1.new_tag = 0, 7000))
+                NfcLink.new_tag = 1
+                Assert.True(StartTests.Pump(Function() NfcLink.new_tag = 0, 7000))
             End Sub)
-        Module1.new_tag = 1
+        NfcLink.new_tag = 1
         OnNfc(Of DM645LP)("DM645LP", Sub(screen, tag) Assert.Equal(Format(CDec(tag.Single(208)), "#000.000"), screen.Display_PV.Text))
     End Sub
 

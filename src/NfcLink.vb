@@ -3,7 +3,7 @@ Imports System.IO.Ports
 Imports System.Management
 Imports System.Security.Permissions
 
-Module Module1
+Module NfcLink
     Public data_offset As Integer = 0
     Public data_block As Integer = 0
     Public data_lenght As Integer = 0
@@ -131,7 +131,7 @@ Module Module1
     Public t As Integer
     Public fw_version_flag As Boolean
     ''' <summary>
-    ''' Declared without Public, so these constants are private to Module1.
+    ''' Declared without Public, so these constants are private to NfcLink.
     ''' </summary>
     Const NFC_FW_ENABLE_INDEX As UInteger = 3
 

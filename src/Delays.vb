@@ -1,4 +1,4 @@
-Module Module2
+Module Delays
     ''' <summary>
     ''' Pumps messages so the UI stays live; zero still waits one 50 ms pass.
     ''' </summary>
