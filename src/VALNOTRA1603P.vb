@@ -269,7 +269,7 @@ Public Class VALNOTRA1603P
 
     Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
 
-        Dim x As Boolean
+        Dim failed As Boolean
         Dim result As DialogResult
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -277,13 +277,13 @@ Public Class VALNOTRA1603P
 
         ' Live readings are blanked because they may no longer match the configuration being sent.
         Call clear_process_data()
-        x = editorToconfig()
+        failed = editorToconfig()
         ' A True from either step means failure and goes to the handler.
-        If x = True Then
+        If failed = True Then
             GoTo ERROR_HANDLER
         Else
-            x = config_to_device()
-            If x = True Then
+            failed = config_to_device()
+            If failed = True Then
                 GoTo ERROR_HANDLER
             End If
         End If
@@ -1115,7 +1115,7 @@ ERROR_HANDLER:
     ''' sets "UPDATE DEVICE".
     ''' </summary>
     Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
-        Dim x As Boolean
+        Dim failed As Boolean
         Dim result As DialogResult
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
@@ -1124,12 +1124,12 @@ ERROR_HANDLER:
         On Error GoTo ERROR_HANDLER
 
         Call clear_process_data()
-        x = editorToconfig()
-        If x = True Then
+        failed = editorToconfig()
+        If failed = True Then
             GoTo ERROR_HANDLER
         Else
-            x = config_to_device()
-            If x = True Then
+            failed = config_to_device()
+            If failed = True Then
                 GoTo ERROR_HANDLER
             End If
         End If
