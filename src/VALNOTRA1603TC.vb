@@ -661,14 +661,14 @@ L1:
     Dim SysaRex_General As New specialfolder
     Dim mydoc As Xml.XmlDocument
     Dim currentTime As DateTime = System.DateTime.Now
-    Dim config_apppath As String
+    Dim file_path As String
     Dim W1 As System.Xml.XmlTextWriter = Nothing
-    config_apppath = Nothing
+    file_path = Nothing
 
     mydoc = New Xml.XmlDocument
     If quick = True Then
 
-      config_apppath = SysaRex_General.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & _
+      file_path = SysaRex_General.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & _
         "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
 
     Else
@@ -679,7 +679,7 @@ L1:
       Welcome.SaveFileDialog.RestoreDirectory = True
 
       If Welcome.SaveFileDialog.ShowDialog() = DialogResult.OK Then
-        config_apppath = Welcome.SaveFileDialog.FileName
+        file_path = Welcome.SaveFileDialog.FileName
         Globals.config_apppath = Welcome.SaveFileDialog.FileName
       Else
         MessageBox.Show("File save abandoned")
@@ -687,7 +687,7 @@ L1:
       End If
     End If
 
-    W1 = New System.Xml.XmlTextWriter(config_apppath, System.Text.Encoding.UTF8)
+    W1 = New System.Xml.XmlTextWriter(file_path, System.Text.Encoding.UTF8)
     W1.WriteStartDocument(True)
     W1.Formatting = Xml.Formatting.Indented
     W1.Indentation = 2
@@ -701,7 +701,7 @@ L1:
     W1.WriteEndElement()
     W1.WriteStartElement("FILE")
     W1.WriteStartElement("NAME")
-    W1.WriteString(config_apppath)
+    W1.WriteString(file_path)
     W1.WriteEndElement()
     W1.WriteEndElement()
     W1.WriteStartElement("MODEL")
@@ -777,13 +777,13 @@ L1:
     Dim SysaRex_General As New specialfolder
     Dim DataSet1 As New DataSet
     Dim rowCount As Integer
-    Dim config_apppath As String
-    config_apppath = ""
+    Dim file_path As String
+    file_path = ""
 
     If quick = True Then
-      config_apppath = SysaRex_General.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & _
+      file_path = SysaRex_General.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & _
        "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
-      If IO.File.Exists(config_apppath) = True Then
+      If IO.File.Exists(file_path) = True Then
 
       Else
         MessageBox.Show("Memory is empty.")
@@ -798,7 +798,7 @@ L1:
       Welcome.LoadFileDialog.RestoreDirectory = True
 
       If Welcome.LoadFileDialog.ShowDialog() = DialogResult.OK Then
-        config_apppath = Welcome.LoadFileDialog.FileName
+        file_path = Welcome.LoadFileDialog.FileName
         Globals.config_apppath = Welcome.LoadFileDialog.FileName
       Else
         Exit Sub
@@ -810,7 +810,7 @@ L1:
     Dim settings As New Xml.XmlReaderSettings()
     settings.DtdProcessing = Xml.DtdProcessing.Prohibit
     settings.XmlResolver = Nothing
-    Using reader As Xml.XmlReader = Xml.XmlReader.Create(config_apppath, settings)
+    Using reader As Xml.XmlReader = Xml.XmlReader.Create(file_path, settings)
       DataSet1.ReadXml(reader)
     End Using
     If DataSet1.Tables.Count > 3 Then
