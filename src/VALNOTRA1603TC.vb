@@ -658,17 +658,17 @@ L1:
   ''' becomes the next dialog default. Cancelling the dialog writes nothing.
   ''' </summary>
   Sub Save_VALNOTRA1603TC_Xml(ByVal quick As Boolean, ByVal filename_quick As String)
-    Dim SysaRex_General As New specialfolder
+    Dim special_folder As New specialfolder
     Dim mydoc As Xml.XmlDocument
     Dim currentTime As DateTime = System.DateTime.Now
     Dim file_path As String
-    Dim W1 As System.Xml.XmlTextWriter = Nothing
+    Dim writer As System.Xml.XmlTextWriter = Nothing
     file_path = Nothing
 
     mydoc = New Xml.XmlDocument
     If quick = True Then
 
-      file_path = SysaRex_General.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & _
+      file_path = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & _
         "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
 
     Else
@@ -687,84 +687,84 @@ L1:
       End If
     End If
 
-    W1 = New System.Xml.XmlTextWriter(file_path, System.Text.Encoding.UTF8)
-    W1.WriteStartDocument(True)
-    W1.Formatting = Xml.Formatting.Indented
-    W1.Indentation = 2
+    writer = New System.Xml.XmlTextWriter(file_path, System.Text.Encoding.UTF8)
+    writer.WriteStartDocument(True)
+    writer.Formatting = Xml.Formatting.Indented
+    writer.Indentation = 2
     ' get_VALNOTRA1603TC_xml reads this file through DataSet.ReadXml and picks tables by position: DATE
     ' 0, FILE 1, MODEL 2 and CONFIG 3. Keep the top-level elements in this order.
-    W1.WriteStartElement("DataSet")
-    W1.WriteStartElement("DATE")
-    W1.WriteStartElement("FILE_CREATED")
-    W1.WriteString(currentTime)
-    W1.WriteEndElement()
-    W1.WriteEndElement()
-    W1.WriteStartElement("FILE")
-    W1.WriteStartElement("NAME")
-    W1.WriteString(file_path)
-    W1.WriteEndElement()
-    W1.WriteEndElement()
-    W1.WriteStartElement("MODEL")
-    W1.WriteStartElement("TYPE")
+    writer.WriteStartElement("DataSet")
+    writer.WriteStartElement("DATE")
+    writer.WriteStartElement("FILE_CREATED")
+    writer.WriteString(currentTime)
+    writer.WriteEndElement()
+    writer.WriteEndElement()
+    writer.WriteStartElement("FILE")
+    writer.WriteStartElement("NAME")
+    writer.WriteString(file_path)
+    writer.WriteEndElement()
+    writer.WriteEndElement()
+    writer.WriteStartElement("MODEL")
+    writer.WriteStartElement("TYPE")
     ' TYPE holds the model name; loading refuses a file whose TYPE differs.
-    W1.WriteString(filename_quick)
-    W1.WriteEndElement()
-    W1.WriteEndElement()
-    W1.WriteStartElement("CONFIG")
-    W1.WriteStartElement("RANGE")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.tc_code)
-    W1.WriteEndElement()
-    W1.WriteStartElement("ERROR")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.up_scale)
-    W1.WriteEndElement()
-    W1.WriteStartElement("UNITS")
-    W1.WriteString(VALNOTRA16x0_CONFIG.units)
-    W1.WriteEndElement()
-    W1.WriteStartElement("MODEL")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.model_type)
-    W1.WriteEndElement()
-    W1.WriteStartElement("OUTPUT_RANGE")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.vout_range)
-    W1.WriteEndElement()
-    W1.WriteStartElement("TRIP_A_ACTION")
-    W1.WriteString(VALNOTRA16x0_CONFIG.action_A)
-    W1.WriteEndElement()
-    W1.WriteStartElement("TRIP_B_ACTION")
-    W1.WriteString(VALNOTRA16x0_CONFIG.action_B)
-    W1.WriteEndElement()
-    W1.WriteStartElement("SPARE")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.spare)
-    W1.WriteEndElement()
-    W1.WriteStartElement("LOW_RANGE")
+    writer.WriteString(filename_quick)
+    writer.WriteEndElement()
+    writer.WriteEndElement()
+    writer.WriteStartElement("CONFIG")
+    writer.WriteStartElement("RANGE")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.tc_code)
+    writer.WriteEndElement()
+    writer.WriteStartElement("ERROR")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.up_scale)
+    writer.WriteEndElement()
+    writer.WriteStartElement("UNITS")
+    writer.WriteString(VALNOTRA16x0_CONFIG.units)
+    writer.WriteEndElement()
+    writer.WriteStartElement("MODEL")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.model_type)
+    writer.WriteEndElement()
+    writer.WriteStartElement("OUTPUT_RANGE")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.vout_range)
+    writer.WriteEndElement()
+    writer.WriteStartElement("TRIP_A_ACTION")
+    writer.WriteString(VALNOTRA16x0_CONFIG.action_A)
+    writer.WriteEndElement()
+    writer.WriteStartElement("TRIP_B_ACTION")
+    writer.WriteString(VALNOTRA16x0_CONFIG.action_B)
+    writer.WriteEndElement()
+    writer.WriteStartElement("SPARE")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.spare)
+    writer.WriteEndElement()
+    writer.WriteStartElement("LOW_RANGE")
     ' WriteValue writes decimals in XML invariant form, matching the InvariantCulture parsing on
     ' load.
-    W1.WriteValue(VALNOTRA16x0_CONFIG.low_range)
-    W1.WriteEndElement()
-    W1.WriteStartElement("HIGH_RANGE")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.high_range)
-    W1.WriteEndElement()
-    W1.WriteStartElement("LOW_TRIM")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.low_trim)
-    W1.WriteEndElement()
-    W1.WriteStartElement("HIGH_TRIM")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.high_trim)
-    W1.WriteEndElement()
-    W1.WriteStartElement("TRIP_A_SETPOINT")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.setpoint_A)
-    W1.WriteEndElement()
-    W1.WriteStartElement("TRIP_A_DEADBAND")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.hyst_A)
-    W1.WriteEndElement()
-    W1.WriteStartElement("TRIP_B_SETPOINT")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.setpoint_B)
-    W1.WriteEndElement()
-    W1.WriteStartElement("TRIP_B_DEADBAND")
-    W1.WriteValue(VALNOTRA16x0_CONFIG.hyst_B)
-    W1.WriteEndElement()
-    W1.WriteEndElement()
-    W1.WriteEndElement()
-    W1.WriteEndDocument()
-    W1.Close()
+    writer.WriteValue(VALNOTRA16x0_CONFIG.low_range)
+    writer.WriteEndElement()
+    writer.WriteStartElement("HIGH_RANGE")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.high_range)
+    writer.WriteEndElement()
+    writer.WriteStartElement("LOW_TRIM")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.low_trim)
+    writer.WriteEndElement()
+    writer.WriteStartElement("HIGH_TRIM")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.high_trim)
+    writer.WriteEndElement()
+    writer.WriteStartElement("TRIP_A_SETPOINT")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.setpoint_A)
+    writer.WriteEndElement()
+    writer.WriteStartElement("TRIP_A_DEADBAND")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.hyst_A)
+    writer.WriteEndElement()
+    writer.WriteStartElement("TRIP_B_SETPOINT")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.setpoint_B)
+    writer.WriteEndElement()
+    writer.WriteStartElement("TRIP_B_DEADBAND")
+    writer.WriteValue(VALNOTRA16x0_CONFIG.hyst_B)
+    writer.WriteEndElement()
+    writer.WriteEndElement()
+    writer.WriteEndElement()
+    writer.WriteEndDocument()
+    writer.Close()
 
   End Sub
 
@@ -774,14 +774,14 @@ L1:
   ''' </summary>
   Public Sub get_VALNOTRA1603TC_xml(ByVal quick As Boolean, ByVal filename_quick As String)
 
-    Dim SysaRex_General As New specialfolder
-    Dim DataSet1 As New DataSet
-    Dim rowCount As Integer
+    Dim special_folder As New specialfolder
+    Dim saved_data As New DataSet
+    Dim rowIndex As Integer
     Dim file_path As String
     file_path = ""
 
     If quick = True Then
-      file_path = SysaRex_General.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & _
+      file_path = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & _
        "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
       If IO.File.Exists(file_path) = True Then
 
@@ -811,30 +811,30 @@ L1:
     settings.DtdProcessing = Xml.DtdProcessing.Prohibit
     settings.XmlResolver = Nothing
     Using reader As Xml.XmlReader = Xml.XmlReader.Create(file_path, settings)
-      DataSet1.ReadXml(reader)
+      saved_data.ReadXml(reader)
     End Using
-    If DataSet1.Tables.Count > 3 Then
+    If saved_data.Tables.Count > 3 Then
       ' Row n of the DATE table is paired with row n of the MODEL and CONFIG tables; a file from
       ' Save_VALNOTRA1603TC_Xml has one of each.
-      For rowCount = 0 To DataSet1.Tables(0).Rows.Count - 1
+      For rowIndex = 0 To saved_data.Tables(0).Rows.Count - 1
         ' A file saved for another model is refused and VALNOTRA16x0_CONFIG is left as it was.
-        If DataSet1.Tables(2).Rows(rowCount)("TYPE") = filename_quick Then
-          VALNOTRA16x0_CONFIG.tc_code = DataSet1.Tables(3).Rows(rowCount)("RANGE")
-          VALNOTRA16x0_CONFIG.up_scale = DataSet1.Tables(3).Rows(rowCount)("ERROR")
-          VALNOTRA16x0_CONFIG.units = DataSet1.Tables(3).Rows(rowCount)("UNITS")
-          VALNOTRA16x0_CONFIG.model_type = DataSet1.Tables(3).Rows(rowCount)("MODEL")
-          VALNOTRA16x0_CONFIG.vout_range = DataSet1.Tables(3).Rows(rowCount)("OUTPUT_RANGE")
-          VALNOTRA16x0_CONFIG.action_A = DataSet1.Tables(3).Rows(rowCount)("TRIP_A_ACTION")
-          VALNOTRA16x0_CONFIG.action_B = DataSet1.Tables(3).Rows(rowCount)("TRIP_B_ACTION")
-          VALNOTRA16x0_CONFIG.spare = DataSet1.Tables(3).Rows(rowCount)("SPARE")
-          VALNOTRA16x0_CONFIG.low_range = Convert.ToDecimal(DataSet1.Tables(3).Rows(rowCount)("LOW_RANGE"), System.Globalization.CultureInfo.InvariantCulture)
-          VALNOTRA16x0_CONFIG.high_range = Convert.ToDecimal(DataSet1.Tables(3).Rows(rowCount)("HIGH_RANGE"), System.Globalization.CultureInfo.InvariantCulture)
-          VALNOTRA16x0_CONFIG.low_trim = Convert.ToDecimal(DataSet1.Tables(3).Rows(rowCount)("LOW_TRIM"), System.Globalization.CultureInfo.InvariantCulture)
-          VALNOTRA16x0_CONFIG.high_trim = Convert.ToDecimal(DataSet1.Tables(3).Rows(rowCount)("HIGH_TRIM"), System.Globalization.CultureInfo.InvariantCulture)
-          VALNOTRA16x0_CONFIG.setpoint_A = Convert.ToDecimal(DataSet1.Tables(3).Rows(rowCount)("TRIP_A_SETPOINT"), System.Globalization.CultureInfo.InvariantCulture)
-          VALNOTRA16x0_CONFIG.hyst_A = Convert.ToDecimal(DataSet1.Tables(3).Rows(rowCount)("TRIP_A_DEADBAND"), System.Globalization.CultureInfo.InvariantCulture)
-          VALNOTRA16x0_CONFIG.setpoint_B = Convert.ToDecimal(DataSet1.Tables(3).Rows(rowCount)("TRIP_B_SETPOINT"), System.Globalization.CultureInfo.InvariantCulture)
-          VALNOTRA16x0_CONFIG.hyst_B = Convert.ToDecimal(DataSet1.Tables(3).Rows(rowCount)("TRIP_B_DEADBAND"), System.Globalization.CultureInfo.InvariantCulture)
+        If saved_data.Tables(2).Rows(rowIndex)("TYPE") = filename_quick Then
+          VALNOTRA16x0_CONFIG.tc_code = saved_data.Tables(3).Rows(rowIndex)("RANGE")
+          VALNOTRA16x0_CONFIG.up_scale = saved_data.Tables(3).Rows(rowIndex)("ERROR")
+          VALNOTRA16x0_CONFIG.units = saved_data.Tables(3).Rows(rowIndex)("UNITS")
+          VALNOTRA16x0_CONFIG.model_type = saved_data.Tables(3).Rows(rowIndex)("MODEL")
+          VALNOTRA16x0_CONFIG.vout_range = saved_data.Tables(3).Rows(rowIndex)("OUTPUT_RANGE")
+          VALNOTRA16x0_CONFIG.action_A = saved_data.Tables(3).Rows(rowIndex)("TRIP_A_ACTION")
+          VALNOTRA16x0_CONFIG.action_B = saved_data.Tables(3).Rows(rowIndex)("TRIP_B_ACTION")
+          VALNOTRA16x0_CONFIG.spare = saved_data.Tables(3).Rows(rowIndex)("SPARE")
+          VALNOTRA16x0_CONFIG.low_range = Convert.ToDecimal(saved_data.Tables(3).Rows(rowIndex)("LOW_RANGE"), System.Globalization.CultureInfo.InvariantCulture)
+          VALNOTRA16x0_CONFIG.high_range = Convert.ToDecimal(saved_data.Tables(3).Rows(rowIndex)("HIGH_RANGE"), System.Globalization.CultureInfo.InvariantCulture)
+          VALNOTRA16x0_CONFIG.low_trim = Convert.ToDecimal(saved_data.Tables(3).Rows(rowIndex)("LOW_TRIM"), System.Globalization.CultureInfo.InvariantCulture)
+          VALNOTRA16x0_CONFIG.high_trim = Convert.ToDecimal(saved_data.Tables(3).Rows(rowIndex)("HIGH_TRIM"), System.Globalization.CultureInfo.InvariantCulture)
+          VALNOTRA16x0_CONFIG.setpoint_A = Convert.ToDecimal(saved_data.Tables(3).Rows(rowIndex)("TRIP_A_SETPOINT"), System.Globalization.CultureInfo.InvariantCulture)
+          VALNOTRA16x0_CONFIG.hyst_A = Convert.ToDecimal(saved_data.Tables(3).Rows(rowIndex)("TRIP_A_DEADBAND"), System.Globalization.CultureInfo.InvariantCulture)
+          VALNOTRA16x0_CONFIG.setpoint_B = Convert.ToDecimal(saved_data.Tables(3).Rows(rowIndex)("TRIP_B_SETPOINT"), System.Globalization.CultureInfo.InvariantCulture)
+          VALNOTRA16x0_CONFIG.hyst_B = Convert.ToDecimal(saved_data.Tables(3).Rows(rowIndex)("TRIP_B_DEADBAND"), System.Globalization.CultureInfo.InvariantCulture)
         Else
           MessageBox.Show("Incorrect  file for this model")
         End If
