@@ -79,8 +79,8 @@ Public Class VALNOTRA160M
     Public Sub EditorToConfig()
         ' Index 0 holds the humidity offset and index 2 holds the temperature offset, the same
         ' slots ConfigToEditor reads.
-        DATA_VALNOTRA160.input_config_floats(0) = CDec(HumidityOffset.Value)
-        DATA_VALNOTRA160.input_config_floats(2) = CDec(TemperatureOffset.Value)
+        DATA_VALNOTRA160.input_config_floats(0) = HumidityOffset.Value
+        DATA_VALNOTRA160.input_config_floats(2) = TemperatureOffset.Value
 
         ' Every write or save forces these output signal fields to 0, whatever was loaded from a
         ' file or read from the device.
