@@ -422,7 +422,6 @@ calibrate_error:
     End Sub
 
     Private Sub ButtonCalmV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_0_percent.Click
-        Dim TX_CONFIG As CONFIG_DATA
         On Error GoTo configure_error
         On Error GoTo configure_error
         Timer1.Enabled = False
@@ -453,7 +452,6 @@ configure_error:
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCal_100_percent.Click
-        Dim TX_CONFIG As CONFIG_DATA
         On Error GoTo configure_error
         On Error GoTo configure_error
         Timer1.Enabled = False
