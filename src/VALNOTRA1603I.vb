@@ -109,7 +109,7 @@ Public Class VALNOTRA1603I
         Globals.VALNOTRA16x0_CONFIG.units = 3
         ' 33 is the same model number checked after a device read and forced by editorToconfig.
         ' All three must agree.
-        Globals.VALNOTRA16x0_CONFIG.model_type = 33
+        Globals.VALNOTRA16x0_CONFIG.model_type = Globals.VALNOTRA1603I
         Globals.VALNOTRA16x0_CONFIG.vout_range = 0
         Globals.VALNOTRA16x0_CONFIG.action_A = 1
         Globals.VALNOTRA16x0_CONFIG.action_B = 1
@@ -217,7 +217,7 @@ Public Class VALNOTRA1603I
         End If
         ' Only a reply reporting model_type 33 is copied into the editor. Any other model is
         ' rejected, although the shared config already holds the device's values.
-        If Globals.VALNOTRA16x0_CONFIG.model_type = 33 Then
+        If Globals.VALNOTRA16x0_CONFIG.model_type = Globals.VALNOTRA1603I Then
             Globals.loading = True
             config_to_editor()
             Globals.loading = False
@@ -376,7 +376,7 @@ DError:
         Globals.VALNOTRA16x0_CONFIG.high_range = HighRange.Value
         Globals.VALNOTRA16x0_CONFIG.low_range = LowRange.Value
         Globals.VALNOTRA16x0_CONFIG.up_scale = ErrorSignal.SelectedIndex
-        Globals.VALNOTRA16x0_CONFIG.model_type = 33
+        Globals.VALNOTRA16x0_CONFIG.model_type = Globals.VALNOTRA1603I
 
     End Function
 
@@ -1032,7 +1032,7 @@ DError:
         config.action_B = 0
         config.hyst_A = 0
         config.hyst_B = 0
-        config.model_type = 33
+        config.model_type = Globals.VALNOTRA1603I
         config.vout_range = 0
         config.setpoint_A = 0
         config.setpoint_B = 0
@@ -1090,7 +1090,7 @@ DError:
         config.action_B = 0
         config.hyst_A = 0
         config.hyst_B = 0
-        config.model_type = 33
+        config.model_type = Globals.VALNOTRA1603I
         config.vout_range = 0
         config.setpoint_A = 0
         config.setpoint_B = 0
