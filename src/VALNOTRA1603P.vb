@@ -247,7 +247,7 @@ Public Class VALNOTRA1603P
         End If
         ' Only model_type 13 is loaded into the editor. The read has already filled VALNOTRA16x0_CONFIG
         ' before this check is made.
-        If VALNOTRA16x0_CONFIG.model_type = 13 Then
+        If VALNOTRA16x0_CONFIG.model_type = Globals.VALNOTRA1603P Then
             loading = True
             config_to_editor()
             loading = False
