@@ -103,7 +103,7 @@ Public Class VALNOTRA1603TC
     VALNOTRA16x0_CONFIG.up_scale = 1
     VALNOTRA16x0_CONFIG.units = 0
     ' 23 is the model_type ToolStripButtonRead_Click requires from the device.
-    VALNOTRA16x0_CONFIG.model_type = 23
+    VALNOTRA16x0_CONFIG.model_type = Globals.VALNOTRA1603TC
     VALNOTRA16x0_CONFIG.vout_range = 0
     VALNOTRA16x0_CONFIG.action_A = 1
     VALNOTRA16x0_CONFIG.action_B = 1
@@ -212,7 +212,7 @@ Public Class VALNOTRA1603TC
 
     Else
       Debug.Print(VALNOTRA16x0_CONFIG.model_type)
-      If VALNOTRA16x0_CONFIG.model_type = 23 Then
+      If VALNOTRA16x0_CONFIG.model_type = Globals.VALNOTRA1603TC Then
         loading = True
         config_to_editor()
         loading = False
