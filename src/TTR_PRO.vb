@@ -397,8 +397,8 @@ ERROR_HANDLER:
 
 
         ' check that transmitter connected is correct model
-        Dim xx As FT_ERRORS = USB_LOOP.Command_READ_TTx200_MODEL(dserial, 19, 0)
-        If xx = FT_ERRORS.FT_OK Then
+        Dim status As FT_ERRORS = USB_LOOP.Command_READ_TTx200_MODEL(dserial, 19, 0)
+        If status = FT_ERRORS.FT_OK Then
             ' The editor is copied into TX_CONFIG first so the device receives the on-screen
             ' setup.
             If write_editor_into_TX_config() Then Exit Sub
@@ -439,7 +439,7 @@ ERROR_HANDLER:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo ERROR_HANDLER
-        Dim xx As FT_ERRORS = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
+        Dim status As FT_ERRORS = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
         ' The signal suffix follows the input type: Ω for ohms, % for slide wire.
         If TX_CONFIG.config_input_byte(3) = 0 Then
@@ -448,7 +448,7 @@ ERROR_HANDLER:
             units = " %"
         End If
 
-        If xx = FT_ERRORS.FT_OK Then
+        If status = FT_ERRORS.FT_OK Then
 
 
             If TX_CONFIG.config_output_int(1) = 19 And TX_CONFIG.config_output_int(0) = 0 Then
@@ -600,12 +600,12 @@ ERROR_HANDLER:
     ''' </summary>
     Private Function read_device_into_TX_CONFIG() As Boolean
 
-        Dim xx As FT_ERRORS
+        Dim status As FT_ERRORS
         Dim yy As FT_ERRORS
         On Error GoTo ERROR_HANDLER
-        xx = USB_LOOP.Command_READ_TTx200_CONFIG(dserial, TX_CONFIG)
+        status = USB_LOOP.Command_READ_TTx200_CONFIG(dserial, TX_CONFIG)
 
-        If xx = FT_ERRORS.FT_OK Then
+        If status = FT_ERRORS.FT_OK Then
             Return False
         End If
 
@@ -624,11 +624,11 @@ ERROR_HANDLER:
     End Function
 
     Private Function write_TX_config_to_device() As Boolean
-        Dim xx As FT_ERRORS
+        Dim status As FT_ERRORS
         On Error GoTo ERROR_HANDLER
-        xx = USB_LOOP.Command_SET_TTx200_CONFIG(dserial, TX_CONFIG)
+        status = USB_LOOP.Command_SET_TTx200_CONFIG(dserial, TX_CONFIG)
 
-        If xx = FT_ERRORS.FT_OK Then
+        If status = FT_ERRORS.FT_OK Then
             Return False
         End If
 
@@ -890,7 +890,7 @@ ERROR_HANDLER:
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo ERROR_HANDLER
 
-        Dim xx As FT_ERRORS = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
+        Dim status As FT_ERRORS = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
         If TX_CONFIG.config_input_byte(3) = 0 Then
             input_units = " Ω"
@@ -900,7 +900,7 @@ ERROR_HANDLER:
 
         End If
 
-        If xx = FT_ERRORS.FT_OK Then
+        If status = FT_ERRORS.FT_OK Then
 
             If TX_CONFIG.config_output_int(1) = 19 And TX_CONFIG.config_output_int(0) = 0 Then
 
@@ -967,7 +967,7 @@ ERROR_HANDLER:
         ' the Read button.
         ToolStripButtonRead_Click(1, Nothing)
 
-        Dim xx As FT_ERRORS = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
+        Dim status As FT_ERRORS = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
         If TX_CONFIG.config_input_byte(3) = 0 Then
             input_units = " Ω"
@@ -975,7 +975,7 @@ ERROR_HANDLER:
             input_units = " %"
         End If
 
-        If xx = FT_ERRORS.FT_OK Then
+        If status = FT_ERRORS.FT_OK Then
 
             If TX_CONFIG.config_output_int(1) = 19 And TX_CONFIG.config_output_int(0) = 0 Then
 
@@ -1216,13 +1216,13 @@ ERROR_HANDLER:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo ERROR_HANDLER
-        Dim xx As Integer
+        Dim status As Integer
         ' Reads live values into MY_PROCESS_DATA, and that handler re-enables Timer1 itself. A
         ' second read supplies the status and the process value taken as the new low scale.
         ToolStripButton1_Click(1, Nothing)
-        xx = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
+        status = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
 
-        If xx = FT_ERRORS.FT_OK Then
+        If status = FT_ERRORS.FT_OK Then
             ' The bounds are exclusive, so a reading equal to Minimum or Maximum is rejected.
             If (MY_PROCESS_DATA.PROCESS_DATA(2) < UpDownOutLow.Maximum And MY_PROCESS_DATA.PROCESS_DATA(2) > UpDownOutLow.Minimum) Then
                 UpDownOutLow.Value = MY_PROCESS_DATA.PROCESS_DATA(2)
@@ -1251,10 +1251,10 @@ ERROR_HANDLER:
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         On Error GoTo ERROR_HANDLER
-        Dim xx As Integer
+        Dim status As Integer
         ToolStripButton1_Click(1, Nothing)
-        xx = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
-        If xx = FT_ERRORS.FT_OK Then
+        status = USB_LOOP.Command_READ_TTx200_PROCESS(dserial, MY_PROCESS_DATA)
+        If status = FT_ERRORS.FT_OK Then
             ' Same capture as the Low button, applied to the high scale. The bounds are again
             ' exclusive.
             If (MY_PROCESS_DATA.PROCESS_DATA(2) < UpDownOutHigh.Maximum And MY_PROCESS_DATA.PROCESS_DATA(2) > UpDownOutHigh.Minimum) Then
