@@ -542,11 +542,11 @@ ERROR_HANDLER:
         If e.ColumnIndex = 0 Then
 
             Dim cell As Point = DataGridChannel1.CurrentCellAddress
-            Dim x, prev As Integer
+            Dim row, prev As Integer
             Dim xprev As Decimal
             Dim x_new As Decimal
 
-            x = cell.Y
+            row = cell.Y
 
             If Not IsNumeric(e.FormattedValue) Then
 
@@ -558,9 +558,9 @@ ERROR_HANDLER:
                 DataGridChannel1.Rows(e.RowIndex).ErrorText = Nothing
             End If
 
-            If x > 0 Then
+            If row > 0 Then
 
-                xprev = CDec(DataGridChannel1.Rows(x - 1).Cells(1).Value)
+                xprev = CDec(DataGridChannel1.Rows(row - 1).Cells(1).Value)
             End If
             x_new = CDec(e.FormattedValue)
 
