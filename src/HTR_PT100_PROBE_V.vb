@@ -203,14 +203,14 @@ Public Class HTR_PT100_PROBE_V
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim temp As Byte
+        Dim status As Byte
         ' The timer is stopped during the check and restarted at the end, so the one-second
         ' interval counts from the end of this tick.
         Timer1.Enabled = False
         ' 0 means the configurator is present. dserial is set to match, and every USB_LOOP call in
         ' this form addresses it.
-        temp = USB_FTDI.IsDeviceConnected("USBCON")
-        If temp = 0 Then
+        status = USB_FTDI.IsDeviceConnected("USBCON")
+        If status = 0 Then
             dserial = "USBCON"
             If connection = False Then
 
