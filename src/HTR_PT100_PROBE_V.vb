@@ -210,7 +210,7 @@ Public Class HTR_PT100_PROBE_V
         ' 0 means the configurator is present. dserial is set to match, and every USB_LOOP call in
         ' this form addresses it.
         status = USB_FTDI.IsDeviceConnected("USBCON")
-        If status = 0 Then
+        If status = FT_ERRORS.FT_OK Then
             dserial = "USBCON"
             If connection = False Then
 
