@@ -185,14 +185,14 @@ Public Class STA206P
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        Dim dtemp As Byte
+        Dim ftStatus As Byte
         ' Stopped while the device is probed and restarted at the end, so the 1 s interval counts
         ' from the end of each check.
         Timer1.Enabled = False
 
         ' A result of 0 means the configurator is present. Anything else is treated as no device.
-        dtemp = USB_FTDI.IsDeviceConnected("USBCON")
-        If dtemp = 0 Then
+        ftStatus = USB_FTDI.IsDeviceConnected("USBCON")
+        If ftStatus = 0 Then
             ' dserial is the device name passed to every USB_LOOP command on this form.
             dserial = "USBCON"
             ToolStripButtonWrite.Enabled = True
