@@ -192,7 +192,7 @@ Public Class STA206P
 
         ' A result of 0 means the configurator is present. Anything else is treated as no device.
         ftStatus = USB_FTDI.IsDeviceConnected("USBCON")
-        If ftStatus = 0 Then
+        If ftStatus = FT_ERRORS.FT_OK Then
             ' dserial is the device name passed to every USB_LOOP command on this form.
             dserial = "USBCON"
             ToolStripButtonWrite.Enabled = True
