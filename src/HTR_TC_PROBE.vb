@@ -203,7 +203,7 @@ Public Class HTR_TC_PROBE
 
         connect_return = IsDeviceConnected("USBCON")
         ' IsDeviceConnected returns 0 when the configurator is present.
-        If connect_return = 0 Then 'if connected 
+        If connect_return = FT_ERRORS.FT_OK Then 'if connected 
             dserial = "USBCON"
             ToolStripButtonWrite.Enabled = True
             ToolStripButtonWrite.Visible = True
