@@ -183,14 +183,14 @@ Public Class HTR_TC_PROBE
     Private Sub ProcessToEditor()
 
 
-        lblIn1Signal.Text = Convert.ToString(Format(PROCESS_1.processValue(1), "0.000"))
+        lblIn1Signal.Text = Format(PROCESS_1.processValue(1), "0.000")
 
 
-        lblCh1Proces.Text = Convert.ToString(Format(PROCESS_1.processValue(2), "0.000"))
+        lblCh1Proces.Text = Format(PROCESS_1.processValue(2), "0.000")
 
-        lblCh1PerOut.Text = Convert.ToString(Format(PROCESS_1.processValue(3), "0.000"))
+        lblCh1PerOut.Text = Format(PROCESS_1.processValue(3), "0.000")
 
-        lblOut1Signal.Text = Convert.ToString(Format(PROCESS_1.processValue(4), "0.000"))
+        lblOut1Signal.Text = Format(PROCESS_1.processValue(4), "0.000")
 
 
     End Sub
@@ -379,12 +379,12 @@ ERROR_HANDLER:
                 lblIn1Signal.Text = "Range"
                 lblCh1Proces.Text = "Range"
             Else
-                lblIn1Signal.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000"))
-                lblCh1Proces.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0"))
+                lblIn1Signal.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
+                lblCh1Proces.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
             End If
 
-            lblOut1Signal.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000"))
-            lblCh1PerOut.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00"))
+            lblOut1Signal.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
+            lblCh1PerOut.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
 
 
         End If
@@ -609,11 +609,11 @@ ERROR_HANDLER:
                 lblIn1Signal.Text = "Range"
                 lblCh1Proces.Text = "Range"
             Else
-                lblIn1Signal.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000"))
-                lblCh1Proces.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0"))
+                lblIn1Signal.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
+                lblCh1Proces.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
             End If
-            lblOut1Signal.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000"))
-            lblCh1PerOut.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00"))
+            lblOut1Signal.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
+            lblCh1PerOut.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
 
         End If
 
@@ -654,11 +654,11 @@ ERROR_HANDLER:
                 lblIn1Signal.Text = "Range"
                 lblCh1Proces.Text = "Range"
             Else
-                lblIn1Signal.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000"))
-                lblCh1Proces.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0"))
+                lblIn1Signal.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(1), "####0.000")
+                lblCh1Proces.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(2), "####0.0")
             End If
-            lblOut1Signal.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000"))
-            lblCh1PerOut.Text = Convert.ToString(Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00"))
+            lblOut1Signal.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(4), "####0.000")
+            lblCh1PerOut.Text = Format(MY_PROCESS_DATA.PROCESS_DATA(3), "####0.00")
 
         End If
         Timer1.Enabled = True
