@@ -309,7 +309,7 @@ Public Class VALNOTRA206P
     ''' whole block.
     ''' </summary>
     Private Sub ToolStripButtonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWrite.Click
-        Dim xx As Boolean
+        Dim failed As Boolean
         Dim result As FT_ERRORS
 
         Timer1.Enabled = False
@@ -326,12 +326,12 @@ Public Class VALNOTRA206P
 
         Select Case CON.model_type
             Case 16
-                xx = editorToconfig()
-                If xx Then
+                failed = editorToconfig()
+                If failed Then
                     GoTo errorhandler6
                 End If
-                xx = config_to_device()
-                If xx Then
+                failed = config_to_device()
+                If failed Then
                     GoTo errorhandler6
                 End If
                 Timer1.Enabled = True
@@ -527,13 +527,13 @@ errorhandler4:
     ''' </summary>
     Private Sub ToolStripButton1WorkingLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1WorkingLoad.Click
         'this loads the current model settings from the current model xml file
-        Dim x As Boolean
+        Dim failed As Boolean
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Call get_VALNOTRA206P_xml(True, SELECTED_MODEL)
         ' This runs even when nothing was loaded, putting the editor back to the values CON
         ' already held.
-        x = config_to_editor()
+        failed = config_to_editor()
         Me.Cursor = Cursors.Default
         Warning.Visible = True
         Timer1.Enabled = True
@@ -1410,7 +1410,7 @@ errorhandler:
     ''' Loads the defaults into the editor and CON, then writes them to the device.
     ''' </summary>
     Private Sub ButtonFactoryReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFactoryReset.Click
-        Dim xx As Boolean
+        Dim failed As Boolean
 
 
         Timer1.Enabled = False
@@ -1423,12 +1423,12 @@ errorhandler:
         On Error GoTo errorfactory
         clear_process_data()
 
-        xx = editorToconfig()
-        If xx Then
+        failed = editorToconfig()
+        If failed Then
             GoTo errorfactory
         End If
-        xx = config_to_device()
-        If xx Then
+        failed = config_to_device()
+        If failed Then
             GoTo errorfactory
         End If
 
@@ -1630,12 +1630,12 @@ errorfactory:
     ''' Same as the quick load, but the file is chosen by dialog.
     ''' </summary>
     Private Sub ToolStripButtonFileLoad_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFileLoad.Click
-        Dim x As Boolean
+        Dim failed As Boolean
 
         Timer1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Call get_VALNOTRA206P_xml(False, SELECTED_MODEL)
-        x = config_to_editor()
+        failed = config_to_editor()
         Me.Cursor = Cursors.Default
         Warning.Visible = True
         Timer1.Enabled = True
