@@ -1048,15 +1048,15 @@ errorhandler:
     ''' </summary>
     Private Function SetDefaultSystemPrinter3(ByVal strPrinterName As String) As Boolean
         Dim strDevice As String
-        Dim KEY As String
-        Dim VALUE As String
+        Dim section As String
+        Dim key_name As String
         Dim RTNVALUE As Long
         strDevice = strPrinterName & ",,"
 
-        KEY = "windows"
-        VALUE = "Device"
+        section = "windows"
+        key_name = "Device"
 
-        RTNVALUE = WriteProfileString(KEY, VALUE, strDevice)
+        RTNVALUE = WriteProfileString(section, key_name, strDevice)
         RTNVALUE = SendMessage(HWND_BROADCAST, WM_WININICHANGE, 0, "windows")
         Return True
     End Function
