@@ -3,12 +3,12 @@ Module Delays
     ''' Pumps messages so the UI stays live; zero still waits one 50 ms pass.
     ''' </summary>
     Public Sub Delay(ByVal DelayInSeconds As Integer)
-        Dim x As DateTime = DateTime.Now.AddSeconds(DelayInSeconds)
-        Dim y As TimeSpan
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(DelayInSeconds)
+        Dim remaining As TimeSpan
         Do
-            y = x.Subtract(DateTime.Now)
+            remaining = deadline.Subtract(DateTime.Now)
             Application.DoEvents()
             Threading.Thread.Sleep(50)
-        Loop Until y.TotalSeconds <= 0
+        Loop Until remaining.TotalSeconds <= 0
     End Sub
 End Module
