@@ -770,7 +770,7 @@ catch_error:
         Dim iNumDevs As Integer = 0
         Dim tmp As Integer
         On Error GoTo SwitchToError
-        Dim READ_DAta As Boolean = True
+        Dim first_attempt As Boolean = True
 
 SwitchToSpeed:
         Dim Result As FT_ERRORS = FT_OK
@@ -847,8 +847,8 @@ SwitchToSpeed:
 ' clears the error and starts again from SwitchToSpeed. The second closes the handle and returns
 ' Result.
 SwitchToError:
-        If READ_DAta Then
-            READ_DAta = False
+        If first_attempt Then
+            first_attempt = False
             Err.Clear()
             Result = FT_INVALID_HANDLE
             GoTo SwitchToSpeed
