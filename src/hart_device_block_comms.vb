@@ -768,7 +768,7 @@ catch_error:
     ''' </summary>
     Public Function Open_Port_For_hart_Communications(ByVal dSerial As String) As FT_ERRORS
         Dim iNumDevs As Integer = 0
-        Dim tmp As Integer
+        Dim device_index As Integer
         On Error GoTo SwitchToError
         Dim first_attempt As Boolean = True
 
@@ -785,9 +785,9 @@ SwitchToSpeed:
         Else
             ' Check if we have a device with the correct serial number
             Dim Devices As String = Space(16)
-            ' tmp is never assigned, so only device index 0 is queried. The serial compared is
+            ' device_index is never assigned, so only device index 0 is queried. The serial compared is
             ' always that of the first adapter the driver enumerates.
-            FT_Status = FT_GetDeviceString(tmp, Devices, &H40000001)
+            FT_Status = FT_GetDeviceString(device_index, Devices, &H40000001)
             If FT_Status <> 0 Then GoTo SwitchToError
 
             ' The driver fills the buffer with null-terminated text, and the name is taken up to
@@ -802,7 +802,7 @@ SwitchToSpeed:
             Else
                 ' Get the description
                 Devices = Space(64)
-                FT_Status = FT_GetDeviceString(tmp, Devices, &H40000002)
+                FT_Status = FT_GetDeviceString(device_index, Devices, &H40000002)
                 If FT_Status <> 0 Then GoTo SwitchToError
                 FT_Description = Left(Devices, InStr(1, Devices, Chr(0)) - 1)
 
