@@ -781,14 +781,14 @@ SwitchToSpeed:
         ' Find out how many FTDI devices are connected to the PC
         FT_Status = FT_GetNumberOfDevices(iNumDevs, vbNullChar, &H80000000)
 
-        If FT_Status <> 0 Then
+        If FT_Status <> FT_OK Then
         Else
             ' Check if we have a device with the correct serial number
             Dim Devices As String = Space(16)
             ' device_index is never assigned, so only device index 0 is queried. The serial compared is
             ' always that of the first adapter the driver enumerates.
             FT_Status = FT_GetDeviceString(device_index, Devices, &H40000001)
-            If FT_Status <> 0 Then GoTo SwitchToError
+            If FT_Status <> FT_OK Then GoTo SwitchToError
 
             ' The driver fills the buffer with null-terminated text, and the name is taken up to
             ' the first null. If there is no null, InStr returns 0 and Left raises, which sends
@@ -803,17 +803,17 @@ SwitchToSpeed:
                 ' Get the description
                 Devices = Space(64)
                 FT_Status = FT_GetDeviceString(device_index, Devices, &H40000002)
-                If FT_Status <> 0 Then GoTo SwitchToError
+                If FT_Status <> FT_OK Then GoTo SwitchToError
                 FT_Description = Left(Devices, InStr(1, Devices, Chr(0)) - 1)
 
                 ' Open the port
                 FT_Status = FT_OpenByDescription(FT_Description, 2, FT_Handle)
-                If FT_Status <> 0 Then GoTo SwitchToError
+                If FT_Status <> FT_OK Then GoTo SwitchToError
 
                 ' The device is reset twice. Only the second result goes to Result, which is what
                 ' this function returns on the final failure.
                 FT_Status = FT_ResetDevice(FT_Handle)
-                If FT_Status <> 0 Then GoTo SwitchToError
+                If FT_Status <> FT_OK Then GoTo SwitchToError
 
                 Result = FT_ResetDevice(FT_Handle)
                 If Result <> FT_OK Then GoTo SwitchToError
