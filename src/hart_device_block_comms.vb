@@ -807,7 +807,7 @@ SwitchToSpeed:
                 FT_Description = Left(Devices, InStr(1, Devices, Chr(0)) - 1)
 
                 ' Open the port
-                FT_Status = FT_OpenByDescription(FT_Description, 2, FT_Handle)
+                FT_Status = FT_OpenByDescription(FT_Description, FT_OPEN_BY_DESCRIPTION, FT_Handle)
                 If FT_Status <> FT_OK Then GoTo SwitchToError
 
                 ' The device is reset twice. Only the second result goes to Result, which is what
@@ -825,7 +825,7 @@ SwitchToSpeed:
                 Result = FT_SetDataCharacteristics(FT_Handle, 8, 0, 0)
                 If Result <> FT_OK Then GoTo SwitchToError
 
-                Result = FT_SetFlowControl(FT_Handle, 0, 0, 0)
+                Result = FT_SetFlowControl(FT_Handle, FT_FLOW_NONE, 0, 0)
                 If Result <> FT_OK Then GoTo SwitchToError
 
                 ' Read and write timeouts of 150 ms each, so a blocked driver call returns well
