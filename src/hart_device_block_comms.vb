@@ -716,7 +716,6 @@ catch_error:
             alpha_data = alpha_data & Right("00" & Hex(Asc(Chr(cmd_data(ctr)))), 2)
         Next
 
-        Dim Hex_Data As String = "&H" & Mid(alpha_data, 1, 6)
         ' The first three reply bytes form a big-endian 24-bit number through the hex string. For
         ' example, bytes 01 E2 40 give &H01E240, which is 123456.
         hpsSlaveInfo.AssemblyNumber = "&H" & Mid(alpha_data, 1, 6)
