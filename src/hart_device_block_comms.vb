@@ -176,7 +176,7 @@ Module hart_device_block_comms
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_IO_ERROR
             GoTo exit_point
         End If
@@ -253,7 +253,7 @@ catch_error:
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_IO_ERROR
             GoTo exit_point
         End If
@@ -357,7 +357,7 @@ catch_error:
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_IO_ERROR
             GoTo exit_point
         End If
@@ -444,7 +444,7 @@ catch_error:
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_IO_ERROR
             GoTo exit_point
         End If
@@ -562,7 +562,7 @@ catch_error:
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_IO_ERROR
             GoTo exit_point
         End If
@@ -643,7 +643,7 @@ catch_error:
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_IO_ERROR
             GoTo exit_point
         End If
@@ -706,7 +706,7 @@ catch_error:
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_IO_ERROR
             GoTo exit_point
         End If
@@ -867,7 +867,7 @@ SwitchToError:
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_INVALID_PARAMETER
             GoTo exit_point
         End If
@@ -978,7 +978,7 @@ catch_error:
         If ftStatus <> FT_OK Then GoTo exit_point
         ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
         If ftStatus <> FT_OK Then GoTo exit_point
-        If cmd_data(1) <> &H4 Then
+        If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_IO_ERROR
             GoTo exit_point
         End If
@@ -1034,7 +1034,7 @@ catch_error:
             If ftStatus <> FT_OK Then GoTo NextBlock
             ftStatus = Send_hart_block_Message(cmd_data, False, device_address)
             If ftStatus <> FT_OK Then GoTo NextBlock
-            If cmd_data(1) <> &H4 Then
+            If cmd_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                 ftStatus = FT_IO_ERROR
                 GoTo NextBlock
             End If
