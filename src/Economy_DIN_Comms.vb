@@ -85,7 +85,7 @@ Module Economy_DIN_Comms
                 If (ftStatus = FT_ERRORS.FT_OK) Then
                     ' A reply must carry function 4 to count as data; anything else becomes
                     ' FT_IO_ERROR.
-                    If (reply_data(1) <> 4) Then
+                    If (reply_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE) Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
                         '3 to 34  8 cals
@@ -188,7 +188,7 @@ Errorhandler:
             If (ftStatus = FT_ERRORS.FT_OK) Then
                 ftStatus = Send_ecodin_block_Message(reply_data, False, device_address)
                 If (ftStatus = FT_ERRORS.FT_OK) Then
-                    If (reply_data(1) <> 4) Then
+                    If (reply_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE) Then
                         ftStatus = FT_ERRORS.FT_INVALID_PARAMETER
                     Else
                         For i = 0 To 9
@@ -222,7 +222,7 @@ Errorhandler:
             If (ftStatus = FT_ERRORS.FT_OK) Then
                 ftStatus = Send_ecodin_block_Message(reply_data, False, CByte(device_address))
                 If (ftStatus = FT_ERRORS.FT_OK) Then
-                    If (reply_data(1) <> 4) Then
+                    If (reply_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE) Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
                         For i = 0 To 47
@@ -308,7 +308,7 @@ Errorhandler:
             If (ftStatus = FT_ERRORS.FT_OK) Then
                 ftStatus = Send_ecodin_block_Message(reply_data, False, device_address)
                 If (ftStatus = FT_ERRORS.FT_OK) Then
-                    If (reply_data(1) <> 4) Then
+                    If (reply_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE) Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
                         For i = 0 To 15
@@ -811,7 +811,7 @@ Errorhandler:
                 If (ftStatus = FT_ERRORS.FT_OK) Then
                     ftStatus = Send_ecodin_block_Message(reply_data, False, device_address)
                     If (ftStatus = FT_ERRORS.FT_OK) Then
-                        If reply_data(1) <> 4 Then
+                        If reply_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                             ftStatus = FT_ERRORS.FT_IO_ERROR
                         Else
                             For JJ = 0 To 127
@@ -884,7 +884,7 @@ Errorhandler:
             If (ftStatus = FT_ERRORS.FT_OK) Then
                 ftStatus = Send_ecodin_block_Message(reply_data, False, device_address)
                 If (ftStatus = FT_ERRORS.FT_OK) Then
-                    If (reply_data(1) <> 4) Then
+                    If (reply_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE) Then
                         ftStatus = FT_ERRORS.FT_INVALID_PARAMETER
                     Else
                         tag_manifest.log_time_now.seconds = reply_data(3)
@@ -1121,7 +1121,7 @@ Errorhandler:
             If (ftStatus = FT_ERRORS.FT_OK) Then
                 ftStatus = Send_ecodin_block_Message(reply_data, False, device_address)
                 If (ftStatus = FT_ERRORS.FT_OK) Then
-                    If (reply_data(1) <> 4) Then
+                    If (reply_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE) Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
                         For i = 0 To 15
