@@ -465,7 +465,7 @@ Errorhandler:
 
         On Error GoTo errorfound
         Dim device_string As String
-        Dim Retries As Boolean = True
+        Dim first_attempt As Boolean = True
 rescan:
 
         Open_Port_ecodin_Communications = FT_ERRORS.FT_OK
@@ -536,8 +536,8 @@ rescan:
 errorfound:
         ' The first error of any kind reruns the whole sequence from the close at rescan, with Err
         ' cleared first.
-        If Retries Then
-            Retries = False
+        If first_attempt Then
+            first_attempt = False
             Err.Clear()
             Open_Port_ecodin_Communications = FT_ERRORS.FT_INVALID_HANDLE
             GoTo rescan
