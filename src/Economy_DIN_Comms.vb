@@ -461,7 +461,7 @@ Errorhandler:
     ''' failure closes the handle.
     ''' </summary>
     Public Function Open_Port_ecodin_Communications(ByVal dSerial As String) As FT_ERRORS
-        Dim iport As Integer
+        Dim device_index As Integer
 
         On Error GoTo errorfound
         Dim device_string As String
@@ -478,8 +478,8 @@ rescan:
         If (FT_Status) Then GoTo errorfound
 
         device_string = Space(16)
-        ' iport is never assigned, so only the device at index 0 is examined.
-        FT_Status = FT_GetDeviceString(iport, device_string, &H40000001)
+        ' device_index is never assigned, so only the device at index 0 is examined.
+        FT_Status = FT_GetDeviceString(device_index, device_string, &H40000001)
         If (FT_Status) Then GoTo errorfound
 
         ' strip off the null character (Throw away all the entries from the “original” string 
@@ -495,7 +495,7 @@ rescan:
         End If
         ' Get the FTDI device Description
         device_string = Space(64)
-        FT_Status = FT_GetDeviceString(iport, device_string, &H40000002)
+        FT_Status = FT_GetDeviceString(device_index, device_string, &H40000002)
 
 
         If (FT_Status) Then GoTo errorfound
