@@ -559,8 +559,8 @@ errorfound:
     Public Function Send_ecodin_block_Message(ByRef ByteArray() As Byte, ByVal flag_crc_errors As Boolean, ByVal device_address As Byte) As FT_ERRORS
         Dim endtime As Decimal
         Dim BytesInrxQueue As Long
-        Dim start_of_text As Byte
-        Dim un_formatted_RX_STATE As Integer
+        Dim data_byte_count As Byte
+        Dim data_bytes_received As Integer
         Dim un_formatted_RX_BUFFER(280) As Byte
         Dim RXed_block_data(280) As Byte
         Dim formatted_RC_state As COMMS_RX_STATE
@@ -611,7 +611,7 @@ retransmit:
                                 formatted_RX_pointer += 1
 
                                 formatted_RC_state = COMMS_RX_STATE.GET_FUNCTION
-                                un_formatted_RX_STATE = 0
+                                data_bytes_received = 0
                                 fomatted_Rx_count = 0
                             End If
                         Case COMMS_RX_STATE.GET_FUNCTION
@@ -639,14 +639,14 @@ retransmit:
                             ' This byte is the count n. GET_BYTES stores n + 1 bytes before
                             ' GET_CRC_HIGH takes one more, so a frame with count n is n + 5 bytes
                             ' long.
-                            start_of_text = formatted_RX_byte
+                            data_byte_count = formatted_RX_byte
                             RXed_block_data(formatted_RX_pointer) = formatted_RX_byte
 
                             formatted_RX_pointer += 1
                             formatted_RC_state = COMMS_RX_STATE.GET_BYTES
                         Case COMMS_RX_STATE.GET_BYTES
-                            If (un_formatted_RX_STATE < start_of_text) Then
-                                un_formatted_RX_STATE += 1
+                            If (data_bytes_received < data_byte_count) Then
+                                data_bytes_received += 1
                                 RXed_block_data(formatted_RX_pointer) = formatted_RX_byte
                                 formatted_RX_pointer += 1
                             Else  'We have got all bytes AT THIS POINT WE WILL CHECK CRC
