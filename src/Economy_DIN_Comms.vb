@@ -729,13 +729,13 @@ errorhandler:
     ''' </summary>
     Public Function ECODIN_CRC_PASS(ByRef RX_Data() As Byte, ByVal RX_Pointer As Integer) As Boolean
         On Error GoTo bad_crc
-        Dim crcWord, crc_now As Long
-        crcWord = USB_FTDI.add_CRC(RX_Data, RX_Pointer - 3, False)
+        Dim calculated_crc, received_crc As Long
+        calculated_crc = USB_FTDI.add_CRC(RX_Data, RX_Pointer - 3, False)
         ' Each byte is padded to two hex digits before joining, so bytes &H0A and &H3F give
         ' "&H0A3F", which is 2623.
-        crc_now = CLng("&H" & Right("0" & Hex(RX_Data(RX_Pointer - 1)), 2) & Right("0" & Hex((RX_Data(RX_Pointer - 2))), 2))
+        received_crc = CLng("&H" & Right("0" & Hex(RX_Data(RX_Pointer - 1)), 2) & Right("0" & Hex((RX_Data(RX_Pointer - 2))), 2))
 
-        If crcWord <> crc_now Then
+        If calculated_crc <> received_crc Then
             ' This box is modal and halts the receive loop until dismissed, while the
             ' deadline keeps running.
             MsgBox("CRC bad")
