@@ -22,20 +22,20 @@ Module VALNOTRA160_xml
         On Error GoTo Read_Error
         Dim myData As DataSet
         Dim row As Integer
-        Dim myFolder As String
+        Dim filePath As String
         Dim SP As New specialfolder
 
 
         myData = New DataSet
-        myFolder = SP.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+        filePath = SP.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
 
         'read config directly 
         If quick = True Then
             ' There is one quick file per model. The path is fixed by filename_quick, so loading
             ' always reads the latest quick save for that model.
-            myFolder = SP.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            filePath = SP.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
             ' A missing quick file returns here with DATA_VALNOTRA160 untouched.
-            If File.Exists(myFolder) Then
+            If File.Exists(filePath) Then
             Else
                 MessageBox.Show("Memory is empty.")
                 Exit Sub
@@ -55,7 +55,7 @@ Module VALNOTRA160_xml
             Welcome.LoadFileDialog.RestoreDirectory = True
 
             If Welcome.LoadFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                myFolder = Welcome.LoadFileDialog.FileName
+                filePath = Welcome.LoadFileDialog.FileName
                 config_apppath = Welcome.LoadFileDialog.FileName
             Else
                 ' Cancelling the dialog returns silently with DATA_VALNOTRA160 unchanged.
@@ -68,7 +68,7 @@ Module VALNOTRA160_xml
         ' in the file. Every Tables(n) index below depends on the section order Save_VALNOTRA160_Xml
         ' writes. Adding, removing or reordering a section there shifts these indexes. Inferred
         ' columns hold text, so each value below is converted on assignment.
-        myData.ReadXml(myFolder)
+        myData.ReadXml(filePath)
 
         ' A file with no inferred tables falls through with nothing loaded and no message.
         If myData.Tables.Count > 0 Then
@@ -229,13 +229,13 @@ Read_Error:
   Public Sub Save_VALNOTRA160_Xml(ByVal quick As Boolean, ByVal filename_quick As String)
 
         On Error GoTo Save_Error
-        Dim myFolder As String
+        Dim filePath As String
         Dim myDate As Date
         Dim SP As New specialfolder
 
         myDate = Date.Now
         Dim xmlDoc As New XmlDocument
-        myFolder = "default"
+        filePath = "default"
 
 
         ' This path matches the one the load reads. Saving again for the same filename_quick
@@ -243,7 +243,7 @@ Read_Error:
         If quick = True Then
 
             'save config directly
-            myFolder = SP.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            filePath = SP.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
 
 
         Else
@@ -257,7 +257,7 @@ Read_Error:
             Welcome.SaveFileDialog.RestoreDirectory = True
 
             If Welcome.SaveFileDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                myFolder = Welcome.SaveFileDialog.FileName
+                filePath = Welcome.SaveFileDialog.FileName
                 ' Storing the chosen path here makes the next load or save dialog open on this
                 ' file.
                 config_apppath = Welcome.SaveFileDialog.FileName
@@ -272,7 +272,7 @@ Read_Error:
         Dim xmlout As XmlTextWriter
         ' The writer creates or overwrites the file but does not create the folder. A missing
         ' quick folder raises an error that ends at Save_Error.
-        xmlout = New XmlTextWriter(myFolder, Encoding.UTF8)
+        xmlout = New XmlTextWriter(filePath, Encoding.UTF8)
 
         ' Passing True writes standalone="yes" in the XML declaration.
         xmlout.WriteStartDocument(True)
@@ -297,7 +297,7 @@ Read_Error:
 
         xmlout.WriteStartElement("NAME")
         ' This records the full path written to. The load ignores it.
-        xmlout.WriteString(myFolder)
+        xmlout.WriteString(filePath)
         xmlout.WriteEndElement()
 
         xmlout.WriteEndElement()
