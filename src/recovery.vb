@@ -182,10 +182,10 @@ problem:
         ' The timer is stopped during the check and restarted at the end, so the next one-second
         ' interval counts from after the check and the 200 ms pause.
         Timer1.Enabled = False
-        Dim bytOutputData As Byte = CInt(IsDeviceConnected("USBCON"))
+        Dim connection_status As Byte = CInt(IsDeviceConnected("USBCON"))
         ' A result of 0 means the configurator was found. The write routines send to whatever
         ' dserial holds at that moment.
-        If bytOutputData = 0 Then
+        If connection_status = 0 Then
             dserial = "USBCON"
 
             LblConfigurator.Text = "Configurator connected to USB"
