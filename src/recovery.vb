@@ -185,7 +185,7 @@ problem:
         Dim connection_status As Byte = CInt(IsDeviceConnected("USBCON"))
         ' A result of 0 means the configurator was found. The write routines send to whatever
         ' dserial holds at that moment.
-        If connection_status = 0 Then
+        If connection_status = FT_ERRORS.FT_OK Then
             dserial = "USBCON"
 
             LblConfigurator.Text = "Configurator connected to USB"
