@@ -53,7 +53,7 @@ Module hart_display_comms
 
         ' A reply whose byte 1 is not 4 is rejected as an IO error before any field of
         ' VALNOTRA320_display is changed.
-        If mcBuff(1) <> 4 Then
+        If mcBuff(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
             ftStatus = FT_ERRORS.FT_IO_ERROR
             GoTo comms_error
         End If
