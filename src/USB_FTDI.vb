@@ -584,7 +584,7 @@ err_sub:
                 If ftStatus = Globals.FT_ERRORS.FT_OK Then
                     ' A normal reply echoes read function 4. Anything else, an error frame
                     ' included, gives FT_IO_ERROR and leaves these CAL fields unchanged.
-                    If RxData(1) <> 4 Then
+                    If RxData(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -619,7 +619,7 @@ lp10:
             If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
                 If ftStatus = Globals.FT_ERRORS.FT_OK Then
-                    If RxData(1) <> 4 Then
+                    If RxData(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
 
                     Else
@@ -1001,7 +1001,7 @@ lp10:
             If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
                 If ftStatus = Globals.FT_ERRORS.FT_OK Then
-                    If RxData(1) <> 4 Then
+                    If RxData(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = Globals.FT_ERRORS.FT_INVALID_PARAMETER
                     Else
 
@@ -1464,7 +1464,7 @@ err_sub:
             If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
                 If ftStatus = Globals.FT_ERRORS.FT_OK Then
-                    If RxData(1) <> 4 Then
+                    If RxData(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.IN_CAL_DATA(0) = TransferByteArray2Float(3, RxData)
@@ -2280,7 +2280,7 @@ err_sub:
             If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
                 If ftStatus = Globals.FT_ERRORS.FT_OK Then
-                    If RxData(1) <> 4 Then
+                    If RxData(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -2311,7 +2311,7 @@ err_sub:
             If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
                 If ftStatus = Globals.FT_ERRORS.FT_OK Then
-                    If RxData(1) <> 4 Then
+                    If RxData(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -2423,7 +2423,7 @@ err_sub:
             If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
                 If ftStatus = Globals.FT_ERRORS.FT_OK Then
-                    If RxData(1) <> 4 Then
+                    If RxData(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.IN_CAL_DATA(0) = TransferByteArray2Float(3, RxData)
@@ -2479,7 +2479,7 @@ err_sub:
             If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(RxData, False, device_address)
                 If ftStatus = Globals.FT_ERRORS.FT_OK Then
-                    If RxData(1) <> 4 Then
+                    If RxData(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                     Else
                         CAL.seconds = CUInt(TransferByteArray2twoByteInterger(3, RxData))
