@@ -196,7 +196,7 @@ Module Smart_Display_comms
                     ' A read reply must carry function byte 4. An error frame (function above 127)
                     ' or any other reply gives FT_IO_ERROR and leaves the fields with their old
                     ' values.
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -244,7 +244,7 @@ Module Smart_Display_comms
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -280,7 +280,7 @@ Module Smart_Display_comms
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -331,7 +331,7 @@ Module Smart_Display_comms
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -388,7 +388,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -926,7 +926,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_INVALID_PARAMETER
                     Else
 
@@ -1110,7 +1110,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_INVALID_PARAMETER
                     Else
                         smart_display_tag_manifest.log_time_now.seconds = my_data(3)
@@ -1231,7 +1231,7 @@ err_routine:
                     ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                     If ftStatus = FT_ERRORS.FT_OK Then
-                        If my_data(1) <> 4 Then
+                        If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                             ftStatus = FT_ERRORS.FT_IO_ERROR
                         Else
                             ' Data starts at index 3 of the reply, after address, function and
@@ -1285,7 +1285,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_INVALID_PARAMETER
                     Else
 
@@ -1516,7 +1516,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -1557,7 +1557,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -1608,7 +1608,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -1636,7 +1636,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -2085,7 +2085,7 @@ err_routine:
 
                 If ftStatus = FT_ERRORS.FT_OK Then
 
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -2334,7 +2334,7 @@ err_routine:
 
                 If ftStatus = FT_ERRORS.FT_OK Then
 
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -2552,7 +2552,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -2593,7 +2593,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -2627,7 +2627,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -2675,7 +2675,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -3077,7 +3077,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_INVALID_PARAMETER
                     Else
                         ' Uses reply bytes 3 and 4, the first two of the four data bytes
@@ -3345,7 +3345,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -3386,7 +3386,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -3420,7 +3420,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
@@ -3468,7 +3468,7 @@ err_routine:
                 ftStatus = Send_smart_display_block_Message(ByteArray:=my_data, flag_crc_errors:=False, device_address:=device_address)
 
                 If ftStatus = FT_ERRORS.FT_OK Then
-                    If my_data(1) <> 4 Then
+                    If my_data(1) <> COMMAND_RESPONSE.COMMAND_COMPLETE Then
                         ftStatus = FT_ERRORS.FT_IO_ERROR
                     Else
 
