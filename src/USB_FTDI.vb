@@ -915,7 +915,7 @@ lp0:
                                 ' state stays ENGAGED, later bytes in this attempt are ignored,
                                 ' and the attempt runs out its window and then retries.
                                 If flag_crc_errors = False Then
-                                    message_found = False ' to capture unverified messages issue 007
+                                    message_found = False ' to capture unverified messages
                                 Else
                                     ftStatus = Globals.FT_ERRORS.FT_IO_ERROR
                                     message_found = True
