@@ -688,15 +688,15 @@ err_sub:
         ' i is the index of the last filled byte; payload starts at index 5.
         i = 4
 
-        Dim [inTeger] As Byte
+        Dim payload_index As Byte
         Dim CRC5 As Long
 
         If read = False Then
             ' When writing, ByteArray must hold at least byte_count bytes.
-            For [inTeger] = 0 To byte_count - 1
+            For payload_index = 0 To byte_count - 1
                 i = i + 1
-                TEMPBUFF(i) = ByteArray([inTeger])
-            Next [inTeger]
+                TEMPBUFF(i) = ByteArray(payload_index)
+            Next payload_index
         End If
 
         ' The CRC covers bytes 0 to i. add_CRC appends the low byte and then the high byte, and
@@ -760,7 +760,7 @@ err_sub:
 
         Dim nBytesAvailable As Long
         Dim iLoop As Integer
-        Dim [inTeger] As Integer
+        Dim frame_index As Integer
         Dim TimeOutTimer As Decimal
         Dim message_found As Boolean
         Dim RxBuffer(280) As Byte
@@ -925,10 +925,10 @@ lp0:
                                 ' long, and the caller's request is lost.
                                 ReDim ByteArray((pointer - 1))
 
-                                For [inTeger] = 0 To UBound(ByteArray)
-                                    ByteArray([inTeger]) = RX_MESSAGE([inTeger])
+                                For frame_index = 0 To UBound(ByteArray)
+                                    ByteArray(frame_index) = RX_MESSAGE(frame_index)
 
-                                Next [inTeger]
+                                Next frame_index
 
                                 message_found = True
                             End If
