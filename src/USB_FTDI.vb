@@ -396,7 +396,7 @@ lp1:
         d2xx.FT_Description = Left$(pcBufferDevInfo, InStr(1, pcBufferDevInfo, Chr(0)) - 1)
 
         ' Open USB port.
-        d2xx.FT_Status = d2xx.FT_OpenByDescription(d2xx.FT_Description, 2, d2xx.FT_Handle)
+        d2xx.FT_Status = d2xx.FT_OpenByDescription(d2xx.FT_Description, d2xx.FT_OPEN_BY_DESCRIPTION, d2xx.FT_Handle)
         If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
         ' ------------------------------------------------------------------------------------
         ' Configure the port.
@@ -410,10 +410,10 @@ lp1:
         ftStatus = d2xx.FT_SetBaudRate(d2xx.FT_Handle, Globals.baudrate)
         If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
-        ftStatus = d2xx.FT_SetDataCharacteristics(d2xx.FT_Handle, 8, 0, 0)
+        ftStatus = d2xx.FT_SetDataCharacteristics(d2xx.FT_Handle, d2xx.FT_DATA_BITS_8, d2xx.FT_STOP_BITS_1, d2xx.FT_PARITY_NONE)
         If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
-        ftStatus = d2xx.FT_SetFlowControl(d2xx.FT_Handle, 0, 0, 0)
+        ftStatus = d2xx.FT_SetFlowControl(d2xx.FT_Handle, d2xx.FT_FLOW_NONE, 0, 0)
         If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         ' Read and write timeouts of 250 ms each bound a single driver call.
@@ -956,7 +956,7 @@ lp0:
         If message_count > 0 Then
             ' Discards anything queued in the driver, so the next attempt does not parse leftovers
             ' from this one.
-            ftStatus = d2xx.FT_Purge(d2xx.FT_Handle, 2 Or 1)
+            ftStatus = d2xx.FT_Purge(d2xx.FT_Handle, d2xx.FT_PURGE_TX Or d2xx.FT_PURGE_RX)
             ' A module-wide total. This module only increments it and never resets it.
             RetryCounter = RetryCounter + 1
 
