@@ -632,14 +632,14 @@ retry_open:
         ' &H80000000 is the D2XX list-number-only flag. device_count is filled but the search
         ' below does not use it.
         FT_Status = FT_GetNumberOfDevices(device_count, vbNullChar, &H80000000)
-        If FT_Status = 0 Then
+        If FT_Status = FT_ERRORS.FT_OK Then
 
             ' A 16-character buffer for the serial number; the driver returns it null-terminated.
             device_string = Space(16)
             ' device_index is never assigned, so only the adapter at index 0 is compared with
             ' dSerial.
             FT_Status = FT_GetDeviceString(device_index, device_string, &H40000001)
-            If FT_Status <> 0 Then GoTo err_routine
+            If FT_Status <> FT_ERRORS.FT_OK Then GoTo err_routine
 
             ' Keeps the text up to the first null. If no null is present, InStr returns 0 and Left
             ' gets -1, which raises and lands in err_routine.
@@ -648,22 +648,22 @@ retry_open:
             ' A different adapter at index 0 is treated as not found (D2XX status 2). It then
             ' falls through to err_routine and takes the single retry.
             If FT_Serial_Number <> dSerial Then
-                FT_Status = 2
+                FT_Status = FT_ERRORS.FT_DEVICE_NOT_FOUND
             Else
                 device_string = Space(64)
                 FT_Status = FT_GetDeviceString(device_index, device_string, &H40000002)
-                If FT_Status <> 0 Then GoTo err_routine
+                If FT_Status <> FT_ERRORS.FT_OK Then GoTo err_routine
 
                 FT_Description = Left(device_string, InStr(1, device_string, vbNullChar) - 1)
 
                 ' Opened by the description read for the matching serial, using the by-description
                 ' flag 2.
                 FT_Status = FT_OpenByDescription(FT_Description, 2, FT_Handle)
-                If FT_Status <> 0 Then GoTo err_routine
+                If FT_Status <> FT_ERRORS.FT_OK Then GoTo err_routine
 
                 ' Reset is issued twice before the line settings are applied.
                 FT_Status = FT_ResetDevice(FT_Handle)
-                If FT_Status <> 0 Then GoTo err_routine
+                If FT_Status <> FT_ERRORS.FT_OK Then GoTo err_routine
 
                 port_status = FT_ResetDevice(FT_Handle)
                 If port_status <> FT_ERRORS.FT_OK Then GoTo err_routine
