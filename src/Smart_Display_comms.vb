@@ -658,7 +658,7 @@ retry_open:
 
                 ' Opened by the description read for the matching serial, using the by-description
                 ' flag 2.
-                FT_Status = FT_OpenByDescription(FT_Description, 2, FT_Handle)
+                FT_Status = FT_OpenByDescription(FT_Description, FT_OPEN_BY_DESCRIPTION, FT_Handle)
                 If FT_Status <> FT_ERRORS.FT_OK Then GoTo err_routine
 
                 ' Reset is issued twice before the line settings are applied.
@@ -671,10 +671,10 @@ retry_open:
                 port_status = FT_SetBaudRate(FT_Handle, 57600)
                 If port_status <> FT_ERRORS.FT_OK Then GoTo err_routine
 
-                port_status = FT_SetDataCharacteristics(FT_Handle, 8, 0, 0)
+                port_status = FT_SetDataCharacteristics(FT_Handle, FT_DATA_BITS_8, FT_STOP_BITS_1, FT_PARITY_NONE)
                 If port_status <> FT_ERRORS.FT_OK Then GoTo err_routine
 
-                port_status = FT_SetFlowControl(FT_Handle, 0, 0, 0)
+                port_status = FT_SetFlowControl(FT_Handle, FT_FLOW_NONE, 0, 0)
                 If port_status <> FT_ERRORS.FT_OK Then GoTo err_routine
 
                 port_status = FT_SetTimeouts(FT_Handle, 300, 300)
@@ -879,7 +879,7 @@ RetryLoop:
         If my_retry > 0 Then
             ' Purges both the receive and transmit buffers (D2XX purge flags 1 and 2). Leftovers
             ' from the failed try are then not parsed as the next reply.
-            ftStatus = FT_Purge(FT_Handle, 2 Or 1)
+            ftStatus = FT_Purge(FT_Handle, FT_PURGE_TX Or FT_PURGE_RX)
             ' Global count of resends across all messages.
             RetryCounter += 1
             GoTo RetryLoop
