@@ -718,12 +718,12 @@ err_routine:
 
         On Error GoTo err_routine
 
-        Dim z As Decimal
+        Dim reply_deadline As Decimal
         Dim my_data(280) As Byte
         Dim my_retry As Byte
         Dim j As Integer
-        Dim NAK_Received As Boolean
-        Dim EventStatus As Long
+        Dim message_found As Boolean
+        Dim bytes_available As Long
         Dim RxBuffer(280) As Byte
 
 
@@ -739,12 +739,12 @@ RetryLoop:
         System.Threading.Thread.Sleep(50)
         ' The deadline is taken before sending, so the 250 ms pause below falls inside this 2.5 s
         ' window rather than being added to it.
-        z = System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency + 2.5
+        reply_deadline = System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency + 2.5
 
         ' Parser state is reset on every attempt so that bytes from an earlier try are not carried
         ' into this one.
-        NAK_Received = False
-        EventStatus = 0
+        message_found = False
+        bytes_available = 0
         byterx = 0
         buffer_count = 0
         RxState = COMMS_RX_STATE.WAITING
@@ -757,19 +757,19 @@ RetryLoop:
         d2xx.Sleep(50)
 
 
-        ' Ends at the deadline or as soon as NAK_Received is set. It is set both when a good frame
+        ' Ends at the deadline or as soon as message_found is set. It is set both when a good frame
         ' is accepted and when a bad CRC is reported with flag_crc_errors True.
-        Do While ((System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency < z) And (NAK_Received = False))
+        Do While ((System.Diagnostics.Stopwatch.GetTimestamp() / System.Diagnostics.Stopwatch.Frequency < reply_deadline) And (message_found = False))
 
-            ' EventStatus becomes the number of bytes waiting in the receive queue.
-            ftStatus = FT_GetQueueStatus(FT_Handle, EventStatus)
-            If EventStatus <> 0 Then
+            ' bytes_available becomes the number of bytes waiting in the receive queue.
+            ftStatus = FT_GetQueueStatus(FT_Handle, bytes_available)
+            If bytes_available <> 0 Then
                 ' Reads at most 262 bytes into the 281-byte RxBuffer. The parser state survives
                 ' between reads, so a frame split across several reads is still assembled.
-                ftStatus = FT_Read_Bytes(FT_Handle, RxBuffer(0), 262, EventStatus)
+                ftStatus = FT_Read_Bytes(FT_Handle, RxBuffer(0), 262, bytes_available)
 
 
-                For j = 0 To EventStatus
+                For j = 0 To bytes_available
                     byterx = RxBuffer(j)
 
 
@@ -843,10 +843,10 @@ RetryLoop:
                             ' deadline, and the message is resent.
                             If HART_CRC_PASS(my_data, buffer_count) = False Then
                                 If flag_crc_errors = False Then
-                                    NAK_Received = False
+                                    message_found = False
                                 Else
                                     ftStatus = FT_ERRORS.FT_IO_ERROR
-                                    NAK_Received = True
+                                    message_found = True
                                 End If
 
                             Else
@@ -858,7 +858,7 @@ RetryLoop:
                                     ByteArray(k) = my_data(k)
                                 Next
 
-                                NAK_Received = True
+                                message_found = True
                             End If
 
                         ' Once a frame has completed, any further bytes in this attempt are
@@ -870,7 +870,7 @@ RetryLoop:
             End If
         Loop
 
-        If NAK_Received = True Then
+        If message_found = True Then
             Send_smart_display_block_Message = ftStatus
             Exit Function
         End If
