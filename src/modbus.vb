@@ -149,7 +149,7 @@ OpenPort:
         FT_Serial_Number = Left(sSerialNumber, InStr(1, sSerialNumber, vbNullChar) - 1)
 
         If FT_Serial_Number <> dSerial Then
-            FT_Status = 2
+            FT_Status = FT_DEVICE_NOT_FOUND
             GoTo TryAgain
         End If
 
@@ -223,7 +223,7 @@ TryAgain:
         ModbusMessageLength = 6
         Dim calc_crc As Long
         calc_crc = add_CRC(send_byte_array, 5, True)
-        Return 0
+        Return FT_OK
 CatchOpenError:
         Close_Port()
         Return ftStatus
