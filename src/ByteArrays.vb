@@ -8,7 +8,6 @@ Module ByteArrays
 Function TransferByteArray2String(ByVal StartP As Integer, ByVal EndP As Integer, ByRef bArray() As Byte, ByVal TrimString As Boolean, ByVal RemoveChrZero As Boolean) As String
     On Error GoTo ErrC
     Dim i As Integer
-    Dim r As String = 0
     TransferByteArray2String = ""
     For i = StartP To EndP
         If bArray(i) = &H0 And RemoveChrZero Then
@@ -32,8 +31,6 @@ End Function
 ''' </summary>
 Function TransferByteArray2DateDouble(ByVal StartP As Integer, ByRef bArray() As Byte, ByVal MSB_First As Boolean) As Decimal
     On Error GoTo ErrC
-    Dim Date_Time As Long
-    Dim r As Long
     Dim n As Object
     If Not MSB_First Then
         n = bArray(StartP)
@@ -54,7 +51,6 @@ ErrC:
 End Function
 Function TransferByteArray2FourByteLong(ByVal StartP As Integer, ByRef bArray() As Byte, ByVal MSB_First As Boolean) As Long
     On Error GoTo ErrC
-    Dim Value As Integer = 0
     Dim tmp_value As Long = 0
 
     If Not MSB_First Then
@@ -79,7 +75,6 @@ End Function
 ''' </summary>
 Sub LoadDateDouble2ByteArray(ByVal nDate As Decimal, ByVal StartP As Integer, ByRef bArray() As Byte, ByVal MSB_First As Boolean)
     On Error Resume Next
-    Dim tmp As String
     Dim n As Decimal
     Dim m As Object
     n = nDate * 86400
@@ -126,7 +121,6 @@ End Sub
 ''' mantissa 0, so "3F800000".
 ''' </summary>
 Function DecimalToIEEEFloat(ByVal D As Decimal) As String
-    Dim Err_LN As String = 0
     On Error GoTo ErrC
     If D = 0 Then Return ("00000000")
     Dim SF As Short
@@ -225,7 +219,7 @@ End Function
 ''' with f 16777216 and E 126, so 2^24 times 2^-24 is 1.
 ''' </summary>
 Public Function IEEEFloatToDecimal(ByRef H As String) As Decimal
-    Dim SF, E, f, r As Decimal
+    Dim E, f As Decimal
 
     On Error GoTo ErrC
     H = Trim(H)
@@ -269,7 +263,6 @@ Function TransferByteArray2twoByteInterger(ByVal StartP As Short, ByRef bArray()
     Dim sngValue As Integer
     On Error GoTo ErrC
 
-    Dim Value As Integer = 0
     sngValue = bArray(StartP)
     sngValue = sngValue + (bArray(StartP + 1) * 256)
     If sngValue >= &H8000 Then
