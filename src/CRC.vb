@@ -10,7 +10,6 @@ Module crc
         Dim lsbit As Integer
         Dim j As Integer
         Dim i As Integer
-        Dim low_High_Byte_Swap As Integer = 3
 
         On Error GoTo ErrL
 
@@ -100,7 +99,6 @@ ErrL:
     Function CRC_BLOCK_OK(ByRef RX_Data() As Byte, ByVal RX_Pointer As Integer) As Boolean
         Dim RX_CRC As Long
         Dim CRC_Val As Long
-        Dim i As Integer
         On Error GoTo Err_Label
 
         RX_CRC = Generate_BLOCK_CRC(RX_Data, RX_Pointer - 2, False)
