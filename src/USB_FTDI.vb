@@ -470,7 +470,6 @@ err_sub:
         On Error GoTo err_sub
 
 
-        Dim temp_byte(3) As Byte
         Dim ByteArray() As Byte
         ReDim ByteArray(235)
 
@@ -571,9 +570,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim Quotient As Integer
-        Dim Remainder As Integer
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -767,7 +763,6 @@ err_sub:
         Dim message_count As Byte
         Dim bytes_to_loop As Byte
         Dim bytes_looped As Integer
-        Dim crc5 As Long
         Dim pointer As Integer
 
         Dim RX_MESSAGE(280) As Byte
@@ -987,9 +982,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim Quotient As Integer
-        Dim Remainder As Integer
-        Dim ReminderArray(3) As Long
 
 lp10:
 
@@ -1143,7 +1135,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1212,7 +1203,6 @@ err_sub:
 
         On Error GoTo err_sub
 
-        Dim temp_byte(3) As Byte
         Dim ByteArray() As Byte
         ReDim ByteArray(95)
 
@@ -1285,7 +1275,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1328,7 +1317,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1581,7 +1569,6 @@ err_sub:
 
         On Error GoTo err_sub
 
-        Dim temp_byte(3) As Byte
         Dim ByteArray() As Byte
         ReDim ByteArray(41)
 
@@ -1639,7 +1626,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1672,7 +1658,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1795,7 +1780,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1829,7 +1813,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1859,7 +1842,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1889,7 +1871,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1919,7 +1900,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1949,7 +1929,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -1979,7 +1958,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -2109,7 +2087,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -2139,7 +2116,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -2169,7 +2145,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -2199,7 +2174,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -2271,7 +2245,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
@@ -2343,7 +2316,6 @@ err_sub:
 
         On Error GoTo err_sub
 
-        Dim temp_byte(3) As Byte
         Dim ByteArray() As Byte
         ReDim ByteArray(243)
 
@@ -2470,7 +2442,6 @@ err_sub:
         Dim RxData() As Byte
         ReDim RxData(0)
 
-        Dim ReminderArray(3) As Long
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
