@@ -178,9 +178,7 @@ Module Smart_Display_comms
         ' the received frame.
         Dim my_data(0) As Byte
 
-        Dim my_byte As Byte
         Dim j As Long
-        Dim FT_response(3) As Long
         'rEAD CALIBRATION
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
@@ -372,7 +370,6 @@ err_routine:
 
         Dim my_data(0) As Byte
 
-        Dim my_byte As Byte
         Dim j As Long
 
         'rEAD outputs config
@@ -426,9 +423,7 @@ err_routine:
     Function Command_WRITE_SMART_DISPLAY_CONFIG(ByVal dSerial As String, ByVal device_address As Byte) As FT_ERRORS
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
         Dim j As Long
-        Dim my_temp(3) As Byte
 
         ' A 251-byte buffer for 236 bytes of data; bytes from 236 onward are not sent.
         ReDim my_data(250)
@@ -910,9 +905,7 @@ err_routine:
 
         Dim my_data(3) As Byte
 
-        Dim my_byte As Byte
         Dim j As Byte
-        Dim FT_response(3) As Long
         'rEAD CALIBRATION
 
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
@@ -963,7 +956,7 @@ err_routine:
     Sub get_DM600_input_xml(ByVal filename_input As String)
 
         Dim mydataset As New DataSet
-        Dim i, j, k As Integer
+        Dim i, j As Integer
 
         Dim xml_settings As New XmlReaderSettings
         ' DTDs are refused and no resolver is set, so the file cannot pull in external entities or
@@ -1039,9 +1032,7 @@ err_routine:
 
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
         Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(50)
 
@@ -1095,9 +1086,6 @@ err_routine:
         On Error GoTo err_routine
         Dim my_data(3) As Byte
 
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim FT_response(3) As Long
 
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
@@ -1200,9 +1188,7 @@ err_routine:
 
         Dim my_data(3) As Byte
 
-        Dim my_byte As Byte
         Dim j, k As Integer
-        Dim FT_response(3) As Long
         Dim no_blocks As Integer
         Dim page_address As Integer
 
@@ -1271,9 +1257,6 @@ err_routine:
 
         Dim my_data(3) As Byte
 
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim FT_response(3) As Long
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
         If ftStatus = FT_ERRORS.FT_OK Then
@@ -1389,9 +1372,6 @@ err_routine:
 
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(20)
 
@@ -1435,9 +1415,6 @@ err_routine:
 
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(20)
 
@@ -1501,9 +1478,7 @@ err_routine:
 
         Dim my_data(0) As Byte
 
-        Dim my_byte As Byte
         Dim j As Long
-        Dim FT_response(3) As Long
         'rEAD CALIBRATION
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
@@ -1671,9 +1646,7 @@ err_routine:
     Function Command_WRITE_SMART_DM650_DISPLAY_CONFIG(ByVal dSerial As String, ByVal device_address As Byte) As FT_ERRORS
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
         Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(250)
         For j = 0 To 47
@@ -1846,9 +1819,6 @@ err_routine:
 
         Dim my_data() As Byte
 
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(250)
 
@@ -1896,9 +1866,6 @@ err_routine:
 
         Dim my_data() As Byte
 
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(250)
 
@@ -2019,9 +1986,6 @@ err_routine:
 
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(20)
 
@@ -2069,9 +2033,7 @@ err_routine:
 
         Dim my_data(3) As Byte
 
-        Dim my_byte As Byte
         Dim j As Long
-        Dim FT_response(3) As Long
 
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
@@ -2318,9 +2280,6 @@ err_routine:
 
         Dim my_data(3) As Byte
 
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim FT_response(3) As Long
 
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
@@ -2382,9 +2341,7 @@ err_routine:
 
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
         Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(80)
         For j = 0 To 13
@@ -2432,8 +2389,6 @@ err_routine:
     Function Command_WRITE_DM6x0PM_FLOAT(ByVal dSerial As String, ByVal device_address As Byte, ByVal mem_address As Integer, ByVal value As Decimal) As FT_ERRORS
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(4)
 
@@ -2478,8 +2433,6 @@ err_routine:
     Function Command_WRITE_DM6x0PM_INT(ByVal dSerial As String, ByVal device_address As Byte, ByVal mem_address As Integer, ByVal value As Decimal) As FT_ERRORS
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(4)
 
@@ -2537,9 +2490,7 @@ err_routine:
 
         Dim my_data(0) As Byte
 
-        Dim my_byte As Byte
         Dim j As Long
-        Dim FT_response(3) As Long
         'rEAD CALIBRATION
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
@@ -2715,9 +2666,7 @@ err_routine:
     Function Command_WRITE_DM650LP_DISPLAY_CONFIG(ByVal dSerial As String, ByVal device_address As Byte) As FT_ERRORS
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
         Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(250)
         For j = 0 To 47
@@ -2928,9 +2877,6 @@ err_routine:
     Function Command_DM600_SET_RTD(ByVal dSerial As String, ByVal device_address As Byte) As FT_ERRORS
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(20)
 
@@ -2972,9 +2918,6 @@ err_routine:
     Function Command_DM600_SET_TC(ByVal dSerial As String, ByVal device_address As Byte) As FT_ERRORS
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(20)
 
@@ -3016,9 +2959,6 @@ err_routine:
 
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(20)
 
@@ -3062,9 +3002,6 @@ err_routine:
 
         On Error GoTo err_routine
         Dim my_data(3) As Byte
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim FT_response(3) As Long
         Dim value As Decimal
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
@@ -3111,9 +3048,6 @@ err_routine:
 
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
-        Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(20)
 
@@ -3330,9 +3264,7 @@ err_routine:
 
         Dim my_data(0) As Byte
 
-        Dim my_byte As Byte
         Dim j As Long
-        Dim FT_response(3) As Long
         'rEAD CALIBRATION
         ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
@@ -3508,9 +3440,7 @@ err_routine:
     Function Command_WRITE_DM650RT_DISPLAY_CONFIG(ByVal dSerial As String, ByVal device_address As Byte) As FT_ERRORS
         On Error GoTo err_routine
         Dim my_data() As Byte
-        Dim my_byte As Byte
         Dim j As Long
-        Dim my_temp(3) As Byte
 
         ReDim my_data(250)
         For j = 0 To 47
