@@ -101,7 +101,6 @@ comms_error:
 
         On Error GoTo comms_error
 
-        Dim floatArray(3) As Byte
         Dim x As Long
 
         ' The buffer is 251 bytes (0 to 250). The packed layout ends at 235 (message 5 starts at
