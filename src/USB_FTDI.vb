@@ -347,23 +347,23 @@ err_sub:
     ''' <summary>
     ''' Reads device 0, requires its serial number to equal dSerial, opens it by description and
     ''' sets up the line. The first failed step restarts the whole sequence once. A second failure
-    ''' closes the handle and returns the last status held in ftStatus.
+    ''' closes the handle and returns the last status held in port_status.
     ''' </summary>
     Public Function Open_Port_For_fast_Communications(ByVal dSerial As String) As Globals.FT_ERRORS
 
         On Error GoTo err_sub
         Dim DeviceIndex As Integer
         Dim DeviceIndex1 As Integer
-        Dim ftStatus As Globals.FT_ERRORS
+        Dim port_status As Globals.FT_ERRORS
         Dim bFirstTimeThrough As Boolean
         bFirstTimeThrough = True
 
 lp1:
 
-        ftStatus = Globals.FT_ERRORS.FT_OK
+        port_status = Globals.FT_ERRORS.FT_OK
 
         ' Drops any session already open before re-enumerating.
-        ftStatus = d2xx.FT_Close(d2xx.FT_Handle)
+        port_status = d2xx.FT_Close(d2xx.FT_Handle)
 
         Dim pcBufferDevInfo As String
         Dim pcBufferDevInfo1 As String
@@ -404,26 +404,26 @@ lp1:
         d2xx.FT_Status = d2xx.FT_ResetDevice(d2xx.FT_Handle)
         If d2xx.FT_Status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
-        ftStatus = d2xx.FT_ResetDevice(d2xx.FT_Handle)
-        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
+        port_status = d2xx.FT_ResetDevice(d2xx.FT_Handle)
+        If port_status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
-        ftStatus = d2xx.FT_SetBaudRate(d2xx.FT_Handle, Globals.baudrate)
-        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
+        port_status = d2xx.FT_SetBaudRate(d2xx.FT_Handle, Globals.baudrate)
+        If port_status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
-        ftStatus = d2xx.FT_SetDataCharacteristics(d2xx.FT_Handle, d2xx.FT_DATA_BITS_8, d2xx.FT_STOP_BITS_1, d2xx.FT_PARITY_NONE)
-        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
+        port_status = d2xx.FT_SetDataCharacteristics(d2xx.FT_Handle, d2xx.FT_DATA_BITS_8, d2xx.FT_STOP_BITS_1, d2xx.FT_PARITY_NONE)
+        If port_status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
-        ftStatus = d2xx.FT_SetFlowControl(d2xx.FT_Handle, d2xx.FT_FLOW_NONE, 0, 0)
-        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
+        port_status = d2xx.FT_SetFlowControl(d2xx.FT_Handle, d2xx.FT_FLOW_NONE, 0, 0)
+        If port_status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         ' Read and write timeouts of 250 ms each bound a single driver call.
-        ftStatus = d2xx.FT_SetTimeouts(d2xx.FT_Handle, 250, 250)
-        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
+        port_status = d2xx.FT_SetTimeouts(d2xx.FT_Handle, 250, 250)
+        If port_status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         ' A 3 ms latency timer hands short reply frames to the host sooner than a longer setting
         ' would.
-        ftStatus = d2xx.FT_SetLatencyTimer(d2xx.FT_Handle, 3)
-        If ftStatus <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
+        port_status = d2xx.FT_SetLatencyTimer(d2xx.FT_Handle, 3)
+        If port_status <> Globals.FT_ERRORS.FT_OK Then GoTo err_sub
 
         Open_Port_For_fast_Communications = Globals.FT_ERRORS.FT_OK
 
@@ -434,7 +434,7 @@ err_sub:
         If bFirstTimeThrough = True Then
             bFirstTimeThrough = False
             Err.Clear()
-            ftStatus = Globals.FT_ERRORS.FT_INVALID_HANDLE
+            port_status = Globals.FT_ERRORS.FT_INVALID_HANDLE
             GoTo lp1
         End If
 
@@ -442,7 +442,7 @@ err_sub:
         ' step.
         On Error Resume Next
         d2xx.FT_Close(d2xx.FT_Handle)
-        Open_Port_For_fast_Communications = ftStatus
+        Open_Port_For_fast_Communications = port_status
 
 
     End Function
@@ -453,8 +453,8 @@ err_sub:
     Public Function Close_Port()
 
         On Error Resume Next
-        Dim ftStatus As Globals.FT_ERRORS
-        ftStatus = d2xx.FT_Close(0)
+        Dim close_status As Globals.FT_ERRORS
+        close_status = d2xx.FT_Close(0)
         dHandle = 0
 
     End Function
@@ -726,7 +726,7 @@ err_sub:
         On Error GoTo err_sub
 
         Dim nBytes As Long
-        Dim ftStatus As Globals.FT_ERRORS
+        Dim write_status As Globals.FT_ERRORS
         Dim nBytesWritten As Long
 
         On Error Resume Next
@@ -734,8 +734,8 @@ err_sub:
         nBytes = UBound(BYTEBUFF) + 1
         nBytesWritten = 0
 
-        ftStatus = d2xx.FT_Write_Bytes(d2xx.FT_Handle, BYTEBUFF(0), nBytes, nBytesWritten)
-        SendOutBytesDirect = ftStatus
+        write_status = d2xx.FT_Write_Bytes(d2xx.FT_Handle, BYTEBUFF(0), nBytes, nBytesWritten)
+        SendOutBytesDirect = write_status
         Exit Function
 
 err_sub:
