@@ -26,18 +26,16 @@ Module Network_Layer
     'Parameters
     '         IN    stat    Status number returned from an FTDI chip function
     'Return : a string with a status description.
-    '         OUT   ftStatus  Status string describing stat
+    '         OUT   status_text  Status string describing stat
     '===============================================================================
 
     '**************************************************************************************************************************************************************
     '  DEFINE FT STATUS LOOKUP
     '**************************************************************************************************************************************************************
     Function Get_ftStatus_Error(ByVal stat As FT_ERRORS) As String
-        ' This local String shadows the module-level ftStatus, so building the text never changes
-        ' the shared status.
-        Dim ftStatus As String
+        Dim status_text As String
         ' Any code without a Case below comes back as "Error".
-        ftStatus = "Error"
+        status_text = "Error"
 
         '***************************************************************************
         ' Convert ftStatus to a string
@@ -45,44 +43,44 @@ Module Network_Layer
             Case FT_ERRORS.FT_OK
                 ' FT_OK gives an empty string, so a caller can show the result directly and
                 ' display nothing on success.
-                ftStatus = ""
+                status_text = ""
             Case FT_ERRORS.FT_INVALID_HANDLE
-                ftStatus = "FT invalid handle"
+                status_text = "FT invalid handle"
             Case FT_ERRORS.FT_DEVICE_NOT_FOUND
-                ftStatus = "FT device not found"
+                status_text = "FT device not found"
             Case FT_ERRORS.FT_DEVICE_NOT_OPENED
-                ftStatus = "FT device not opened"
+                status_text = "FT device not opened"
             Case FT_ERRORS.FT_IO_ERROR
-                ftStatus = "FT io error"
+                status_text = "FT io error"
             Case FT_ERRORS.FT_INSUFFICIENT_RESOURCES
-                ftStatus = "FT insufficient resources"
+                status_text = "FT insufficient resources"
             Case FT_ERRORS.FT_INVALID_PARAMETER
-                ftStatus = "FT invalid parameter"
+                status_text = "FT invalid parameter"
             Case FT_ERRORS.FT_INVALID_BAUD_RATE
-                ftStatus = "FT invalid baud rate"
+                status_text = "FT invalid baud rate"
             Case FT_ERRORS.FT_DEVICE_NOT_OPENED_FOR_ERASE
-                ftStatus = "FT device not opened for erase"
+                status_text = "FT device not opened for erase"
             Case FT_ERRORS.FT_DEVICE_NOT_OPENED_FOR_WRITE
-                ftStatus = "FT device not opened for write"
+                status_text = "FT device not opened for write"
             Case FT_ERRORS.FT_FAILED_TO_WRITE_DEVICE
-                ftStatus = "FT failed to write device"
+                status_text = "FT failed to write device"
             Case FT_ERRORS.FT_EEPROM_READ_FAILED
-                ftStatus = "FT eeprom read failed"
+                status_text = "FT eeprom read failed"
             Case FT_ERRORS.FT_EEPROM_WRITE_FAILED
-                ftStatus = "FT eeprom write failed"
+                status_text = "FT eeprom write failed"
             Case FT_ERRORS.FT_EEPROM_ERASE_FAILED
-                ftStatus = "FT eeprom erase failed"
+                status_text = "FT eeprom erase failed"
             Case FT_ERRORS.FT_EEPROM_NOT_PRESENT
-                ftStatus = "FT eeprom not present"
+                status_text = "FT eeprom not present"
             Case FT_ERRORS.FT_EEPROM_NOT_PROGRAMMED
-                ftStatus = "FT eeprom not programmed"
+                status_text = "FT eeprom not programmed"
             Case FT_ERRORS.FT_INVALID_ARGS
-                ftStatus = "FT invalid args"
+                status_text = "FT invalid args"
             Case FT_ERRORS.FT_OTHER_ERROR
-                ftStatus = "FT Other Error"
+                status_text = "FT Other Error"
         End Select
 
-        Get_ftStatus_Error = ftStatus
+        Get_ftStatus_Error = status_text
 
     End Function
 
