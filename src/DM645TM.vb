@@ -370,7 +370,7 @@ Public Class DM645TM
         Const twobyte As Integer = 256
 
         ' ASCII decoding turns any byte above 127 into '?'.
-        Dim ord As System.Text.Encoding = System.Text.Encoding.ASCII
+        Dim ascii_encoding As System.Text.Encoding = System.Text.Encoding.ASCII
 
         ' Used for converting byte data to a string for text and phone numbers
 
@@ -395,8 +395,8 @@ Public Class DM645TM
 
                     ' Get the chars for the user friendly software version.
 
-                    Dim chars(ord.GetCharCount(pui8Data, 3, ui8PayLoadLength) - 1) As Char
-                    ord.GetChars(pui8Data, 3, ui8PayLoadLength, chars, 0)
+                    Dim chars(ascii_encoding.GetCharCount(pui8Data, 3, ui8PayLoadLength) - 1) As Char
+                    ascii_encoding.GetChars(pui8Data, 3, ui8PayLoadLength, chars, 0)
 
                     Dim strVersion As New String(chars)
                     ToolStripStatusSoftwareVersion.Text = strVersion
