@@ -1289,8 +1289,8 @@ Public Class DM645TM
     End Sub
 
     Private Sub butReadDeviceInformation()
-        Dim minute_tens, minute_units, second_tens, second_units, hour_tens, hour_units, day_tens, day_units, month_tens, month_units As String
-        Dim time_tens, time_units, unit_string As String
+        Dim minutes_text, minute_units, seconds_text, second_units, hours_text, hour_units, day_text, day_units, month_text, month_units As String
+        Dim time_text, date_text, unit_string As String
 
         lblDeviceIdentity.Text = ""
         lblDeviceTag.Text = ""
@@ -1388,53 +1388,53 @@ Public Class DM645TM
         ' printed as stored, without padding.
         If smart_display_tag_manifest.min_log_time.hours > 9 Then
 
-            hour_tens = smart_display_tag_manifest.min_log_time.hours
+            hours_text = smart_display_tag_manifest.min_log_time.hours
 
         Else
 
-            hour_tens = "0" + CStr((smart_display_tag_manifest.min_log_time.hours))
+            hours_text = "0" + CStr((smart_display_tag_manifest.min_log_time.hours))
 
 
         End If
         If smart_display_tag_manifest.min_log_time.minutes > 9 Then
 
-            minute_tens = CStr(smart_display_tag_manifest.min_log_time.minutes)
+            minutes_text = CStr(smart_display_tag_manifest.min_log_time.minutes)
 
         Else
 
-            minute_tens = "0" + CStr(smart_display_tag_manifest.min_log_time.minutes)
+            minutes_text = "0" + CStr(smart_display_tag_manifest.min_log_time.minutes)
 
         End If
         If smart_display_tag_manifest.min_log_time.seconds > 9 Then
 
-            second_tens = CStr(smart_display_tag_manifest.min_log_time.seconds)
+            seconds_text = CStr(smart_display_tag_manifest.min_log_time.seconds)
 
         Else
 
-            second_tens = "0" + CStr(smart_display_tag_manifest.min_log_time.seconds)
+            seconds_text = "0" + CStr(smart_display_tag_manifest.min_log_time.seconds)
 
         End If
         If smart_display_tag_manifest.min_log_time.day > 9 Then
 
-            day_tens = CStr(smart_display_tag_manifest.min_log_time.day)
+            day_text = CStr(smart_display_tag_manifest.min_log_time.day)
         Else
 
-            day_tens = "0" + CStr(smart_display_tag_manifest.min_log_time.day)
+            day_text = "0" + CStr(smart_display_tag_manifest.min_log_time.day)
 
         End If
 
 
         If smart_display_tag_manifest.min_log_time.month > 9 Then
 
-            month_tens = CStr(smart_display_tag_manifest.min_log_time.month)
+            month_text = CStr(smart_display_tag_manifest.min_log_time.month)
         Else
 
-            month_tens = "0" + CStr(smart_display_tag_manifest.min_log_time.month)
+            month_text = "0" + CStr(smart_display_tag_manifest.min_log_time.month)
 
         End If
 
-        time_tens = CStr(hour_tens + ":" + minute_tens + ":" + second_tens)
-        time_units = CStr(day_tens + "/" + month_tens + "/" + CStr(smart_display_tag_manifest.min_log_time.year))
+        time_text = CStr(hours_text + ":" + minutes_text + ":" + seconds_text)
+        date_text = CStr(day_text + "/" + month_text + "/" + CStr(smart_display_tag_manifest.min_log_time.year))
         unit_string = smart_display_tag_manifest.log_unit_string.TrimEnd()
 
         ' For models 4, 5, 7 and 8 the battery field selects 2 to 5 decimal places, and any other
@@ -1442,115 +1442,115 @@ Public Class DM645TM
         ' conversion.
         If smart_display_tag_manifest.model = 8 Or smart_display_tag_manifest.model = 4 Then
             If smart_display_tag_manifest.battery = 5 Then
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 5) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 5) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 4 Then
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 4) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 4) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 3 Then
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 3) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 3) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 2 Then
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 2) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 2) + " " + unit_string + " @ " + time_text + " on " + date_text
             Else
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 1) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 1) + " " + unit_string + " @ " + time_text + " on " + date_text
             End If
         ElseIf smart_display_tag_manifest.model = 5 Or smart_display_tag_manifest.model = 7 Then
             If smart_display_tag_manifest.battery = 5 Then
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 5) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 5) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 4 Then
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 4) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 4) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 3 Then
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 3) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 3) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 2 Then
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 2) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 2) + " " + unit_string + " @ " + time_text + " on " + date_text
             Else
-                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 1) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 1) + " " + unit_string + " @ " + time_text + " on " + date_text
             End If
         ElseIf smart_display_tag_manifest.model = 6 Then
             lblDeviceMinReading.Text = ""
         Else
             ' For example, 21.5 °C gives 21.5 × 1.8 + 32 = 70.7 °F.
-            lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 1) + "°C (" + FormatNumber(CDbl(smart_display_tag_manifest.min_PV_range) * 1.8 + 32, 1) + " °F) @ " + time_tens + " on " + time_units
+            lblDeviceMinReading.Text = FormatNumber(smart_display_tag_manifest.min_PV_range, 1) + "°C (" + FormatNumber(CDbl(smart_display_tag_manifest.min_PV_range) * 1.8 + 32, 1) + " °F) @ " + time_text + " on " + date_text
         End If
 
 
         If smart_display_tag_manifest.max_log_time.hours > 9 Then
 
-            hour_tens = CStr(smart_display_tag_manifest.max_log_time.hours)
+            hours_text = CStr(smart_display_tag_manifest.max_log_time.hours)
 
 
         Else
 
-            hour_tens = "0" + CStr(smart_display_tag_manifest.max_log_time.hours)
+            hours_text = "0" + CStr(smart_display_tag_manifest.max_log_time.hours)
 
         End If
         If smart_display_tag_manifest.max_log_time.minutes > 9 Then
 
-            minute_tens = CStr(smart_display_tag_manifest.max_log_time.minutes)
+            minutes_text = CStr(smart_display_tag_manifest.max_log_time.minutes)
 
         Else
 
-            minute_tens = "0" + CStr(smart_display_tag_manifest.max_log_time.minutes)
+            minutes_text = "0" + CStr(smart_display_tag_manifest.max_log_time.minutes)
 
         End If
         If smart_display_tag_manifest.max_log_time.seconds > 9 Then
 
-            second_tens = CStr(smart_display_tag_manifest.max_log_time.seconds)
+            seconds_text = CStr(smart_display_tag_manifest.max_log_time.seconds)
 
         Else
 
-            second_tens = "0" + CStr(smart_display_tag_manifest.max_log_time.seconds)
+            seconds_text = "0" + CStr(smart_display_tag_manifest.max_log_time.seconds)
 
         End If
 
         If smart_display_tag_manifest.max_log_time.day > 9 Then
 
-            day_tens = CStr(smart_display_tag_manifest.max_log_time.day)
+            day_text = CStr(smart_display_tag_manifest.max_log_time.day)
 
 
         Else
 
-            day_tens = "0" + CStr(smart_display_tag_manifest.max_log_time.day)
+            day_text = "0" + CStr(smart_display_tag_manifest.max_log_time.day)
         End If
         If smart_display_tag_manifest.max_log_time.month > 9 Then
 
-            month_tens = CStr(smart_display_tag_manifest.max_log_time.month)
+            month_text = CStr(smart_display_tag_manifest.max_log_time.month)
         Else
 
-            month_tens = "0" + CStr(smart_display_tag_manifest.max_log_time.month)
+            month_text = "0" + CStr(smart_display_tag_manifest.max_log_time.month)
 
         End If
 
 
-        time_tens = CStr(hour_tens + ":" + minute_tens + ":" + second_tens)
-        time_units = CStr(day_tens + "/" + month_tens + "/" + CStr(smart_display_tag_manifest.max_log_time.year))
+        time_text = CStr(hours_text + ":" + minutes_text + ":" + seconds_text)
+        date_text = CStr(day_text + "/" + month_text + "/" + CStr(smart_display_tag_manifest.max_log_time.year))
 
         If smart_display_tag_manifest.model = 8 Or smart_display_tag_manifest.model = 4 Then
             If smart_display_tag_manifest.battery = 5 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 5) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 5) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 4 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 4) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 4) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 3 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 3) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 3) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 2 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 2) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 2) + " " + unit_string + " @ " + time_text + " on " + date_text
             Else
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + " " + unit_string + " @ " + time_text + " on " + date_text
             End If
         ElseIf smart_display_tag_manifest.model = 5 Or smart_display_tag_manifest.model = 7 Then
             If smart_display_tag_manifest.battery = 5 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 5) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 5) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 4 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 4) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 4) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 3 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 3) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 3) + " " + unit_string + " @ " + time_text + " on " + date_text
             ElseIf smart_display_tag_manifest.battery = 2 Then
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 2) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 2) + " " + unit_string + " @ " + time_text + " on " + date_text
             Else
-                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + " " + unit_string + " @ " + time_tens + " on " + time_units
+                lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + " " + unit_string + " @ " + time_text + " on " + date_text
             End If
         ElseIf smart_display_tag_manifest.model = 6 Then
             lblDeviceMaxReading.Text = ""
         Else
-            lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + "°C (" + FormatNumber(CDbl(smart_display_tag_manifest.max_PV_range) * 1.8 + 32, 1) + " °F) @ " + time_tens + " on " + time_units
+            lblDeviceMaxReading.Text = FormatNumber(smart_display_tag_manifest.max_PV_range, 1) + "°C (" + FormatNumber(CDbl(smart_display_tag_manifest.max_PV_range) * 1.8 + 32, 1) + " °F) @ " + time_text + " on " + date_text
         End If
 
         If smart_display_tag_manifest.delayed_start = 0 Then
@@ -1565,52 +1565,52 @@ Public Class DM645TM
 
         If smart_display_tag_manifest.log_time_now.hours > 9 Then
 
-            hour_tens = CStr(smart_display_tag_manifest.log_time_now.hours)
+            hours_text = CStr(smart_display_tag_manifest.log_time_now.hours)
 
         Else
 
-            hour_tens = "0" + CStr(smart_display_tag_manifest.log_time_now.hours)
+            hours_text = "0" + CStr(smart_display_tag_manifest.log_time_now.hours)
 
         End If
         If smart_display_tag_manifest.log_time_now.minutes > 9 Then
 
-            minute_tens = CStr(smart_display_tag_manifest.log_time_now.minutes)
+            minutes_text = CStr(smart_display_tag_manifest.log_time_now.minutes)
 
 
         Else
 
-            minute_tens = "0" + CStr(smart_display_tag_manifest.log_time_now.minutes)
+            minutes_text = "0" + CStr(smart_display_tag_manifest.log_time_now.minutes)
 
         End If
         If smart_display_tag_manifest.log_time_now.seconds > 9 Then
 
-            second_tens = CStr(smart_display_tag_manifest.log_time_now.seconds)
+            seconds_text = CStr(smart_display_tag_manifest.log_time_now.seconds)
 
 
         Else
 
-            second_tens = "0" + CStr(smart_display_tag_manifest.log_time_now.seconds)
+            seconds_text = "0" + CStr(smart_display_tag_manifest.log_time_now.seconds)
 
         End If
 
         If smart_display_tag_manifest.log_time_now.day > 9 Then
 
-            day_tens = CStr(smart_display_tag_manifest.log_time_now.day)
+            day_text = CStr(smart_display_tag_manifest.log_time_now.day)
         Else
 
-            day_tens = "0" + CStr(smart_display_tag_manifest.log_time_now.day)
+            day_text = "0" + CStr(smart_display_tag_manifest.log_time_now.day)
 
         End If
 
 
         If smart_display_tag_manifest.log_time_now.month > 9 Then
 
-            month_tens = CStr(smart_display_tag_manifest.log_time_now.month)
+            month_text = CStr(smart_display_tag_manifest.log_time_now.month)
         Else
-            month_tens = "0" + CStr(smart_display_tag_manifest.log_time_now.month)
+            month_text = "0" + CStr(smart_display_tag_manifest.log_time_now.month)
         End If
 
-        lblDeviceDateTime.Text = hour_tens + ":" + minute_tens + ":" + second_tens + "  " + day_tens + "/" + month_tens + "/" + CStr(smart_display_tag_manifest.log_time_now.year)
+        lblDeviceDateTime.Text = hours_text + ":" + minutes_text + ":" + seconds_text + "  " + day_text + "/" + month_text + "/" + CStr(smart_display_tag_manifest.log_time_now.year)
 
 
         Me.Cursor = Cursors.Default
