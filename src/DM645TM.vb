@@ -1433,8 +1433,8 @@ Public Class DM645TM
 
         End If
 
-        time_text = CStr(hours_text + ":" + minutes_text + ":" + seconds_text)
-        date_text = CStr(day_text + "/" + month_text + "/" + CStr(smart_display_tag_manifest.min_log_time.year))
+        time_text = hours_text + ":" + minutes_text + ":" + seconds_text
+        date_text = day_text + "/" + month_text + "/" + CStr(smart_display_tag_manifest.min_log_time.year)
         unit_string = smart_display_tag_manifest.log_unit_string.TrimEnd()
 
         ' For models 4, 5, 7 and 8 the battery field selects 2 to 5 decimal places, and any other
@@ -1520,8 +1520,8 @@ Public Class DM645TM
         End If
 
 
-        time_text = CStr(hours_text + ":" + minutes_text + ":" + seconds_text)
-        date_text = CStr(day_text + "/" + month_text + "/" + CStr(smart_display_tag_manifest.max_log_time.year))
+        time_text = hours_text + ":" + minutes_text + ":" + seconds_text
+        date_text = day_text + "/" + month_text + "/" + CStr(smart_display_tag_manifest.max_log_time.year)
 
         If smart_display_tag_manifest.model = 8 Or smart_display_tag_manifest.model = 4 Then
             If smart_display_tag_manifest.battery = 5 Then
