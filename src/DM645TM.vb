@@ -367,20 +367,10 @@ Public Class DM645TM
 
         ' the encoding being used for the string data.
 
-        Const twobyte As Integer = 256
-
         ' ASCII decoding turns any byte above 127 into '?'.
         Dim ascii_encoding As System.Text.Encoding = System.Text.Encoding.ASCII
 
-        ' Used for converting byte data to a string for text and phone numbers
-
-        Dim characterByteCount As Integer = 0
-
-
-        Dim ui8idx As Integer = 0, k As Integer = 0
-        Dim time_tens, time_units, day_tens, day_units As String
-        Dim seconds_tens, seconds_units, minutes_tens, minutes_units As String
-        Dim hours_tens, hours_units As String
+        Dim ui8idx As Integer = 0
 
 
         Select Case eControllerCmd
@@ -513,9 +503,6 @@ Public Class DM645TM
             Case eNFCControllerCommands.RW_PAYLOAD_DATA
 
                 If True Then
-                    Dim NFC_time_now As Date = DateTime.Now
-                    Dim NFC_difference As Long
-                    Dim label_text As String = ""
                     If TAG_DATA_READ = 6 Then
                         TAG_DATA_READ = 6
                     End If
@@ -1289,7 +1276,7 @@ Public Class DM645TM
     End Sub
 
     Private Sub butReadDeviceInformation()
-        Dim minutes_text, minute_units, seconds_text, second_units, hours_text, hour_units, day_text, day_units, month_text, month_units As String
+        Dim minutes_text, seconds_text, hours_text, day_text, month_text As String
         Dim time_text, date_text, unit_string As String
 
         lblDeviceIdentity.Text = ""
@@ -1330,8 +1317,6 @@ Public Class DM645TM
 
         lat = smart_display_tag_manifest.latitude.ToString
         [long] = smart_display_tag_manifest.longitude.ToString
-        Dim lat_char_string As String
-        Dim long_char_string As String
 
 
         lblDeviceLongitude.Text = [long]
