@@ -93,26 +93,26 @@ Public Class HTC_PROBE_FRM
         Me.Text = Customise.TC_PROBE_MODEL & " " & Customise.TC_PROBE
 
         'set tooltips for select controls
-        Dim t As ToolTip = New ToolTip
+        Dim toolTips As ToolTip = New ToolTip
         Warning.Visible = True
         'configuration parameters
 
-        t.SetToolTip(filter, " Select filterbetween (0 to 60) Seconds ")
-        t.SetToolTip(cboTypeEdit, " Select Input signal/sensor type ")
+        toolTips.SetToolTip(filter, " Select filterbetween (0 to 60) Seconds ")
+        toolTips.SetToolTip(cboTypeEdit, " Select Input signal/sensor type ")
 
-        t.SetToolTip(cboUnitsEdit, " Select units ")
+        toolTips.SetToolTip(cboUnitsEdit, " Select units ")
 
-        t.SetToolTip(txtSignalRangeLow, " Low scale temperature/signal ")
+        toolTips.SetToolTip(txtSignalRangeLow, " Low scale temperature/signal ")
 
-        t.SetToolTip(txtSignalRangeHigh, " High scale temperature/signal ")
-        t.SetToolTip(LowRange, "Select or enter low range temperature/process value for 4mA output")
-        t.SetToolTip(HighRange, "Select or enter high range temperature/process value for 20mA output")
-        t.SetToolTip(ErrorSignal, "Select either upscale or downscale error signal on sensor failure")
-        t.SetToolTip(SensorOffset, "Enter offset to correct any sensor error")
+        toolTips.SetToolTip(txtSignalRangeHigh, " High scale temperature/signal ")
+        toolTips.SetToolTip(LowRange, "Select or enter low range temperature/process value for 4mA output")
+        toolTips.SetToolTip(HighRange, "Select or enter high range temperature/process value for 20mA output")
+        toolTips.SetToolTip(ErrorSignal, "Select either upscale or downscale error signal on sensor failure")
+        toolTips.SetToolTip(SensorOffset, "Enter offset to correct any sensor error")
         'monitor
         loading = True
-        t.SetToolTip(ButtonScreen, "Start recording - Begin recording data.")
-        t.SetToolTip(ButtonHalt, "Stop recording - Stop recording data.")
+        toolTips.SetToolTip(ButtonScreen, "Start recording - Begin recording data.")
+        toolTips.SetToolTip(ButtonHalt, "Stop recording - Stop recording data.")
 
         SensorOffset.Visible = True
         lblsensoroffset.Visible = True
@@ -121,7 +121,7 @@ Public Class HTC_PROBE_FRM
         Me.Cursor = Cursors.Default
         ' Starts device polling. The first tick comes after one second.
         Timer1.Enabled = True
-        t.SetToolTip(ScanRate, "Select or enter desired record update period in minutes")
+        toolTips.SetToolTip(ScanRate, "Select or enter desired record update period in minutes")
 
         ' The record period defaults to one minute. The designer minimum is 0.2 minutes.
         ScanRate.Value = 1
