@@ -380,16 +380,16 @@ Public Class HTC_PROBE_FRM
         If CON.model_type = 26 Then
 
             'read user input back into configuration CON.
-            Dim ret As Boolean
+            Dim failed As Boolean
             ' editorToconfig and config_to_device return True on failure, which jumps to
             ' error_code.
-            ret = editorToconfig()
-            If ret = True Then
+            failed = editorToconfig()
+            If failed = True Then
                 GoTo error_code
             End If
 
-            ret = config_to_device()
-            If ret = True Then
+            failed = config_to_device()
+            If failed = True Then
                 GoTo error_code
             End If
 
