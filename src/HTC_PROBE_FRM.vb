@@ -1006,7 +1006,7 @@ error_exit:
     End Sub
 
     Public Sub Save_VALNOTRA206TC_Xml(ByVal quick As Boolean, ByVal filename_quick As String)
-        Dim SpecialFolder As New specialfolder
+        Dim special_folder As New specialfolder
         Dim my_date As DateTime
         my_date = Now
 
@@ -1018,7 +1018,7 @@ error_exit:
         If (quick) Then
             ' The quick slot is one fixed file per model under the common application data folder,
             ' and each quick save overwrites it.
-            filename = SpecialFolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            filename = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
         Else
             Welcome.SaveFileDialog.Title = "Save File"
             Welcome.SaveFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
@@ -1170,14 +1170,14 @@ error_exit:
     ''' config_to_editor then redisplays whatever CON already held.
     ''' </summary>
     Public Sub get_VALNOTRA206TC_xml(ByVal quick As Boolean, ByVal filename_quick As String)
-        Dim SpecialFolder As specialfolder = New specialfolder
+        Dim special_folder As specialfolder = New specialfolder
         Dim ds As System.Data.DataSet = New DataSet
         Dim i As Integer
         Dim filename As String
         filename = ""
 
         If (quick) Then
-            filename = SpecialFolder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            filename = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
             ' A missing quick file means nothing has been stored with M+.
             If (System.IO.File.Exists(filename)) Then
             Else
