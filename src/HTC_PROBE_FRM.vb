@@ -1007,18 +1007,18 @@ error_exit:
 
     Public Sub Save_VALNOTRA206TC_Xml(ByVal quick As Boolean, ByVal filename_quick As String)
         Dim special_folder As New specialfolder
-        Dim my_date As DateTime
-        my_date = Now
+        Dim created_time As DateTime
+        created_time = Now
 
-        Dim filename As String
-        filename = Nothing
+        Dim xml_path As String
+        xml_path = Nothing
 
         Dim my_xml_doc As New XmlDocument
 
         If (quick) Then
             ' The quick slot is one fixed file per model under the common application data folder,
             ' and each quick save overwrites it.
-            filename = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            xml_path = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
         Else
             Welcome.SaveFileDialog.Title = "Save File"
             Welcome.SaveFileDialog.Filter = "All files (*.xml)|*.xml|All files (*.xml)|*.xml"
@@ -1026,7 +1026,7 @@ error_exit:
             Welcome.SaveFileDialog.FilterIndex = 2
             Welcome.SaveFileDialog.RestoreDirectory = True
             If Welcome.SaveFileDialog.ShowDialog = DialogResult.OK Then
-                filename = Welcome.SaveFileDialog.FileName
+                xml_path = Welcome.SaveFileDialog.FileName
                 config_apppath = Welcome.SaveFileDialog.FileName
             Else
                 MessageBox.Show("File save abandoned")
@@ -1036,7 +1036,7 @@ error_exit:
 
         ' XmlTextWriter creates or truncates the file but does not create folders, so the target
         ' folder must already exist.
-        Dim textWriter As XmlTextWriter = New XmlTextWriter(filename, System.Text.Encoding.UTF8)
+        Dim textWriter As XmlTextWriter = New XmlTextWriter(xml_path, System.Text.Encoding.UTF8)
 
         textWriter.WriteStartDocument(True)
         textWriter.Formatting = Formatting.Indented
@@ -1049,14 +1049,14 @@ error_exit:
         textWriter.WriteStartElement("DATE")
         'WRITE FILE CREATED
         textWriter.WriteStartElement("FILE_CREATED")
-        textWriter.WriteString(my_date)
+        textWriter.WriteString(created_time)
         textWriter.WriteEndElement()
         textWriter.WriteEndElement()
 
         'add file name
         textWriter.WriteStartElement("FILE")
         textWriter.WriteStartElement("NAME")
-        textWriter.WriteString(filename)
+        textWriter.WriteString(xml_path)
         textWriter.WriteEndElement()
         textWriter.WriteEndElement()
 
@@ -1173,13 +1173,13 @@ error_exit:
         Dim special_folder As specialfolder = New specialfolder
         Dim ds As System.Data.DataSet = New DataSet
         Dim i As Integer
-        Dim filename As String
-        filename = ""
+        Dim xml_path As String
+        xml_path = ""
 
         If (quick) Then
-            filename = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
+            xml_path = special_folder.GetSpecialFolderLocation(specialfolder.CSIDL.COMMON_APPDATA) & "\" & Customise.Supplier_Name & "\USB Speed Link Data\USB_Link\quick\" & filename_quick & ".xml"
             ' A missing quick file means nothing has been stored with M+.
-            If (System.IO.File.Exists(filename)) Then
+            If (System.IO.File.Exists(xml_path)) Then
             Else
 
                 MessageBox.Show("Memory is empty.")
@@ -1194,7 +1194,7 @@ error_exit:
             Welcome.LoadFileDialog.FilterIndex = 2
             Welcome.LoadFileDialog.RestoreDirectory = True
             If Welcome.LoadFileDialog.ShowDialog() = DialogResult.OK Then
-                filename = Welcome.LoadFileDialog.FileName
+                xml_path = Welcome.LoadFileDialog.FileName
                 config_apppath = Welcome.LoadFileDialog.FileName
             Else
                 Exit Sub
@@ -1207,7 +1207,7 @@ error_exit:
         readerSettings.DtdProcessing = DtdProcessing.Prohibit
         readerSettings.XmlResolver = Nothing
         Try
-        Using reader As XmlReader = XmlReader.Create(filename, readerSettings)
+        Using reader As XmlReader = XmlReader.Create(xml_path, readerSettings)
             ds.ReadXml(reader)
         End Using
         If (ds.Tables.Count > 0) Then
