@@ -586,15 +586,15 @@ err_:
         X_Y.Columns.Add(input_units, GetType(Decimal))
         X_Y.Columns.Add("(" & TX_CONFIG.units & ")", GetType(Decimal))
 
-        Dim offset As Byte
+        Dim row As Byte
         Dim seg As Byte
 
         seg = TX_CONFIG.config_input_byte(2)
 
         ' Pairs are interleaved in fp: row n (1-based) takes X from fp(2n-2) and Y from fp(2n-1).
         ' 22 segments, the Segments maximum, use fp(0) to fp(43).
-        For offset = 1 To seg
-            X_Y.Rows.Add(Format(TX_CONFIG.fp((offset - 1) * 2), "####0.000"), Format(TX_CONFIG.fp(1 + (offset - 1) * 2), "#####0.000"))
+        For row = 1 To seg
+            X_Y.Rows.Add(Format(TX_CONFIG.fp((row - 1) * 2), "####0.000"), Format(TX_CONFIG.fp(1 + (row - 1) * 2), "#####0.000"))
         Next
 
 
