@@ -1054,7 +1054,6 @@ err_:
     Private Sub start_scan()
         Dim Ft_status As FT_ERRORS
         Timer1.Enabled = False
-        Dim response As Integer
         Cursor = Cursors.WaitCursor
         On Error GoTo err_
 
