@@ -611,8 +611,6 @@ error_exit:
     ''' </summary>
     Function editorToconfig() As Boolean
 
-        Dim ret As Boolean = False
-
         'set config values from editor changes
 
         CON.hyst_A = filter.Value
@@ -627,7 +625,7 @@ error_exit:
         CON.model_type = 26
         CON.Serial_number = txtserialNumber.Text
         CON.setpoint_B = SensorOffset.Value
-        Return ret
+        Return False
 
     End Function
 
