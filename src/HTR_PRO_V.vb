@@ -661,7 +661,6 @@ err_:
     Private Function read_device_into_TX_CONFIG() As Boolean
 
         'function to read config from device in to CONFIG_1_input/CONFIG_1_output structure for channel
-        Dim ret As Boolean
         Dim Ft_status As FT_ERRORS
 
 
@@ -672,9 +671,8 @@ err_:
             Return False
         End If
         MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-        ret = True
         USB_FTDI.Close_Port()
-        Return ret
+        Return True
 
 err_:
         MessageBox.Show("Error  reading device")
@@ -689,7 +687,6 @@ err_:
     ''' </summary>
     Private Function write_TX_config_to_device() As Boolean
 
-        Dim ret As Boolean
         Dim Ft_status As FT_ERRORS
 
         On Error GoTo err_
@@ -700,15 +697,13 @@ err_:
         End If
 
         MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-        ret = True
         USB_FTDI.Close_Port()
-        Return ret
+        Return True
 
 err_:
         MsgBox("Error writing config", MsgBoxStyle.Exclamation)
-        ret = True
         USB_FTDI.Close_Port()
-        Return ret
+        Return True
 
 
     End Function
