@@ -542,8 +542,8 @@ cmdRealCal_error:
     End Sub
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConnectionDiagramButton.Click
-        Dim VALNOTRA315VALNOTRA1615ConnectionWizard As New VALNOTRA315VALNOTRA1615ConnectionWizard
-        VALNOTRA315VALNOTRA1615ConnectionWizard.Show()
+        Dim wizard As New VALNOTRA315VALNOTRA1615ConnectionWizard
+        wizard.Show()
     End Sub
 
 
