@@ -233,12 +233,12 @@ Partial Public Class VALNOTRA315
         Me.Cursor = Cursors.WaitCursor
         TextboxTag.Focus()
 
-        ' Any runtime error jumps to cmdRealCal_error. A failed command does not raise an error,
+        ' Any runtime error jumps to READ_ERROR. A failed command does not raise an error,
         ' so each call below checks ftStatus, and the first non-OK status skips all later reads.
-        On Error GoTo cmdRealCal_error
+        On Error GoTo READ_ERROR
         clear_process_data()
         If Err.Number Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
         ' The form is reset before the reads, and config_to_editor runs only after every read has
         ' succeeded, so the editor is never filled from a partial set of data.
@@ -246,36 +246,36 @@ Partial Public Class VALNOTRA315
         Me.Refresh()
         Command_READ_HART_DEVICE(dserial, message_data, 1)
         If ftStatus <> FT_ERRORS.FT_OK Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
         Command_READ_HART_INFO(dserial, message_data, 1)
         If ftStatus <> FT_ERRORS.FT_OK Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
         Command_READ_HART_TIME_DATE(dserial, time_data, 1)
         If ftStatus <> FT_ERRORS.FT_OK Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
         Command_HART_SENSOR_DATA(dserial, HART_PROFILE_CONFIG, 1, &H5500)
         If ftStatus <> FT_ERRORS.FT_OK Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
         Command_HART_SENSOR_DATA(dserial, HART_TC_CONFIG, 1, &H5400)
         If ftStatus <> FT_ERRORS.FT_OK Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
         Command_HART_SENSOR_DATA(dserial, HART_RTD_CONFIG, 1, &H5300)
         If ftStatus <> FT_ERRORS.FT_OK Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
         Command_READ_HART_DATA(dserial, 1)
         If ftStatus <> FT_ERRORS.FT_OK Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
 
         Command_READ_HART_HISTORY(dserial, 1)
         If ftStatus <> FT_ERRORS.FT_OK Then
-            GoTo cmdRealCal_error
+            GoTo READ_ERROR
         End If
         config_to_editor()
         ReadLiveData_Click(1, Nothing)
@@ -301,7 +301,7 @@ Partial Public Class VALNOTRA315
         Me.Cursor = Cursors.Default
         Timer1.Enabled = True
         Exit Sub
-cmdRealCal_error:
+READ_ERROR:
         ' On failure the periodic live read is stopped as well. Timer1 and the cursor are restored
         ' on both the success path and the error path.
         ReadRefreshTimer.Enabled = False
