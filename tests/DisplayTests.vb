@@ -226,7 +226,7 @@ Partial Public Class DisplayTests
                               Click(s, d.Sync)
                               Assert.InRange((SimDevice.DisplayClock - DateTime.Now).TotalSeconds, -3, 3)
                               Click(s, "READPROCESS")
-                              Assert.Equal(DateTime.Now.ToString("dd/MM/"), Item(s, "ReadDate").Text.Substring(0, 6))
+                              Assert.Equal(SimDevice.DisplayClock.ToString("dd/MM/"), Item(s, "ReadDate").Text.Substring(0, 6))
                           End Sub)
     End Sub
 
@@ -241,7 +241,7 @@ Partial Public Class DisplayTests
                               Item(s, "LabelMinDeviceReading").Text = ""
                               Click(s, "clrMaxMin")
                               Click(s, d.MinMax)
-                              Assert.Contains(DateTime.Now.ToString("HH:mm"), Item(s, "LabelMinDeviceReading").Text)
+                              Assert.Contains(SimDevice.DisplayClock.ToString("HH:mm"), Item(s, "LabelMinDeviceReading").Text)
                               Assert.NotEqual("", Item(s, "LabelMaximumDeviceReading").Text)
                           End Sub)
     End Sub
