@@ -16,11 +16,12 @@ Module Customise
 
     ''' <summary>
     ''' These three values are the only initialised fields in the module. Each one is held
-    ''' separately, so changing one leaves the others as they are.
+    ''' separately, so changing one leaves the others as they are. Each is the SHA-256 of its
+    ''' password (UTF-8, upper-case hex), not the password itself.
     ''' </summary>
-    Public calibration_password As String = "VALNOTRA110P"
-    Public omega_password As String = "6589OMEGA"
-    Public kobold_password As String = "1980kobold"
+    Public calibration_password As String = "35BAE10AACDA2014816DE5D67E036CD557D3966B809C26AE8F77E065A41601FB"
+    Public omega_password As String = "18122340396183AC5F00EB12835204354BB469FFA5BCC37518FAFE248B224C8B"
+    Public kobold_password As String = "772AD49C36CB1DB9FA0B988284C43C1ABC74B22A47FDC673380A161D2098FB81"
 
     'invoke temp head type codes for TH1800
     Public TTR200 As String

@@ -335,7 +335,7 @@ Partial Public Class Welcome
     Private Sub TurnOnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TurnOnToolStripMenuItem.Click
         Dim ans As String
         ans = InputBox("Please enter your password…", " Enter Password", "")
-        If ans = Customise.calibration_password Then
+        If BitConverter.ToString(System.Security.Cryptography.SHA256.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(ans))).Replace("-", "") = Customise.calibration_password Then
             Customise.CALIBRATION_ON = True
         Else
             MsgBox("Wrong password")
