@@ -127,8 +127,8 @@ data_end:
 #Region "read data from device into the TX_CONFIG structure"
 
     ''' <summary>
-    ''' Closes the port on both failure paths. Returns False when the device answers with a non-OK
-    ''' status and True when an exception is caught.
+    ''' Closes the port on both failure paths. Returns True when the device answers with a non-OK
+    ''' status and when an exception is caught.
     ''' </summary>
     Private Function read_device_into_TX_CONFIG() As Boolean
         ' this function reads the device into the TX_CONFIG structure.
@@ -140,7 +140,7 @@ data_end:
         If j <> FT_ERRORS.FT_OK Then
             On Error GoTo error_handler
             MsgBox("Error reading Config", MsgBoxStyle.Exclamation)
-            read_device_into_TX_CONFIG = False
+            read_device_into_TX_CONFIG = True
             Close_Port()
             Exit Function
         End If
