@@ -23,13 +23,13 @@ Partial Public Class DM650RT
     Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         ' Backspace (code 8) skips all the checks so deletion is never blocked.
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            elseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            elseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -38,13 +38,13 @@ Partial Public Class DM650RT
     End Sub
     Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            elseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            elseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -53,13 +53,13 @@ Partial Public Class DM650RT
     End Sub
     Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage2.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            elseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            elseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -68,13 +68,13 @@ Partial Public Class DM650RT
     End Sub
     Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage3.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            elseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            elseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -83,13 +83,13 @@ Partial Public Class DM650RT
     End Sub
     Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage4.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            elseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            elseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -98,13 +98,13 @@ Partial Public Class DM650RT
     End Sub
     Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage5.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            elseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            elseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -113,13 +113,13 @@ Partial Public Class DM650RT
     End Sub
     Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage6.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            elseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            elseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True

@@ -656,4 +656,18 @@ Partial Public Class DisplayTests
                                  End Sub)
     End Sub
 
+    ''' <summary>DM650RT: a message box takes the letters, digits and space typed in it and turns other keys away.</summary>
+    <Fact>
+    Public Sub DM650RT_message_box_turns_away_other_keys()
+        OnDisplay("DM650RT", Sub(s)
+                                 Dim box As TextBox = Item(s, "TextBoxmessage0")
+                                 box.Text = ""
+                                 For Each c As Char In "A! b?"
+                                     Dim m As System.Windows.Forms.Message = System.Windows.Forms.Message.Create(box.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)
+                                     GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {m})
+                                 Next
+                                 Assert.Equal("A b", box.Text)
+                             End Sub)
+    End Sub
+
 End Class
