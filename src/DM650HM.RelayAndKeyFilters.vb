@@ -513,25 +513,25 @@ Partial Public Class DM650HM
         End If
 
         ' numbers
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
             Return
         End If
 
         ' uppercase alpha characters
-        If Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        If Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
             Return
         End If
 
         ' lowercase alpha characters
-        If Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        If Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
             Return
         End If
 
         'valid non alpha numeric characters allowed
-        If Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+        If Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
 
             Return
