@@ -23,13 +23,13 @@ Partial Public Class DM650PM
 
     Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -39,13 +39,13 @@ Partial Public Class DM650PM
 
     Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -56,13 +56,13 @@ Partial Public Class DM650PM
     Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
 
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -74,13 +74,13 @@ Partial Public Class DM650PM
     Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
 
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -92,13 +92,13 @@ Partial Public Class DM650PM
     Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
 
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -110,13 +110,13 @@ Partial Public Class DM650PM
     Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
 
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -128,13 +128,13 @@ Partial Public Class DM650PM
     Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
 
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
