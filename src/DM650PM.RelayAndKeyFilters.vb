@@ -365,13 +365,13 @@ Partial Public Class DM650PM
     Private Sub RelayB_Title_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
 
         If Not Asc(e.KeyChar) = 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
