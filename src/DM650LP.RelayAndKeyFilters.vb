@@ -41,13 +41,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -62,13 +62,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -83,13 +83,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -104,13 +104,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -125,13 +125,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -146,13 +146,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -169,13 +169,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -354,13 +354,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -376,13 +376,13 @@ Partial Public Class DM650LP
             Return
         End If
 
-        If KeyAscii < 47 Or KeyAscii > 57 Then
+        If KeyAscii >= 47 And KeyAscii <= 57 Then
             e.Handled = False
-        ElseIf KeyAscii < 65 Or KeyAscii > 90 Then
+        ElseIf KeyAscii >= 65 And KeyAscii <= 90 Then
             e.Handled = False
-        ElseIf KeyAscii < 97 Or KeyAscii > 122 Then
+        ElseIf KeyAscii >= 97 And KeyAscii <= 122 Then
             e.Handled = False
-        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 127 Then
+        ElseIf KeyAscii = 45 Or KeyAscii = 58 Or KeyAscii = 95 Or KeyAscii = 92 Or KeyAscii = 0 Or KeyAscii = 20 Or KeyAscii = 32 Or KeyAscii = 127 Then
             e.Handled = False
         Else
             e.Handled = True
