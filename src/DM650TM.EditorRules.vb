@@ -46,13 +46,13 @@ Partial Public Class DM650TM
 
         ' Leaving e.Handled False passes the key on to the text box; only the final Else drops it
         ' by setting Handled to True.
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -65,13 +65,13 @@ Partial Public Class DM650TM
             Exit Sub
         End If
 
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -84,13 +84,13 @@ Partial Public Class DM650TM
             Exit Sub
         End If
 
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -103,13 +103,13 @@ Partial Public Class DM650TM
             Exit Sub
         End If
 
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -122,13 +122,13 @@ Partial Public Class DM650TM
             Exit Sub
         End If
 
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -141,13 +141,13 @@ Partial Public Class DM650TM
             Exit Sub
         End If
 
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -160,13 +160,13 @@ Partial Public Class DM650TM
             Exit Sub
         End If
 
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True
@@ -491,13 +491,13 @@ Partial Public Class DM650TM
             Exit Sub
         End If
 
-        If Asc(e.KeyChar) < Asc("/") Or Asc(e.KeyChar) > Asc("9") Then
+        If Asc(e.KeyChar) >= Asc("/") And Asc(e.KeyChar) <= Asc("9") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("A") Or Asc(e.KeyChar) > Asc("Z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("A") And Asc(e.KeyChar) <= Asc("Z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) < Asc("a") Or Asc(e.KeyChar) > Asc("z") Then
+        ElseIf Asc(e.KeyChar) >= Asc("a") And Asc(e.KeyChar) <= Asc("z") Then
             e.Handled = False
-        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 127 Then
+        ElseIf Asc(e.KeyChar) = Asc("-") Or Asc(e.KeyChar) = Asc(":") Or Asc(e.KeyChar) = Asc("_") Or Asc(e.KeyChar) = Asc("\") Or Asc(e.KeyChar) = &H0 Or Asc(e.KeyChar) = &H14 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
             e.Handled = False
         Else
             e.Handled = True

@@ -243,4 +243,19 @@ Partial Public Class DisplayTests
         OnNfc(Of DM645LP)("DM645LP", Sub(screen, tag) Assert.Equal(Format(CDec(tag.Single(208)), "#000.000"), screen.Display_PV.Text))
     End Sub
 
+    ''' <summary>DM650TM: a message box takes letters and spaces and drops a semicolon.</summary>
+    <Fact>
+    Public Sub DM650TM_message_box_drops_a_bad_character()
+        OnDisplay("DM650TM", Sub(s)
+                                 Dim press = Function(c As Char)
+                                                 Dim e As New KeyPressEventArgs(c)
+                                                 GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Item(s, "TextBoxmessage0"), {e})
+                                                 Return e.Handled
+                                             End Function
+                                 Assert.True(press(";"c))
+                                 Assert.False(press("a"c))
+                                 Assert.False(press(" "c))
+                             End Sub)
+    End Sub
+
 End Class
