@@ -36,13 +36,13 @@ Partial Public Class DM650VI
     Private Sub TextBoxmessage0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage0.KeyPress
         ' Backspace leaves Handled untouched, so it always reaches the text box.
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -52,13 +52,13 @@ Partial Public Class DM650VI
 
     Private Sub TextBoxmessage1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage1.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -68,13 +68,13 @@ Partial Public Class DM650VI
 
     Private Sub TextBoxmessage2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage2.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -84,13 +84,13 @@ Partial Public Class DM650VI
 
     Private Sub TextBoxmessage3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage3.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -100,13 +100,13 @@ Partial Public Class DM650VI
 
     Private Sub TextBoxmessage4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage4.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -116,13 +116,13 @@ Partial Public Class DM650VI
 
     Private Sub TextBoxmessage5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage5.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -132,13 +132,13 @@ Partial Public Class DM650VI
 
     Private Sub TextBoxmessage6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxmessage6.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -306,13 +306,13 @@ Partial Public Class DM650VI
 #End Region
     Private Sub RelayB_Title_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If Asc(e.KeyChar) <> 8 Then
-            If Asc(e.KeyChar) < 47 Or Asc(e.KeyChar) > 57 Then
+            If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 57 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90 Then
+            ElseIf Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122 Then
+            ElseIf Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then
                 e.Handled = False
-            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 127 Then
+            ElseIf Asc(e.KeyChar) = 45 Or Asc(e.KeyChar) = 58 Or Asc(e.KeyChar) = 95 Or Asc(e.KeyChar) = 92 Or Asc(e.KeyChar) = 0 Or Asc(e.KeyChar) = 20 Or Asc(e.KeyChar) = 32 Or Asc(e.KeyChar) = 127 Then
                 e.Handled = False
             Else
                 e.Handled = True
