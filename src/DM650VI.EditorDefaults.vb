@@ -33,7 +33,7 @@ Partial Public Class DM650VI
         DM600_config.fp(7) = 105
         For i As Byte = 8 To 42 Step 2
             DM600_config.fp(i) = 0
-            DM600_config.fp(i) = 0
+            DM600_config.fp(i + 1) = 0
         Next
 
 
