@@ -331,7 +331,7 @@ Partial Public Class DM670PM
         Dim i As Byte
         For i = 8 To 42 Step 2
             Smart_Display_comms.DM600_config.fp(i) = +0
-            Smart_Display_comms.DM600_config.fp(i) = +0
+            Smart_Display_comms.DM600_config.fp(i + 1) = +0
         Next i
 
         Smart_Display_comms.DM600_config.fp(45) = 1
