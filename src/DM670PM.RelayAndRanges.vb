@@ -178,6 +178,7 @@ Partial Public Class DM670PM
         SortBands_A(2)
         loading = True
         DM600_config.floats(6) = LowBandA.Value
+        DM600_config.floats(7) = HighBandA.Value
         loading = False
         ToolStripWarning.Visible = True
     End Sub

@@ -258,4 +258,16 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
+    ''' <summary>DM670PM relay A: a low band set above the high band swaps with it, and both go to the configuration.</summary>
+    <Fact>
+    Public Sub DM670PM_low_band_above_the_high_band_keeps_both()
+        OnDisplay("DM670PM", Sub(s)
+                                 Item(s, "LowBandA").Value = 10D
+                                 Item(s, "HighBandA").Value = 20D
+                                 Item(s, "LowBandA").Value = 30D
+                                 Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(6)))
+                                 Assert.Equal(30D, CDec(Smart_Display_comms.DM600_config.floats(7)))
+                             End Sub)
+    End Sub
+
 End Class
