@@ -503,6 +503,7 @@ error_handler:
             SortBands_B(2)
             loading = True
             DM600_config.floats(10) = LowBandB.Value
+            DM600_config.floats(11) = HighBandB.Value
             loading = False
             ToolStripWarning.Visible = True
         End If
