@@ -354,7 +354,7 @@ Public Class QuickSelect
         End If
 
 
-        ' TTC_HTC is shared by HTC200, the TTC200 process-mode entry and VALNOTRA1800XTC. The globals
+        ' TTC_HTC is shared by HTC200, the TTC200 temperature-mode entry and VALNOTRA1800XTC. The globals
         ' are set before construction for the same reason.
         If LblSelectedItem.Text = Customise.HTC200_MODEL Then
             Me.Close()
