@@ -102,8 +102,8 @@ Partial Module XML_file_Handler
                     message_data.serial_number = VALNOTRA320_xmldata.Tables(4).Rows(counter).Item("SERIAL_NO")
                     poll_address = VALNOTRA320_xmldata.Tables(4).Rows(counter).Item("POLL_ADDRESS")
                     deviceMask = VALNOTRA320_xmldata.Tables(4).Rows(counter).Item("DEVICE_MASK")
-                    deviceMask = VALNOTRA320_xmldata.Tables(4).Rows(counter).Item("DEVICE_LOCK")
-                    deviceMask = VALNOTRA320_xmldata.Tables(4).Rows(counter).Item("FIXED")
+                    deviceLockState = VALNOTRA320_xmldata.Tables(4).Rows(counter).Item("DEVICE_LOCK")
+                    loopCurrentFixed = VALNOTRA320_xmldata.Tables(4).Rows(counter).Item("FIXED")
                     HART_TC_CONFIG.title = VALNOTRA320_xmldata.Tables(5).Rows(counter).Item("TC_TITLE")
                     HART_TC_CONFIG.units = VALNOTRA320_xmldata.Tables(5).Rows(counter).Item("TC_UNITS")
                     ' loop2 runs 1 to 44 and maps column Cn to fp(n - 1), so C1 goes to fp(0) and
