@@ -101,8 +101,8 @@ Partial Module XML_file_Handler
                     message_data.serial_number = DATA_SET.Tables(4).Rows(x)("SERIAL_NO")
                     hart_device_block_comms.poll_address = DATA_SET.Tables(4).Rows(x)("POLL_ADDRESS")
                     hart_device_block_comms.deviceMask = DATA_SET.Tables(4).Rows(x)("DEVICE_MASK")
-                    hart_device_block_comms.deviceMask = DATA_SET.Tables(4).Rows(x)("DEVICE_LOCK")
-                    hart_device_block_comms.deviceMask = DATA_SET.Tables(4).Rows(x)("FIXED")
+                    hart_device_block_comms.deviceLockState = DATA_SET.Tables(4).Rows(x)("DEVICE_LOCK")
+                    hart_device_block_comms.loopCurrentFixed = DATA_SET.Tables(4).Rows(x)("FIXED")
 
                     ' The thermocouple, RTD and profile blocks below share one layout. The title,
                     ' units, cold-junction values, ranges and linearisation bytes come from one

@@ -551,4 +551,28 @@ Public Class HartTests
                    Assert.False(Member(s, "ToolStripButtonRead").Enabled)
                End Sub)
     End Sub
+
+    ''' <summary>File Load brings back the device mask and fixed flag the file holds (identity block &amp;H5700 + 80
+    ''' and + 83), which Write then sends to the device.</summary>
+    <Theory>
+    <MemberData(NameOf(Screens))>
+    Public Sub File_load_keeps_the_device_mask_and_fixed_flag(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
+        Dim file As String = "/tmp/hart_flags_" & screen & ".xml"
+        IO.File.Delete(file)
+        OnHart(menu, screen, device, alert,
+               Sub(s)
+                   SimDevice.Memory(&H5700 + 83) = 1
+                   Click(s, "ToolStripButtonRead")
+                   StartTests.FileAnswer = file
+                   Click(s, "ToolStripButtonFileSave")
+                   SimDevice.Memory(&H5700 + 83) = 0
+                   Click(s, "ToolStripButtonRead")
+                   StartTests.FileAnswer = file
+                   Click(s, "ToolStripButtonFileLoad")
+                   Click(s, "ToolStripButtonWrite")
+                   Assert.Equal(4, CInt(SimDevice.Memory(&H5700 + 80)))
+                   Assert.Equal(1, CInt(SimDevice.Memory(&H5700 + 83)))
+                   SimDevice.Memory(&H5700 + 83) = 0
+               End Sub)
+    End Sub
 End Class
