@@ -78,11 +78,10 @@ Partial Public Class DM650RT
         DM600_config.fp(5) = 100
         DM600_config.fp(6) = 21
         DM600_config.fp(7) = 105
-        ' Only the even indices 8, 10 up to 42 are written. The odd entries in that span keep
-        ' whatever they held before.
+        ' The even indices 8, 10 up to 42 get 4 and the odd ones after them 0.
         For b = 8 To 42 Step 2
             DM600_config.fp(b) = 4
-            DM600_config.fp(b) = 0
+            DM600_config.fp(b + 1) = 0
         Next
 
         DM600_config.title = "mA"
