@@ -237,11 +237,11 @@ Partial Public Class DisplayTests
         Dim d As Display = Displays(screen)
         OnDisplay(screen, Sub(s)
                               StartTests.Reply = DialogResult.Yes
-                              SimDevice.DisplayClock = DateTime.Now
+                              SimDevice.DisplayClock = DateTime.Today.AddHours(10).AddMinutes(20).AddSeconds(5)
                               Item(s, "LabelMinDeviceReading").Text = ""
                               Click(s, "clrMaxMin")
                               Click(s, d.MinMax)
-                              Assert.Contains(SimDevice.DisplayClock.ToString("HH:mm"), Item(s, "LabelMinDeviceReading").Text)
+                              Assert.Contains("10:20", Item(s, "LabelMinDeviceReading").Text)
                               Assert.NotEqual("", Item(s, "LabelMaximumDeviceReading").Text)
                           End Sub)
     End Sub
