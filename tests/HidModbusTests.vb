@@ -109,6 +109,19 @@ Public Class HidModbusTests
                             End Sub)
     End Sub
 
+    ''' <summary>A write the HID link does not take is not reported as sent, and the cursor comes back.</summary>
+    <Theory>
+    <MemberData(NameOf(HidScreenNames))>
+    Public Sub Hid_screen_does_not_report_a_failed_write_as_sent(ByVal screen As String)
+        Dim s = HidScreens().Single(Function(x) x(1).Equals(screen))
+        OnHidScreen(screen, Sub(form)
+                                HIDDLLInterface.Attach(Nothing)
+                                Click(form, s(3))
+                                Assert.DoesNotContain(StartTests.Closed, Function(c) c.Contains("Successfully Sent"))
+                                Assert.Equal(Cursors.Default, form.Cursor)
+                            End Sub)
+    End Sub
+
     ''' <summary>Saves the editor's tags with save (a file through Welcome's dialog, or the quick slot) and
     ''' brings them back with load after they were cleared and the cleared configuration written.</summary>
     Private Shared Sub SavesAndLoads(ByVal screen As String, ByVal save As String, ByVal load As String, ByVal file As String)
