@@ -872,8 +872,13 @@ err:
         'config write to device
         read_switch = 1
         read_data(1, 0, 3, 0, 4, VendorID, ProductID)
-        ToolStripWarning.Visible = False
-        MessageBox.Show("Configuration Successfully Sent To Device")
+        Me.Cursor = Cursors.Default
+        ' write_data leaves dataReceived at 0 only once the whole request has gone out; when it
+        ' has not, read_data has already said the communication failed.
+        If dataReceived = 0 Then
+            ToolStripWarning.Visible = False
+            MessageBox.Show("Configuration Successfully Sent To Device")
+        End If
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles READPROCESS.Click
