@@ -46,9 +46,13 @@ Partial Public Class VALNOTRA160V
         write_config_VALNOTRA160(1, VendorID, ProductID)
 
         Me.Cursor = Cursors.Default
-        ToolStripWarning.Visible = False
-
-        MessageBox.Show("Configuration Successfully Sent To Device")
+        ' write_data leaves dataReceived at 0 only once the whole configuration has gone out.
+        If dataReceived = 0 Then
+            ToolStripWarning.Visible = False
+            MessageBox.Show("Configuration Successfully Sent To Device")
+        Else
+            MessageBox.Show("Communication failed, please try again")
+        End If
     End Sub
 
 #End Region
