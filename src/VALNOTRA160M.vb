@@ -466,8 +466,13 @@ Bye:
         Call write_config_VALNOTRA160(1, VendorID, ProductID)
 
         Me.Cursor = Cursors.Default
-        ToolStripWarning.Visible = False
-        MessageBox.Show("Configuration Successfully Sent To Device")
+        ' write_data leaves dataReceived at 0 only once the whole configuration has gone out.
+        If dataReceived = 0 Then
+            ToolStripWarning.Visible = False
+            MessageBox.Show("Configuration Successfully Sent To Device")
+        Else
+            MessageBox.Show("Communication failed, please try again")
+        End If
 
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles READPROCESS.Click
