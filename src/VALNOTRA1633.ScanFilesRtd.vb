@@ -522,12 +522,13 @@ oops:
             Welcome.LoadFileDialog.FilterIndex = 2
             Welcome.LoadFileDialog.RestoreDirectory = True
 
-            ' Cancelling exits with loading still 1; only the cursor is restored.
+            ' Cancelling restores the cursor, clears loading and loads nothing.
             If Welcome.LoadFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 filename = Welcome.LoadFileDialog.FileName
             Else
                 MessageBox.Show(" Error loading ")
                 Me.Cursor = Cursors.Default
+                loading = 0
                 Exit Sub
             End If
         Else

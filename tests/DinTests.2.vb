@@ -397,6 +397,19 @@ Partial Public Class DinTests
               End Sub)
     End Sub
 
+    ''' <summary>DINTRIP2: after the custom RTD file dialog is cancelled, Read still fills the editor from the unit.</summary>
+    <Fact>
+    Public Sub Cancelled_custom_RTD_file_leaves_Read_working()
+        OnDin("VALNOTRA1633_2", "VALNOTRA1633", "DINTRIP2",
+              Sub(f)
+                  Dim trip As VALNOTRA1633 = CType(f, VALNOTRA1633)
+                  trip.cmdRTD.PerformClick()
+                  trip.cboRTD.SelectedIndex = 9
+                  trip.ToolStripButtonRead.PerformClick()
+                  Assert.DoesNotContain(StartTests.Closed, Function(c) c.Contains("error reading data"))
+              End Sub)
+    End Sub
+
     ''' <summary>VALNOTRA1630: input type 4 in °F takes setpoints down to -328 °F (-200 °C), no lower.</summary>
     <Fact>
     Public Sub Fahrenheit_setpoint_limit_is_the_input_range()
