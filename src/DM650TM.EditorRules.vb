@@ -413,7 +413,7 @@ Partial Public Class DM650TM
         'Alarm Dead Band
         If loading = True Then Exit Sub
         loading = True
-        DeadBand_A_F.Value = (Convert.ToDouble(DeadBand_A.Value) * 1.8) + 32
+        DeadBand_A_F.Value = (Convert.ToDouble(DeadBand_A.Value) * 1.8)
         loading = False
         DM600_config.floats(5) = DeadBand_A.Value ' dead band
         ToolStripWarning.Visible = True

@@ -451,12 +451,14 @@ Partial Public Class DisplayTests
                                      End Sub)
     End Sub
 
-    ''' <summary>DM650TM relay rules: the set point shows in °F as well; a high band set below the low band swaps with it.</summary>
+    ''' <summary>DM650TM relay rules: the set point shows in °F as well, the dead band (a difference) with no 32 offset; a high band set below the low band swaps with it.</summary>
     <Fact>
     Public Sub DM650TM_relay_set_point_units_and_band_order()
         OnDisplay("DM650TM", Sub(s)
                                  Item(s, "SetPoint_A").Value = 25D
                                  Assert.Equal(77D, CDec(Item(s, "SetPoint_A_F").Value))
+                                 Item(s, "DeadBand_A").Value = 5D
+                                 Assert.Equal(9D, CDec(Item(s, "DeadBand_A_F").Value))
                                  Item(s, "LowBand_A").Value = 20D
                                  Item(s, "HighBand_A").Value = 30D
                                  Item(s, "HighBand_A").Value = 10D
