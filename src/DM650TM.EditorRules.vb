@@ -517,11 +517,11 @@ Partial Public Class DM650TM
         Dim tempvalue(3) As Long
         Const No_errors As Integer = 4
 
-        ' Each log takes 11 bytes. For 100 logs, 1100 / 240 + 1 = 5.58, CLng rounds that to 6, and
-        ' the loop below runs i = 0 to 6, which is seven block reads.
-        Dim no_block_reads As Long = CLng(No_logs * 11 / 240 + 1)
+        ' Each log takes 11 bytes. For 100 logs, (1100 + 239) \ 240 = 5, and the loop below runs
+        ' i = 0 to 4, which is five block reads covering 1200 bytes.
+        Dim no_block_reads As Long = (No_logs * 11 + 239) \ 240
         Dim address As Integer
-        For i = 0 To no_block_reads
+        For i = 0 To no_block_reads - 1
             Network_Layer.ftStatus = Open_Port_For_smart_display_Communications(dSerial)
             ' The buffer offset moves by 240 per block, while the device memory address passed
             ' below moves by one per block.
