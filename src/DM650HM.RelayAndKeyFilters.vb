@@ -558,11 +558,10 @@ Partial Public Class DM650HM
         Dim count As Integer
         Dim start As Integer
         Dim blocks As Long
-        ' Each record takes 11 bytes and each block holds 240. The "/" is floating division,
-        ' rounded when stored in a Long. For 100 logs: 1100 / 240 = 4.58, plus 1 gives 5.58,
-        ' stored as 6, so blocks 0 to 6 are read.
-        blocks = (No_logs * 11 / 240) + 1
-        For block = 0 To blocks
+        ' Each record takes 11 bytes and each block holds 240. The count is rounded up: for 100
+        ' logs, (1100 + 239) \ 240 = 5, so blocks 0 to 4 are read.
+        blocks = (No_logs * 11 + 239) \ 240
+        For block = 0 To blocks - 1
 
             ftStatus = Smart_Display_comms.Open_Port_For_smart_display_Communications(dSerial) 'Attempt to open the serial port. Error message if unsuccessful
 
