@@ -278,10 +278,10 @@ Partial Public Class DM670PM
         Dim log_pointer As Integer
         On Error GoTo ErrorHandler
 
-        ' Each log record takes 15 bytes and each read returns 240 bytes. The Double result is
-        ' rounded on assignment. For example, 100 logs gives 1500 / 240 + 1 = 7.25, stored as 7.
-        last_block = (No_logs * 15) / 240 + 1
-        ' The loop bound is inclusive, so 100 logs reads blocks 0 to 7. That is 8 x 240 = 1920
+        ' Each log record takes 15 bytes and each read returns 240 bytes. For example, 100 logs
+        ' gives (1500 + 239) \ 240 - 1 = 6 as the last block.
+        last_block = (No_logs * 15 + 239) \ 240 - 1
+        ' The loop bound is inclusive, so 100 logs reads blocks 0 to 6. That is 7 x 240 = 1680
         ' bytes, which covers the 1500 needed, and the buffer must hold that many.
         For block = 0 To last_block
             ftStatus = Smart_Display_comms.Open_Port_For_smart_display_Communications(dSerial)
