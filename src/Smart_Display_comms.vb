@@ -1192,12 +1192,11 @@ err_routine:
         Dim no_blocks As Integer
         Dim page_address As Integer
 
-        ' The division is floating point and the result is rounded when it is assigned to Integer.
-        ' Example: No_logs = 100 gives 1000 / 240 + 1 = 5.17, which becomes 5. The loop then runs
-        ' k = 0 to 5, six blocks or 1440 bytes.
-        no_blocks = ((No_logs * 10 / 240) + 1)
+        ' The count is rounded up to whole blocks. Example: No_logs = 100 gives (1000 + 239) \ 240
+        ' = 5. The loop then runs k = 0 to 4, five blocks or 1200 bytes.
+        no_blocks = (No_logs * 10 + 239) \ 240
 
-        For k = 0 To no_blocks
+        For k = 0 To no_blocks - 1
 
             ftStatus = Open_Port_For_smart_display_Communications(dSerial)
 
