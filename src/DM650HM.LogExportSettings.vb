@@ -185,19 +185,23 @@ Partial Public Class DM650HM
 
                 ' Magnus dew point with constants 17.62 and 243.12 °C. The first term is
                 ' ln(RH/100), because log10(RH) - 2 = log10(RH/100) and dividing by 0.4343 turns
-                ' log10 into ln. Example: RH 50 and Ta 25 give -0.693 + 1.643 = 0.950. RH must be
-                ' above zero, since Log10(0) is negative infinity and Convert.ToDecimal throws on
-                ' it.
-                D_TA = Convert.ToDecimal((Math.Log10(Convert.ToDouble(log_RH(loop_cnt))) - 2) / 0.4343 + (17.62 * Convert.ToDouble(log_Ta(loop_cnt))) / (243.12 + Convert.ToDouble(log_Ta(loop_cnt))))
-                ' Continuing the example, 243.12 * 0.950 / (17.62 - 0.950) gives about 13.9 °C.
-                ' This uses the raw Celsius reading, so the Fahrenheit choice only changes the
-                ' printed value below.
-                D_DP = Convert.ToDecimal(243.12 * Convert.ToDouble(D_TA) / (17.62 - Convert.ToDouble(D_TA)))
-                If DM600_config.int(2) = 0 Then
-                    text_DP_inst = Format(D_DP, "#0.0")
+                ' log10 into ln. Example: RH 50 and Ta 25 give -0.693 + 1.643 = 0.950. With no RH
+                ' above zero there is no dew point (Log10(0) is negative infinity), so the field is
+                ' left empty.
+                If log_RH(loop_cnt) <= 0 Then
+                    text_DP_inst = ""
                 Else
-                    ' The same C to F step as the temperature column, applied to the dew point.
-                    text_DP_inst = Format(Convert.ToDouble(D_DP) * 1.8 + 32.0#, "#0.0")
+                    D_TA = Convert.ToDecimal((Math.Log10(Convert.ToDouble(log_RH(loop_cnt))) - 2) / 0.4343 + (17.62 * Convert.ToDouble(log_Ta(loop_cnt))) / (243.12 + Convert.ToDouble(log_Ta(loop_cnt))))
+                    ' Continuing the example, 243.12 * 0.950 / (17.62 - 0.950) gives about 13.9 °C.
+                    ' This uses the raw Celsius reading, so the Fahrenheit choice only changes the
+                    ' printed value below.
+                    D_DP = Convert.ToDecimal(243.12 * Convert.ToDouble(D_TA) / (17.62 - Convert.ToDouble(D_TA)))
+                    If DM600_config.int(2) = 0 Then
+                        text_DP_inst = Format(D_DP, "#0.0")
+                    Else
+                        ' The same C to F step as the temperature column, applied to the dew point.
+                        text_DP_inst = Format(Convert.ToDouble(D_DP) * 1.8 + 32.0#, "#0.0")
+                    End If
                 End If
 
                 ' Log numbers start at 1, while the array index starts at 0.
