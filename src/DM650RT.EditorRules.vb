@@ -436,11 +436,11 @@ Partial Public Class DM650RT
                     DataGridProfile.Rows(e.RowIndex).ErrorText = Nothing
                     If e.FormattedValue > 55 Or e.FormattedValue < -55 Then
                         e.Cancel = True
-                        MessageBox.Show("Value must be between 0.0 to 25.0 ")
+                        MessageBox.Show("Value must be between -55.0 to 55.0 ")
                         If (e.FormattedValue) > 25.0 Then
-                            DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 25.0
+                            DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 55.0
                         Else
-                            DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 2.0
+                            DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = -55.0
                         End If
                     Else
                         DataGridProfile.Rows(e.RowIndex).ErrorText = Nothing

@@ -658,6 +658,22 @@ Partial Public Class DisplayTests
                                  End Sub)
     End Sub
 
+    ''' <summary>X-Y table: a signal typed below the range the column takes (DM650RT ±55) is set
+    ''' back to the low end.</summary>
+    <Theory>
+    <InlineData("DM650RT", -55)>
+    Public Sub A_signal_below_the_range_is_set_to_the_low_end(ByVal screen As String, ByVal low As Decimal)
+        OnDisplay(screen, Sub(s)
+                              Item(s, "SetX_Y").Checked = True
+                              Dim grid As DataGridView = Item(s, "DataGridProfile")
+                              grid.CurrentCell = grid.Rows(0).Cells(0)
+                              grid.BeginEdit(True)
+                              grid.EditingControl.Text = "-60"
+                              grid.EndEdit()
+                              Assert.Equal(low, CDec(grid.Rows(0).Cells(0).Value))
+                          End Sub)
+    End Sub
+
     ''' <summary>DM650RT: a message box takes the letters, digits and space typed in it and turns other keys away.</summary>
     <Fact>
     Public Sub DM650RT_message_box_turns_away_other_keys()
