@@ -25,7 +25,7 @@ Partial Public Class DM650LP
 
                 ' Relies on late-bound comparison of the Object value. The IsNumeric check above
                 ' keeps this from throwing on text. Column 0 accepts -0.1 to 25.0 mA; a value that
-                ' is too high becomes 25.0 and one that is too low becomes 2.0.
+                ' is too high becomes 25.0 and one that is too low becomes 0.0.
                 If e.FormattedValue > 25.0 Or e.FormattedValue < -0.1 Then
                     e.Cancel = True
                     MessageBox.Show("Value must be between 0.0 to 25.0 ")
@@ -33,7 +33,7 @@ Partial Public Class DM650LP
                     If e.FormattedValue > 25.0 Then
                         DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 25.0
                     Else
-                        DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 2.0
+                        DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0.0
                     End If
 
                     Exit Sub

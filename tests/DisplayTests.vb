@@ -658,10 +658,11 @@ Partial Public Class DisplayTests
                                  End Sub)
     End Sub
 
-    ''' <summary>X-Y table: a signal typed below the range the column takes (DM650RT ±55) is set
+    ''' <summary>X-Y table: a signal typed below the range the column takes (DM650RT ±55, DM650LP -0.1 to 25) is set
     ''' back to the low end.</summary>
     <Theory>
     <InlineData("DM650RT", -55)>
+    <InlineData("DM650LP", 0)>
     Public Sub A_signal_below_the_range_is_set_to_the_low_end(ByVal screen As String, ByVal low As Decimal)
         OnDisplay(screen, Sub(s)
                               Item(s, "SetX_Y").Checked = True
