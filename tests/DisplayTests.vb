@@ -451,12 +451,14 @@ Partial Public Class DisplayTests
                                      End Sub)
     End Sub
 
-    ''' <summary>DM650TM relay rules: the set point shows in °F as well; a high band set below the low band swaps with it.</summary>
+    ''' <summary>DM650TM relay rules: the set point shows in °F as well, the dead band (a difference) with no 32 offset; a high band set below the low band swaps with it.</summary>
     <Fact>
     Public Sub DM650TM_relay_set_point_units_and_band_order()
         OnDisplay("DM650TM", Sub(s)
                                  Item(s, "SetPoint_A").Value = 25D
                                  Assert.Equal(77D, CDec(Item(s, "SetPoint_A_F").Value))
+                                 Item(s, "DeadBand_A").Value = 5D
+                                 Assert.Equal(9D, CDec(Item(s, "DeadBand_A_F").Value))
                                  Item(s, "LowBand_A").Value = 20D
                                  Item(s, "HighBand_A").Value = 30D
                                  Item(s, "HighBand_A").Value = 10D
@@ -654,6 +656,23 @@ Partial Public Class DisplayTests
                                      Assert.Equal(CByte(0), SimDevice.DisplaySignal)
                                      Assert.Equal(0, CInt(Smart_Display_comms.DM600_config.int(2)))
                                  End Sub)
+    End Sub
+
+    ''' <summary>X-Y table: a signal typed below the range the column takes (DM650RT ±55, DM650LP -0.1 to 25) is set
+    ''' back to the low end.</summary>
+    <Theory>
+    <InlineData("DM650RT", -55)>
+    <InlineData("DM650LP", 0)>
+    Public Sub A_signal_below_the_range_is_set_to_the_low_end(ByVal screen As String, ByVal low As Decimal)
+        OnDisplay(screen, Sub(s)
+                              Item(s, "SetX_Y").Checked = True
+                              Dim grid As DataGridView = Item(s, "DataGridProfile")
+                              grid.CurrentCell = grid.Rows(0).Cells(0)
+                              grid.BeginEdit(True)
+                              grid.EditingControl.Text = "-60"
+                              grid.EndEdit()
+                              Assert.Equal(low, CDec(grid.Rows(0).Cells(0).Value))
+                          End Sub)
     End Sub
 
     ''' <summary>DM650RT: a message box takes the letters, digits and space typed in it and turns other keys away.</summary>
