@@ -307,6 +307,7 @@ Partial Public Class DM650LP
             
             loading = True
             DM600_config.floats(6) = LowBand.Value
+            DM600_config.floats(7) = HighBand.Value
             loading = False
             ToolStripWarning.Visible = True
         End If

@@ -258,16 +258,18 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
-    ''' <summary>DM670PM relay A: a low band set above the high band swaps with it, and both go to the configuration.</summary>
-    <Fact>
-    Public Sub DM670PM_low_band_above_the_high_band_keeps_both()
-        OnDisplay("DM670PM", Sub(s)
-                                 Item(s, "LowBandA").Value = 10D
-                                 Item(s, "HighBandA").Value = 20D
-                                 Item(s, "LowBandA").Value = 30D
-                                 Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(6)))
-                                 Assert.Equal(30D, CDec(Smart_Display_comms.DM600_config.floats(7)))
-                             End Sub)
+    ''' <summary>Relay A: a low band set above the high band swaps with it, and both go to the configuration.</summary>
+    <Theory>
+    <InlineData("DM670PM", "LowBandA", "HighBandA")>
+    <InlineData("DM650LP", "LowBand", "HighBand")>
+    Public Sub Low_band_above_the_high_band_keeps_both(ByVal screen As String, ByVal low As String, ByVal high As String)
+        OnDisplay(screen, Sub(s)
+                              Item(s, low).Value = 10D
+                              Item(s, high).Value = 20D
+                              Item(s, low).Value = 30D
+                              Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(6)))
+                              Assert.Equal(30D, CDec(Smart_Display_comms.DM600_config.floats(7)))
+                          End Sub)
     End Sub
 
 End Class
