@@ -212,6 +212,7 @@ Partial Public Class DM670TM
             LowBand_A_F.Value = (LowBand_A.Value * 1.8) + 32
             loading = False
             DM600_config.floats(6) = LowBand_A.Value
+            DM600_config.floats(7) = HighBand_A.Value
 
             ToolStripWarning.Visible = True
         End If
@@ -315,6 +316,7 @@ Partial Public Class DM670TM
             HighBand_A.Value = Format(((HighBand_A_F.Value - 32) * 5) / 9, "#0000.00")
             loading = False
             DM600_config.floats(7) = HighBand_A.Value
+            DM600_config.floats(6) = LowBand_A.Value
 
             ToolStripWarning.Visible = True
         End If
@@ -339,6 +341,7 @@ Partial Public Class DM670TM
             LowBand_A.Value = Format(((LowBand_A_F.Value - 32) * 5) / 9, "#0000.00")
             loading = False
             DM600_config.floats(6) = LowBand_A.Value
+            DM600_config.floats(7) = HighBand_A.Value
 
             ToolStripWarning.Visible = True
         End If
@@ -424,6 +427,7 @@ Partial Public Class DM670TM
             HighBand_B.Value = Format(((HighBand_B_F.Value - 32) * 5) / 9, "#0000.00")
             loading = False
             DM600_config.floats(11) = HighBand_B.Value
+            DM600_config.floats(10) = LowBand_B.Value
 
             ToolStripWarning.Visible = True
         End If
@@ -436,6 +440,7 @@ Partial Public Class DM670TM
             LowBand_B_F.Value = (LowBand_B.Value * 1.8) + 32
             loading = False
             DM600_config.floats(10) = LowBand_B.Value
+            DM600_config.floats(11) = HighBand_B.Value
 
             ToolStripWarning.Visible = True
         End If
@@ -501,6 +506,7 @@ Partial Public Class DM670TM
             LowBand_B.Value = Format(((LowBand_B_F.Value - 32) * 5) / 9, "#0000.00")
             loading = False
             DM600_config.floats(10) = LowBand_B.Value
+            DM600_config.floats(11) = HighBand_B.Value
 
             ToolStripWarning.Visible = True
         End If

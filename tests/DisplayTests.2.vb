@@ -261,6 +261,7 @@ Partial Public Class DisplayTests
     ''' <summary>Relay A: a low band set above the high band swaps with it, and both go to the configuration.</summary>
     <Theory>
     <InlineData("DM670PM", "LowBandA", "HighBandA")>
+    <InlineData("DM670TM", "LowBand_A", "HighBand_A")>
     <InlineData("DM650LP", "LowBand", "HighBand")>
     Public Sub Low_band_above_the_high_band_keeps_both(ByVal screen As String, ByVal low As String, ByVal high As String)
         OnDisplay(screen, Sub(s)
