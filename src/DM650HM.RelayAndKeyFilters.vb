@@ -415,6 +415,7 @@ Partial Public Class DM650HM
         SortBands_A(2)
         loading = True
         DM600_config.floats(6) = LowBand_A.Value
+        DM600_config.floats(7) = HighBand_A.Value
 
         ' Clears the loading flag left set by SortBands_A.
         loading = False

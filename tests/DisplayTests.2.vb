@@ -263,6 +263,7 @@ Partial Public Class DisplayTests
     <InlineData("DM670PM", "LowBandA", "HighBandA")>
     <InlineData("DM670TM", "LowBand_A", "HighBand_A")>
     <InlineData("DM650LP", "LowBand", "HighBand")>
+    <InlineData("DM650HM", "LowBand_A", "HighBand_A")>
     Public Sub Low_band_above_the_high_band_keeps_both(ByVal screen As String, ByVal low As String, ByVal high As String)
         OnDisplay(screen, Sub(s)
                               Item(s, low).Value = 10D
