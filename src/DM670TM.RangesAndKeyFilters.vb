@@ -58,7 +58,7 @@ Partial Public Class DM670TM
                         smart_display_tag_manifest.delayed_start_state = Message(66)
                         smart_display_tag_manifest.log_full = TransferByteArray2twoByteInterger(67, Message)
                         smart_display_tag_manifest.Log_rollover = TransferByteArray2twoByteInterger(69, Message)
-                        smart_display_tag_manifest.no_logs = TransferByteArray2twoByteInterger(71, Message)
+                        smart_display_tag_manifest.file_No_Logs = TransferByteArray2twoByteInterger(71, Message)
                         smart_display_tag_manifest.Max_Logs = TransferByteArray2twoByteInterger(73, Message)
                         smart_display_tag_manifest.latitude = TransferByteArray2Float(75, Message)
                         smart_display_tag_manifest.longitude = TransferByteArray2Float(79, Message)
