@@ -1286,9 +1286,7 @@ err_routine:
                         smart_display_tag_manifest.delayed_start_state = my_data(66)
                         smart_display_tag_manifest.log_full = TransferByteArray2twoByteInterger(67, my_data)
                         smart_display_tag_manifest.Log_rollover = TransferByteArray2twoByteInterger(69, my_data)
-                        ' no_logs is read here and read again from 107 below, and the second value
-                        ' is the one kept. file_No_Logs is not filled by this read.
-                        smart_display_tag_manifest.no_logs = TransferByteArray2twoByteInterger(71, my_data)
+                        smart_display_tag_manifest.file_No_Logs = TransferByteArray2twoByteInterger(71, my_data)
                         smart_display_tag_manifest.Max_Logs = TransferByteArray2twoByteInterger(73, my_data)
                         smart_display_tag_manifest.latitude = TransferByteArray2Float(75, my_data)
                         smart_display_tag_manifest.longitude = TransferByteArray2Float(79, my_data)
