@@ -707,7 +707,7 @@ Partial Public Class DM645LP
             DeviceData.config_float_11 = CType(0, Decimal)
             DeviceData.config_float_12 = CType(0, Decimal)
             DeviceData.config_float_13 = CType(0, Decimal)
-            DeviceData.config_string_2 = TextBoxCustomUnits.Text
+            DeviceData.config_string_2 = Clean_string(TextBoxCustomUnits.Text)
         End If
     End Sub
 

@@ -93,6 +93,8 @@ Partial Public Class DisplayTests
                 Assert.False(screen.PanelFixedUnits.Visible Or screen.PanelStringUnits.Visible Or screen.PanelCustomUnits.Visible)
                 screen.TextBoxCustomUnits.Text = "kg/m^3"
                 Assert.Equal("kg m 3", NfcLink.DeviceData.config_string_2)
+                screen.ToolStripButton1WorkingSave.PerformClick()
+                Assert.Equal("kg m 3", NfcLink.DeviceData.config_string_2)
             End Sub)
     End Sub
 
