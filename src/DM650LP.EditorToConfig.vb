@@ -71,7 +71,7 @@ Partial Public Class DM650LP
 
         DM600_config.int(2) = cboMaths1.SelectedIndex
         ' PadRight only pads. Unit text longer than 11 characters is stored at full length.
-        DM600_config.relay_b_title = PV_Units.Text.PadRight(11, " ")
+        DM600_config.relay_b_title = Clean_string(PV_Units.Text).PadRight(11, " ")
         smart_display_tag_manifest.log_unit_string = Clean_string(PV_Units.Text)
 
         ' Each choice maps to a bit mask: index 1 gives 7 (111), 2 gives 3 (011), 3 gives 1 (001).

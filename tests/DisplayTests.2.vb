@@ -260,6 +260,17 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
+    ''' <summary>Units with a sign the display cannot show go to it cleaned, as the units box stores them.</summary>
+    <Theory>
+    <InlineData("DM650LP", "PV_Units", 53644 + 234)>
+    Public Sub Units_are_written_cleaned(ByVal screen As String, ByVal box As String, ByVal address As Integer)
+        OnDisplay(screen, Sub(s)
+                              Item(s, box).Text = "kg^h"
+                              Click(s, "ToolStripButtonWrite")
+                              Assert.Contains("kg h", Text.Encoding.ASCII.GetString(SimDevice.Memory, address, 6))
+                          End Sub)
+    End Sub
+
     ''' <summary>Relay A: a low band set above the high band swaps with it, and both go to the configuration.</summary>
     <Theory>
     <InlineData("DM670PM", "LowBandA", "HighBandA")>
