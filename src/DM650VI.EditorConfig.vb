@@ -176,9 +176,9 @@ gid_err:
         If PresetInput.Checked = True Then PresetValue.Visible = True : PanelSignalSet.Visible = False : Smart_Display_comms.DM600_config.int(0) = 1 Else PresetValue.Visible = False : PanelSignalSet.Visible = True : Smart_Display_comms.DM600_config.int(0) = 0
 
         Smart_Display_comms.DM600_config.int(5) = TemperatureIcon.SelectedIndex 'Local Processing Units
-        ' The PV units go in the relay_b_title slot, padded to 11 characters; longer text is not
-        ' cut.
-        Smart_Display_comms.DM600_config.relay_b_title = PV_Units.Text.PadRight(11, " ")
+        ' The cleaned PV units go in the relay_b_title slot, padded to 11 characters; longer text
+        ' is not cut.
+        Smart_Display_comms.DM600_config.relay_b_title = Clean_string(PV_Units.Text).PadRight(11, " ")
         Smart_Display_comms.DM600_config.int(11) = cboDisplayUpdate.SelectedIndex
 
         ' With no selection (SelectedIndex -1) none of the branches runs and int(12) keeps its

@@ -263,6 +263,7 @@ Partial Public Class DisplayTests
     ''' <summary>Units with a sign the display cannot show go to it cleaned, as the units box stores them.</summary>
     <Theory>
     <InlineData("DM650LP", "PV_Units", 53644 + 234)>
+    <InlineData("DM650VI", "PV_Units", 53644 + 234)>
     Public Sub Units_are_written_cleaned(ByVal screen As String, ByVal box As String, ByVal address As Integer)
         OnDisplay(screen, Sub(s)
                               Item(s, box).Text = "kg^h"
