@@ -421,8 +421,8 @@ ErrVal:
 
 
         ' PadLeft right-aligns the units in six characters. Longer text is kept whole, not cut.
-        DM650RT_Process_units = PV_Units.Text.PadLeft(6, " "c)
-        DM650RT_total_units = TotalUnits.Text.PadLeft(6, " "c)
+        DM650RT_Process_units = Clean_string(PV_Units.Text.PadLeft(6, " "c))
+        DM650RT_total_units = Clean_string(TotalUnits.Text.PadLeft(6, " "c))
 
 
         ' Saving also brings the preset and signal panels into line with the checkbox, the same

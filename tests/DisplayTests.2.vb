@@ -264,6 +264,8 @@ Partial Public Class DisplayTests
     <Theory>
     <InlineData("DM650LP", "PV_Units", 53644 + 234)>
     <InlineData("DM650VI", "PV_Units", 53644 + 234)>
+    <InlineData("DM650RT", "PV_Units", 53644 + 234)>
+    <InlineData("DM650RT", "TotalUnits", 53644 + 240)>
     Public Sub Units_are_written_cleaned(ByVal screen As String, ByVal box As String, ByVal address As Integer)
         OnDisplay(screen, Sub(s)
                               Item(s, box).Text = "kg^h"
