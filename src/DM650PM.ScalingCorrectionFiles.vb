@@ -208,10 +208,11 @@ Partial Public Class DM650PM
 
 
         ' Limits of plus or minus 999999 stop the routine here. By this point int(2), title,
-        ' floats(0), floats(1) and fp(46) are already updated, but floats(2), floats(3) and the
-        ' display controls still hold the old range.
+        ' floats(0), floats(1) and fp(46) are already updated, so the units go back to bar, whose
+        ' selection runs this routine again and stores the bar range with the bar title.
         If (scale_min_PV > 999999) Or (scale_min_PV < -999999) Or (scale_max_PV > 999999) Or (scale_max_PV < -999999) Then
             MessageBox.Show("Range too large")
+            cboSelectUnits.SelectedIndex = 1
             Exit Sub
         End If
 

@@ -260,6 +260,21 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
+    ''' <summary>Pa on a 0 to 20 bar transducer is too large a range to show: the units go back to bar, the title and
+    ''' the range with them.</summary>
+    <Theory>
+    <InlineData("DM650PM")>
+    Public Sub Pa_too_large_for_the_range_goes_back_to_bar(ByVal screen As String)
+        OnDisplay(screen, Sub(s)
+                              SetDeviceFloat(53484 + 56, 20)
+                              Click(s, "ToolStripButtonRead")
+                              Item(s, "cboSelectUnits").SelectedIndex = 5
+                              Assert.Contains(StartTests.Closed, Function(c) c.Contains("Range too large"))
+                              Assert.Equal("bar", Smart_Display_comms.DM600_config.title.Trim())
+                              Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(3)))
+                          End Sub, fresh:=True)
+    End Sub
+
     ''' <summary>Units with a sign the display cannot show go to it cleaned, as the units box stores them.</summary>
     <Theory>
     <InlineData("DM650LP", "PV_Units", 53644 + 234)>
