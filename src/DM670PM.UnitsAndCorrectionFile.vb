@@ -281,11 +281,12 @@ Partial Public Class DM670PM
             DM600_config.title = pressure_units_string
         End If
 
-        ' If the range is rejected, the method leaves here. floats(2) and floats(3) and the
-        ' display controls keep their previous values, while the title and the bar range above are
-        ' already updated.
+        ' If the range is rejected, the method leaves here. The title and the bar range above are
+        ' already updated, so the units go back to bar, whose selection runs this method again and
+        ' stores the bar range with the bar title.
         If scale_min_PV > 999999 Or scale_min_PV < -999999 Or scale_max_PV > 999999 Or scale_max_PV < -999999 Then
             MessageBox.Show("Range too large")
+            cboSelectUnits.SelectedIndex = 1
             Exit Sub
         End If
 

@@ -264,6 +264,7 @@ Partial Public Class DisplayTests
     ''' the range with them.</summary>
     <Theory>
     <InlineData("DM650PM")>
+    <InlineData("DM670PM")>
     Public Sub Pa_too_large_for_the_range_goes_back_to_bar(ByVal screen As String)
         OnDisplay(screen, Sub(s)
                               SetDeviceFloat(53484 + 56, 20)
