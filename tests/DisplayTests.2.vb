@@ -93,6 +93,8 @@ Partial Public Class DisplayTests
                 Assert.False(screen.PanelFixedUnits.Visible Or screen.PanelStringUnits.Visible Or screen.PanelCustomUnits.Visible)
                 screen.TextBoxCustomUnits.Text = "kg/m^3"
                 Assert.Equal("kg m 3", NfcLink.DeviceData.config_string_2)
+                screen.ToolStripButton1WorkingSave.PerformClick()
+                Assert.Equal("kg m 3", NfcLink.DeviceData.config_string_2)
             End Sub)
     End Sub
 
@@ -258,16 +260,50 @@ Partial Public Class DisplayTests
                              End Sub)
     End Sub
 
-    ''' <summary>DM670PM relay A: a low band set above the high band swaps with it, and both go to the configuration.</summary>
-    <Fact>
-    Public Sub DM670PM_low_band_above_the_high_band_keeps_both()
-        OnDisplay("DM670PM", Sub(s)
-                                 Item(s, "LowBandA").Value = 10D
-                                 Item(s, "HighBandA").Value = 20D
-                                 Item(s, "LowBandA").Value = 30D
-                                 Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(6)))
-                                 Assert.Equal(30D, CDec(Smart_Display_comms.DM600_config.floats(7)))
-                             End Sub)
+    ''' <summary>Pa on a 0 to 20 bar transducer is too large a range to show: the units go back to bar, the title and
+    ''' the range with them.</summary>
+    <Theory>
+    <InlineData("DM650PM")>
+    <InlineData("DM670PM")>
+    Public Sub Pa_too_large_for_the_range_goes_back_to_bar(ByVal screen As String)
+        OnDisplay(screen, Sub(s)
+                              SetDeviceFloat(53484 + 56, 20)
+                              Click(s, "ToolStripButtonRead")
+                              Item(s, "cboSelectUnits").SelectedIndex = 5
+                              Assert.Contains(StartTests.Closed, Function(c) c.Contains("Range too large"))
+                              Assert.Equal("bar", Smart_Display_comms.DM600_config.title.Trim())
+                              Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(3)))
+                          End Sub, fresh:=True)
+    End Sub
+
+    ''' <summary>Units with a sign the display cannot show go to it cleaned, as the units box stores them.</summary>
+    <Theory>
+    <InlineData("DM650LP", "PV_Units", 53644 + 234)>
+    <InlineData("DM650VI", "PV_Units", 53644 + 234)>
+    <InlineData("DM650RT", "PV_Units", 53644 + 234)>
+    <InlineData("DM650RT", "TotalUnits", 53644 + 240)>
+    Public Sub Units_are_written_cleaned(ByVal screen As String, ByVal box As String, ByVal address As Integer)
+        OnDisplay(screen, Sub(s)
+                              Item(s, box).Text = "kg^h"
+                              Click(s, "ToolStripButtonWrite")
+                              Assert.Contains("kg h", Text.Encoding.ASCII.GetString(SimDevice.Memory, address, 6))
+                          End Sub)
+    End Sub
+
+    ''' <summary>Relay A: a low band set above the high band swaps with it, and both go to the configuration.</summary>
+    <Theory>
+    <InlineData("DM670PM", "LowBandA", "HighBandA")>
+    <InlineData("DM670TM", "LowBand_A", "HighBand_A")>
+    <InlineData("DM650LP", "LowBand", "HighBand")>
+    <InlineData("DM650HM", "LowBand_A", "HighBand_A")>
+    Public Sub Low_band_above_the_high_band_keeps_both(ByVal screen As String, ByVal low As String, ByVal high As String)
+        OnDisplay(screen, Sub(s)
+                              Item(s, low).Value = 10D
+                              Item(s, high).Value = 20D
+                              Item(s, low).Value = 30D
+                              Assert.Equal(20D, CDec(Smart_Display_comms.DM600_config.floats(6)))
+                              Assert.Equal(30D, CDec(Smart_Display_comms.DM600_config.floats(7)))
+                          End Sub)
     End Sub
 
 End Class
