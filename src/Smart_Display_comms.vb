@@ -764,7 +764,7 @@ RetryLoop:
                 ftStatus = FT_Read_Bytes(FT_Handle, RxBuffer(0), 262, bytes_available)
 
 
-                For j = 0 To bytes_available
+                For j = 0 To bytes_available - 1
                     byterx = RxBuffer(j)
 
 

@@ -1172,7 +1172,7 @@ TryAgain:       ' Go for the intial Delay + an extra 500mS
                 ' Reads at most 262 bytes per pass into RX_Data.
                 ftStatus = FT_Read_Bytes(FT_Handle, RX_Data(0), 262, Bytes_In_Buffer)
 
-                For RX_Pointer = 0 To Bytes_In_Buffer
+                For RX_Pointer = 0 To Bytes_In_Buffer - 1
                     Dim RX_Char = RX_Data(RX_Pointer)
 
                     Select Case STATE
