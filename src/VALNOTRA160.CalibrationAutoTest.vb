@@ -374,6 +374,7 @@ errhand:
             channel_select.Text = "D"
             channel_select.ForeColor = Color.Blue
             channel_select.ToolTipText = "Click to Change to Single Channel Mode"
+            CHANNELS = " Dual Channel"
         ElseIf Sing = 1 Then
             TabControl1.TabPages.Add(SingTab)
             Sing = 0
@@ -381,7 +382,7 @@ errhand:
             channel_select.Text = "S"
             channel_select.ForeColor = Color.Red
             channel_select.ToolTipText = "Click to Change to Dual Channel Mode"
-            CHANNELS = " Dual Channel"
+            CHANNELS = " Single Channel"
         End If
     End Sub
     Private Sub GoAutoCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoAutoCal.Click
@@ -523,6 +524,7 @@ errhand:
         'Wait for 4mA, start reading DVM
         DMM_polling_on()
         Delay(8)
+        If cal_running = 0 Then Exit Sub
         ' The sample checked is the last reply received during the 8 s wait, and the bounds are
         ' strict, so exactly 3.8 or 4.2 fails. If no reply arrived, the value left from an earlier
         ' point is tested.
@@ -547,6 +549,7 @@ errhand:
         'Do CH1 20mA
         ListBox1.Items.Add("Set 20mA CH1...")
         Delay(1)
+        If cal_running = 0 Then Exit Sub
         USB_Timeout()
         USB_Busy = True 'Can make conditional
         initiliseUsbTimeout()
@@ -556,6 +559,7 @@ errhand:
         'Wait for 20mA, start reading DVM
         DMM_polling_on()
         Delay(10)
+        If cal_running = 0 Then Exit Sub
         ' Same check after a 10 s wait, strict 19.7 to 20.3 mA.
         If (DVM_mA_Sample > 19.7) And (DVM_mA_Sample < 20.3) Then
             'Stop polling
@@ -586,6 +590,7 @@ errhand:
             ' values as for CH1.
             RELAY_CH_TOGGLE()
             Delay(1)
+            If cal_running = 0 Then Exit Sub
             USB_Timeout()
             USB_Busy = True 'Can make conditional
             initiliseUsbTimeout()
@@ -595,6 +600,7 @@ errhand:
             'Wait for 4mA, start reading DVM
             DMM_polling_on()
             Delay(8)
+            If cal_running = 0 Then Exit Sub
             If (DVM_mA_Sample > 3.8) And (DVM_mA_Sample < 4.2) Then
                 'Stop polling
                 DMM_polling_off()
@@ -618,6 +624,7 @@ errhand:
             'Do CH2 20mA
             ListBox1.Items.Add("Set 20mA CH2...")
             Delay(1)
+            If cal_running = 0 Then Exit Sub
             USB_Timeout()
             USB_Busy = True 'Can make conditional
             initiliseUsbTimeout()
@@ -627,6 +634,7 @@ errhand:
             'Wait for 20mA, start reading DVM
             DMM_polling_on()
             Delay(10)
+            If cal_running = 0 Then Exit Sub
             If (DVM_mA_Sample > 19.7) And (DVM_mA_Sample < 20.3) Then
                 'Stop polling
                 DMM_polling_off()

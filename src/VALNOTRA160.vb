@@ -194,5 +194,5 @@ Partial Public Class VALNOTRA160
     Dim recordicon As Boolean
     Dim sync As Boolean
     Dim Sing
-    Dim Dual
+    Dim Dual = 1
 End Class
