@@ -157,6 +157,17 @@ Public Class HidModbusTests
         SavesAndLoads(screen, s(7), s(8), Nothing)
     End Sub
 
+    ''' <summary>VALNOTRA160's channel button switches to dual and back, and the auto test runs the mode shown.</summary>
+    <Fact>
+    Public Sub VALNOTRA160_channel_button_sets_the_mode_it_shows()
+        OnScreen("VALNOTRA160_mA", "VALNOTRA160", Sub(form)
+                                                      For Each mode In {" Dual Channel", " Single Channel"}
+                                                          Click(form, "channel_select")
+                                                          Assert.Equal(mode, form.GetType().GetField("CHANNELS", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form))
+                                                      Next
+                                                  End Sub)
+    End Sub
+
     ''' <summary>Once the device holds the editor's configuration, Read Data shows its live input.</summary>
     <Theory>
     <MemberData(NameOf(HidScreenNames))>
