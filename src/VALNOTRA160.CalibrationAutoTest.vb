@@ -503,7 +503,8 @@ errhand:
             ListBox1.Items.Add("Nothing connected...")
             Exit Sub
         End If
-        ' Lets StopTest act only while a run is in progress; PASS and FAIL clear it again.
+        ' Lets StopTest act only while a run is in progress; StopTest, PASS and FAIL clear it, and the
+        ' test ends after its next wait once it is clear.
         cal_running = 1
         ListBox1.Items.Add("Test starting...")
         ' CHANNELS must match exactly, leading space included; any value other than " Single
