@@ -437,7 +437,7 @@ Partial Public Class DM650RT
                     If e.FormattedValue > 55 Or e.FormattedValue < -55 Then
                         e.Cancel = True
                         MessageBox.Show("Value must be between -55.0 to 55.0 ")
-                        If (e.FormattedValue) > 25.0 Then
+                        If (e.FormattedValue) > 55 Then
                             DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 55.0
                         Else
                             DataGridProfile.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = -55.0
