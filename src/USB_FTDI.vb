@@ -2356,7 +2356,7 @@ err_sub:
 
         ftStatus = Open_Port_For_fast_Communications(dSerial)
         If ftStatus = Globals.FT_ERRORS.FT_OK Then
-            ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.WRITE_DATA, 127, &HE100, ByteArray, False)
+            ftStatus = Build_block_message(device_address, COMMAND_FUNCTION.WRITE_DATA, 128, &HE100, ByteArray, False)
 
             If ftStatus = Globals.FT_ERRORS.FT_OK Then
                 ftStatus = Send_block_Message(ByteArray, False, device_address)

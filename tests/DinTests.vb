@@ -220,6 +220,17 @@ Partial Public Class DinTests
                     End Sub)
     End Sub
 
+    ''' <summary>Write sends all 16 linearisation points, the last M factor whole (&amp;HE100: 32 floats, 128 bytes).</summary>
+    <Fact>
+    Public Sub Write_sends_the_last_linearisation_point_whole()
+        OnFrq("VALNOTRA1600F", Sub(s)
+                                   Box(s, "NoCorrectionPoints").Value = 16
+                                   CType(Ctl(s, "DataGridChannel1"), DataGridView).Rows(15).Cells(1).Value = 2.5D
+                                   Click(s, "ToolStripButtonWrite")
+                                   Assert.Equal(2.5F, BitConverter.ToSingle(SimDevice.Memory, &HE100 + 124))
+                               End Sub)
+    End Sub
+
     ''' <summary>A latched relay (high level, setpoint below its source) is latched by the unit once it measures,
     ''' and Reset Relay clears it (configuration byte 31).</summary>
     <Theory>
