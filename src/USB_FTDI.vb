@@ -508,6 +508,7 @@ err_sub:
             End If
         End If
         Close_Port()
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then Return ftStatus
 
         ' Floating point and integer configuration values
 
@@ -603,6 +604,7 @@ err_sub:
             End If
         End If
         Close_Port()
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then Return ftStatus
 
 lp10:
 
@@ -2274,6 +2276,7 @@ err_sub:
             End If
         End If
         Close_Port()
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then Return ftStatus
 
         ReDim RxData(0)
 
@@ -2346,6 +2349,7 @@ err_sub:
             End If
         End If
         Close_Port()
+        If ftStatus <> Globals.FT_ERRORS.FT_OK Then Return ftStatus
 
         ReDim ByteArray(127)
 
