@@ -720,6 +720,7 @@ exit_:
         Exit Function
 
 errorhandler:
+        If Err.Number <> 0 Then Send_ecodin_block_Message = FT_ERRORS.FT_IO_ERROR
         Close_Port()
     End Function
     ''' <summary>

@@ -963,7 +963,7 @@ lp0:
         Return Globals.FT_ERRORS.FT_TIMEOUT
 
 err_sub:
-
+        If Err.Number <> 0 Then Send_block_Message = Globals.FT_ERRORS.FT_IO_ERROR
         Close_Port()
         Exit Function
 

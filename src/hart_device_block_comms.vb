@@ -1281,6 +1281,7 @@ TryAgain:       ' Go for the intial Delay + an extra 500mS
         Exit Function
 
 CatchError:
+        If Err.Number <> 0 Then Send_hart_block_Message = FT_IO_ERROR
         Close_Port()
         Exit Function
     End Function
