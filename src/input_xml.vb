@@ -51,10 +51,10 @@ Module input_xml
                         TX_CONFIG.fp(counter - 1) = Convert.ToDecimal(dataSet1.Tables(9).Rows(index).Item("C" & counter), CultureInfo.InvariantCulture)
                         counter += 1
                     End While
-                    TX_CONFIG.fp(43) = Convert.ToDecimal(dataSet1.Tables(10).Rows(index).Item("VALUE"), CultureInfo.InvariantCulture)
-                    TX_CONFIG.fp(44) = Convert.ToDecimal(dataSet1.Tables(11).Rows(index).Item("VALUE"), CultureInfo.InvariantCulture)
-                    TX_CONFIG.fp(45) = Convert.ToDecimal(dataSet1.Tables(12).Rows(index).Item("VALUE"), CultureInfo.InvariantCulture)
-                    TX_CONFIG.fp(46) = Convert.ToDecimal(dataSet1.Tables(13).Rows(index).Item("VALUE"), CultureInfo.InvariantCulture)
+                    TX_CONFIG.fp(44) = Convert.ToDecimal(dataSet1.Tables(10).Rows(index).Item("VALUE"), CultureInfo.InvariantCulture)
+                    TX_CONFIG.fp(45) = Convert.ToDecimal(dataSet1.Tables(11).Rows(index).Item("VALUE"), CultureInfo.InvariantCulture)
+                    TX_CONFIG.fp(46) = Convert.ToDecimal(dataSet1.Tables(12).Rows(index).Item("VALUE"), CultureInfo.InvariantCulture)
+                    TX_CONFIG.fp(47) = Convert.ToDecimal(dataSet1.Tables(13).Rows(index).Item("VALUE"), CultureInfo.InvariantCulture)
 
 
                     'output

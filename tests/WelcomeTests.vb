@@ -209,6 +209,28 @@ Public Class WelcomeTests
         Assert.Equal(100D, r.fp(2))
     End Sub
 
+    ''' <summary>The TTC200 default sends the type K table: C44 to fp(43) and its cold junction terms CJ_1 to CJ_4 to fp(44) to fp(47).</summary>
+    <Fact>
+    Public Sub Recovery_writes_the_TTC200_thermocouple_table_with_its_cold_junction_terms()
+        Dim r As USB_FTDI.CONFIG_BLOCK
+        Try
+            SimDevice.Attach("USBCON:24")
+            StartTests.OnScreen(Of recovery)(Sub() Main.Recovery.PerformClick(),
+                Sub(s)
+                    Assert.True(StartTests.Pump(Function() s.LblConfigurator.Text = "Configurator connected to USB"))
+                    s.TTC200_Default.PerformClick()
+                End Sub)
+            Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", r))
+        Finally
+            Detach()
+        End Try
+        Dim lin = XDocument.Load(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "SysaRex/USB Speed Link Data/USB_Link/Lin/Master_Lin/Type_K_C.xml"))
+        Assert.Equal(Val(lin.Descendants("C44").First().Value), CDbl(r.fp(43)), 6)
+        For i As Integer = 1 To 4
+            Assert.Equal(Val(lin.Descendants("CJ_" & i).First().Element("VALUE").Value), CDbl(r.fp(43 + i)), 7)
+        Next
+    End Sub
+
     <Fact>
     Public Sub Calculator_converts_a_process_value_to_its_signal()
         StartTests.OnScreen(Of Calculators)(Sub() Main.CalculatorPVToSignalSignalToPVToolStripMenuItem.PerformClick(),
