@@ -316,7 +316,6 @@ Partial Public Class VALNOTRA320ATEX
 
         If Globals.loading = False Then
 
-            ProfileInLo.Value = 0
             ProfileOutLo.Value = ((ProfileInLo.Value * 9) / 5) + 32
             HART_PROFILE_CONFIG.fp(46) = ((ProfileInLo.Value * 9) / 5) + 32
             ProfileOutHi.Value = ((ProfileInHi.Value * 9) / 5) + 32

@@ -396,7 +396,7 @@ Public Class HartTests
                End Sub)
     End Sub
 
-    ''' <summary>In scaled mode, °F converts the process range from °C (0 - 100 becomes 32 - 212) and sets the PV units to °F.</summary>
+    ''' <summary>In scaled mode, °F converts the process range from °C (10 - 100 becomes 50 - 212) and sets the PV units to °F.</summary>
     <Theory>
     <MemberData(NameOf(Screens))>
     Public Sub Fahrenheit_converts_the_process_range(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String)
@@ -404,10 +404,10 @@ Public Class HartTests
                Sub(s)
                    Reveal(Member(s, "ScaleOn"))
                    Member(s, "ScaleOn").Checked = True
-                   Member(s, "ProfileInLo").Value = 0D
+                   Member(s, "ProfileInLo").Value = 10D
                    Member(s, "ProfileInHi").Value = 100D
                    Click(s, "DegC2DegF")
-                   Assert.Equal(32.0, CDbl(Member(s, "ProfileOutLo").Value))
+                   Assert.Equal(50.0, CDbl(Member(s, "ProfileOutLo").Value))
                    Assert.Equal(212.0, CDbl(Member(s, "ProfileOutHi").Value))
                    Assert.Equal(33, Member(s, "CboPVUnits").SelectedIndex)
                End Sub)
