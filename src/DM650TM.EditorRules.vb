@@ -562,9 +562,10 @@ Partial Public Class DM650TM
         Close_Port_smart_display()
         Return Network_Layer.ftStatus
 
-' Any runtime error jumps here, so the port is closed before the function returns.
+' Any runtime error jumps here, so the port is closed and the function returns FT_IO_ERROR.
 err_handler:
         Close_Port_smart_display()
+        Return FT_ERRORS.FT_IO_ERROR
 
     End Function
 
