@@ -473,8 +473,10 @@ errhand:
             output_mA_str1 = DVM_Port.ReadLine
             ' The meter replies in amps, so multiplying by 1000 gives mA, e.g. "0.004012" becomes
             ' 4.012. This runs on the serial port's worker thread while the test reads
-            ' DVM_mA_Sample on the UI thread after a fixed wait.
-            DVM_mA_Sample = Convert.ToSingle(output_mA_str1) * 1000
+            ' DVM_mA_Sample on the UI thread after a fixed wait. Val reads a dot as the decimal point
+            ' whatever the PC's regional settings, and a line that is not a number gives 0, which the
+            ' range checks of the test refuse.
+            DVM_mA_Sample = Val(output_mA_str1) * 1000
             ' Rounds to three decimals before the value is range checked and written as
             ' calibration.
             DVM_mA_Sample = FormatNumber(DVM_mA_Sample, 3)
