@@ -311,8 +311,8 @@ Partial Public Class DinTests
     End Function
 
     ''' <summary>The ground-loop warning shows as the screen opens; once its "don't show" box is ticked it is
-    ''' not shown again. The ticker ticks at every pass of the message loop, so it meets the warning before the
-    ''' dialog closer (started after it) would close it unticked.</summary>
+    ''' not shown again. The ticker ticks at every pass of the message loop and the dialog closer leaves the warning
+    ''' to it, so it is not closed unticked.</summary>
     <Theory>
     <MemberData(NameOf(EconoScreens))>
     Public Sub Ground_loop_warning_stops_once_dont_show_is_ticked(ByVal menu As String, ByVal screen As String, ByVal device As String, ByVal alert As String, ByVal wizard As String)
@@ -326,6 +326,7 @@ Partial Public Class DinTests
                                     Next
                                 End Sub
         ticker.Start()
+        StartTests.keepTypes.Add(GetType(VALNOTRA1605GroundLoopWarning))
         Try
             OnDin(menu, screen, Nothing, Sub(f) Return, warn:=True)
             Assert.Equal(1, shown)
@@ -334,6 +335,7 @@ Partial Public Class DinTests
             Assert.Equal(1, shown)
         Finally
             ticker.Stop()
+            StartTests.keepTypes.Remove(GetType(VALNOTRA1605GroundLoopWarning))
         End Try
     End Sub
 

@@ -1,7 +1,7 @@
 Public Class StartTests
 
     ''' <summary>Types of form that the dialog closer leaves open (the screens under test, OnScreen).</summary>
-    Private Shared ReadOnly keepTypes As New List(Of Type)
+    Friend Shared ReadOnly keepTypes As New List(Of Type)
     ''' <summary>What the dialog closer closed, one line each: "type|caption|message".</summary>
     Public Shared ReadOnly Closed As New List(Of String)
     ''' <summary>When set, the next open or save file dialog is given this path and accepted (then it is cleared);
