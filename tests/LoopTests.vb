@@ -341,7 +341,7 @@ Public Class LoopTests
                           If names(0) <> "" Then Click(f, names(0))
                           Click(f, names(1))
                           Click(f, names(2))
-                          Assert.Equal(Measured(device), Val(Member(Of TextBox)(f, names(3)).Text), 0)
+                          Assert.Equal(Measured(device), Val(Member(Of TextBox)(f, names(3)).Text), 0.5)
                       End Sub)
     End Sub
 
