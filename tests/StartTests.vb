@@ -1,6 +1,6 @@
 Public Class StartTests
 
-    ''' <summary>Types of form that the dialog closer leaves open (the screens under test, OnScreen).</summary>
+    ''' <summary>Types of form that the dialog closer leaves open (the screens under test, OnScreen, and a dialog a test answers itself).</summary>
     Friend Shared ReadOnly keepTypes As New List(Of Type)
     ''' <summary>What the dialog closer closed, one line each: "type|caption|message".</summary>
     Public Shared ReadOnly Closed As New List(Of String)

@@ -189,20 +189,27 @@ Public Class WelcomeTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub Recovery_writes_the_TTR200_defaults_to_the_loop_device()
+    ''' <summary>Opens Recovery with the loop device attached, presses one of its default buttons once the cable is
+    ''' found, and reads back the configuration the device then holds.</summary>
+    Private Shared Function RecoveryDefault(ByVal device As String, ByVal button As Func(Of recovery, Button)) As USB_FTDI.CONFIG_BLOCK
         Dim r As USB_FTDI.CONFIG_BLOCK
         Try
-            SimDevice.Attach("USBCON:19")
+            SimDevice.Attach(device)
             StartTests.OnScreen(Of recovery)(Sub() Main.Recovery.PerformClick(),
                 Sub(s)
                     Assert.True(StartTests.Pump(Function() s.LblConfigurator.Text = "Configurator connected to USB"))
-                    s.TTR200_Default.PerformClick()
+                    button(s).PerformClick()
                 End Sub)
             Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", r))
         Finally
             Detach()
         End Try
+        Return r
+    End Function
+
+    <Fact>
+    Public Sub Recovery_writes_the_TTR200_defaults_to_the_loop_device()
+        Dim r As USB_FTDI.CONFIG_BLOCK = RecoveryDefault("USBCON:19", Function(s) s.TTR200_Default)
         Assert.StartsWith("PT100 385", r.title)
         Assert.Equal(19, r.config_output_int(1))
         Assert.Equal(850D, r.config_input_float(3))
@@ -212,18 +219,7 @@ Public Class WelcomeTests
     ''' <summary>The TTC200 default sends the type K table: C44 to fp(43) and its cold junction terms CJ_1 to CJ_4 to fp(44) to fp(47).</summary>
     <Fact>
     Public Sub Recovery_writes_the_TTC200_thermocouple_table_with_its_cold_junction_terms()
-        Dim r As USB_FTDI.CONFIG_BLOCK
-        Try
-            SimDevice.Attach("USBCON:24")
-            StartTests.OnScreen(Of recovery)(Sub() Main.Recovery.PerformClick(),
-                Sub(s)
-                    Assert.True(StartTests.Pump(Function() s.LblConfigurator.Text = "Configurator connected to USB"))
-                    s.TTC200_Default.PerformClick()
-                End Sub)
-            Assert.Equal(Globals.FT_ERRORS.FT_OK, USB_LOOP.Command_READ_TTx200_CONFIG("USBCON", r))
-        Finally
-            Detach()
-        End Try
+        Dim r As USB_FTDI.CONFIG_BLOCK = RecoveryDefault("USBCON:24", Function(s) s.TTC200_Default)
         Dim lin = XDocument.Load(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "SysaRex/USB Speed Link Data/USB_Link/Lin/Master_Lin/Type_K_C.xml"))
         Assert.Equal(Val(lin.Descendants("C44").First().Value), CDbl(r.fp(43)), 6)
         For i As Integer = 1 To 4
